@@ -1,0 +1,4 @@
+Partial Class CsvImportForm
+    Inherits System.Windows.Forms.Form
+
+End Class

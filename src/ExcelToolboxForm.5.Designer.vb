@@ -1,0 +1,5 @@
+Partial Class ExcelToolboxForm
+    Inherits System.Windows.Forms.Form
+
+
+End Class

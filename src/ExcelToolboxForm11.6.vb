@@ -1,0 +1,56 @@
+Partial Public Class ExcelToolboxForm11
+    Inherits System.Windows.Forms.Form
+
+    Private Sub OpenOptionOneDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore
+        ' shows help and opens no window.
+        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+            Dim help As New StatusReporter
+            ' The help title is read from the clicked button, using the property named by resource
+            ' 36224. The new window's title uses the same property.
+            help.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            help.Show()
+            Exit Sub
+        End If
+
+        Try
+            Dim fkf As New MainForm7
+            ' Scope and keep-open choices are copied before this dialog hides, so the new window
+            ' starts with them.
+            fkf.FW1.Checked = FW1.Checked
+            fkf.FW2.Checked = GetFw2Radio(Me).Checked
+            fkf.FW3.Checked = GetFw3Radio(Me).Checked
+            fkf.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            fkf.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            fkf.Instance(Me)
+            fkf.Show()
+        Catch ex As Exception
+            ' If the failure comes after Hide, this dialog stays hidden.
+            ExcelHost.ExcelApplicationAccessor.ResetAfterError()
+        End Try
+    End Sub
+
+    Private Sub OpenOptionTwoDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Same Ctrl+click help check as the first button.
+        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+            Dim help As New StatusReporter
+            help.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
+            help.Show()
+            Exit Sub
+        End If
+
+        Try
+            Dim YSJS As New OptionsForm5
+            GetYsjsRadioButton1(YSJS).Checked = GetFw1Radio(Me).Checked
+            YSJS.RadioButton2.Checked = FW2.Checked
+            YSJS.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
+            GetYsjsPlNotClosingCheck(YSJS).Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            YSJS.Instance(Me)
+            YSJS.Show()
+        Catch ex As Exception
+            ExcelHost.ExcelApplicationAccessor.ResetAfterError()
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,35 @@
+Imports Microsoft.Office.Interop
+Imports ExcelTools
+
+Public Class ExcelToolboxForm7
+    ''' <summary>
+    ''' Both ranges stay Nothing until the user picks them.
+    ''' </summary>
+    Public FirstRange As Excel.Range = Nothing
+    Public SecondRange As Excel.Range = Nothing
+
+    Public Sub New()
+        InitializeComponent()
+        AddHandler FirstButton.Click, AddressOf FirstButton_Click
+        AddHandler SecondButton.Click, AddressOf SecondButton_Click
+        AddHandler Button3.Click, AddressOf Button3_Click
+    End Sub
+
+    Private Sub ExcelToolboxForm7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Giving the dialog the Excel window as owner keeps it above that window.
+        Me.Owner = ExcelHelper.GetExcelOwnerForm(Me)
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        ' Button5 is also the CancelButton, so pressing Esc disposes the dialog too.
+        Me.Dispose()
+    End Sub
+
+    Private Sub UnusedHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ExcelHelper.OutputAll(Me)
+    End Sub
+
+End Class

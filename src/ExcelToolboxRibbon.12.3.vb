@@ -1,0 +1,231 @@
+Imports AppContext
+Imports RangeHelper
+Imports Microsoft.Office.Tools.Ribbon
+Imports System.Windows.Forms
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Partial Public Class ExcelToolboxRibbon
+    Inherits RibbonBase
+
+    Private Sub ProcessSelectedCells(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        ' CheckLicense(17) returning zero or more counts as licensed; a negative result opens
+        ' the notice window instead of converting.
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            Try
+                Dim xlapp As Excel.Application = AddInHelper.ExcelApp
+                ' With no workbook open, ActiveSheet and Selection have nothing to work on, so
+                ' leave before touching them.
+                If AddInHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+                Dim obj As Excel.Worksheet = xlapp.ActiveSheet
+                ' The selection can be a chart or shape; only a Range can be walked cell by
+                ' cell below.
+                If TypeName(xlapp.Selection) <> "Range" Then Exit Sub
+                ' Writing values into a protected sheet would fail, so stop here with a
+                ' notice.
+                If obj.ProtectContents Then MsgBox("选定单元格在有保护的工作表中，不可进行本项操作。请按 ENTER 键关闭消息框。", MsgBoxStyle.Information, "注意") : Exit Sub
+                Dim Tr As Excel.Range = AddInHelper.GetUsedRange(xlapp.Selection, 3)
+                '批量转换文字型数字
+                If Tr Is Nothing Then Exit Sub
+                ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel; RA keeps that code to
+                ' pick the mode below.
+                Dim RA As Integer = MsgBox("Yes---批量转换全局文字型数字；" + vbCrLf + vbCrLf + "NO---批量转换提取范围内文字型数字！", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "注意")
+                If RA = 2 Then Exit Sub
+                ' Screen updates are turned off so each cell write does not redraw the sheet.
+                AddInHelper.ExcelApp.ScreenUpdating = False
+                RangeTools.PrepareRange(Tr, 0)
+                Dim cell As Excel.Range, V
+                For Each cell In Tr
+                    V = cell.Value
+                    ' Only the Yes mode cleans text before testing it. The No mode tests the
+                    ' raw value, so text with non-printing characters or padding falls through
+                    ' to the Formula rewrite.
+                    If RA = 6 Then
+                        Select Case TypeName(V)
+                            Case "String"
+                                ' Clean strips non-printing characters and Trim strips outer
+                                ' spaces. Without them, text such as " 12" copied from other
+                                ' sources would fail IsNumeric.
+                                V = AddInHelper.ExcelApp.WorksheetFunction.Clean(V)
+                                V = Trim(V)
+                                If IsNumeric(V) Then
+                                    V = Replace(V, "'", "")
+                                    cell.Value = Val(V)
+                                End If
+                            Case Else
+                                ' Writing the value back through Formula makes Excel re-parse
+                                ' it as if typed. A cell that held a formula keeps only its
+                                ' current result.
+                                cell.Formula = cell.Value
+                        End Select
+                    Else
+                        If IsNumeric(V) Then
+                            ' Multiplying by 1 coerces a numeric string to a number, so "12"
+                            ' is stored as 12.
+                            cell.Value = 1 * V
+                        Else
+                            cell.Formula = cell.Value
+                        End If
+                    End If
+                Next cell
+                xlapp = Nothing
+                AddInHelper.ExcelApp.ScreenUpdating = True
+                YS("文字型数字已转换。")
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
+            End Try
+        Else
+            Dim RA As ActionForm = New ActionForm
+            ' The button's Tag goes to the notice window so it knows which button was pressed.
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ShowContentForm(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            AddInHelper.ShowContent()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub AddContentItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            AddInHelper.AddContent()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub RunQuickAction(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            AddInHelper.QuickAction()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub AddListItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            Dim RAr As ListForm2 = New ListForm2
+            RAr.Tag = b.Tag
+            RAr.Show()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub AddOptionsItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            Dim O As New OptionsForm
+            O.Tag = b.Tag
+            O.Show()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ConfigurePreviewButton(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            ' The toggle label is set to match its checked state before the preview window
+            ' opens.
+            If ToggleOption2.Checked Then
+                ToggleOption2.Label = "ToggleLabelChecked"
+            Else
+                ToggleOption2.Label = "ToggleLabelUnchecked"
+            End If
+            Dim P As New PreviewForm
+            P.Tag = b.Tag
+            P.Show()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ExportData(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            Dim Har As New ExportForm
+            Har.Tag = b.Tag
+            Har.Show()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ShowReport(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            Dim xlxlx As ReportForm2 = New ReportForm2
+            xlxlx.Tag = b.Tag
+            xlxlx.Show()
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ShowFormatForm(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            ' Without a registration code, the modal ZCTIP prompt is shown instead, and the
+            ' format window does not open.
+            If AddInHelper.RegistrationCode = "" Then
+                Dim NOPD As New ZCTIP : NOPD.ShowDialog()
+            ElseIf AddInHelper.RegistrationCode <> "" Then
+                Dim NOPD As FormatForm = New FormatForm
+                NOPD.Tag = b.Tag
+                NOPD.Show()
+            End If
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ShowHelp(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            If AddInHelper.RegistrationCode = "" Then
+                Dim O As New ZCTIP : O.ShowDialog()
+            ElseIf AddInHelper.RegistrationCode <> "" Then
+                Dim O As New HelpForm
+                O.Tag = b.Tag
+                O.Show()
+            End If
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+    Private Sub ShowAbout(ByVal b As Object, ByVal e As RibbonControlEventArgs)
+        If AddInHelper.CheckLicense(17) >= 0 Then
+            If AddInHelper.RegistrationCode = "" Then
+                Dim O As New ZCTIP : O.ShowDialog()
+            ElseIf AddInHelper.RegistrationCode <> "" Then
+                Dim VBAMan As New AboutForm
+                VBAMan.Tag = b.Tag
+                VBAMan.Show()
+            End If
+        Else
+            Dim RA As ActionForm = New ActionForm
+            RA.Tag = b.Tag
+            RA.Show()
+        End If
+    End Sub
+
+End Class

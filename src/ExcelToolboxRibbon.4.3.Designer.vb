@@ -1,0 +1,3 @@
+Partial Class ExcelToolboxRibbon
+    Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
+End Class

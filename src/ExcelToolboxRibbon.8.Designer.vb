@@ -1,0 +1,4 @@
+Partial Class ExcelToolboxRibbon
+    Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
+
+End Class

@@ -1,0 +1,3 @@
+Partial Class ExcelToolsRibbon
+    Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
+End Class

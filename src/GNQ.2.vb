@@ -1,0 +1,4 @@
+Partial Class GNQ
+    Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
+
+End Class

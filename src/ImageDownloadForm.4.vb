@@ -1,0 +1,56 @@
+Partial Public Class ImageDownloadForm
+    Inherits Form
+
+    ''' <summary>
+    ''' True while work runs: disables the inputs and Button3 and shows the progress bar; False,
+    ''' the default, reverses both.
+    ''' </summary>
+    Private Sub SetControlsEnabled(Optional ByVal dir As Boolean = False)
+        Grp1.Enabled = Not dir
+        GetGrp2(Me).Enabled = Not dir
+        Grp3.Enabled = Not dir
+        ProgressBar1.Visible = dir
+        Button3.Enabled = Not dir
+    End Sub
+
+    Private Sub LoadSavedFolder(sender As Object, e As EventArgs)
+        Dim s As String
+        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+        ' Must use the same key as BrowseFolder_Click writes (126366), or the remembered
+        ' folder is never restored.
+        s = CStr(ReadStorageValue(ResourceLoader.StringResources.GetString(126366)))
+        If s <> "" Then
+            UrlTextBox.Text = s
+        End If
+    End Sub
+
+    Private Sub ResetForm(sender As Object, e As EventArgs)
+        Me.Close()
+    End Sub
+
+    Private Sub SaveFormState(sender As Object, e As EventArgs)
+        ExcelHost.ExcelApplicationAccessor.SaveFormSettings(Me)
+    End Sub
+
+    Private Sub BrowseFolder_Click(sender As Object, e As EventArgs)
+        Try
+            Dim s As String = ""
+            Dim bf1 As New FolderBrowserDialog
+            bf1.Description = ResourceLoader.StringResources.GetString(126390)
+            bf1.ShowNewFolderButton = True
+            If bf1.ShowDialog = Windows.Forms.DialogResult.OK Then
+                s = bf1.SelectedPath
+            End If
+            If s <> "" Then
+                UrlTextBox.Text = s
+            End If
+            ' Runs even when the dialog is cancelled, storing an empty string; LoadSavedFolder
+            ' skips empty values, so the text box keeps its default on the next load.
+            WriteStorageValue(ResourceLoader.StringResources.GetString(126366), s)
+        Catch ex As Exception
+            If Err.Number <> 0 Then
+                ExcelHost.ExcelApplicationAccessor.ShowError()
+            End If
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,51 @@
+Partial Class ToolboxForm16
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Label110 As System.Windows.Forms.Label
+    Public WithEvents Command22 As System.Windows.Forms.Button
+    Public WithEvents Label510 As System.Windows.Forms.Label
+    Public WithEvents Label62 As System.Windows.Forms.Label
+    Public WithEvents Label102 As System.Windows.Forms.Label
+    Public WithEvents Label142 As System.Windows.Forms.Label
+    Public WithEvents Label152 As System.Windows.Forms.Label
+    Public WithEvents Label192 As System.Windows.Forms.Label
+    Public WithEvents Label202 As System.Windows.Forms.Label
+    Public WithEvents Label72 As System.Windows.Forms.Label
+    Public WithEvents Label82 As System.Windows.Forms.Label
+    Public WithEvents Label212 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Command12 As System.Windows.Forms.Button
+    Friend WithEvents TabControl12 As System.Windows.Forms.TabControl
+    Friend WithEvents IncomeTaxTab As System.Windows.Forms.TabPage
+    Public WithEvents Label410 As System.Windows.Forms.Label
+    Public WithEvents Label310 As System.Windows.Forms.Label
+    Public WithEvents Label210 As System.Windows.Forms.Label
+    Friend WithEvents NetToGrossSalaryTab As System.Windows.Forms.TabPage
+    Friend WithEvents IdCardCheckTab As System.Windows.Forms.TabPage
+    Friend WithEvents ChineseUpperAmountTab As System.Windows.Forms.TabPage
+    Friend WithEvents ExpressionEvalTab As System.Windows.Forms.TabPage
+    Friend WithEvents LookupTab As System.Windows.Forms.TabPage
+    Friend WithEvents CommentTextTab As System.Windows.Forms.TabPage
+    Public WithEvents Label92 As System.Windows.Forms.Label
+    Public WithEvents Label232 As System.Windows.Forms.Label
+    Public WithEvents Label222 As System.Windows.Forms.Label
+    Public WithEvents Label252 As System.Windows.Forms.Label
+    Public WithEvents Label242 As System.Windows.Forms.Label
+    Public WithEvents Label262 As System.Windows.Forms.Label
+    Public WithEvents Label272 As System.Windows.Forms.Label
+    Friend WithEvents TranslateTab As System.Windows.Forms.TabPage
+    Public WithEvents Label282 As System.Windows.Forms.Label
+    Friend WithEvents ConnectionStringTab As System.Windows.Forms.TabPage
+    Public WithEvents Label292 As System.Windows.Forms.Label
+    Public WithEvents Label302 As System.Windows.Forms.Label
+    Friend WithEvents IfsTab As System.Windows.Forms.TabPage
+    Public WithEvents Label312 As System.Windows.Forms.Label
+    Public WithEvents Label322 As System.Windows.Forms.Label
+    Public WithEvents Label332 As System.Windows.Forms.Label
+    Public WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents CreditCodeCheckTab As System.Windows.Forms.TabPage
+    Public WithEvents Label342 As System.Windows.Forms.Label
+    Public WithEvents Label352 As System.Windows.Forms.Label
+    Public WithEvents Label362 As System.Windows.Forms.Label
+    Public WithEvents Label372 As System.Windows.Forms.Label
+End Class

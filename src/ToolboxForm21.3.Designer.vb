@@ -1,0 +1,53 @@
+Partial Class ToolboxForm21
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Button4 As System.Windows.Forms.Button
+    Public WithEvents SSTAB2 As System.Windows.Forms.TabControl
+    Public WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Public WithEvents Label32 As System.Windows.Forms.Label
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents Panel4 As System.Windows.Forms.Panel
+    Public WithEvents DetailTextBox As System.Windows.Forms.TextBox
+    Public WithEvents FirstOptionRadio As System.Windows.Forms.RadioButton
+    Public WithEvents SecondOptionRadio As System.Windows.Forms.RadioButton
+    Public WithEvents Label34 As System.Windows.Forms.Label
+    Public WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Public WithEvents Label35 As System.Windows.Forms.Label
+    Public WithEvents Label36 As System.Windows.Forms.Label
+    Public WithEvents Label37 As System.Windows.Forms.Label
+    Public WithEvents ThirdOptionRadio As System.Windows.Forms.RadioButton
+    Public WithEvents FourthOptionRadio As System.Windows.Forms.RadioButton
+    Public WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Public WithEvents FirstInputTextBox As System.Windows.Forms.TextBox
+    Public WithEvents SecondInputTextBox As System.Windows.Forms.TextBox
+    Public WithEvents Label38 As System.Windows.Forms.Label
+    Public WithEvents Label39 As System.Windows.Forms.Label
+    Public WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Public WithEvents ModeRadioOne As System.Windows.Forms.RadioButton
+    Public WithEvents ModeRadioTwo As System.Windows.Forms.RadioButton
+    Public WithEvents Label40 As System.Windows.Forms.Label
+    Public WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Public WithEvents Label43 As System.Windows.Forms.Label
+    Public WithEvents ModeRadioThree As System.Windows.Forms.RadioButton
+    Public WithEvents Label45 As System.Windows.Forms.Label
+    Public WithEvents ModeRadioFour As System.Windows.Forms.RadioButton
+    Public WithEvents ValueTextBox2 As System.Windows.Forms.TextBox
+    Public WithEvents Label46 As System.Windows.Forms.Label
+    Public WithEvents Label51 As System.Windows.Forms.Label
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents ExtensionInputBox As System.Windows.Forms.TextBox
+    Public WithEvents ChangeKZM As System.Windows.Forms.CheckBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents CountUpDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LimitUpDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents PrimaryCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents PrimaryTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondaryTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SecondaryCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ExtraCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ExtraTextBox As System.Windows.Forms.TextBox
+End Class

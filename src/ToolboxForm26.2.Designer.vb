@@ -1,0 +1,4 @@
+Partial Class ToolboxForm26
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,91 @@
+Imports System.IO
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+
+Partial Public Class ToolboxForm9
+    Inherits Form
+
+    Private 执行中 As Boolean
+
+    Private Sub ResizeSelectedImages(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Call 同时支持按文件夹或所选文件获取所有图片全名函数(RadioFold.Checked, Czml.Checked, True, "", ResourceLoader.StringResources.GetString(37454), ResourceLoader.StringResources.GetString(37476))
+
+            If ExcelHost.ExcelApplicationAccessor.State.GetType.ToString = CStr(LookupString(34912)) AndAlso ExcelHost.ExcelApplicationAccessor.State = False Then
+                Me.Show()
+                Exit Sub
+            End If
+
+            ' Index 0 is not a file, so a UBound of 0 means an empty list.
+            If ExcelHost.ExcelApplicationAccessor.State Is Nothing OrElse UBound(ExcelHost.ExcelApplicationAccessor.State, 1) = 0 Then
+                If Not Radiofiles.Checked Then
+                    MsgBox(ResourceLoader.StringResources.GetString(34930), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
+                End If
+                Me.Show()
+                Exit Sub
+            End If
+
+            ToggleProgressView(True)
+            ProgressBar1.Value = 0
+            ProgressBar1.Maximum = UBound(ExcelHost.ExcelApplicationAccessor.State, 1)
+
+            Dim B As String = ""
+            Dim Mwimage As System.Drawing.Image = Nothing
+            Dim 图片格式 As ImageFormat = Nothing
+            Dim 会话时间 As Date = Nothing
+            Dim 会话访问时间 As Date = Nothing
+            Dim 会话回话时间 As Date = Nothing
+
+            For k = 1 To UBound(ExcelHost.ExcelApplicationAccessor.State, 1)
+                B = CStr(ExcelHost.ExcelApplicationAccessor.State(k))
+                ProgressBar1.Value += 1
+                ' DoEvents lets a stop request set 执行中 between files. Files already rewritten stay
+                ' changed.
+                Application.DoEvents()
+
+                If 执行中 Then
+                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
+                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                    Exit Sub
+                End If
+
+                ' The dates are read before the overwrite, which replaces them, and are written
+                ' back onto the new file below.
+                Dim 会话文件 As New FileInfo(B)
+                会话时间 = 会话文件.CreationTime
+                会话访问时间 = 会话文件.LastAccessTime
+                会话回话时间 = 会话文件.LastWriteTime
+
+                Mwimage = Bitmap.FromFile(B)
+                图片格式 = Mwimage.RawFormat
+
+                Dim Bmp As New Bitmap(Mwimage.Width, Mwimage.Height)
+                Dim g As Graphics = Graphics.FromImage(Bmp)
+                g.InterpolationMode = InterpolationMode.HighQualityBicubic
+                g.DrawImage(Mwimage, 0, 0, Mwimage.Width, Mwimage.Height)
+                g.Dispose()
+                ' The source must be disposed before saving, because an image loaded with FromFile
+                ' keeps its file locked and the save writes to that same path.
+                Mwimage.Dispose()
+                Bmp.Save(B, 图片格式)
+                Bmp.Dispose()
+
+                Dim 新文件 As New FileInfo(B)
+                新文件.CreationTime = 会话时间
+                新文件.LastAccessTime = 会话访问时间
+                新文件.LastWriteTime = 会话回话时间
+            Next
+
+            ToggleProgressView(False)
+            ExcelHost.ExcelApplicationAccessor.State = Nothing
+            Me.Close()
+            MsgBox(String.Format(ResourceLoader.StringResources.GetString(37500), MsgBoxStyle.Information, LookupString(3290)))
+
+        Catch ex As Exception
+            ' Any error ends the run and restores the Excel settings.
+            ExcelHost.ExcelApplicationAccessor.RestoreExcelSettings()
+        End Try
+    End Sub
+
+End Class

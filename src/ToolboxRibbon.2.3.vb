@@ -1,0 +1,5 @@
+Imports Microsoft.Office.Tools.Ribbon
+
+Partial Public Class ToolboxRibbon
+
+End Class

@@ -1,0 +1,213 @@
+Imports Microsoft.Office.Tools.Ribbon
+
+Partial Public Class ToolboxRibbon
+    Private Sub ShowToolFormOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As ToolForm, x As ProgressForm
+        ' Access level 17 gates every button in this class. Below zero, a ProgressForm opens
+        ' instead of the tool. It is tagged with the clicked control's Id, so one fallback form
+        ' can tell which button was pressed.
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New ToolForm
+            o.Text = Global.Resources.Strings2.GetString(6154)
+            o.Show()
+        Else
+            x = New ProgressForm
+            ' sender is typed Object, so Id is resolved by late binding at run time. This works
+            ' only because every ribbon control carries an Id.
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ShowItemDialogOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As ToolForm, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New ToolForm
+            o.Text = Global.Resources.Strings2.GetString(6192)
+            o.Show()
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ApplyItemTagOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As ToolForm, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New ToolForm
+            o.Text = Global.Resources.Strings2.GetString(6256)
+            o.Check1.Visible = True
+            o.Show()
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ShowSelectionOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As GSTY, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New GSTY
+            o.Show()
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ExportSelectionOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As ExportForm, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            ' VB treats Nothing = "" as True, so a registration code that was never set also leads
+            ' to the registration dialog.
+            If AddInHost.AddInState.RegistrationCode = "" Then
+                Dim y As New ZCTIP
+                ' ShowDialog is modal and blocks until the registration dialog closes. The tool
+                ' forms use Show and stay modeless.
+                y.ShowDialog()
+            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+                o = New ExportForm
+                o.Show()
+            End If
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ReadTagAndShowOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As FilterForm, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New FilterForm
+            o.Show()
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ValidateWorkbookOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As WorkbookForm, y As ZCTIP
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            ' The open-workbook check runs before the registration check. With no workbook, only
+            ' the error message appears, whatever the registration state.
+            If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+                MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
+            ElseIf AddInHost.AddInState.RegistrationCode = "" Then
+                y = New ZCTIP
+                y.ShowDialog()
+            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+                o = New WorkbookForm
+                o.Show()
+            End If
+        Else
+            Dim x As New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ShowSettingsOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As SettingsForm2, x As ProgressForm, y As ZCTIP
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+                MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
+            ElseIf AddInHost.AddInState.RegistrationCode = "" Then
+                y = New ZCTIP
+                y.ShowDialog()
+            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+                o = New SettingsForm2
+                o.Show()
+            End If
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ShowReportOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            If AddInHost.AddInState.RegistrationCode = "" Then
+                Dim y As New ZCTIP
+                y.ShowDialog()
+            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+                Dim o As New ReportForm3
+                o.Show()
+            End If
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub InitMainFormOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            Try
+                If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+                    MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
+                    Exit Sub
+                End If
+                ' This overwrites the shared MainFormInstance reference on every click. Only the
+                ' newest form stays reachable through AddInState.
+                AddInHost.AddInState.MainFormInstance = New MainForm
+                AddInHost.AddInState.MainFormInstance.Text = Global.Resources.Strings2.GetString(4536)
+                AddInHost.AddInState.MainFormInstance.Label1.Text = Global.Resources.Strings2.GetString(18736)
+                AddInHost.AddInState.MainFormInstance.Text1.Visible = False
+                AddInHost.AddInState.MainFormInstance.Frame3.Visible = True
+                AddInHost.AddInState.MainFormInstance.Frame4.Visible = True
+                AddInHost.AddInState.MainFormInstance.Check1.Visible = True
+                AddInHost.AddInState.MainFormInstance.Combo1.Visible = True
+                ' SelectedIndex = 0 throws if Combo1 has no items. The Catch below then reports
+                ' the message, and the form is never shown.
+                AddInHost.AddInState.MainFormInstance.Combo1.SelectedIndex = 0
+                AddInHost.AddInState.MainFormInstance.Show()
+            Catch ex As Exception
+                ' Any failure while building or showing the form is turned into an information box
+                ' instead of reaching the ribbon.
+                MsgBox(ex.Message, MsgBoxStyle.Information, Global.Resources.Strings2.GetString(18102))
+            End Try
+        Else
+            o = New ProgressForm
+            o.Tag = sender.Id
+            o.Show()
+        End If
+    End Sub
+
+    Private Sub LaunchStartupOnClick(sender As Object, e As RibbonControlEventArgs)
+        Dim o As StartupHelper, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New StartupHelper
+            ' The ribbon is handed to the helper before Show, so the helper has it once it is
+            ' visible.
+            o.Instance(Me)
+            o.Show()
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+
+    Private Sub ShowProgressOnClick(sender As Object, e As RibbonControlEventArgs)
+        ' The Global prefix names the root-namespace ProgressForm. This need not be the same type
+        ' as the unqualified ProgressForm used for the fallback.
+        Dim o As Global.ProgressForm, x As ProgressForm
+        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+            o = New Global.ProgressForm
+            o.Show()
+        Else
+            x = New ProgressForm
+            x.Tag = sender.Id
+            x.Show()
+        End If
+    End Sub
+End Class

@@ -1,0 +1,4 @@
+Partial Class ToolboxRibbon
+    Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
+
+End Class
