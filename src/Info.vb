@@ -11,3 +11,4 @@ Imports System.Runtime.InteropServices
 <Assembly: AssemblyFileVersion("12.80.0.0")> 
 <Assembly: NeutralResourcesLanguageAttribute("zh-CN")> 
 <Assembly: ComVisible(False)> 
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tests")> 

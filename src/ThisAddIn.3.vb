@@ -1,12 +1,9 @@
 Imports Microsoft.Office.Core
 Imports ExcelToolbox
 
-<Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute(0)>
-<Global.System.Security.Permissions.PermissionSet(Global.System.Security.Permissions.SecurityAction.Demand, Name:="FullTrust")>
 Partial Public NotInheritable Class ThisAddIn
     Inherits Microsoft.Office.Tools.AddInBase
 
-    Private undoAutomationService As 撤销操作类
     ''' <summary>
     ''' Each button is declared WithEvents, so its Click handler below is attached when 添加菜单 assigns
     ''' the field and detached when the field is set to Nothing.
@@ -17,26 +14,26 @@ Partial Public NotInheritable Class ThisAddIn
     Private WithEvents CBMenuWebLink As CommandBarButton
     Private WithEvents Timer1 As System.Timers.Timer
 
-    Protected Overrides Function RequestComAddInAutomationService() As Object
-        ' The service is created on the first request, and every later request returns that same
-        ' instance.
-        If undoAutomationService Is Nothing Then
-            undoAutomationService = New 撤销操作类()
-        End If
-        Return undoAutomationService
-    End Function
+    Private Sub ThisAddIn_Startup() Handles Me.Startup
+        ' The modules that hold the running Application get it before anything uses them.
+        ExcelTools.ExcelHelper.ExcelApp = Me.Application
+        添加菜单()
+        ToolboxModule.TaskPaneHost = New MyTaskPane()
+        ToolboxModule.MyPane = Me.CustomTaskPanes.Add(ToolboxModule.TaskPaneHost, "EXCEL必备工具箱")
+        Me.Timer1 = New System.Timers.Timer()
+    End Sub
 
     Private Sub ThisAddIn_Shutdown() Handles Me.Shutdown
         ' Refresh is stopped before any menu, pane or timer reference is released.
         RefreshHelper.StopRefresh()
-        ToolboxModule.SetMenuCtcx(Nothing)
+        ToolboxModule.MenuCTCX = Nothing
         ' Setting these WithEvents fields to Nothing detaches their Click handlers.
         Me.CBMenuRestart = Nothing
         Me.CBMenuTiaoJianF = Nothing
         Me.CBMenuCopy = Nothing
         Me.CBMenuWebLink = Nothing
         ToolboxModule.TaskPaneHost = Nothing
-        ToolboxModule.SetMyPane(Nothing)
+        ToolboxModule.MyPane = Nothing
         If CDbl(ToolboxModule.ExcelApp.Version) < 15 Then
             ToolboxModule.WriteRegistryValue("", "")
         End If
@@ -48,11 +45,11 @@ Partial Public NotInheritable Class ThisAddIn
         Dim m_Name As Microsoft.Office.Core.MsoControlType = Microsoft.Office.Core.MsoControlType.msoControlButton
 
         ' The hidden button is inserted at position 1 with Temporary:=True, so the application
-        ' drops it when it closes. Its reference is kept in ToolboxModule and read back through
-        ' GetMenuCtcx.
-        ToolboxModule.SetMenuCtcx(ToolboxModule.ExcelApp.CommandBars.Item("Cell").Controls.Add(m_Name, , , 1, True))
+        ' drops it when it closes. Its reference is kept in ToolboxModule and read back from
+        ' MenuCTCX.
+        ToolboxModule.MenuCTCX = ToolboxModule.ExcelApp.CommandBars.Item("Cell").Controls.Add(m_Name, , , 1, True)
         Dim quxiao As CommandBarButton
-        quxiao = ToolboxModule.GetMenuCtcx()
+        quxiao = ToolboxModule.MenuCTCX
         quxiao.Caption = "不可删除菜单"
         quxiao.Tag = "不可删除菜单"
         ' Its caption and tag identify it, but it never shows in the cell menu.
@@ -141,132 +138,6 @@ Partial Public NotInheritable Class ThisAddIn
 
     End Sub
     Private Sub Workbook_activateZZ(ByVal Wb As Microsoft.Office.Interop.Excel.Workbook, ByVal Wn As Microsoft.Office.Interop.Excel.Window) Handles Application.WindowActivate
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Protected Overrides Sub Initialize()
-        MyBase.Initialize()
-        ' Assigning the WithEvents Application field attaches every Handles Application.* handler
-        ' in this class.
-        Me.Application = Me.GetHostItem(Of Microsoft.Office.Interop.Excel.Application)(GetType(Microsoft.Office.Interop.Excel.Application), "")
-        AddInHost.ThisAddIn = Me
-        Global.System.Windows.Forms.Application.EnableVisualStyles()
-        Me.InitializeCachedData()
-        Me.InitializeComponents()
-        Me.InitializeControls()
-        Me.InitializeData()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Protected Overrides Sub FinishInitialization()
-        Me.OnStartup()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Protected Overrides Sub InitializeDataBindings()
-        Me.BeginInitialization()
-        Me.BindToData()
-        Me.EndInitialization()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub InitializeCachedData()
-        ' With no data host there is nothing to fill. Cached values are copied in only once the
-        ' cache has been initialized.
-        If Me.DataHost Is Nothing Then
-            Return
-        End If
-        If Me.DataHost.IsCacheInitialized Then
-            Me.DataHost.FillCachedData(Me)
-        End If
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub InitializeData()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub BindToData()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Advanced)>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub StartCaching(ByVal MemberName As String)
-        Me.DataHost.StartCaching(Me, MemberName)
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Advanced)>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub StopCaching(ByVal MemberName As String)
-        Me.DataHost.StopCaching(Me, MemberName)
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Advanced)>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Function IsCached(ByVal MemberName As String) As Boolean
-        Return Me.DataHost.IsCached(Me, MemberName)
-    End Function
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub BeginInitialization()
-        ' EndInitialization closes these in reverse order: smart tags, task panes, then the add-in
-        ' itself.
-        Me.BeginInit()
-        Me.CustomTaskPanes.BeginInit()
-        Me.VstoSmartTags.BeginInit()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub EndInitialization()
-        Me.VstoSmartTags.EndInit()
-        Me.CustomTaskPanes.EndInit()
-        Me.EndInit()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub InitializeComponents()
-        Me.CustomTaskPanes = AddInHost.Factory.CreateCustomTaskPaneCollection(Nothing, Nothing, "", "", Me)
-        Me.VstoSmartTags = AddInHost.Factory.CreateSmartTagCollection(Nothing, Nothing, "", "", Me)
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Sub InitializeControls()
-    End Sub
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Advanced)>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Private Function NeedsFill(ByVal MemberName As String) As Boolean
-        Return Me.DataHost.NeedsFill(Me, MemberName)
-    End Function
-
-    <Global.System.ComponentModel.EditorBrowsable(Global.System.ComponentModel.EditorBrowsableState.Never)>
-    <Global.System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")>
-    <Global.System.Diagnostics.DebuggerNonUserCode>
-    Protected Overrides Sub OnShutdown()
-        ' Both collections are disposed before the base shutdown runs.
-        Me.VstoSmartTags.Dispose()
-        Me.CustomTaskPanes.Dispose()
-        MyBase.OnShutdown()
     End Sub
 
 End Class

@@ -12,12 +12,19 @@ Partial Public NotInheritable Class ThisAddIn
 #Region "VSTO 设计器生成的代码 - 请勿修改"
 
     <System.Diagnostics.DebuggerNonUserCode(), _
+     System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
+    Public Sub New(ByVal factory As Global.Microsoft.Office.Tools.Excel.ApplicationFactory, ByVal serviceProvider As Global.System.IServiceProvider)
+        MyBase.New(factory, serviceProvider, "AddIn", "ThisAddIn")
+        Global.OfficeHost.AddInHost.SetApplicationFactory(factory)
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode(), _
      System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never), _
      System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")> _
     Protected Overrides Sub Initialize()
         MyBase.Initialize()
         Me.Application = Me.GetHostItem(Of Microsoft.Office.Interop.Excel.Application)(GetType(Microsoft.Office.Interop.Excel.Application), "Application")
-        Global.ApplicationContext.AppContext.ThisAddIn = Me
+        Global.OfficeHost.AddInHost.ThisAddIn = Me
         System.Windows.Forms.Application.EnableVisualStyles()
         Me.InitializeCachedData()
         Me.InitializeControls()
@@ -105,8 +112,8 @@ Partial Public NotInheritable Class ThisAddIn
      System.Diagnostics.DebuggerNonUserCode(), _
      System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0")> _
     Private Sub InitializeControls()
-        Me.CustomTaskPanes = Global.ApplicationContext.AppContext.Factory.CreateCustomTaskPaneCollection(Nothing, Nothing, "ThisAddInCustomTaskPaneCollection", "ThisAddInCustomTaskPaneCollection", Me)
-        Me.VstoSmartTags = Global.ApplicationContext.AppContext.Factory.CreateSmartTagCollection(Nothing, Nothing, "ThisAddInVstoSmartTagsCollection", "ThisAddInVstoSmartTagsCollection", Me)
+        Me.CustomTaskPanes = Global.OfficeHost.AddInHost.Factory.CreateCustomTaskPaneCollection(Nothing, Nothing, "ThisAddInCustomTaskPaneCollection", "ThisAddInCustomTaskPaneCollection", Me)
+        Me.VstoSmartTags = Global.OfficeHost.AddInHost.Factory.CreateSmartTagCollection(Nothing, Nothing, "ThisAddInVstoSmartTagsCollection", "ThisAddInVstoSmartTagsCollection", Me)
     End Sub
 
     <System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "14.0.0.0"), _

@@ -36,30 +36,8 @@ Public Class ThisAddIn
     Private Sub m_CommandBarButton14_Click(CommandBarButton As Microsoft.Office.Core.CommandBarButton, ByRef Cancel As Boolean) Handles m_CommandBarButton14.Click
         搜索快捷键()
     End Sub
-    ''' <summary>
-    ''' This is an Application-level event, so a sheet added to any open workbook refreshes the
-    ''' navigation.
-    ''' </summary>
-    Private Sub Application_WorkbookNewSheet(ByVal Wb As Workbook, ByVal Sh As Object) Handles Application.WorkbookNewSheet
-        刷新导航()
-    End Sub
     Private Sub Application_WorkbookDeactivate(ByVal Wb As Object)
         刷新导航()
-    End Sub
-    ''' <summary>
-    ''' Cancel is left False, so the save always goes ahead after the cleanup.
-    ''' </summary>
-    Private Sub Application_WorkbookBeforeSave(ByVal Wb As Workbook, ByVal SaveAsUI As Boolean, ByRef Cancel As Boolean) Handles Application.WorkbookBeforeSave
-        '文件保存的时候发生
-        Clear2013FZKCH(Wb)
-    End Sub
-    ''' <summary>
-    ''' This also runs on close, so a workbook closed without a further save is handled too. Cancel
-    ''' is left unchanged, so closing is never blocked here.
-    ''' </summary>
-    Private Sub Application_WorkbookBeforeClose(ByVal Wb As Workbook, ByRef Cancel As Boolean) Handles Application.WorkbookBeforeClose
-        '文件关闭的时候发生
-        Clear2013FZKCH(Wb)
     End Sub
 
 End Class

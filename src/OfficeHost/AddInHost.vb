@@ -6,6 +6,7 @@ Namespace Global.OfficeHost
 
         Private Shared _thisAddIn As Global.EXCEL必备工具箱.ThisAddIn
         Private Shared _factory As Microsoft.Office.Tools.Excel.ApplicationFactory
+        Private Shared _ribbon As Global.EXCEL必备工具箱.ExcelToolboxRibbon
 
         Private Sub New()
             MyBase.New()
@@ -26,6 +27,15 @@ Namespace Global.OfficeHost
             End Set
         End Property
 
+        Friend Shared ReadOnly Property Factory As Microsoft.Office.Tools.Excel.ApplicationFactory
+            Get
+                Return _factory
+            End Get
+        End Property
+
+        Private Shared Sub AttachInstance(ByVal host As AddInHost)
+        End Sub
+
         Friend Shared Function GetApplicationFactory() As Microsoft.Office.Tools.Excel.ApplicationFactory
             Return _factory
         End Function
@@ -42,11 +52,11 @@ Namespace Global.OfficeHost
         End Sub
 
         ''' <summary>
-        ''' Created lazily on first call, so SetApplicationFactory must have run before.
+        ''' Created lazily on first call; the ribbon takes its factory from SetApplicationFactory, which must have run before.
         ''' </summary>
-        Friend Shared Function GetRibbon() As RibbonUi.ExcelToolboxRibbon
+        Friend Shared Function GetRibbon() As Global.EXCEL必备工具箱.ExcelToolboxRibbon
             If _ribbon Is Nothing Then
-                _ribbon = New RibbonUi.ExcelToolboxRibbon(_factory.GetRibbonFactory())
+                _ribbon = New Global.EXCEL必备工具箱.ExcelToolboxRibbon()
             End If
             Return _ribbon
         End Function
