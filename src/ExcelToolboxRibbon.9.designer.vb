@@ -4,6 +4,8 @@ Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Private components As System.ComponentModel.IContainer
+    ''' <summary>Shows or hides the add-in's task pane; ToolboxModule keeps it in step with the pane.</summary>
+    Friend WithEvents DH As Microsoft.Office.Tools.Ribbon.RibbonToggleButton
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Public Sub New()

@@ -90,21 +90,8 @@ Partial Public NotInheritable Class ThisAddIn
         ContextMenuWebLink.Tag = "超链接管理"
 
     End Sub
-    Private Sub TiaoJianF(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles CBMenuTiaoJianF.Click
-
-        高级多级引用()
-    End Sub
 
 
-    Private Sub ContextMenuCopy(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles CBMenuCopy.Click
-        比对条件拼接()
-    End Sub
-    Private Sub ContextMenuWebLink(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles CBMenuWebLink.Click
-        超链接管理()
-    End Sub
-    Private Sub RestartNow(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles CBMenuRestart.Click
-        立即重启()
-    End Sub
     Private Sub Workbook_NewWorkbook(ByVal Wb As Microsoft.Office.Interop.Excel.Workbook) Handles Application.NewWorkbook
     End Sub
     Private Sub Workbook_Activate(ByVal Wb As Microsoft.Office.Interop.Excel.Workbook) Handles Application.WorkbookActivate

@@ -24,18 +24,6 @@ Public Class ThisAddIn
     Private WithEvents m_CommandBarButton14 As Microsoft.Office.Core.CommandBarButton
     Private WithEvents m_CommandBarButton26 As Microsoft.Office.Core.CommandBarButton
 
-    Private Sub m_CommandBarButton9_Click(CommandBarButton As Microsoft.Office.Core.CommandBarButton, ByRef Cancel As Boolean) Handles m_CommandBarButton9.Click
-        标尺()
-    End Sub
-    Private Sub m_CommandBarButton10_Click(CommandBarButton As Microsoft.Office.Core.CommandBarButton, ByRef Cancel As Boolean) Handles m_CommandBarButton10.Click
-        部件栏()
-    End Sub
-    Private Sub m_CommandBarButton11_Click(CommandBarButton As Microsoft.Office.Core.CommandBarButton, ByRef Cancel As Boolean) Handles m_CommandBarButton11.Click
-        导出表格()
-    End Sub
-    Private Sub m_CommandBarButton14_Click(CommandBarButton As Microsoft.Office.Core.CommandBarButton, ByRef Cancel As Boolean) Handles m_CommandBarButton14.Click
-        搜索快捷键()
-    End Sub
     Private Sub Application_WorkbookDeactivate(ByVal Wb As Object)
         刷新导航()
     End Sub

@@ -14,6 +14,12 @@ Public Class USClass
         End Try
     End Function
 
+    ''' <summary>The volume serial number of the drive with the given letter ("C:").</summary>
+    Public Function getSNDLetter(ByVal driveLetter As String) As String
+        Dim disk As New ManagementObject("win32_logicaldisk.deviceid=""" & driveLetter & """")
+        Return GetPropertyValue(disk, "VolumeSerialNumber")
+    End Function
+
     Private firstValue As String
     Private secondValue As String
 

@@ -74,8 +74,8 @@ Partial Module ToolboxModule
     ''' </summary>
     Private Sub MyPane_VisibleChanged(sender As Object, e As EventArgs) Handles MyPane.VisibleChanged
         If IsBusy = False Then
-            AddInHost.GetRibbonHost().ToolHost.DH.Checked = MyPane.Visible
-            If AddInHost.GetRibbonHost().ToolHost.DH.Checked Then
+            AddInHost.GetRibbonHost().MainRibbon.DH.Checked = MyPane.Visible
+            If AddInHost.GetRibbonHost().MainRibbon.DH.Checked Then
                 WriteRegistryValue(StringResolver.GetString(256714), StringResolver.GetString(6640))
             Else
                 WriteRegistryValue(StringResolver.GetString(256714), "")
@@ -504,7 +504,7 @@ Partial Module ToolboxModule
     End Sub
 
     Friend Function GetWrappedControl(wrapper As Object) As Object
-        Return DirectCast(wrapper, ControlWrapper).ToolHost
+        Return DirectCast(wrapper, RibbonHost.ExcelRibbonCollection).MainRibbon
     End Function
 
     Friend Function GetMyPaneObject() As Object

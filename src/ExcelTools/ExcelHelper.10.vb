@@ -91,7 +91,7 @@ Partial Module ExcelHelper
             ' Set only on success, so any failure returns an empty string.
             zero = sourceString
         Catch ex As Exception
-            ReportFailure()
+            MsgErr()
         End Try
         Return zero
     End Function
@@ -134,7 +134,7 @@ Partial Module ExcelHelper
                 s = len2
             End If
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return s
     End Function
@@ -160,7 +160,7 @@ Partial Module ExcelHelper
                 Next
             End If
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
     End Function
 
@@ -183,7 +183,7 @@ Partial Module ExcelHelper
                 MsgBox(ResourceStrings.StringTable.GetString(583356) & IIf(OpenState, ResourceStrings.StringTable.GetString(583374), "") & GetResourceString(10494) & ResourceStrings.StringTable.GetString(10494) & ResourceStrings.StringTable.GetString(583448) & fullName, MsgBoxStyle.Information, GetResourceString(3290))
             End If
         Catch ex As Exception
-            ReportFailure()
+            MsgErr()
         End Try
         Return flag
     End Function
@@ -231,7 +231,7 @@ Partial Module ExcelHelper
             End If
             ReadOnly_List = New System.Collections.ObjectModel.ReadOnlyCollection(Of String)(Results)
         Catch
-            HandleError()
+            MsgErr()
         End Try
 
         Return ReadOnly_List

@@ -37,7 +37,7 @@ Partial Module ExcelHelper
                 End If
             End If
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
     End Function
 
@@ -54,7 +54,7 @@ Partial Module ExcelHelper
                 FormatTimeSpan = ts.Minutes & CStr(GetResourceString(15940))
             End If
         Catch ex As Exception
-            ReportFailure()
+            MsgErr()
         End Try
     End Function
 
@@ -89,7 +89,7 @@ Partial Module ExcelHelper
             End If
             fRng = Nothing
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return list
     End Function

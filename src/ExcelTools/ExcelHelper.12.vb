@@ -23,7 +23,7 @@ Partial Module ExcelHelper
             Dim i As Integer
 
             '读取上次选择的文件夹
-            selectPath = CStr(LoadSavedValue(ResourceStrings.StringTable.GetString(19518)))
+            selectPath = CStr(GetLocalizedText(ResourceStrings.StringTable.GetString(19518)))
             ' SelectedPath is set only when the saved value differs from GetDefaultPath.
             If CStr(GetDefaultPath()) <> selectPath Then
                 fbd.SelectedPath = selectPath
@@ -81,7 +81,7 @@ Partial Module ExcelHelper
             End If
         Catch ex As Exception
             ' After an error, whatever directoryFiled held at that point is returned.
-            HandleError()
+            MsgErr()
         End Try
         Return directoryFiled
     End Function
@@ -180,7 +180,7 @@ Partial Module ExcelHelper
             End If
         Catch ex As Exception
             ' After an error, whatever names were already collected are returned.
-            HandleError()
+            MsgErr()
         End Try
         Return sheetName_strArray
     End Function

@@ -97,7 +97,7 @@ Partial Module ExcelHelper
             EXCEL必备工具箱.ExcelToolboxForm15.支持带数字的文本数组排序(dir, True, False)
             list = dir.ToList
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return list
     End Function
@@ -116,7 +116,7 @@ Partial Module ExcelHelper
                     End If
             End Select
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return False
     End Function

@@ -44,7 +44,7 @@ Partial Module ExcelHelper
         Try
 
             reportMode = GetLocalizedText(GetResourceString(506250))
-            formatSetting = CStr(ReadSetting(GetResourceString(506568)))
+            formatSetting = CStr(GetLocalizedText(GetResourceString(506568)))
             xlapp = ExcelApp
             ' With no workbook open, ActiveWorkbook and ActiveSheet below would be Nothing.
             If GetWorkbookCount(xlapp.Workbooks) = 0 Then
@@ -115,7 +115,7 @@ Partial Module ExcelHelper
             If reportMode <> "" Then
                 reportSheet.Range(ResourceStrings.StringTable.GetString(8260)).Value = ResourceStrings.StringTable.GetString(572060)
                 reportSheet.Range(ResourceStrings.StringTable.GetString(28484)).Value = GetResourceString(534358)
-                If CStr(ReadSetting(ResourceStrings.StringTable.GetString(506592))) = ResourceStrings.StringTable.GetString(7694) Then
+                If CStr(GetLocalizedText(ResourceStrings.StringTable.GetString(506592))) = ResourceStrings.StringTable.GetString(7694) Then
                     reportSheet.Range(GetResourceString(28540)).Value = ResourceStrings.StringTable.GetString(425780)
                     If GetLocalizedText(ResourceStrings.StringTable.GetString(506636)) = "" Then
                         titleColumn = ResourceStrings.StringTable.GetString(63134)
@@ -130,7 +130,7 @@ Partial Module ExcelHelper
                     Else
                         ' CLng then CInt raises OverflowException for values outside the Integer
                         ' range, and the outer Catch reports it.
-                        headerRow = CInt(CLng(CStr(ReadSetting(ResourceStrings.StringTable.GetString(506654)))))
+                        headerRow = CInt(CLng(CStr(GetLocalizedText(ResourceStrings.StringTable.GetString(506654)))))
                     End If
                 End If
                 CallByName(reportSheet.Cells(rowIndex + 3, 1), ResourceStrings.StringTable.GetString(38136), CallType.Let, xlbk.Name)
@@ -196,7 +196,7 @@ Partial Module ExcelHelper
                                         Process.Start(GetResourceString(572946))
                                     End If
                                 Else
-                                    ReportFailure()
+                                    MsgErr()
                                 End If
                                 Exit Sub
                             End Try
@@ -344,7 +344,7 @@ Partial Module ExcelHelper
         Catch ex As Exception
 
             ' This path does not restore ScreenUpdating or DisplayAlerts.
-            ShowErrorMessage()
+            MsgErr()
         End Try
     End Sub
 

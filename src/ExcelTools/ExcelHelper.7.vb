@@ -118,7 +118,7 @@ Partial Friend Module ExcelHelper
             ' 96 DPI counts as 100%, so 144 DPI gives 150. Lower values stay at 100.
             If GetZoomPercentage > 96 Then GetZoomPercentage = GetZoomPercentage / 96 * 100 Else GetZoomPercentage = 100
         Catch ex As Exception
-            ReportDpiError()
+            MsgErr()
         End Try
 
     End Function

@@ -82,7 +82,7 @@ Partial Module ExcelHelper
                 End If
             End If
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return mb
     End Function
@@ -100,7 +100,7 @@ Partial Module ExcelHelper
                 mm.Add(ExcelApp.Workbooks(i).Name)
             Next
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return mm
     End Function
@@ -122,7 +122,7 @@ Partial Module ExcelHelper
                 Loop
             End If
         Catch ex As Exception
-            ReportFailure()
+            MsgErr()
         End Try
         Return mb
     End Function
@@ -157,7 +157,7 @@ Partial Module ExcelHelper
                 Loop
             End If
         Catch ex As Exception
-            ReportFailure()
+            MsgErr()
         End Try
         Return ret.ToArray
     End Function

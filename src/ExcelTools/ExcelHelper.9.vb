@@ -100,7 +100,7 @@ Namespace Global.ExcelTools
                 MyData = Nothing
                 client.Dispose()
             Catch ex As Exception
-                ReportFailure()
+                MsgErr()
             End Try
             Return data
         End Function

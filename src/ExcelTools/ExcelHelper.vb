@@ -112,7 +112,7 @@ Partial Module ExcelHelper
                 MsgBox("", MsgBoxStyle.Information, "")
             End If
         Catch ex As Exception
-            ReportFailure()
+            MsgErr()
         End Try
         Return result
     End Function
@@ -133,7 +133,7 @@ Partial Module ExcelHelper
                 result = ValidateLicenseKeyX64(key)
             End If
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         Return result
     End Function
@@ -159,7 +159,7 @@ Partial Module ExcelHelper
                 buffer = Replace(buffer, "", "")
             End If
         Catch ex As Exception
-            HandleError()
+            MsgErr()
         End Try
         ' Gives an empty string both when the call reports failure and when it throws.
         If success Then
@@ -174,8 +174,8 @@ Partial Module ExcelHelper
         If Not IsShuttingDown Then
             ' Keeps the ribbon toggle in step with the pane's actual visibility.
             ExtractHandle(ExtractWrappedValue(GetDefaultValue())).Checked = CustomPane.Visible
-            If CType(GetDefaultValue(), SessionHost.SessionItem).MainRibbon.DH.Checked Then
-                SaveValue("", "")
+            If CType(GetDefaultValue(), RibbonHost.ExcelRibbonCollection).MainRibbon.DH.Checked Then
+                ShowMessage("", "")
             Else
                 ShowMessage("", "")
             End If
@@ -188,7 +188,7 @@ Partial Module ExcelHelper
         ' it width. Values of 10 or less are not recorded.
         If CustomPane.DockPosition = MsoCTPDockPosition.msoCTPDockPositionBottom Or CustomPane.DockPosition = MsoCTPDockPosition.msoCTPDockPositionTop Then
             If CurrentPane().Height > 10 Then
-                SaveValue("", CStr(CurrentPane().Height))
+                ShowMessage("", CStr(CurrentPane().Height))
             End If
         Else
             If CurrentPane().Width > 10 Then

@@ -7,6 +7,7 @@ Namespace Global.OfficeHost
         Private Shared _thisAddIn As Global.EXCEL必备工具箱.ThisAddIn
         Private Shared _factory As Microsoft.Office.Tools.Excel.ApplicationFactory
         Private Shared _ribbon As Global.EXCEL必备工具箱.ExcelToolboxRibbon
+        Private Shared _ribbons As Global.RibbonHost.ExcelRibbonCollection
 
         Private Sub New()
             MyBase.New()
@@ -32,6 +33,20 @@ Namespace Global.OfficeHost
                 Return _factory
             End Get
         End Property
+
+        ''' <summary>The add-in's ribbon collection: finds the ribbons the runtime made with the factory.</summary>
+        Friend Shared ReadOnly Property Ribbons As Global.RibbonHost.ExcelRibbonCollection
+            Get
+                If _ribbons Is Nothing Then
+                    _ribbons = New Global.RibbonHost.ExcelRibbonCollection(_factory.GetRibbonFactory())
+                End If
+                Return _ribbons
+            End Get
+        End Property
+
+        Friend Shared Function GetRibbonHost() As Global.RibbonHost.ExcelRibbonCollection
+            Return Ribbons
+        End Function
 
         Private Shared Sub AttachInstance(ByVal host As AddInHost)
         End Sub

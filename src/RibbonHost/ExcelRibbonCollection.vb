@@ -8,6 +8,10 @@ Namespace Global.RibbonHost
 
         Inherits RibbonCollectionBase
 
+        Friend Sub New(ByVal factory As RibbonFactory)
+            MyBase.New(factory)
+        End Sub
+
         ''' <summary>
         ''' Typed accessor so callers reach the toolbox ribbon without casting; the debugger steps
         ''' over it.
