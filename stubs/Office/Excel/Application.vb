@@ -130,21 +130,21 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Cells(Optional RowIndex As Object = Nothing, Optional ColumnIndex As Object = Nothing) As Range
+        Public ReadOnly Property Cells As Range
             Get
-                Return Sheet.Cells(RowIndex, ColumnIndex)
+                Return Sheet.Cells
             End Get
         End Property
 
-        Public ReadOnly Property Rows(Optional RowIndex As Object = Nothing) As Range
+        Public ReadOnly Property Rows As Range
             Get
-                Return Sheet.Rows(RowIndex)
+                Return Sheet.Rows
             End Get
         End Property
 
-        Public ReadOnly Property Columns(Optional ColumnIndex As Object = Nothing) As Range
+        Public ReadOnly Property Columns As Range
             Get
-                Return Sheet.Columns(ColumnIndex)
+                Return Sheet.Columns
             End Get
         End Property
 

@@ -1,4 +1,5 @@
 ' Stand-in for Excel's interop library, written for this project (the host program can't be had):
+Imports Microsoft.VisualBasic.CompilerServices
 ' a range is one or more rectangular areas of a worksheet's cells; values and formats live in the worksheet.
 Imports System.Globalization
 Imports System.Runtime.InteropServices
@@ -11,7 +12,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Interface
 
     Public Class Range
-        Implements IEnumerable, IStyleTarget
+        Implements IEnumerable, IStyleTarget, IConvertible
 
         Friend ReadOnly Sheet As Worksheet
         Friend ReadOnly AreaList As List(Of Area)
@@ -130,47 +131,41 @@ Namespace Microsoft.Office.Interop.Excel
             If IsMissing(columnIndex) Then
                 If TypeOf rowIndex Is String Then
                     Dim rel = ParseArea(CStr(rowIndex))
+                    Select Case Mode
+                        Case 1 : Return New Range(Sheet, {New Area(a.R1 + rel.R1 - 1, a.C1, a.R1 + rel.R2 - 1, a.C2)}, 1)
+                        Case 2 : Return New Range(Sheet, {New Area(a.R1, a.C1 + rel.C1 - 1, a.R2, a.C1 + rel.C2 - 1)}, 2)
+                    End Select
                     Return New Range(Sheet, a.R1 + rel.R1 - 1, a.C1 + rel.C1 - 1, a.R1 + rel.R2 - 1, a.C1 + rel.C2 - 1)
                 End If
                 Dim n = CLng(rowIndex)
                 Select Case Mode
-                    Case 1 : Return New Range(Sheet, CInt(a.R1 + n - 1), a.C1, CInt(a.R1 + n - 1), a.C2)
-                    Case 2 : Return New Range(Sheet, a.R1, CInt(a.C1 + n - 1), a.R2, CInt(a.C1 + n - 1))
+                    Case 1 : Return New Range(Sheet, {New Area(CInt(a.R1 + n - 1), a.C1, CInt(a.R1 + n - 1), a.C2)}, 1)
+                    Case 2 : Return New Range(Sheet, {New Area(a.R1, CInt(a.C1 + n - 1), a.R2, CInt(a.C1 + n - 1))}, 2)
                 End Select
                 Return CellAt(CInt(a.R1 + (n - 1) \ a.Cols), CInt(a.C1 + (n - 1) Mod a.Cols))
             End If
+            If Mode <> 0 Then Return New Range(Sheet, AreaList).ItemRange(rowIndex, columnIndex)
             Dim col = If(TypeOf columnIndex Is String, ColumnNumber(CStr(columnIndex)), CInt(columnIndex))
             Return CellAt(a.R1 + CInt(rowIndex) - 1, a.C1 + col - 1)
         End Function
 
-        Public ReadOnly Property Cells(Optional RowIndex As Object = Nothing, Optional ColumnIndex As Object = Nothing) As Range
+        ''' <summary>The range's cells; Cells(row, column) goes through Item, as in Excel.</summary>
+        Public ReadOnly Property Cells As Range
             Get
-                If IsMissing(RowIndex) Then Return New Range(Sheet, AreaList)
-                Return New Range(Sheet, AreaList).ItemRange(RowIndex, ColumnIndex)
+                Return New Range(Sheet, AreaList)
             End Get
         End Property
 
-        Public ReadOnly Property Rows(Optional RowIndex As Object = Nothing) As Range
+        ''' <summary>The range's rows; Rows(n) is the n-th (Rows("2:3") some) of them.</summary>
+        Public ReadOnly Property Rows As Range
             Get
-                Dim all As New Range(Sheet, AreaList, 1)
-                If IsMissing(RowIndex) Then Return all
-                If TypeOf RowIndex Is String Then
-                    Dim rel = ParseArea(CStr(RowIndex))
-                    Return New Range(Sheet, First.R1 + rel.R1 - 1, First.C1, First.R1 + rel.R2 - 1, First.C2)
-                End If
-                Return all.ItemRange(RowIndex, Nothing)
+                Return New Range(Sheet, AreaList, 1)
             End Get
         End Property
 
-        Public ReadOnly Property Columns(Optional ColumnIndex As Object = Nothing) As Range
+        Public ReadOnly Property Columns As Range
             Get
-                Dim all As New Range(Sheet, AreaList, 2)
-                If IsMissing(ColumnIndex) Then Return all
-                If TypeOf ColumnIndex Is String Then
-                    Dim rel = ParseArea(CStr(ColumnIndex))
-                    Return New Range(Sheet, First.R1, First.C1 + rel.C1 - 1, First.R2, First.C1 + rel.C2 - 1)
-                End If
-                Return all.ItemRange(ColumnIndex, Nothing)
+                Return New Range(Sheet, AreaList, 2)
             End Get
         End Property
 
@@ -1006,6 +1001,115 @@ Namespace Microsoft.Office.Interop.Excel
                 Case 2 : Return AreaList.SelectMany(Function(a) Enumerable.Range(a.C1, a.Cols).Select(Function(c) New Range(Sheet, a.R1, c, a.R2, c))).GetEnumerator()
             End Select
             Return CellPositions().Select(Function(p) CellAt(p.R, p.C)).GetEnumerator()
+        End Function
+
+        ' ---- the value of the top-left cell, where the code converts a range itself (CStr(ws.Cells(1, 1))), as COM's default value would ----
+
+        Private Function Scalar() As Object
+            Return Sheet.CellValue(First.R1, First.C1)
+        End Function
+
+        Public Shared Operator =(a As Range, b As Object) As Object
+            Return Operators.CompareObjectEqual(If(a Is Nothing, Nothing, a.Scalar()), If(TypeOf b Is Range, CType(b, Range).Scalar(), b), False)
+        End Operator
+
+        Public Shared Operator <>(a As Range, b As Object) As Object
+            Return Not CBool(a = b)
+        End Operator
+
+        Public Shared Operator =(a As Object, b As Range) As Object
+            Return b = a
+        End Operator
+
+        Public Shared Operator <>(a As Object, b As Range) As Object
+            Return Not CBool(b = a)
+        End Operator
+
+        Public Shared Operator &(a As Range, b As Object) As Object
+            Return a.ToStringValue(Nothing) & If(TypeOf b Is Range, CType(b, Range).ToStringValue(Nothing), CStr(b))
+        End Operator
+
+        Public Shared Operator &(a As Object, b As Range) As Object
+            Return If(TypeOf a Is Range, CType(a, Range).ToStringValue(Nothing), CStr(a)) & b.ToStringValue(Nothing)
+        End Operator
+
+        Private Function [To](Of T)(provider As IFormatProvider) As T
+            Dim v = Scalar()
+            If v Is Nothing Then Return CType(Convert.ChangeType(0, GetType(T), provider), T)
+            Return CType(Convert.ChangeType(v, GetType(T), provider), T)
+        End Function
+
+        Private Function GetTypeCode() As TypeCode Implements IConvertible.GetTypeCode
+            Dim v = Scalar()
+            Return If(v Is Nothing, TypeCode.String, Type.GetTypeCode(v.GetType()))
+        End Function
+
+        Private Function ToStringValue(provider As IFormatProvider) As String Implements IConvertible.ToString
+            Dim v = Scalar()
+            Return If(v Is Nothing, "", Convert.ToString(v, provider))
+        End Function
+
+        Private Function ToBooleanValue(provider As IFormatProvider) As Boolean Implements IConvertible.ToBoolean
+            Return [To](Of Boolean)(provider)
+        End Function
+
+        Private Function ToCharValue(provider As IFormatProvider) As Char Implements IConvertible.ToChar
+            Return ToStringValue(provider).FirstOrDefault()
+        End Function
+
+        Private Function ToSByteValue(provider As IFormatProvider) As SByte Implements IConvertible.ToSByte
+            Return [To](Of SByte)(provider)
+        End Function
+
+        Private Function ToByteValue(provider As IFormatProvider) As Byte Implements IConvertible.ToByte
+            Return [To](Of Byte)(provider)
+        End Function
+
+        Private Function ToInt16Value(provider As IFormatProvider) As Short Implements IConvertible.ToInt16
+            Return [To](Of Short)(provider)
+        End Function
+
+        Private Function ToUInt16Value(provider As IFormatProvider) As UShort Implements IConvertible.ToUInt16
+            Return [To](Of UShort)(provider)
+        End Function
+
+        Private Function ToInt32Value(provider As IFormatProvider) As Integer Implements IConvertible.ToInt32
+            Return [To](Of Integer)(provider)
+        End Function
+
+        Private Function ToUInt32Value(provider As IFormatProvider) As UInteger Implements IConvertible.ToUInt32
+            Return [To](Of UInteger)(provider)
+        End Function
+
+        Private Function ToInt64Value(provider As IFormatProvider) As Long Implements IConvertible.ToInt64
+            Return [To](Of Long)(provider)
+        End Function
+
+        Private Function ToUInt64Value(provider As IFormatProvider) As ULong Implements IConvertible.ToUInt64
+            Return [To](Of ULong)(provider)
+        End Function
+
+        Private Function ToSingleValue(provider As IFormatProvider) As Single Implements IConvertible.ToSingle
+            Return [To](Of Single)(provider)
+        End Function
+
+        Private Function ToDoubleValue(provider As IFormatProvider) As Double Implements IConvertible.ToDouble
+            Return [To](Of Double)(provider)
+        End Function
+
+        Private Function ToDecimalValue(provider As IFormatProvider) As Decimal Implements IConvertible.ToDecimal
+            Return [To](Of Decimal)(provider)
+        End Function
+
+        Private Function ToDateTimeValue(provider As IFormatProvider) As Date Implements IConvertible.ToDateTime
+            Dim v = Scalar()
+            If TypeOf v Is Double Then Return Date.FromOADate(CDbl(v))
+            Return [To](Of Date)(provider)
+        End Function
+
+        Private Function ToTypeValue(conversionType As Type, provider As IFormatProvider) As Object Implements IConvertible.ToType
+            If conversionType.IsInstanceOfType(Me) Then Return Me
+            Return Convert.ChangeType(If(Scalar(), ""), conversionType, provider)
         End Function
 
         Public Overrides Function Equals(obj As Object) As Boolean

@@ -6,8 +6,8 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Interface _Worksheet
         Sub Activate()
-        ReadOnly Property Columns(Optional ColumnIndex As Object = Nothing) As Range
-        ReadOnly Property Rows(Optional RowIndex As Object = Nothing) As Range
+        ReadOnly Property Columns As Range
+        ReadOnly Property Rows As Range
         ReadOnly Property ProtectContents As Boolean
         ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
     End Interface
@@ -88,25 +88,21 @@ Namespace Microsoft.Office.Interop.Excel
 
         ' ---- ranges ----
 
-        Public ReadOnly Property Cells(Optional RowIndex As Object = Nothing, Optional ColumnIndex As Object = Nothing) As Range
+        Public ReadOnly Property Cells As Range
             Get
-                Dim all As New Range(Me, 1, 1, MaxRows, MaxCols)
-                If IsMissing(RowIndex) Then Return all
-                Return CType(all(RowIndex, ColumnIndex), Range)
+                Return New Range(Me, 1, 1, MaxRows, MaxCols)
             End Get
         End Property
 
-        Public ReadOnly Property Rows(Optional RowIndex As Object = Nothing) As Range Implements _Worksheet.Rows
+        Public ReadOnly Property Rows As Range Implements _Worksheet.Rows
             Get
-                If TypeOf RowIndex Is String Then Return New Range(Me, {ParseArea(CStr(RowIndex))}, 1)
-                Return New Range(Me, {New Area(1, 1, MaxRows, MaxCols)}, 1).Rows(RowIndex)
+                Return New Range(Me, {New Area(1, 1, MaxRows, MaxCols)}, 1)
             End Get
         End Property
 
-        Public ReadOnly Property Columns(Optional ColumnIndex As Object = Nothing) As Range Implements _Worksheet.Columns
+        Public ReadOnly Property Columns As Range Implements _Worksheet.Columns
             Get
-                If TypeOf ColumnIndex Is String Then Return New Range(Me, {ParseArea(CStr(ColumnIndex))}, 2)
-                Return New Range(Me, {New Area(1, 1, MaxRows, MaxCols)}, 2).Columns(ColumnIndex)
+                Return New Range(Me, {New Area(1, 1, MaxRows, MaxCols)}, 2)
             End Get
         End Property
 
