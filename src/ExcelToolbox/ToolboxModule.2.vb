@@ -40,6 +40,33 @@ Partial Module ToolboxModule
         Return False
     End Function
 
+    Friend Sub SetFreezePanes(window As Object, value As Boolean)
+        DirectCast(window, Excel.Window).FreezePanes = value
+    End Sub
+
+    ''' <summary>Redraws the task pane after the sheets changed.</summary>
+    Public Sub 刷新导航()
+        If TaskPaneHost IsNot Nothing Then TaskPaneHost.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the row-and-column highlight rules (防止看错行, added to every sheet on Excel 2013 and
+    ''' later) out of the workbook, so that they are not saved with it. A rule is the add-in's own
+    ''' when its Formula1 is one of the highlighter's three formulas.
+    ''' </summary>
+    Public Sub Clear2013FZKCH(ByVal Wb As Excel.Workbook)
+        Dim own() As String = {StringTable.GetString(35436), StringTable.GetString(35476), StringTable.GetString(35522)}
+        For Each sht As Excel.Worksheet In Wb.Worksheets
+            If Not sht.ProtectContents Then
+                Dim FCs As Excel.FormatConditions = sht.Cells.FormatConditions
+                For i = FCs.Count To 1 Step -1
+                    Dim fc As Excel.FormatCondition = FCs.Item(i)
+                    If fc.Type = Excel.XlFormatConditionType.xlExpression AndAlso own.Contains(CStr(fc.Formula1)) Then fc.Delete()
+                Next
+            End If
+        Next
+    End Sub
+
     ' The toolbox's two queued actions; no work is known for them.
     Private Sub RunFirstAction()
     End Sub

@@ -835,11 +835,11 @@ Partial Module ToolboxModule
     End Function
 
     Friend Sub SetDialogFileName(dialog As Object, fileName As Object)
-        DirectCast(dialog, FileDialog).FileName = DirectCast(fileName, String)
+        DirectCast(dialog, System.Windows.Forms.FileDialog).FileName = DirectCast(fileName, String)
     End Sub
 
     Friend Sub SetDialogTitle(dialog As Object, title As Object)
-        DirectCast(dialog, FileDialog).Title = DirectCast(title, String)
+        DirectCast(dialog, System.Windows.Forms.FileDialog).Title = DirectCast(title, String)
     End Sub
 
     Friend Function ShowDialogResult(dialog As Object) As DialogResult
@@ -882,7 +882,7 @@ Partial Module ToolboxModule
     End Sub
 
     Friend Sub DisposeComponent(component As Object)
-        DirectCast(component, ComponentModel.Component).Dispose()
+        DirectCast(component, System.ComponentModel.Component).Dispose()
     End Sub
 
     Friend Sub SetSmtpCredentials(client As Object, credentials As Object)
@@ -919,7 +919,7 @@ Partial Module ToolboxModule
     End Function
 
     Friend Function GetEncodedBytes(encoding As Object, text As Object) As Object
-        Return DirectCast(encoding, Text.Encoding).GetBytes(DirectCast(text, String))
+        Return DirectCast(encoding, System.Text.Encoding).GetBytes(DirectCast(text, String))
     End Function
 
     Friend Function GetFileNameValue(path As Object) As Object

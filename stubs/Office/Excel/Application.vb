@@ -218,6 +218,10 @@ Namespace Microsoft.Office.Interop.Excel
             Return True
         End Function
 
+        ''' <summary>Formulas are not evaluated in this stand-in, so there is nothing to recalculate.</summary>
+        Public Sub Calculate()
+        End Sub
+
         Public Sub Quit()
             For Each book In Workbooks.List.ToList()
                 book.Close(False)
