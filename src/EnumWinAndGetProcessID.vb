@@ -9,6 +9,9 @@ Partial Public Class EnumWinAndGetProcessID
        ByRef lpdwProcessId As Integer) As Integer
     Private Declare Function GetCurrentProcessId Lib "kernel32" () As Integer
 
+    ''' <summary>The callback EnumWindows calls for each top-level window; False stops the enumeration.</summary>
+    Private Delegate Function EnumWindowsProc(ByVal hWnd As Integer) As Boolean
+
     Private Shared WorkbooksCount As Integer = 0
 
     Private Shared Function GetClassN(ByVal WinWnd As Integer) As String

@@ -72,7 +72,7 @@ Module SelectionHighlighter
             ' From here a failing call falls through to the next statement instead of raising, so
             ' unread settings or missing windows leave variables at zero.
             On Error Resume Next
-            PngBorderColor = AddinGlobals.ReadSetting(StringTable.GetString(35216))
+            PngBorderColor = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35216))
             MyBorderColor = System.Drawing.Color.FromArgb(PngBorderColor)
             BordColor = System.Drawing.ColorTranslator.ToOle(MyBorderColor)
             ' A result of 0 (black, or no usable colour read) falls back to a fixed light blue.
@@ -86,8 +86,8 @@ Module SelectionHighlighter
                 ReleaseDC(0, upscreen)
                 ' The caption is reset to the application name so FindWindowA can match the main
                 ' window by exact title.
-                AddinGlobals.ExcelApp.Caption = AddinGlobals.ExcelApp.Name
-                ViewWindowHwnd = FindWindowA(StringTable.GetString(35236), AddinGlobals.ExcelApp.Caption)
+                ExcelTools.ExcelHelper.ExcelApp.Caption = ExcelTools.ExcelHelper.ExcelApp.Name
+                ViewWindowHwnd = FindWindowA(StringTable.GetString(35236), ExcelTools.ExcelHelper.ExcelApp.Caption)
                 ' Each FindWindowExA call finds the first child of the previous window by class
                 ' name; a zero handle from one step is passed into the next.
                 parentHwnd = FindWindowExA(ViewWindowHwnd, 0, StringTable.GetString(35252), vbNullString)
@@ -109,7 +109,7 @@ Module SelectionHighlighter
                 End If
                 GetWindowRect(parentHwnd, ViewWindowRect)
                 On Error Resume Next
-                obj = AddinGlobals.ReadSetting(StringTable.GetString(35284))
+                obj = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35284))
                 ' Exits before drawing when ClientToScreen reports failure, for example for a zero
                 ' handle.
                 If ClientToScreen(parentHwnd, theMyPoint) = 0 Then
@@ -244,7 +244,7 @@ Module SelectionHighlighter
         sc_bg2 = StringTable.GetString(35476)
         sc_bg3 = StringTable.GetString(35522)
 
-        bl_param = AddinGlobals.ReadSetting(StringTable.GetString(35612))
+        bl_param = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35612))
         pn_param = ""
         ' Any other setting value leaves pn_param empty.
         If bl_param = StringTable.GetString(35634) Then
@@ -259,10 +259,10 @@ Module SelectionHighlighter
 
         ' Val gives 0 for a missing or non-numeric setting, which then falls back to a fixed
         ' colour value.
-        pn_percent = CInt(Val(AddinGlobals.ReadSetting(StringTable.GetString(35656))))
+        pn_percent = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35656))))
         If pn_percent = 0 Then pn_percent = 15853276
-        s_borderColor = AddinGlobals.ReadSetting(StringTable.GetString(35676))
-        oApplication = AddinGlobals.ExcelApp
+        s_borderColor = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35676))
+        oApplication = ExcelTools.ExcelHelper.ExcelApp
         ' A non-empty border setting means add or update the rule; an empty one means remove it.
         If s_borderColor <> "" Then
             For i = 1 To oApplication.Workbooks.Count
@@ -334,7 +334,7 @@ Module SelectionHighlighter
 
     Public Sub ApplyHighlightRulesIfSupported()
         ' Version is a string such as "16.0"; only 15 and above apply the rules.
-        If CDbl(AddinGlobals.ExcelApp.Version) >= 15 Then
+        If CDbl(ExcelTools.ExcelHelper.ExcelApp.Version) >= 15 Then
             ApplyHighlightRules()
         End If
     End Sub

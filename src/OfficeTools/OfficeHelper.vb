@@ -148,8 +148,8 @@ Namespace Global.OfficeTools
             If Right(CStr(monthText), 1) = GetResourceString(29508) Then
                 monthText = Left(CStr(monthText), 1)
             End If
-            dayText = CStr(Day(dateValue))
-            dayNumber = Day(dateValue)
+            dayText = CStr(DateAndTime.Day(dateValue))
+            dayNumber = DateAndTime.Day(dateValue)
             ' Date days are always 1 to 31, so every case is covered. Example: day 25 gives table
             ' characters 3 and 6 with 29440 between them.
             Select Case dayNumber
@@ -534,7 +534,7 @@ Namespace Global.OfficeTools
         End Function
 
         Friend Function GetTabControl(ByVal a As Object) As Object
-            Return CType(a, EXCEL必备工具箱.ZDPLBQ).TabControl1
+            Return a.TabControl1
         End Function
 
         Friend Sub ActivateWordApp(ByVal a As Object)

@@ -1,0 +1,412 @@
+''' <summary>
+''' The hidden-call holders the forms use: each slot is one plain read or write of a control or
+''' object property (a colour, a cursor, Text, Checked, Enabled, Visible, a value), and Invoke,
+''' GetValue and their twins run the slot they are handed. Which property a slot stands for is
+''' read from its callers; nothing here decodes a hidden string.
+''' </summary>
+Friend NotInheritable Class ItemHolder
+    Friend Shared ReadOnly First As Func(Of Color) = Function() Color.Red
+    Friend Shared ReadOnly Second As Func(Of Color) = Function() SystemColors.Window
+    Friend Shared ReadOnly Third As Func(Of Color) = Function() Color.Blue
+    Friend Shared ReadOnly Fourth As Func(Of Color) = Function() SystemColors.HotTrack
+    Friend Shared ReadOnly Fifth As Func(Of Color) = Function() SystemColors.Control
+    Friend Shared ReadOnly Sixth As Func(Of Color) = Function() SystemColors.ControlText
+    Friend Shared ReadOnly Eighth As Func(Of Color) = Function() SystemColors.Window
+    Friend Shared ReadOnly Ninth As Func(Of Color) = Function() SystemColors.Window
+    Friend Shared ReadOnly Tenth As Func(Of Color) = Function() SystemColors.WindowText
+    Friend Shared ReadOnly Twelfth As Func(Of Color) = Function() SystemColors.ButtonFace
+    Friend Shared ReadOnly Thirteenth As Func(Of Color) = Function() SystemColors.Info
+    Friend Shared ReadOnly Eighteenth As Func(Of Color) = Function() SystemColors.ControlText
+    Friend Shared ReadOnly Getter As Func(Of Color) = Function() SystemColors.Control
+
+    Friend Shared Function GetValue(ByVal slot As Func(Of Color)) As Color
+        Return slot()
+    End Function
+
+    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Color)) As Color
+        Return slot()
+    End Function
+
+    Friend Shared Function Invoke(ByVal slot As Func(Of Color)) As Color
+        Return slot()
+    End Function
+End Class
+
+''' <summary>Colours and icons the forms read: a colour by its slot, as ItemHolder.</summary>
+Friend NotInheritable Class InstanceHolder82
+    Friend Shared ReadOnly Instance02 As Func(Of Color) = Function() SystemColors.Control
+    Friend Shared ReadOnly Instance08 As Func(Of Color) = Function() SystemColors.Window
+
+    Friend Shared Function GetValue(ByVal slot As Func(Of Color)) As Color
+        Return slot()
+    End Function
+
+    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Color)) As Color
+        Return slot()
+    End Function
+
+    Friend Shared Function Invoke(ByVal slot As Func(Of Color)) As Color
+        Return slot()
+    End Function
+End Class
+
+''' <summary>Cursors: the default arrow, the hand over link-like labels, the text beam.</summary>
+Friend NotInheritable Class JointHolder
+    Friend Shared ReadOnly First As Func(Of Cursor) = Function() Cursors.Default
+    Friend Shared ReadOnly Second As Func(Of Cursor) = Function() Cursors.Hand
+    Friend Shared ReadOnly Third As Func(Of Cursor) = Function() Cursors.IBeam
+
+    Friend Shared Function GetValue(ByVal slot As Func(Of Cursor)) As Cursor
+        Return slot()
+    End Function
+
+    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Cursor)) As Cursor
+        Return slot()
+    End Function
+End Class
+
+Friend NotInheritable Class ResourceStringReader
+    Friend Shared ReadOnly First As Func(Of Object) = Function() Cursors.Default
+    Friend Shared ReadOnly Second As Func(Of Object) = Function() Cursors.Hand
+
+    Friend Shared Function GetValue(ByVal slot As Func(Of Object)) As Object
+        Return slot()
+    End Function
+
+    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Object)) As Object
+        Return slot()
+    End Function
+
+    Friend Shared Function Invoke(ByVal slot As Func(Of Object)) As Object
+        Return slot()
+    End Function
+End Class
+
+''' <summary>Color.FromArgb(alpha, red, green, blue).</summary>
+Friend NotInheritable Class MarshHolder
+    Friend Shared Function Primary(ByVal alpha As Integer, ByVal red As Integer, ByVal green As Integer, ByVal blue As Integer) As Color
+        Return Color.FromArgb(alpha, red, green, blue)
+    End Function
+End Class
+
+''' <summary>Writes a flag of a control: Enabled (Omicron), Visible (Sigma), Checked (Tau, Eta).</summary>
+Friend NotInheritable Class GroveHolder
+    Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = Sub(target, value) target.Enabled = value
+    Friend Shared ReadOnly Sigma As Action(Of Object, Boolean) = Sub(target, value) target.Visible = value
+    Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = Sub(target, value) target.Checked = value
+
+    Friend Shared Sub SetControlState(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
+        slot(target, value)
+    End Sub
+End Class
+
+Friend NotInheritable Class ControlFlagWriter
+    Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = GroveHolder.Omicron
+    Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = GroveHolder.Tau
+    Friend Shared ReadOnly Eta As Action(Of Object, Boolean) = GroveHolder.Tau
+
+    Friend Shared Sub SetControlState(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
+        slot(target, value)
+    End Sub
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
+        slot(target, value)
+    End Sub
+End Class
+
+''' <summary>Sets a ribbon control's Visible.</summary>
+Friend NotInheritable Class SelfHolder052
+    Friend Shared ReadOnly Slot11 As Action(Of Object, Boolean) = GroveHolder.Sigma
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
+        slot(target, value)
+    End Sub
+End Class
+
+''' <summary>Reads a property of an object: the one-argument read slots of the forms.</summary>
+Friend NotInheritable Class ReadSlots
+    Friend Shared ReadOnly Checked As Func(Of Object, Object) = Function(target) target.Checked
+    Friend Shared ReadOnly CheckState As Func(Of Object, Object) = Function(target) target.CheckState
+    Friend Shared ReadOnly Text As Func(Of Object, Object) = Function(target) target.Text
+    Friend Shared ReadOnly Tag As Func(Of Object, Object) = Function(target) target.Tag
+    Friend Shared ReadOnly Value As Func(Of Object, Object) = Function(target) target.Value
+    Friend Shared ReadOnly SelectedIndex As Func(Of Object, Object) = Function(target) target.SelectedIndex
+    Friend Shared ReadOnly Same As Func(Of Object, Object) = Function(target) target
+End Class
+
+Friend NotInheritable Class SelfTypedHolder15
+    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.Checked
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(target)
+    End Function
+End Class
+
+Friend NotInheritable Class CheckedStateReader
+    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly Slot16 As Func(Of Object, Object) = ReadSlots.Checked
+
+    Friend Shared Function Read(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Boolean
+        Return CBool(slot(target))
+    End Function
+
+    Friend Shared Function ix8VX2ZgA(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Boolean
+        Return CBool(slot(target))
+    End Function
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Boolean
+        Return CBool(slot(target))
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder63
+    Friend Shared ReadOnly Instance As Func(Of Object, Object) = ReadSlots.CheckState
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(target)
+    End Function
+End Class
+
+''' <summary>A NumericUpDown's Value.</summary>
+Friend NotInheritable Class SelfTypedHolder47
+    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Value
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Decimal
+        Return CDec(slot(target))
+    End Function
+End Class
+
+''' <summary>A control's Text.</summary>
+Friend NotInheritable Class SelfTypedHolder08
+    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Text
+    Friend Shared ReadOnly Slot05 As Func(Of Object, Object) = ReadSlots.Text
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As String
+        Return CStr(slot(target))
+    End Function
+End Class
+
+''' <summary>A tab control's SelectedIndex; a form's Left and Top.</summary>
+Friend NotInheritable Class SelfHolder066
+    Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.SelectedIndex
+    Friend Shared ReadOnly Slot04 As Func(Of Object, Object) = Function(target) target.Left
+    Friend Shared ReadOnly Slot05 As Func(Of Object, Object) = Function(target) target.Top
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(target)
+    End Function
+End Class
+
+''' <summary>The object itself, as the ribbon group it is.</summary>
+Friend NotInheritable Class RavenHolder
+    Friend Shared ReadOnly Secondary As Func(Of Object, Object) = ReadSlots.Same
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(target)
+    End Function
+End Class
+
+''' <summary>A clicked control's Text.</summary>
+Friend NotInheritable Class InstanceHolder64
+    Friend Shared ReadOnly Instance01 As Func(Of Object, Object) = ReadSlots.Text
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(target)
+    End Function
+End Class
+
+''' <summary>A control's Tag.</summary>
+Friend NotInheritable Class ObjectAccessor
+    Friend Shared ReadOnly Instance06 As Func(Of Object, Object) = ReadSlots.Tag
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(target)
+    End Function
+End Class
+
+''' <summary>Conversions: CStr, Trim, Val, Fix, CBool.</summary>
+Friend NotInheritable Class ParentWindowResolver
+    Friend Shared ReadOnly Instance01 As Func(Of Object, Object) = Function(value) CStr(value)
+
+    Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(value)
+    End Function
+End Class
+
+Friend NotInheritable Class SelfHolder082
+    Friend Shared ReadOnly Handler As Func(Of Object, Object) = ParentWindowResolver.Instance01
+    Friend Shared ReadOnly ValueSlot As Func(Of Object, Object) = ParentWindowResolver.Instance01
+
+    Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As String
+        Return CStr(slot(value))
+    End Function
+End Class
+
+Friend NotInheritable Class StringTrimmer
+    Friend Shared ReadOnly Operation As Func(Of Object, Object) = Function(value) Trim(CStr(value))
+
+    Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As String
+        Return CStr(slot(value))
+    End Function
+End Class
+
+Friend NotInheritable Class NumberConverter
+    Friend Shared ReadOnly Operation As Func(Of Object, Object) = Function(value) Val(value)
+    Friend Shared ReadOnly Handler As Func(Of Object, Object) = Operation
+
+    Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Double
+        Return CDbl(slot(value))
+    End Function
+End Class
+
+Friend NotInheritable Class SelfHolder021
+    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = Function(value) Fix(value)
+
+    Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Object
+        Return slot(value)
+    End Function
+End Class
+
+Friend NotInheritable Class SelfTypedHolder74
+    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = Function(value) CBool(value)
+
+    Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Boolean
+        Return CBool(slot(value))
+    End Function
+End Class
+
+''' <summary>Decimal.Compare; Decimal.Add (Red) and Decimal.Subtract (Blue).</summary>
+Friend NotInheritable Class DecimalComparer
+    Friend Shared ReadOnly Target As Func(Of Decimal, Decimal, Integer) = AddressOf Decimal.Compare
+
+    Friend Shared Function Invoke(ByVal first As Decimal, ByVal second As Decimal, ByVal slot As Func(Of Decimal, Decimal, Integer)) As Integer
+        Return slot(first, second)
+    End Function
+End Class
+
+Friend NotInheritable Class ColorHolder
+    Friend Shared ReadOnly Red As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Add
+    Friend Shared ReadOnly Blue As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Subtract
+
+    Friend Shared Function Invoke(ByVal first As Decimal, ByVal second As Decimal, ByVal slot As Func(Of Decimal, Decimal, Decimal)) As Decimal
+        Return slot(first, second)
+    End Function
+End Class
+
+''' <summary>Writes a property of an object: Text, Tag, Value, SelectedIndex, BackColor, Owner.</summary>
+Friend NotInheritable Class ControlTextSetter
+    Friend Shared ReadOnly Instance17 As Action(Of Object, Object) = Sub(target, value) target.Text = value
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, value)
+    End Sub
+End Class
+
+Friend NotInheritable Class FormTitleWriter
+    Friend Shared ReadOnly Setter As Action(Of Object, Object) = ControlTextSetter.Instance17
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, value)
+    End Sub
+End Class
+
+Friend NotInheritable Class FormOwnerSetter
+    Friend Shared ReadOnly ValueOp As Action(Of Object, Object) = Sub(target, value) target.Tag = value
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, value)
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder77
+    Friend Shared ReadOnly Instance03 As Action(Of Object, Object) = Sub(target, value) target.Value = value
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, value)
+    End Sub
+End Class
+
+Friend NotInheritable Class EmberHolder
+    Friend Shared ReadOnly Epsilon As Action(Of Object, Object) = Sub(target, value) target.SelectedIndex = value
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, value)
+    End Sub
+End Class
+
+Friend NotInheritable Class ButtonStyleWriter
+    Friend Shared ReadOnly Delta As Action(Of Object, Object) = Sub(target, value) target.BackColor = value
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, value)
+    End Sub
+End Class
+
+''' <summary>Sets a form's Owner to the window it is shown over (a Form; anything else leaves none).</summary>
+Friend NotInheritable Class WindowOwnerHelper
+    Friend Shared ReadOnly Instance As Action(Of Object, Object) = Sub(target, owner) CType(target, Form).Owner = TryCast(owner, Form)
+    Friend Shared ReadOnly LyeVjOITmR As Action(Of Object, Object) = Instance
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, owner)
+    End Sub
+
+    Friend Shared Sub ix8VX2ZgA(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, owner)
+    End Sub
+End Class
+
+Friend NotInheritable Class PathHolder
+    Friend Shared ReadOnly Instance As Action(Of Object, Object) = WindowOwnerHelper.Instance
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
+        slot(target, owner)
+    End Sub
+End Class
+
+''' <summary>Runs a form's method: Show (Slot13), Close (Slot09), Hide (Slot14), Activate (Slot15, SkipCommand).</summary>
+Friend NotInheritable Class ControlBinder
+    Friend Shared ReadOnly Slot09 As Action(Of Object) = Sub(target) target.Close()
+    Friend Shared ReadOnly Slot13 As Action(Of Object) = Sub(target) target.Show()
+    Friend Shared ReadOnly Slot14 As Action(Of Object) = Sub(target) target.Hide()
+    Friend Shared ReadOnly Slot15 As Action(Of Object) = Sub(target) target.Activate()
+    Friend Shared ReadOnly SkipCommand As Action(Of Object) = Slot15
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal slot As Action(Of Object))
+        slot(target)
+    End Sub
+
+    Friend Shared Sub ix8VX2ZgA(ByVal target As Object, ByVal slot As Action(Of Object))
+        slot(target)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfTypedHolder26
+    Friend Shared ReadOnly Slot09 As Action(Of Object) = ControlBinder.Slot09
+    Friend Shared ReadOnly Slot13 As Action(Of Object) = ControlBinder.Slot13
+
+    Friend Shared Sub Invoke(ByVal target As Object, ByVal slot As Action(Of Object))
+        slot(target)
+    End Sub
+End Class
+
+''' <summary>NewLateBinding.LateGet with its own arguments.</summary>
+Friend NotInheritable Class SelfHolder085
+    Friend Delegate Function LateGetter(ByVal target As Object, ByVal type As Type, ByVal name As String, ByVal args As Object(), ByVal names As String(), ByVal typeArgs As Type(), ByVal copyBack As Boolean()) As Object
+    Friend Shared ReadOnly Slot01 As LateGetter = AddressOf Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet
+
+    Friend Shared Function Invoke(ByVal target As Object, ByVal type As Type, ByVal name As String, ByVal args As Object(), ByVal names As String(), ByVal typeArgs As Type(), ByVal copyBack As Boolean(), ByVal slot As LateGetter) As Object
+        Return slot(target, type, name, args, names, typeArgs, copyBack)
+    End Function
+End Class
+
+''' <summary>MsgBox(prompt, style, title).</summary>
+Friend NotInheritable Class HeronHolder
+    Friend Shared ReadOnly Primary As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult) = AddressOf Interaction.MsgBox
+
+    Friend Shared Function Invoke(ByVal prompt As Object, ByVal style As MsgBoxStyle, ByVal title As Object, ByVal slot As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)) As MsgBoxResult
+        Return slot(prompt, style, title)
+    End Function
+End Class
