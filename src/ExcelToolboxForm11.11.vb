@@ -17,7 +17,7 @@ Partial Public Class ExcelToolboxForm11
 
         ' GetKeyState is negative while the key is down, and 17 is the Ctrl virtual-key code,
         ' so a Ctrl+click skips the export and shows help.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim strText As String = ""
                 Dim MY_URL As String = ""

@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub RunFormatting(ByVal sender As Object, ByVal e As System.EventArgs)
         ' A held Ctrl key turns the click into a help request. The help window opens and no cells
         ' are touched.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter()
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             helpForm.Show()
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub OpenSettingsForm(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter()
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             helpForm.Show()

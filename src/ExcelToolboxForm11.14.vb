@@ -12,7 +12,7 @@ Partial Public Class ExcelToolboxForm11
         Dim i As Integer
 
         '按住Ctrl键点击时显示帮助
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             ' A negative key state for virtual key 17 means Ctrl is held down, so the help
             ' window replaces the search.
             Dim frmHelp As New StatusReporter

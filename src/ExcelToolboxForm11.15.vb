@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub OpenOptionsDialog(sender As Object, e As EventArgs)
         ' GetKeyState returns a negative value while Ctrl (virtual key 17) is held, so
         ' Ctrl+click shows help for the clicked control instead of opening the options dialog.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             helpForm.Show()
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             helpForm.Show()

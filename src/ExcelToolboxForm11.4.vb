@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm11
         Dim cell, rng As Excel.Range
         ' GetKeyState sets the high bit for a held key, so a negative value means Ctrl is down and
         ' the click opens help without converting anything.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim dialog As New StatusReporter
             dialog.Text = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             dialog.Show()

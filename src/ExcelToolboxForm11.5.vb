@@ -13,7 +13,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Key code 17 is Ctrl; a negative state means it is held, so the click shows help for the
         ' clicked button and does nothing else.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
@@ -92,7 +92,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
@@ -115,7 +115,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
@@ -136,7 +136,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             Call helpForm.Show()

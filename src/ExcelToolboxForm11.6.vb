@@ -4,7 +4,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub OpenOptionOneDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore
         ' shows help and opens no window.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim help As New StatusReporter
             ' The help title is read from the clicked button, using the property named by resource
             ' 36224. The new window's title uses the same property.
@@ -33,7 +33,7 @@ Partial Public Class ExcelToolboxForm11
 
     Private Sub OpenOptionTwoDialog(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Same Ctrl+click help check as the first button.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim help As New StatusReporter
             help.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
             help.Show()

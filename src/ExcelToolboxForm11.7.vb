@@ -12,7 +12,7 @@ Partial Public Class ExcelToolboxForm11
 
         ' Key code 17 is Ctrl. A negative state means it is held down, so a Ctrl-click opens the
         ' help window and nothing is filled.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim ada As New StatusReporter
             ada.Text = sender.Text
             ada.ShowDialog()

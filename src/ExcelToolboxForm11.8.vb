@@ -19,7 +19,7 @@ Partial Public Class ExcelToolboxForm11
         Dim lastColumn As Integer
         Dim rowsToDelete As Excel.Range
 
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             FormOwnerSetter.Invoke(helpForm, CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get), FormOwnerSetter.ValueOp)
             ControlBinder.Invoke(helpForm, ControlBinder.Slot13)

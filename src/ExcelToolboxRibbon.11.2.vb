@@ -11,7 +11,7 @@ Public Class ExcelToolboxRibbon
         ' A level of zero or above counts as enabled, and any negative value routes to
         ' ItemForm. Every handler uses level 17 with the same threshold, so changing one alone
         ' would make buttons disagree about the same feature.
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' CallByName reads the member named by message 63412 late-bound, so the sender's
             ' type is never checked at compile time. If the sender lacks that member, a
             ' MissingMemberException is raised on the click before any window opens. Every
@@ -30,7 +30,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSummary(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim summary As New SummaryForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             summary.Show()
         Else
@@ -44,7 +44,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowDetailAndWait(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The thread raising the ribbon event is blocked for 200 ms before the form is
             ' built, and Excel does not respond during that wait. Only this handler waits; the
             ' others open their window at once.
@@ -58,7 +58,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowListItem(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim wordForm As New PLDYword()
             wordForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             wordForm.Show()
@@ -69,7 +69,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowTableValue(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim table As New TableForm()
             table.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             table.Show()
@@ -80,7 +80,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowChartOrInfo(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim chart As New ChartForm()
             chart.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             chart.Show()
@@ -91,7 +91,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowInfoMessage(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim filter As New FilterForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             filter.Show()
         Else
@@ -102,7 +102,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ExportItemData(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim export As New ExportForm2()
             export.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             export.Show()
@@ -114,7 +114,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowPrintPreview(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim print As New PrintForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             print.Show()
         Else
@@ -125,7 +125,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSearchResult(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim search As New SearchForm2 With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             search.Show()
         Else
@@ -135,7 +135,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowRegexTest(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim regexForm As New RegExTest()
             regexForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             regexForm.Show()
@@ -147,7 +147,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSortOptions(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim sort As New SortForm()
             sort.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             sort.Show()
@@ -159,7 +159,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowOptionsDialog(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim options As New OptionForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             options.Show()
         Else
@@ -169,7 +169,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowValueDialog(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim valueDialog As New ValueForm()
             valueDialog.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             valueDialog.Show()
@@ -181,7 +181,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowHelpTopic(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim help As New HelpForm2 With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             help.Show()
         Else
@@ -191,7 +191,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowImportDialog(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim import As New ImportForm2()
             import.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             import.Show()

@@ -10,7 +10,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ProcessSelectedCells(ByVal b As Object, ByVal e As RibbonControlEventArgs)
         ' CheckLicense(17) returning zero or more counts as licensed; a negative result opens
         ' the notice window instead of converting.
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim xlapp As Excel.Application = AddInHelper.ExcelApp
                 ' With no workbook open, ActiveSheet and Selection have nothing to work on, so
@@ -82,7 +82,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowContentForm(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.ShowContent()
         Else
             Dim RA As ActionForm = New ActionForm
@@ -92,7 +92,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddContentItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.AddContent()
         Else
             Dim RA As ActionForm = New ActionForm
@@ -102,7 +102,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub RunQuickAction(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.QuickAction()
         Else
             Dim RA As ActionForm = New ActionForm
@@ -112,7 +112,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddListItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim RAr As ListForm2 = New ListForm2
             RAr.Tag = b.Tag
             RAr.Show()
@@ -124,7 +124,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddOptionsItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim O As New OptionsForm
             O.Tag = b.Tag
             O.Show()
@@ -136,7 +136,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ConfigurePreviewButton(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The toggle label is set to match its checked state before the preview window
             ' opens.
             If ToggleOption2.Checked Then
@@ -155,7 +155,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ExportData(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Har As New ExportForm
             Har.Tag = b.Tag
             Har.Show()
@@ -167,7 +167,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowReport(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xlxlx As ReportForm2 = New ReportForm2
             xlxlx.Tag = b.Tag
             xlxlx.Show()
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowFormatForm(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Without a registration code, the modal ZCTIP prompt is shown instead, and the
             ' format window does not open.
             If AddInHelper.RegistrationCode = "" Then
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowHelp(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If AddInHelper.RegistrationCode = "" Then
                 Dim O As New ZCTIP : O.ShowDialog()
             ElseIf AddInHelper.RegistrationCode <> "" Then
@@ -213,7 +213,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowAbout(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If AddInHelper.RegistrationCode = "" Then
                 Dim O As New ZCTIP : O.ShowDialog()
             ElseIf AddInHelper.RegistrationCode <> "" Then

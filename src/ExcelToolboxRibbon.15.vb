@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ZWP_Click(sender As Object, e As RibbonControlEventArgs)
         ' The licence gate shared by every handler below: a result of zero or more opens the tool,
         ' and a negative result opens the help window instead.
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New FilterForm2
             ' Each window gets the clicked button's Tag. Show is modeless, so the handler returns
             ' at once and several tool windows can be open together.
@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub GSG_Click(sender As Object, e As RibbonControlEventArgs)
         Try
-            If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+            If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
                 ' This tool needs an open workbook. With none, a notice is shown and no window
                 ' opens.
                 If ExcelHost.Globals.ExcelApplication.Workbooks.Count <> 0 Then
@@ -52,7 +52,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub lsz_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New SheetForm
             WD.Tag = sender.Tag
             WD.Show()
@@ -64,7 +64,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ColumnButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New ColumnForm
             WD.Tag = sender.Tag
             WD.Show()
@@ -76,7 +76,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ProgressButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New ProgressForm2
             WD.Tag = sender.Tag
             WD.Show()
@@ -88,7 +88,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ResultButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New ResultForm2
             WD.Tag = sender.Tag
             WD.Show()
@@ -100,7 +100,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ConfigButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New ConfigForm2
             WD.Tag = sender.Tag
             WD.Show()
@@ -112,7 +112,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub sczd_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' This tool needs an open workbook. With none, a notice is shown and no window opens.
             If ExcelHost.Globals.ExcelApplication.Workbooks.Count <> 0 Then
                 Dim WD As New LogForm2
@@ -130,7 +130,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ImportSheet_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' This tool opens only when at least one printer is installed. Otherwise a notice is
             ' shown and no window opens.
             If System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count <> 0 Then
@@ -149,7 +149,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub GSTYButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New GSTY
             WD.Tag = sender.Tag
             WD.Show()
@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ReadVBAButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New ReadVBA
             WD.Tag = sender.Tag
             WD.Show()
@@ -173,7 +173,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ExportButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New ExportForm2
             WD.Tag = sender.Tag
             WD.Show()
@@ -185,7 +185,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub RibbonIcoButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New RibbonIco
             WD.Tag = sender.Tag
             WD.Show()
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub TableButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New TableForm
             WD.Tag = sender.Tag
             WD.Show()
@@ -209,7 +209,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub TaskButton_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.ReadTheRegistry(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim WD As New TaskForm
             WD.Tag = sender.Tag
             WD.Show()

@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ShowReportForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         ' A negative result opens ItemForm instead of the requested window, and every button
         ' here follows the same rule.
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If AppHost.ActionHelper.P7rrjfqubTS <> "" Then
                 Dim resultFrm As New ResultForm
                 ' The Tag comes from a late-bound property read on sender, so a sender without
@@ -26,7 +26,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowItemEntryForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 ' This stops the window from opening when no workbook is open. Any exception
                 ' is reported in a message box instead of reaching the ribbon.
@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowPreviewForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim previewFrm As New PreviewForm With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
             ' The preview window gets a reference back to this ribbon.
             previewFrm.Ribbon = Me
@@ -59,7 +59,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowDetailForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim detailFrm As New DetailForm With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
             detailFrm.Show()
         Else
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowListForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim listFrm As New ListForm
             listFrm.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)
             listFrm.Show()
@@ -159,7 +159,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub FormatSelectedRangeDecimals(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim cell As Excel.Range
         Dim rounded As Double
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 If AppHost.ActionHelper.tAAr45bsRfT.Workbooks.Count = 0 Then
                     MsgBox(BoxRibbonPosition(241056), MsgBoxStyle.Critical, ResourceStrings.Messages.nhor3BWZG7d(572))

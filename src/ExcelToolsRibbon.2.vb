@@ -8,7 +8,7 @@ Partial Public Class ExcelToolsRibbon
     ''' TagForm is shown whose Tag is read from the clicked control by late binding.
     ''' </summary>
     Private Sub OpenAboutOrPanel(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aboutForm As New About
             aboutForm.Show()
         Else
@@ -19,7 +19,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ApplyTagAndShowDialog(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim panel As New TagForm
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
@@ -43,7 +43,7 @@ Partial Public Class ExcelToolsRibbon
         Dim columnCount, rowCount As Integer
         Dim excelApp As Excel.Application
         Dim allCells As Excel.Range
-        If ExcelHost.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             panel = New TagForm
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
@@ -116,7 +116,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub SetTagAndOpenSettings(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim settings As New SettingsForm
             settings.Show()
         Else
@@ -127,7 +127,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ShowPanelAndHelp(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim help As New HelpForm2
             help.Show()
         Else
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub OpenExportDialog(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim export As New ExportForm
             export.Show()
         Else
@@ -149,7 +149,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub OpenSearchDialog(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim search As New SearchForm
             search.Show()
         Else
@@ -160,7 +160,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub OpenFormatDialog(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim format As New FormatForm2
             format.Show()
         Else
@@ -171,7 +171,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub OpenSortDialog(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim sort As New SortForm2
             sort.Show()
         Else
@@ -182,7 +182,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub OpenColumnDialog(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim columns As New ColumnForm
             columns.Show()
         Else

@@ -4,7 +4,7 @@ Partial Public Class ExcelToolsRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Private Sub FillMergedCellValues(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim GQZ As New TagForm
             GQZ.Tag = e.Tag
             GQZ.Show()
@@ -66,7 +66,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub MergeGroupedRows(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim GQZ As New TagForm
             GQZ.Tag = e.Tag
             GQZ.Show()

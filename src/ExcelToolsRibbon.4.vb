@@ -9,7 +9,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnOpenReportClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Report As ReportForm3
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Report = New ReportForm3()
             ' ReportForm3 is shared by several buttons. Only the caption, and in one case Frame2,
             ' tells them apart.
@@ -28,7 +28,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnRefreshItemsClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Report As ReportForm3
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Report = New ReportForm3()
             Report.Text = StringLookup.GetString(6922)
             Report.Show()
@@ -42,7 +42,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnShowFormClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Report As ReportForm3
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Report = New ReportForm3()
             Report.Text = StringLookup.GetString(6986)
             ' Frame2 is made visible before Show so the first paint already includes it. The other
@@ -59,7 +59,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnOpenSettingsClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Settings As GSTY
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Settings = New GSTY()
             Settings.Show()
         Else
@@ -72,7 +72,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnPromptTagClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Shape As ShapeForm
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The registration prompt is modal, and the handler exits once it closes. The tool
             ' does not open in the same click even if the user registers; they must click again.
             If ExcelHost.RegisteredUser = "" Then
@@ -94,7 +94,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnSetTagClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Chart As ChartForm
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Chart = New ChartForm()
             Chart.Show()
         Else
@@ -108,7 +108,7 @@ Public Class ExcelToolsRibbon
         Dim Export As ExportForm4
         Dim Child As TagForm
         Dim Prompt As ZCTIP
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The workbook check runs before the registration check. With no workbook open, the
             ' error box appears whether or not a user is registered.
             If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
@@ -135,7 +135,7 @@ Public Class ExcelToolsRibbon
         Dim Filter As FilterForm2
         Dim Child As TagForm
         Dim Prompt As ZCTIP
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
@@ -160,7 +160,7 @@ Public Class ExcelToolsRibbon
         Dim Preview As PreviewForm2
         Dim Child As TagForm
         Dim Prompt As ZCTIP
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelHost.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
@@ -179,7 +179,7 @@ Public Class ExcelToolsRibbon
 
     Private Sub OnOpenDataFormClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Failures while building or configuring the form are shown as an information box
             ' rather than escaping the ribbon event.
             Try
@@ -217,7 +217,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnOpenPanelClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Panel As PanelForm
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Panel = New PanelForm()
             ' The panel gets this ribbon instance before it is shown.
             Panel.SetRibbon(Me)
@@ -232,7 +232,7 @@ Public Class ExcelToolsRibbon
     Private Sub OnSyncTagClick(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim Sync As SyncForm
         Dim Child As TagForm
-        If ExcelHost.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Sync = New SyncForm()
             Sync.Show()
         Else

@@ -12,7 +12,7 @@ Partial Public Class ExcelToolsRibbon
         Dim frm As SecondaryForm
         Dim tagFrm As TagForm
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New SecondaryForm()
             frm.Show()
         Else
@@ -36,7 +36,7 @@ Partial Public Class ExcelToolsRibbon
         Dim target As Excel.Range
         Dim text As String
 
-        If ExcelHost.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             tagFrm = New TagForm()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
@@ -118,7 +118,7 @@ Partial Public Class ExcelToolsRibbon
         Dim tagFrm As TagForm
         Dim frm As SettingsForm2
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New SettingsForm2()
             frm.Show()
         Else
@@ -140,7 +140,7 @@ Partial Public Class ExcelToolsRibbon
         Dim answer As Integer
         Dim sheet As Excel.Worksheet
 
-        If ExcelHost.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             tagFrm = New TagForm()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
@@ -182,7 +182,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub OpenMainForm(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim tagFrm As TagForm
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ExcelHost.ShowMainForm()
         Else
             tagFrm = New TagForm()
@@ -194,7 +194,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub LoadFormWithTag(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim tagFrm As TagForm
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ExcelHost.LoadForm()
         Else
             tagFrm = New TagForm()
@@ -206,7 +206,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowTaggedPanel(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim tagFrm As TagForm
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             OpenPanel()
         Else
             tagFrm = New TagForm()
@@ -218,7 +218,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowMainPanel(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim tagFrm As TagForm
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New AboutForm()
             frm.Show()
         Else
@@ -232,7 +232,7 @@ Partial Public Class ExcelToolsRibbon
         Dim frm As ReportForm2
         Dim tagFrm As TagForm
 
-        If ExcelHost.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New ReportForm2()
             frm.Show()
         Else

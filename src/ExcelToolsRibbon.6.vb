@@ -15,7 +15,7 @@ Partial Public Class ExcelToolsRibbon
         ' All handlers in this class gate on the same permission index 17. A result of zero or
         ' more opens the tool window, and a negative result opens the notice window instead.
         ' Changing the threshold or the index here affects only this button.
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New HelpForm
             ' Show opens the window modelessly and returns at once, leaving Excel usable. A new
             ' window is created on each click, so repeated clicks open several independent copies.
@@ -34,7 +34,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleExportClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim k As ReportForm4
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             k = New ReportForm4
             k.Show()
         Else
@@ -47,7 +47,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandlePrintClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim k As ExportForm2
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             k = New ExportForm2
             k.Show()
         Else
@@ -60,7 +60,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleRefreshClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As ImportForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New ImportForm
             C.Show()
         Else
@@ -73,7 +73,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleToggleChanged(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As OptionsForm2
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The caption describes the next action: while the toggle is checked it reads "hide
             ' operation steps", and while unchecked it reads "show operation steps". It changes
             ' only on the permitted path, and it changes before the options window opens.
@@ -90,7 +90,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleFormatClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As AboutForm2
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New AboutForm2
             C.Show()
         Else
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleSortClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As FormatForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New FormatForm
             C.Show()
         Else
@@ -116,7 +116,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleFilterClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As FilterForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New FilterForm
             C.Show()
         Else
@@ -129,7 +129,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleChartClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As ChartForm2
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New ChartForm2
             C.Show()
         Else
@@ -141,7 +141,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub HandleColorClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim C As New ColorForm
             C.Show()
         Else
@@ -154,7 +154,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleSearchClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As SortForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New SortForm
             C.Show()
         Else
@@ -167,7 +167,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleImportClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim h As PrintForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             h = New PrintForm
             h.Show()
         Else
@@ -180,7 +180,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleMacroClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim h As MacroForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             h = New MacroForm
             h.Show()
         Else
@@ -193,7 +193,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleLogClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As LogForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New LogForm
             C.Show()
         Else
@@ -205,7 +205,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub HandleProgressClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim C As New ProgressForm
             C.Show()
         Else
@@ -218,7 +218,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleTableClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim h As TableForm
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             h = New TableForm
             h.Show()
         Else
@@ -231,7 +231,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub HandleAboutClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         Dim C As SearchForm2
         Dim x As TagForm
-        If AppContext.ExcelHost.GetPermission(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             C = New SearchForm2
             C.Show()
         Else

@@ -10,7 +10,7 @@ Partial Public Class ExcelToolsRibbon
         ' Any result of zero or more counts as a pass and only a negative one sends the click
         ' to the fallback window. Every gated handler in this class uses this same check with
         ' the argument 17.
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim newform As New MailSetup
             newform.Show()
         Else
@@ -27,7 +27,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub OpenReportSetupClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim f As ReportSetupForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             f = New ReportSetupForm
             f.Show()
         Else
@@ -39,7 +39,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub SendMailClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' This opens the same PTMail window as ComposeMailClick, behind the same check.
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim newform As New PTMail
             newform.Show()
         Else
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ComposeMailClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim newform As New PTMail
             newform.Show()
         Else
@@ -62,7 +62,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowOptionsClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim newform As OptionsForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             newform = New OptionsForm
             newform.Show()
         Else
@@ -124,7 +124,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowSjsClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim j As New ScanForm
             j.Show()
         Else
@@ -137,7 +137,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowScgztClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim j As SummaryForm
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             j = New SummaryForm
             j.Show()
         Else
@@ -150,7 +150,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowQzfqzfClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim j As ResultForm
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             j = New ResultForm
             j.Show()
         Else
@@ -163,7 +163,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowQywbjmClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim newform As ExportForm3
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             newform = New ExportForm3
             newform.Show()
         Else
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowPldyClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim j As PLDY
         Dim I As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             j = New PLDY
             j.Show()
         Else
@@ -189,7 +189,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ShowZdcsClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim j As ColumnForm2
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             j = New ColumnForm2
             j.Show()
         Else
@@ -201,7 +201,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowZfszhClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim h As New QuickForm
             h.Show()
         Else
@@ -213,7 +213,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowYjsdClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim i As TagForm
-        If ExcelHost.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim J As New HelpForm3
             J.Show()
         Else

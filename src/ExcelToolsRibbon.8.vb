@@ -9,7 +9,7 @@ Partial Public Class ExcelToolsRibbon
         Dim x As TagForm
         ' Any result of zero or more opens the tool, and a negative result shows TagForm instead.
         ' Every handler here branches on the same call and argument.
-        If ExcelHost.CJYMSumwy3(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The printer check comes before the registration check, so with no printer installed
             ' the registration prompt never appears.
             If System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolsRibbon
         Else
             ZBTS.Checked = False
         End If
-        If ExcelHost.CJYMSumwy3(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelHost.Rq3QLna3EN.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.S0spXgFNZGA(18056), MsgBoxStyle.Critical, StringLookup.S0spXgFNZGA(18102))
                 Exit Sub
@@ -64,7 +64,7 @@ Partial Public Class ExcelToolsRibbon
         Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As DetailForm
         Dim x As TagForm
-        If ExcelHost.CJYMSumwy3(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New DetailForm
             o.Show()
         Else
@@ -78,7 +78,7 @@ Partial Public Class ExcelToolsRibbon
         Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As PreviewForm
         Dim x As TagForm
-        If ExcelHost.CJYMSumwy3(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New PreviewForm
             o.Tag = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
             o.Show()
@@ -94,7 +94,7 @@ Partial Public Class ExcelToolsRibbon
         Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As String
         Dim x As TagForm
-        If ExcelHost.CJYMSumwy3(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = ""
             Dim tagValue As Object = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
             ' tagValue is an Object, so this is a late-bound comparison. A tag matching neither
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolsRibbon
         Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As String
         Dim x As TagForm
-        If ExcelHost.CJYMSumwy3(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = ""
             Dim tagValue As Object = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
             If tagValue = StringLookup.S0spXgFNZGA(11864) Then

@@ -5,7 +5,7 @@ Partial Public Class ExcelToolsRibbon
         ' Every handler but OpenInfoButton runs CheckAccess(17) first. A negative result opens
         ' TagForm, carrying the clicked control's Tag, and the tool window is not opened. Zero or
         ' more counts as passing.
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -16,7 +16,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ShowDialogButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub RunPanelButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -57,7 +57,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ReportButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub FocusPanelButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -97,7 +97,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ListButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -108,7 +108,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub MessageButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -127,7 +127,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub OpenHelpButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub InfoButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -150,7 +150,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub SaveSettingButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As String
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -182,7 +182,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ShowTaggedButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -199,7 +199,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ResetScreenButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()
@@ -219,7 +219,7 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub ExportButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim w As New TagForm
             w.Tag = e.Tag
             w.Show()

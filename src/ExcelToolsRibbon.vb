@@ -33,7 +33,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub OpenFormInstance(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Below version 17 the clicked control's Tag is copied onto the form; sender is late-bound
         ' here, so it must expose a Tag member.
-        If AppContext.ExcelHost.CompareVersion(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim F As ZHSZ
             F = New ZHSZ()
             F.Instance(Me)
@@ -53,7 +53,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowTaggedForm(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Both branches open a TagForm; only the older one sets its Tag.
-        If AppContext.ExcelHost.CompareVersion(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim F As New TagForm
             F.Show()
         Else

@@ -15,7 +15,7 @@ Partial Public Class GNQ
         Dim colCount As Integer, rowCount As Integer
         Dim app As Excel.Application
         Dim allCells As Excel.Range
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 ' With no workbook open there is no sheet to work on. This exit happens before
                 ' ScreenUpdating is turned off, so nothing needs restoring.
@@ -88,7 +88,7 @@ Partial Public Class GNQ
     Private Sub ShowProgressDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim frm As ProgressDialog
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New ProgressDialog
             frm.Show()
         Else
@@ -101,7 +101,7 @@ Partial Public Class GNQ
     Private Sub ShowRecordDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim frm As RecordDialog
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New RecordDialog
             frm.Show()
         Else
@@ -114,7 +114,7 @@ Partial Public Class GNQ
     Private Sub ShowExportDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim frm As ExportDialog
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New ExportDialog
             frm.Show()
         Else
@@ -127,7 +127,7 @@ Partial Public Class GNQ
     Private Sub ShowFilterDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim frm As FilterDialog
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New FilterDialog
             frm.Show()
         Else
@@ -140,7 +140,7 @@ Partial Public Class GNQ
     Private Sub ShowHelpDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim frm As HelpDialog
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New HelpDialog
             frm.Show()
         Else
@@ -152,7 +152,7 @@ Partial Public Class GNQ
 
     Private Sub ShowAboutDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New AboutDialog
             frm.Show()
         Else
@@ -165,7 +165,7 @@ Partial Public Class GNQ
     Private Sub ShowOptionsDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim frm As OptionsDialog
         Dim toolFrm As ToolForm
-        If ExcelGlobals.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             frm = New OptionsDialog
             frm.Show()
         Else

@@ -710,7 +710,7 @@ Public Class ToolboxRibbon
         End If
         ' This check comes before the workbook count, so a negative result opens the tool window
         ' even when no workbook is open.
-        If AddInHost.ExcelGlobals.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As New ToolForm
             ' sender is typed Object, so Tag is read late-bound. The control's Tag string, such as
             ' "E" or "ZHBG", goes to ToolForm unchanged.
@@ -733,7 +733,7 @@ Public Class ToolboxRibbon
     ''' needs no open workbook.
     ''' </summary>
     Private Sub ReadTagAndShowDialog(sender As Object, e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New DetailForm
             o.Show()
         Else
@@ -747,7 +747,7 @@ Public Class ToolboxRibbon
     ''' Like ReadTagAndShowDialog, except that the non-negative branch opens ReportForm2.
     ''' </summary>
     Private Sub ShowTaggedForm(sender As Object, e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ReportForm2
             o.Show()
         Else

@@ -24,7 +24,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OpenToolForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim MyForm As OptionsForm2
         Dim Progress As ProgressForm
-        If AddInHost.Registration.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             MyForm = New OptionsForm2
             ' Tagging the form with this ribbon gives it a reference back to the ribbon.
             MyForm.Tag = Me
@@ -45,7 +45,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowProgressForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim Progress As ProgressForm
-        If AddInHost.Registration.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Only the other branch sets Tag.
             Dim MyForm As New ProgressForm
             MyForm.Show()
@@ -59,7 +59,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowAboutOrForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim AboutForm As About
         Dim Progress As ProgressForm
-        If AddInHost.Registration.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AboutForm = New About
             AboutForm.Show()
         Else
@@ -73,7 +73,7 @@ Partial Public Class ToolboxRibbon
         Dim Help As HelpForm
         Dim Progress As ProgressForm
         Dim Tip As ZCTIP
-        If AddInHost.Registration.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' VB compares Nothing as equal to "", so a missing name also opens the modal tip, and
             ' the ElseIf always holds when reached.
             If AddInHost.Registration.UserName = "" Then

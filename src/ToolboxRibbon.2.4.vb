@@ -4,7 +4,7 @@ Partial Public Class ToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Private Sub OpenExportPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ExportForm2
             o.Show()
         Else
@@ -15,7 +15,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenFilterPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New FilterForm2
             o.Show()
         Else
@@ -26,7 +26,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenPrintPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New PrintForm
             o.Show()
         Else
@@ -37,7 +37,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenSettingsPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New SettingsForm
             o.Show()
         Else
@@ -48,7 +48,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenListPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ListForm
             o.Show()
         Else
@@ -59,7 +59,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenViewPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ViewForm
             o.Show()
         Else
@@ -70,7 +70,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenReportPanel(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Current.GetLicenseState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ReportForm2
             o.Show()
         Else
@@ -83,7 +83,7 @@ Partial Public Class ToolboxRibbon
     Private Sub CreateFormattedSheet(ByVal e As Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A negative licence state opens the notice window, which carries the button's tag, and
         ' formats nothing.
-        If AddInHost.Current.GetLicenseState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim ff As New ProgressForm
             ff.Tag = e.tag
             ff.Show()

@@ -6,7 +6,7 @@ Public Class ToolboxRibbon
     Private Sub FillUnmergedCells(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Unlicensed users get the notice form, titled by the button's label, and nothing on the
         ' sheet changes.
-        If AddInHost.Instance.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim _FrmTips As New ProgressForm
             _FrmTips.Tag = sender.Label
             _FrmTips.Show()
@@ -85,7 +85,7 @@ Public Class ToolboxRibbon
 
     '================================================================================================================
     Private Sub GenerateSubtotals(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.Instance.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim _FrmTips As New ProgressForm
             _FrmTips.Tag = sender.Label
             _FrmTips.Show()

@@ -26,7 +26,7 @@ Partial Public Class ToolboxRibbon
         Dim x As ToolForm
         ' A negative result from CheckUsage(17) opens ToolForm instead, carrying the clicked
         ' control's Tag; the other handlers follow the same rule.
-        If ExcelGlobals.CheckUsage(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             myform = New MainForm
             myform.Instance(Me)
             myform.Show()
@@ -45,7 +45,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub OpenWorkbookForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim x As ToolForm
-        If ExcelGlobals.CheckUsage(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim myform As New ToolForm
             myform.Show()
         Else
@@ -59,7 +59,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowAboutBox(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim myform As About
         Dim x As ToolForm
-        If ExcelGlobals.CheckUsage(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             myform = New About
             myform.Show()
         Else
@@ -73,7 +73,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowToolDialog(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim x As ToolForm
         Dim 序列号 As ZCTIP
-        If ExcelGlobals.CheckUsage(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' An empty FilePath opens ZCTIP modally and blocks until it closes; any other
             ' value opens ReportForm without blocking.
             If ExcelGlobals.FilePath = "" Then

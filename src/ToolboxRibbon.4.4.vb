@@ -6,7 +6,7 @@ Partial Public Class ToolboxRibbon
         ' Access level 17 gates every button in this class. Below zero, a ProgressForm opens
         ' instead of the tool. It is tagged with the clicked control's Id, so one fallback form
         ' can tell which button was pressed.
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New ToolForm
             o.Text = Global.Resources.Strings2.GetString(6154)
             o.Show()
@@ -21,7 +21,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowItemDialogOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As ToolForm, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New ToolForm
             o.Text = Global.Resources.Strings2.GetString(6192)
             o.Show()
@@ -34,7 +34,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ApplyItemTagOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As ToolForm, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New ToolForm
             o.Text = Global.Resources.Strings2.GetString(6256)
             o.Check1.Visible = True
@@ -48,7 +48,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowSelectionOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As GSTY, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New GSTY
             o.Show()
         Else
@@ -60,7 +60,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ExportSelectionOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As ExportForm, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' VB treats Nothing = "" as True, so a registration code that was never set also leads
             ' to the registration dialog.
             If AddInHost.AddInState.RegistrationCode = "" Then
@@ -81,7 +81,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ReadTagAndShowOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As FilterForm, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New FilterForm
             o.Show()
         Else
@@ -93,7 +93,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ValidateWorkbookOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As WorkbookForm, y As ZCTIP
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The open-workbook check runs before the registration check. With no workbook, only
             ' the error message appears, whatever the registration state.
             If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
@@ -114,7 +114,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowSettingsOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As SettingsForm2, x As ProgressForm, y As ZCTIP
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
             ElseIf AddInHost.AddInState.RegistrationCode = "" Then
@@ -133,7 +133,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowReportOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If AddInHost.AddInState.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
@@ -150,7 +150,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub InitMainFormOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
@@ -184,7 +184,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub LaunchStartupOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As StartupHelper, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New StartupHelper
             ' The ribbon is handed to the helper before Show, so the helper has it once it is
             ' visible.
@@ -201,7 +201,7 @@ Partial Public Class ToolboxRibbon
         ' The Global prefix names the root-namespace ProgressForm. This need not be the same type
         ' as the unqualified ProgressForm used for the fallback.
         Dim o As Global.ProgressForm, x As ProgressForm
-        If AddInHost.AddInState.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             o = New Global.ProgressForm
             o.Show()
         Else

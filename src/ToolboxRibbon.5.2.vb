@@ -22,7 +22,7 @@ Partial Public Class ToolboxRibbon
         Dim sheet As XL.Worksheet
         ' A negative feature check opens the toolbox form with this control's tag and changes
         ' nothing in the sheet.
-        If AddInHost.ExcelGlobals.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ToolForm()
             f.Tag = e.Tag
             f.Show()
@@ -97,7 +97,7 @@ Partial Public Class ToolboxRibbon
         Dim text As String
         Dim markRows() As Integer
         Dim sheet As XL.Worksheet
-        If AddInHost.ExcelGlobals.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ToolForm()
             f.Tag = e.Tag
             f.Show()
@@ -214,7 +214,7 @@ Partial Public Class ToolboxRibbon
         Dim k As ToolForm
         ' A non-negative feature check opens the help window; otherwise the toolbox form opens
         ' with this control's tag.
-        If AddInHost.ExcelGlobals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             f = New HelpForm2()
             f.Text = "单元格内容提取"
             f.Show()

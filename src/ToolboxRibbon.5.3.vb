@@ -6,7 +6,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowFormWithTag(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A non-negative licence check result runs the feature. Any other result opens
         ' ProgressForm with the clicked control's Tag instead.
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim f As New WorkItem
             f.Show()
 
@@ -18,7 +18,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RoundSelectedCells(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox("没有打开工作簿，不需要启用该功能。", MsgBoxStyle.Critical, "乾颐堂提示您！")
@@ -88,7 +88,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowSelectedForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ResultForm
             o.Show()
         Else
@@ -99,7 +99,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ProcessSelectedCells(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 With AddInHost.AddInState.ExcelApp '定义引用以简化书写。
                     If TypeName(.Selection) <> "Range" Then
@@ -151,7 +151,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowTaggedForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ShowFeature()
         Else
             Dim f As New ProgressForm
@@ -161,7 +161,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ResetTaggedForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHost.AddInState.ResetFeature()
         Else
             Dim f As New ProgressForm
@@ -171,7 +171,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ClearFormTag(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddInState.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHost.AddInState.ClearFeature()
         Else
             Dim f As New ProgressForm

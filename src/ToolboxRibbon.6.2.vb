@@ -5,7 +5,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowMainForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         ' Only a CompareVersion(17) result below zero takes the fallback path. Zero or above opens
         ' the dedicated form.
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             ' CallByName reads, at run time, the property of the clicked control whose name is
             ' stored in the string table. The fallback window gets that value in its Tag instead
@@ -20,7 +20,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowFrameForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -35,7 +35,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowGstyForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -46,7 +46,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunWorkbookAction(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -66,7 +66,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenGhqhForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -77,7 +77,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowZctipDialog(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -99,7 +99,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowWjhbForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -119,7 +119,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowXtxForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -135,7 +135,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub InitializeFlhzPanel(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim o As ToolForm = New ToolForm
             o.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             o.Show()
@@ -169,7 +169,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowCtcxForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -183,7 +183,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowCcbzForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
@@ -194,7 +194,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowFlxsForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.CompareVersion(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As ToolForm = New ToolForm
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()

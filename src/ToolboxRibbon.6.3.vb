@@ -9,7 +9,7 @@ Partial Public Class ToolboxRibbon
         ' A negative result means the licence check failed, and 0 or above passes. Every gated
         ' button stops here before any other prompt. The sender object e is late-bound, so
         ' CVkWnKdbk is looked up at run time and its value tags the notice window.
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -22,7 +22,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnTagReportButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As SummaryForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -35,7 +35,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnOpenChartButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As ChartForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -48,7 +48,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnFormatSheetButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As FormatForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -63,7 +63,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm1 As SheetTools
         Dim LOU As ZCTIP
 
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -88,7 +88,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm1 As ExportOptionsForm
         Dim LOU As ZCTIP
 
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -113,7 +113,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm1 As SearchForm
         Dim LOU As ZCTIP
 
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -144,7 +144,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnInputButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As InputForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -159,7 +159,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnFilterButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As FilterForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -172,7 +172,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnPrintButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As PrintForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -191,7 +191,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnColumnButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As ColumnForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -204,7 +204,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnNoteButtonClick(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim Frm As ProgressForm
         Dim Frm1 As AboutForm
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
@@ -219,7 +219,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As String
 
-        If AddInHost.ThisAddIn.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Frm = New ProgressForm
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()

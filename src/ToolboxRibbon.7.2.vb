@@ -7,7 +7,7 @@ Partial Public Class ToolboxRibbon
     Private Sub FormatSelectionDecimals(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         ' A negative feature state opens ToolForm with the button's Tag instead of running the
         ' command.
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -65,7 +65,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowTaggedSettingsForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -76,7 +76,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub CleanSelectedText(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -132,7 +132,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub LaunchToolForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -144,7 +144,7 @@ Partial Public Class ToolboxRibbon
 
 
     Private Sub ShowFormWithTag(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -155,7 +155,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunAndShowForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -166,7 +166,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowReportForm2(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -179,7 +179,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowHelpForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         ' This test is reversed, but the outcome matches the other buttons.
-        If AddInHost.ExcelGlobals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim myform As New HelpForm
             myform.Show()
             Return
@@ -190,7 +190,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowAboutForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetFeatureState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Tag
             frm.Show()

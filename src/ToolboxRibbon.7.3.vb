@@ -4,7 +4,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ProcessWorkbookCommand(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A negative CheckAccess result sends the click to the prompt form instead of the
         ' feature. Any result of zero or more counts as passing.
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The workbook check runs only after access passes. With no workbook open, the
             ' handler shows an error message and nothing else.
             If AddInHost.ThisAddIn.Application.Workbooks.Count = 0 Then
@@ -28,7 +28,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowWorkbookPanel(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If AddInHost.ThisAddIn.Application.Workbooks.Count = 0 Then
                 MsgBox(Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Resources.Strings2.GetString(18102))
             Else
@@ -51,7 +51,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowReportDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New ReportDialog
             Sz.Show()
         Else
@@ -62,7 +62,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenMailSetup(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New MailSetup
             Sz.Show()
         Else
@@ -73,7 +73,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowSettingsDialog2(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New SettingsDialog
             Sz.Show()
         Else
@@ -84,7 +84,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenPtMailForm(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New PTMail
             Sz.Show()
         Else
@@ -98,7 +98,7 @@ Partial Public Class ToolboxRibbon
     ''' This handler does the same as OpenPtMailForm.
     ''' </summary>
     Private Sub ShowPtMailPanel(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New PTMail
             Sz.Show()
         Else
@@ -109,7 +109,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenExportDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New ExportDialog
             Sz.Show()
         Else
@@ -164,7 +164,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenSortDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New SortDialog
             Sz.Show()
         Else
@@ -175,7 +175,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenConfigDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New ConfigDialog
             Sz.Show()
         Else
@@ -186,7 +186,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenImportDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New ImportDialog
             Sz.Show()
         Else
@@ -197,7 +197,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenFilterDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New FilterDialog
             Sz.Show()
         Else
@@ -208,7 +208,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenPrintDialog(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ThisAddIn.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim Sz As New PLDY
             Sz.Show()
         Else

@@ -8,7 +8,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowReportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A status of exactly zero counts as passing; only negative values route to the general
         ' tool window.
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New ReportForm4()
             窗口.Show()
         Else
@@ -26,7 +26,7 @@ Partial Public Class ToolboxRibbon
     ''' Same branching as the report handler; only the form type opened on success differs.
     ''' </summary>
     Private Sub ShowExportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New ExportForm2()
             窗口.Show()
         Else
@@ -37,7 +37,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowImportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New ImportForm3()
             窗口.Show()
         Else
@@ -52,7 +52,7 @@ Partial Public Class ToolboxRibbon
     ''' window.
     ''' </summary>
     Private Sub ToggleSearchOption(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The label comes from the control's checked state at the moment of the click, so it
             ' always reflects the current state rather than a stored value.
             If rbQYYC.Checked Then
@@ -74,7 +74,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowFilterForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New FilterForm()
             窗口.Show()
         Else
@@ -85,7 +85,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowSheetForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New SheetForm()
             窗口.Show()
         Else
@@ -96,7 +96,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowChartForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New ChartForm()
             窗口.Show()
         Else
@@ -107,7 +107,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowPrintForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New PrintForm()
             窗口.Show()
         Else
@@ -118,7 +118,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowColorForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New ColorForm()
             窗口.Show()
         Else
@@ -129,7 +129,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowStyleForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New StyleForm()
             窗口.Show()
         Else
@@ -140,7 +140,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowTableForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New TableForm()
             窗口.Show()
         Else
@@ -151,7 +151,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowFormulaForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New FormulaForm()
             窗口.Show()
         Else
@@ -162,7 +162,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowLogForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New LogForm()
             窗口.Show()
         Else
@@ -173,7 +173,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowMacroForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New MacroForm()
             窗口.Show()
         Else
@@ -184,7 +184,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowGridForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New GridForm()
             窗口.Show()
         Else
@@ -195,7 +195,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowNoteForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New NoteForm()
             窗口.Show()
         Else
@@ -206,7 +206,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowReviewForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.GetStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim 窗口 As New ReviewForm()
             窗口.Show()
         Else

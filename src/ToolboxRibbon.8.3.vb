@@ -7,7 +7,7 @@ Partial Public Class ToolboxRibbon
     Private Sub OnSubsetSumClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
         ' A result of 0 or more counts as licensed. A negative result shows the notice window
         ' instead of the tool.
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim A As New SubsetSumForm
             A.Show()
         Else
@@ -20,7 +20,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OnShowPanelClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim A As New OptionsForm
             A.Show()
         Else
@@ -31,7 +31,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OnShowWindowClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim A As New HelpForm2
             A.Show()
         Else
@@ -42,7 +42,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OnPrinterCheckClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' With no installed printer the report cannot be produced, so stop before opening it.
             If PrinterSettings.InstalledPrinters.Count = 0 Then
                 MsgBox("未发现打印机，请检查打印设置", MsgBoxStyle.Information, "EXCEL必备工具箱")
@@ -72,7 +72,7 @@ Partial Public Class ToolboxRibbon
         Else
             Me.ZBTS.Checked = False
         End If
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' WorkbookForm2 needs an open workbook. With none, warn and stop.
             If AddInHost.AddIn.Application.Workbooks.Count = 0 Then
                 MsgBox("请打开一个工作簿", MsgBoxStyle.Critical, "EXCEL必备工具箱")
@@ -88,7 +88,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OnShowDialogClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim A As New PanelForm
             A.Show()
         Else
@@ -99,7 +99,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OnTagDocumentClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim GSKey As New TagForm
             GSKey.Tag = sender.Tag
             GSKey.Show()
@@ -114,7 +114,7 @@ Partial Public Class ToolboxRibbon
     '插入工式
     Private Sub OnWriteFormulaClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
         Dim Select1 As String
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Select1 = ""
             Dim TagValue As Object = sender.Tag
             ' Only two tags map to a formula. Any other tag leaves Select1 empty and the click
@@ -148,7 +148,7 @@ Partial Public Class ToolboxRibbon
     ''' </summary>
     Private Sub OnApplyFormulaClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
         Dim Select1 As String
-        If AddInHost.AddIn.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Select1 = ""
             Dim TagValue As Object = sender.Tag
             If TagValue = Strings2.GetString(11684) Then

@@ -7,7 +7,7 @@ Partial Public Class ToolboxRibbon
     Private Sub RunFileAction(e As Object, m As RibbonControlEventArgs)
         ' Every gated handler tests feature 17 the same way. A negative status opens ToolForm
         ' instead of the tool.
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' With no stored path, ZCTIP opens modally and the handler ends. The tool does not
             ' open on this click, even if a path is set in the dialog.
             If ExcelGlobals.FilePath = "" Then
@@ -27,7 +27,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunMergeAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelGlobals.FilePath = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
@@ -44,7 +44,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunReportAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The workbook check runs before the path check. With no workbook open, the warning
             ' appears and ZCTIP is never shown.
             If ExcelGlobals.Application2.Workbooks.Count = 0 Then
@@ -68,7 +68,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunFilterAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New FilterForm
             o.Show()
             ' Focus brings the new filter window to the front after Show.
@@ -81,7 +81,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunPrintAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New PrintForm
             o.Show()
         Else
@@ -92,7 +92,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunExportAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ChartForm
             o.Show()
         Else
@@ -112,7 +112,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunColumnAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ColumnForm
             o.Show()
         Else
@@ -123,7 +123,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunChartAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' This opens SheetForm, as RunSheetAction does, but without the workbook check.
             Dim o As New SheetForm
             o.Show()
@@ -135,7 +135,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunSettingsAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelGlobals.Application2.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
@@ -165,7 +165,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunSheetAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelGlobals.Application2.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
@@ -180,7 +180,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub RunScreenAction(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelGlobals.Application2.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
@@ -199,7 +199,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenImportForm(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New ImportForm
             o.Show()
         Else
@@ -210,7 +210,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub OpenMailSetup(e As Object, m As RibbonControlEventArgs)
-        If ExcelGlobals.GetFeatureStatus(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim o As New MailSetup
             o.Show()
         Else
