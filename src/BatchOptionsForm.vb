@@ -32,7 +32,7 @@ Partial Public Class BatchOptionsForm
 
     Private Sub RefreshSelection(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ownerForm As System.Windows.Forms.Form = Me
-        WindowOwnerHelper.Invoke(Me, ExcelHost.ExcelApplicationAccessor.GetOwnerWindow(ownerForm), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerWindow(ownerForm), WindowOwnerHelper.Instance)
         _isCanceled = False
     End Sub
 
@@ -45,7 +45,7 @@ Partial Public Class BatchOptionsForm
 
         Try
             ' The fifth argument of Workbooks.Open is the password.
-            wb = ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Open(file, , , , pw)
+            wb = ExcelTools.ExcelHelper.ExcelApp.Workbooks.Open(file, , , , pw)
             TryOpenWorkbook = True
         Catch ex As Exception
             ' Leaving here returns False and leaves wb as it was.
@@ -65,7 +65,7 @@ Partial Public Class BatchOptionsForm
             ControlBinder.Invoke(Me, ControlBinder.Slot14)
             ' Excel's InputBox with Type 8 returns a Range for a picked or typed reference, or
             ' False on Cancel; the fourth and fifth arguments set the box's left and top position.
-            result = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox(CStr(GetResourceString(180234)), ResourceLoader.StringResources.GetString(3290), , SelfHolder066.Invoke(Me, SelfHolder066.Slot04), SelfHolder066.Invoke(Me, SelfHolder066.Slot05), , , 8)
+            result = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetResourceString(180234)), ResourceLoader.StringResources.GetString(3290), , SelfHolder066.Invoke(Me, SelfHolder066.Slot04), SelfHolder066.Invoke(Me, SelfHolder066.Slot05), , , 8)
             ' Only a result whose type name matches is processed; any other result skips to the
             ' closing binder call.
             If TypeName(result) = ResourceLoader.StringResources.GetString(3388) Then

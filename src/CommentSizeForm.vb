@@ -11,7 +11,7 @@ Public Class CommentSizeForm
     End Function
 
     Private Sub CommentSizeForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Location = ExcelHost.ExcelApplicationAccessor.GetFormLocation(Me)
+        Me.Location = ExcelTools.ExcelHelper.GetFormLocation(Me)
     End Sub
 
     Private Sub Command2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command2.Click
@@ -105,7 +105,7 @@ Public Class CommentSizeForm
                 MyGD = 0
             End If
 
-            MyApp = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            MyApp = ExcelTools.ExcelHelper.ExcelApp
 
             '只作用于当前选择区域的批注
             If FirstRadio.Checked Then
@@ -197,7 +197,7 @@ Public Class CommentSizeForm
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.UndoLastChange(Me)
+        ExcelTools.ExcelHelper.UndoLastChange(Me)
     End Sub
 
 End Class

@@ -9,7 +9,7 @@ Partial Class ConditionFilterForm
     End Sub
 
     Private Sub HandleOpenSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.OpenSettings(Me)
+        ExcelTools.ExcelHelper.OpenSettings(Me)
     End Sub
 
 
@@ -17,8 +17,8 @@ Partial Class ConditionFilterForm
         Dim target As DocumentProperty
         Dim sheet As Excel.Worksheet
         target = Nothing
-        sheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
-        For Each prop As DocumentProperty In ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.CustomDocumentProperties
+        sheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+        For Each prop As DocumentProperty In ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.CustomDocumentProperties
             If prop.Name = namePrefix & sheet.Name Then
                 target = prop
                 Exit For
@@ -27,7 +27,7 @@ Partial Class ConditionFilterForm
         If target Is Nothing Then
             ' The property is created empty only when none matches, then overwritten below, so
             ' repeated picks reuse one property.
-            target = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.CustomDocumentProperties.Add(Name:=namePrefix & sheet.Name, LinkToContent:=False, Type:=MsoDocProperties.msoPropertyTypeString, Value:="")
+            target = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.CustomDocumentProperties.Add(Name:=namePrefix & sheet.Name, LinkToContent:=False, Type:=MsoDocProperties.msoPropertyTypeString, Value:="")
         End If
         target.Value = propertyValue
     End Sub
@@ -41,13 +41,13 @@ Partial Class ConditionFilterForm
             Me.Hide()
             ' Type 8 makes Excel return a Range reference, and Cancel returns False instead. The
             ' form is hidden first so the user can click other sheets while the prompt is open.
-            selection = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox(CStr(GetLocalizedText(42148)), GetLocalizedText(3290), , , , , , 8)
+            selection = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetLocalizedText(42148)), GetLocalizedText(3290), , , , , , 8)
             If CStr(selection) = CStr(GetLocalizedText(3388)) Then
                 columnsRange = CType(selection, Excel.Range)
                 columnsRange = columnsRange.EntireColumn
                 ' A selection on the active sheet is refused; only columns on another sheet are
                 ' accepted.
-                If CallByName(columnsRange.Parent, CStr(GetLocalizedText(14736)), CallType.Get) = CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, CStr(GetLocalizedText(14736)), CallType.Get) Then
+                If CallByName(columnsRange.Parent, CStr(GetLocalizedText(14736)), CallType.Get) = CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedText(14736)), CallType.Get) Then
                     MsgBox(GetLocalizedText(43754), MsgBoxStyle.Information, GetLocalizedText(3290))
                     Me.Show()
                     Exit Sub
@@ -71,7 +71,7 @@ Partial Class ConditionFilterForm
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ShowErrorMessage()
+            ExcelTools.ExcelHelper.ShowErrorMessage()
         End Try
     End Sub
 
@@ -80,7 +80,7 @@ Partial Class ConditionFilterForm
             ' The task run is chosen by the clicked control's Name.
             RunWorksheetTask(CStr(sender.Name))
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ShowErrorMessage()
+            ExcelTools.ExcelHelper.ShowErrorMessage()
         End Try
     End Sub
 

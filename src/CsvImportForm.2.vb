@@ -32,10 +32,10 @@ Partial Public Class CsvImportForm
 
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+            Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
 
             ' With no saved separator, the first list entry is used as the default.
-            If ExcelHost.ExcelApplicationAccessor.GetLocalizedText(ResourceLoader.StringResources.GetString(22942)) = "" Then
+            If ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(22942)) = "" Then
                 GetTxtComFgf(Me).SelectedIndex = 0
             Else
                 Me.TXTcomFGF.Text = CStr(LoadValue(GetResourceText(22942)))
@@ -50,7 +50,7 @@ Partial Public Class CsvImportForm
         Catch ex As Exception
             ' A failure here skips the remaining steps, so later lists and the marker may stay
             ' unset.
-            ExcelHost.ExcelApplicationAccessor.HandleError()
+            ExcelTools.ExcelHelper.HandleError()
         End Try
     End Sub
 
@@ -63,11 +63,11 @@ Partial Public Class CsvImportForm
     End Sub
 
     Private Sub OnPanelRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.RefreshForm(Me)
+        ExcelTools.ExcelHelper.RefreshForm(Me)
     End Sub
 
     Private Sub OnPanelReset(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.RefreshForm(Me)
+        ExcelTools.ExcelHelper.RefreshForm(Me)
     End Sub
 
     Private Sub OnRadioFilesChanged(ByVal sender As Object, ByVal e As System.EventArgs)

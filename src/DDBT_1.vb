@@ -42,7 +42,7 @@ Public Class DDBT_1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.ShowHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Public Structure ColumnValue

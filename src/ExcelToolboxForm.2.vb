@@ -54,30 +54,30 @@ Partial Public Class ExcelToolboxForm
         Try
             ' RunMacro gets one chance to set SourceFolder; if it is still empty the form closes
             ' and ZCTIP is shown instead.
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then RunMacro()
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then RunMacro()
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
                 Me.Close()
                 Call New ZCTIP().ShowDialog()
                 Exit Sub
             End If
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then Exit Sub
 
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
+                ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             End If
-            wbTarget = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
-            sltWkst = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            wbTarget = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
+            sltWkst = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             If wbTarget.ProtectStructure Then
                 MsgBox("", MsgBoxStyle.Critical, "")
                 Exit Sub
             End If
             If sltWkst.UsedRange.Address(, , Excel.XlReferenceStyle.xlA1) = "" And KZ_Option2.Checked Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.Cells(1, 1).Value = ""
+                ExcelTools.ExcelHelper.ExcelApp.Cells(1, 1).Value = ""
             End If
 
-            ExcelHost.ExcelApplicationAccessor.Entries = Nothing
-            ExcelHost.ExcelApplicationAccessor.Keywords = Nothing
-            ExcelHost.ExcelApplicationAccessor.State = Nothing
+            ExcelTools.ExcelHelper.Entries = Nothing
+            ExcelTools.ExcelHelper.Keywords = Nothing
+            ExcelTools.ExcelHelper.State = Nothing
 
             fm = New ReportOptions
             fm.cWJJ.Checked = KzCheckBox.Checked
@@ -109,13 +109,13 @@ Partial Public Class ExcelToolboxForm
             a1 = New List(Of String)
             jishu1 = New Dictionary(Of String, Integer)
             jishu2 = New Dictionary(Of String, Integer)
-            chklist = ExcelHost.ExcelApplicationAccessor.GetWorkbookNames()
+            chklist = ExcelTools.ExcelHelper.GetWorkbookNames()
 
             ' Entries and Keywords are read from index 1. jishu1 counts how often each file
             ' appears, so it is closed only after its last sheet is used.
-            lngLast_Begin = UBound(ExcelHost.ExcelApplicationAccessor.Entries)
+            lngLast_Begin = UBound(ExcelTools.ExcelHelper.Entries)
             For i行 = 1 To lngLast_Begin
-                sltFileName = ExcelHost.ExcelApplicationAccessor.Entries(i行)
+                sltFileName = ExcelTools.ExcelHelper.Entries(i行)
                 If Not jishu1.Keys.Contains(sltFileName) Then
                     jishu1(sltFileName) = 1
                 Else
@@ -123,31 +123,31 @@ Partial Public Class ExcelToolboxForm
                 End If
             Next
 
-            app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             app.ScreenUpdating = False
             app.AskToUpdateLinks = False
             SetKzRunningState(True)
             KZ_ProgressBar1.Value = 0
-            KZ_ProgressBar1.Maximum = UBound(ExcelHost.ExcelApplicationAccessor.Keywords)
+            KZ_ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.Keywords)
 
-            lngLast_End = UBound(ExcelHost.ExcelApplicationAccessor.Keywords)
+            lngLast_End = UBound(ExcelTools.ExcelHelper.Keywords)
             For k = 1 To lngLast_End
                 KZ_ProgressBar1.Value += 1
                 Application.DoEvents()
                 ' Closing the form mid-run restores Excel's settings and stops, leaving the merge
                 ' sheet partly filled.
                 If _isClosing Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                     Exit Sub
                 End If
 
-                sltFileName = ExcelHost.ExcelApplicationAccessor.Entries(k)
+                sltFileName = ExcelTools.ExcelHelper.Entries(k)
                 If blnSameMult Then
                     wbSource = wbTarget
-                ElseIf chklist.Contains(ExcelHost.ExcelApplicationAccessor.GetLastPathSegment(sltFileName)) Then
-                    wbSource = ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks(GetName(sltFileName))
+                ElseIf chklist.Contains(ExcelTools.ExcelHelper.GetLastPathSegment(sltFileName)) Then
+                    wbSource = ExcelTools.ExcelHelper.ExcelApp.Workbooks(GetName(sltFileName))
                 Else
                     ' jishu2 counts the uses processed so far, so the file is opened only the
                     ' first time it appears.
@@ -155,7 +155,7 @@ Partial Public Class ExcelToolboxForm
                         jishu2(sltFileName) += 1
                     Else
                         jishu2(sltFileName) = 1
-                        wbSource = ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Open(sltFileName, False)
+                        wbSource = ExcelTools.ExcelHelper.ExcelApp.Workbooks.Open(sltFileName, False)
                         ' Opening a workbook brings Excel to the front; toggling TopMost puts the
                         ' form back on top.
                         Me.TopMost = True
@@ -164,11 +164,11 @@ Partial Public Class ExcelToolboxForm
                     End If
                 End If
 
-                sltWkst = wbSource.Sheets(ExcelHost.ExcelApplicationAccessor.Keywords(k))
-                sltWkbk = CStr(IIf(blnchkWJJ, sltFileName, ExcelHost.ExcelApplicationAccessor.GetLastPathSegment(sltFileName)))
-                sltWkbk2 = ExcelHost.ExcelApplicationAccessor.Keywords(k)
+                sltWkst = wbSource.Sheets(ExcelTools.ExcelHelper.Keywords(k))
+                sltWkbk = CStr(IIf(blnchkWJJ, sltFileName, ExcelTools.ExcelHelper.GetLastPathSegment(sltFileName)))
+                sltWkbk2 = ExcelTools.ExcelHelper.Keywords(k)
                 didi = Nothing
-                MaxRow = ExcelHost.ExcelApplicationAccessor.GetLastRow(sltWkst, 0)
+                MaxRow = ExcelTools.ExcelHelper.GetLastRow(sltWkst, 0)
                 MaxCol = 0
                 hasData = False
                 d2 = New Dictionary(Of Integer, Integer)
@@ -192,7 +192,7 @@ Partial Public Class ExcelToolboxForm
                     For Each cell In didi
                         c = cell.Value
                         If c IsNot Nothing Then
-                            If Not ExcelHost.ExcelApplicationAccessor.IsEmptyValue(c) Then
+                            If Not ExcelTools.ExcelHelper.IsEmptyValue(c) Then
                                 strText = CStr(c)
                                 If Not a1.Contains(strText) Then a1.Add(strText)
                                 ' Maps the source column to its target column. IndexOf is
@@ -233,7 +233,7 @@ Partial Public Class ExcelToolboxForm
                         colCount = UBound(arrSource, 2)
                         For colIndex = 1 To colCount
                             If d2.Keys.Contains(colIndex) Then
-                                arrTarget(rowIndex - 1, d2(colIndex)) = ExcelHost.ExcelApplicationAccessor.ConvertCellValue(arrSource(rowIndex, colIndex), True)
+                                arrTarget(rowIndex - 1, d2(colIndex)) = ExcelTools.ExcelHelper.ConvertCellValue(arrSource(rowIndex, colIndex), True)
                             End If
                         Next
                     Next
@@ -266,7 +266,7 @@ Partial Public Class ExcelToolboxForm
             Next
 
             WKS = WKS合并
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.DisplayGridlines = False
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
             WKS.Rows.RowHeight = 22
             If a1.Count > 0 Then
                 rngHeader = WKS.Range(WKS.Cells(1), WKS.Cells(n, a1.Count + 2))
@@ -278,8 +278,8 @@ Partial Public Class ExcelToolboxForm
             WKS.Range(WKS.Cells(1, 3), WKS.Cells(1, a1.Count + 2)).Value = a1.ToArray()
             WKS.Rows(1).HorizontalAlignment = XlConstants.xlCenter
             WKS.Rows(1).Font.Bold = True
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.SplitRow = 1
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.FreezePanes = True
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.SplitRow = 1
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.FreezePanes = True
             WKS.Columns.AutoFit()
             ' Renaming can fail, e.g. on a name clash, and the error is ignored.
             Try
@@ -297,7 +297,7 @@ Partial Public Class ExcelToolboxForm
             MsgBox("", MsgBoxStyle.Information, "")
             WKS合并.Activate()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.RestoreExcel()
+            ExcelTools.ExcelHelper.RestoreExcel()
         End Try
     End Sub
 

@@ -10,12 +10,12 @@ Partial Public Class ExcelToolboxForm
         Try
             ' Screen updating is turned back on only on the success path near the end. Any
             ' exception goes to the catch instead.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
-            newWorkbook = ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
-            Dim currentSheet As Excel._Worksheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel._Worksheet)
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
+            newWorkbook = ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
+            Dim currentSheet As Excel._Worksheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel._Worksheet)
             ' Alerts stay off through the trimming and the three late-bound sets and come back on
             ' below. If any of these throws, that restore is skipped and only the catch runs.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = False
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
             ' Removes the last sheet while more than three remain. The loop ends only when the
             ' count reaches three, so the member it calls must lower the count on every pass.
             Do While GetSheetsCount(newWorkbook.Worksheets) > 3
@@ -33,7 +33,7 @@ Partial Public Class ExcelToolboxForm
             CallByName(newWorkbook.Worksheets(1), ResourceLoader.StringResources.GetString(11956), CallType.Let, ResourceLoader.StringResources.GetString(160478))
             CallByName(newWorkbook.Worksheets(2), ResourceLoader.StringResources.GetString(11956), CallType.Let, GetResourceObject(160530))
             CallByName(newWorkbook.Worksheets(3), ResourceLoader.StringResources.GetString(11956), CallType.Let, GetResourceObject(160538))
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
 
             ' Every cell address comes from the string resources. An address Excel cannot parse
             ' makes Range throw.
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm
             ' Gridlines are a window setting, so each sheet is activated just before its gridlines
             ' are hidden; without activation the change would land on whichever sheet the window
             ' showed.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.DisplayGridlines = False
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
             sheet1 = Nothing
 
             sheet2 = CType(newWorkbook.Worksheets(2), Excel._Worksheet)
@@ -126,7 +126,7 @@ Partial Public Class ExcelToolboxForm
             CallByName(CallByName(sheet2.Rows(2), CStr(GetResourceObject(7732)), CallType.Get), ResourceLoader.StringResources.GetString(88546), CallType.Let, True)
             ' Activated before the gridline call for the same reason as on sheet 1.
             ActivateWorksheet(sheet2)
-            SetDisplayGridlines(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, False)
+            SetDisplayGridlines(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
             sheet2 = Nothing
 
             sheet3 = CType(newWorkbook.Worksheets(3), Excel._Worksheet)
@@ -154,7 +154,7 @@ Partial Public Class ExcelToolboxForm
             CallByName(CallByName(sheet3.Rows(1), CStr(GetResourceObject(7732)), CallType.Get), CStr(GetResourceObject(88546)), CallType.Let, True)
             CallByName(CallByName(sheet3.Rows(2), ResourceLoader.StringResources.GetString(7732), CallType.Get), ResourceLoader.StringResources.GetString(88546), CallType.Let, True)
             ActivateWorksheet(sheet3)
-            SetDisplayGridlines(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, False)
+            SetDisplayGridlines(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
             sheet3 = Nothing
 
             ' Runs after all three sheets are done, so the last gridline change, made on sheet 3,
@@ -162,7 +162,7 @@ Partial Public Class ExcelToolboxForm
             CallByName(newWorkbook.Worksheets(1), CStr(GetResourceObject(64204)), CallType.Method)
             ' Turned back on before the message box, so the finished workbook is drawn when the
             ' user sees the message.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ResourceLoader.StringResources.GetString(160954), MsgBoxStyle.Information, GetResourceObject(3290))
         Catch ex As Exception
             ' Any failure in the block ends here with no message. The partly built workbook is

@@ -36,9 +36,9 @@ Partial Public Class ExcelToolboxForm10
             ' the picking succeeds.
             Me.Hide()
             ' InputBox needs an open workbook to pick from, so an empty one is added.
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             ' Type 8 asks for a cell reference. On Cancel, Excel returns False instead of a Range.
-            Dim selection As Object = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox(ResourceLoader.StringResources.GetString(266510), ResourceLoader.StringResources.GetString(3290), , Me.Left, Me.Top, , , 8)
+            Dim selection As Object = ExcelTools.ExcelHelper.ExcelApp.InputBox(ResourceLoader.StringResources.GetString(266510), ResourceLoader.StringResources.GetString(3290), , Me.Left, Me.Top, , , 8)
             If TypeName(selection) = ResourceLoader.StringResources.GetString(3388) Then
                 rng = CType(selection, Excel.Range)
                 ' Relative address of the whole row. For example, picking B7 gives "7:7".
@@ -46,12 +46,12 @@ Partial Public Class ExcelToolboxForm10
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.记录要排查的错误()
+            ExcelTools.ExcelHelper.记录要排查的错误()
         End Try
     End Sub
 
     Private Sub OnToolboxOpened(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.AttachForm(Me)
+        ExcelTools.ExcelHelper.AttachForm(Me)
     End Sub
 
     ''' <summary>
@@ -61,8 +61,8 @@ Partial Public Class ExcelToolboxForm10
     Private Function ReadActiveSheetCell(ByVal sheetname As String) As Object
         Dim doaddsht As Boolean = False
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
-            Dim cell As Excel.Range = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet).Range(sheetname)
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
+            Dim cell As Excel.Range = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet).Range(sheetname)
             doaddsht = True
         Catch ex As Exception
         End Try

@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxForm11
                 Dim MY_URL As String = ""
                 Dim MY_SubURL As String = ""
                 i = 0
-                _Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+                _Application = ExcelTools.ExcelHelper.ExcelApp
 
                 If SelectionRadio.Checked Then
                     If TypeName(_Application.Selection) <> ResourceLoader.StringResources.GetString(3388) Then
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm11
             Catch ex As Exception
                 ' Any failure inside the export just calls RestoreApplication, with no message
                 ' and no commit.
-                ExcelHost.ExcelApplicationAccessor.RestoreApplication()
+                ExcelTools.ExcelHelper.RestoreApplication()
             End Try
         Else
             Dim helpDialog As New StatusReporter

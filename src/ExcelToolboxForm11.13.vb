@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm11
             Dim pla As Worksheet
             Dim rng As Range
 
-            With ExcelHost.ExcelApplicationAccessor.ExcelApp
+            With ExcelTools.ExcelHelper.ExcelApp
                 If .Workbooks.Count = 0 Then Exit Sub
                 pla = .ActiveSheet
 
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm11
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.HandleError()
+            ExcelTools.ExcelHelper.HandleError()
         End Try
     End Sub
 

@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm11
         Try
             i = 0
 
-            xlApp_f = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            xlApp_f = ExcelTools.ExcelHelper.ExcelApp
 
             If xlApp_f.Workbooks.Count = 0 Then
                 Exit Sub
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm11
             End If
         Catch ex As Exception
             ' If the workbook loop throws, ScreenUpdating is still False when this runs.
-            ExcelHost.ExcelApplicationAccessor.RestoreExcel()
+            ExcelTools.ExcelHelper.RestoreExcel()
         End Try
 
     End Sub

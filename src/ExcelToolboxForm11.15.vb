@@ -47,8 +47,8 @@ Partial Public Class ExcelToolboxForm11
 
             ' With no workbook open there is no active sheet, so stop before reading
             ' ActiveSheet.
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            ws = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            ws = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             replaceFlag = True
             ' Yes keeps replaceFlag True, No sets it False, and Cancel stops before any cell
             ' changes.
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
             End If
 
-            app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             app.ScreenUpdating = False
 
             If SelectionRadio.Checked Then
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook, 1)
+                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' ws is reused as the loop variable, so after this loop it no longer holds the
                 ' active sheet.
                 For Each ws In app.ActiveWorkbook.Worksheets
@@ -117,7 +117,7 @@ Partial Public Class ExcelToolboxForm11
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            ExcelTools.ExcelHelper.RestoreApplicationState()
         End Try
     End Sub
 

@@ -14,8 +14,8 @@ Partial Public Class ExcelToolboxForm11
             Exit Sub
         End If
         Try
-            Dim sht As Excel.Worksheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
-            Dim app As Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim sht As Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
+            Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             If SelectionRadio.Checked Then
                 ' Clipping to UsedRange keeps whole-column selections off empty cells. No overlap
                 ' gives Nothing, which exits before any backup.

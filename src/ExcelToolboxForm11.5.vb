@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxForm11
         Dim targetRange As Excel.Range
         Dim sheet As Excel.Worksheet
         Try
-            Dim app As Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
 
             If FW1.Checked Then
                 ' Clipping the selection to this range keeps a whole-column selection from walking
@@ -87,7 +87,7 @@ Partial Public Class ExcelToolboxForm11
         Catch ex As Exception
             ' Any failure in the three passes ends here; no message is shown and the application
             ' state is restored.
-            Call ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            Call ExcelTools.ExcelHelper.RestoreApplicationState()
         End Try
     End Sub
 
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm11
                 Call .Show()
             End With
         Catch ex As Exception
-            Call ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            Call ExcelTools.ExcelHelper.RestoreApplicationState()
         End Try
     End Sub
 End Class

@@ -27,7 +27,7 @@ Partial Public Class ExcelToolboxForm11
             fkf.Show()
         Catch ex As Exception
             ' If the failure comes after Hide, this dialog stays hidden.
-            ExcelHost.ExcelApplicationAccessor.ResetAfterError()
+            ExcelTools.ExcelHelper.ResetAfterError()
         End Try
     End Sub
 
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm11
             YSJS.Instance(Me)
             YSJS.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ResetAfterError()
+            ExcelTools.ExcelHelper.ResetAfterError()
         End Try
     End Sub
 End Class

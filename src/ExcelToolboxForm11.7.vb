@@ -27,12 +27,12 @@ Partial Public Class ExcelToolboxForm11
         End If
 
         Try
-            shts = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
-            ABook = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            shts = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+            ABook = ExcelTools.ExcelHelper.ExcelApp
 
             If fillMode = "方式一" Then
                 If SelectionRadio.Checked Then
-                    erg = ExcelHost.ExcelApplicationAccessor.GetUsedCellsUnion(Nothing)
+                    erg = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
                     ExcelBridge.DebugLogSink.PrepareRange(erg, 0)
                     ' Cells are visited top to bottom, so a value written here becomes the source
                     ' for the blank below it. A run of blanks therefore takes the same value.
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxForm11
 
             If fillMode = "方式二" Then
                 If SelectionRadio.Checked Then
-                    erg = ExcelHost.ExcelApplicationAccessor.GetUsedCellsUnion(Nothing)
+                    erg = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
                     ExcelBridge.DebugLogSink.PrepareRange(erg, 0)
                     向上填充(erg)
                 End If

@@ -42,7 +42,7 @@ Partial Public Class ExcelToolboxForm11
             i = MsgBox(ResourceLoader.StringResources.GetString(543810) & scopeText & CStr(GetLocalizedString(543824)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(543842))
             If i = MsgBoxResult.No Then Exit Sub
 
-            app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             activeSheet = app.ActiveSheet
 
             If SelectionRadio.Checked Then
@@ -113,7 +113,7 @@ Partial Public Class ExcelToolboxForm11
                         If rowsToDelete Is Nothing Then
                             rowsToDelete = workSheet.Rows(j)
                         Else
-                            rowsToDelete = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(rowsToDelete, workSheet.Rows(j))
+                            rowsToDelete = ExcelTools.ExcelHelper.ExcelApp.Union(rowsToDelete, workSheet.Rows(j))
                         End If
                     End If
                 Next
@@ -124,7 +124,7 @@ Partial Public Class ExcelToolboxForm11
                         If columnsToDelete Is Nothing Then
                             columnsToDelete = workSheet.Columns(j)
                         Else
-                            columnsToDelete = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(columnsToDelete, workSheet.Columns(j))
+                            columnsToDelete = ExcelTools.ExcelHelper.ExcelApp.Union(columnsToDelete, workSheet.Columns(j))
                         End If
                     End If
                 Next
@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxForm11
                                 If rowsToDelete Is Nothing Then
                                     rowsToDelete = CallByName(sheet, ResourceLoader.StringResources.GetString(52538), CallType.Get, j)
                                 Else
-                                    rowsToDelete = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(rowsToDelete, CallByName(sheet, CStr(GetLocalizedString(52538)), CallType.Get, j))
+                                    rowsToDelete = ExcelTools.ExcelHelper.ExcelApp.Union(rowsToDelete, CallByName(sheet, CStr(GetLocalizedString(52538)), CallType.Get, j))
                                 End If
                             End If
                         Next
@@ -172,7 +172,7 @@ Partial Public Class ExcelToolboxForm11
                                 If columnsToDelete Is Nothing Then
                                     columnsToDelete = CallByName(sheet, CStr(GetLocalizedString(110238)), CallType.Get, j)
                                 Else
-                                    columnsToDelete = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(columnsToDelete, CallByName(sheet, ResourceLoader.StringResources.GetString(110238), CallType.Get, j))
+                                    columnsToDelete = ExcelTools.ExcelHelper.ExcelApp.Union(columnsToDelete, CallByName(sheet, ResourceLoader.StringResources.GetString(110238), CallType.Get, j))
                                 End If
                             End If
                         Next

@@ -28,27 +28,27 @@ Partial Public Class ExcelToolboxForm14
         ' cm becomes 1 inch, which is 72 points. Val returns 0 for text with no leading number, so
         ' such text sets a zero margin.
         If cTOP.Checked = True Then
-            页面.TopMargin = ExcelHost.ExcelApplicationAccessor.ExcelApp.InchesToPoints(Val(vTOP.Text) / 2.54)
+            页面.TopMargin = ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(vTOP.Text) / 2.54)
         End If
         If GetBottomCheckBox(Me).Checked = True Then
-            页面.BottomMargin = ExcelHost.ExcelApplicationAccessor.ExcelApp.InchesToPoints(Val(GetVBottom(Me).Text) / 2.54)
+            页面.BottomMargin = ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(GetVBottom(Me).Text) / 2.54)
         End If
         If GetLeftCheckBox(Me).Checked = True Then
-            SetLeftMargin(页面, ExcelHost.ExcelApplicationAccessor.ExcelApp.InchesToPoints(Val(vLEFT.Text) / 2.54))
+            SetLeftMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(vLEFT.Text) / 2.54))
         End If
         If cRIGHT.Checked = True Then
-            SetRightMargin(页面, ExcelHost.ExcelApplicationAccessor.ExcelApp.InchesToPoints(Val(GetVRight(Me).Text) / 2.54))
+            SetRightMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(GetVRight(Me).Text) / 2.54))
         End If
         If EnableYmToggle.Checked = True Then
-            SetHeaderMargin(页面, ExcelHost.ExcelApplicationAccessor.ExcelApp.InchesToPoints(Val(MarginUnitBox.Text) / 2.54))
+            SetHeaderMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(MarginUnitBox.Text) / 2.54))
         End If
         If GetYjCheckBox(Me).Checked = True Then
-            SetFooterMargin(页面, ExcelHost.ExcelApplicationAccessor.ExcelApp.InchesToPoints(Val(ValueText.Text) / 2.54))
+            SetFooterMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(ValueText.Text) / 2.54))
         End If
         If GetCSfbl(Me).Checked = True Then
             尺寸 = CInt(SpacingSpinner.Value)
             页面.Zoom = 尺寸
-            If ExcelHost.ExcelApplicationAccessor.IsDirty Then
+            If ExcelTools.ExcelHelper.IsDirty Then
                 尺寸 = CInt(页面.Zoom)
             End If
         End If

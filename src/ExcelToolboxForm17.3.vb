@@ -28,22 +28,22 @@ Partial Public Class ExcelToolboxForm17
         Dim toSelf As Boolean
         Dim fcolor As Integer
         Try
-            If ReadWorkbookCount(ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks) = 0 Then Exit Sub
-            xSheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            If ReadWorkbookCount(ExcelTools.ExcelHelper.ExcelApp.Workbooks) = 0 Then Exit Sub
+            xSheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             If xSheet.ProtectContents Then
                 MsgBox("当前区域启用了工作簿保护，不能执行此功能", MsgBoxStyle.Information, "提示")
                 Exit Sub
             End If
             ' The selection is assigned to a Range below, so shapes and controls must be rejected
             ' first.
-            If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> CStr(BoxInt(3388)) Then
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> CStr(BoxInt(3388)) Then
                 MsgBox("当前为单元格、图形或窗体控件等状态，请重新选择单元格区域再执行该功能", MsgBoxStyle.Information, "提示")
                 Exit Sub
             End If
-            xrng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection
+            xrng = ExcelTools.ExcelHelper.ExcelApp.Selection
             If xrng Is Nothing Then Exit Sub
             ' TrimRange can return Nothing, hence the second check.
-            xrng = ExcelHost.ExcelApplicationAccessor.TrimRange(xrng, 7)
+            xrng = ExcelTools.ExcelHelper.TrimRange(xrng, 7)
             If xrng Is Nothing Then Exit Sub
             fcolor = PictureBox1.BackColor.ToArgb()
             xrf = ""
@@ -51,7 +51,7 @@ Partial Public Class ExcelToolboxForm17
             t = ""
             toSelf = RadioButton12.Checked
             ExcelBridge.DebugLogSink.SetRangeState(xSheet.UsedRange, 0)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim rng As Range
             For Each rng In xrng
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxForm17
                 ' An empty result leaves both cells untouched, so a cell with no matching text is
                 ' never overwritten.
                 If t <> "" Then
-                    t = CStr(ExcelHost.ExcelApplicationAccessor.ConvertText(t, True))
+                    t = CStr(ExcelTools.ExcelHelper.ConvertText(t, True))
                     If toSelf Then
                         rng.Value = t
                     Else
@@ -93,13 +93,13 @@ Partial Public Class ExcelToolboxForm17
                     End If
                 End If
             Next
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ' The form closes only on success. After an error it stays open.
             Me.Close()
             ExcelBridge.DebugLogSink.WriteLog(CStr(BoxInt(338288)))
         Catch ex As Exception
             ' The error is not shown. Only RestoreApplication runs.
-            ExcelHost.ExcelApplicationAccessor.RestoreApplication()
+            ExcelTools.ExcelHelper.RestoreApplication()
         End Try
     End Sub
 
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolboxForm17
     End Sub
 
     Private Sub DetachHost(sender As Object, e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.DetachForm(Me)
+        ExcelTools.ExcelHelper.DetachForm(Me)
     End Sub
 
     Private Sub ResetSession(sender As Object, e As EventArgs)

@@ -5,16 +5,16 @@ Partial Public Class ExcelToolboxForm17
 
     Private Sub ProcessSelectedRange(sender As Object, e As EventArgs)
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(ResourceLoader.StringResources.GetString(325964), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> ResourceLoader.StringResources.GetString(3388) Then Exit Sub
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> ResourceLoader.StringResources.GetString(3388) Then Exit Sub
 
-            Dim Sht As Worksheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            Dim Sht As Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             ' Limiting the selection to the used range keeps the loop off empty rows and
             ' columns; no overlap gives Nothing.
-            Dim RR As Range = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, Sht.UsedRange)
+            Dim RR As Range = ExcelTools.ExcelHelper.ExcelApp.Intersect(ExcelTools.ExcelHelper.ExcelApp.Selection, Sht.UsedRange)
             If RR Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(338312), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
@@ -51,7 +51,7 @@ Partial Public Class ExcelToolboxForm17
                     ' Cells that already received a result from a cell to their left are
                     ' skipped, so a result is never transformed again while the loop reaches
                     ' it later.
-                    If Not ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(C, XY) Is Nothing Then Continue For
+                    If Not ExcelTools.ExcelHelper.ExcelApp.Intersect(C, XY) Is Nothing Then Continue For
                 End If
                 If DCcHLGS.Checked Then
                     ' With the skip option checked, formula cells are left untouched.
@@ -72,7 +72,7 @@ Partial Public Class ExcelToolboxForm17
                             If XY Is Nothing Then
                                 XY = KK
                             Else
-                                XY = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(XY, KK)
+                                XY = ExcelTools.ExcelHelper.ExcelApp.Union(XY, KK)
                             End If
                             KK.Value = TX8
                         End If
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxForm17
         Catch ex As Exception
             ' Cells written before the error keep their new values; only the application state
             ' is reset.
-            ExcelHost.ExcelApplicationAccessor.ResetApplicationState()
+            ExcelTools.ExcelHelper.ResetApplicationState()
         End Try
     End Sub
 

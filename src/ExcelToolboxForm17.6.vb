@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxForm17
             LB_example.Text = ConvertFormulaNotation(zttxt)
         Catch GH As Exception
             ' Any failure is only reported, and the example label keeps its previous text.
-            ExcelHost.ExcelApplicationAccessor.ReportError()
+            ExcelTools.ExcelHelper.ReportError()
         End Try
     End Sub
 #End Region
@@ -29,7 +29,7 @@ Partial Public Class ExcelToolboxForm17
 #End Region
 #Region "用户窗体移动"
     Private Sub OnShowAbout(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.MoveTarget(Me)
+        ExcelTools.ExcelHelper.MoveTarget(Me)
     End Sub
 
     Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)

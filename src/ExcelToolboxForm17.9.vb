@@ -6,12 +6,12 @@ Partial Public Class ExcelToolboxForm17
 
     Private Sub HighlightMatches(sender As Object, e As EventArgs)
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then MsgBox("请打开一文档再操作！", MsgBoxStyle.Information, "") : Exit Sub
-            If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> "" Then Exit Sub
-            Dim ws As Excel.Worksheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then MsgBox("请打开一文档再操作！", MsgBoxStyle.Information, "") : Exit Sub
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> "" Then Exit Sub
+            Dim ws As Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             ' Limiting the selection to UsedRange keeps whole-column selections from looping over
             ' every empty row; Intersect gives Nothing when they do not overlap.
-            Dim rg As Excel.Range = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, ws.UsedRange)
+            Dim rg As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.Intersect(ExcelTools.ExcelHelper.ExcelApp.Selection, ws.UsedRange)
 
             If rg Is Nothing Then
                 MsgBox("请选择范围再操作！", MsgBoxStyle.Information, "")
@@ -57,14 +57,14 @@ Partial Public Class ExcelToolboxForm17
             sepStr = Replace(sepStr, "", "")
 
             ExcelBridge.DebugLogSink.SetFontColorIndex(ws.UsedRange, 0)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim x, y As Integer
             For Each myR As Excel.Range In rg
                 If rgLN IsNot Nothing Then
                     ' rgLN collects the cells already written one column to the right, so output
                     ' that lands inside the selection is not run through the regex again.
-                    If ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(myR, rgLN) IsNot Nothing Then Continue For
+                    If ExcelTools.ExcelHelper.ExcelApp.Intersect(myR, rgLN) IsNot Nothing Then Continue For
                 End If
                 If Me.ZZ_cHLGS.Checked Then
                     If Mid(CStr(myR.Formula), 1, 1) = "" Then Continue For
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm17
                             If rgLN Is Nothing Then
                                 rgLN = rgYZ
                             Else
-                                rgLN = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(rgLN, rgYZ)
+                                rgLN = ExcelTools.ExcelHelper.ExcelApp.Union(rgLN, rgYZ)
                             End If
                             If NewCols = 1 AndAlso blAddnew Then
                                 rgYZ.Value = Nothing
@@ -178,7 +178,7 @@ Partial Public Class ExcelToolboxForm17
                 End If
             Next
 
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelBridge.DebugLogSink.ShowStatus("")
         Catch ex As Exception
             InvokeStartup()

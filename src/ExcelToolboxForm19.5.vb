@@ -13,7 +13,7 @@ Partial Public Class ExcelToolboxForm19
     ''' </summary>
     Private Sub 多条件定位行()
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(BoxInteger(423870), MsgBoxStyle.Information, BoxInteger(3290))
                 Exit Sub
             End If
@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm19
                 Exit Sub
             End If
             Dim arr555() As String = allstr.Split(" "c)
-            Dim sh As Worksheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            Dim sh As Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             Dim aim_range As Range = sh.UsedRange
             Dim Find_Range_OK As Range = Nothing
             Dim Return_aims As New List(Of Integer)
@@ -86,7 +86,7 @@ Partial Public Class ExcelToolboxForm19
                     If aim_range Is Nothing Then
                         aim_range = Find_Range_OK
                     Else
-                        aim_range = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(aim_range, Find_Range_OK)
+                        aim_range = ExcelTools.ExcelHelper.ExcelApp.Union(aim_range, Find_Range_OK)
                     End If
                 Next
             End If
@@ -105,21 +105,21 @@ Partial Public Class ExcelToolboxForm19
                 End If
                 Dim row1 As Integer = CInt(DTJ_N1.Value)
                 Dim row2 As Integer = CInt(DTJ_N2.Value)
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 ' ShowAllData raises an error when no filter is active.
                 If sh.FilterMode Then sh.ShowAllData()
                 ' Every row is hidden first, and then only the matching rows are shown again.
                 sh.Rows.Hidden = True
                 CallByName(sh.Rows(row1 & ResourceLoader.StringResources.GetString(12522) & row2), CStr(BoxInteger(10732)), CallType.Let, False)
                 aim_range.EntireRow.Hidden = False
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 CallByName(sh.Cells(1), ResourceLoader.StringResources.GetString(10800), CallType.Method)
             End If
             aim_range.Select()
 
         Catch ex As Exception
             ' Any failure ends here without a message to the user.
-            ExcelHost.ExcelApplicationAccessor.RestoreState()
+            ExcelTools.ExcelHelper.RestoreState()
         End Try
     End Sub
 #End Region

@@ -18,7 +18,7 @@ Public Class ExcelToolboxForm21
 
 
     Private Sub ExcelToolboxForm21_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Spin values set during InitializeComponent fire ValueChanged while toggle is still True,
         ' so the default radio choice survives loading.
         toggle = False
@@ -55,18 +55,18 @@ Public Class ExcelToolboxForm21
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.CloseForm(Me)
+        ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
     Private Sub Command1_Click(sender As Object, e As EventArgs) Handles Command1.Click
         Dim 模式 As Integer, 起始 As Integer, 结束 As Integer, ws As Excel.Worksheet, rng As Excel.Range
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("没有文件不需要预览,批量打印请先选择文件夹", vbInformation, "")
                 Exit Sub
             End If
 
-            ws = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            ws = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             模式 = 0
             起始 = 0
             结束 = 0
@@ -101,11 +101,11 @@ Public Class ExcelToolboxForm21
             End If
 
             If FwOption1.Checked = True Then
-                If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> "" Then Exit Sub
-                rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection
+                If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> "" Then Exit Sub
+                rng = ExcelTools.ExcelHelper.ExcelApp.Selection
                 ' Restricts work to used cells. Nothing here means the selection lies wholly
                 ' outside the used range.
-                rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(rng, ws.UsedRange)
+                rng = ExcelTools.ExcelHelper.ExcelApp.Intersect(rng, ws.UsedRange)
                 If rng Is Nothing Then
                     MsgBox("", vbInformation, "")
                     Exit Sub
@@ -122,11 +122,11 @@ Public Class ExcelToolboxForm21
             End If
 
             If FwOption3.Checked = True Then
-                ExcelBridge.DebugLogSink.BackupWorkbook(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook, 1)
+                ExcelBridge.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 Dim jk As Integer
-                jk = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets.Count
+                jk = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
                 For x As Integer = 1 To jk
-                    ws = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets(x)
+                    ws = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets(x)
                     If ws.ProtectContents = False Then
                         SetAsterisks(ws.UsedRange, 模式, 起始, 结束)
                     End If
@@ -140,7 +140,7 @@ Public Class ExcelToolboxForm21
                 Me.Activate()
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.err_case()
+            ExcelTools.ExcelHelper.err_case()
         End Try
     End Sub
 
@@ -156,9 +156,9 @@ Public Class ExcelToolboxForm21
             Dim s As String = ""
             前段 = ""
             后段 = ""
-            区域 = ExcelHost.ExcelApplicationAccessor.GetCellRange(rng, 3)
+            区域 = ExcelTools.ExcelHelper.GetCellRange(rng, 3)
             If 区域 Is Nothing Then Exit Sub
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ' Both bounds are reset for every cell because clamping changes them per cell.
             For Each 单元格 In 区域
                 开始 = 起始位
@@ -198,9 +198,9 @@ Public Class ExcelToolboxForm21
                     End If
                 End If
             Next
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.err_case()
+            ExcelTools.ExcelHelper.err_case()
         End Try
     End Sub
 End Class

@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm23
 
         Catch ex As Exception
             ' Exceptions are passed to this call rather than escaping the event handler.
-            ExcelHost.ExcelApplicationAccessor.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.RNhA9JPpL0b()
 
         End Try
 
@@ -63,7 +63,7 @@ Partial Public Class ExcelToolboxForm23
 
     Private Sub PrepareFormOnLoad(ByVal a As Object, ByVal b As EventArgs)
         Dim g As Form = Me
-        WindowOwnerHelper.ix8VX2ZgA(Me, ExcelHost.ExcelApplicationAccessor.vc5A9HqKL3F(g), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.ix8VX2ZgA(Me, ExcelTools.ExcelHelper.vc5A9HqKL3F(g), WindowOwnerHelper.Instance)
         ' Cleared on load so the conflict check in ProcessButtonClick can run.
         _inProgress = False
 

@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxForm3
 
     Private Sub RunInitialization(sender As Object, e As EventArgs)
         ' Setup for this form is handed to the shared accessor, which receives the form itself.
-        ExcelHost.ExcelApplicationAccessor.InitializeForm(Me)
+        ExcelTools.ExcelHelper.InitializeForm(Me)
     End Sub
 
 End Class

@@ -39,25 +39,25 @@ Partial Public Class ExcelToolboxForm6
         Try
             ' When SourceFolder is empty, RunStartupAction gets one chance to set it. Otherwise
             ' the form closes and ZCTIP is shown.
-            If ExcelHost.ExcelHelper.SourceFolder = "" Then
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
                 RunStartupAction()
-                If ExcelHost.ExcelHelper.SourceFolder = "" Then
+                If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Call New ZCTIP().ShowDialog()
                     Exit Sub
                 End If
             End If
-            If ExcelHost.ExcelHelper.SourceFolder = "" Then Exit Sub
-            If ExcelHost.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
             ' The calculation mode is saved here because it is switched to manual below and
             ' restored on every later exit path, including the Catch.
-            calcMode = ExcelHost.ExcelHelper.ExcelApp.Calculation
+            calcMode = ExcelTools.ExcelHelper.ExcelApp.Calculation
             fileName = ""
-            If ExcelHost.ExcelHelper.IsDirty Then
+            If ExcelTools.ExcelHelper.IsDirty Then
                 ' Only a dirty workbook whose lowercased name, after RemoveTrailingSegment,
                 ' matches the resource string triggers the question. Answering Yes cancels the
                 ' run.
-                If LCase(ExcelHost.ExcelHelper.RemoveTrailingSegment(ExcelHost.ExcelHelper.ExcelApp.ActiveWorkbook.Name, False)) = ResourceLoader.StringResources.GetString(62508) Then
+                If LCase(ExcelTools.ExcelHelper.RemoveTrailingSegment(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Name, False)) = ResourceLoader.StringResources.GetString(62508) Then
                     If MsgBox(ResourceLoader.StringResources.GetString(495054), vbYesNo + vbQuestion, "") = vbYes Then
                         Exit Sub
                     End If
@@ -77,9 +77,9 @@ Partial Public Class ExcelToolboxForm6
             newFormat = RadioButton1.Checked
             appendFlag = chkADD.Checked
             customName = GetRadioZdy(Me).Checked
-            workbookName = Trim(ExcelHost.ExcelHelper.ExcelApp.ActiveWorkbook.Name)
+            workbookName = Trim(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Name)
             If customName Then
-                If ExcelHost.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(17394)) = "" Then
+                If ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(17394)) = "" Then
                     MsgBox(ResourceLoader.StringResources.GetString(495302), vbInformation, ResourceLoader.StringResources.GetString(53016))
                     Exit Sub
                 End If
@@ -97,7 +97,7 @@ Partial Public Class ExcelToolboxForm6
                 rowsPerPart = CInt(GetNumericUpDown1(Me).Value)
             End If
             If GetObzRadio(Me).Checked Then
-                keyColumn = ExcelHost.ExcelHelper.ParseColumnIndex(GetCcol(Me).Text)
+                keyColumn = ExcelTools.ExcelHelper.ParseColumnIndex(GetCcol(Me).Text)
                 ' ParseColumnIndex returning 0 is treated as an invalid key column.
                 If keyColumn = 0 Then
                     MsgBox(ResourceLoader.StringResources.GetString(495362), vbInformation, GetLocalizedText(3290))
@@ -112,14 +112,14 @@ Partial Public Class ExcelToolboxForm6
                 SplitCountUpDown.Focus()
                 Exit Sub
             End If
-            app = ExcelHost.ExcelHelper.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             sheet = app.ActiveSheet
             activeSheetName = sheet.Name
             sheetName = sheet.Name
             ' Compares the sum of the used range's width and a value read from its first column,
             ' minus one, with the sheet's total column count. On a match the user may cancel.
             If sheet.UsedRange.Columns.Count + CallByName(sheet.UsedRange.Columns(1), GetLocalizedText(13948), CallType.Get) - 1 = sheet.Columns.Count Then
-                If MsgBox(ResourceLoader.StringResources.GetString(495446) & ExcelHost.ExcelHelper.GetColumnLetter(sheet.Columns.Count) & GetLocalizedText(495482), vbYesNo + vbQuestion) = vbYes Then
+                If MsgBox(ResourceLoader.StringResources.GetString(495446) & ExcelTools.ExcelHelper.GetColumnLetter(sheet.Columns.Count) & GetLocalizedText(495482), vbYesNo + vbQuestion) = vbYes Then
                     Me.Close()
                     Exit Sub
                 End If
@@ -146,20 +146,20 @@ Partial Public Class ExcelToolboxForm6
             showGridlines = app.ActiveWindow.DisplayGridlines
             ' Manual calculation keeps the repeated copy, paste and delete steps from triggering
             ' recalculation.
-            ExcelHost.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
+            ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
 
             If Option1.Checked Then
-                lastRow = ExcelHost.ExcelHelper.GetLastRow(sheet, 0)
+                lastRow = ExcelTools.ExcelHelper.GetLastRow(sheet, 0)
                 ' Sheets with more than 100000 rows need confirmation before splitting.
                 If lastRow > 100000 Then
                     If MsgBox(GetLocalizedText(495542) & lastRow, vbYesNo + vbQuestion, GetLocalizedText(3290)) <> vbYes Then
-                        ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                        ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                         Exit Sub
                     End If
                 End If
                 If lastRow <= 0 Then
                     MsgBox(ResourceLoader.StringResources.GetString(495628), vbInformation, ResourceLoader.StringResources.GetString(3290))
-                    ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                     Exit Sub
                 End If
                 ' With CheckBox1 checked, rows from rowLimit down are excluded. Example: rowLimit
@@ -172,7 +172,7 @@ Partial Public Class ExcelToolboxForm6
                 ' Checked again because a rowLimit of 1 or less caps lastRow at 0.
                 If lastRow <= 0 Then
                     MsgBox(GetLocalizedText(495664), vbInformation, GetLocalizedText(3290))
-                    ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                     Exit Sub
                 End If
                 If Option3.Checked Then
@@ -186,7 +186,7 @@ Partial Public Class ExcelToolboxForm6
                     End If
                     i = MsgBox(ResourceLoader.StringResources.GetString(495716) & partsNeeded & ResourceLoader.StringResources.GetString(495742), vbYesNo + vbQuestion, GetLocalizedText(3290))
                     If i <> vbYes Then
-                        ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                        ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                         Exit Sub
                     End If
                 End If
@@ -247,7 +247,7 @@ Partial Public Class ExcelToolboxForm6
                     End If
                     i = MsgBox(GetLocalizedText(495716) & itemCount & GetLocalizedText(495742), vbYesNo + vbQuestion, ResourceLoader.StringResources.GetString(3290))
                     If i <> vbYes Then
-                        ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                        ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                         Exit Sub
                     End If
                 End If
@@ -259,7 +259,7 @@ Partial Public Class ExcelToolboxForm6
                 If XlsFormatRadio.Checked Then
                     partCount = groupCount
                 End If
-                ExcelHost.ExcelHelper.InitializeCachedText()
+                ExcelTools.ExcelHelper.InitializeCachedText()
                 app.ScreenUpdating = False
                 SetMainControlsEnabled(True)
                 ProgressBar1.Value = 0
@@ -439,7 +439,7 @@ Partial Public Class ExcelToolboxForm6
                             partName = Replace(partName, GetLocalizedText(23780), "")
                             partName = Replace(partName, ResourceLoader.StringResources.GetString(10220), "")
                             partName = Replace(partName, ResourceLoader.StringResources.GetString(64240), "")
-                            partName = ExcelHost.ExcelHelper.ExcelApp.WorksheetFunction.Clean(partName)
+                            partName = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(partName)
                             cleanName = partName
                             ' Unless CheckBox2 is checked, the part index prefixes the name, so
                             ' groups whose cleaned values match still get distinct names.
@@ -499,16 +499,16 @@ Partial Public Class ExcelToolboxForm6
                         ' the run stops and the application settings are restored. Parts already
                         ' saved remain.
                         If _initialized Then
-                            ExcelHost.ExcelHelper.ExcelApp.ScreenUpdating = True
-                            ExcelHost.ExcelHelper.ExcelApp.DisplayAlerts = True
-                            ExcelHost.ExcelHelper.ExcelApp.AskToUpdateLinks = True
-                            ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                            ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                             Exit Sub
                         End If
                     End If
                 Next
                 ' Pairs with InitializeCachedText, which is called before the loop.
-                ExcelHost.ExcelHelper.ShowCachedText()
+                ExcelTools.ExcelHelper.ShowCachedText()
             End If
 
             If Option2.Checked Then
@@ -531,7 +531,7 @@ Partial Public Class ExcelToolboxForm6
                     End If
                     i = MsgBox(ResourceLoader.StringResources.GetString(495716) & partsNeeded & ResourceLoader.StringResources.GetString(495742), vbYesNo + vbQuestion, ResourceLoader.StringResources.GetString(3290))
                     If i <> vbYes Then
-                        ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                        ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                         Exit Sub
                     End If
                 End If
@@ -622,10 +622,10 @@ Partial Public Class ExcelToolboxForm6
                     Me.TopMost = False
                     Application.DoEvents()
                     If _initialized Then
-                        ExcelHost.ExcelHelper.ExcelApp.ScreenUpdating = True
-                        ExcelHost.ExcelHelper.ExcelApp.DisplayAlerts = True
-                        ExcelHost.ExcelHelper.ExcelApp.AskToUpdateLinks = True
-                        ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
+                        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                        ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                        ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                        ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
                         Exit Sub
                     End If
                 Next
@@ -667,8 +667,8 @@ Partial Public Class ExcelToolboxForm6
             MsgBox(GetLocalizedText(496012), vbInformation, GetLocalizedText(3290))
             app = Nothing
         Catch ex As Exception
-            ExcelHost.ExcelHelper.ExcelApp.Calculation = calcMode
-            ExcelHost.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
+            ExcelTools.ExcelHelper.RestoreApplicationState()
         End Try
     End Sub
 

@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxForm9
             ' same-sheet reference is the bare address.
             result = CStr(IIf(bookPart & sheetPart <> "", ResourceLoader.StringResources.GetString(19512), "") & bookPart & sheetPart & IIf(bookPart & sheetPart <> "", ResourceLoader.StringResources.GetString(19512), "") & IIf(sheetPart <> "", ResourceLoader.StringResources.GetString(83178), "") & address)
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.HandleError()
+            ExcelTools.ExcelHelper.HandleError()
         End Try
         Return result
     End Function
@@ -94,11 +94,11 @@ Partial Public Class ExcelToolboxForm9
         If formula <> "" Then
             ' A FullName without the resource 17706 text means the workbook is unsaved. The early
             ' exit skips Me.Close, so the dialog stays open after the message.
-            If InStr(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
+            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
                 MsgBox(ResourceLoader.StringResources.GetString(284690), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            Dim cell As Excel.Range = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveCell
+            Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ' The cell is cleared before the formula is written. The usage log runs only after the
             ' write has succeeded.
             ExcelBridge.DebugLogSink.清除宏格式(cell)
@@ -121,11 +121,11 @@ Partial Public Class ExcelToolboxForm9
                 formula = CStr(ResourceLoader.StringResources.GetString(284708))
         End Select
         If formula <> "" Then
-            If InStr(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
+            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
                 MsgBox(ResourceLoader.StringResources.GetString(284690), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            Dim cell As Excel.Range = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveCell
+            Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ExcelBridge.DebugLogSink.清除宏格式(cell)
             cell.Formula = formula
             ExcelBridge.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))

@@ -68,7 +68,7 @@ Partial Public Class FileListForm
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.ShowHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     '**************************************************

@@ -33,7 +33,7 @@ Partial Public Class FillOptionsForm
                 source = Strings.Left(source, Len(source) - suffixPos + 1) & suffixText & rn
             End If
         Catch ex As Exception
-            Call ExcelHost.ExcelApplicationAccessor.ReportError()
+            Call ExcelTools.ExcelHelper.ReportError()
         End Try
         Return source
     End Function
@@ -94,11 +94,11 @@ Partial Public Class FillOptionsForm
             If FillModeOne.Checked Then
                 If cBlankCell.Checked Then
                     ' Anything other than a range, such as a shape or chart, ends the run quietly.
-                    If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> ResourceLoader.StringResources.GetString(3388) Then
+                    If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> ResourceLoader.StringResources.GetString(3388) Then
                         Exit Sub
                     End If
-                    a_Rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection
-                    S_sheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+                    a_Rng = ExcelTools.ExcelHelper.ExcelApp.Selection
+                    S_sheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
                     counts = a_Rng.Areas.Count
                     For j = 1 To counts
                         ' An area as tall or as wide as the sheet is a whole column or row. Such
@@ -108,27 +108,27 @@ Partial Public Class FillOptionsForm
                             Exit Sub
                         End If
                     Next
-                    ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
+                    ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
                     ' False limits the fill to S_sheet's current selection. The calls below pass
                     ' True to work on the whole sheet.
                     Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, False, noVValue, Once, S_sheet)
                 End If
                 If Not cBlankCell.Checked Then
-                    ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
-                    Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet))
+                    ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
+                    Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
                 End If
             End If
 
             If FillModeTwo.Checked Then
-                ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, CStr(GetLocalizedText(53152)), CallType.Get), Excel.Range), 0)
-                Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet))
+                ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedText(53152)), CallType.Get), Excel.Range), 0)
+                Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
             End If
 
             If ReadFirstFormatOption(Me).Checked Then
-                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook, 1)
+                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' Every worksheet in the active workbook gets the same settings, one sheet at a
                 ' time.
-                For Each sht As Excel.Worksheet In ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets
+                For Each sht As Excel.Worksheet In ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets
                     Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, sht)
                 Next
             End If
@@ -149,7 +149,7 @@ Partial Public Class FillOptionsForm
     End Sub
 
     Private Sub OpenHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ExcelHost.ExcelApplicationAccessor.ShowHelp(Me)
+        Call ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub UpdateBlankCellState(ByVal sender As System.Object, ByVal e As System.EventArgs)

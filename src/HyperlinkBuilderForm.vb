@@ -8,7 +8,7 @@ Public Class HyperlinkBuilderForm
 
     Private Sub Frm_TJCLJ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
 
     End Sub
 
@@ -26,14 +26,14 @@ Public Class HyperlinkBuilderForm
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        ExcelHost.ExcelApplicationAccessor.RunAction(Me)
+        ExcelTools.ExcelHelper.RunAction(Me)
 
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         Try
-            Dim excelapp As Microsoft.Office.Interop.Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim excelapp As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             Dim selstr As Microsoft.Office.Interop.Excel.Range
             Dim sh As Microsoft.Office.Interop.Excel.Worksheet
             Dim filens As String
@@ -76,7 +76,7 @@ Public Class HyperlinkBuilderForm
             Dim aa As String
             Dim bb As String
 
-            selstr = ExcelHost.ExcelApplicationAccessor.TrimRange(selstr, 7)
+            selstr = ExcelTools.ExcelHelper.TrimRange(selstr, 7)
             If selstr Is Nothing Then
                 Exit Sub
             End If
@@ -141,7 +141,7 @@ Public Class HyperlinkBuilderForm
             excelapp = Nothing
 
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ReportError()
+            ExcelTools.ExcelHelper.ReportError()
         End Try
   
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class ImageDownloadForm
 
     Private Sub LoadSavedFolder(sender As Object, e As EventArgs)
         Dim s As String
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Must use the same key as BrowseFolder_Click writes (126366), or the remembered
         ' folder is never restored.
         s = CStr(ReadStorageValue(ResourceLoader.StringResources.GetString(126366)))
@@ -29,7 +29,7 @@ Partial Public Class ImageDownloadForm
     End Sub
 
     Private Sub SaveFormState(sender As Object, e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.SaveFormSettings(Me)
+        ExcelTools.ExcelHelper.SaveFormSettings(Me)
     End Sub
 
     Private Sub BrowseFolder_Click(sender As Object, e As EventArgs)
@@ -49,7 +49,7 @@ Partial Public Class ImageDownloadForm
             WriteStorageValue(ResourceLoader.StringResources.GetString(126366), s)
         Catch ex As Exception
             If Err.Number <> 0 Then
-                ExcelHost.ExcelApplicationAccessor.ShowError()
+                ExcelTools.ExcelHelper.ShowError()
             End If
         End Try
     End Sub

@@ -2,7 +2,7 @@ Public Class ItemSelectionForm
     Public IsExit As Boolean
 
     Private Sub InitializeOwner(a As Object, b As EventArgs)
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(Me)
     End Sub
 
     Private Sub SelectAllButton_Click(a As Object, b As EventArgs) Handles SelectAllButton.Click, ClearAllButton.Click
@@ -14,12 +14,12 @@ Public Class ItemSelectionForm
                 CheckedListBox1.SetItemChecked(i, isChecked)
             Next
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ShowError()
+            ExcelTools.ExcelHelper.ShowError()
         End Try
     End Sub
 
     Private Sub Button1_Click(a As Object, b As EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.ShowHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub btnExit_Click(a As Object, b As EventArgs) Handles btnExit.Click
@@ -39,7 +39,7 @@ Public Class ItemSelectionForm
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ShowError()
+            ExcelTools.ExcelHelper.ShowError()
         End Try
     End Sub
 

@@ -63,7 +63,7 @@ Partial Public Class MainForm2
     End Sub
 
     Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.ShowHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs)

@@ -11,7 +11,7 @@ Partial Public Class MainForm2
         Dim targetSheet As Worksheet
         Dim headerRows As Integer, lastCol As Integer, blockIndex As Integer
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
             If _selectedRange Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(419540), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
@@ -23,7 +23,7 @@ Partial Public Class MainForm2
             End If
             sourceSheet = _selectedRange.Parent
             ' Intersect returns Nothing when the selection lies wholly outside the used area.
-            targetRange = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(_selectedRange, sourceSheet.UsedRange)
+            targetRange = ExcelTools.ExcelHelper.ExcelApp.Intersect(_selectedRange, sourceSheet.UsedRange)
             If targetRange Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(419602), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 ' Drops the stored selection so a new one must be picked.
@@ -48,17 +48,17 @@ Partial Public Class MainForm2
                 Exit Sub
             End If
             ' Read before Add, because Add activates the new sheet's window.
-            Dim showGridlines As Boolean = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.DisplayGridlines
+            Dim showGridlines As Boolean = ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines
             Dim addedSheet As Worksheet = CType(sourceSheet.Parent, Workbook).Worksheets.Add()
             addedSheet.Activate()
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.DisplayGridlines = showGridlines
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = showGridlines
             ' The property name comes from the string table, and the result is used as the top
             ' row of the selection.
             firstRow = CInt(CallByName(_selectedRange.Cells(1), ResourceLoader.StringResources.GetString(12928), CallType.Get))
             lastRow = firstRow + _selectedRange.Rows.Count - 1
             firstCol = CInt(CallByName(_selectedRange.Cells(1), ResourceLoader.StringResources.GetString(13948), CallType.Get))
             sourceRange = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             targetSheet = addedSheet
             headerRows = 0
             If ReplaceCheck.Checked Then
@@ -92,8 +92,8 @@ Partial Public Class MainForm2
                 blockIndex += 1
             Next
             targetSheet = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.CutCopyMode = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = False
             Me.Close()
             MsgBox(ResourceLoader.StringResources.GetString(419708), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception

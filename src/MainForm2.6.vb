@@ -14,11 +14,11 @@ Partial Public Class MainForm2
             Dim WS As Excel.Worksheet
             ' Screen updating stays off while the many cell writes run and is turned back on near
             ' the end.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ' Workbooks.Add makes the new workbook active, so ActiveSheet on the next line is its
             ' first sheet, not the sheet the user had open.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
-            WS = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
+            ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
+            WS = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
             ' Both cell addresses and texts come from string resources. The two lookup helpers are
             ' used interchangeably, so which one a line uses carries no meaning.
             WS.Range(GetText(28484)).Value = ResourceLoader.StringResources.GetString(419736)
@@ -111,7 +111,7 @@ Partial Public Class MainForm2
             CallByName(WS.Rows(ResourceLoader.StringResources.GetString(420578)), CStr(GetText(9834)), CallType.Let, Excel.Constants.xlLeft)
             CallByName(CallByName(WS.Rows(ResourceLoader.StringResources.GetString(420578)), ResourceLoader.StringResources.GetString(7732), CallType.Get), ResourceLoader.StringResources.GetString(7744), CallType.Let, 11)
             WS.Range(ResourceLoader.StringResources.GetString(420592)).Font.Bold = True
-            SetWindowOption(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, False)
+            SetWindowOption(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
             ' ColorIndex picks entries 24, 20 and 19 from the workbook palette, not RGB values, so
             ' the shades follow that palette.
             WS.Range(ResourceLoader.StringResources.GetString(420606)).Interior.ColorIndex = 24
@@ -143,7 +143,7 @@ Partial Public Class MainForm2
             ' Invokes the resource-named method on row 3, column 2 before screen updating is
             ' switched back on.
             CallByName(WS.Cells(3, 2), CStr(GetText(10800)), CallType.Method)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ' Drops the reference to the worksheet COM object held by this method.
             WS = Nothing
         Catch ex As Exception

@@ -14,12 +14,12 @@ Public Class OptionsDialog
         P = Frm
     End Function
     Private Sub OptionsDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwner(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwner(Me)
         InstantiatingCtrl = False
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.ShowMainDialog(Me)
+        ExcelTools.ExcelHelper.ShowMainDialog(Me)
     End Sub
 
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
@@ -39,11 +39,11 @@ Public Class OptionsDialog
         Dim Countjs As Integer
         Dim Q As Excel.Range
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("没有工作表", MsgBoxStyle.Information, "易用宝")
                 Exit Sub
             End If
-            XlShPL = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            XlShPL = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             Countjs = 0
             ' The last checked option wins. FS1 is checked by default, which gives 1, and the
             ' result is 0 only if nothing is checked.
@@ -61,38 +61,38 @@ Public Class OptionsDialog
                 End If
             End If
             If Me.FW1.Checked = True Then
-                If CStr(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection.Address) <> "" Then Exit Sub
-                Q = ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection
+                If CStr(ExcelTools.ExcelHelper.ExcelApp.Selection.Address) <> "" Then Exit Sub
+                Q = ExcelTools.ExcelHelper.ExcelApp.Selection
                 ' Limiting the selection to UsedRange avoids walking empty cells. The result is
                 ' Nothing when they do not overlap.
-                Q = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(Q, XlShPL.UsedRange)
+                Q = ExcelTools.ExcelHelper.ExcelApp.Intersect(Q, XlShPL.UsedRange)
                 If Q Is Nothing Then
                     MsgBox("", MsgBoxStyle.Information, "易用宝")
                     Exit Sub
                 End If
                 ExcelBridge.DebugLogSink.UnLockFormulas(Q, 0)
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 PeopleCount = XlCtrnF(Q, Countjs)
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             If Me.FW2.Checked = True Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 ExcelBridge.DebugLogSink.UnLockFormulas(XlShPL.UsedRange, 0)
                 PeopleCount = XlCtrnF(XlShPL.UsedRange, Countjs)
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             If Me.FW3.Checked = True Then
-                ExcelBridge.DebugLogSink.UnLockFormulas(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook, 1)
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
-                For CountOG = 1 To ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets.Count
-                    XlShPL = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets(CountOG)
+                ExcelBridge.DebugLogSink.UnLockFormulas(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
+                For CountOG = 1 To ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
+                    XlShPL = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets(CountOG)
                     If XlShPL.ProtectContents = False Then
                         ' The count accumulates across sheets here, while the other two scopes
                         ' assign it once.
                         PeopleCount = PeopleCount + XlCtrnF(XlShPL.UsedRange, Countjs)
                     End If
                 Next
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             ExcelBridge.DebugLogSink.ShowMessage("所选区域下一个单元格是空白，将结果放入空一位的单元格")
             If chk_PLnotClosing.Checked = True Then
@@ -102,7 +102,7 @@ Public Class OptionsDialog
             End If
             MsgBox("" & PeopleCount, MsgBoxStyle.Information, "易用宝")
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ReleaseExcelApp()
+            ExcelTools.ExcelHelper.ReleaseExcelApp()
         End Try
     End Sub
 
@@ -132,7 +132,7 @@ Public Class OptionsDialog
                 ' The nr value is passed as the ToAbsolute reference type, and the cell itself is
                 ' the base for relative references. Excel's values are 1 absolute, 2 absolute row,
                 ' 3 absolute column and 4 relative.
-                WsCell.Formula = ExcelHost.ExcelApplicationAccessor.ExcelApp.ConvertFormula(WsCell.Formula, Excel.XlReferenceStyle.xlA1, , nr, WsCell)
+                WsCell.Formula = ExcelTools.ExcelHelper.ExcelApp.ConvertFormula(WsCell.Formula, Excel.XlReferenceStyle.xlA1, , nr, WsCell)
                 Prt = CStr(WsCell.Formula)
                 If CountChar(CellF, "D4") <> CountChar(Prt, "D4") OrElse CountChar(CellF, "") <> CountChar(Prt, "") Then
                     CellsF = ""
@@ -160,7 +160,7 @@ Public Class OptionsDialog
                             For RowEnd = Counts + 1 To Len(Prt)
                                 If Not IsNumeric(Mid(Prt, RowEnd, 1)) Then
                                     Prt2 = Mid(Prt, Counts + 1, RowEnd - Counts - 1)
-                                    Prt2 = CStr(ExcelHost.ExcelApplicationAccessor.GetSheetByIndex(CInt(Val(Prt2))))
+                                    Prt2 = CStr(ExcelTools.ExcelHelper.GetSheetByIndex(CInt(Val(Prt2))))
                                     If Mid(Trim(CellF), Stad, Len(Prt2)) = Prt2 Then
                                         Stad = Stad + Len(Prt2) - 1
                                         ' VB lets a For loop change its own counter, so Next
@@ -186,7 +186,7 @@ Public Class OptionsDialog
                 sumC = sumC + 1
             Next WsCell
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ReleaseExcelApp()
+            ExcelTools.ExcelHelper.ReleaseExcelApp()
         End Try
         Return sumC
     End Function
@@ -206,7 +206,7 @@ Public Class OptionsDialog
                 If Mid(z, ccc, 1) = Ch Then CountChar = CountChar + 1
             Next ccc
         Catch Ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ReleaseExcelApp()
+            ExcelTools.ExcelHelper.ReleaseExcelApp()
         End Try
 
     End Function

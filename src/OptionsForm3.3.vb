@@ -84,7 +84,7 @@ Partial Public Class OptionsForm3
     Private Sub OnEmptyClick(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
     Private Sub OnActionClicked(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.IE(Me)
+        ExcelTools.ExcelHelper.IE(Me)
     End Sub
     Private Sub UpdateControlStates(ByVal sender As Object, ByVal e As EventArgs)
         ' Secondary is forced on first, so the check below clears chkZHB whenever Primary is also

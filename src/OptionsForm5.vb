@@ -12,7 +12,7 @@ Public Class OptionsForm5
 #End Region
 
     Private Sub OptionsForm5_Load(sender As Object, e As EventArgs)
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -36,6 +36,6 @@ Public Class OptionsForm5
 
 
     Private Sub UserFormHelp_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        ExcelHost.ExcelApplicationAccessor.ShowHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 End Class

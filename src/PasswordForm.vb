@@ -10,7 +10,7 @@ Public Class PasswordForm
     End Sub
 
     Private Sub PasswordForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         PasswordBox.Select()
     End Sub
 

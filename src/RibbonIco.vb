@@ -30,6 +30,6 @@ Public Class RibbonIco
     End Function
 
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
-        ExcelHost.ExcelApplicationAccessor.Application_Quit(Me)
+        ExcelTools.ExcelHelper.Application_Quit(Me)
     End Sub
 End Class

@@ -9,7 +9,7 @@ Partial Class ToolboxForm10
             ms2.MailSetup(GetResourceString(7232))
             ms2.ShowDialog()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.HandleError()
+            ExcelTools.ExcelHelper.HandleError()
         End Try
     End Sub
 
@@ -20,7 +20,7 @@ Partial Class ToolboxForm10
             Me.Hide()
             ' Type 8 makes Excel return a Range; cancelling returns False instead, which fails
             ' the type-name check below.
-            Dim b As Object = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox(ResourceLoader.StringResources.GetString(9978), GetResourceString(3290), Type:=8)
+            Dim b As Object = ExcelTools.ExcelHelper.ExcelApp.InputBox(ResourceLoader.StringResources.GetString(9978), GetResourceString(3290), Type:=8)
             If TypeName(b) = GetResourceString(3388) Then
                 Me.Show()
                 Dim isfunc As Range = CType(b, Range)

@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm11
         Dim mc As String, ms As Microsoft.Office.Interop.Excel.Worksheet, dc As String, xy As Boolean
         Dim m() As Integer
         Try
-            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             ms = app.ActiveSheet
             If TypeName(app.Selection) <> ResourceLoader.StringResources.GetString(3388) Then Exit Sub
             ' Cells outside the used range are ignored. With no overlap, Intersect returns Nothing

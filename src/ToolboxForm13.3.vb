@@ -34,7 +34,7 @@ Partial Public Class ToolboxForm13
                             shuilv = 0.45
                             kouchu = 13505
                     End Select
-                    shuie = ExcelHost.ExcelApplicationAccessor.ExcelApp.WorksheetFunction.Round(yingna * shuilv - kouchu, 2)
+                    shuie = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Round(yingna * shuilv - kouchu, 2)
                 End If
                 Me.NewText2.Text = Format(shuie, "")
                 Me.NewText3.Text = Format(shuilv, "")
@@ -72,7 +72,7 @@ Partial Public Class ToolboxForm13
                             shuilv = 0.45
                             kouchu = 13505
                     End Select
-                    shuie = ExcelHost.ExcelApplicationAccessor.ExcelApp.WorksheetFunction.Round(yingna * shuilv - kouchu, 2)
+                    shuie = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Round(yingna * shuilv - kouchu, 2)
                 End If
                 Me.NewText2.Text = Format(shuie, "")
                 Me.NewText3.Text = Format(shuilv, "")
@@ -109,7 +109,7 @@ Partial Public Class ToolboxForm13
                 ' Taking the maximum works because the quick deductions make the tax equal to
                 ' the largest of rate × income − deduction across brackets. So the inverse is
                 ' the largest of the per-bracket inverses.
-                jieguo = ExcelHost.ExcelApplicationAccessor.ExcelApp.WorksheetFunction.Max(shuiqian(1), shuiqian(2), shuiqian(3), shuiqian(4), shuiqian(5), shuiqian(6), shuiqian(7))
+                jieguo = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Max(shuiqian(1), shuiqian(2), shuiqian(3), shuiqian(4), shuiqian(5), shuiqian(6), shuiqian(7))
                 ' An after-tax amount below qizheng makes every candidate fall below qizheng,
                 ' so the field is left blank.
                 If jieguo >= qizheng Then

@@ -31,11 +31,11 @@ Partial Public Class ToolboxForm13
                 calcType = 3
             End If
 
-            xlApp = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            xlApp = ExcelTools.ExcelHelper.ExcelApp
             If TypeName(xlApp.Selection) <> CStr(GetIndexedObject(3388)) Then
                 Exit Sub
             End If
-            rng = ExcelHost.ExcelApplicationAccessor.GetUsedCellsUnion(Nothing)
+            rng = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
 
             Me.Hide()
             i = MsgBox(GetIndexedObject(559892), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, GetIndexedObject(3290))
@@ -161,7 +161,7 @@ Partial Public Class ToolboxForm13
             MsgBox(ResourceLoader.StringResources.GetString(560140), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             Me.TopMost = False
-            ExcelHost.ExcelApplicationAccessor.ShowError()
+            ExcelTools.ExcelHelper.ShowError()
             Me.TopMost = True
         End Try
     End Sub

@@ -16,9 +16,9 @@ Partial Public Class ToolboxForm13
         Try
             ' An empty SourceFolder gets one load attempt. If it is still empty, the form closes,
             ' ZCTIP is shown and nothing is calculated.
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
-                ExcelHost.ExcelApplicationAccessor.LoadSourceFolder()
-                If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
+                ExcelTools.ExcelHelper.LoadSourceFolder()
+                If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Dim tip As New ZCTIP
                     tip.Show()
@@ -26,7 +26,7 @@ Partial Public Class ToolboxForm13
                 End If
             End If
 
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder <> "" Then
+            If ExcelTools.ExcelHelper.SourceFolder <> "" Then
                 Dim rates(7) As Decimal
                 Dim deductions(7) As Decimal
                 Dim candidates(7) As Decimal
@@ -39,12 +39,12 @@ Partial Public Class ToolboxForm13
                 If ReadSecondOptionRadio(Me).Checked Then mode = 2
                 If GetOption3(Me).Checked Then mode = 3
 
-                app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+                app = ExcelTools.ExcelHelper.ExcelApp
 
                 ' Cells are processed only when the selection's type name matches this resource
                 ' string. Otherwise the click does nothing.
                 If TypeName(app.Selection) = ResourceLoader.StringResources.GetString(3388) Then
-                    targetCells = ExcelHost.ExcelApplicationAccessor.GetUsedCellsUnion(Nothing)
+                    targetCells = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
 
                     Me.Hide()
                     i = MsgBox(ResourceLoader.StringResources.GetString(559892), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(3290))

@@ -14,15 +14,15 @@ Partial Public Class ToolboxForm13
         Dim maxGross As Decimal
         Dim cell As Excel.Range
         Try
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
-                ExcelHost.ExcelApplicationAccessor.LoadSourceFolder()
-                If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
+                ExcelTools.ExcelHelper.LoadSourceFolder()
+                If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Call New ZCTIP().Show()
                     Exit Sub
                 End If
             End If
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder <> "" Then
+            If ExcelTools.ExcelHelper.SourceFolder <> "" Then
                 months = ComYF.SelectedIndex + 1
                 ' Monthly deduction times months, e.g. 5000 × 12 = 60000. Non-numeric text
                 ' throws and is reported by the Catch block.
@@ -33,9 +33,9 @@ Partial Public Class ToolboxForm13
                 ' With neither option checked, mode stays 0 and no cell is written.
                 If NOption1.Checked Then mode = 1
                 If NOption3.Checked Then mode = 3
-                app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+                app = ExcelTools.ExcelHelper.ExcelApp
                 If TypeName(app.Selection) = CStr(GetIndexedObject(3388)) Then
-                    cells = ExcelHost.ExcelApplicationAccessor.GetUsedCellsUnion(Nothing)
+                    cells = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
                     If cells Is Nothing Then Exit Sub
                     Me.Hide()
                     message = ResourceLoader.StringResources.GetString(560714)

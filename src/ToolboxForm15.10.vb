@@ -30,15 +30,15 @@ Partial Public Class ToolboxForm15
         Try
 
             ' With no workbook open there is no sheet or selection to work on.
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
 
             Dim wrapText As Boolean
             wrapText = HG_WrapText.Checked
             hbFirst = GetHgHbFirst(Me).Checked
 
-            sheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Worksheet)
+            sheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Worksheet)
 
-            If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> CStr(BoxInt(3388)) Then
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> CStr(BoxInt(3388)) Then
                 MsgBox(BoxInt(521858), MsgBoxStyle.Information, BoxInt(3290))
                 Exit Sub
             End If
@@ -48,10 +48,10 @@ Partial Public Class ToolboxForm15
                 Exit Sub
             End If
 
-            selRange = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, Range)
+            selRange = CType(ExcelTools.ExcelHelper.ExcelApp.Selection, Range)
             ' Limiting the selection to the used range keeps whole-column selections from walking
             ' every empty row; the result is Nothing when they do not overlap.
-            selRange = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(sheet.UsedRange, selRange)
+            selRange = ExcelTools.ExcelHelper.ExcelApp.Intersect(sheet.UsedRange, selRange)
 
             If selRange Is Nothing Then Exit Sub
 
@@ -74,7 +74,7 @@ Partial Public Class ToolboxForm15
                 totalRows = totalRows + selRange.Areas(areaIndex).Rows.Count
             Next
 
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             SetBusyState(True)
 
             ProgressBar1.Value = 0
@@ -104,9 +104,9 @@ Partial Public Class ToolboxForm15
                         ' Closing the form mid-run restores the application settings and leaves;
                         ' areas already finished stay as they are.
                         If _isClosing Then
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                             Exit Sub
                         End If
 
@@ -240,9 +240,9 @@ Partial Public Class ToolboxForm15
                     System.Windows.Forms.Application.DoEvents()
 
                     If _isClosing Then
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                        ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                        ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                         Exit Sub
                     End If
 
@@ -252,7 +252,7 @@ Partial Public Class ToolboxForm15
 
             ExcelBridge.DebugLogSink.Write(CStr(BoxInt(521996)))
 
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             SetBusyState(False)
 
             ' Brings the form back to the front after the work in Excel.
@@ -262,7 +262,7 @@ Partial Public Class ToolboxForm15
 
         Catch ex As System.Exception
 
-            ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            ExcelTools.ExcelHelper.RestoreApplicationState()
 
         End Try
 

@@ -1,5 +1,5 @@
 Imports Excel = Microsoft.Office.Interop.Excel
-Imports xt = EXCEL必备工具箱.ExcelHost.ExcelApplicationAccessor
+Imports xt = ExcelTools.ExcelHelper
 
 Partial Public Class ToolboxForm15
     Inherits System.Windows.Forms.Form

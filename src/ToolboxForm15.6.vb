@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm15
         Dim r2 As Object
         Dim S As Microsoft.Office.Interop.Excel.Worksheet
         Try
-            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             If TypeName(app.Selection) <> "Nothing" Then
                 Exit Sub
             End If

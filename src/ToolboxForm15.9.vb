@@ -43,13 +43,13 @@ Partial Public Class ToolboxForm15
         Dim 右边线 As Integer
         Dim 右边线粗细 As Integer
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            ActSheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Worksheet)
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            ActSheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Worksheet)
             OnlySelection = KY_R2.Checked
             Hps = 0
             Sheet = ActSheet
             If OnlySelection Then
-                If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> "" Then
+                If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> "" Then
                     MsgBox("", vbInformation, "提示")
                 End If
             End If
@@ -60,16 +60,16 @@ Partial Public Class ToolboxForm15
                 Hps = Sheet.HPageBreaks.Count
             Catch ex As Exception
                 Try
-                    WindowMode = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.View
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                    WindowMode = ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.View
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                     If WindowMode <> XlWindowView.xlPageBreakPreview Then
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.View = XlWindowView.xlPageBreakPreview
+                        ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.View = XlWindowView.xlPageBreakPreview
                         Hps = Sheet.HPageBreaks.Count
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.View = WindowMode
+                        ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.View = WindowMode
                     End If
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 Catch ex2 As Exception
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 End Try
             End Try
             If Hps = 0 Then
@@ -86,10 +86,10 @@ Partial Public Class ToolboxForm15
             NewRanges = New List(Of QYpos)
             singlerange = New QYpos
             If OnlySelection Then
-                Sgh = ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection
+                Sgh = ExcelTools.ExcelHelper.ExcelApp.Selection
                 ' Limiting the selection to the used range means a selection lying wholly
                 ' outside it ends the run without a message.
-                Sgh = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(Sgh, Sheet.UsedRange)
+                Sgh = ExcelTools.ExcelHelper.ExcelApp.Intersect(Sgh, Sheet.UsedRange)
                 If Sgh Is Nothing Then Exit Sub
                 ' Each area is stored as its bounding rows and columns, so the break and
                 ' column tests below are simple range checks.
@@ -159,7 +159,7 @@ Partial Public Class ToolboxForm15
                         ' only once. If an area crosses several breaks, only the first break
                         ' found is kept.
                         If Not NameList.Keys.Contains(JHn) Then
-                            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(RS, Sheet.Cells(i, t)) IsNot Nothing Then
+                            If ExcelTools.ExcelHelper.ExcelApp.Intersect(RS, Sheet.Cells(i, t)) IsNot Nothing Then
                                 NameList(JHn) = i
                             End If
                         End If
@@ -173,7 +173,7 @@ Partial Public Class ToolboxForm15
             j = 0
             xw = Nothing
             qsh = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ExcelBridge.DebugLogSink.ProcessRange(ActSheet.UsedRange, 0)
             下边线 = 0
             上边线 = 0
@@ -249,7 +249,7 @@ Partial Public Class ToolboxForm15
                 If 右边线粗细 <> 0 Then LineStyle1.Weight = 右边线粗细
                 If xw IsNot Nothing Then qsh.Value = xw
             Next
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ProcessString("")
             ' The form closes before the count is shown, so the message appears over the
             ' workbook.
@@ -257,7 +257,7 @@ Partial Public Class ToolboxForm15
             MsgBox("" & NameList.Keys.Count, vbInformation, "提示")
             Sheet = Nothing
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.HandleException()
+            ExcelTools.ExcelHelper.HandleException()
         End Try
     End Sub
 End Class

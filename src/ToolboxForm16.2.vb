@@ -10,7 +10,7 @@ Partial Public Class ToolboxForm16
     Private Sub OnFormLoad(sender As Object, e As EventArgs)
         Try
             ' Parenting the form to the host keeps it tied to that window.
-            Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+            Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
             Try
                 ' A failed delete is ignored so that the form still loads.
                 If File.Exists(_cachedValue) Then
@@ -19,7 +19,7 @@ Partial Public Class ToolboxForm16
             Catch ex As Exception
             End Try
             ' When this check fails the user is warned, but loading carries on.
-            If Not ExcelHost.ExcelApplicationAccessor.CheckFile("") Then
+            If Not ExcelTools.ExcelHelper.CheckFile("") Then
                 MsgBox("", MsgBoxStyle.Critical, "")
             End If
             Me.ImeMode = ImeMode.Off
@@ -46,20 +46,20 @@ Partial Public Class ToolboxForm16
         Dim r As Integer
         Try
             ' This is kept so the code below can tell whether Excel was started here.
-            Dim excelRunning As Boolean = ExcelHost.ExcelApplicationAccessor.CheckExcelApp()
+            Dim excelRunning As Boolean = ExcelTools.ExcelHelper.CheckExcelApp()
             If Not excelRunning Then
                 Me.Hide()
-                ExcelHost.ExcelApplicationAccessor.StartExcelApp(True)
+                ExcelTools.ExcelHelper.StartExcelApp(True)
                 ' Excel may still be unavailable after a start attempt, so the form is shown
                 ' again and nothing is installed.
-                If Not ExcelHost.ExcelApplicationAccessor.CheckExcelApp() Then
+                If Not ExcelTools.ExcelHelper.CheckExcelApp() Then
                     MsgBox("", MsgBoxStyle.Information, "")
                     Me.Show()
                     Exit Sub
                 End If
             End If
             g = _cachedValue & ""
-            m = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.VBProject.VBComponents
+            m = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.VBProject.VBComponents
             ' VBComponents is 1-based, and type 1 is a standard module. The loop exits after
             ' one removal because removing shifts the indexes and changes Count.
             For r = 1 To m.Count
@@ -79,8 +79,8 @@ Partial Public Class ToolboxForm16
             Try
                 ' The macro runs only when IsDirty is false. A failed run is ignored, so the
                 ' install is still reported.
-                If Not ExcelHost.ExcelApplicationAccessor.IsDirty Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.Run("")
+                If Not ExcelTools.ExcelHelper.IsDirty Then
+                    ExcelTools.ExcelHelper.ExcelApp.Run("")
                 End If
             Catch ex As Exception
             End Try

@@ -96,7 +96,7 @@ Partial Public Class ToolboxForm17
 
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        ExcelHost.ExcelApplicationAccessor.NavigateBack(Me)
+        ExcelTools.ExcelHelper.NavigateBack(Me)
     End Sub
 
     Public Structure FieldDefinition

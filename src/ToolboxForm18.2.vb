@@ -1,4 +1,4 @@
-Imports EXCEL必备工具箱.ExcelTools.ExcelApplicationAccessor
+Imports ExcelTools.ExcelHelper
 Imports Microsoft.Office.Core
 Imports Microsoft.Office.Interop
 Partial Public Class ToolboxForm18

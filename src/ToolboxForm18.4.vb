@@ -50,18 +50,18 @@ Partial Public Class ToolboxForm18
 
         ' When no source folder is set, a shutdown task runs and the folder is checked again. If
         ' it is still empty, the form closes.
-        If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+        If ExcelTools.ExcelHelper.SourceFolder = "" Then
             InvokeShutdownTask()
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
                 Me.Close()
                 Call New ZCTIP().ShowDialog()
                 Return
             End If
         End If
 
-        If ExcelHost.ExcelApplicationAccessor.SourceFolder <> "" Then
+        If ExcelTools.ExcelHelper.SourceFolder <> "" Then
             Try
-                If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     Return
                 End If
 
@@ -70,7 +70,7 @@ Partial Public Class ToolboxForm18
                     Return
                 End If
 
-                模板表 = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
+                模板表 = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
                 ' The template must not be the data sheet, which is looked up by the same name
                 ' below.
                 If 模板表.Name = ResourceLoader.StringResources.GetString(103252) Then
@@ -134,7 +134,7 @@ Partial Public Class ToolboxForm18
                 结束名称 = ComboBox2.Text
                 数据起始行 = 0
 
-                For Each 作表 In ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets
+                For Each 作表 In ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets
                     If 作表.Name = CStr(LookupResource(103252)) Then
                         存在数据表 = True
                         数据表 = 作表
@@ -148,7 +148,7 @@ Partial Public Class ToolboxForm18
                 End If
 
                 末列 = GetWorksheetIndex(数据表)
-                末行 = ExcelHost.ExcelApplicationAccessor.GetLastRow(数据表, 0)
+                末行 = ExcelTools.ExcelHelper.GetLastRow(数据表, 0)
                 首行 = CInt(CallByName(数据表.UsedRange.Cells(1), CStr(LookupResource(12928)), CallType.Get))
                 ' Only the first 11 rows of the used range are searched for the header. Exit For
                 ' leaves only the column loop, so a match in a later row replaces an earlier one.
@@ -168,7 +168,7 @@ Partial Public Class ToolboxForm18
                     Return
                 End If
 
-                列字母 = ExcelHost.ExcelApplicationAccessor.ColumnLetter(标题列号)
+                列字母 = ExcelTools.ExcelHelper.ColumnLetter(标题列号)
 
                 If 起始名称 = "" Then
                     MsgBox(LookupResource(103926), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
@@ -207,7 +207,7 @@ Partial Public Class ToolboxForm18
                 ' This flag is reset here and checked before each page, so a close request stops
                 ' the run between pages.
                 _closeRequested = False
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
                 锁定色 = CInt(Val(CStr(ResolveText(ResourceLoader.StringResources.GetString(103008)))))
                 If 锁定色 = 0 Then
@@ -221,9 +221,9 @@ Partial Public Class ToolboxForm18
                 If CheckBox1.Checked OrElse GetCheckBox3(Me).Checked Then
                     原模板表 = 模板表
                     模板表.Copy(模板表)
-                    模板表 = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
+                    模板表 = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
                 End If
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
 
                 '清除锁定标志色区域
                 If CheckBox2.Checked Then
@@ -233,7 +233,7 @@ Partial Public Class ToolboxForm18
                         锁定区域 = LockedRangeFinder.找出锁定标志色的区域(锁定色, 模板表.UsedRange)
                         If 锁定区域 IsNot Nothing Then
                             交叉区域 = 模板表.Range(Join(ListBox1.Items.Cast(Of String)().ToArray(), CStr(LookupResource(12516))))
-                            交叉区域 = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(锁定区域, 交叉区域)
+                            交叉区域 = ExcelTools.ExcelHelper.ExcelApp.Intersect(锁定区域, 交叉区域)
                             ' The lock-colour area is cleared only when it does not overlap the
                             ' fill cells. If it does, the user chooses whether to go on without
                             ' clearing it.
@@ -266,7 +266,7 @@ Partial Public Class ToolboxForm18
                     End If
                 End If
 
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 每页条数 = CInt(NumericUpDown1.Value)
                 单元格数组 = ListBox1.Items.Cast(Of String)().ToArray()
 
@@ -338,7 +338,7 @@ Partial Public Class ToolboxForm18
                             MsgBox(CStr(LookupResource(104578)) & 模板表.Range(单元格数组(位置)).Address(False, False) & CStr(LookupResource(104608)), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                             Button1.Text = ResourceLoader.StringResources.GetString(2838)
                             ProgressBar1.Visible = False
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                             Return
                         End If
                         填充单元格 = 模板表.Range(单元格数组(位置))
@@ -371,15 +371,15 @@ Partial Public Class ToolboxForm18
 
                 If 原模板表 IsNot Nothing Then
                     ' Alerts are off so that deleting the copy does not ask for confirmation.
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = False
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
                     模板表.Delete()
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ActivateSheet(原模板表)
                 End If
 
                 Button1.Text = ResourceLoader.StringResources.GetString(2838)
                 ProgressBar1.Visible = False
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 ' The completion message appears only when at least one page was exported.
                 If 完成数量 > 0 Then
                     MsgBox(ResourceLoader.StringResources.GetString(104640), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))

@@ -12,12 +12,12 @@ Partial Public Class ToolboxForm2
 
         Try
             '====判断工作簿是否打开
-            If GetWorkbookCount(ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks) = 0 Then
+            If GetWorkbookCount(ExcelTools.ExcelHelper.ExcelApp.Workbooks) = 0 Then
                 Exit Sub
             End If
 
-            sheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
-            If ExcelHost.ExcelApplicationAccessor.IsSheetBlank(sheet, False) Then
+            sheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+            If ExcelTools.ExcelHelper.IsSheetBlank(sheet, False) Then
                 MsgBox(GetLocalizedText(431270), MsgBoxStyle.Information, GetLocalizedText(3290))
                 Exit Sub
             End If
@@ -54,13 +54,13 @@ Partial Public Class ToolboxForm2
             insertRow = 0
             targetRows = Nothing
             titleRows = CType(sheet.Rows(titleStart & GetLocalizedText(12522) & titleEnd), Excel.Range)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             titleRows.Select()
 
             ' Stop if the selection did not end up exactly on the title rows. Screen updating
             ' is turned back on first.
-            If CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, GetLocalizedText(45394), CallType.Get) <> titleRows.Address Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            If CallByName(ExcelTools.ExcelHelper.ExcelApp.Selection, GetLocalizedText(45394), CallType.Get) <> titleRows.Address Then
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 MsgBox(GetLocalizedText(431354), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
@@ -70,8 +70,8 @@ Partial Public Class ToolboxForm2
             ' values before they are copied.
             titleRows.PasteSpecial(Excel.XlPasteType.xlPasteValues, Excel.XlPasteSpecialOperation.xlPasteSpecialOperationNone)
 
-            ExcelBridge.DebugLogSink.CurrentWorkbook = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
-            ExcelBridge.DebugLogSink.CurrentSheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
+            ExcelBridge.DebugLogSink.CurrentWorkbook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
+            ExcelBridge.DebugLogSink.CurrentSheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
             ExcelBridge.DebugLogSink.SheetInfos = Nothing
             ExcelBridge.DebugLogSink.SheetInfos = New ExcelBridge.DebugLogSink.SheetInfo(1) {}
             ExcelBridge.DebugLogSink.SheetInfos(1).Visibility = ExcelBridge.DebugLogSink.SheetVisibility.Value2
@@ -100,13 +100,13 @@ Partial Public Class ToolboxForm2
                 titleRows.Copy(sheet.Rows(insertRow & ResourceLoader.StringResources.GetString(12522) & (insertRow + titleCount - 1)))
             Next
 
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.CutCopyMode = False
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-            CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Cells(1), ResourceLoader.StringResources.GetString(10800), CallType.Method)
+            ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(1), ResourceLoader.StringResources.GetString(10800), CallType.Method)
             ExcelBridge.DebugLogSink.Record(ResourceLoader.StringResources.GetString(431430))
         Catch ex As Exception
             ' Any failure restores the saved application state.
-            ExcelHost.ExcelApplicationAccessor.RestoreState()
+            ExcelTools.ExcelHelper.RestoreState()
         End Try
     End Sub
 End Class

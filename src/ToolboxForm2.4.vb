@@ -8,10 +8,10 @@ Partial Public Class ToolboxForm2
         Try
             ' Turned off so the many single-cell writes below do not redraw the screen. It is set
             ' back only at the end of the success path.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             ' After Workbooks.Add, the new workbook's sheet is the active one.
-            sht = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            sht = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             sht.Range("A1").Value = "序号"
             sht.Range("A2").Value = "图号"
             sht.Range("B2").Value = "零件名称"
@@ -88,11 +88,11 @@ Partial Public Class ToolboxForm2
             sht.Rows("11:15").HorizontalAlignment = Excel.Constants.xlLeft
             sht.Range("A2:G3").Interior.ColorIndex = 19
             sht.Range("A9:G9").Interior.ColorIndex = 20
-            SetGridlinesVisible(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, False)
+            SetGridlinesVisible(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
             sht = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch er As Exception
-            ExcelHost.ExcelApplicationAccessor.ExitApp()
+            ExcelTools.ExcelHelper.ExitApp()
         End Try
     End Sub
 

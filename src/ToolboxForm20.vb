@@ -28,7 +28,7 @@ Public Class ToolboxForm20
     End Function
 
     Private Sub ToolboxForm20_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Location = ExcelHost.ExcelApplicationAccessor.GetCenterLocation(Me)
+        Me.Location = ExcelTools.ExcelHelper.GetCenterLocation(Me)
     End Sub
 
     Private Sub Command2_Click(sender As Object, e As EventArgs) Handles Command2.Click
@@ -59,7 +59,7 @@ Public Class ToolboxForm20
             ' QD is 7 when Check2 is unchecked; then CountA alone decides, so a cell holding 0 or
             ' " " counts as data.
             If QD = 7 Then
-                If ExcelHost.ExcelApplicationAccessor.ExcelApp.WorksheetFunction.CountA(R) = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.CountA(R) = 0 Then
                     rst = False
                 Else
                     rst = True
@@ -101,8 +101,8 @@ Public Class ToolboxForm20
         Dim I As Integer
         Dim Done As Boolean
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            Sht = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            Sht = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             Rg = Nothing
             S = ""
             Done = False
@@ -115,7 +115,7 @@ Public Class ToolboxForm20
             If Not Check1.Checked Then FW = 7
             If Check2.Checked Then QD = 6
             If Not Check2.Checked Then QD = 7
-            With ExcelHost.ExcelApplicationAccessor.ExcelApp
+            With ExcelTools.ExcelHelper.ExcelApp
                 DelRg = Nothing
                 '选定区域
                 If FW1.Checked Then
@@ -136,9 +136,9 @@ Public Class ToolboxForm20
                     BeginRow = Rg.Cells(1).Row
                     ' The end is capped at the sheet's last row, e.g. a selection ending at row
                     ' 500 on a sheet whose data ends at row 120 stops at 120.
-                    EndRow = Math.Min(Rg.Cells(Rg.Cells.Count).Row, ExcelHost.ExcelApplicationAccessor.GetLastRow(Sht, 0))
+                    EndRow = Math.Min(Rg.Cells(Rg.Cells.Count).Row, ExcelTools.ExcelHelper.GetLastRow(Sht, 0))
                     BeginCol = Rg.Cells(1).Column
-                    EndCol = Math.Min(Rg.Cells(Rg.Cells.Count).Column, ExcelHost.ExcelApplicationAccessor.GetLastColumn(Sht))
+                    EndCol = Math.Min(Rg.Cells(Rg.Cells.Count).Column, ExcelTools.ExcelHelper.GetLastColumn(Sht))
                     If HL = 6 Then
                         For I = EndRow To BeginRow Step -1
                             ' FW is 6 when Check1 is checked, and then only the selected columns
@@ -157,7 +157,7 @@ Public Class ToolboxForm20
                                 If DelRg Is Nothing Then
                                     DelRg = Rg.EntireRow
                                 Else
-                                    DelRg = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(DelRg, Rg.EntireRow)
+                                    DelRg = ExcelTools.ExcelHelper.ExcelApp.Union(DelRg, Rg.EntireRow)
                                 End If
                             End If
                         Next
@@ -174,7 +174,7 @@ Public Class ToolboxForm20
                                 If DelRg Is Nothing Then
                                     DelRg = Rg.EntireColumn
                                 Else
-                                    DelRg = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(DelRg, Rg.EntireColumn)
+                                    DelRg = ExcelTools.ExcelHelper.ExcelApp.Union(DelRg, Rg.EntireColumn)
                                 End If
                             End If
                         Next
@@ -193,9 +193,9 @@ Public Class ToolboxForm20
                     End If
                     ExcelBridge.DebugLogSink.SaveRangeForUndo(.ActiveSheet.UsedRange, 4)
                     BeginRow = 1
-                    EndRow = ExcelHost.ExcelApplicationAccessor.GetLastRow(Sht, 0)
+                    EndRow = ExcelTools.ExcelHelper.GetLastRow(Sht, 0)
                     BeginCol = 1
-                    EndCol = ExcelHost.ExcelApplicationAccessor.GetLastColumn(Sht)
+                    EndCol = ExcelTools.ExcelHelper.GetLastColumn(Sht)
                     If HL = 6 Then
                         For I = EndRow To BeginRow Step -1
                             ' Whole rows from 1 to the sheet's last row are tested; the selection
@@ -205,7 +205,7 @@ Public Class ToolboxForm20
                                 If DelRg Is Nothing Then
                                     DelRg = .Rows(I)
                                 Else
-                                    DelRg = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(DelRg, .Rows(I))
+                                    DelRg = ExcelTools.ExcelHelper.ExcelApp.Union(DelRg, .Rows(I))
                                 End If
                             End If
                         Next
@@ -217,7 +217,7 @@ Public Class ToolboxForm20
                                 If DelRg Is Nothing Then
                                     DelRg = .Columns(I)
                                 Else
-                                    DelRg = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(DelRg, .Columns(I))
+                                    DelRg = ExcelTools.ExcelHelper.ExcelApp.Union(DelRg, .Columns(I))
                                 End If
                             End If
                         Next
@@ -231,12 +231,12 @@ Public Class ToolboxForm20
                 If FW3.Checked Then
                     .ScreenUpdating = False
                     ' The whole workbook is saved for undo because several sheets may change.
-                    ExcelBridge.DebugLogSink.SaveWorkbookForUndo(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook, 5)
+                    ExcelBridge.DebugLogSink.SaveWorkbookForUndo(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 5)
                     SetControlsState(True)
                     ProgressBar1.Value = 0
                     ' The bar advances once per worksheet, before that sheet is processed, so it
                     ' reaches Maximum on the last sheet.
-                    ProgressBar1.Maximum = ExcelHost.ExcelApplicationAccessor.ExcelApp.Worksheets.Count
+                    ProgressBar1.Maximum = ExcelTools.ExcelHelper.ExcelApp.Worksheets.Count
                     For Each Sht In .Worksheets
                         ' Reset for each sheet because Union cannot join ranges on different
                         ' sheets, so each sheet's empty rows or columns are deleted before the
@@ -247,9 +247,9 @@ Public Class ToolboxForm20
                         ' ExitCode, and the loop then restores Excel's display settings and stops.
                         Application.DoEvents()
                         If ExitCode Then
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                             Exit Sub
                         End If
                         With Sht
@@ -259,9 +259,9 @@ Public Class ToolboxForm20
                                 MsgBox(.Name & " 工作表受保护，已跳过！", MsgBoxStyle.Information, "EXCEL必备工具箱")
                             Else
                                 BeginRow = 1
-                                EndRow = ExcelHost.ExcelApplicationAccessor.GetLastRow(Sht, 0)
+                                EndRow = ExcelTools.ExcelHelper.GetLastRow(Sht, 0)
                                 BeginCol = 1
-                                EndCol = ExcelHost.ExcelApplicationAccessor.GetLastColumn(Sht)
+                                EndCol = ExcelTools.ExcelHelper.GetLastColumn(Sht)
                                 If HL = 6 Then
                                     For I = EndRow To BeginRow Step -1
                                         If Not HasSJ(.Rows(I), QD) Then
@@ -269,7 +269,7 @@ Public Class ToolboxForm20
                                             If DelRg Is Nothing Then
                                                 DelRg = .Rows(I)
                                             Else
-                                                DelRg = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(DelRg, .Rows(I))
+                                                DelRg = ExcelTools.ExcelHelper.ExcelApp.Union(DelRg, .Rows(I))
                                             End If
                                         End If
                                     Next
@@ -281,7 +281,7 @@ Public Class ToolboxForm20
                                             If DelRg Is Nothing Then
                                                 DelRg = .Columns(I)
                                             Else
-                                                DelRg = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(DelRg, .Columns(I))
+                                                DelRg = ExcelTools.ExcelHelper.ExcelApp.Union(DelRg, .Columns(I))
                                             End If
                                         End If
                                     Next
@@ -308,12 +308,12 @@ Public Class ToolboxForm20
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "EXCEL必备工具箱")
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         End Try
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ExcelHost.ExcelApplicationAccessor.OpenHelp(Me)
+        ExcelTools.ExcelHelper.OpenHelp(Me)
     End Sub
 
 End Class

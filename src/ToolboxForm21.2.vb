@@ -31,10 +31,10 @@ Partial Public Class ToolboxForm21
 
     Private Sub OnInputSubmit(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim inputText As String
-        Me.Owner = ExcelHost.ExcelHelper.GetOwnerForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Val reads only a leading number and gives 0 for empty or non-numeric text, so a missing
         ' value opens the first tab; "2" opens the third.
-        Me.RenameTabControl.SelectedIndex = CInt(Val(ExcelHost.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(473312))))
+        Me.RenameTabControl.SelectedIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(473312))))
         inputText = CStr(ResolveStringValue(GetResourceText(19518)))
         If inputText <> "" Then
             ' Prefill happens only when the entered text equals the GetDefaultValue result;
@@ -52,7 +52,7 @@ Partial Public Class ToolboxForm21
         If _cachedState = False Then
             ' Uses the same key, 473312, that the startup read from, so the tab chosen here is the
             ' one the dialog opens on next time.
-            ExcelHost.ExcelHelper.ShowMessage(CStr(GetResourceText(473312)), CStr(Me.RenameTabControl.SelectedIndex))
+            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceText(473312)), CStr(Me.RenameTabControl.SelectedIndex))
         End If
     End Sub
 End Class

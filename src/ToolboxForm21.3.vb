@@ -39,7 +39,7 @@ Partial Public Class ToolboxForm21
     End Sub
 
     Private Sub HelperButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.ApplyToForm(Me)
+        ExcelTools.ExcelHelper.ApplyToForm(Me)
     End Sub
 
     Private Sub Achk2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -85,7 +85,7 @@ Partial Public Class ToolboxForm21
             End If
             For ii = myl.Count - 1 To 0 Step -1
                 ' This filter is the inverse: names containing the text are dropped.
-                If InStr(ExcelHost.ExcelApplicationAccessor.GetNamePart(myl(ii)), kzmList) > 0 Then
+                If InStr(ExcelTools.ExcelHelper.GetNamePart(myl(ii)), kzmList) > 0 Then
                     myl.RemoveAt(ii)
                 End If
             Next
@@ -105,7 +105,7 @@ Partial Public Class ToolboxForm21
             End If
             For iii = myl.Count - 1 To 0 Step -1 '删除不需要处理的文件
                 ' Both sides are lowercased, so the exact-match Contains below ignores case.
-                kzmItem = LCase(ExcelHost.ExcelApplicationAccessor.RemoveTrailingSegment(myl(iii), False))
+                kzmItem = LCase(ExcelTools.ExcelHelper.RemoveTrailingSegment(myl(iii), False))
                 If Not King.Contains(kzmItem) Then
                     myl.RemoveAt(iii)
                 End If
@@ -122,7 +122,7 @@ Partial Public Class ToolboxForm21
                 Exit Sub
             End If
             For iiii = myl.Count - 1 To 0 Step -1
-                kzmItem = LCase(ExcelHost.ExcelApplicationAccessor.RemoveTrailingSegment(myl(iiii), False))
+                kzmItem = LCase(ExcelTools.ExcelHelper.RemoveTrailingSegment(myl(iiii), False))
                 If King2.Contains(kzmItem) Then
                     myl.RemoveAt(iiii)
                 End If

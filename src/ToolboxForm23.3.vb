@@ -12,7 +12,7 @@ Partial Public Class ToolboxForm23
     End Sub
 
     Friend Shared Sub RunSharedInitializer()
-        ExcelHost.ExcelApplicationAccessor.Initialize()
+        ExcelTools.ExcelHelper.Initialize()
     End Sub
 
 End Class

@@ -96,7 +96,7 @@ Partial Public Class ToolboxForm23
         ListFilesRecursive = _fileList
     End Function
     Private Sub OnAboutClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.ShowAbout(Me)
+        ExcelTools.ExcelHelper.ShowAbout(Me)
     End Sub
     Private Sub OnExitClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_exit.Click
         Me.Close()

@@ -13,7 +13,7 @@ Partial Public Class ToolboxForm24
     Private Sub HandleFormLoad(sender As Object, e As EventArgs)
         ' While _isCancelled is set, these handlers do nothing.
         If _isCancelled = True Then Exit Sub
-        ExcelHost.ExcelApplicationAccessor.ShowMessage(ResourceLoader.StringResources.GetString(342610), CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(342610), CStr(TabControl1.SelectedIndex))
     End Sub
 
     Private Sub CloseForm(sender As Object, e As EventArgs)
@@ -69,8 +69,8 @@ Partial Public Class ToolboxForm24
                 MsgBox(ResourceLoader.StringResources.GetString(359486), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
+                ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             End If
 
             Dim sheet As Worksheet = CType(_selectedRange.Parent, Worksheet)
@@ -81,7 +81,7 @@ Partial Public Class ToolboxForm24
             _selectedRange.Select()
             System.Windows.Forms.Application.DoEvents()
 
-            Dim cellCount As Long = ExcelHost.ExcelApplicationAccessor.CountRangeCells(_selectedRange)
+            Dim cellCount As Long = ExcelTools.ExcelHelper.CountRangeCells(_selectedRange)
             ' Ranges above 10,000 cells need a Yes before generating.
             If cellCount > 10000 Then
                 If MsgBox(ResourceLoader.StringResources.GetString(47432) & cellCount, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, GetResourceObject(3290)) = MsgBoxResult.No Then Exit Sub
@@ -184,7 +184,7 @@ Partial Public Class ToolboxForm24
 
             Dim writeIndex As Integer = 0
             If results.Count > 0 Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 ExcelBridge.DebugLogSink.PrepareRange(_selectedRange, 0)
                 For Each cell As Range In _selectedRange
                     cell.Value = results(writeIndex)
@@ -192,14 +192,14 @@ Partial Public Class ToolboxForm24
                     ' When results run short, the remaining cells are left unwritten.
                     If writeIndex >= results.Count Then Exit For
                 Next
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 ExcelBridge.DebugLogSink.ShowStatus(ResourceLoader.StringResources.GetString(359534))
             End If
             Me.Close()
         Catch ex As Exception
             ' Any failure, including one while screen updating is off, goes through
             ' RestoreExcelState.
-            ExcelHost.ExcelApplicationAccessor.RestoreExcelState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 

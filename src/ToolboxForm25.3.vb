@@ -5,18 +5,18 @@ Partial Public Class ToolboxForm25
 
     Private Sub ProcessSelection(sender As Object, e As EventArgs)
         Try
-            DesktopLocation = ExcelHost.ExcelApplicationAccessor.GetFormLocation(Me)
+            DesktopLocation = ExcelTools.ExcelHelper.GetFormLocation(Me)
             ' The two late-bound values read from the selection are multiplied, and for
             ' whole-number counts the product is 1 only when both are 1, so the first format
             ' is preselected only then.
-            If CallByName(CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, CStr(GetStringResource(317386)), CallType.Get), ResourceLoader.StringResources.GetString(35678), CallType.Get) * CallByName(CallByName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, CStr(GetStringResource(158820)), CallType.Get), ResourceLoader.StringResources.GetString(35678), CallType.Get) = 1 Then
+            If CallByName(CallByName(ExcelTools.ExcelHelper.ExcelApp.Selection, CStr(GetStringResource(317386)), CallType.Get), ResourceLoader.StringResources.GetString(35678), CallType.Get) * CallByName(CallByName(ExcelTools.ExcelHelper.ExcelApp.Selection, CStr(GetStringResource(158820)), CallType.Get), ResourceLoader.StringResources.GetString(35678), CallType.Get) = 1 Then
                 FirstFormatRadio.Checked = True
             End If
             GetTargetCombo(Me).TabIndex = 3
             _isBusy = False
         Catch ex As Exception
             ' Any failure above skips the rest, so _isBusy is not reset here.
-            ExcelHost.ExcelApplicationAccessor.ErrHandle()
+            ExcelTools.ExcelHelper.ErrHandle()
         End Try
     End Sub
 

@@ -53,7 +53,7 @@ Partial Class ToolboxForm25
                         ' Any choice other than the no-rounding one goes through CInt, so it must
                         ' be a whole number of digits.
                         If StrXSW <> ResourceLoader.StringResources.GetString(161594) Then
-                            ResultCell = ExcelHost.ExcelApplicationAccessor.ExcelApp.WorksheetFunction.Round(CDbl(ResultCell), CInt(StrXSW))
+                            ResultCell = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Round(CDbl(ResultCell), CInt(StrXSW))
                         End If
                         TargetCell.Value = ResultCell
                     End If
@@ -77,7 +77,7 @@ Partial Class ToolboxForm25
                 End If
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ResetApplicationState()
+            ExcelTools.ExcelHelper.ResetApplicationState()
         End Try
     End Sub
 #End Region
@@ -151,7 +151,7 @@ Partial Class ToolboxForm25
                 Try
                     ' A single cell is tested directly because SpecialCells on one cell searches
                     ' the whole used range.
-                    If ExcelHost.ExcelApplicationAccessor.CountRangeCells(R) = 1 Then
+                    If ExcelTools.ExcelHelper.CountRangeCells(R) = 1 Then
                         If teshu = True Then
                             If R.Hidden = True Then
                                 Return Nothing
@@ -181,7 +181,7 @@ Partial Class ToolboxForm25
 #End Region
 
     Private Sub OnFormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelHost.ExcelApplicationAccessor.ActivateExcel(Me)
+        ExcelTools.ExcelHelper.ActivateExcel(Me)
     End Sub
 
 End Class

@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm26
         Try
             Dim 位数 As Integer = 0
             Dim 结果 As Decimal = 0
-            Dim xcell As Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim xcell As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             ' Math.Round rounds midpoints to even, so 2.5 becomes 2; the other branch uses Excel
             ' ROUND, which gives 3.
             If _choiceText = "四舍" Then
@@ -66,14 +66,14 @@ Partial Public Class ToolboxForm26
             xcell = Nothing
             Return 结果
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.HandleError()
+            ExcelTools.ExcelHelper.HandleError()
         End Try
         ' Failures return 0, same as a real zero result.
         Return 0
     End Function
 
     Private Sub OnOpenClicked(sender As Object, e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.ShowForm(Me)
+        ExcelTools.ExcelHelper.ShowForm(Me)
     End Sub
 
     Private Sub OnFormLoad(sender As Object, e As EventArgs)

@@ -125,6 +125,6 @@ Partial Public Class ToolboxForm26
     End Sub
 
     Private Sub OnHelpClick(sender As Object, e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.pRvAoHvrsFH(Me)
+        ExcelTools.ExcelHelper.pRvAoHvrsFH(Me)
     End Sub
 End Class

@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm26
         Dim sourceAddress As String
         Dim targetAddress As String
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(BoxInt(47340), MsgBoxStyle.Critical, BoxInt(3290))
                 Exit Sub
             End If
@@ -32,17 +32,17 @@ Partial Public Class ToolboxForm26
             multiple = CDec(CDbl(multipleText))
             cellValue = Nothing
             formulaText = ""
-            app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             If TypeName(app.Selection) <> ResourceLoader.StringResources.GetString(3388) Then
                 MsgBox(ResourceLoader.StringResources.GetString(47386), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            workRange = ExcelHost.ExcelApplicationAccessor.GetUsableRange(CType(app.Selection, Microsoft.Office.Interop.Excel.Range), 7)
+            workRange = ExcelTools.ExcelHelper.GetUsableRange(CType(app.Selection, Microsoft.Office.Interop.Excel.Range), 7)
             If workRange Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(47410), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            cellCount = ExcelHost.ExcelApplicationAccessor.CountRangeCells(workRange)
+            cellCount = ExcelTools.ExcelHelper.CountRangeCells(workRange)
             ' Above 10000 cells, the user must confirm, and the count is appended to the
             ' prompt.
             If cellCount > 10000 Then
@@ -53,8 +53,8 @@ Partial Public Class ToolboxForm26
             ' Keeps the current calculation mode so that it can be restored after the loop.
             ' Manual calculation and no screen updating avoid a recalculation and redraw for
             ' every cell written.
-            calcMode = CInt(ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationManual
+            calcMode = CInt(ExcelTools.ExcelHelper.ExcelApp.Calculation)
+            ExcelTools.ExcelHelper.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationManual
             app.ScreenUpdating = False
             ' Runs before any cell is written.
             ExcelBridge.DebugLogSink.BackupRange(workRange, 0)
@@ -67,11 +67,11 @@ Partial Public Class ToolboxForm26
                 ' _cancelRequested can change before the loop ends.
                 System.Windows.Forms.Application.DoEvents()
                 If Me._cancelRequested Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.Cursor = Microsoft.Office.Interop.Excel.XlMousePointer.xlDefault
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationAutomatic
+                    ExcelTools.ExcelHelper.ExcelApp.Cursor = Microsoft.Office.Interop.Excel.XlMousePointer.xlDefault
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationAutomatic
                     Exit Sub
                 End If
                 cellValue = cell.Value
@@ -79,7 +79,7 @@ Partial Public Class ToolboxForm26
                 ' Text, empty and excluded values are left untouched and never reach the
                 ' write.
                 If Not IsNumeric(cellValue) Then Continue For
-                If ExcelHost.ExcelApplicationAccessor.IsExcludedValue(cellValue) Then Continue For
+                If ExcelTools.ExcelHelper.IsExcludedValue(cellValue) Then Continue For
                 target = cell
                 If writeBeside Then
                     target = cell.Offset(0, 1)
@@ -125,7 +125,7 @@ Partial Public Class ToolboxForm26
     Private Function RoundToMultiple(ByVal a As Decimal, ByVal b As Decimal, ByVal e As Boolean) As Decimal
         Dim g As Decimal = 0
         Try
-            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             If e = False Then
                 g = app.WorksheetFunction.Ceiling(a, b)
             Else

@@ -30,22 +30,22 @@ Partial Public Class ToolboxForm27
         Try
             ' ReleaseResources may set SourceFolder. The form closes only if it is still empty
             ' afterwards.
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
                 ReleaseResources()
-                If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then
+                If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Close()
                     Call New ZCTIP().Show()
                     Exit Sub
                 End If
             End If
-            If ExcelHost.ExcelApplicationAccessor.SourceFolder = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then Exit Sub
 
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("", MsgBoxStyle.Information, "")
                 Exit Sub
             End If
 
-            markColor = CInt(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveCell.Interior.Color)
+            markColor = CInt(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Interior.Color)
             ' -4142 is Excel's xlNone and 16777215 is &HFFFFFF (white). An unfilled or white
             ' active cell gives no mark colour to search for.
             If markColor = -4142 OrElse markColor = 16777215 Then
@@ -61,7 +61,7 @@ Partial Public Class ToolboxForm27
 
             cellCount = 0
             warned = False
-            workbook = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
+            workbook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
             sheetName = ""
             fileName = ""
             currentPath = workbook.FullName
@@ -70,24 +70,24 @@ Partial Public Class ToolboxForm27
             sheet = Nothing
             ' After this call State is read as an array of file paths from index 1 to its
             ' upper bound.
-            ExcelHost.ExcelApplicationAccessor.ScanFolderFiles(RadioFold.Checked, ExportCzmlCheck.Checked, True, currentPath, "", "")
+            ExcelTools.ExcelHelper.ScanFolderFiles(RadioFold.Checked, ExportCzmlCheck.Checked, True, currentPath, "", "")
 
-            If TypeName(ExcelHost.ExcelApplicationAccessor.State) = "" Then
-                If ExcelHost.ExcelApplicationAccessor.State = False Then
+            If TypeName(ExcelTools.ExcelHelper.State) = "" Then
+                If ExcelTools.ExcelHelper.State = False Then
                     Activate()
                     Exit Sub
                 End If
             End If
 
             ' Nothing, or an upper bound of 0, means the scan produced no files.
-            If ExcelHost.ExcelApplicationAccessor.State Is Nothing OrElse UBound(ExcelHost.ExcelApplicationAccessor.State, 1) = 0 Then
+            If ExcelTools.ExcelHelper.State Is Nothing OrElse UBound(ExcelTools.ExcelHelper.State, 1) = 0 Then
                 MsgBox("", MsgBoxStyle.Information, "")
                 Activate()
                 Exit Sub
             End If
 
             SummaryLabel.Text = ""
-            DetailLabel.Text = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Name
+            DetailLabel.Text = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Name
             addressMap = New Dictionary(Of String, String)
             SetControlsEnabled(True)
             ProgressBar1.Value = 0
@@ -101,10 +101,10 @@ Partial Public Class ToolboxForm27
                 ' restores the Excel settings before leaving.
                 Application.DoEvents()
                 If _isClosing Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                     Exit Sub
                 End If
 
@@ -121,9 +121,9 @@ Partial Public Class ToolboxForm27
                             warned = True
                             If MsgBox("", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "") = MsgBoxResult.Yes Then
                                 Close()
-                                ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                                ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                                ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                                ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                                ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                                 Exit Sub
                             End If
                         End If
@@ -143,15 +143,15 @@ Partial Public Class ToolboxForm27
             SummaryLabel.Text = ""
             ' Calculation stays manual, and screen updates and alerts stay off, while the
             ' links are written. Every exit path below puts them back.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = False
+            ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
             ExcelBridge.DebugLogSink.ProcessWorkbook(workbook, 1)
             ProgressBar1.Value = 0
-            ProgressBar1.Maximum = UBound(ExcelHost.ExcelApplicationAccessor.State, 1)
+            ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State, 1)
 
-            For fileIndex = 1 To UBound(ExcelHost.ExcelApplicationAccessor.State, 1)
-                fileName = CStr(ExcelHost.ExcelApplicationAccessor.State(fileIndex))
+            For fileIndex = 1 To UBound(ExcelTools.ExcelHelper.State, 1)
+                fileName = CStr(ExcelTools.ExcelHelper.State(fileIndex))
                 ' The active workbook is in the scanned list too. It is skipped so it never
                 ' links to itself.
                 If fileName <> currentPath Then
@@ -159,10 +159,10 @@ Partial Public Class ToolboxForm27
                     ProgressBar1.Value += 1
                     Application.DoEvents()
                     If _isClosing Then
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
-                        ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                        ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                        ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                        ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                         Exit Sub
                     End If
 
@@ -170,10 +170,10 @@ Partial Public Class ToolboxForm27
                         StatusLabel.Text = sheetName
                         Application.DoEvents()
                         If _isClosing Then
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                            ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                             Exit Sub
                         End If
                         sheet = workbook.Worksheets(sheetName)
@@ -203,7 +203,7 @@ Partial Public Class ToolboxForm27
             Next
 
             SummaryLabel.Text = ""
-            DetailLabel.Text = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Name
+            DetailLabel.Text = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Name
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = addressMap.Keys.Count
             formulaTemplate = ""
@@ -228,10 +228,10 @@ Partial Public Class ToolboxForm27
                 ProgressBar1.Value += 1
                 Application.DoEvents()
                 If _isClosing Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                     Exit Sub
                 End If
 
@@ -244,7 +244,7 @@ Partial Public Class ToolboxForm27
                     If targetRange Is Nothing Then
                         targetRange = area
                     Else
-                        targetRange = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(targetRange, area)
+                        targetRange = ExcelTools.ExcelHelper.ExcelApp.Union(targetRange, area)
                     End If
                 Next
 
@@ -255,10 +255,10 @@ Partial Public Class ToolboxForm27
                     For areaIndex = 1 To targetRange.Areas.Count
                         Application.DoEvents()
                         If _isClosing Then
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
-                            ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                            ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                             Exit Sub
                         End If
                         area = targetRange.Areas(areaIndex)
@@ -290,13 +290,13 @@ Partial Public Class ToolboxForm27
             ' shown.
             ShowMessage("")
             SetControlsEnabled(False)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
             Close()
             MsgBox("", MsgBoxStyle.Information, "")
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ResetExcelState()
+            ExcelTools.ExcelHelper.ResetExcelState()
         End Try
     End Sub
 

@@ -28,14 +28,14 @@ Partial Public Class ToolboxForm28
         Dim m_num3 As Integer
         Try
             Dim rng As Excel.Range = Nothing
-            If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> ResourceLoader.StringResources.MNqA3mNKj59(3388) Then Exit Sub
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            rng = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, Excel.Range)
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> ResourceLoader.StringResources.MNqA3mNKj59(3388) Then Exit Sub
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            rng = CType(ExcelTools.ExcelHelper.ExcelApp.Selection, Excel.Range)
             wks = CType(rng.Parent, Excel.Worksheet)
             ' Limiting the selection to the used range keeps whole-column selections from
             ' visiting every empty row. Intersect gives Nothing when the two ranges do not
             ' overlap, which is checked after the form closes.
-            rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(rng, wks.UsedRange)
+            rng = ExcelTools.ExcelHelper.ExcelApp.Intersect(rng, wks.UsedRange)
             m_str = ""
             m_bln1 = WorkbookOption.Checked
             m_bln2 = ClearFormatCheck.Checked
@@ -86,11 +86,11 @@ Partial Public Class ToolboxForm28
                 Exit Sub
             End If
             ExcelBridge.DebugLogSink.bC6UFO7jcs3(rng, 0)
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             m_bln6 = False
             For Each rng1 In rng
                 y_值 = rng1.Value
-                If ExcelHost.ExcelApplicationAccessor.QP8AopLtIig(y_值) Or TypeName(y_值) = ResourceLoader.StringResources.MNqA3mNKj59(21124) Then Continue For
+                If ExcelTools.ExcelHelper.QP8AopLtIig(y_值) Or TypeName(y_值) = ResourceLoader.StringResources.MNqA3mNKj59(21124) Then Continue For
 
                 If s_str <> "" Then
                     ' Reset for each cell, because only the year-first branch sets it to True.
@@ -244,7 +244,7 @@ Partial Public Class ToolboxForm28
                     ApplyCellFormat(rng1, s_fun, m_num, m_bln1, CDate(n_str), m_bln2, m_bln4)
                 End If
             Next
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ShowMessage(BoxValue(150766))
         Catch ex As Exception
             RunStartupTasks()

@@ -5,7 +5,7 @@ Partial Public Class ToolboxForm28
     Inherits System.Windows.Forms.Form
 
     Private Sub OnExportButtonClick(sender As Object, e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.SubAreaCopy(Me)
+        ExcelTools.ExcelHelper.SubAreaCopy(Me)
     End Sub
 
     ''' <summary>

@@ -28,22 +28,22 @@ Partial Public Class ToolboxForm29
         Dim targetRange As Excel.Range
 
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(GetStringResource(28956), MsgBoxStyle.Information, GetStringResource(3290))
                 Exit Sub
             End If
 
-            targetRange = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet).UsedRange
+            targetRange = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet).UsedRange
 
             ' The selection is cast to Excel.Range below, so its type name is checked before
             ' the cast.
-            If AllRowsRadio.Checked AndAlso TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> GetStringResource(3388) Then
+            If AllRowsRadio.Checked AndAlso TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> GetStringResource(3388) Then
                 MsgBox(GetStringResource(28988), MsgBoxStyle.Information, GetStringResource(3290))
                 Exit Sub
             End If
 
             If AllRowsRadio.Checked Then
-                targetRange = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(targetRange, CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, Excel.Range))
+                targetRange = ExcelTools.ExcelHelper.ExcelApp.Intersect(targetRange, CType(ExcelTools.ExcelHelper.ExcelApp.Selection, Excel.Range))
             End If
 
             ' Intersect returns Nothing when the selection and the used range do not overlap.
@@ -85,7 +85,7 @@ Partial Public Class ToolboxForm29
             End If
 
             processedCells = New List(Of String)
-            app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             blocks = New List(Of Object(,))
             cell = Nothing
 
@@ -108,7 +108,7 @@ Partial Public Class ToolboxForm29
             app.ScreenUpdating = False
             SetControlsEnabled(True)
             ProgressBar1.Value = 0
-            ProgressBar1.Maximum = CInt(ExcelHost.ExcelApplicationAccessor.CountRangeCells(targetRange))
+            ProgressBar1.Maximum = CInt(ExcelTools.ExcelHelper.CountRangeCells(targetRange))
             counter = 0
             cellValue = Nothing
             cellAddress = ""
@@ -125,7 +125,7 @@ Partial Public Class ToolboxForm29
                         ProgressBar1.Value = counter
                         cellValue = block(rowIndex, colIndex)
                         If cellValue Is Nothing Then Continue For
-                        If ExcelHost.ExcelApplicationAccessor.IsErrorValue(cellValue) Then Continue For
+                        If ExcelTools.ExcelHelper.IsErrorValue(cellValue) Then Continue For
                         cellValue = EvaluateFormula(cellValue)
                         If cellValue Is Nothing Then Continue For
 
@@ -188,7 +188,7 @@ Partial Public Class ToolboxForm29
             MsgBox(GetStringResource(29204), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             app = Nothing
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            ExcelTools.ExcelHelper.RestoreApplicationState()
         End Try
     End Sub
 

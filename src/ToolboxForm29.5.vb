@@ -256,7 +256,7 @@ Partial Public Class ToolboxForm29
                 value *= -1
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ReportError()
+            ExcelTools.ExcelHelper.ReportError()
         End Try
 
         Return value

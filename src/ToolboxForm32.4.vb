@@ -10,7 +10,7 @@ Partial Public Class ToolboxForm32
             ' open.
             Me.Hide()
             ' Type 8 makes Excel return a Range reference.
-            Dim XX As Object = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox("请拾取要进行分列的数据区域!", "提示", , Me.Left, Me.Top, , , 8)
+            Dim XX As Object = ExcelTools.ExcelHelper.ExcelApp.InputBox("请拾取要进行分列的数据区域!", "提示", , Me.Left, Me.Top, , , 8)
             Me.Show()
             If TypeName(XX) <> CStr(ToVariant(3388)) Then Exit Sub
             F_Lx = CType(XX, Range)
@@ -22,7 +22,7 @@ Partial Public Class ToolboxForm32
                 Exit Sub
             End If
             Dim Ws_Д As Worksheet = CType(F_Lx.Parent, Worksheet)
-            F_Lx = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(F_Lx, Ws_Д.UsedRange)
+            F_Lx = ExcelTools.ExcelHelper.ExcelApp.Intersect(F_Lx, Ws_Д.UsedRange)
             ' Nothing here means the pick lies wholly outside the used range.
             If F_Lx Is Nothing Then
                 MsgBox(ToVariant(425300), MsgBoxStyle.Information, "提示")
@@ -33,7 +33,7 @@ Partial Public Class ToolboxForm32
             _selectedRange = CType(XX, Range)
             ZDY_Tseries.Text = _selectedRange.Address(False, False, XlReferenceStyle.xlA1)
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.ResetState()
+            ExcelTools.ExcelHelper.ResetState()
         End Try
     End Sub
 

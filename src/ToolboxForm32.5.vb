@@ -13,14 +13,14 @@ Partial Public Class ToolboxForm32
             Dim isSet As Range
             Dim shs As Workbook
             Dim vt As Object
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
             isSet = Nothing
             If ZDY_R2.Checked Then
-                If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) <> ResourceLoader.StringResources.GetString(3388) Then
+                If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> ResourceLoader.StringResources.GetString(3388) Then
                     MsgBox(ResourceLoader.StringResources.GetString(25160), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     Exit Sub
                 End If
-                isSet = ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection
+                isSet = ExcelTools.ExcelHelper.ExcelApp.Selection
                 ' Only the first area is used, widened to whole columns, so a multi-area selection
                 ' contributes just its first block.
                 isSet = isSet.Areas(1).EntireColumn
@@ -35,14 +35,14 @@ Partial Public Class ToolboxForm32
                 MsgBox(ResourceLoader.StringResources.GetString(425388), MsgBoxStyle.Information, ToVariant(3290))
                 Exit Sub
             End If
-            shs = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
-            D_Sheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            shs = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
+            D_Sheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             ' This row number is taken once and reused on every sheet in the multi-sheet modes.
             D_Row = CInt(GetZdyN1(Me).Value)
             Rng = D_Sheet.Rows(D_Row)
             ' Limits the row to the used range; Nothing means the chosen row lies entirely outside
             ' it.
-            Rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(D_Sheet.UsedRange, Rng)
+            Rng = ExcelTools.ExcelHelper.ExcelApp.Intersect(D_Sheet.UsedRange, Rng)
             If Rng Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(425422), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
@@ -56,7 +56,7 @@ Partial Public Class ToolboxForm32
             For iu As Integer = 1 To GetRangeCount(_selectedRange)
                 vt = CallByName(_selectedRange.Cells(iu), CStr(ToVariant(10206)), CallType.Get)
                 If vt IsNot Nothing Then
-                    If Not ExcelHost.ExcelApplicationAccessor.IsErrorValue(vt) Then
+                    If Not ExcelTools.ExcelHelper.IsErrorValue(vt) Then
                         Item = Trim(CStr(vt))
                         If Item <> "" Then
                             If Not t.Contains(Item) Then
@@ -70,7 +70,7 @@ Partial Public Class ToolboxForm32
                 MsgBox(ResourceLoader.StringResources.GetString(425466), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             tmp = ""
             If isSet IsNot Nothing Then
                 ' Relative A1 address with no sheet name, so the same columns are applied on every
@@ -95,12 +95,12 @@ Partial Public Class ToolboxForm32
                 Next
             End If
             ExcelBridge.DebugLogSink.WriteStatus(CStr(ToVariant(425520)))
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ' The dialog closes before the completion message is shown.
             Me.Close()
             MsgBox(ResourceLoader.StringResources.GetString(425540), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.RestoreApplication()
+            ExcelTools.ExcelHelper.RestoreApplication()
         End Try
     End Sub
 

@@ -11,14 +11,14 @@ Partial Public Class ToolboxForm34
         Try
             ' Redrawing is switched off so that the many single-cell writes below do not each
             ' repaint the window. It is switched back on only after the last formatting step.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ' Adding a workbook makes it the active one. That is why the ActiveSheet read on the
             ' next line, and the ActiveWindow used for the gridlines, refer to the new workbook
             ' rather than whatever the user had open. This call must stay before both of them.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
+            ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             ' The cast needs the active sheet to be a worksheet. A chart sheet would raise an
             ' InvalidCastException here, and it would be caught below before any cell is written.
-            Dim sheet As excel.Worksheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, excel.Worksheet)
+            Dim sheet As excel.Worksheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, excel.Worksheet)
             ' Each cell address and each text is looked up by number in the string resources. If a
             ' lookup returns something Range cannot parse, Range throws and the Catch skips every
             ' write after it. Changing a resource entry can therefore move or break the table
@@ -267,10 +267,10 @@ Partial Public Class ToolboxForm34
             ' Gridline display belongs to the window, not to the worksheet. It affects only the
             ' sheet shown in the workbook's active window, so it has to run while the new sheet is
             ' still active.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.DisplayGridlines = False
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
             ' Redrawing is restored only at the end of the successful path, so the finished table
             ' appears in one repaint.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
             ' Every failure ends here, whether from an address Excel cannot parse, a failed cast
             ' or a busy Excel instance. The exception is neither rethrown nor shown. Any cells

@@ -151,7 +151,7 @@ Partial Public Class ToolboxForm34
             ' highlights would mix with the new result.
             sourceSheet.Range(_selectedRange.Cells(headerRows + 1, headerCols + 1), _selectedRange.Cells(_selectedRange.Rows.Count, _selectedRange.Columns.Count)).Interior.ColorIndex = Excel.XlColorIndex.xlColorIndexNone
             targetSheet.Range(_targetRange.Cells(headerRows + 1, headerCols + 1), _targetRange.Cells(_targetRange.Rows.Count, _targetRange.Columns.Count)).Interior.ColorIndex = Excel.XlColorIndex.xlColorIndexNone
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             ' The sender's property picks the mode. Only one of the two branches below runs
             ' per click.
@@ -213,7 +213,7 @@ Partial Public Class ToolboxForm34
                 Next
             End If
 
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
             ResetState()
         End Try

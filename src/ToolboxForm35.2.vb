@@ -29,7 +29,7 @@ Partial Public Class ToolboxForm35
         Dim sourceSheet As Worksheet = Nothing
         Dim helperColumn As Integer = 0
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 Exit Sub
             End If
             If _currentRange Is Nothing Then
@@ -50,7 +50,7 @@ Partial Public Class ToolboxForm35
             sourceSheet = CType(workRange.Parent, Worksheet)
             ' Limits the range to the used area, so a whole-row or whole-column selection does
             ' not scan empty cells.
-            workRange = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(workRange, sourceSheet.UsedRange)
+            workRange = ExcelTools.ExcelHelper.ExcelApp.Intersect(workRange, sourceSheet.UsedRange)
             If sourceSheet.ProtectContents Then
                 MsgBox(GetResourceString(101270), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
@@ -64,7 +64,7 @@ Partial Public Class ToolboxForm35
                 cellValue = CallByName(workRange.Cells(rowIndex, SZ_ComboBox1.SelectedIndex + 1), CStr(GetResourceString(10206)), CallType.Get)
                 ' Error values and values of the excluded type get no key, so their rows keep
                 ' a blank helper cell.
-                If Not ExcelHost.ExcelApplicationAccessor.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
+                If Not ExcelTools.ExcelHelper.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
                     itemText = CStr(cellValue)
                     ' This cleaning must match the cleaning in the second loop exactly, or the
                     ' cleaned text will not be found in orderMap.
@@ -99,10 +99,10 @@ Partial Public Class ToolboxForm35
                 ' duplicates together. For example, a10, a2, a2 gives a2=1 and a10=2.
                 orderMap(sortedValues(index)) = index + 1
             Next
-            lastRow = ExcelHost.ExcelApplicationAccessor.GetLastRow(sourceSheet, 0)
+            lastRow = ExcelTools.ExcelHelper.GetLastRow(sourceSheet, 0)
             lastRow = CInt(NewLateBinding.LateGet(Nothing, GetType(Math), ResourceLoader.StringResources.GetString(12918), New Object() {lastRow, CallByName(workRange.Rows(GetRangeCount(workRange.Rows)), ResourceLoader.StringResources.GetString(12928), CallType.Get)}, Nothing, Nothing, Nothing))
             firstRow = CInt(CallByName(workRange.Rows(1), CStr(GetResourceString(12928)), CallType.Get))
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ExcelBridge.DebugLogSink.PrepareRange(workRange, 0)
             ' When the selection covers every sheet column, a new first column is inserted.
             ' Otherwise it is inserted at the first column of the work range, shifting the
@@ -123,7 +123,7 @@ Partial Public Class ToolboxForm35
             ' orderMap leave the helper cell empty.
             For currentRow = firstRow To endRow
                 cellValue = CallByName(targetSheet.Cells(currentRow, valueColumn), ResourceLoader.StringResources.GetString(10206), CallType.Get)
-                If Not ExcelHost.ExcelApplicationAccessor.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
+                If Not ExcelTools.ExcelHelper.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
                     itemText = CStr(cellValue)
                     If itemText <> "" Then
                         If trimSpaces Then
@@ -144,12 +144,12 @@ Partial Public Class ToolboxForm35
             ' The helper range spans the rows of the selection. It is added to the sort range
             ' when outside it, so keys move with their rows.
             helperRange = targetSheet.Range(targetSheet.Cells(CallByName(_currentRange.Rows(1), ResourceLoader.StringResources.GetString(12928), CallType.Get), helperColumn), targetSheet.Cells(CallByName(_currentRange.Rows(_currentRange.Rows.Count), CStr(GetResourceString(12928)), CallType.Get), helperColumn))
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(_currentRange, helperRange) Is Nothing Then
-                _currentRange = ExcelHost.ExcelApplicationAccessor.ExcelApp.Union(_currentRange, helperRange)
+            If ExcelTools.ExcelHelper.ExcelApp.Intersect(_currentRange, helperRange) Is Nothing Then
+                _currentRange = ExcelTools.ExcelHelper.ExcelApp.Union(_currentRange, helperRange)
             End If
             sourceBook = CType(sourceSheet.Parent, Workbook)
             ' Select only works on the active workbook and sheet.
-            If sourceBook.FullName <> ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.FullName Then
+            If sourceBook.FullName <> ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName Then
                 ActivateWorkbook(sourceBook)
             End If
             sourceSheet.Activate()
@@ -167,13 +167,13 @@ Partial Public Class ToolboxForm35
             CallByName(targetSheet.Columns(helperColumn), CStr(GetResourceString(53062)), CallType.Method)
             ' Cleared so the Catch block cannot delete a column that has already been removed.
             helperColumn = 0
-            If sourceBook.FullName <> ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.FullName Then
+            If sourceBook.FullName <> ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName Then
                 ActivateWorkbook(sourceBook)
             End If
             sourceSheet.Activate()
             _currentRange.Select()
             targetSheet = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             WriteLogEntry(ResourceLoader.StringResources.GetString(101344))
             Me.Close()
             MsgBox(GetResourceString(101362), MsgBoxStyle.Information, GetResourceString(3290))

@@ -13,11 +13,11 @@ Partial Public Class ToolboxForm36
         Dim frm As Form = Me
         ' An owned form stays above its owner and minimizes with it, so this window stays with the
         ' window returned for it.
-        Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerWindow(frm)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(frm)
     End Sub
 
     Private Sub OnFormClosed(sender As Object, e As EventArgs)
-        ExcelHost.ExcelApplicationAccessor.ReleaseForm(Me)
+        ExcelTools.ExcelHelper.ReleaseForm(Me)
     End Sub
 
     Private Sub OnFormClosing(sender As Object, e As EventArgs)

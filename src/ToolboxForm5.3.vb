@@ -18,24 +18,24 @@ Partial Public Class ToolboxForm5
         Dim fileName As String
         Dim book As Excel.Workbook
         Try
-            ExcelApplicationAccessor.LogFeatureUse(RadioFold.Checked, Czml.Checked, True, "", StringResources.GetString(58262), StringResources.GetString(19214))
+            ExcelTools.ExcelHelper.LogFeatureUse(RadioFold.Checked, Czml.Checked, True, "", StringResources.GetString(58262), StringResources.GetString(19214))
             ' State can also be a Boolean, and False closes the dialog before anything runs.
-            If TypeName(ExcelApplicationAccessor.State) = StringResources.GetString(34912) Then
-                If ExcelApplicationAccessor.State = False Then
+            If TypeName(ExcelTools.ExcelHelper.State) = StringResources.GetString(34912) Then
+                If ExcelTools.ExcelHelper.State = False Then
                     Me.Close()
                     Return
                 End If
             End If
             ' State holds the chosen file paths from index 1 to its upper bound, so an upper
             ' bound of 0 means no file was chosen.
-            If ExcelApplicationAccessor.State Is Nothing OrElse UBound(ExcelApplicationAccessor.State, 1) = 0 Then
+            If ExcelTools.ExcelHelper.State Is Nothing OrElse UBound(ExcelTools.ExcelHelper.State, 1) = 0 Then
                 MsgBox(StringResources.GetString(34930), MsgBoxStyle.Information, StringResources.GetString(3290))
                 Me.Close()
                 Return
             End If
 
-            app = ExcelApplicationAccessor.ExcelApp
-            openNames = ExcelApplicationAccessor.GetWorkbookNames()
+            app = ExcelTools.ExcelHelper.ExcelApp
+            openNames = ExcelTools.ExcelHelper.GetWorkbookNames()
             fileName = ""
             book = Nothing
             If GetWorkbooksCount(app.Workbooks) = 0 Then
@@ -68,13 +68,13 @@ Partial Public Class ToolboxForm5
             folder = ""
             dialog = New FolderBrowserDialog
             If CStr(GetMissingArgument()) <> CStr(ReadStoredText(StringResources.GetString(19518))) Then
-                dialog.SelectedPath = ExcelApplicationAccessor.GetLocalizedText(StringResources.GetString(19518))
+                dialog.SelectedPath = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.GetString(19518))
             End If
             dialog.Description = StringResources.GetString(58306)
             dialog.ShowNewFolderButton = True
             If dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 folder = dialog.SelectedPath
-                ExcelApplicationAccessor.ShowMessage(StringResources.GetString(19518), folder)
+                ExcelTools.ExcelHelper.ShowMessage(StringResources.GetString(19518), folder)
             End If
             ' Cancelling the folder dialog returns here, before any Excel setting has been
             ' changed, so there is nothing to restore.
@@ -92,30 +92,30 @@ Partial Public Class ToolboxForm5
             SetControlsEnabled(True)
             ProgressBar2.Value = 0
             ' The bar goes up by one per file, so it reaches this maximum on the last file.
-            ProgressBar2.Maximum = UBound(ExcelApplicationAccessor.State, 1)
-            lastIndex = UBound(ExcelApplicationAccessor.State, 1)
+            ProgressBar2.Maximum = UBound(ExcelTools.ExcelHelper.State, 1)
+            lastIndex = UBound(ExcelTools.ExcelHelper.State, 1)
             For index = 1 To lastIndex
-                fileName = CStr(ExcelApplicationAccessor.State(index))
+                fileName = CStr(ExcelTools.ExcelHelper.State(index))
                 GetProgressBar2(Me).Value += 1
                 ' DoEvents lets a stop request set _hasPendingChange. The loop then restores
                 ' the Excel settings and leaves at once, without the summary or clearing
                 ' State.
                 Application.DoEvents()
                 If _hasPendingChange Then
-                    ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                     Return
                 End If
                 ReadStoredNumber(fileName)
                 ' Workbooks that were open before the export are matched by file name only,
                 ' reused, and left open afterwards.
-                If openNames.Contains(ExcelApplicationAccessor.GetLastPathSegment(fileName)) Then
-                    book = ExcelApplicationAccessor.ExcelApp.Workbooks(ExcelApplicationAccessor.GetLastPathSegment(fileName))
+                If openNames.Contains(ExcelTools.ExcelHelper.GetLastPathSegment(fileName)) Then
+                    book = ExcelTools.ExcelHelper.ExcelApp.Workbooks(ExcelTools.ExcelHelper.GetLastPathSegment(fileName))
                 Else
-                    activeSheet = CType(ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
-                    ExcelApplicationAccessor.IsSheetBlank(activeSheet, True)
-                    book = ExcelApplicationAccessor.ExcelApp.Workbooks.Open(fileName, False)
+                    activeSheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+                    ExcelTools.ExcelHelper.IsSheetBlank(activeSheet, True)
+                    book = ExcelTools.ExcelHelper.ExcelApp.Workbooks.Open(fileName, False)
                 End If
                 ExportShapesOfWorkbook(book, fileType, folder, exportedCount)
                 ' Only workbooks opened by this loop are closed, and they are closed without
@@ -129,9 +129,9 @@ Partial Public Class ToolboxForm5
             app.AskToUpdateLinks = True
             app.DisplayAlerts = True
             SetControlsEnabled(False)
-            ExcelApplicationAccessor.State = Nothing
+            ExcelTools.ExcelHelper.State = Nothing
             Me.Hide()
-            ExcelApplicationAccessor.ExcelApp.CutCopyMode = False
+            ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = False
             If exportedCount <= 0 Then
                 Dim detail As String = CStr(GetIndexedObject(58338))
                 MsgBox(StringResources.GetString(57882) & detail, MsgBoxStyle.Information, GetIndexedObject(3290))
@@ -186,7 +186,7 @@ Partial Public Class ToolboxForm5
         Catch ex As Exception
             ' Errors are handled here, so the caller still closes the workbook and goes on to
             ' the next file.
-            ExcelApplicationAccessor.HandleError()
+            ExcelTools.ExcelHelper.HandleError()
         End Try
     End Sub
 End Class

@@ -32,7 +32,7 @@ Partial Public Class ToolboxForm6
 
     Private Sub OnFormShown(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Shown fires only on the first display, so this runs once per form instance.
-        ExcelHost.ExcelApplicationAccessor.SetOwnerWindow(Me)
+        ExcelTools.ExcelHelper.SetOwnerWindow(Me)
     End Sub
 
     ''' <summary>

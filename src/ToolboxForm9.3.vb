@@ -11,13 +11,13 @@ Partial Public Class ToolboxForm9
         Try
             Call 同时支持按文件夹或所选文件获取所有图片全名函数(RadioFold.Checked, Czml.Checked, True, "", ResourceLoader.StringResources.GetString(37454), ResourceLoader.StringResources.GetString(37476))
 
-            If ExcelHost.ExcelApplicationAccessor.State.GetType.ToString = CStr(LookupString(34912)) AndAlso ExcelHost.ExcelApplicationAccessor.State = False Then
+            If ExcelTools.ExcelHelper.State.GetType.ToString = CStr(LookupString(34912)) AndAlso ExcelTools.ExcelHelper.State = False Then
                 Me.Show()
                 Exit Sub
             End If
 
             ' Index 0 is not a file, so a UBound of 0 means an empty list.
-            If ExcelHost.ExcelApplicationAccessor.State Is Nothing OrElse UBound(ExcelHost.ExcelApplicationAccessor.State, 1) = 0 Then
+            If ExcelTools.ExcelHelper.State Is Nothing OrElse UBound(ExcelTools.ExcelHelper.State, 1) = 0 Then
                 If Not Radiofiles.Checked Then
                     MsgBox(ResourceLoader.StringResources.GetString(34930), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
@@ -27,7 +27,7 @@ Partial Public Class ToolboxForm9
 
             ToggleProgressView(True)
             ProgressBar1.Value = 0
-            ProgressBar1.Maximum = UBound(ExcelHost.ExcelApplicationAccessor.State, 1)
+            ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State, 1)
 
             Dim B As String = ""
             Dim Mwimage As System.Drawing.Image = Nothing
@@ -36,17 +36,17 @@ Partial Public Class ToolboxForm9
             Dim 会话访问时间 As Date = Nothing
             Dim 会话回话时间 As Date = Nothing
 
-            For k = 1 To UBound(ExcelHost.ExcelApplicationAccessor.State, 1)
-                B = CStr(ExcelHost.ExcelApplicationAccessor.State(k))
+            For k = 1 To UBound(ExcelTools.ExcelHelper.State, 1)
+                B = CStr(ExcelTools.ExcelHelper.State(k))
                 ProgressBar1.Value += 1
                 ' DoEvents lets a stop request set 执行中 between files. Files already rewritten stay
                 ' changed.
                 Application.DoEvents()
 
                 If 执行中 Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                     Exit Sub
                 End If
 
@@ -78,13 +78,13 @@ Partial Public Class ToolboxForm9
             Next
 
             ToggleProgressView(False)
-            ExcelHost.ExcelApplicationAccessor.State = Nothing
+            ExcelTools.ExcelHelper.State = Nothing
             Me.Close()
             MsgBox(String.Format(ResourceLoader.StringResources.GetString(37500), MsgBoxStyle.Information, LookupString(3290)))
 
         Catch ex As Exception
             ' Any error ends the run and restores the Excel settings.
-            ExcelHost.ExcelApplicationAccessor.RestoreExcelSettings()
+            ExcelTools.ExcelHelper.RestoreExcelSettings()
         End Try
     End Sub
 

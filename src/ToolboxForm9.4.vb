@@ -13,15 +13,15 @@ Partial Public Class ToolboxForm9
             同时支持按文件夹或所选文件获取所有图片全名函数(GetRadioFold(Me).Checked, Czml.Checked, True, "", LookupString(37454), LookupString(37476))
             ' State does not always hold an array. When its type name matches this string and
             ' it equals False, the form closes and nothing is written.
-            If TypeName(ExcelHost.ExcelApplicationAccessor.State) = CStr(LookupString(34912)) Then
-                If ExcelHost.ExcelApplicationAccessor.State = False Then
+            If TypeName(ExcelTools.ExcelHelper.State) = CStr(LookupString(34912)) Then
+                If ExcelTools.ExcelHelper.State = False Then
                     Me.Close()
                     Exit Sub
                 End If
             End If
             ' File paths sit at indexes 1 to UBound and index 0 is never read, so an upper
             ' bound of 0 means there are no files to list.
-            If ExcelHost.ExcelApplicationAccessor.State Is Nothing OrElse UBound(ExcelHost.ExcelApplicationAccessor.State) = 0 Then
+            If ExcelTools.ExcelHelper.State Is Nothing OrElse UBound(ExcelTools.ExcelHelper.State) = 0 Then
                 If Not GetRadiofiles(Me).Checked Then
                     MsgBox(LookupString(34930), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
@@ -30,11 +30,11 @@ Partial Public Class ToolboxForm9
             End If
             ' Worksheets.Add below needs an active workbook, so one is created when none is
             ' open.
-            If GetWorkbookCount(ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks) = 0 Then
-                ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Add()
+            If GetWorkbookCount(ExcelTools.ExcelHelper.ExcelApp.Workbooks) = 0 Then
+                ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             End If
 
-            Dim ws As Excel.Worksheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Worksheets.Add()
+            Dim ws As Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Add()
             Dim row As Integer = 0
             Dim filePath As String = ""
             Dim info As IO.FileInfo = Nothing
@@ -49,9 +49,9 @@ Partial Public Class ToolboxForm9
             GetProgressBar1(Me).Value = 0
             ' Value starts at 0 and rises by one per file, so it reaches Maximum exactly on
             ' the last file.
-            ProgressBar1.Maximum = UBound(ExcelHost.ExcelApplicationAccessor.State)
+            ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State)
             ' Screen updating is turned back on after the loop and also in the cancel branch.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             CallByName(ws.Cells(1, 1), ResourceLoader.StringResources.GetString(10206), CallType.Let, ResourceLoader.StringResources.GetString(37546))
             CallByName(ws.Cells(1, 2), ResourceLoader.StringResources.GetString(10206), CallType.Let, LookupString(37556))
@@ -87,16 +87,16 @@ Partial Public Class ToolboxForm9
             CallByName(ws.Columns(LookupString(37880)), ResourceLoader.StringResources.GetString(9834), CallType.Let, Excel.Constants.xlCenter)
             ws.Rows.RowHeight = 20
 
-            For i As Integer = 1 To UBound(ExcelHost.ExcelApplicationAccessor.State)
-                filePath = CStr(ExcelHost.ExcelApplicationAccessor.State(i))
+            For i As Integer = 1 To UBound(ExcelTools.ExcelHelper.State)
+                filePath = CStr(ExcelTools.ExcelHelper.State(i))
                 ProgressBar1.Value += 1
                 ' DoEvents lets a click on the stop control run, so CancelRequested can change
                 ' between files. Rows written before a stop stay on the sheet.
                 Application.DoEvents()
                 If CancelRequested Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                     Exit Sub
                 End If
                 ' Row 1 holds the headers, so file i goes on row i + 1. For example, the first
@@ -167,18 +167,18 @@ Partial Public Class ToolboxForm9
             ws.Range(LookupString(37908)).Interior.ColorIndex = 19
             ' The borders run from the header row down to the last data row. With 5 files,
             ' UBound is 5, so the range covers rows 1 to 6.
-            ws.Range(ResourceLoader.StringResources.GetString(37922) & CStr(UBound(ExcelHost.ExcelApplicationAccessor.State) + 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
-            SetDisplayGridlines(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, False)
+            ws.Range(ResourceLoader.StringResources.GetString(37922) & CStr(UBound(ExcelTools.ExcelHelper.State) + 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+            SetDisplayGridlines(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
             ' The split is set first so that freezing panes keeps the first two columns and
             ' the header row in view.
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow.SplitColumn = 2
-            SetSplitRow(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, 1)
-            SetFreezePanes(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWindow, True)
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.SplitColumn = 2
+            SetSplitRow(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, 1)
+            SetFreezePanes(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, True)
             ws = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ToggleProgressView(False)
             ' Clearing State means the next run starts from a new selection.
-            ExcelHost.ExcelApplicationAccessor.State = Nothing
+            ExcelTools.ExcelHelper.State = Nothing
             Me.Hide()
             MsgBox(String.Format(ResourceLoader.StringResources.GetString(37934), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290)))
         Catch ex As Exception

@@ -57,7 +57,7 @@ Partial Public Class ToolboxForm9
             f.Text = ""
             f.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.BugMessage()
+            ExcelTools.ExcelHelper.BugMessage()
         End Try
     End Sub
 End Class

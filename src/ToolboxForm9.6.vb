@@ -23,11 +23,11 @@ Partial Public Class ToolboxForm9
         Dim tempFile As String
         Dim header As Object
         Try
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(LookupString(37984), MsgBoxStyle.Information, LookupString(3290))
                 Exit Sub
             End If
-            sheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
+            sheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
             targetSheet = sheet
 
             header = Nothing
@@ -52,7 +52,7 @@ Partial Public Class ToolboxForm9
                 Exit Sub
             End If
 
-            lastRow = ExcelHost.ExcelApplicationAccessor.GetLastRow(sheet, 0)
+            lastRow = ExcelTools.ExcelHelper.GetLastRow(sheet, 0)
             photoPath = ""
             tempFile = Trim(CStr(LookupString(38106))) & CStr(LookupString(38118))
             photo = Nothing
@@ -74,9 +74,9 @@ Partial Public Class ToolboxForm9
                 ' This lets the stop button's click run between rows.
                 Application.DoEvents()
                 If stopRequested Then
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.DisplayAlerts = True
-                    ExcelHost.ExcelApplicationAccessor.ExcelApp.AskToUpdateLinks = True
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+                    ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
                     Exit Sub
                 End If
 
@@ -134,13 +134,13 @@ Partial Public Class ToolboxForm9
             Next
 
             targetSheet = Nothing
-            ExcelHost.ExcelApplicationAccessor.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             Call ToggleProgressView(False)
             Me.Refresh()
             MsgBox(String.Format(CStr(LookupString(38174)), MsgBoxStyle.Information, LookupString(3290)))
         Catch ex As Exception
             ' Any failure restores Excel's state. Photos already rewritten stay changed.
-            ExcelHost.ExcelApplicationAccessor.RestoreExcelState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 

@@ -21,22 +21,22 @@ Partial Public Class VlookupDialog
 
     Private Sub ShowTabStatus(sender As Object, e As EventArgs)
         If Not 是否点击标识 Then
-            ExcelHost.ExcelApplicationAccessor.ShowMessage(CStr(GetResourceByIndex(30990)), CStr(TabControl1.TabIndex))
+            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceByIndex(30990)), CStr(TabControl1.TabIndex))
         End If
     End Sub
 
     Private Sub CaptureSelection(sender As Object, e As EventArgs)
         Try
-            Me.Owner = ExcelHost.ExcelApplicationAccessor.GetOwnerForm(Me)
+            Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
             Dim 目标数据区域 As Excel.Range = Nothing
-            If TypeName(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection) = CStr(GetResourceByIndex(3388)) Then
-                目标数据区域 = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.Selection, Excel.Range)
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) = CStr(GetResourceByIndex(3388)) Then
+                目标数据区域 = CType(ExcelTools.ExcelHelper.ExcelApp.Selection, Excel.Range)
                 ' A multi-area selection keeps only its first area.
                 _headerRange = 目标数据区域.Areas(1)
                 TxtR1.Text = _headerRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
             End If
             ' Val gives 0 for text that is not numeric.
-            TabControl1.TabIndex = CInt(Val(ExcelHost.ExcelApplicationAccessor.GetLocalizedText(CStr(GetResourceByIndex(30990)))))
+            TabControl1.TabIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceByIndex(30990)))))
             是否点击标识 = False
         Catch ex As Exception
             InitializeToolbox()
@@ -50,14 +50,14 @@ Partial Public Class VlookupDialog
     Private Sub RunLookup2(sender As Object, e As EventArgs)
         Try
             Me.Hide()
-            Dim elect As Excel.Worksheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
-            Dim appToCheck31124 As Excel.Workbook = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
+            Dim elect As Excel.Worksheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+            Dim appToCheck31124 As Excel.Workbook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
             Dim temp32RangeIsC As Object = Nothing
             Dim range2getColumnCount As Excel.Range = Nothing
 
             ' Type 8 makes Excel ask for a cell reference. The dialog is hidden first so the
             ' sheet can be clicked.
-            temp32RangeIsC = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox(ResourceLoader.StringResources.GetString(31026), ResourceLoader.StringResources.GetString(3290), , Me.Left, Me.Top, , , 8)
+            temp32RangeIsC = ExcelTools.ExcelHelper.ExcelApp.InputBox(ResourceLoader.StringResources.GetString(31026), ResourceLoader.StringResources.GetString(3290), , Me.Left, Me.Top, , , 8)
 
             If TypeName(temp32RangeIsC) = CStr(GetResourceByIndex(3388)) Then
                 ' Only the first item of the reply is kept, read late-bound with index 1.
@@ -75,7 +75,7 @@ Partial Public Class VlookupDialog
                 ' Trimming to the used range keeps whole-column picks small. For example, A:D
                 ' with data in rows 1 to 50 becomes A1:D50. Nothing is returned when the pick
                 ' lies outside the used range.
-                range2getColumnCount = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(range2getColumnCount, parentSheet.UsedRange)
+                range2getColumnCount = ExcelTools.ExcelHelper.ExcelApp.Intersect(range2getColumnCount, parentSheet.UsedRange)
 
                 If range2getColumnCount Is Nothing Then
                     MsgBox(ResourceLoader.StringResources.GetString(31124), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
@@ -92,10 +92,10 @@ Partial Public Class VlookupDialog
 
                 ' Picking a range in the prompt can switch the active workbook or sheet, so
                 ' the ones active before the prompt are brought back.
-                If Not ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook.Equals(appToCheck31124) Then
+                If Not ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Equals(appToCheck31124) Then
                     CType(appToCheck31124, Excel._Workbook).Activate()
                 End If
-                If Not elect.Equals(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet) Then
+                If Not elect.Equals(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet) Then
                     CType(elect, Excel._Worksheet).Activate()
                 End If
 
@@ -113,7 +113,7 @@ Partial Public Class VlookupDialog
         Try
             Me.Hide()
             Dim TEMP As Object = Nothing
-            TEMP = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox(CStr(GetResourceByIndex(31162)), GetResourceByIndex(3290), , Me.Left, Me.Top, , , 8)
+            TEMP = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetResourceByIndex(31162)), GetResourceByIndex(3290), , Me.Left, Me.Top, , , 8)
             If TypeName(TEMP) <> ResourceLoader.StringResources.GetString(3388) Then
                 Me.Show()
                 Return
@@ -122,7 +122,7 @@ Partial Public Class VlookupDialog
             TxtR1.Text = _headerRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
             Me.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.RestoreState()
+            ExcelTools.ExcelHelper.RestoreState()
         End Try
     End Sub
 

@@ -24,10 +24,10 @@ Partial Public Class VlookupDialog
             Rng = Nothing
             ' The book and sheet are captured before the prompt because picking can activate
             ' another one; both are restored at the end.
-            Mysheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
-            DataBook = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
+            Mysheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+            DataBook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
             ' Type 8 makes Excel's InputBox return a cell reference as a Range.
-            SelObj = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox("请选择数据源列（整列）", "请选择数据源", , Me.Left, Me.Top, , , 8)
+            SelObj = ExcelTools.ExcelHelper.ExcelApp.InputBox("请选择数据源列（整列）", "请选择数据源", , Me.Left, Me.Top, , , 8)
             If TypeName(SelObj) <> "" Then
                 Me.Show()
                 Exit Sub
@@ -51,7 +51,7 @@ Partial Public Class VlookupDialog
             End If
             ' Intersect trims the pick to used rows, e.g. C:C with used range A1:F200 gives
             ' C1:C200; outside it the result is Nothing.
-            Rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(Rng, ShtTmp.UsedRange)
+            Rng = ExcelTools.ExcelHelper.ExcelApp.Intersect(Rng, ShtTmp.UsedRange)
             If Rng Is Nothing Then
                 MsgBox("未选择范围", MsgBoxStyle.Information, "请选择数据源")
                 Me.Show()
@@ -62,16 +62,16 @@ Partial Public Class VlookupDialog
             ' Relative form without dollar signs, e.g. "C1:C200".
             Me.txtR2.Text = _firstRange.Address(False, False)
 
-            If Not ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook Is DataBook Then
+            If Not ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is DataBook Then
                 CType(DataBook, Excel._Workbook).Activate()
             End If
 
-            If Not Mysheet Is ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet Then
+            If Not Mysheet Is ExcelTools.ExcelHelper.ExcelApp.ActiveSheet Then
                 CType(Mysheet, Excel._Worksheet).Activate()
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.CatchEx()
+            ExcelTools.ExcelHelper.CatchEx()
         End Try
     End Sub
 
@@ -88,9 +88,9 @@ Partial Public Class VlookupDialog
             Me.Hide()
             SelObj = Nothing
             Rng = Nothing
-            Mysheet = CType(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet, Excel.Worksheet)
-            DataBook = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook
-            SelObj = ExcelHost.ExcelApplicationAccessor.ExcelApp.InputBox("请选择数据源列（整列）", "请选择数据源", , Me.Left, Me.Top, , , 8)
+            Mysheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+            DataBook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
+            SelObj = ExcelTools.ExcelHelper.ExcelApp.InputBox("请选择数据源列（整列）", "请选择数据源", , Me.Left, Me.Top, , , 8)
             If TypeName(SelObj) <> "" Then
                 Me.Show()
                 Exit Sub
@@ -108,7 +108,7 @@ Partial Public Class VlookupDialog
             If Rng.Rows.Count = 1 Then
                 Rng = Rng.EntireColumn
             End If
-            Rng = ExcelHost.ExcelApplicationAccessor.ExcelApp.Intersect(Rng, ShtTmp.UsedRange)
+            Rng = ExcelTools.ExcelHelper.ExcelApp.Intersect(Rng, ShtTmp.UsedRange)
             If Rng Is Nothing Then
                 MsgBox("未选择范围", MsgBoxStyle.Information, "请选择数据源")
                 Me.Show()
@@ -118,16 +118,16 @@ Partial Public Class VlookupDialog
             _resultRange = Rng
             Me.txtR3.Text = _resultRange.Address(False, False)
 
-            If Not ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook Is DataBook Then
+            If Not ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is DataBook Then
                 CType(DataBook, Excel._Workbook).Activate()
             End If
 
-            If Not Mysheet Is ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet Then
+            If Not Mysheet Is ExcelTools.ExcelHelper.ExcelApp.ActiveSheet Then
                 CType(Mysheet, Excel._Worksheet).Activate()
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.CatchEx()
+            ExcelTools.ExcelHelper.CatchEx()
         End Try
     End Sub
 
