@@ -77,7 +77,7 @@ Partial Public Class About
             End If
         Catch ex As Exception
             If Err.Number <> 0 Then
-                ExcelHelper.HandleError()
+                ExcelHelper.MsgErr()
             End If
         End Try
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class About
             End If
         Catch ex As Exception
             If Err.Number <> 0 Then
-                ExcelHelper.HandleError()
+                ExcelHelper.MsgErr()
             End If
         End Try
     End Sub
@@ -125,7 +125,7 @@ Partial Public Class About
         Try
             System.Diagnostics.Process.Start("")
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -63,7 +63,7 @@ Partial Public Class BatchOptionsForm
                 ResultTextBox.Text = result
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ClearSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public Class BatchOptionsForm
                 End If
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ClearSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -44,7 +44,7 @@ Public Class CommentFormatForm
             ' saved.
             isLoading = False
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -152,7 +152,7 @@ ByVal autoFit As Boolean) As Boolean
             txf.AutoSize = autoFit
         Catch ex As System.Exception
             ' Errors are reported per comment, so one failure does not stop the loop.
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return True
     End Function

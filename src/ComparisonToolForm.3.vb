@@ -105,7 +105,7 @@ Partial Public Class ComparisonToolForm
             IO.File.WriteAllText(outPath, NewData, System.Text.Encoding.GetEncoding(ResourceLoader.StringResources.GetString(11902)))
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -51,7 +51,7 @@ Partial Public Class ComparisonToolForm
             c.DrawRectangle(Pens.Red, rect)
             c.Dispose()
         Catch xxx As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
 
         End Try
 
@@ -86,7 +86,7 @@ Partial Public Class ComparisonToolForm
             c.Dispose()
             girdpen1.Dispose()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
 
 
         End Try

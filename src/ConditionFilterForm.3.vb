@@ -71,7 +71,7 @@ Partial Class ConditionFilterForm
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowErrorMessage()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -80,7 +80,7 @@ Partial Class ConditionFilterForm
             ' The task run is chosen by the clicked control's Name.
             RunWorksheetTask(CStr(sender.Name))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowErrorMessage()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -166,7 +166,7 @@ Public Class ConverterForm
             Me.Close()
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelObjects()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -268,7 +268,7 @@ Public Class ConverterForm
             End If
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelObjects()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -319,7 +319,7 @@ Public Class ConverterForm
             End If
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelObjects()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return result

@@ -50,7 +50,7 @@ Partial Public Class CsvImportForm
         Catch ex As Exception
             ' A failure here skips the remaining steps, so later lists and the marker may stay
             ' unset.
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

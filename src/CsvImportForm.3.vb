@@ -81,7 +81,7 @@ Partial Public Class CsvImportForm
             End If
         Catch ex As Exception
             ' Any failure ends the merge with no message.
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

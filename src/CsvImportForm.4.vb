@@ -169,7 +169,7 @@ Partial Public Class CsvImportForm
         Catch ex As Exception
             ' Any failure, such as an unreadable file or an Excel error, ends here with no message
             ' to the user.
-            ExcelHelper.RestoreAppState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -131,7 +131,7 @@ Public Class DBHZ
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
             MsgBox(ResourceLoader.StringResources.GetString(510536), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetExcelState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click

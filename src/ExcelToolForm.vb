@@ -209,7 +209,7 @@ Public Class ExcelToolForm
             End If
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
     ''' <summary>
@@ -240,7 +240,7 @@ Public Class ExcelToolForm
             wks.Cells(5, 4).Value = "这是组合框"
             wks = Nothing
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

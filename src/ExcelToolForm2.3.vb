@@ -25,7 +25,7 @@ Partial Public Class ExcelToolForm2
             g.Dispose()
             p1.Dispose()
         Catch ex As Exception
-            ExcelHelper.ErrorX()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolForm2
             g.DrawRectangle(Pens.Red, rc)
             g.Dispose()
         Catch ex As Exception
-            ExcelHelper.ErrorX()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -53,7 +53,7 @@ Partial Public Class ExcelToolForm2
                 LoadGridFile(文件路径)
             End If
         Catch ex As Exception
-            ExcelHelper.ErrorX()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ Partial Public Class ExcelToolForm2
                 MsgBox("没有可导出的数据", MsgBoxStyle.Information, "信息")
             End If
         Catch ex As Exception
-            ExcelHelper.ErrorX()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolForm2
                 MsgBox("没有可保存的数据", MsgBoxStyle.Information, "信息")
             End If
         Catch ex As Exception
-            ExcelHelper.ErrorX()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

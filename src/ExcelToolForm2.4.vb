@@ -63,7 +63,7 @@ Partial Public Class ExcelToolForm2
 			Next
 			da = Nothing
 		Catch ex As Exception
-			ExcelTools.ExcelHelper.ClearError()
+			ExcelTools.ExcelHelper.MsgErr()
 		End Try
 	End Sub
 

@@ -504,7 +504,7 @@ Partial Public Class ExcelToolForm2
         Catch ex As Exception
             ' Any exception ends the whole run, and RestoreExcelState is the only cleanup on
             ' this path.
-            ExcelHelper.RestoreExcelState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

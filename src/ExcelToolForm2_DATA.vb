@@ -630,7 +630,7 @@ Partial Public Class ExcelToolForm2
             Me.Refresh()
         Catch ex As Exception
             ' Any exception ends the run without a message. ResetExcelState restores Excel.
-            ExcelHelper.ResetExcelState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

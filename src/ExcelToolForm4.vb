@@ -42,7 +42,7 @@ Public Class ExcelToolForm4
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.MsgError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -297,7 +297,7 @@ Partial Public Class ExcelToolboxForm
             MsgBox("", MsgBoxStyle.Information, "")
             WKS合并.Activate()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -62,7 +62,7 @@ Partial Public Class ExcelToolboxForm
             ' keeps its previous value.
             _isPaused = False
         Catch ex As Exception
-            ExcelHelper.ClearState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxForm10
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.记录要排查的错误()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

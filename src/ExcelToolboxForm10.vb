@@ -268,7 +268,7 @@ Partial Public Class ExcelToolboxForm10
             If frm进度 IsNot Nothing Then
                 frm进度.Close()
             End If
-            ExcelHelper.RestoreApplicationState()
+            ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm11
                 r.Instance(Me)
                 r.Show()
             Catch ex As Exception
-                ExcelTools.ExcelHelper.ResetExcelState()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub
@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxForm11
                 o.Instance(Me)
                 o.Show()
             Catch ex As Exception
-                ExcelTools.ExcelHelper.ResetExcelState()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub

@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm11
             Catch ex As Exception
                 ' Any failure inside the export just calls RestoreApplication, with no message
                 ' and no commit.
-                ExcelTools.ExcelHelper.RestoreApplication()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         Else
             Dim helpDialog As New StatusReporter

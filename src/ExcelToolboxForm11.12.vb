@@ -156,7 +156,7 @@ Partial Public Class ExcelToolboxForm11
             End If
         Catch ex As Exception
             ' Any exception ends the run here with no message to the user.
-            ExcelTools.ExcelHelper.RestoreApplication()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

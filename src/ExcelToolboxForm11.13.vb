@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm11
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

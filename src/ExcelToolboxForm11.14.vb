@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm11
             End If
         Catch ex As Exception
             ' If the workbook loop throws, ScreenUpdating is still False when this runs.
-            ExcelTools.ExcelHelper.RestoreExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -117,7 +117,7 @@ Partial Public Class ExcelToolboxForm11
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

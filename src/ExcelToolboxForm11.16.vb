@@ -87,7 +87,7 @@ Partial Public Class ExcelToolboxForm11
             optionsForm.Instance(Me)
             optionsForm.ShowDialog()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -89,7 +89,7 @@ Partial Public Class ExcelToolboxForm11
 
             MsgBox(String.Format(ResourceStrings.StringTable.GetString(545722), Result), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -129,7 +129,7 @@ Partial Public Class ExcelToolboxForm11
                 Next
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return Z

@@ -87,7 +87,7 @@ Partial Public Class ExcelToolboxForm11
         Catch ex As Exception
             ' Any failure in the three passes ends here; no message is shown and the application
             ' state is restored.
-            Call ExcelTools.ExcelHelper.RestoreApplicationState()
+            Call ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm11
                 Call .Show()
             End With
         Catch ex As Exception
-            Call ExcelTools.ExcelHelper.RestoreApplicationState()
+            Call ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

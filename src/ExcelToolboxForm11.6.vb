@@ -27,7 +27,7 @@ Partial Public Class ExcelToolboxForm11
             fkf.Show()
         Catch ex As Exception
             ' If the failure comes after Hide, this dialog stays hidden.
-            ExcelTools.ExcelHelper.ResetAfterError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm11
             YSJS.Instance(Me)
             YSJS.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetAfterError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -25,7 +25,7 @@ Partial Public Class ExcelToolboxForm11
             thisF.Instance(Me)
             thisF.ShowDialog()
         Catch ex As Exception
-            ExcelHelper.ReportError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -78,7 +78,7 @@ Partial Public Class ExcelToolboxForm11
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelHelper.ReportError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -130,7 +130,7 @@ Partial Public Class ExcelToolboxForm11
             thisF.Instance(Me)
             thisF.ShowDialog()
         Catch ex As Exception
-            ExcelHelper.ReportError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

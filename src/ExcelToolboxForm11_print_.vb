@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxForm11
         Catch ex As Exception
             ' Any failure while building or showing the form only restores the Excel window;
             ' nothing is reported.
-            ExcelTools.ExcelHelper.RestoreExcelWindow()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxForm11
                 deleteDialog.Instance(Me)
                 deleteDialog.Show()
             Catch ex As Exception
-                ExcelTools.ExcelHelper.RestoreExcelWindow()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxForm11
                 actionForm.Instance(Me)
                 actionForm.Show()
             Catch ex As Exception
-                ExcelTools.ExcelHelper.RestoreExcelWindow()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub

@@ -334,7 +334,7 @@ Partial Public Class ExcelToolboxForm12
                     WB.Sheets(i).Name = oldNames(i)
                 End If
             Next
-            ExcelTools.ExcelHelper.RestoreState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         ' The header adds the path only for a saved workbook.
         If errInfo <> "" Then

@@ -128,7 +128,7 @@ Partial Public Class ExcelToolboxForm15
                 b = Chr(&HFF) & b
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolboxForm15
             GetListItems(GetListMain(Me)).Add(n)
             Me.List1.SelectedIndex = GetListMain(Me).Items.Count - 1
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm16
         Catch ex As Exception
             ' After this message the function ends without a Return, so a failed check yields
             ' False.
-            ExcelTools.ExcelHelper.ShowErrorMessage()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Function
@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxForm16
         Catch ex As Exception
             ' The form is disabled while the message shows and enabled again afterwards.
             enableControls(Me, False)
-            ExcelTools.ExcelHelper.ShowErrorMessage()
+            ExcelTools.ExcelHelper.MsgErr()
             enableControls(Me, True)
         End Try
     End Sub
@@ -67,7 +67,7 @@ Partial Public Class ExcelToolboxForm16
             KeyTextBox.Text = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value)
         Catch ex As Exception
             enableControls(Me, False)
-            ExcelTools.ExcelHelper.ShowErrorMessage()
+            ExcelTools.ExcelHelper.MsgErr()
             enableControls(Me, True)
         End Try
     End Sub
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxForm16
             DescriptionTextBox.Text = Format(Val(PathTextBox.Text) - Val(KeyTextBox.Text), CStr(GetIndexedItem(11434)))
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowErrorMessage()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -99,7 +99,7 @@ Partial Public Class ExcelToolboxForm17
             ExcelBridge.DebugLogSink.WriteLog(CStr(BoxInt(338288)))
         Catch ex As Exception
             ' The error is not shown. Only RestoreApplication runs.
-            ExcelTools.ExcelHelper.RestoreApplication()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxForm17
         Catch ex As Exception
             ' Cells written before the error keep their new values; only the application state
             ' is reset.
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

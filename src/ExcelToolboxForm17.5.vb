@@ -174,7 +174,7 @@ Partial Public Class ExcelToolboxForm17
             End If
         Catch wer As Exception
             ' On error the result built so far is returned, possibly "".
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return result
     End Function
@@ -200,7 +200,7 @@ Partial Public Class ExcelToolboxForm17
                 S = Strings.Right(S, Len(S) - (f - 1) - Len(DJF))
             Loop
         Catch ex2 As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return t
     End Function
@@ -214,7 +214,7 @@ Partial Public Class ExcelToolboxForm17
                 DJF = ResourceStrings.StringTable.GetString(5236)
                 DC_example.Text = TransformText(S, DJF)
             Catch ex As Exception
-                ExcelTools.ExcelHelper.ReportError()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub

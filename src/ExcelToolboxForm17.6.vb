@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxForm17
             LB_example.Text = ConvertFormulaNotation(zttxt)
         Catch GH As Exception
             ' Any failure is only reported, and the example label keeps its previous text.
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 #End Region

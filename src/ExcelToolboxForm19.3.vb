@@ -149,7 +149,7 @@ Partial Public Class ExcelToolboxForm19
             End If
 
         Catch ex As Exception
-            ExcelHelper.MyError()
+            ExcelHelper.MsgErr()
 
         End Try
 

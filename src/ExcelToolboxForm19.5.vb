@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxForm19
 
         Catch ex As Exception
             ' Any failure ends here without a message to the user.
-            ExcelTools.ExcelHelper.RestoreState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 #End Region

@@ -77,7 +77,7 @@ Public Class ExcelToolboxForm20
                 MsgBox("宋体全角统一完成", MsgBoxStyle.Information, "中止程序")
             End If
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

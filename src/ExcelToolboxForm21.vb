@@ -140,7 +140,7 @@ Public Class ExcelToolboxForm21
                 Me.Activate()
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.err_case()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -200,7 +200,7 @@ Public Class ExcelToolboxForm21
             Next
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
-            ExcelTools.ExcelHelper.err_case()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -66,7 +66,7 @@ Partial Public Class ExcelToolboxForm3
                 End If
             End If
         Catch ex As Exception
-            ExcelHelper.ShowErrorMessage()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -76,7 +76,7 @@ Partial Public Class ExcelToolboxForm3
             keywordForm.Instance(Me)
             keywordForm.Show()
         Catch ex As Exception
-            ExcelHelper.ShowErrorMessage()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -107,7 +107,7 @@ Partial Public Class ExcelToolboxForm3
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHelper.ShowErrorMessage()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -94,7 +94,7 @@ Public Class ExcelToolboxForm4
 
         Catch Exs As Exception
             '
-            ExcelHelper.ReleaseExcelObjects()
+            ExcelHelper.MsgErr()
 
         End Try
 
@@ -178,7 +178,7 @@ Public Class ExcelToolboxForm4
 
         Catch Exs As Exception
             '
-            ExcelHelper.ReleaseExcelObjects()
+            ExcelHelper.MsgErr()
 
         End Try
 
@@ -214,7 +214,7 @@ Public Class ExcelToolboxForm4
 
         Catch Exs As Exception
             '
-            ExcelHelper.ReleaseExcelObjects()
+            ExcelHelper.MsgErr()
 
         End Try
 
@@ -250,7 +250,7 @@ Public Class ExcelToolboxForm4
             '
         Catch Exs As Exception
             '
-            ExcelHelper.ReleaseExcelObjects()
+            ExcelHelper.MsgErr()
 
         End Try
 
@@ -282,7 +282,7 @@ Public Class ExcelToolboxForm4
             '
         Catch Exc As Exception
             '
-            ExcelHelper.ReleaseExcelObjects()
+            ExcelHelper.MsgErr()
 
         End Try
 

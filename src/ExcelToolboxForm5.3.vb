@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxForm5
             z = Nothing
         Catch ex As Exception
             If Not (Err.Number = 0 Or Err.Number = 5) Then
-                ExcelTools.ExcelHelper.RestoreState()
+                ExcelTools.ExcelHelper.MsgErr()
             End If
         End Try
     End Sub

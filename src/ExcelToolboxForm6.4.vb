@@ -668,7 +668,7 @@ Partial Public Class ExcelToolboxForm6
             app = Nothing
         Catch ex As Exception
             ExcelTools.ExcelHelper.ExcelApp.Calculation = calcMode
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

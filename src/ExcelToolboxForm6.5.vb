@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxForm6
                     ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = CType(0, Excel.XlCutCopyMode)
                     wbExisting.Close(True)
                 Catch ex As Exception
-                    ExcelTools.ExcelHelper.RecoverFromError()
+                    ExcelTools.ExcelHelper.MsgErr()
                 End Try
             Else
                 If f_MergeFsp Then
@@ -48,7 +48,7 @@ Partial Public Class ExcelToolboxForm6
             CType(wbTarget, Excel._Workbook).Close(False)
 
         Catch oExp As System.Exception
-            ExcelTools.ExcelHelper.RecoverFromError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

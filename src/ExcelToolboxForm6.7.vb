@@ -529,7 +529,7 @@ Partial Public Class ExcelToolboxForm6
             MsgBox(String.Format(ResourceStrings.StringTable.GetString(497362), bookCount, ExcelHelper.FormatElapsed(Now.Subtract(startTime))), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
         Catch ex As Exception
             JdLabel.Text = ""
-            ExcelHelper.RestoreExcel()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxForm6
             ' The folder is added after the cut, so the full path can exceed 255 characters.
             Newname = folder & byGS
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
 
         End Try
         Return Newname

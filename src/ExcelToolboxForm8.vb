@@ -73,7 +73,7 @@ Public Class ExcelToolboxForm8
 
             IsLoading = False
         Catch ex As Exception
-            ExcelHelper.ReportError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -216,7 +216,7 @@ Public Class ExcelToolboxForm8
             Rng.Select()
             Me.Show()
         Catch ex As Exception
-            ExcelHelper.ReportError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

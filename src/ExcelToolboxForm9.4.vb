@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxForm9
             ' same-sheet reference is the bare address.
             result = CStr(IIf(bookPart & sheetPart <> "", ResourceLoader.StringResources.GetString(19512), "") & bookPart & sheetPart & IIf(bookPart & sheetPart <> "", ResourceLoader.StringResources.GetString(19512), "") & IIf(sheetPart <> "", ResourceLoader.StringResources.GetString(83178), "") & address)
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return result
     End Function

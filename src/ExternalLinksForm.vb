@@ -99,7 +99,7 @@ Partial Public Class ExternalLinksForm
             Me.Close()
             MsgBox("转换完毕！", MsgBoxStyle.Information)
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -33,7 +33,7 @@ Partial Public Class FillOptionsForm
                 source = Strings.Left(source, Len(source) - suffixPos + 1) & suffixText & rn
             End If
         Catch ex As Exception
-            Call ExcelTools.ExcelHelper.ReportError()
+            Call ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return source
     End Function

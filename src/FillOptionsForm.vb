@@ -193,7 +193,7 @@ Partial Public Class FillOptionsForm
                 End Try
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.MsgOfUnknownError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

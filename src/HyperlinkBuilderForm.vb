@@ -141,7 +141,7 @@ Public Class HyperlinkBuilderForm
             excelapp = Nothing
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
   
     End Sub

@@ -49,7 +49,7 @@ Partial Public Class ImageDownloadForm
             WriteStorageValue(ResourceLoader.StringResources.GetString(126366), s)
         Catch ex As Exception
             If Err.Number <> 0 Then
-                ExcelTools.ExcelHelper.ShowError()
+                ExcelTools.ExcelHelper.MsgErr()
             End If
         End Try
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class ImageDownloadForm
         Try
             MsgBox(My.Resources.小众软件官网图片)
         Catch ex As Exception
-            ExcelHelper.ErrorLog()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -18,7 +18,7 @@ Partial Public Class ImageDownloadForm
         Try
             Call wscript_shell("http://weibo.com/u/5315599581")
         Catch ex As Exception
-            ExcelHelper.ErrorLog()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -35,7 +35,7 @@ Partial Public Class ImageDownloadForm
             SkipOptionPanel.Enabled = Not mPb
             ResumeOptionPanel.Enabled = Not mPb
         Catch ex As Exception
-            ExcelHelper.ErrorLog()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -43,7 +43,7 @@ Partial Public Class ImageDownloadForm
         Try
             MsgBox(My.Resources.小众软件官网一些图片的说明)
         Catch ex As Exception
-            ExcelHelper.ErrorLog()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

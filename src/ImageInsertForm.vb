@@ -152,7 +152,7 @@ Public Class ImageInsertForm
                         ' An open failure always skips the file. Excel is released only when the
                         ' message does not mention 密码.
                         If Not ex.Message.Contains("密码") Then
-                            ExcelHelper.ReleaseExcelApp()
+                            ExcelHelper.MsgErr()
                         End If
                         Continue For
                     End Try
@@ -242,7 +242,7 @@ Public Class ImageInsertForm
 
             App = Nothing
         Catch ex As Exception
-            ExcelHelper.ReleaseExcelApp()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
     ''' <summary>
@@ -309,7 +309,7 @@ Public Class ImageInsertForm
 
             导入图片 = True
         Catch ex As Exception
-            ExcelHelper.ReleaseExcelApp()
+            ExcelHelper.MsgErr()
         End Try
     End Function
 
@@ -329,7 +329,7 @@ Public Class ImageInsertForm
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHelper.ReleaseExcelApp()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -351,7 +351,7 @@ Public Class ImageInsertForm
                 PictureBox1.Tag = openCom.FileName
             End If
         Catch ex As Exception
-            ExcelHelper.ReleaseExcelApp()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

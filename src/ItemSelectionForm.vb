@@ -14,7 +14,7 @@ Public Class ItemSelectionForm
                 CheckedListBox1.SetItemChecked(i, isChecked)
             Next
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -39,7 +39,7 @@ Public Class ItemSelectionForm
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ShowError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -31,7 +31,7 @@ Partial Public Class MainForm2
             End If
         Catch ex As Exception
             ' Any Excel call failing above ends here, leaving earlier values unchanged.
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

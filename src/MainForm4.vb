@@ -15,7 +15,7 @@ Public Class MainForm4
                 PathTextBox.Text = My.Computer.FileSystem.SpecialDirectories.Desktop
             End If
         Catch ex As Exception
-            ExcelHelper.ErrTry()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -51,7 +51,7 @@ Public Class MainForm4
                 ExcelHelper.ShowMessage("FolderCreatePath", selectedPath)
             End If
         Catch ex As Exception
-            ExcelHelper.ErrTry()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -193,7 +193,7 @@ Public Class MainForm4
                 Process.Start(Paths)
             End If
         Catch ex As Exception
-            ExcelHelper.ErrTry()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -115,7 +115,7 @@ Partial Public Class MergeToolForm
             ExcelHelper.ExcelApp.DisplayAlerts = True
             app = Nothing
         Catch ex As Exception
-            ExcelHelper.RestoreApplication()
+            ExcelHelper.MsgErr()
             If sourceBook IsNot Nothing Then
                 sourceBook.Close(False)
             End If

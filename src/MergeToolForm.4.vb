@@ -371,7 +371,7 @@ Partial Public Class MergeToolForm
 
         Catch ex As Exception
             If 进度表 IsNot Nothing Then 进度表.TopMost = False
-            ExcelHelper.RestoreExcelState()
+            ExcelHelper.MsgErr()
         End Try
 
     End Sub

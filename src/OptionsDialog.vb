@@ -102,7 +102,7 @@ Public Class OptionsDialog
             End If
             MsgBox("" & PeopleCount, MsgBoxStyle.Information, "易用宝")
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelApp()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Public Class OptionsDialog
                 sumC = sumC + 1
             Next WsCell
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelApp()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return sumC
     End Function
@@ -206,7 +206,7 @@ Public Class OptionsDialog
                 If Mid(z, ccc, 1) = Ch Then CountChar = CountChar + 1
             Next ccc
         Catch Ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelApp()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Function

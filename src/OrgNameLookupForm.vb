@@ -50,7 +50,7 @@ Public Class OrgNameLookupForm
                 Text1.Text = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value)
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -66,7 +66,7 @@ Public Class OrgNameLookupForm
             Text2.Text = TYDM(代码)
             Text3.Text = GetORGname(代码)
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -335,7 +335,7 @@ Public Class OrgNameLookupForm
             xlWMs = Nothing
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -388,7 +388,7 @@ Partial Public Class PLSCword
                     wordApp.Quit()
                     wordApp = Nothing
                 End If
-                ExcelTools.ExcelHelper.RestoreExcelState()
+                ExcelTools.ExcelHelper.MsgErr()
             End If
         End Try
     End Sub

@@ -175,7 +175,7 @@ Public Class PLpicComment
             End If
             MsgBox("已完成，共插入批注图片数量：" & num, MsgBoxStyle.Information, "提示")
         Catch ex As Exception
-            ExcelHelper.ShowError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
     Private Sub FW_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FW3.CheckedChanged, FW2.CheckedChanged, FW1.CheckedChanged
@@ -264,7 +264,7 @@ Public Class PLpicComment
             myR.Comment.Shape.Fill.UserPicture(myPicFileName)
             myR = Nothing
         Catch ex As Exception
-            ExcelHelper.ShowError()
+            ExcelHelper.MsgErr()
         End Try
         Return True
     End Function
@@ -300,7 +300,7 @@ Public Class PLpicComment
                 End If
             Next MR
         Catch ex As Exception
-            ExcelHelper.ShowError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
     Dim num As Integer = 0

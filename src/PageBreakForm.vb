@@ -29,7 +29,7 @@ Public Class PageBreakForm
 
             Me.isrOK = False
         Catch ex As Exception
-            ExcelHelper.ResetExcelState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -53,7 +53,7 @@ Public Class PageBreakForm
         Try
             DirectCast(ExcelHelper.ExcelApp.ActiveSheet, Worksheet).ResetAllPageBreaks()
         Catch ex As Exception
-            ExcelHelper.ResetExcelState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -106,7 +106,7 @@ Public Class PageBreakForm
             ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox("分割完毕,分拆后的文件放在拆分的目录下。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "金蝶PPT")
         Catch ex As Exception
-            ExcelHelper.ResetExcelState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -31,7 +31,7 @@ Public Class RangeRectClass
                 RList.Add(RR)
             Next
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportBug()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return RList
     End Function
@@ -55,7 +55,7 @@ Public Class RangeRectClass
                 Return True
             Next
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportBug()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return IsCellinRects
     End Function

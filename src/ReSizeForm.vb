@@ -47,7 +47,7 @@ Public Class ReSizeForm
         Catch ex As Exception
             ' Any failure goes to HandleError and leaves controls already processed at their
             ' new size.
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -61,7 +61,7 @@ Partial Public Class ToolboxForm
             ExcelHelper.ExcelApp.ScreenUpdating = True
             S_Sheet = Nothing
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -100,7 +100,7 @@ Partial Public Class ToolboxForm
             ExcelHelper.ExcelApp.ScreenUpdating = True
             S_Sheet = Nothing
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -141,7 +141,7 @@ Partial Public Class ToolboxForm
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
             Me.Show()
         End Try
     End Sub
@@ -198,7 +198,7 @@ Partial Public Class ToolboxForm
                 DG2.ShowDialog()
             End If
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

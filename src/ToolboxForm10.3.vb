@@ -9,7 +9,7 @@ Partial Class ToolboxForm10
             ms2.MailSetup(GetResourceString(7232))
             ms2.ShowDialog()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

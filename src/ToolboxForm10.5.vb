@@ -54,7 +54,7 @@ Partial Public Class ToolboxForm10
             CustomDcoP.Value = MyPropertyValue
         Catch ex As Exception
             ' Any failure, such as having no active workbook, writes nothing and is not reported.
-            ExcelTools.ExcelHelper.RestoreApplicationSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 #End Region
@@ -91,7 +91,7 @@ Partial Public Class ToolboxForm10
         Try
             Process.Start("http://www.help-site.example")
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

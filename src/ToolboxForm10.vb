@@ -93,7 +93,7 @@ Partial Public Class ToolboxForm10
 
         Catch ex As Exception
             ' A bad value ends the loop, so properties after it stay unapplied.
-            ExcelTools.ExcelHelper.WriteLogFileXX()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

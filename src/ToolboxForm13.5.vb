@@ -161,7 +161,7 @@ Partial Public Class ToolboxForm13
             MsgBox(ResourceLoader.StringResources.GetString(560140), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             Me.TopMost = False
-            ExcelTools.ExcelHelper.ShowError()
+            ExcelTools.ExcelHelper.MsgErr()
             Me.TopMost = True
         End Try
     End Sub

@@ -262,7 +262,7 @@ Partial Public Class ToolboxForm15
 
         Catch ex As System.Exception
 
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
 
         End Try
 

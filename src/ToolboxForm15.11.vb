@@ -93,7 +93,7 @@ Partial Public Class ToolboxForm15
             n.Range(ResourceLoader.StringResources.GetString(522522)).Font.Bold = True
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

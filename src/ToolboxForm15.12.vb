@@ -68,7 +68,7 @@ Partial Public Class ToolboxForm15
             MsgBox("[提示5]", vbInformation, "警告")
             myapp = Nothing
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -113,7 +113,7 @@ Partial Public Class ToolboxForm15
 
             MsgBox(String.Format("共已填充" & sheetName & "中的合并单元格{0}个,剩余合并单元格{1}个!", sCount, rgCount), MsgBoxStyle.Information, "提示")
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -224,7 +224,7 @@ Partial Public Class ToolboxForm15
 
         Catch ex As Exception
 
-            ExcelHelper.RestoreAfterError()
+            ExcelHelper.MsgErr()
 
         End Try
 

@@ -257,7 +257,7 @@ Partial Public Class ToolboxForm15
             MsgBox("" & NameList.Keys.Count, vbInformation, "提示")
             Sheet = Nothing
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleException()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -106,7 +106,7 @@ Partial Public Class ToolboxForm2
             ExcelBridge.DebugLogSink.Record(ResourceLoader.StringResources.GetString(431430))
         Catch ex As Exception
             ' Any failure restores the saved application state.
-            ExcelTools.ExcelHelper.RestoreState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -15,7 +15,7 @@ Partial Public Class ToolboxForm2
                 If Me.BTH_KS.Value <= Me.BTH_TitleEND.Value Then Me.BTH_KS.Value = Me.BTH_TitleEND.Value + 1
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ClearSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -27,7 +27,7 @@ Partial Public Class ToolboxForm2
                 If Me.BTH_JS.Value < Me.BTH_KS.Value Then Me.BTH_JS.Value = Me.BTH_KS.Value
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ClearSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -199,7 +199,7 @@ Partial Public Class ToolboxForm24
         Catch ex As Exception
             ' Any failure, including one while screen updating is off, goes through
             ' RestoreExcelState.
-            ExcelTools.ExcelHelper.RestoreExcelState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

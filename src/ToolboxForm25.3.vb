@@ -16,7 +16,7 @@ Partial Public Class ToolboxForm25
             _isBusy = False
         Catch ex As Exception
             ' Any failure above skips the rest, so _isBusy is not reset here.
-            ExcelTools.ExcelHelper.ErrHandle()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

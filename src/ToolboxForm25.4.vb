@@ -142,7 +142,7 @@ Partial Public Class ToolboxForm25
             Me.Close()
             ExcelBridge.DebugLogSink.WriteLog(CStr(GetStringResource(551414)))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -77,7 +77,7 @@ Partial Class ToolboxForm25
                 End If
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 #End Region

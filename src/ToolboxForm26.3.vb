@@ -147,7 +147,7 @@ Partial Class ToolboxForm26
         Catch ex As Exception
             ' Any error ends the run without the completion message; cells written so far are not
             ' reverted.
-            ExcelTools.ExcelHelper.ResetExcelState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

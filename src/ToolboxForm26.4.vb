@@ -66,7 +66,7 @@ Partial Public Class ToolboxForm26
             xcell = Nothing
             Return 结果
         Catch ex As Exception
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         ' Failures return 0, same as a real zero result.
         Return 0

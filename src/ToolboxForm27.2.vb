@@ -296,7 +296,7 @@ Partial Public Class ToolboxForm27
             Close()
             MsgBox("", MsgBoxStyle.Information, "")
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetExcelState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -63,7 +63,7 @@ Partial Public Class ToolboxForm29
         Catch ex As Exception
             ' Any failure stops the remaining steps, and a workbook added before the failure is
             ' left open.
-            ExcelHelper.ReportError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

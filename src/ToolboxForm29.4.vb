@@ -188,7 +188,7 @@ Partial Public Class ToolboxForm29
             MsgBox(GetStringResource(29204), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             app = Nothing
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -256,7 +256,7 @@ Partial Public Class ToolboxForm29
                 value *= -1
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return value

@@ -47,7 +47,7 @@ Partial Public Class ToolboxForm29
             Next
         Catch ex As Exception
             ' After an error, the partial total is still returned.
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return CStr(结果)
     End Function

@@ -33,7 +33,7 @@ Partial Public Class ToolboxForm32
             _selectedRange = CType(XX, Range)
             ZDY_Tseries.Text = _selectedRange.Address(False, False, XlReferenceStyle.xlA1)
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

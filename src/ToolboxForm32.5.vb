@@ -100,7 +100,7 @@ Partial Public Class ToolboxForm32
             Me.Close()
             MsgBox(ResourceLoader.StringResources.GetString(425540), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplication()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

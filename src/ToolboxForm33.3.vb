@@ -352,7 +352,7 @@ Partial Public Class ToolboxForm33
                         MsgBox(ResourceLoader.StringResources.GetString(94006) & stepInfo & ResourceLoader.StringResources.GetString(94056) & Err.Number & ResourceLoader.StringResources.GetString(23472) & Err.Description & ResourceLoader.StringResources.GetString(10830), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     End If
                 Else
-                    ExcelTools.ExcelHelper.ReportError()
+                    ExcelTools.ExcelHelper.MsgErr()
                 End If
             End Try
         End If
@@ -395,7 +395,7 @@ Partial Public Class ToolboxForm33
                 Me.Refresh()
                 MsgBox(ResourceLoader.StringResources.GetString(94190) & ExcelTools.ExcelHelper.GetLastPathSegment(fileName) & ResourceLoader.StringResources.GetString(94206), MsgBoxStyle.Information, GetText(3290))
             Catch ex As System.Exception
-                ExcelTools.ExcelHelper.ReportError()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
 

@@ -58,7 +58,7 @@ Partial Class ToolboxForm34
         Catch ex As Exception
             ' A failure while creating or showing the form is swallowed here; only the Excel
             ' application accessor is reset, and the user sees no message.
-            ExcelTools.ExcelHelper.Reset()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -34,7 +34,7 @@ Partial Public Class ToolboxForm34
             app = Nothing
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -60,7 +60,7 @@ Partial Public Class ToolboxForm34
             app = Nothing
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -73,7 +73,7 @@ Partial Public Class ToolboxForm35
                 Exit Sub
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetExcelHandles()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -160,7 +160,7 @@ Partial Class ToolboxForm38
             ExcelHelper.SourceFolder = ""
             RunSbdTask()
         Catch ex As Exception
-            ExcelHelper.HandleError()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -186,7 +186,7 @@ Partial Public Class ToolboxForm5
         Catch ex As Exception
             ' Errors are handled here, so the caller still closes the workbook and goes on to
             ' the next file.
-            ExcelTools.ExcelHelper.HandleError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

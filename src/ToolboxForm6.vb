@@ -117,7 +117,7 @@ Partial Public Class ToolboxForm6
             wsh = Nothing
         Catch ex As Exception
             ' Any failure abandons the remaining splits; blocks already split stay split.
-            ExcelHelper.RestoreAppState()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

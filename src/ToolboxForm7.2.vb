@@ -78,7 +78,7 @@ Partial Public Class ToolboxForm7
             ' Reached only when every step above succeeded.
             _pendingFlag = False
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -54,7 +54,7 @@ Partial Public Class ToolboxForm7
         Catch ex As Exception
             ' Any network or parsing failure is caught here, and the caller gets the empty
             ' string set at the start.
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return translated
     End Function
@@ -91,7 +91,7 @@ Partial Public Class ToolboxForm7
                 End Using
             End Using
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return translated
     End Function
@@ -101,7 +101,7 @@ Partial Public Class ToolboxForm7
         Try
             Process.Start(CStr(GetResourceString(4194)))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class ToolboxForm7
         Try
             Process.Start(ResourceLoader.StringResources.GetString(6088))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -119,7 +119,7 @@ Partial Public Class ToolboxForm7
         Try
             Process.Start(CStr(GetResourceString(5624)))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -128,7 +128,7 @@ Partial Public Class ToolboxForm7
         Try
             Process.Start(ResourceLoader.StringResources.GetString(6138))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -37,7 +37,7 @@ Partial Public Class ToolboxForm7
             End If
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(3120), CStr(IIf(RadioGoogle.Checked, "", ResourceStrings.StringTable.GetString(3142))))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -55,7 +55,7 @@ Partial Public Class ToolboxForm7
                 ComboBox1.Text = MuLuName
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -64,7 +64,7 @@ Partial Public Class ToolboxForm7
             If CBool(_pendingFlag) Then Exit Sub
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(3148), CStr(IIf(PrimaryRadioButton.Checked, "", ResourceStrings.StringTable.GetString(3142))))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

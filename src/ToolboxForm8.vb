@@ -137,7 +137,7 @@ Public Class ToolboxForm8
             End If
         Catch ex As Exception
             ' Any error ends the run here without a message.
-            ExcelTools.ExcelHelper.ReleaseApplication()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

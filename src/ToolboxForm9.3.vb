@@ -84,7 +84,7 @@ Partial Public Class ToolboxForm9
 
         Catch ex As Exception
             ' Any error ends the run and restores the Excel settings.
-            ExcelTools.ExcelHelper.RestoreExcelSettings()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

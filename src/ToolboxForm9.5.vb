@@ -57,7 +57,7 @@ Partial Public Class ToolboxForm9
             f.Text = ""
             f.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.BugMessage()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -140,7 +140,7 @@ Partial Public Class ToolboxForm9
             MsgBox(String.Format(CStr(LookupString(38174)), MsgBoxStyle.Information, LookupString(3290)))
         Catch ex As Exception
             ' Any failure restores Excel's state. Photos already rewritten stay changed.
-            ExcelTools.ExcelHelper.RestoreExcelState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -122,7 +122,7 @@ Partial Public Class VlookupDialog
             TxtR1.Text = _headerRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RestoreState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

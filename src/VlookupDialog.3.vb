@@ -71,7 +71,7 @@ Partial Public Class VlookupDialog
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.CatchEx()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class VlookupDialog
             End If
             Me.Show()
         Catch ex As Exception
-            ExcelTools.ExcelHelper.CatchEx()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

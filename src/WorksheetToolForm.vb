@@ -99,7 +99,7 @@ Public Class WorksheetToolForm
             Me.DisableCommandButton(False)
             MsgBox("行高设置完成！", MsgBoxStyle.Information, "提示")
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelApplication()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -171,7 +171,7 @@ Public Class WorksheetToolForm
                 Next
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.ReleaseExcelApplication()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

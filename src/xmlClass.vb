@@ -41,7 +41,7 @@ Partial Public Class xmlClass
             CurrentSheetName = ""
             XmlDoc = Nothing
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -108,7 +108,7 @@ Partial Public Class xmlClass
             aDoc = Nothing
         Catch ex As Exception
             ' On error, the partly built dictionary is still returned.
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return p_out
     End Function
@@ -148,7 +148,7 @@ Partial Public Class xmlClass
             pdoc = Nothing
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return p_out
@@ -200,7 +200,7 @@ Partial Public Class xmlClass
                 aDoc = Nothing
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return p_out
@@ -241,7 +241,7 @@ Partial Public Class xmlClass
                 aDoc = Nothing
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return p_out
@@ -433,7 +433,7 @@ Partial Public Class xmlClass
             End If
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return out_put
@@ -462,7 +462,7 @@ Partial Public Class xmlClass
             End If
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
         Return outstr
@@ -491,7 +491,7 @@ Partial Public Class xmlClass
             ms.Close()
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.DealWithErrInf()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
 
