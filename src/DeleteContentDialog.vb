@@ -196,7 +196,7 @@ Public Class DeleteContentDialog
 
         Dim rngDG As Excel.Range
         For Each rngDG In l_jhFw
-            If Not ExcelTools.ExcelHelper.IsErrorValue(rngDG.Value) And TypeName(rngDG.Value) <> "" Then
+            If Not ExcelToolbox.ToolboxModule.IsErrorValue(rngDG.Value) And TypeName(rngDG.Value) <> "" Then
                 tmp0 = CStr(rngDG.Value)
                 If tmp0 <> "" Then
                     ' Reset for every cell because the clamps below shrink R and iWZ.

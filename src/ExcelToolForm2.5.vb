@@ -342,7 +342,7 @@ Partial Public Class ExcelToolForm2
                                         logRow += 1
                                         With logSheet
                                             cellValue = foundCell.Value
-                                            If ExcelHelper.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
+                                            If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
                                             .Cells(logRow, 1).Value = sourceWorkbook.Name
                                             .Cells(logRow, 2).Value = workbookPath
                                             .Cells(logRow, 3).Value = sheetName
@@ -394,7 +394,7 @@ Partial Public Class ExcelToolForm2
                                                     ' 4-character value keeps its right 3 characters.
                                                     cellValue = Strings.Right(CStr(cellValue), Len(cellValue) - 1)
                                                 End If
-                                                If ExcelHelper.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
+                                                If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
                                                 cellValue = FormatCellValue(cellValue)
                                                 ' The value is written back only when this run added
                                                 ' the prefix. A whole-cell or formula replacement is
@@ -471,7 +471,7 @@ Partial Public Class ExcelToolForm2
                                                         If mergedAddedQuote AndAlso CStr(cellValue).StartsWith(GetExcelItem(19512)) Then
                                                             cellValue = Strings.Right(CStr(cellValue), Len(cellValue) - 1)
                                                         End If
-                                                        If ExcelHelper.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
+                                                        If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
                                                         cellValue = FormatCellValue(cellValue)
                                                         If mergedAddedQuote Then foundCell.Value = cellValue
                                                         .Cells(logRow, 7).Value = cellValue

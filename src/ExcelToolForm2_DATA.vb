@@ -472,7 +472,7 @@ Partial Public Class ExcelToolForm2
                                                     cellValue = cell.Value
                                                     ' Error values are listed as the resource 466502
                                                     ' text.
-                                                    If ExcelHelper.IsErrorValue(cellValue) Then
+                                                    If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                                         cellValue = ResourceLoader.StringResources.GetString(466502)
                                                     End If
                                                     CallByName(.Cells(outRow, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, book.Name)
@@ -518,7 +518,7 @@ Partial Public Class ExcelToolForm2
                                                         End If
                                                         ' The value after replacement is checked for an
                                                         ' error value too, before it is recorded.
-                                                        If ExcelHelper.IsErrorValue(cellValue) Then
+                                                        If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                                             cellValue = GetExcelItem(466502)
                                                         End If
                                                         cellValue = FormatCellValue(cellValue)
@@ -590,7 +590,7 @@ Partial Public Class ExcelToolForm2
                                                         cellValue = Strings.Right(CStr(cellValue), Len(cellValue) - 1)
                                                     End If
                                                 End If
-                                                If ExcelHelper.IsErrorValue(cellValue) Then
+                                                If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                                     cellValue = ResourceLoader.StringResources.GetString(466502)
                                                 End If
                                                 cellValue = FormatCellValue(cellValue)

@@ -138,7 +138,7 @@ Partial Public Class ExcelToolboxForm12
                                     ' renamed since it is unchanged.
                                     cellValue = CType(.Sheets(i).Range(newName), Excel.Range).Value
                                     If cellValue IsNot Nothing Then
-                                        If Not ExcelTools.ExcelHelper.IsErrorValue(cellValue) Then
+                                        If Not ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                             newNames(i) = CStr(cellValue)
                                         End If
                                     End If

@@ -73,7 +73,7 @@ Partial Public Class ExcelToolboxForm19
                 End If
 
                 ' Error values are skipped before CStr or CDbl is applied to them.
-                If ExcelHelper.IsErrorValue(vCellValue) Then
+                If ExcelToolbox.ToolboxModule.IsErrorValue(vCellValue) Then
                     Continue For
                 End If
 

@@ -117,7 +117,7 @@ Public Class ExcelToolboxForm8
         For Each cc In cR
             r = cc.Value
             ' Error values and empty cells are skipped before CStr can see them.
-            If Not ExcelHelper.IsErrorValue(r) And r IsNot Nothing Then
+            If Not ExcelToolbox.ToolboxModule.IsErrorValue(r) And r IsNot Nothing Then
                 v = CStr(r)
                 If v <> "" Then
                     ' When SearchPattern is set, s and m_Cells are ignored.

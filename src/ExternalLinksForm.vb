@@ -67,7 +67,7 @@ Partial Public Class ExternalLinksForm
             R.Interior.ColorIndex = 3
         End If
         If LX = 6 Or LX = 7 Then
-            If Not ExcelTools.ExcelHelper.IsErrorValue(R.Value) And CStr(R.Value) <> "" Then
+            If Not ExcelToolbox.ToolboxModule.IsErrorValue(R.Value) And CStr(R.Value) <> "" Then
                 R.Value = ExcelTools.ExcelHelper.ConvertValue(R.Value, True)
             Else
                 ' An error result or empty text clears the cell instead of keeping the value.

@@ -103,7 +103,7 @@ Partial Public Class MainForm6
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        ExcelTools.ExcelHelper.DisposeObject(Me)
+        ExcelToolbox.ToolboxModule.DisposeObject(Me)
     End Sub
 
     Private Sub CX_TextChanged(sender As Object, e As EventArgs) Handles CX.SelectedIndexChanged, CX.TextChanged

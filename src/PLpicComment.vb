@@ -280,7 +280,7 @@ Public Class PLpicComment
             For Each MR As Excel.Range In rng
                 Dim CellValue As Object = MR.Value
                 If TypeName(CellValue) <> "Nothing" Then
-                    If Not ExcelHelper.IsErrorValue(CellValue) Then
+                    If Not ExcelToolbox.ToolboxModule.IsErrorValue(CellValue) Then
                         ' Numbers become text here, so a cell holding 1001 matches 1001.jpg.
                         CellText = CStr(CellValue)
                         If CellText <> "" Then

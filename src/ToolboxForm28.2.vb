@@ -90,7 +90,7 @@ Partial Public Class ToolboxForm28
             m_bln6 = False
             For Each rng1 In rng
                 y_值 = rng1.Value
-                If ExcelTools.ExcelHelper.QP8AopLtIig(y_值) Or TypeName(y_值) = ResourceLoader.StringResources.MNqA3mNKj59(21124) Then Continue For
+                If ExcelToolbox.ToolboxModule.IsErrorValue(y_值) Or TypeName(y_值) = ResourceLoader.StringResources.MNqA3mNKj59(21124) Then Continue For
 
                 If s_str <> "" Then
                     ' Reset for each cell, because only the year-first branch sets it to True.

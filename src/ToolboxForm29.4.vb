@@ -125,7 +125,7 @@ Partial Public Class ToolboxForm29
                         ProgressBar1.Value = counter
                         cellValue = block(rowIndex, colIndex)
                         If cellValue Is Nothing Then Continue For
-                        If ExcelTools.ExcelHelper.IsErrorValue(cellValue) Then Continue For
+                        If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then Continue For
                         cellValue = EvaluateFormula(cellValue)
                         If cellValue Is Nothing Then Continue For
 

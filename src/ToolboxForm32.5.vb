@@ -56,7 +56,7 @@ Partial Public Class ToolboxForm32
             For iu As Integer = 1 To GetRangeCount(_selectedRange)
                 vt = CallByName(_selectedRange.Cells(iu), CStr(ToVariant(10206)), CallType.Get)
                 If vt IsNot Nothing Then
-                    If Not ExcelTools.ExcelHelper.IsErrorValue(vt) Then
+                    If Not ExcelToolbox.ToolboxModule.IsErrorValue(vt) Then
                         Item = Trim(CStr(vt))
                         If Item <> "" Then
                             If Not t.Contains(Item) Then

@@ -64,7 +64,7 @@ Partial Public Class ToolboxForm35
                 cellValue = CallByName(workRange.Cells(rowIndex, SZ_ComboBox1.SelectedIndex + 1), CStr(GetResourceString(10206)), CallType.Get)
                 ' Error values and values of the excluded type get no key, so their rows keep
                 ' a blank helper cell.
-                If Not ExcelTools.ExcelHelper.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
+                If Not ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
                     itemText = CStr(cellValue)
                     ' This cleaning must match the cleaning in the second loop exactly, or the
                     ' cleaned text will not be found in orderMap.
@@ -123,7 +123,7 @@ Partial Public Class ToolboxForm35
             ' orderMap leave the helper cell empty.
             For currentRow = firstRow To endRow
                 cellValue = CallByName(targetSheet.Cells(currentRow, valueColumn), ResourceLoader.StringResources.GetString(10206), CallType.Get)
-                If Not ExcelTools.ExcelHelper.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
+                If Not ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
                     itemText = CStr(cellValue)
                     If itemText <> "" Then
                         If trimSpaces Then

@@ -142,13 +142,13 @@ Partial Class ToolboxForm38
             End If
             MsgBox(ResourceLoader.StringResources.GetString(504974), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             folder = CStr(GetFolderPathOf(Environment.SpecialFolder.UserProfile))
-            firstFile = ExcelHelper.ResolvePath(CStr(GetResourceString(505038)))
-            secondFile = ExcelHelper.ResolvePath(CStr(GetResourceString(505090)))
+            firstFile = WorkbookHelpers.AddInHelpers.ResolvePath(CStr(GetResourceString(505038)))
+            secondFile = WorkbookHelpers.AddInHelpers.ResolvePath(CStr(GetResourceString(505090)))
             ' The separator is added only when missing, so the path never gets it doubled.
             If Not folder.EndsWith(ResourceLoader.StringResources.GetString(17706)) Then
                 folder = folder & ResourceLoader.StringResources.GetString(17706)
             End If
-            folder = folder & ExcelHelper.ResolvePath(ResourceLoader.StringResources.GetString(400828))
+            folder = folder & WorkbookHelpers.AddInHelpers.ResolvePath(ResourceLoader.StringResources.GetString(400828))
             If File.Exists(folder & firstFile) Then
                 File.Delete(folder & firstFile)
             End If

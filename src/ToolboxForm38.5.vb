@@ -332,7 +332,7 @@ Partial Class ToolboxForm38
     End Function
 
     Friend Shared Function IsReady() As Boolean
-        Return ExcelTools.ExcelHelper.IsReady()
+        Return WorkbookHelpers.AddInHelpers.IsReady()
     End Function
 
     Friend Shared Sub ApplyFlag(a As Boolean)

@@ -369,7 +369,7 @@ Namespace Global.OfficeTools
                     part = TypeName(rng.Value)
                     ' Only values whose TypeName appears in the 392694 list, and that pass the
                     ' ExcelHelper check, are written. Any other value leaves the field in red.
-                    If InStr(GetResourceString(392694), part) > 0 And Not ExcelHelper.QP8AopLtIig(rng.Value) Then
+                    If InStr(GetResourceString(392694), part) > 0 And Not ExcelToolbox.ToolboxModule.IsErrorValue(rng.Value) Then
                         localFormat = CStr(rng.NumberFormatLocal)
                         ' Several local format spellings map to one output format per case.
                         ' Formats not listed fall back to the plain string value.
