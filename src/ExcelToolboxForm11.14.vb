@@ -12,7 +12,7 @@ Partial Public Class ExcelToolboxForm11
         Dim i As Integer
 
         '按住Ctrl键点击时显示帮助
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             ' A negative key state for virtual key 17 means Ctrl is held down, so the help
             ' window replaces the search.
             Dim frmHelp As New StatusReporter
@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm11
         Try
             i = 0
 
-            xlApp_f = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            xlApp_f = ExcelTools.ExcelHelper.ExcelApp
 
             If xlApp_f.Workbooks.Count = 0 Then
                 Exit Sub
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm11
             End If
         Catch ex As Exception
             ' If the workbook loop throws, ScreenUpdating is still False when this runs.
-            ExcelHost.ExcelApplicationAccessor.RestoreExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

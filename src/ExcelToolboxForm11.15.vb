@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub OpenOptionsDialog(sender As Object, e As EventArgs)
         ' GetKeyState returns a negative value while Ctrl (virtual key 17) is held, so
         ' Ctrl+click shows help for the clicked control instead of opening the options dialog.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             helpForm.Show()
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             helpForm.Show()
@@ -47,8 +47,8 @@ Partial Public Class ExcelToolboxForm11
 
             ' With no workbook open there is no active sheet, so stop before reading
             ' ActiveSheet.
-            If ExcelHost.ExcelApplicationAccessor.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            ws = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            ws = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             replaceFlag = True
             ' Yes keeps replaceFlag True, No sets it False, and Cancel stops before any cell
             ' changes.
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
             End If
 
-            app = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             app.ScreenUpdating = False
 
             If SelectionRadio.Checked Then
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveWorkbook, 1)
+                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' ws is reused as the loop variable, so after this loop it no longer holds the
                 ' active sheet.
                 For Each ws In app.ActiveWorkbook.Worksheets
@@ -117,7 +117,7 @@ Partial Public Class ExcelToolboxForm11
                 Me.Close()
             End If
         Catch ex As Exception
-            ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -7,15 +7,15 @@ Partial Public Class ExcelToolboxForm11
         Dim cell, rng As Excel.Range
         ' GetKeyState sets the high bit for a held key, so a negative value means Ctrl is down and
         ' the click opens help without converting anything.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim dialog As New StatusReporter
             dialog.Text = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             dialog.Show()
             Exit Sub
         End If
         Try
-            Dim sht As Excel.Worksheet = ExcelHost.ExcelApplicationAccessor.ExcelApp.ActiveSheet
-            Dim app As Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim sht As Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
+            Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             If SelectionRadio.Checked Then
                 ' Clipping to UsedRange keeps whole-column selections off empty cells. No overlap
                 ' gives Nothing, which exits before any backup.

@@ -13,7 +13,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Key code 17 is Ctrl; a negative state means it is held, so the click shows help for the
         ' clicked button and does nothing else.
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxForm11
         Dim targetRange As Excel.Range
         Dim sheet As Excel.Worksheet
         Try
-            Dim app As Excel.Application = ExcelHost.ExcelApplicationAccessor.ExcelApp
+            Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
 
             If FW1.Checked Then
                 ' Clipping the selection to this range keeps a whole-column selection from walking
@@ -87,12 +87,12 @@ Partial Public Class ExcelToolboxForm11
         Catch ex As Exception
             ' Any failure in the three passes ends here; no message is shown and the application
             ' state is restored.
-            Call ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            Call ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
@@ -115,7 +115,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
@@ -136,7 +136,7 @@ Partial Public Class ExcelToolboxForm11
     End Sub
 
     Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHost.ExcelApplicationAccessor.GetKeyState(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New StatusReporter
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             Call helpForm.Show()
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm11
                 Call .Show()
             End With
         Catch ex As Exception
-            Call ExcelHost.ExcelApplicationAccessor.RestoreApplicationState()
+            Call ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class
