@@ -69,8 +69,8 @@ Partial Public Class ExcelToolboxForm15
                     ' Asc outside 0–256 marks a double-byte character. From here on, the
                     ' comparison uses only the converted first characters.
                     If m1 <> "" AndAlso m2 <> "" AndAlso (Asc(m1) < 0 OrElse Asc(m1) > 256) AndAlso (Asc(m2) < 0 OrElse Asc(m2) > 256) Then
-                        t = ExcelTools.ExcelHelper.ConvertCharacter(m1)
-                        t2 = ResolveStringValue(m2)
+                        t = ExcelToolbox.ToolboxModule.ConvertCharacter(m1)
+                        t2 = ExcelToolbox.ToolboxModule.ConvertCharacter(m2)
                     End If
                     If Is升序 Then
                         If t > t2 Then b = True
@@ -85,7 +85,7 @@ Partial Public Class ExcelToolboxForm15
                 Next
             Next
         Catch ex As Exception
-            ReleaseExcelResources()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolboxForm15
         Try
             If digits.Contains(a) Then IsDigitChar = True
         Catch ex As Exception
-            ReleaseExcelResources()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Function
 
@@ -181,7 +181,7 @@ Partial Public Class ExcelToolboxForm15
             GetListMain(Me).Items.Insert(0, n)
             GetListMain(Me).SelectedIndex = 0
         Catch ex As Exception
-            ReleaseExcelResources()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

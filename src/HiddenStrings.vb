@@ -73,6 +73,11 @@ Namespace Global
         Friend Shared Function S0spXgFNZGA(id As Integer) As String
             Return HiddenText.Token.Of_(id)
         End Function
+
+        ''' <summary>A hidden switch by number; none is set here.</summary>
+        Friend Shared Function CheckFlag(id As Integer) As Boolean
+            Return False
+        End Function
     End Class
 
     Friend NotInheritable Class StringResources

@@ -67,6 +67,16 @@ Partial Module ToolboxModule
         Next
     End Sub
 
+    ''' <summary>
+    ''' The initial of a double-byte character, by its GB2312 code: section and position, two
+    ''' digits each (see GetCodeInitial).
+    ''' </summary>
+    Friend Function ConvertCharacter(character As String) As String
+        Dim bytes = System.Text.Encoding.GetEncoding(936).GetBytes(character)
+        If bytes.Length < 2 Then Return character
+        Return GetCodeInitial((bytes(0) - 160) * 100 + (bytes(1) - 160))
+    End Function
+
     ' The toolbox's two queued actions; no work is known for them.
     Private Sub RunFirstAction()
     End Sub

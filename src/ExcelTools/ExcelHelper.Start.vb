@@ -76,6 +76,16 @@ Partial Module ExcelHelper
         Return My.Computer.FileSystem.SpecialDirectories.MyDocuments
     End Function
 
+    ''' <summary>An empty cell's value: Nothing or "".</summary>
+    Public Function IsEmptyValue(ByVal value As Object) As Boolean
+        Return value Is Nothing OrElse TypeOf value Is String AndAlso CStr(value) = ""
+    End Function
+
+    ''' <summary>Gives a tool window the add-in's icon.</summary>
+    Public Sub SetupForm(ByVal form As Form)
+        form.Icon = My.Resources.AppIcon
+    End Sub
+
     Public Function IsNullValue(ByVal value As Object) As Boolean
         Return value Is Nothing OrElse IsDBNull(value)
     End Function

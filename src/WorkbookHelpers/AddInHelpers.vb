@@ -58,8 +58,8 @@ Namespace Global.WorkbookHelpers
             ' While IsStopped is set, visibility changes touch neither the ribbon toggle nor the
             ' registry.
             If IsStopped Then Exit Sub
-            Globals.Ribbons.ToolboxRibbon.ToggleOptionButton.Checked = CurrentPane.Visible
-            If Globals.Ribbons.ToolboxRibbon.ToggleOptionButton.Checked Then
+            Globals.Ribbons.MainRibbon.DH.Checked = CurrentPane.Visible
+            If Globals.Ribbons.MainRibbon.DH.Checked Then
                 ' The value is set while the pane is shown and cleared when it is hidden.
                 WriteRegistryValue(ResourceStrings.GetString(304896), ResourceStrings.GetString(13002))
             Else

@@ -1,6 +1,6 @@
 ' Host stand-in, written for this project: loads the add-in the way the Office add-in runtime does.
 Imports System.Reflection
-Imports Microsoft.Office.Tools
+
 Imports Microsoft.Office.Tools.Ribbon
 
 ''' <summary>Hands the add-in its host objects, as the runtime's service provider does.</summary>
@@ -21,7 +21,7 @@ End Class
 
 ''' <summary>The loaded add-in: its ThisAddIn object and the ribbons it returned.</summary>
 Public Class LoadedAddIn
-    Public Property AddIn As AddInBase
+    Public Property AddIn As Microsoft.Office.Tools.AddInBase
     Public Property Ribbons As RibbonBase()
     Public Property AutomationObject As Object
 
@@ -38,7 +38,7 @@ Public Module AddInLoader
     ''' </summary>
     Public Function Load(app As Excel.Application, addInAssembly As Assembly) As LoadedAddIn
         Dim entry = addInAssembly.GetTypes().First(Function(t) t.GetCustomAttributes(GetType(Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute), False).Length > 0)
-        Dim addIn = CType(Activator.CreateInstance(entry, New Object() {New Microsoft.Office.Tools.Excel.ApplicationFactory(), New HostServices(app)}), AddInBase)
+        Dim addIn = CType(Activator.CreateInstance(entry, New Object() {New Microsoft.Office.Tools.Excel.ApplicationFactory(), New HostServices(app)}), Microsoft.Office.Tools.AddInBase)
         addIn.HostInitialize()
         addIn.HostFinishInitialization()
         Return New LoadedAddIn With {

@@ -23,8 +23,8 @@ Public Class HostForm
         Controls.Add(_sheetTabs)
         Controls.Add(_ribbonTabs)
         For Each ribbon In loaded.Ribbons
-            For Each tab In ribbon.Tabs
-                _ribbonTabs.TabPages.Add(BuildTab(tab))
+            For Each ribbonTab In ribbon.Tabs
+                _ribbonTabs.TabPages.Add(BuildTab(ribbonTab))
             Next
         Next
         AddHandler _grid.CellEndEdit, AddressOf GridCellEndEdit
