@@ -8,11 +8,6 @@ Imports AppHost
 Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    Public Sub New()
-        ' RibbonBase has to be constructed with the ribbon factory from Globals.Factory.
-        MyBase.New(Globals.Factory.GetRibbonFactory())
-    End Sub
-
     Private Sub ReadTagAndRegister(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A result of zero or more counts as licensed. Any negative result opens the information
         ' window instead, which receives the same button image.

@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxRibbon
         End Try
     End Sub
 
-    Private Sub ShowRibbonForm(b As Object, e As RibbonControlEventArgs)
+    Private Sub ShowRibbonForm(b As Object, e As RibbonControlEventArgs) Handles 自动填充小计公式.Click
         If AppContext.Globals.FeatureLevel(17) >= 0 Then
             Dim aa As New ResultForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Show()

@@ -6,7 +6,7 @@ Imports StringResources
 Partial Public Class ExcelToolboxRibbon
     Inherits RibbonBase
 
-    Private Sub ListUniqueSelectedValues(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ListUniqueSelectedValues(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 撤销合并单元格.Click
         Dim rs As Excel.Range
         Dim find As Integer
 
@@ -112,7 +112,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowTitledForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowTitledForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 提取两表共同行.Click
         If Globals.GetFeatureState(17) >= 0 Then
             Dim dx As New CaptionForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Text = StringLookup.GetString(234358)
@@ -135,7 +135,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowVisibleForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowVisibleForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 按共同列合并两表.Click
         If Globals.GetFeatureState(17) >= 0 Then
             Dim dx As New CaptionForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
         If Globals.GetFeatureState(17) >= 0 Then
             Dim dx As New OptionsForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
@@ -159,7 +159,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowReportOrMessage(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowReportOrMessage(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 隔行列求和.Click
         If Globals.GetFeatureState(17) >= 0 Then
             Dim dx As New ReportForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
@@ -186,7 +186,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowWorkbookPanel(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowWorkbookPanel(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles ButtonNine.Click
         If Globals.GetFeatureState(17) >= 0 Then
             If Globals.ExcelApplication.Workbooks.Count <> 0 Then
                 Dim dx As New WorkbookForm

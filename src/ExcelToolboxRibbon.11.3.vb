@@ -66,7 +66,7 @@ Partial Public Class ExcelToolboxRibbon
         Exit Sub
     End Sub
 
-    Private Sub RoundSelectedCells(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub RoundSelectedCells(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SrButton.Click
         Dim c As Microsoft.Office.Interop.Excel.Range
         If State.CheckAccess(17) < 0 Then
             Dim x As New ActionForm()
@@ -146,7 +146,7 @@ Partial Public Class ExcelToolboxRibbon
         End Try
     End Sub
 
-    Private Sub ShowValueForm(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub ShowValueForm(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SjzhButton.Click
         If State.CheckAccess(17) >= 0 Then
             Dim x As New ValueForm()
             x.Tag = b.Tag

@@ -90,7 +90,7 @@ Partial Public Class ExcelToolboxRibbon
         Return text
     End Function
 
-    Private Sub ApplyNumberFormatClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ApplyNumberFormatClick(sender As Object, e As RibbonControlEventArgs) Handles FourthButton2.Click
         Dim cell As Microsoft.Office.Interop.Excel.Range
         If ExcelHost.Globals.CompareLevel(17) < 0 Then
             Dim content As New ContentForm
@@ -175,7 +175,7 @@ Partial Public Class ExcelToolboxRibbon
         item.Show()
     End Sub
 
-    Private Sub ShowSelectionClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowSelectionClick(sender As Object, e As RibbonControlEventArgs) Handles SecondButton2.Click
         If ExcelHost.Globals.CompareLevel(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
@@ -186,7 +186,7 @@ Partial Public Class ExcelToolboxRibbon
         selection.Show()
     End Sub
 
-    Private Sub ShowSummaryClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowSummaryClick(sender As Object, e As RibbonControlEventArgs) Handles FirstButton2.Click
         If ExcelHost.Globals.CompareLevel(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
@@ -198,7 +198,7 @@ Partial Public Class ExcelToolboxRibbon
         summary.Show()
     End Sub
 
-    Private Sub ShowListClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowListClick(sender As Object, e As RibbonControlEventArgs) Handles FifthButton2.Click
         If ExcelHost.Globals.CompareLevel(17) < 0 Then
             Dim content As New ContentForm With {.Tag = sender.Tag}
             content.Show()

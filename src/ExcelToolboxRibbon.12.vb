@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxRibbon
     Inherits RibbonBase
 
     '清理选中单元格文本，数字文本与数值互换
-    Private Sub CleanSelectedText(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub CleanSelectedText(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles SixthButton2.Click
         Dim cellValue As Object
         Dim text As String
         ' A negative result means the feature is not allowed; the information form gets the
@@ -82,7 +82,7 @@ Partial Public Class ExcelToolboxRibbon
         End Try
     End Sub
 
-    Private Sub ShowMessageForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowMessageForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles SecondButton.Click
         If ExcelHost.Globals.CheckFeature(17) >= 0 Then
             RunGJyeStep()
         Else
@@ -113,7 +113,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     '选项设置
-    Private Sub ShowOptionsForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowOptionsForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles ButtonSix.Click
         If ExcelHost.Globals.CheckFeature(17) >= 0 Then
             Dim optionsForm As New OptionsForm
             optionsForm.Tag = sender.Tag
@@ -195,7 +195,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     '未注册时显示注册提示
-    Private Sub ShowAboutForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ShowAboutForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles VbaButton.Click
         If ExcelHost.Globals.CheckFeature(17) >= 0 Then
             ' With no registration code the registration tip is shown modally instead of the tool
             ' window.

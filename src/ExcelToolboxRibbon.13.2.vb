@@ -12,7 +12,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' The first one that fails shows its own window or message and returns, so the selection form
     ''' opens only when all three pass.
     ''' </summary>
-    Private Sub OnSelectionButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnSelectionButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles QuickSortButton.Click
         ' A negative result from CheckLicense(17) counts as a failed licence, while zero or above
         ' lets the handler go on. The button's Tag is carried into the information form.
         If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxRibbon
         Clipboard.SetText(myfrm.Text1)
     End Sub
 
-    Private Sub OnListButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnListButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles QuinaryButton.Click
         If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()
@@ -89,7 +89,7 @@ Partial Public Class ExcelToolboxRibbon
 
     End Sub
 
-    Private Sub OnSetupButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnSetupButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PrimarySplitButton.Click
         If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
@@ -104,7 +104,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' <summary>
     ''' Both attachment settings are given a non-empty value before the batch comment run starts.
     ''' </summary>
-    Private Sub OnPathButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnPathButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SenaryButton.Click
         Dim f As String
 
         If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
@@ -136,7 +136,7 @@ Partial Public Class ExcelToolboxRibbon
 
     End Sub
 
-    Private Sub OnSetupDialogClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnSetupDialogClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles OctonaryButton.Click
         If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()
@@ -151,7 +151,7 @@ Partial Public Class ExcelToolboxRibbon
         f.Show()
     End Sub
 
-    Private Sub OnRefreshButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnRefreshButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SeptenaryButton.Click
         If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()

@@ -72,7 +72,7 @@ Partial Public Class ExcelToolboxRibbon
         GNQ.Show()
     End Sub
 
-    Private Sub ShowConfigForm(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowConfigForm(sender As Object, e As RibbonControlEventArgs) Handles MBTY.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxRibbon
         GNQ.Show()
     End Sub
 
-    Private Sub ShowInfoPanel(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowInfoPanel(sender As Object, e As RibbonControlEventArgs) Handles ButtonSeven.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
@@ -193,7 +193,7 @@ Partial Public Class ExcelToolboxRibbon
         GNQ.Show()
     End Sub
 
-    Private Sub ShowMailSetup(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowMailSetup(sender As Object, e As RibbonControlEventArgs) Handles YJSZ.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag

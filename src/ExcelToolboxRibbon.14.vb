@@ -3,7 +3,7 @@ Imports Microsoft.Office.Tools.Ribbon
 Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    Private Sub OnSendMailClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnSendMailClick(sender As Object, e As RibbonControlEventArgs) Handles PTYJ.Click
         ' A negative result from W2reNeoG2iL(17) sends every tool button to ContentForm instead of
         ' its tool. Each handler below repeats this test, so keep them in step.
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenFormClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnOpenFormClick(sender As Object, e As RibbonControlEventArgs) Handles rbFFYJ.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim bg As New SettingsForm()
             bg.Tag = sender.Tag
@@ -65,7 +65,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub HideBgGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
+    Private Sub HideBgGroupOnMatch(sender As Object, e As RibbonControlEventArgs) Handles MainGroup2.DialogLauncherClick
         If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
             MainGroup2.Visible = False
         End If
@@ -144,7 +144,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs) Handles 公式助手.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim detail As New DetailForm2 With {.Tag = sender.Tag}
             detail.Show()
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnRefreshClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnRefreshClick(sender As Object, e As RibbonControlEventArgs) Handles Button6.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim message As New MessageForm With {.Tag = sender.Tag}
             message.Show()
@@ -202,7 +202,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnNotifyClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnNotifyClick(sender As Object, e As RibbonControlEventArgs) Handles Button14.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim notice As New NoticeForm With {.Tag = sender.Tag}
             notice.Show()

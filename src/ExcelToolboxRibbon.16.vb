@@ -95,7 +95,7 @@ Public Class ExcelToolboxRibbon
     ''' The workbook check is nested inside the availability check. When the feature is unavailable,
     ''' ContentForm opens even if no workbook is open.
     ''' </summary>
-    Private Sub CheckWorkbooksAndShowSheetList(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub CheckWorkbooksAndShowSheetList(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button28.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             ' A count of zero means no workbook is open. In that case no form is built and the
             ' sender's property is never read.
@@ -115,7 +115,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OpenFilterFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenFilterFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button31.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim form As New FilterForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
@@ -151,7 +151,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 另存为DBF文件.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim form As New PreviewForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
@@ -163,7 +163,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OpenAboutFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenAboutFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button26.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim form As New AboutForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
@@ -187,7 +187,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OpenMergeFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenMergeFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button36.Click
         If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
             Dim form As New MergeForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)

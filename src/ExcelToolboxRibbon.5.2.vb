@@ -19,7 +19,7 @@ Public Class ExcelToolboxRibbon
         Return index
     End Function
 
-    Private Sub OnOpenToolClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnOpenToolClick(sender As Object, e As RibbonControlEventArgs) Handles RunButton.Click
         If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
             Dim toolFrm As New ToolForm With {.Tag = sender.Tag}
             toolFrm.OwnerRibbon = Me
@@ -31,7 +31,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnAboutClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnAboutClick(sender As Object, e As RibbonControlEventArgs) Handles ExportButton2.Click
         If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
             Dim aboutFrm As New About
             aboutFrm.Tag = sender.Tag
@@ -42,7 +42,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs) Handles GeneralButton.Click
         If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
             Dim dialogFrm As New DialogForm
             dialogFrm.Tag = sender.Tag
@@ -53,7 +53,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
         If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
             Dim reportFrm As New ReportForm3 With {.Tag = sender.Tag}
             reportFrm.Show()
@@ -64,7 +64,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnFormatWorkbookClick(sender As Object, e As RibbonControlEventArgs)
+    Private Sub OnFormatWorkbookClick(sender As Object, e As RibbonControlEventArgs) Handles SortButton.Click
         Dim rowCount, colCount As Integer
         Dim sheetAdded As Boolean
         Dim app As Excel.Application

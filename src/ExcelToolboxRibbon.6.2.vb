@@ -163,7 +163,7 @@ Partial Public Class ExcelToolboxRibbon
             xx.Show()
         End If
     End Sub
-    Private Sub CheckWorkbookAndSelect(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub CheckWorkbookAndSelect(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles MergeButton2.Click
         If ActionHelper.GetAccessLevel(17) >= 0 Then
             ' SelectionForm opens only when at least one workbook is open.
             If ActionHelper.ExA.Workbooks.Count <> 0 Then
@@ -180,7 +180,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Show()
         End If
     End Sub
-    Private Sub OpenAboutOrHelp(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenAboutOrHelp(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SplitButton.Click
         If ActionHelper.GetAccessLevel(17) >= 0 Then
             Dim xx As AboutForm
             If ActionHelper.ExA.Workbooks.Count <> 0 Then

@@ -109,7 +109,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub AddTaggedDetailItem(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub AddTaggedDetailItem(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles DataCleanButton.Click
         If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
             RunSecondaryTool()
         Else
@@ -118,7 +118,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub AddListFormItems(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub AddListFormItems(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles FilterButton3.Click
         If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
             Dim xg As New ListForm2()
             SetFormTag(xg, sender.Tag)
@@ -152,7 +152,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' <summary>
     ''' The label follows the toggle's checked state, and the panel opens in either state.
     ''' </summary>
-    Private Sub UpdateToggleButtonLabel(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
+    Private Sub UpdateToggleButtonLabel(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles AutoSaveToggle.Click
         If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
             If CType(GetToggleButton(Me), RibbonToggleButton).Checked Then
                 SetToggleLabel(AutoSaveToggle, ResourceStrings.Messages.GetString(311826))

@@ -3,9 +3,6 @@ Imports System.Windows.Forms
 Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    Friend WithEvents ThirdToolButton As RibbonButton
-    Friend WithEvents FifthToolButton As RibbonButton
-    Friend WithEvents OptionToggle As RibbonToggleButton
 
 #Region "页面加载"
 
@@ -44,7 +41,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub 统一加减乘除_Click(sender As Object, e As RibbonControlEventArgs) Handles 统一加减乘除.Click
         批量处理汇总.批量处理_basex.Show()
     End Sub
-    Private Sub Button9_Click(sender As Object, e As RibbonControlEventArgs)
+    Private Sub Button9_Click(sender As Object, e As RibbonControlEventArgs) Handles Button9.Click
         批量处理汇总.批量处理_basex.Show()
     End Sub
     Private Sub 牵线侠工具将对齐_Click(sender As Object, e As RibbonControlEventArgs)

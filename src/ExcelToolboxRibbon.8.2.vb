@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' The setup form opens when the add-in is not configured, or when CanOpenSetup allows it.
     ''' The message appears only for a configured add-in that cannot open setup.
     ''' </summary>
-    Private Sub ShowSetupPrompt(sender As Object, e As RibbonControlEventArgs)
+    Private Sub ShowSetupPrompt(sender As Object, e As RibbonControlEventArgs) Handles ClearButton2.Click
         If AppHost.ActionHelper.CheckFeature(17) < 0 Then
             Dim itemDialog As New ItemForm()
             itemDialog.Tag = sender.Tag

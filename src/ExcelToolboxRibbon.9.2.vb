@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxRibbon
         aboutbox.Show()
     End Sub
 
-    Private Sub HideCsGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub HideCsGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles CSgroup.DialogLauncherClick
         ' The group is hidden only on an exact match with this text. Under the default Option
         ' Compare Binary that match is case-sensitive. Any other value, including an empty string,
         ' leaves the group visible.
@@ -78,7 +78,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub HideOwnGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub HideOwnGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PrintLayoutGroup.DialogLauncherClick
         If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             ' CType throws InvalidCastException if GetPrintGroup returns something that is not a
             ' RibbonGroup. If it returns Nothing, setting Visible throws instead.

@@ -36,7 +36,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenInfoButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnOpenInfoButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SecondaryButton.Click
         If AppContext.State.DS(17) >= 0 Then
             Dim SF As New SettingsForm : SF.Tag = b.Tag : SF.Show()
         Else
@@ -44,7 +44,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenReportButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnOpenReportButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles OptionButton.Click
         If AppContext.State.DS(17) < 0 Then
             Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
         Else

@@ -64,7 +64,7 @@ Partial Public Class ExcelToolboxRibbon
         fm.Show()
     End Sub
 
-    Private Sub OnHelpButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnHelpButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles ButtonFour.Click
 
         If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
             Dim fm0 As New ContentForm
@@ -163,7 +163,7 @@ Partial Public Class ExcelToolboxRibbon
         End Try
     End Sub
 
-    Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 超级合并单元格.Click
 
         If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
             Dim fm22 As New ContentForm

@@ -3,28 +3,6 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-    Public Sub New(ByVal container As System.ComponentModel.IContainer)
-        ' MyClass.New runs this class's own constructor, which calls InitializeComponent before
-        ' the ribbon is added to the container.
-        MyClass.New()
-
-        'Required for Windows.Forms Class Composition Designer support
-        If (container IsNot Nothing) Then
-            container.Add(Me)
-        End If
-
-    End Sub
-
-    <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-    Public Sub New()
-        MyBase.New(ExcelHost.Globals.Factory.GetRibbonFactory())
-
-        'Verwendet für Initialisierungen der Designerunterstützung.
-        InitializeComponent()
-
-    End Sub
-
     Private Sub ShowTagHolderForm(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
         If ExcelHost.Globals.CheckAuthorization(17) >= 0 Then
