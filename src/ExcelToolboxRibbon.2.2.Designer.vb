@@ -1,8 +1,6 @@
 Partial Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    'Required by the Component Designer
-
     Friend WithEvents RunButton As Microsoft.Office.Tools.Ribbon.RibbonButton
     Friend WithEvents GeneralButton As Microsoft.Office.Tools.Ribbon.RibbonButton
     Friend WithEvents ExportButton2 As Microsoft.Office.Tools.Ribbon.RibbonButton

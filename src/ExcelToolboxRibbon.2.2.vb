@@ -7,8 +7,6 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    'Required by the Component Designer.
-
     ''' <summary>
     ''' Not declared WithEvents, so no Handles clause can bind to this group.
     ''' </summary>

@@ -1,0 +1,23 @@
+Imports Microsoft.Office.Tools.Ribbon
+
+<Collection("AddIn")>
+Public Class RibbonTests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    ''' <summary>The control with this ribbon id (its Name), found in the tabs and groups the host shows.</summary>
+    Private Function FindControl(id As String) As RibbonClickable
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Return ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = id)
+    End Function
+
+    <Fact>
+    Public Sub NewWorkbookButtonAddsAWorkbook()
+        Dim before = _fixture.App.Workbooks.Count
+        FindControl("DBJM").PerformClick()
+        Assert.Equal(before + 1, _fixture.App.Workbooks.Count)
+    End Sub
+End Class
