@@ -1,10 +1,18 @@
 Option Explicit On
 
-Partial Class ExcelToolboxRibbon
+Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    'Required by the Component Designer
     Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Public Sub New()
+        MyBase.New(Globals.Factory.GetRibbonFactory())
+
+        'This call is required by the designer. The controls' Click handlers are wired by the
+        'Handles clauses in the handler files.
+        InitializeComponent()
+    End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New(ByVal container As System.ComponentModel.IContainer)
@@ -14,17 +22,6 @@ Partial Class ExcelToolboxRibbon
             ' Adding to the container lets the container dispose this ribbon.
             container.Add(Me)
         End If
-
-    End Sub
-
-    <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-    Public Sub New()
-        ' The base class needs the ribbon factory before InitializeComponent uses Me.Factory.
-        MyBase.New(Globals.Factory.GetRibbonFactory())
-
-        'This call is required by the designer. The controls' Click handlers are wired by the
-        'Handles clauses in the handler files.
-        InitializeComponent()
 
     End Sub
 
@@ -39,7 +36,6 @@ Partial Class ExcelToolboxRibbon
             MyBase.Dispose(disposing)
         End Try
     End Sub
-
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()

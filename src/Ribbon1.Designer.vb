@@ -21,19 +21,3 @@ Partial Class ExcelToolboxRibbon
     Friend WithEvents RibbonGroup7 As Microsoft.Office.Tools.Ribbon.RibbonGroup
     Friend WithEvents Tab6 As Microsoft.Office.Tools.Ribbon.RibbonTab
 End Class
-
-Partial Class ThisRibbonCollection
-    Inherits Microsoft.Office.Tools.Ribbon.RibbonCollectionBase
-
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Friend Sub New(ByVal factory As Microsoft.Office.Tools.Ribbon.RibbonFactory)
-        MyBase.New(factory)
-    End Sub
-
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Friend ReadOnly Property ExcelToolboxRibbon() As ExcelToolboxRibbon
-        Get
-            Return Me.GetRibbon(Of ExcelToolboxRibbon)()
-        End Get
-    End Property
-End Class

@@ -52,26 +52,13 @@ Namespace Global.OfficeHost
         End Sub
 
         ''' <summary>
-        ''' The ribbon the runtime made at start (Ribbons.ExcelToolboxRibbon), else one created lazily on first call;
-        ''' the ribbon takes its factory from SetApplicationFactory, which must have run before.
+        ''' Created lazily on first call; the ribbon takes its factory from SetApplicationFactory, which must have run before.
         ''' </summary>
         Friend Shared Function GetRibbon() As Global.EXCEL必备工具箱.ExcelToolboxRibbon
             If _ribbon Is Nothing Then
-                _ribbon = If(Ribbons.ExcelToolboxRibbon, New Global.EXCEL必备工具箱.ExcelToolboxRibbon())
+                _ribbon = New Global.EXCEL必备工具箱.ExcelToolboxRibbon()
             End If
             Return _ribbon
         End Function
-
-        Private Shared _ribbons As Global.EXCEL必备工具箱.ThisRibbonCollection
-
-        ''' <summary>The add-in's ribbons (Globals.Ribbons), found among those made with the runtime's ribbon factory.</summary>
-        Friend Shared ReadOnly Property Ribbons As Global.EXCEL必备工具箱.ThisRibbonCollection
-            Get
-                If _ribbons Is Nothing Then
-                    _ribbons = New Global.EXCEL必备工具箱.ThisRibbonCollection(_factory.GetRibbonFactory())
-                End If
-                Return _ribbons
-            End Get
-        End Property
     End Class
 End Namespace
