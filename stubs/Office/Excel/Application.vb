@@ -45,6 +45,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Version As String = "16.0"
         Public ReadOnly Property Hwnd As Integer Implements _Application.Hwnd
         Public Property Caption As String = "Excel"
+        Public Property WindowState As XlWindowState = XlWindowState.xlMaximized
         Public Property ScreenUpdating As Boolean = True
         Public Property DisplayAlerts As Boolean = True
         Public Property EnableEvents As Boolean = True
@@ -338,6 +339,10 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property ScrollColumn As Integer = 1
         Public Property View As XlWindowView = XlWindowView.xlNormalView
         Public Property WindowState As XlWindowState = XlWindowState.xlMaximized
+        Public Property Left As Double
+        Public Property Top As Double
+        Public Property Width As Double = 1000
+        Public Property Height As Double = 600
         Public Property Zoom As Object = 100
         Public ReadOnly Property Hwnd As Integer
         Public ReadOnly Property UsableHeight As Double = 600
