@@ -47,6 +47,8 @@ Class ExcelToolboxRibbon
         Dim RibbonDialogLauncherImpl4 As Microsoft.Office.Tools.Ribbon.RibbonDialogLauncher = Me.Factory.CreateRibbonDialogLauncher
         Dim RibbonDialogLauncherImpl5 As Microsoft.Office.Tools.Ribbon.RibbonDialogLauncher = Me.Factory.CreateRibbonDialogLauncher
         Dim RibbonDialogLauncherImpl6 As Microsoft.Office.Tools.Ribbon.RibbonDialogLauncher = Me.Factory.CreateRibbonDialogLauncher
+        Me.DH = Me.Factory.CreateRibbonToggleButton
+        Me.DH.Name = "DH"
         Me.Tab1 = Me.Factory.CreateRibbonTab
         Me.LauncherGroup = Me.Factory.CreateRibbonGroup
         Me.MainToggleButton = Me.Factory.CreateRibbonToggleButton

@@ -8,7 +8,7 @@ Public Class HostForm
 
     Private ReadOnly _app As Excel.Application
     Private ReadOnly _loaded As LoadedAddIn
-    Private ReadOnly _ribbonTabs As New TabControl With {.Dock = DockStyle.Top, .Height = 130}
+    Private ReadOnly _ribbonTabs As New TabControl With {.Dock = DockStyle.Top, .Height = 180}
     Private ReadOnly _grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False}
     Private ReadOnly _sheetTabs As New TabControl With {.Dock = DockStyle.Bottom, .Height = 24, .Alignment = TabAlignment.Bottom}
     Private _showing As Boolean
@@ -38,8 +38,8 @@ Public Class HostForm
         Dim row As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .WrapContents = False}
         For Each group In tab.Groups
             If Not group.Visible Then Continue For
-            Dim box As New GroupBox With {.Text = If(group.Label, group.Name), .AutoSize = True, .Height = 100}
-            Dim items As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .AutoSize = True, .WrapContents = True, .Height = 80}
+            Dim box As New GroupBox With {.Text = If(group.Label, group.Name), .AutoSize = True, .Height = 140}
+            Dim items As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .AutoSize = True, .WrapContents = True, .Height = 115}
             For Each control In group.Items
                 Dim c = BuildControl(control)
                 If c IsNot Nothing Then items.Controls.Add(c)
