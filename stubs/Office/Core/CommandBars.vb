@@ -2,7 +2,7 @@
 ' command bars (the cell menu) held in memory; Execute raises a button's Click, as a click in the menu would.
 Namespace Microsoft.Office.Core
 
-    Public Class CommandBars
+    Partial Public Class CommandBars
         Implements IEnumerable
 
         Private ReadOnly bars As New List(Of CommandBar)
@@ -50,7 +50,7 @@ Namespace Microsoft.Office.Core
         End Function
     End Class
 
-    Public Class CommandBar
+    Partial Public Class CommandBar
         Public Sub New(name As String)
             Me.Name = name
             Controls = New CommandBarControls(Me)
@@ -61,7 +61,7 @@ Namespace Microsoft.Office.Core
         Public ReadOnly Property Controls As CommandBarControls
     End Class
 
-    Public Class CommandBarControls
+    Partial Public Class CommandBarControls
         Implements IEnumerable
 
         Private ReadOnly items As New List(Of CommandBarControl)
@@ -110,7 +110,7 @@ Namespace Microsoft.Office.Core
         End Function
     End Class
 
-    Public Class CommandBarControl
+    Partial Public Class CommandBarControl
         Friend Collection As CommandBarControls
 
         Public Property Type As MsoControlType
@@ -134,7 +134,7 @@ Namespace Microsoft.Office.Core
         End Sub
     End Class
 
-    Public Class CommandBarButton
+    Partial Public Class CommandBarButton
         Inherits CommandBarControl
 
         Public Event Click(Ctrl As CommandBarButton, ByRef CancelDefault As Boolean)

@@ -2,7 +2,7 @@
 ' a workbook's custom document properties, held in memory and saved with the workbook.
 Namespace Microsoft.Office.Core
 
-    Public Class DocumentProperties
+    Partial Public Class DocumentProperties
         Implements IEnumerable
 
         Private ReadOnly items As New List(Of DocumentProperty)
@@ -44,7 +44,7 @@ Namespace Microsoft.Office.Core
         End Function
     End Class
 
-    Public Class DocumentProperty
+    Partial Public Class DocumentProperty
         Private ReadOnly owner As DocumentProperties
 
         Friend Sub New(owner As DocumentProperties)

@@ -2,7 +2,7 @@
 ' the file dialog shows nothing; Show answers -1 (a choice made) when SelectedItems holds files put there before, else 0.
 Namespace Microsoft.Office.Core
 
-    Public Class FileDialog
+    Partial Public Class FileDialog
         Public Sub New(Optional type As MsoFileDialogType = MsoFileDialogType.msoFileDialogFilePicker)
             DialogType = type
         End Sub
@@ -21,12 +21,12 @@ Namespace Microsoft.Office.Core
         End Function
     End Class
 
-    Public Class FileDialogFilter
+    Partial Public Class FileDialogFilter
         Public Property Description As String
         Public Property Extensions As String
     End Class
 
-    Public Class FileDialogFilters
+    Partial Public Class FileDialogFilters
         Implements IEnumerable
 
         Private ReadOnly items As New List(Of FileDialogFilter)
@@ -59,7 +59,7 @@ Namespace Microsoft.Office.Core
         End Function
     End Class
 
-    Public Class FileDialogSelectedItems
+    Partial Public Class FileDialogSelectedItems
         Implements IEnumerable
 
         Private ReadOnly items As New List(Of String)

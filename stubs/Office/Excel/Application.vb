@@ -10,7 +10,7 @@ Namespace Microsoft.Office.Interop.Excel
         ReadOnly Property Hwnd As Integer
     End Interface
 
-    Public Class Application
+    Partial Public Class Application
         Implements _Application
 
         Public Event NewWorkbook(Wb As Workbook)
@@ -304,7 +304,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>The format Find looks for when SearchFormat is True (FindFormat).</summary>
-    Public Class CellFormat
+    Partial Public Class CellFormat
         Public Property MergeCells As Object
 
         Public Sub Clear()
@@ -312,7 +312,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class Window
+    Partial Public Class Window
         Private ReadOnly book As Workbook
 
         Friend Sub New(book As Workbook)
@@ -367,7 +367,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class Windows
+    Partial Public Class Windows
         Implements IEnumerable
 
         Private ReadOnly items As List(Of Window)
@@ -394,7 +394,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>Built-in dialogs: none is shown, Show answers False (cancelled).</summary>
-    Public Class Dialogs
+    Partial Public Class Dialogs
         Default Public ReadOnly Property Item(Index As XlBuiltInDialog) As Dialog
             Get
                 Return New Dialog
@@ -402,13 +402,13 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
     End Class
 
-    Public Class Dialog
+    Partial Public Class Dialog
         Public Function Show(<[ParamArray]> Optional args As Object() = Nothing) As Boolean
             Return False
         End Function
     End Class
 
-    Public Class AddIn
+    Partial Public Class AddIn
         Public Property Name As String
         Public Property FullName As String
         Public Property IsOpen As Boolean

@@ -2,7 +2,7 @@
 ' fonts, fills, borders and conditional formats; they are stored with the cells, nothing is drawn.
 Namespace Microsoft.Office.Interop.Excel
 
-    Public Class Font
+    Partial Public Class Font
         Private ReadOnly target As IStyleTarget
 
         Friend Sub New(target As IStyleTarget)
@@ -89,7 +89,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Module
 
-    Public Class Interior
+    Partial Public Class Interior
         Private ReadOnly target As IStyleTarget
 
         Friend Sub New(target As IStyleTarget)
@@ -140,7 +140,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>The borders of a range: Item(index) is one edge; LineStyle, Weight and Color set all four
     ''' edges of every cell.</summary>
-    Public Class Borders
+    Partial Public Class Borders
         Implements IEnumerable
 
         Private ReadOnly target As IStyleTarget
@@ -210,7 +210,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>One edge of a range. The outer edges are kept on the cells along them; the inside edges as the
     ''' bottom (right) edge of every cell but the last row (column).</summary>
-    Public Class Border
+    Partial Public Class Border
         Private ReadOnly target As IStyleTarget
         Private ReadOnly index As XlBordersIndex
 
@@ -285,7 +285,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>Part of a cell's text; its Font formats those characters only.</summary>
-    Public Class Characters
+    Partial Public Class Characters
         Implements IStyleTarget
 
         Private ReadOnly sheet As Worksheet
@@ -351,7 +351,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class FormatConditions
+    Partial Public Class FormatConditions
         Implements IEnumerable
 
         Private ReadOnly range As Range
@@ -397,7 +397,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class FormatCondition
+    Partial Public Class FormatCondition
         Implements IStyleTarget
 
         Friend ReadOnly AppliesTo As Range
@@ -464,7 +464,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class Style
+    Partial Public Class Style
         Private ReadOnly owner As Styles
 
         Friend Sub New(owner As Styles, name As String, builtIn As Boolean)
@@ -483,7 +483,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class Styles
+    Partial Public Class Styles
         Implements IEnumerable
 
         Friend ReadOnly Items As New List(Of Style)

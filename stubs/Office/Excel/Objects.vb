@@ -5,7 +5,7 @@ Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.Excel
 
-    Public Class Comment
+    Partial Public Class Comment
         Private ReadOnly sheet As Worksheet
         Private row, col As Integer
         Private noteText As String
@@ -62,7 +62,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class Comments
+    Partial Public Class Comments
         Implements IEnumerable
 
         Private ReadOnly items As List(Of Comment)
@@ -88,7 +88,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class Hyperlink
+    Partial Public Class Hyperlink
         Private ReadOnly sheet As Worksheet
 
         Friend Sub New(sheet As Worksheet, range As Range, address As String, subAddress As String, screenTip As String, textToDisplay As String)
@@ -130,7 +130,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>The hyperlinks of a sheet, or of those that sit in a range.</summary>
-    Public Class Hyperlinks
+    Partial Public Class Hyperlinks
         Implements IEnumerable
 
         Private ReadOnly sheet As Worksheet
@@ -187,7 +187,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class Shape
+    Partial Public Class Shape
         Private ReadOnly sheet As Worksheet
         Private Shared nextId As Integer
         Friend Owner As Object
@@ -257,7 +257,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class Shapes
+    Partial Public Class Shapes
         Implements IEnumerable
 
         Private ReadOnly sheet As Worksheet
@@ -306,7 +306,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class ShapeRange
+    Partial Public Class ShapeRange
         Implements IEnumerable
 
         Private ReadOnly items As List(Of Shape)
@@ -332,7 +332,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class TextFrame
+    Partial Public Class TextFrame
         Private ReadOnly shape As Shape
 
         Friend Sub New(shape As Shape)
@@ -353,7 +353,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class FillFormat
+    Partial Public Class FillFormat
         Public Property Transparency As Single
         Public Property Visible As MsoTriState = MsoTriState.msoTrue
         Friend PictureFile As String
@@ -365,7 +365,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class Label
+    Partial Public Class Label
         Private ReadOnly sheet As Worksheet
         Friend ReadOnly Shape As Shape
 
@@ -406,7 +406,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class Labels
+    Partial Public Class Labels
         Implements IEnumerable
 
         Private ReadOnly sheet As Worksheet
@@ -443,13 +443,13 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>The control inside an OLE object (a check box, combo box or text box of the Forms library).</summary>
-    Public Class OLEControl
+    Partial Public Class OLEControl
         Public Property Caption As String = ""
         Public Property Value As Object
         Public Property Text As String = ""
     End Class
 
-    Public Class OLEObject
+    Partial Public Class OLEObject
         Friend ReadOnly Shape As Shape
 
         Friend Sub New(shape As Shape, progId As String)
@@ -490,7 +490,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class OLEObjects
+    Partial Public Class OLEObjects
         Implements IEnumerable
 
         Private ReadOnly sheet As Worksheet
@@ -540,7 +540,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class HPageBreak
+    Partial Public Class HPageBreak
         Private ReadOnly sheet As Worksheet
 
         Friend Sub New(sheet As Worksheet, location As Range)
@@ -556,7 +556,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
     End Class
 
-    Public Class HPageBreaks
+    Partial Public Class HPageBreaks
         Implements IEnumerable
 
         Private ReadOnly sheet As Worksheet
@@ -594,7 +594,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>Print settings, kept as set; nothing is printed.</summary>
-    Public Class PageSetup
+    Partial Public Class PageSetup
         Public Property BlackAndWhite As Boolean
         Public Property TopMargin As Double = 54
         Public Property BottomMargin As Double = 54
@@ -622,7 +622,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Zoom As Object = 100
     End Class
 
-    Public Class Protection
+    Partial Public Class Protection
         Public Property AllowFormattingCells As Boolean
         Public Property AllowFormattingColumns As Boolean
         Public Property AllowFormattingRows As Boolean
@@ -634,12 +634,12 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property AllowFiltering As Boolean
     End Class
 
-    Public Class SortField
+    Partial Public Class SortField
         Public Property Key As Range
         Public Property Order As XlSortOrder = XlSortOrder.xlAscending
     End Class
 
-    Public Class SortFields
+    Partial Public Class SortFields
         Implements IEnumerable
 
         Friend ReadOnly Items As New List(Of SortField)
@@ -667,7 +667,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>A sheet's sort: SetRange, SortFields and Header, then Apply reorders the range's rows.</summary>
-    Public Class Sort
+    Partial Public Class Sort
         Private ReadOnly sheet As Worksheet
         Private target As Range
 

@@ -11,7 +11,7 @@ Namespace Microsoft.Office.Interop.Excel
         Sub SetStyle(name As String, value As Object)
     End Interface
 
-    Public Class Range
+    Partial Public Class Range
         Implements IEnumerable, IStyleTarget, IConvertible
 
         Friend ReadOnly Sheet As Worksheet
@@ -1122,7 +1122,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class Areas
+    Partial Public Class Areas
         Implements IEnumerable
 
         Private ReadOnly items As List(Of Range)

@@ -14,7 +14,7 @@ Namespace Microsoft.Office.Interop.Excel
         ReadOnly Property Sheets As Sheets
     End Interface
 
-    Public Class Workbooks
+    Partial Public Class Workbooks
         Implements IEnumerable
 
         Private ReadOnly app As Application
@@ -92,7 +92,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
     End Class
 
-    Public Class Workbook
+    Partial Public Class Workbook
         Implements _Workbook
 
         Friend ReadOnly Application As Application
@@ -313,7 +313,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>A workbook's sheets (Sheets and Worksheets), or a chosen few of them (SelectedSheets).</summary>
-    Public Class Sheets
+    Partial Public Class Sheets
         Implements IEnumerable
 
         Private ReadOnly book As Workbook

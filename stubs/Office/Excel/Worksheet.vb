@@ -12,7 +12,7 @@ Namespace Microsoft.Office.Interop.Excel
         ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
     End Interface
 
-    Public Class Worksheet
+    Partial Public Class Worksheet
         Implements _Worksheet
 
         Friend Book As Workbook

@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 
 Namespace Microsoft.Office.Interop.Excel
 
-    Public Class WorksheetFunction
+    Partial Public Class WorksheetFunction
 
         ''' <summary>Each value of the arguments: a range gives its cells' values, an array its items.</summary>
         Private Shared Iterator Function Values(args As Object()) As IEnumerable(Of Object)
