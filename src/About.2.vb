@@ -3,31 +3,8 @@ Imports ExcelTools
 Partial Public Class About
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' When a folder is already stored, the user must confirm going back to the default path.
-    ''' Answering No leaves this window open and shows no prompt. With nothing stored, the prompt
-    ''' opens directly.
-    ''' </summary>
-    Private Sub ShowStartupPrompt(sender As System.Object, e As System.EventArgs)
-        If ExcelHelper.SourceFolder <> "" Then
-            If MsgBox(vbLf & vbLf & vbLf & "  很广谢使用软件！" & vbLf & vbLf & "是否需要按最初(默认)的路径设置？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "工具箱提示") = MsgBoxResult.No Then
-                Exit Sub
-            End If
-        End If
-
-        Dim promptForm As New UpdatePromptForm
-        promptForm.Show()
-        Me.Close()
-    End Sub
-
     Private Sub OK_Button_Click_1(sender As System.Object, e As System.EventArgs)
 
-    End Sub
-
-    Private Sub OpenHelpLink(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim frmHelp As New HelpForm
-        frmHelp.Show()
-        Me.Close()
     End Sub
 
     Private Sub OpenWebsiteLink(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
@@ -36,59 +13,8 @@ Partial Public Class About
         System.Diagnostics.Process.Start(LinkLabel5.Text)
     End Sub
 
-    Private Sub OpenFeedbackLink(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim aa1 As New FeedbackForm
-        Me.Close()
-        aa1.Show()
-    End Sub
-
-    Private Sub OpenExportClick(sender As System.Object, e As System.EventArgs)
-        ' The value is read before ShowMessage and written back after the export window opens and
-        ' this window closes.
-        Dim saved As String = CStr(ReadFileText(""))
-        ExcelHelper.ShowMessage("", "")
-        Dim frmExport As New ExportForm
-        frmExport.Show()
-        Me.Close()
-        SetFileText("", saved)
-    End Sub
-
-    Private Sub CheckRegistrationLoad(sender As System.Object, e As System.EventArgs)
-        ' The export window opens only for a stored folder that passes File.Exists. Otherwise only
-        ' an information box appears and this window stays open.
-        Dim folder As String = CStr(ReadFileText(""))
-        Dim valid As Boolean = True
-        Try
-            If folder = "" Then
-                valid = False
-            ElseIf Not System.IO.File.Exists(folder & "") Then
-                valid = False
-            End If
-
-            If valid Then
-                Dim saved As String = CStr(ReadFileText(""))
-                ExcelHelper.ShowMessage("", "")
-                Dim frmExport As New ExportForm
-                frmExport.Show()
-                Me.Close()
-                ExcelHelper.ShowMessage("", saved)
-            Else
-                MsgBox("", MsgBoxStyle.Information, "")
-            End If
-        Catch ex As Exception
-            If Err.Number <> 0 Then
-                ExcelHelper.MsgErr()
-            End If
-        End Try
-    End Sub
-
-    Private Sub ShowChangelog(sender As System.Object, e As System.EventArgs)
-        Dim frmChangelog As New ChangelogForm
-        frmChangelog.Show()
-    End Sub
-
     Private Sub ApplyRadioSelection(sender As System.Object, e As System.EventArgs)
-        Dim folder As String = CStr(ReadFileText(""))
+        Dim folder As String = CStr(GetLocalizedText(""))
         Dim valid As Boolean = True
         Try
             ' Only the second option depends on the stored folder. The first option is always
@@ -107,7 +33,7 @@ Partial Public Class About
                 ' If the check fails, the choice falls back to the first option and the stored
                 ' value is overwritten before the message shows.
                 RadioButton1.Checked = True
-                SetFileText("", "")
+                ShowMessage("", "")
                 MsgBox("", MsgBoxStyle.Information, "")
             End If
         Catch ex As Exception
@@ -118,7 +44,7 @@ Partial Public Class About
     End Sub
 
     Private Sub SaveSettingsClick(sender As System.Object, e As System.EventArgs)
-        SetFileText("", "")
+        ShowMessage("", "")
     End Sub
 
     Private Sub OpenHomepageLink(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
@@ -135,7 +61,7 @@ Partial Public Class About
         Catch ex As Exception
             ' If the link fails to open, the tool's state is reset instead of going through
             ' HandleError.
-            ResetTools()
+            RestoreExcelState()
         End Try
     End Sub
 End Class

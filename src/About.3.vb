@@ -16,7 +16,7 @@ Partial Public Class About
             ' With no workbook open there is no active sheet to read, so stop before touching
             ' ActiveSheet.
             If ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
-                MsgBox(ResourceStrings.StringTable.GetString(548568), MsgBoxStyle.Information, GetResourceObject(3290))
+                MsgBox(ResourceStrings.StringTable.GetString(548568), MsgBoxStyle.Information, GetResourceString(3290))
                 Exit Sub
             End If
 
@@ -28,23 +28,23 @@ Partial Public Class About
 
             ' Four layout checks follow, each with its own message; none of them changes the
             ' sheet.
-            If CStr(sht.Range(GetResourceObject(31786)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(31786)).Value = GetResourceObject(548620) Then
-                MsgBox(ResourceStrings.StringTable.GetString(548642), MsgBoxStyle.Information, GetResourceObject(3290))
+            If CStr(sht.Range(GetResourceString(31786)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(31786)).Value = GetResourceString(548620) Then
+                MsgBox(ResourceStrings.StringTable.GetString(548642), MsgBoxStyle.Information, GetResourceString(3290))
                 Exit Sub
             End If
 
-            If CStr(sht.Range(ResourceStrings.StringTable.GetString(28484)).Value) = CStr(GetResourceObject(11418)) AndAlso sht.Range(ResourceStrings.StringTable.GetString(28484)).Value = GetResourceObject(548748) Then
+            If CStr(sht.Range(ResourceStrings.StringTable.GetString(28484)).Value) = CStr(GetResourceString(11418)) AndAlso sht.Range(ResourceStrings.StringTable.GetString(28484)).Value = GetResourceString(548748) Then
                 MsgBox(ResourceStrings.StringTable.GetString(548760), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                 Exit Sub
             End If
 
-            If CStr(sht.Range(GetResourceObject(116122)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(116122)).Value = ResourceStrings.StringTable.GetString(548856) Then
-                MsgBox(ResourceStrings.StringTable.GetString(548866), MsgBoxStyle.Information, GetResourceObject(3290))
+            If CStr(sht.Range(GetResourceString(116122)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(116122)).Value = ResourceStrings.StringTable.GetString(548856) Then
+                MsgBox(ResourceStrings.StringTable.GetString(548866), MsgBoxStyle.Information, GetResourceString(3290))
                 Exit Sub
             End If
 
-            If CStr(sht.Range(ResourceStrings.StringTable.GetString(113636)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(113636)).Value = GetResourceObject(548960) Then
-                MsgBox(GetResourceObject(548972), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+            If CStr(sht.Range(ResourceStrings.StringTable.GetString(113636)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(113636)).Value = GetResourceString(548960) Then
+                MsgBox(GetResourceString(548972), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                 Exit Sub
             End If
 
@@ -52,7 +52,7 @@ Partial Public Class About
             ' form hides.
             Dim 最后行 As Integer = ExcelHelper.GetLastRow(当前表, 8)
             If 最后行 < 5 Then
-                MsgBox(GetResourceObject(549068), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+                MsgBox(GetResourceString(549068), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                 Exit Sub
             End If
 
@@ -66,11 +66,11 @@ Partial Public Class About
             Dim 月初 As Date = New Date(Today.Year, Today.Month, 1)
             月初 = 月初.AddMonths(-1)
             截止日期 = 月初.AddDays(-1)
-            截止日期 = CDate(InputBox(ResourceStrings.StringTable.GetString(549112), ResourceStrings.StringTable.GetString(3290), 截止日期.Year & CStr(GetResourceObject(4082)) & 截止日期.Month & CStr(GetResourceObject(4082)) & 截止日期.Day))
+            截止日期 = CDate(InputBox(ResourceStrings.StringTable.GetString(549112), ResourceStrings.StringTable.GetString(3290), 截止日期.Year & CStr(GetResourceString(4082)) & 截止日期.Month & CStr(GetResourceString(4082)) & 截止日期.Day))
 
             ' Range.Value gives a 1-based array, so array row i is sheet row i+1 and the loop
             ' covers rows 2 to 最后行.
-            Dim 编号Array(,) As Object = CType(sht.Range(CStr(GetResourceObject(549154)) & 最后行).Value, Object(,))
+            Dim 编号Array(,) As Object = CType(sht.Range(CStr(GetResourceString(549154)) & 最后行).Value, Object(,))
             ' Each number maps to the first row it appears on; later repeats are never stored,
             ' so the consecutive checks use first occurrences.
             Dim 编号行 As New Dictionary(Of String, Integer)
@@ -112,7 +112,7 @@ Partial Public Class About
             ' so the lookups use 8 and 9, not "008" and "009".
             For Each 编号 As String In 编号行.Keys
                 序号 = CLng(Val(编号.Split("+"c)(1)))
-                下一编号 = 编号.Split("+"c)(0) & CStr(GetResourceObject(37896)) & (序号 + 1)
+                下一编号 = 编号.Split("+"c)(0) & CStr(GetResourceString(37896)) & (序号 + 1)
                 再下一编号 = 编号.Split("+"c)(0) & ResourceStrings.StringTable.GetString(37896) & (序号 + 2)
                 本行 = 编号行(编号)
 
@@ -122,10 +122,10 @@ Partial Public Class About
                     ' one column 5 date after the cutoff. Both rows are marked, but the pair
                     ' counts once.
                     If CStr(CallByName(sht.Cells(本行, 2), ResourceStrings.StringTable.GetString(10206), CallType.Get)) = CStr(CallByName(sht.Cells(下一行, 2), ResourceStrings.StringTable.GetString(10206), CallType.Get)) _
-                        AndAlso CStr(CallByName(sht.Cells(本行, 4), CStr(GetResourceObject(10206)), CallType.Get)) <> CStr(CallByName(sht.Cells(下一行, 4), ResourceStrings.StringTable.GetString(10206), CallType.Get)) _
-                        AndAlso (CDate(CallByName(sht.Cells(本行, 5), CStr(GetResourceObject(10206)), CallType.Get)) > 截止日期 OrElse CDate(CallByName(sht.Cells(下一行, 5), ResourceStrings.StringTable.GetString(10206), CallType.Get)) > 截止日期) Then
-                        CallByName(CallByName(sht.Rows(本行), ResourceStrings.StringTable.GetString(44130), CallType.Get), CStr(GetResourceObject(163550)), CallType.Let, 10092288)
-                        CallByName(CallByName(sht.Rows(下一行), CStr(GetResourceObject(44130)), CallType.Get), CStr(GetResourceObject(163550)), CallType.Let, 10092288)
+                        AndAlso CStr(CallByName(sht.Cells(本行, 4), CStr(GetResourceString(10206)), CallType.Get)) <> CStr(CallByName(sht.Cells(下一行, 4), ResourceStrings.StringTable.GetString(10206), CallType.Get)) _
+                        AndAlso (CDate(CallByName(sht.Cells(本行, 5), CStr(GetResourceString(10206)), CallType.Get)) > 截止日期 OrElse CDate(CallByName(sht.Cells(下一行, 5), ResourceStrings.StringTable.GetString(10206), CallType.Get)) > 截止日期) Then
+                        CallByName(CallByName(sht.Rows(本行), ResourceStrings.StringTable.GetString(44130), CallType.Get), CStr(GetResourceString(163550)), CallType.Let, 10092288)
+                        CallByName(CallByName(sht.Rows(下一行), CStr(GetResourceString(44130)), CallType.Get), CStr(GetResourceString(163550)), CallType.Let, 10092288)
                         If 显示行 Is Nothing Then
                             显示行 = CType(sht.Rows(本行), Excel.Range)
                         Else
@@ -143,10 +143,10 @@ Partial Public Class About
                 ' Same test for a gap of one number.
                 If 编号行.Keys.Contains(再下一编号) Then
                     再下一行 = 编号行(再下一编号)
-                    If CStr(CallByName(sht.Cells(本行, 2), CStr(GetResourceObject(10206)), CallType.Get)) = CStr(CallByName(sht.Cells(再下一行, 2), CStr(GetResourceObject(10206)), CallType.Get)) _
-                        AndAlso CStr(CallByName(sht.Cells(本行, 4), ResourceStrings.StringTable.GetString(10206), CallType.Get)) <> CStr(CallByName(sht.Cells(再下一行, 4), CStr(GetResourceObject(10206)), CallType.Get)) _
+                    If CStr(CallByName(sht.Cells(本行, 2), CStr(GetResourceString(10206)), CallType.Get)) = CStr(CallByName(sht.Cells(再下一行, 2), CStr(GetResourceString(10206)), CallType.Get)) _
+                        AndAlso CStr(CallByName(sht.Cells(本行, 4), ResourceStrings.StringTable.GetString(10206), CallType.Get)) <> CStr(CallByName(sht.Cells(再下一行, 4), CStr(GetResourceString(10206)), CallType.Get)) _
                         AndAlso (CDate(CallByName(sht.Cells(本行, 5), ResourceStrings.StringTable.GetString(10206), CallType.Get)) > 截止日期 OrElse CDate(CallByName(sht.Cells(再下一行, 5), ResourceStrings.StringTable.GetString(10206), CallType.Get)) > 截止日期) Then
-                        CallByName(CallByName(sht.Rows(本行), ResourceStrings.StringTable.GetString(44130), CallType.Get), CStr(GetResourceObject(163550)), CallType.Let, 10092288)
+                        CallByName(CallByName(sht.Rows(本行), ResourceStrings.StringTable.GetString(44130), CallType.Get), CStr(GetResourceString(163550)), CallType.Let, 10092288)
                         CallByName(CallByName(sht.Rows(再下一行), ResourceStrings.StringTable.GetString(44130), CallType.Get), ResourceStrings.StringTable.GetString(163550), CallType.Let, 10092288)
                         If 显示行 Is Nothing Then
                             显示行 = CType(sht.Rows(本行), Excel.Range)
@@ -178,10 +178,10 @@ Partial Public Class About
 
             ' The first placeholder gets the repeat count; the second gets the conflicting
             ' pair count.
-            MsgBox(String.Format(CStr(GetResourceObject(549174)), 标记数, 连号数), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+            MsgBox(String.Format(CStr(GetResourceString(549174)), 标记数, 连号数), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
 
         Catch ex As Exception
-            ResetTools()
+            RestoreExcelState()
 
         End Try
     End Sub

@@ -29,9 +29,9 @@ Partial Public Class About
             '----------------Ctrl+M-------------'
             If e.KeyCode = Keys.M And e.Control Then
                 If MsgBox("您是否想制作一个xlam加载宏?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示：") = MsgBoxResult.Yes Then
-                    ShowMessage(CStr(GetResourceObject(458314)), CStr(GetResourceObject(7694)))
+                    ShowMessage(CStr(GetResourceString(458314)), CStr(GetResourceString(7694)))
                 Else
-                    ShowMessage(CStr(GetResourceObject(458314)), "")
+                    ShowMessage(CStr(GetResourceString(458314)), "")
                 End If
                 ' The dialog closes whichever answer was given.
                 Me.Close()
@@ -48,7 +48,7 @@ Partial Public Class About
                     Exit Sub
                 End If
                 fullName = wb.FullName
-                If fullName.ToLower.EndsWith(CStr(GetResourceObject(58700))) OrElse fullName.ToLower.EndsWith(CStr(GetResourceObject(58714))) Then
+                If fullName.ToLower.EndsWith(CStr(GetResourceString(58700))) OrElse fullName.ToLower.EndsWith(CStr(GetResourceString(58714))) Then
                     ' This reads the workbook file on disk as a zip, so the saved value is
                     ' compared, not the one in memory; unsaved edits will differ.
                     zip = New Ionic.Zip.ZipFile(fullName, System.Text.Encoding.Default)
@@ -68,7 +68,7 @@ Partial Public Class About
                     If TypeName(cellValue) = TypeName(savedValue) AndAlso cellValue = savedValue Then
                         isSame = True
                     End If
-                    MsgBox(IIf(isSame, CStr(GetResourceObject(548132)), CStr(GetResourceObject(548144))) & CStr(GetResourceObject(10494)) & CStr(GetResourceObject(10494)) & CStr(GetResourceObject(548158)) & CStr(savedValue) & CStr(GetResourceObject(82762)) & CStr(GetResourceObject(548186)) & TypeName(savedValue), MsgBoxStyle.Information, "提示：")
+                    MsgBox(IIf(isSame, CStr(GetResourceString(548132)), CStr(GetResourceString(548144))) & CStr(GetResourceString(10494)) & CStr(GetResourceString(10494)) & CStr(GetResourceString(548158)) & CStr(savedValue) & CStr(GetResourceString(82762)) & CStr(GetResourceString(548186)) & TypeName(savedValue), MsgBoxStyle.Information, "提示：")
                     zip.Dispose()
                     xml.Dispose()
                 Else
@@ -95,7 +95,7 @@ Partial Public Class About
 
     Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Owner = GetOwnerForm(Me)
-        Dim ThisPath As String = CStr(ReadFileText(CStr(GetResourceObject(400864))))
+        Dim ThisPath As String = CStr(GetLocalizedText(CStr(GetResourceString(400864))))
         ' When enabled, the register button is hidden and the label and link are shown instead.
         If IsEnabled Then
             ZCHE.Visible = False
@@ -104,24 +104,24 @@ Partial Public Class About
         End If
 
         If ThisPath <> "" Then
-            InfoLabel.Text = ThisPath & CStr(GetResourceObject(458344))
+            InfoLabel.Text = ThisPath & CStr(GetResourceString(458344))
         End If
 
         ' The register button's caption depends on whether SourceFolder is set.
         If SourceFolder <> "" Then
-            ZCHE.Text = CStr(GetResourceObject(504080))
+            ZCHE.Text = CStr(GetResourceString(504080))
         Else
-            ZCHE.Text = CStr(GetResourceObject(502150))
+            ZCHE.Text = CStr(GetResourceString(502150))
         End If
 
-        ThisPath = CStr(ReadFileText(CStr(GetResourceObject(319856))))
+        ThisPath = CStr(GetLocalizedText(CStr(GetResourceString(319856))))
         Dim HasXml As Boolean = True
 
         ' RadioButton2 is checked only when the setting matches and the file exists; if the file
         ' is missing, neither option is changed here.
-        If GetLocalizedText(CStr(GetResourceObject(319876))) = CStr(GetResourceObject(7694)) Then
+        If GetLocalizedText(CStr(GetResourceString(319876))) = CStr(GetResourceString(7694)) Then
             If ThisPath <> "" Then
-                If Dir(ThisPath & CStr(GetResourceObject(548198)), FileAttribute.Normal) = "" Then
+                If Dir(ThisPath & CStr(GetResourceString(548198)), FileAttribute.Normal) = "" Then
                     HasXml = False
                 End If
             Else
