@@ -18,12 +18,12 @@ Partial Public Class ExcelToolboxForm13
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        HeronHolder.Invoke(GetResourceString(474984), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290), HeronHolder.Primary)
+        HeronHolder.Invoke(ExcelTools.ExcelHelper.GetResourceString(474984), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290), HeronHolder.Primary)
         Exit Sub
     End Sub
 
     Private Sub OnFormLoad(sender As Object, e As EventArgs)
-        ReleaseComObject(Me)
+        ExcelTools.ExcelHelper.SetupForm(Me)
     End Sub
 
     Private Sub OnTestClick(sender As Object, e As EventArgs)
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxForm13
         ' code in that state are not saved or shown.
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(GetDRTPXSKZM(Me), SelfTypedHolder15.Slot03) Then
-            WriteSetting(GetResourceString(477618), GetResourceString(7694))
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(477618), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(477618), "")
         End If
@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnOptionChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(FeatureCheckBox, SelfTypedHolder15.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceString(477542), GetResourceString(7694))
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(477542), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(477542), "")
         End If
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Exits unless the member named by resource 321604, read late-bound from sender, returns
         ' True, so the control changes below only run for that sender.
-        If Not SelfTypedHolder74.Invoke(SelfHolder085.Invoke(sender, Nothing, GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, SelfHolder085.Slot01), SelfTypedHolder74.Slot01) Then Exit Sub
+        If Not SelfTypedHolder74.Invoke(SelfHolder085.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, SelfHolder085.Slot01), SelfTypedHolder74.Slot01) Then Exit Sub
         ' This branch enables the first group of five controls and disables the second;
         ' OnModeSwitched does the reverse for its own set.
         GroveHolder.SetControlState(GetDRTPXSKZM(Me), True, GroveHolder.Omicron)
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxForm13
         GroveHolder.SetControlState(TertiaryCheckBox, True, GroveHolder.Sigma)
         ' This value is saved after the controls are updated, so it is written only when the guard
         ' above passed.
-        WriteSetting(ResourceStrings.StringTable.GetString(478888), GetResourceString(3142))
+        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(478888), ExcelTools.ExcelHelper.GetResourceString(3142))
     End Sub
 
     Private Sub OnValidateInput(sender As Object, e As EventArgs)
@@ -98,16 +98,16 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnOptionTwoClicked(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(DRTP_Option2, SelfTypedHolder15.Slot01) Then
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceString(44962), "")
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(44962), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(44962), GetResourceString(3142))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(44962), ExcelTools.ExcelHelper.GetResourceString(3142))
         End If
     End Sub
 
     Private Sub OnOptionDxChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(DRTP_OptionDX, SelfTypedHolder15.Slot01) Then
-            WriteSetting(ResourceStrings.StringTable.GetString(475114), "")
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475114), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475114), ResourceStrings.StringTable.GetString(3142))
         End If
@@ -131,7 +131,7 @@ Partial Public Class ExcelToolboxForm13
         ' matching the options; only the message below is skipped.
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(DRTP_Option3, SelfTypedHolder15.Slot01) Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), GetResourceString(7694))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), "")
         End If
@@ -140,9 +140,9 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnGdCheckedChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(GetDRTPYS(Me), SelfTypedHolder15.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceString(125160), ResourceStrings.StringTable.GetString(7694))
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(125160), ResourceStrings.StringTable.GetString(7694))
         Else
-            WriteSetting(ResourceStrings.StringTable.GetString(125160), "")
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(125160), "")
         End If
     End Sub
 
@@ -150,9 +150,9 @@ Partial Public Class ExcelToolboxForm13
         Dim value As String
         value = StringTrimmer.Invoke(SelfTypedHolder08.Invoke(DrtpGdTextBox, SelfTypedHolder08.Slot05), StringTrimmer.Operation)
         ' A negative height falls back to resource string 5222 rather than an empty string.
-        If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = GetResourceString(5222)
+        If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ExcelTools.ExcelHelper.GetResourceString(5222)
         If _isBusy = True Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(GetResourceString(475660), value)
+        ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475660), value)
     End Sub
 
     Private Sub OnSaveSettings(sender As Object, e As EventArgs)
@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxForm13
         ' A negative width falls back to resource string 5222 before it is saved.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ResourceStrings.StringTable.GetString(5222)
         If _isBusy = True Then Exit Sub
-        WriteSetting(GetResourceString(475642), value)
+        ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475642), value)
     End Sub
 
     Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs)
@@ -180,7 +180,7 @@ Partial Public Class ExcelToolboxForm13
         ' _isBusy is True.
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(DrtpSdzhbCheck, SelfTypedHolder15.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceString(475568), "")
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475568), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475568), ResourceStrings.StringTable.GetString(3142))
         End If
@@ -191,7 +191,7 @@ Partial Public Class ExcelToolboxForm13
         If SelfTypedHolder15.Invoke(GetDRTPDXBH(Me), SelfTypedHolder15.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475388), "")
         Else
-            WriteSetting(GetResourceString(475388), ResourceStrings.StringTable.GetString(3142))
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475388), ResourceStrings.StringTable.GetString(3142))
         End If
     End Sub
 
@@ -201,9 +201,9 @@ Partial Public Class ExcelToolboxForm13
         _ssxsChecked = SelfTypedHolder15.Invoke(DrtpSsxsCheck, SelfTypedHolder15.Slot03)
         If _isBusy = True Then Exit Sub
         If SelfTypedHolder15.Invoke(DrtpSsxsCheck, SelfTypedHolder15.Slot03) Then
-            WriteSetting(ResourceStrings.StringTable.GetString(476370), "")
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(476370), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceString(476370), ResourceStrings.StringTable.GetString(3142))
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(476370), ResourceStrings.StringTable.GetString(3142))
         End If
     End Sub
 

@@ -67,7 +67,7 @@ Partial Public Class ExcelToolboxForm13
     End Sub
 
     Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        OnCloseRequested(Me, e)
+        Me.Close()
     End Sub
 
     Private Sub ApplyDirectoryOption(ByVal sender As System.Object, _
@@ -107,19 +107,6 @@ Partial Public Class ExcelToolboxForm13
     Private Sub ShowAboutLink(ByVal sender As System.Object, _
     ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         MsgBox("" & "" & "", MsgBoxStyle.Information, "按钮左边空格数")
-    End Sub
-
-    Private Sub OpenSettingsLink(ByVal sender As System.Object, _
-    ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ' Every click creates and shows another SheetCleanupForm, so repeated clicks leave several
-        ' windows open.
-        Call New SheetCleanupForm().Show()
-    End Sub
-
-    Private Sub OpenDialogLink(ByVal sender As System.Object, _
-    ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ' A new ToolboxForm5 is created on each click as well, so no earlier window is reused.
-        Call New ToolboxForm5().Show()
     End Sub
 
     Private Sub ShowContactLink(ByVal sender As System.Object, _

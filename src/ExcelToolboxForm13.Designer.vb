@@ -15,7 +15,7 @@ Partial Class ExcelToolboxForm13
     Public WithEvents DrtpXskzmCheck As System.Windows.Forms.CheckBox
     Public WithEvents Label3 As System.Windows.Forms.Label
     Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents BrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Public WithEvents DrtpKdTextBox As System.Windows.Forms.TextBox
     Friend WithEvents DrtpDxbhCheck As System.Windows.Forms.CheckBox
     Friend WithEvents DrtpSdzhbCheck As System.Windows.Forms.CheckBox

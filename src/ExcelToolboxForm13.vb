@@ -452,7 +452,7 @@ Partial Public Class ExcelToolboxForm13
         '
         Me.bClearML.AutoSize = True
         Me.bClearML.BackColor = System.Drawing.Color.Transparent
-        Me.bClearML.Image = CType(resources.GetObject("bClearML.Image"), System.Drawing.Image)
+        Me.bClearML.Image = My.Resources._1
         Me.bClearML.Location = New System.Drawing.Point(476, 92)
         Me.bClearML.Margin = New System.Windows.Forms.Padding(2)
         Me.bClearML.Name = "bClearML"

@@ -28,5 +28,41 @@ Partial Module ExcelHelper
         Return sheet.Cells(sheet.Rows.Count, column).End(Excel.XlDirection.xlUp).Row
     End Function
 
+    ''' <summary>Asks for the files a batch job works on: a folder's files that fit the pattern (its subfolders too
+    ''' when asked) or files picked in a dialog. State then holds False when cancelled, else the paths
+    ''' from index 1 on, leaving out the one named by exclude.</summary>
+    Public Sub CollectFiles(ByVal byFolder As Boolean, ByVal subFolders As Boolean, ByVal multiSelect As Boolean,
+                            ByVal exclude As String, ByVal description As String, ByVal pattern As String)
+        Dim found As String()
+        If byFolder Then
+            Dim dialog As New FolderBrowserDialog
+            If dialog.ShowDialog() <> DialogResult.OK Then State = False : Return
+            found = IO.Directory.GetFiles(dialog.SelectedPath, pattern, If(subFolders, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
+        Else
+            Dim dialog As New OpenFileDialog With {.Multiselect = multiSelect, .Filter = description & "|" & pattern}
+            If dialog.ShowDialog() <> DialogResult.OK Then State = False : Return
+            found = dialog.FileNames
+        End If
+        Dim files As New List(Of String) From {""}
+        files.AddRange(found.Where(Function(f) f <> exclude))
+        State = files.ToArray()
+    End Sub
+
+    ''' <summary>Keeps a tool window's choices: each box, option and entry under its container's name and its own.</summary>
+    Public Sub SaveSettings(ByVal form As Control)
+        For Each c As Control In form.Controls
+            Dim key As String = form.Name & "." & c.Name
+            If TypeOf c Is CheckBox Then
+                ShowMessage(key, If(CType(c, CheckBox).Checked, "1", ""))
+            ElseIf TypeOf c Is RadioButton Then
+                ShowMessage(key, If(CType(c, RadioButton).Checked, "1", ""))
+            ElseIf TypeOf c Is TextBox OrElse TypeOf c Is ComboBox OrElse TypeOf c Is NumericUpDown Then
+                ShowMessage(key, c.Text)
+            ElseIf c.HasChildren Then
+                SaveSettings(c)
+            End If
+        Next
+    End Sub
+
 End Module
 End Namespace
