@@ -1,8 +1,8 @@
 Partial Public Class ExcelToolboxForm16
     Inherits System.Windows.Forms.Form
 
-    Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        subForm(Me, ExcelTools.ExcelHelper.GetExcelWindow(Me))
+    Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        subForm(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me))
         _isInitialized = False
     End Sub
 
@@ -29,21 +29,21 @@ Partial Public Class ExcelToolboxForm16
 
     End Function
 
-    Private Sub OnHelpLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnHelpLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         openbrowser("https://tools.example/")
     End Sub
 
-    Private Sub ShowAboutMessage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowAboutMessage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         openbrowser(CStr(GetIndexedItem(315908)))
     End Sub
 
-    Private Sub OpenMainForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenMainForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Me.Close()
     End Sub
 
-    Private Sub ProcessActiveCell(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcessActiveCell(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
-            GetTYCJ(Me).Text = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value)
+            CountTextBox.Text = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value)
         Catch ex As Exception
             ' The form is disabled while the message shows and enabled again afterwards.
             enableControls(Me, False)
@@ -52,17 +52,17 @@ Partial Public Class ExcelToolboxForm16
         End Try
     End Sub
 
-    Private Sub ProcessCellRange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcessCellRange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Try
             PathTextBox.Text = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value)
         Catch ex As Exception
             enableControls(Me, False)
-            RunSecondAction()
+            InvokeLFIAction()
             enableControls(Me, True)
         End Try
     End Sub
 
-    Private Sub ProcessTargetRange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcessTargetRange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Try
             KeyTextBox.Text = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value)
         Catch ex As Exception
@@ -72,7 +72,7 @@ Partial Public Class ExcelToolboxForm16
         End Try
     End Sub
 
-    Private Sub UpdateDifference(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateDifference(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PathTextBox.TextChanged, KeyTextBox.TextChanged
         Try
             ' No difference is shown while _isInitialized is True. InitializeForm sets it to
             ' False.

@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm16
     ''' Builds a fresh workbook whose active sheet holds a form template: labels, sample numbers,
     ''' formulas, then layout.
     ''' </summary>
-    Private Sub FormatLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub FormatLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Dim targetWS As Excel.Worksheet = Nothing
         Try
             ' Adding a workbook makes it the active one, so the ActiveSheet and ActiveWindow calls
@@ -150,8 +150,8 @@ Partial Public Class ExcelToolboxForm16
             ' Gridlines belong to the window, not the sheet, so this acts on the new workbook's
             ' window.
             ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
-            SetWindowSplitColumn(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, 1)
-            SetWindowSplitRow(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, 4)
+            SetSplitColumn(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, 1)
+            SetSplitRow(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, 4)
             ' The split must be placed before freezing, because FreezePanes locks the panes at the
             ' current split; with split values 1 and 4 the area left of and above the split stays
             ' in view.
@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxForm16
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             SelfTypedHolder26.Slot09(Me)
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class
