@@ -18,7 +18,7 @@ Partial Public Class ComparisonToolForm
     Private _initialized As Boolean
     Private _isClosing As Boolean
 
-    Private Sub MarkClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub MarkClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _isClosing = True
     End Sub
 
@@ -33,9 +33,9 @@ Partial Public Class ComparisonToolForm
         Me.Button1.Enabled = Not (isOk)
     End Sub
 
-    Private Sub LoadForm(sender As Object, e As EventArgs)
+    Private Sub LoadForm(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            Me.Owner = ExcelHelper.vc5A9HqKL3F(Me)
+            Me.Owner = ExcelHelper.GetOwnerForm(Me)
             With Me.DataGridView1
                 .AllowUserToAddRows = True
                 .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -70,20 +70,20 @@ Partial Public Class ComparisonToolForm
             Me.TabControl1.SelectedIndex = CInt(Val(ExcelHelper.GetLocalizedText(DirectCast(GetResourceText(170820), String))))
             _initialized = False
         Catch ex As Exception
-            ExcelHelper.RNhA9JPpL0b()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
-    Private Sub ShowAbout(sender As Object, e As EventArgs)
+    Private Sub ShowAbout(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
 
-    Private Sub ShowActiveCellValue(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowActiveCellValue(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         MsgBox(ExcelHelper.ExcelApp.ActiveCell.Value)
     End Sub
 
-    Private Sub RefreshCheckState(sender As Object, e As EventArgs)
-        If Me.ZenZi.Checked Then
+    Private Sub RefreshCheckState(sender As Object, e As EventArgs) Handles SecondOptionCheckBox.CheckedChanged
+        If Me.SecondOptionCheckBox.Checked Then
             Me.FourthOptionCheckBox.Checked = False
         End If
     End Sub
@@ -91,22 +91,22 @@ Partial Public Class ComparisonToolForm
     Private Sub HandleIgnoredEvent(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub ApplyEnvironment(sender As Object, e As EventArgs)
-        ExcelHelper.pRvAoHvrsFH(Me)
+    Private Sub ApplyEnvironment(sender As Object, e As EventArgs) Handles Button4.Click
+        ExcelHelper.ShowHelp(Me)
     End Sub
 
     ''' <summary>
     ''' Keeps the options exclusive: RadioButton2 clears FourthOptionCheckBox, which in turn clears
-    ''' ZenZi.
+    ''' SecondOptionCheckBox.
     ''' </summary>
-    Private Sub ValidateRadioSelection(sender As System.Object, e As System.EventArgs)
+    Private Sub ValidateRadioSelection(sender As System.Object, e As System.EventArgs) Handles RadioButton2.CheckedChanged, FourthOptionCheckBox.CheckedChanged
         If RadioButton2.Checked Then
             MsgBox("请确认Excel表，并勾选", MsgBoxStyle.Information, "温馨提示")
             Me.FourthOptionCheckBox.Checked = False
         End If
 
         If Me.FourthOptionCheckBox.Checked Then
-            Me.ZenZi.Checked = False
+            Me.SecondOptionCheckBox.Checked = False
         End If
     End Sub
 
@@ -130,7 +130,7 @@ Partial Public Class ComparisonToolForm
                 File.Delete(path)
             End If
         Catch ex As Exception
-            ExcelHelper.RNhA9JPpL0b()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

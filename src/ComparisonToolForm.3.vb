@@ -1,7 +1,7 @@
 Partial Public Class ComparisonToolForm
     Inherits Form
 
-    Private Sub CopyGridAsText(sender As Object, e As EventArgs)
+    Private Sub CopyGridAsText(sender As Object, e As EventArgs) Handles 保存ToolStripMenuItem.Click
         Try
             Dim NewData As String = ""
             Dim one As String = ""
@@ -42,12 +42,12 @@ Partial Public Class ComparisonToolForm
             End If
 
         Catch ex As Exception
-            ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub
 
-    Private Sub ExportGridToFile(sender As Object, e As EventArgs)
+    Private Sub ExportGridToFile(sender As Object, e As EventArgs) Handles 导出ToolStripMenuItem.Click
         Try
             Dim NewData As String = ""
             Dim one As String = ""
@@ -98,7 +98,7 @@ Partial Public Class ComparisonToolForm
             outPath = saveFileDialog.FileName
             ' The chosen folder is remembered before the write, so it is kept even if writing
             ' fails.
-            ShowMessage(ResourceLoader.StringResources.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(outPath))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(outPath))
             Me.Show()
 
             '将数据写入文本文件
@@ -110,12 +110,12 @@ Partial Public Class ComparisonToolForm
 
     End Sub
 
-    Private Sub ImportFileToGrid(sender As Object, e As EventArgs)
+    Private Sub ImportFileToGrid(sender As Object, e As EventArgs) Handles 导入ToolStripMenuItem.Click
         Try
             Dim strxmlfile As String = ""
             Dim mypath As New OpenFileDialog
 
-            Dim lastDir As String = CStr(ReadSetting(GetResourceText(19518)))
+            Dim lastDir As String = ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceText(19518)))
             If My.Computer.FileSystem.DirectoryExists(lastDir) Then
                 mypath.InitialDirectory = lastDir
             End If
@@ -129,7 +129,7 @@ Partial Public Class ComparisonToolForm
             End If
 
             strxmlfile = mypath.FileName
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceText(19518)), CStr(ReadConfig(strxmlfile)))
+            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceText(19518)), ExcelTools.ExcelHelper.GetDirectoryPath(strxmlfile))
             Me.Show()
 
             Dim content As String = IO.File.ReadAllText(strxmlfile, System.Text.Encoding.GetEncoding(ResourceLoader.StringResources.GetString(11902)))
@@ -164,7 +164,7 @@ Partial Public Class ComparisonToolForm
             ' split into exactly two parts, leaves its row blank instead of moving later pairs up.
             For index As Integer = 0 To lines.Length - 1
                 If lines(index) <> ResourceLoader.StringResources.GetString(170800) Then
-                    array = CType(CombineValues(lines(index), GetResourceText(170812)), String())
+                    array = ExcelTools.ExcelHelper.SplitText(lines(index), CStr(GetResourceText(170812)))
                     If array.Length = 2 Then
                         DataGridView1.Item(0, index).Value = array(0)
                         DataGridView1.Item(1, index).Value = array(1)
@@ -175,7 +175,7 @@ Partial Public Class ComparisonToolForm
             myDatagrid = Nothing
 
         Catch ex As Exception
-            ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

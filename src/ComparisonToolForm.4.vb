@@ -11,7 +11,7 @@ Partial Public Class ComparisonToolForm
     Friend WithEvents Button4 As System.Windows.Forms.Button
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 
-    Private Sub ProcessSheetItems(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub ProcessSheetItems(ByVal a As Object, ByVal b As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If Not _initialized Then
             ExcelTools.ExcelHelper.ShowMessage("", CStr(TabControl1.SelectedIndex))
         End If
@@ -38,7 +38,7 @@ Partial Public Class ComparisonToolForm
         End If
 
     End Sub
-    Private Sub PictureBoxMouseDown(ByVal a As Object, ByVal b As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBoxMouseDown(ByVal a As Object, ByVal b As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
         '在画布上画矩形
         Try
             Dim c = 对照表.CreateGraphics()
@@ -57,7 +57,7 @@ Partial Public Class ComparisonToolForm
 
     End Sub
     Sub UpdateMultiLineCheckBox(sender As Object,
-                   e As EventArgs)
+                   e As EventArgs) Handles SecondOptionCheckBox.CheckedChanged
 
         ' Multi-line is enabled only while SecondOptionCheckBox is checked.
         If Not SecondOptionCheckBox.Checked Then
@@ -68,13 +68,7 @@ Partial Public Class ComparisonToolForm
         multiLineCheckBox.Enabled = True
 
     End Sub
-    Private Sub OpenRegExTest(ByVal a As System.Object, ByVal b As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim xx As New RegExTest
-        xx.ShowDialog()
-
-
-    End Sub
-    Private Sub PictureBoxPaint(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub PictureBoxPaint(ByVal a As Object, ByVal b As System.EventArgs) Handles PictureBox1.Paint
 
         Try
             Dim c = 对照表.CreateGraphics()
