@@ -490,7 +490,7 @@ Partial Public Class ExcelToolboxForm16
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.Button2)
-        Me.Icon = ResourceStringReader.Invoke(ResourceStringReader.First)
+        Me.Icon = My.Resources.AppIcon
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = CStr(GetIndexedItem(315144))

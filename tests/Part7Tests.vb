@@ -1,0 +1,46 @@
+' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
+<Collection("AddIn")>
+Public Class Part7Tests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub AmountFormTakesTheActiveCellsAndShowsTheirDifference()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 100
+        sheet.Range("B1").Value = 30.5
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm16()
+        Try
+            form.Show()
+            sheet.Range("A1").Select()
+            form.Button4.PerformClick()
+            sheet.Range("B1").Select()
+            form.Button5.PerformClick()
+            Assert.Equal("100", form.PathTextBox.Text)
+            Assert.Equal("30.5", form.KeyTextBox.Text)
+            Assert.Equal(Format(69.5, "#11434"), form.DescriptionTextBox.Text)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ComparisonFormKeepsItsOptionsExclusive()
+        Dim form As New EXCEL必备工具箱.ComparisonToolForm()
+        Try
+            form.Show()
+            Assert.False(form.multiLineCheckBox.Enabled)
+            form.SecondOptionCheckBox.Checked = True
+            Assert.True(form.multiLineCheckBox.Enabled)
+            Assert.False(form.FourthOptionCheckBox.Checked)
+            form.FourthOptionCheckBox.Checked = True
+            Assert.False(form.SecondOptionCheckBox.Checked)
+            Assert.False(form.multiLineCheckBox.Enabled)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+End Class
