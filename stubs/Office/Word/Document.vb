@@ -144,6 +144,8 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Sections
+        Implements IEnumerable
+
         Private ReadOnly list As List(Of Section)
 
         Friend Sub New(list As List(Of Section))
@@ -155,6 +157,10 @@ Namespace Microsoft.Office.Interop.Word
                 Return list.Count
             End Get
         End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return list.GetEnumerator()
+        End Function
     End Class
 
     Public Class HeadersFooters

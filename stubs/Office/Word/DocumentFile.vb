@@ -103,8 +103,17 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub Save(doc As Document, path As String, format As Integer?)
             If IsText(path, format) Then
-                Dim text = doc.Body.GetText(0, doc.Body.Length - 1).Replace(Story.CellMark, vbTab).Replace(Story.ShapeChar, "")
-                File.WriteAllText(path, text.Replace(vbCr, vbCrLf), Encoding.UTF8)
+                ' A cell ends in a tab and a table row in a line break.
+                Dim text As New StringBuilder(doc.Body.GetText(0, doc.Body.Length - 1))
+                For Each t In doc.Body.Tables.OrderByDescending(Function(x) x.StartPos)
+                    For Each r In Enumerable.Reverse(t.RowList)
+                        text.Remove(r.EndMark.SpanStart, 2).Insert(r.EndMark.SpanStart, vbCr)
+                        For Each c In Enumerable.Reverse(r.CellList)
+                            text.Remove(c.SpanEnd - 2, 2).Insert(c.SpanEnd - 2, If(c Is r.CellList.Last(), "", vbTab))
+                        Next
+                    Next
+                Next
+                File.WriteAllText(path, text.ToString().Replace(Story.ShapeChar, "").Replace(vbCr, vbCrLf), Encoding.UTF8)
                 Return
             End If
             Dim package As New XWPFDocument
@@ -113,11 +122,11 @@ Namespace Microsoft.Office.Interop.Word
             Dim section = doc.SectionList(0)
             Dim kinds = {(WdHeaderFooterIndex.wdHeaderFooterPrimary, ST_HdrFtr.[default]), (WdHeaderFooterIndex.wdHeaderFooterFirstPage, ST_HdrFtr.first), (WdHeaderFooterIndex.wdHeaderFooterEvenPages, ST_HdrFtr.even)}
             For Each k In kinds
-                If section.HeaderStories.ContainsKey(k.Item1) Then
+                If section.HeaderStories.ContainsKey(k.Item1) AndAlso section.HeaderStories(k.Item1).Length > 1 Then
                     Dim part = policy.CreateHeader(k.Item2)
                     WriteBody(section.HeaderStories(k.Item1), Function() part.CreateParagraph(), Function(r, c) part.CreateTable(r, c))
                 End If
-                If section.FooterStories.ContainsKey(k.Item1) Then
+                If section.FooterStories.ContainsKey(k.Item1) AndAlso section.FooterStories(k.Item1).Length > 1 Then
                     Dim part = policy.CreateFooter(k.Item2)
                     WriteBody(section.FooterStories(k.Item1), Function() part.CreateParagraph(), Function(r, c) part.CreateTable(r, c))
                 End If
