@@ -3,13 +3,6 @@ Imports EXCEL必备工具箱
 Namespace Global.ExcelTools
 Partial Module ExcelHelper
 
-    ''' <summary>The window a tool form is shown over: the active form, unless that is the tool itself.</summary>
-    Public Function GetOwnerForm(ByVal form As Form) As Form
-        Dim active As Form = Form.ActiveForm
-        If active Is form Then Return Nothing
-        Return active
-    End Function
-
     ''' <summary>After a tool failed: Excel redraws, alerts, runs events and shows its cursor and status bar again.</summary>
     Public Sub RestoreExcelState()
         ExcelApp.ScreenUpdating = True
