@@ -17,7 +17,6 @@ Partial Public Class ExcelToolboxForm13
 
     Public Sub New()
         InitializeComponent()
-        Instance = Me
         AddHandler Load, AddressOf OnFormLoad
         AddHandler Closing, AddressOf ValidateClosing
         AddHandler tLeftRightBlank.TextChanged, AddressOf OnConfirmClick
