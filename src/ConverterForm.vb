@@ -13,14 +13,14 @@ Public Class ConverterForm
     ''' </summary>
     Shared Sub New()
         ResourceLoader.StringResources.Initialize()
-        Global.EmbeddedResources.ResourceLoader.EnsureInitialized()
+        Global.ResourceLoader.StringResources.Initialize()
     End Sub
 
     Friend Shared Function GetResourceString(ByVal id As Integer) As Object
         Return ResourceLoader.StringResources.GetString(id)
     End Function
 
-    Private Sub ConverterForm_Load(sender As Object, e As EventArgs)
+    Private Sub ConverterForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         If ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceString(40188))) <> "" Then
             CheckBox1.Checked = True

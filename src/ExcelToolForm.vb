@@ -130,7 +130,7 @@ Public Class ExcelToolForm
                     If lbls.Top + 3 > cr.Offset(1, 0).Top Then
                         cr = cr.Offset(1, 0)
                     End If
-                    cr.Value = ExcelTools.ExcelHelper.ConvertValue(WordsTxt, True)
+                    cr.Value = ExcelTools.ExcelHelper.ConvertCellValue(WordsTxt, True)
                     ' The value is written before Delete, so a failed write leaves the control in
                     ' place.
                     lbls.Delete()
@@ -192,7 +192,7 @@ Public Class ExcelToolForm
                     If oleobj.Top + 3 > cr.Offset(1, 0).Top Then
                         cr = cr.Offset(1, 0)
                     End If
-                    cr.Value = ExcelTools.ExcelHelper.ConvertValue(WordsTxt, True)
+                    cr.Value = ExcelTools.ExcelHelper.ConvertCellValue(WordsTxt, True)
                     oleobj.Delete()
                 End If
             Next

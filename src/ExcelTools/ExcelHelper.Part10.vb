@@ -1,0 +1,45 @@
+Namespace Global.ExcelTools
+Partial Module ExcelHelper
+
+    ''' <summary>The form a tool's window belongs to: the program's main window (the first form
+    ''' open), unless that is the tool itself.</summary>
+    Public Function GetOwnerForm(ByVal form As Form) As Form
+        For Each open As Form In System.Windows.Forms.Application.OpenForms
+            If open IsNot form Then Return open
+            Exit For
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The tool's help pages are online, which can't be reached here: the form stays as
+    ''' it is.</summary>
+    Public Sub ShowHelp(ByVal form As Form)
+    End Sub
+
+    ''' <summary>What a tool is about to change, kept before it changes it, and the name of the
+    ''' change once done: the record an undo goes back to.</summary>
+    Public NotInheritable Class DebugLogSink
+        Public Shared ReadOnly Property Backups As New List(Of Object)
+        Public Shared Property LastAction As String = ""
+
+        ''' <summary>Keeps the range's formulas (mode 0) before a tool writes over it.</summary>
+        Public Shared Sub RecordRange(ByVal target As Excel.Range, ByVal mode As Integer)
+            Backups.Add(New Object() {target, target.Formula, mode})
+        End Sub
+
+        ''' <summary>Keeps each sheet's used range of the workbook (mode 1) before a tool changes
+        ''' it all.</summary>
+        Public Shared Sub RecordWorkbook(ByVal book As Excel.Workbook, ByVal mode As Integer)
+            For Each sheet As Excel.Worksheet In book.Worksheets
+                Backups.Add(New Object() {sheet.UsedRange, sheet.UsedRange.Formula, mode})
+            Next
+        End Sub
+
+        ''' <summary>Names the change the kept backups belong to.</summary>
+        Public Shared Sub RecordAction(ByVal action As String)
+            LastAction = action
+        End Sub
+    End Class
+
+End Module
+End Namespace
