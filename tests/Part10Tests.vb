@@ -1,0 +1,46 @@
+Imports System.Reflection
+Imports EXCEL必备工具箱
+
+' Part 6 (issue 10): each form's job, run through the form's own handlers on a workbook made here.
+<Collection("AddIn")>
+Public Class Part10Tests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    Private Shared Sub Run(target As Object, name As String, ParamArray args() As Object)
+        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    <Fact>
+    Public Sub ControlsSampleHoldsOneControlOfEachKindAndTheirTexts()
+        Using form As New ExcelToolForm()
+            Run(form, "Button4_Click", form, EventArgs.Empty)
+        End Using
+        Dim sheet = CType(_fixture.App.ActiveSheet, Excel.Worksheet)
+        Assert.Equal(1, CInt(sheet.Labels().Count))
+        Dim oles = CType(sheet.OLEObjects(), Excel.OLEObjects)
+        Assert.Equal({"Forms.CheckBox.1", "Forms.TextBox.1", "Forms.ComboBox.1"}, Enumerable.Range(1, 3).Select(Function(i) CType(oles.Item(i), Excel.OLEObject).progID).ToArray())
+        Assert.Equal("这是文本框", CStr(CType(oles.Item(2), Excel.OLEObject).Object.Text))
+        Assert.Equal("这是组合框", CStr(sheet.Cells(5, 4).Value))
+    End Sub
+
+    <Fact>
+    Public Sub NumbersToTextOnTheUsedRangeMarksNumbersAndLeavesText()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 12
+        sheet.Range("A2").Value = "abc"
+        sheet.Range("B1").Value = 3.5
+        Using form As New ConverterForm()
+            form.FW2.Checked = True
+            Run(form, "ConvertSelection", False)
+        End Using
+        Dim marker = CStr(ExcelTools.ExcelHelper.GetResourceString(19512))
+        Assert.Equal(marker & "12", CStr(sheet.Range("A1").Value))
+        Assert.Equal(marker & "3.5", CStr(sheet.Range("B1").Value))
+        Assert.Equal("abc", CStr(sheet.Range("A2").Value))
+        Assert.Equal("@", CStr(sheet.Range("A1").NumberFormatLocal))
+    End Sub
+End Class
