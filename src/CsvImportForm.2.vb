@@ -1,7 +1,7 @@
 Partial Public Class CsvImportForm
     Inherits Form
 
-    Private Sub MarkFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub MarkFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         _hasLoaded = True
     End Sub
 
@@ -11,7 +11,7 @@ Partial Public Class CsvImportForm
     ''' </summary>
     Private Sub SetCsvControlsEnabled(Optional ByVal isRunning As Boolean = False)
         CSV_GRP1.Enabled = Not isRunning
-        GetCsvGroup2(Me).Enabled = Not isRunning
+        CSV_GRP2.Enabled = Not isRunning
         CSV_ProgressBar1.Visible = isRunning
         CSV_Button1.Enabled = Not isRunning
     End Sub
@@ -20,30 +20,30 @@ Partial Public Class CsvImportForm
         TXT_GRP1.Enabled = Not isRunning
         TXT_GRP2.Enabled = Not isRunning
         TXT_ProgressBar1.Visible = isRunning
-        GetTxtButton1(Me).Enabled = Not isRunning
+        TXT_Button1.Enabled = Not isRunning
     End Sub
 
-    Private Sub OnTabSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTabSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If _loadedMarker = False Then
             ' The tab index is saved as text; OnFormLoad reads it back with Val.
-            SetItem(GetResourceText(22912), CStr(TabControl1.SelectedIndex))
+            ExcelTools.ExcelHelper.ShowMessage(GetResourceText(22912), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
 
             ' With no saved separator, the first list entry is used as the default.
             If ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(22942)) = "" Then
-                GetTxtComFgf(Me).SelectedIndex = 0
+                TXTcomFGF.SelectedIndex = 0
             Else
-                Me.TXTcomFGF.Text = CStr(LoadValue(GetResourceText(22942)))
+                Me.TXTcomFGF.Text = CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetResourceText(22942)))
             End If
             ' Val turns an empty or non-numeric saved value into 0, so the first tab is shown.
-            Me.TabControl1.SelectedIndex = CInt(Val(CStr(LoadValue(GetResourceText(22912)))))
+            Me.TabControl1.SelectedIndex = CInt(Val(CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetResourceText(22912)))))
             Me.TXTcom1.SelectedIndex = 0
-            GetCsvCom1(Me).SelectedIndex = 0
+            CSVcom1.SelectedIndex = 0
             ' This is cleared only after the saved choices are restored.
             _loadedMarker = False
 
@@ -54,43 +54,43 @@ Partial Public Class CsvImportForm
         End Try
     End Sub
 
-    Private Sub OnFormActivated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.Refresh()
     End Sub
 
-    Private Sub OnFormDeactivated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormDeactivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         Me.Refresh()
     End Sub
 
-    Private Sub OnPanelRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.RefreshForm(Me)
+    Private Sub OnPanelRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles CSV_Button2.Click
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OnPanelReset(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.RefreshForm(Me)
+    Private Sub OnPanelReset(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_Button2.Click
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OnRadioFilesChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If GetRadioFiles(Me).Checked Then
+    Private Sub OnRadioFilesChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Radiofiles.CheckedChanged
+        If Radiofiles.Checked Then
             Czml.Enabled = False
         Else
-            GetCzml(Me).Enabled = True
+            Czml.Enabled = True
         End If
     End Sub
 
-    Private Sub OnZmlOptionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If GetCsvRadio1(Me).Checked Then
+    Private Sub OnZmlOptionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CSV_R1.CheckedChanged
+        If CSV_R1.Checked Then
             CSV_ZML.Enabled = False
         Else
             CSV_ZML.Enabled = True
         End If
     End Sub
 
-    Private Sub OnTxtOptionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTxtOptionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTcomFGF.SelectedIndexChanged
         If _loadedMarker = False Then
             ' Choosing a separator also selects TXTr2 before the choice is saved.
             TXTr2.Checked = True
-            SetItem(ResourceLoader.StringResources.GetString(22942), GetTxtComFgf(Me).Text)
+            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(22942), TXTcomFGF.Text)
         End If
     End Sub
 End Class

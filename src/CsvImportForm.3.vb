@@ -4,7 +4,7 @@ Imports System.Text
 Partial Public Class CsvImportForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub ExportButton_Click(sender As Object, e As EventArgs)
+    Private Sub ExportButton_Click(sender As Object, e As EventArgs) Handles CSV_Button1.Click
         Try
             Dim fileName As List(Of String) = ExcelTools.ExcelHelper.ShowFilePicker(CSV_R2.Checked, CSV_ZML.Checked, ResourceStrings.StringTable.GetString(22972), "", ResourceStrings.StringTable.GetString(19196), CStr(GetResourceText(19214)))
             If fileName.Count = 0 Then
@@ -71,13 +71,13 @@ Partial Public Class CsvImportForm
             Dim savePath As String = ""
             If fd.ShowDialog() = DialogResult.OK Then
                 savePath = fd.FileName
-                SetItem(ResourceStrings.StringTable.GetString(19518), GetValueByName(savePath))
+                ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(savePath))
             End If
 
             If savePath <> "" Then
                 File.WriteAllText(savePath, allText, fileEncoding)
                 Me.ResumeLayout()
-                MsgBox(ResourceStrings.StringTable.GetString(23118) & GetListCount(fileName), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+                MsgBox(ResourceStrings.StringTable.GetString(23118) & fileName.Count, MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
             End If
         Catch ex As Exception
             ' Any failure ends the merge with no message.

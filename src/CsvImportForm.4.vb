@@ -13,7 +13,7 @@ Partial Public Class CsvImportForm
     ''' Runs one of three modes. The per-file branch runs only when TXToneSheet is checked and TXTr1
     ''' is not; otherwise the files are read into one string first.
     ''' </summary>
-    Private Sub ConvertButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ConvertButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_Button1.Click
         Dim mergeToFile As Boolean       '合并为一个文本文件
         Dim singleSheet As Boolean
         Dim oneSheetPerFile As Boolean   '每个文件一个工作表
@@ -95,7 +95,7 @@ Partial Public Class CsvImportForm
                         FOLDERPATH = OFD.FileName
                         ' Saves the chosen folder under the same key read above, so the next
                         ' dialog opens there.
-                        SetItem(StringTable.GetString(19518), ExcelHelper.GetDirectoryPath(FOLDERPATH))
+                        ExcelTools.ExcelHelper.ShowMessage(StringTable.GetString(19518), ExcelHelper.GetDirectoryPath(FOLDERPATH))
                     End If
                     ' If the dialog is cancelled, FOLDERPATH stays empty, nothing is written and
                     ' no message is shown.
@@ -177,11 +177,11 @@ Partial Public Class CsvImportForm
 
 #Region "界面超级链接"
 
-    Private Sub ShowHelpMessage(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub ShowHelpMessage(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         MsgBox(StringTable.GetString(23798), MsgBoxStyle.Information, StringTable.GetString(3290))
     End Sub
 
-    Private Sub ShowInfoMessage(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub ShowInfoMessage(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         MsgBox(StringTable.GetString(23932), MsgBoxStyle.Information, StringTable.GetString(3290))
     End Sub
 
