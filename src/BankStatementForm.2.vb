@@ -6,7 +6,7 @@ Partial Public Class BankStatementForm
     Private _outputPath As String
     Private _recordWritten As Boolean
 
-    Private Sub OnOpenStatementClick(sender As Object, e As EventArgs)
+    Private Sub OnOpenStatementClick(sender As Object, e As EventArgs) Handles Command2.Click
         Dim value As String
         Dim filter As String
         Dim ofd As OpenFileDialog
@@ -22,17 +22,17 @@ Partial Public Class BankStatementForm
                 filter = ResourceStrings.StringTable.GetString(549886)
             ElseIf value = ResourceStrings.StringTable.GetString(549816) Then
                 title = ResourceStrings.StringTable.GetString(549962)
-            ElseIf value = CStr(GetResourceString(40158)) Then
-                title = CStr(GetResourceString(550000))
+            ElseIf value = CStr(ExcelTools.ExcelHelper.GetResourceString(40158)) Then
+                title = CStr(ExcelTools.ExcelHelper.GetResourceString(550000))
                 filter = ResourceStrings.StringTable.GetString(550042)
-            ElseIf value = CStr(GetResourceString(549268)) Then
-                title = CStr(GetResourceString(550094))
+            ElseIf value = CStr(ExcelTools.ExcelHelper.GetResourceString(549268)) Then
+                title = CStr(ExcelTools.ExcelHelper.GetResourceString(550094))
                 filter = ResourceStrings.StringTable.GetString(550144)
             Else
                 title = ResourceStrings.StringTable.GetString(550172)
             End If
 
-            ofd = GetFileDialog(Me)
+            ofd = OpenFileDialog1
             ofd.FileName = ""
             ofd.Filter = filter
             ofd.Title = title
@@ -52,7 +52,7 @@ Partial Public Class BankStatementForm
                 ' because InitialDirectory is taken from CurDir().
                 ChDir(ExcelTools.ExcelHelper.GetDirectoryPath(_filePath))
             End If
-            _outputPath = CStr(ReadFileText(_filePath)) & CStr(GetResourceString(550206))
+            _outputPath = CStr(ExcelTools.ExcelHelper.GetLocalizedText(_filePath)) & CStr(ExcelTools.ExcelHelper.GetResourceString(550206))
             ' This is reset before every import so the message below reports only this run.
             _recordWritten = False
 
@@ -75,11 +75,11 @@ Partial Public Class BankStatementForm
                 Else
                     工行明细单()
                 End If
-            ElseIf value = CStr(GetResourceString(549342)) Then
+            ElseIf value = CStr(ExcelTools.ExcelHelper.GetResourceString(549342)) Then
                 建行简版网银()
             ElseIf value = ResourceStrings.StringTable.GetString(40158) Then
                 中行网银()
-            ElseIf value = CStr(GetResourceString(549268)) Then
+            ElseIf value = CStr(ExcelTools.ExcelHelper.GetResourceString(549268)) Then
                 大唐财务公司网银()
             End If
 
@@ -95,64 +95,64 @@ Partial Public Class BankStatementForm
         End Try
     End Sub
 
-    Private Sub OnAboutClick(sender As Object, e As EventArgs)
+    Private Sub OnAboutClick(sender As Object, e As EventArgs) Handles Command1.Click
         MsgBox(ResourceStrings.StringTable.GetString(550334), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(550736))
     End Sub
 
-    Private Sub OnCloseClick(sender As Object, e As EventArgs)
+    Private Sub OnCloseClick(sender As Object, e As EventArgs) Handles Command3.Click
         Me.Close()
     End Sub
 
-    Private Sub OnYearScrollRefresh(sender As Object, e As EventArgs)
-        Dim year As Integer = CInt(Val(GetColumnBox(Me).Text))
+    Private Sub OnYearScrollRefresh(sender As Object, e As EventArgs) Handles Edit1.TextChanged
+        Dim year As Integer = CInt(Val(Edit1.Text))
         ' Val gives 0 for non-numeric text, so such text falls outside 2000–3000 and the scroll
         ' bar is left unchanged.
         If year >= 2000 And year <= 3000 Then
-            UpDown1.Value = CInt(Val(GetColumnBox(Me).Text))
+            UpDown1.Value = CInt(Val(Edit1.Text))
         End If
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
-        Dim month As Integer = CInt(Val(GetRowBox(Me).Text))
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Edit2.TextChanged
+        Dim month As Integer = CInt(Val(Edit2.Text))
         If month >= 1 And month <= 12 Then
             UpDown2.Value = CInt(Val(Edit2.Text))
         End If
     End Sub
 
-    Private Sub OnDetailsOpen(sender As Object, e As EventArgs)
+    Private Sub OnDetailsOpen(sender As Object, e As EventArgs) Handles RadioOption3.CheckedChanged
         ' The handler does work only when the sender's property, read by name, is True. Otherwise
         ' the event is ignored.
         If CBool(CallByName(sender, ResourceStrings.StringTable.GetString(321604), CallType.Get)) Then
-            GetRangeGroup(Me).Enabled = False
+            Frame2.Enabled = False
             ' This writes to the same setting key that the open handler reads to choose the bank.
-            WriteFileText(GetResourceString(549794), GetResourceString(549318))
+            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(549794), ExcelTools.ExcelHelper.GetResourceString(549318))
         End If
     End Sub
 
-    Private Sub OnDetailsShow(sender As Object, e As EventArgs)
-        If CBool(CallByName(sender, CStr(GetResourceString(321604)), CallType.Get)) Then
+    Private Sub OnDetailsShow(sender As Object, e As EventArgs) Handles FourthOptionButton.CheckedChanged
+        If CBool(CallByName(sender, CStr(ExcelTools.ExcelHelper.GetResourceString(321604)), CallType.Get)) Then
             Frame2.Enabled = True
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), CStr(GetResourceString(549342)))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), CStr(ExcelTools.ExcelHelper.GetResourceString(549342)))
         End If
     End Sub
 
-    Private Sub OnUpDown1Scroll(sender As Object, e As ScrollEventArgs)
-        Edit1.Text = CStr(GetColumnSpinner(Me).Value)
+    Private Sub OnUpDown1Scroll(sender As Object, e As ScrollEventArgs) Handles UpDown1.Scroll
+        Edit1.Text = CStr(UpDown1.Value)
     End Sub
 
-    Private Sub OnUpDown2Scroll(sender As Object, e As ScrollEventArgs)
-        Edit2.Text = CStr(GetRowSpinner(Me).Value)
+    Private Sub OnUpDown2Scroll(sender As Object, e As ScrollEventArgs) Handles UpDown2.Scroll
+        Edit2.Text = CStr(UpDown2.Value)
     End Sub
 
-    Private Sub OnDetailsHide(sender As Object, e As EventArgs)
+    Private Sub OnDetailsHide(sender As Object, e As EventArgs) Handles RadioOption2.CheckedChanged
         If CBool(CallByName(sender, ResourceStrings.StringTable.GetString(321604), CallType.Get)) Then
             Frame2.Enabled = False
-            WriteFileText(ResourceStrings.StringTable.GetString(549794), GetResourceString(40158))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), ExcelTools.ExcelHelper.GetResourceString(40158))
         End If
     End Sub
 
-    Private Sub OnDetailsReset(sender As Object, e As EventArgs)
-        If CBool(CallByName(sender, CStr(GetResourceString(321604)), CallType.Get)) Then
+    Private Sub OnDetailsReset(sender As Object, e As EventArgs) Handles FirstOptionButton.CheckedChanged
+        If CBool(CallByName(sender, CStr(ExcelTools.ExcelHelper.GetResourceString(321604)), CallType.Get)) Then
             Frame2.Enabled = False
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), ResourceStrings.StringTable.GetString(549268))
         End If

@@ -17,12 +17,12 @@ Partial Public Class BankStatementForm
                 ' Cuts as many characters off the end as the marker's position. For example, a
                 ' 50-character line with the marker at 10 keeps its first 40 characters.
                 lineText = Strings.Left(rawLine, Len(rawLine) - markerPos)
-                markerPos = InStr(lineText, CStr(GetResourceString(73678)))
+                markerPos = InStr(lineText, CStr(ExcelTools.ExcelHelper.GetResourceString(73678)))
                 ' Keeps one character before the marker. If the marker is first or missing, the
                 ' start is below 1 and Mid raises an error, which the Catch reports.
                 lineText = Mid(lineText, markerPos - 1)
-                If Mid(lineText, 2) = CStr(GetResourceString(550762)) Then
-                    fieldText = CStr(GetResourceString(5236))
+                If Mid(lineText, 2) = CStr(ExcelTools.ExcelHelper.GetResourceString(550762)) Then
+                    fieldText = CStr(ExcelTools.ExcelHelper.GetResourceString(5236))
                 Else
                     fieldText = ""
                 End If
@@ -32,12 +32,12 @@ Partial Public Class BankStatementForm
                 lineLength = Len(lineText)
                 For position = 1 To lineLength
                     ch = Strings.Left(Mid(lineText, position), 1)
-                    If InStr(CStr(GetResourceString(550768)), ch) > 0 Then
+                    If InStr(CStr(ExcelTools.ExcelHelper.GetResourceString(550768)), ch) > 0 Then
                         fieldText = fieldText & ch
                     End If
                 Next
                 fieldText = fieldText & ResourceStrings.StringTable.GetString(12510)
-                If Mid(fieldText, 2) = CStr(GetResourceString(550796)) Then
+                If Mid(fieldText, 2) = CStr(ExcelTools.ExcelHelper.GetResourceString(550796)) Then
                     fieldText = Strings.Left(fieldText, Len(fieldText) - 2)
                 End If
                 PrintLine(2, fieldText)
@@ -92,19 +92,19 @@ Partial Public Class BankStatementForm
                 ' Catch reports.
                 signText = Mid(lineText, field8Start, field9Start - field8Start - 1)
                 amountText = Mid(lineText, field9Start, field10Start - field9Start - 1)
-                If signText = CStr(GetResourceString(16254)) Then
+                If signText = CStr(ExcelTools.ExcelHelper.GetResourceString(16254)) Then
                     fieldText = amountText
                 Else
                     fieldText = ResourceStrings.StringTable.GetString(5236) & signText
                 End If
-                If Mid(fieldText, 2) = CStr(GetResourceString(550796)) Then
+                If Mid(fieldText, 2) = CStr(ExcelTools.ExcelHelper.GetResourceString(550796)) Then
                     fieldText = Strings.Left(fieldText, Len(fieldText) - 2)
                 End If
                 outputText = ""
                 outputLength = Len(fieldText)
                 For position = 1 To outputLength
                     ch = Strings.Left(Mid(fieldText, position), 1)
-                    If InStr(CInt(ch), CStr(GetResourceString(550768)), ch) > 0 Then
+                    If InStr(CInt(ch), CStr(ExcelTools.ExcelHelper.GetResourceString(550768)), ch) > 0 Then
                         outputText = outputText & ch
                     End If
                 Next

@@ -17,7 +17,7 @@ Partial Public Class BankStatementForm
             FileOpen(1, _filePath, OpenMode.Input)
             e = UpDown2.Value
             If e < 10 Then
-                Row1 = UpDown1.Value & CStr(GetResourceString(11050)) & e
+                Row1 = UpDown1.Value & CStr(ExcelTools.ExcelHelper.GetResourceString(11050)) & e
             End If
             If e >= 10 Then
                 Row1 = UpDown1.Value & e
@@ -81,8 +81,8 @@ Partial Public Class BankStatementForm
                 If Strings.Left(CStr(S.Cells(I, 4)), 2) = "借:" Or Strings.Left(CStr(S.Cells(I, 4)), 2) = "贷:" Then
                     D = CStr(S.Cells(I, 6))
                 End If
-                If Strings.Left(CStr(S.Cells(I, 4)), 2) = CStr(GetResourceString(550820)) Or Strings.Left(CStr(S.Cells(I, 4)), 2) = CStr(GetResourceString(550828)) Then
-                    D = CStr(GetResourceString(5236)) & CStr(S.Cells(I, 6))
+                If Strings.Left(CStr(S.Cells(I, 4)), 2) = CStr(ExcelTools.ExcelHelper.GetResourceString(550820)) Or Strings.Left(CStr(S.Cells(I, 4)), 2) = CStr(ExcelTools.ExcelHelper.GetResourceString(550828)) Then
+                    D = CStr(ExcelTools.ExcelHelper.GetResourceString(5236)) & CStr(S.Cells(I, 6))
                 End If
                 If Strings.Left(D, 2) = "业务" Then
                     D = Strings.Right(D, Len(D) - 2)
