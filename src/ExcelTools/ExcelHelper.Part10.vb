@@ -1,21 +1,6 @@
 Namespace Global.ExcelTools
 Partial Module ExcelHelper
 
-    ''' <summary>The form a tool's window belongs to: the program's main window (the first form
-    ''' open), unless that is the tool itself.</summary>
-    Public Function GetOwnerForm(ByVal form As Form) As Form
-        For Each open As Form In System.Windows.Forms.Application.OpenForms
-            If open IsNot form Then Return open
-            Exit For
-        Next
-        Return Nothing
-    End Function
-
-    ''' <summary>The tool's help pages are online, which can't be reached here: the form stays as
-    ''' it is.</summary>
-    Public Sub ShowHelp(ByVal form As Form)
-    End Sub
-
     ''' <summary>What a tool is about to change, kept before it changes it, and the name of the
     ''' change once done: the record an undo goes back to.</summary>
     Public NotInheritable Class DebugLogSink
