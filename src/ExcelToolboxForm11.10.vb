@@ -100,30 +100,6 @@ Partial Public Class ExcelToolboxForm11
         End If
     End Sub
 
-    Private Sub ResetOptionsDialogHandler(sender As Object, e As EventArgs)
-        If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim x As New MessageDialog
-            x.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-            x.Show()
-        Else
-            Try
-                Dim o As New SheetToolForm
-                o.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-                ' These radio buttons take the same selection, active sheet and workbook order as
-                ' in the other options dialog.
-                o.ClearFormatsRadio.Checked = SelectionRadio.Checked
-                o.ClearValuesRadio.Checked = ActiveSheetRadio.Checked
-                o.ClearAllRadio.Checked = WorkbookRadio.Checked
-                o.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Me.Hide()
-                o.Instance(Me)
-                o.Show()
-            Catch ex As Exception
-                ExcelTools.ExcelHelper.MsgErr()
-            End Try
-        End If
-    End Sub
-
     Sub HyperLinksXD(R As Excel.Range)
         Dim Hyperlinksad As Integer
         Dim Hyperlinks As String

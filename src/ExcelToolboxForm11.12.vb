@@ -9,7 +9,7 @@ Partial Public Class ExcelToolboxForm11
         ' A negative GetKeyState value means the key is held. Ctrl-click (virtual key 17)
         ' opens the StatusReporter with the button text instead of running the replace.
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = sender.Text
             helpForm.Show()
             Exit Sub
@@ -84,9 +84,9 @@ Partial Public Class ExcelToolboxForm11
                     Exit Sub
                 End If
                 ' The backup is taken before any comment text is changed.
-                ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                 For Each cell In rng
-                    comm = ExcelTools.ExcelHelper.GetCommentText(cell)
+                    comm = ExcelTools.ExcelHelper.GetComments(cell)
                     ' Cells whose comment text comes back empty are skipped.
                     If comm <> "" Then
                         ' VB Replace compares case-sensitively by default. An empty search
@@ -115,18 +115,18 @@ Partial Public Class ExcelToolboxForm11
                     End If
                     Exit Sub
                 End If
-                ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                 For Each cell In rng
-                    comm = ExcelTools.ExcelHelper.GetCommentText(cell)
+                    comm = ExcelTools.ExcelHelper.GetComments(cell)
                     If comm <> "" Then
                         cell.Comment.Text(Replace(comm, THpzSource, THpzObject))
                     End If
                 Next
             End If
 
-            If FW3.Checked Then
+            If WorkbookRadio.Checked Then
                 ' The whole workbook is backed up once before the sheet loop starts.
-                ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sht In app.ActiveWorkbook.Sheets
                     If sht.ProtectContents Then
                         MsgBox(vbCrLf & "工作表：" & sht.Name & "已被保护，请先解除保护后在使用此功能修改！", MsgBoxStyle.Information, "友情提示")
@@ -137,7 +137,7 @@ Partial Public Class ExcelToolboxForm11
                     rng = HasComment(sht.UsedRange)
                     If rng IsNot Nothing Then
                         For Each cell In rng
-                            comm = ExcelTools.ExcelHelper.GetCommentText(cell)
+                            comm = ExcelTools.ExcelHelper.GetComments(cell)
                             If comm <> "" Then
                                 cell.Comment.Text(Replace(comm, THpzSource, THpzObject))
                             End If
@@ -147,7 +147,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             app = Nothing
-            ApplyText("批量修改批注")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("批量修改批注")
             MsgBox("批量修改批注特定内容任务完成。", MsgBoxStyle.Information, "友情提示")
             If chk_PLnotClosing.Checked Then
                 Me.Show()

@@ -4,11 +4,11 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub RunFormatting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RunFormatting(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button10.Click
         ' A held Ctrl key turns the click into a help request. The help window opens and no cells
         ' are touched.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter()
+            Dim helpForm As New MessageDialog()
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxForm11
                     End If
 
                     ' This runs before the loop, so the saved state holds the cells as they were.
-                    ExcelBridge.DebugLogSink.SaveRangeState(rng, 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                     For Each cell As Range In rng
                         PadCellNumbers(cell, dgj, changed)
                     Next
@@ -61,14 +61,14 @@ Partial Public Class ExcelToolboxForm11
 
                 If ActiveSheetRadio.Checked Then
                     rng = pla.UsedRange
-                    ExcelBridge.DebugLogSink.SaveRangeState(rng, 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                     For Each cell As Range In rng
                         PadCellNumbers(cell, dgj, changed)
                     Next
                 End If
 
                 If WorkbookRadio.Checked Then
-                    ExcelBridge.DebugLogSink.SaveWorkbookState(.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(.ActiveWorkbook, 1)
                     For Each pla In .ActiveWorkbook.Sheets
                         rng = pla.UsedRange
                         ' Each sheet's used range is checked before its cells are visited.
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxForm11
             End With
 
             ' This is logged after every scope, even when no cell changed.
-            ExcelBridge.DebugLogSink.LogAction(CStr(GetLocalizedString(361916)))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetLocalizedString(361916)))
 
             If changed Then
                 MsgBox(GetLocalizedString(545250), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
@@ -108,7 +108,7 @@ Partial Public Class ExcelToolboxForm11
         Try
             Dim value As Object = cell.Value
             If value Is Nothing Then Exit Sub
-            If IsValueValid(value) Then Exit Sub
+            If IsErrorValue(value) Then Exit Sub
             If Not IsNumeric(value) Then Exit Sub
 
             text = CStr(value)
@@ -123,13 +123,13 @@ Partial Public Class ExcelToolboxForm11
             cell.Value = text
             changed = True
         Catch ex As Exception
-            InitializeHelpers()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     Private Sub OpenSettingsForm(ByVal sender As Object, ByVal e As System.EventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter()
+            Dim helpForm As New MessageDialog()
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -147,7 +147,7 @@ Partial Public Class ExcelToolboxForm11
             settingsForm.Instance(Me)
             settingsForm.Show()
         Catch ex As Exception
-            InitializeHelpers()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

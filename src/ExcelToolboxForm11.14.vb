@@ -15,8 +15,8 @@ Partial Public Class ExcelToolboxForm11
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             ' A negative key state for virtual key 17 means Ctrl is held down, so the help
             ' window replaces the search.
-            Dim frmHelp As New StatusReporter
-            frmHelp.HelpText = sender.Tag
+            Dim frmHelp As New MessageDialog
+            frmHelp.Tag = sender.Tag
             frmHelp.Show()
             Exit Sub
         End If

@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm11
         ' GetKeyState returns a negative value while Ctrl (virtual key 17) is held, so
         ' Ctrl+click shows help for the clicked control instead of opening the options dialog.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxForm11
 
     Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -80,7 +80,7 @@ Partial Public Class ExcelToolboxForm11
                     app.ScreenUpdating = True
                     Exit Sub
                 End If
-                ExcelBridge.DebugLogSink.PrepareRange(target, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(target, 0)
                 For Each cell In target
                     ReplaceTextInRange(cell, replaceFlag)
                 Next
@@ -88,14 +88,14 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If ActiveSheetRadio.Checked Then
-                ExcelBridge.DebugLogSink.PrepareRange(ws.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
                 For Each cell In ws.UsedRange
                     ReplaceTextInRange(cell, replaceFlag)
                 Next
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' ws is reused as the loop variable, so after this loop it no longer holds the
                 ' active sheet.
                 For Each ws In app.ActiveWorkbook.Worksheets
@@ -109,7 +109,7 @@ Partial Public Class ExcelToolboxForm11
 
             app.ScreenUpdating = True
             app = Nothing
-            ExcelBridge.DebugLogSink.WriteLog(CStr(GetLocalizedString(361898)))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetLocalizedString(361898)))
             ' When checked, the form stays open for another run.
             If chk_PLnotClosing.Checked Then
                 Me.Activate()

@@ -53,10 +53,10 @@ Partial Public Class ExcelToolboxForm11
                 ' The cell is rewritten only when at least one character changed, so untouched
                 ' cells keep their value.
                 If replaced Then
-                    targetRange.Value = ExcelTools.ExcelHelper.ToCellValue(output, True)
+                    targetRange.Value = ExcelTools.ExcelHelper.ConvertCellValue(output, True)
                 End If
             Catch ex As Exception
-                InitializeHelpers()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub
@@ -78,10 +78,10 @@ Partial Public Class ExcelToolboxForm11
             Dim optionsForm As New OptionsDialog()
             optionsForm.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
             ' The dialog starts with the same choices this window currently shows.
-            optionsForm.FW1.Checked = GetFw1Radio(Me).Checked
-            GetOptionsFw2(optionsForm).Checked = GetFw2Radio(Me).Checked
-            GetOptionsFw3(optionsForm).Checked = WorkbookRadio.Checked
-            GetOptionsPlNotClosingCheck(optionsForm).Checked = GetPlNotClosingCheck(Me).Checked
+            optionsForm.FW1.Checked = SelectionRadio.Checked
+            optionsForm.FW2.Checked = ActiveSheetRadio.Checked
+            optionsForm.FW3.Checked = WorkbookRadio.Checked
+            optionsForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
             ' This window is hidden before the modal dialog opens.
             Me.Hide()
             optionsForm.Instance(Me)
@@ -96,10 +96,10 @@ Partial Public Class ExcelToolboxForm11
         If ExcelTools.ExcelHelper.GetKeyState(17) >= 0 Then
             Dim linksForm As New ExternalLinksForm()
             linksForm.Tag = CallByName(sender, GetLocalizedString(36224), CallType.Get)
-            linksForm.OptionOne.Checked = GetFw1Radio(Me).Checked
-            GetWorkbookFw2(linksForm).Checked = ActiveSheetRadio.Checked
+            linksForm.OptionOne.Checked = SelectionRadio.Checked
+            linksForm.OptionTwo.Checked = ActiveSheetRadio.Checked
             linksForm.OptionThree.Checked = WorkbookRadio.Checked
-            linksForm.chk_PLnotClosing.Checked = GetPlNotClosingCheck(Me).Checked
+            linksForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
             Me.Hide()
             linksForm.Instance(Me)
             linksForm.ShowDialog()

@@ -14,7 +14,7 @@ Partial Public Class ExcelToolboxForm11
             ' instead of running.
             If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
                 Dim NewForm As New MessageDialog()
-                NewForm.HelpTopic = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
+                NewForm.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
                 NewForm.Show()
                 Exit Sub
             End If
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxForm11
                 Exit Sub
             End If
 
-            If FW1.Checked Then
+            If SelectionRadio.Checked Then
                 If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> ResourceStrings.StringTable.GetString(3388) Then
                     MsgBox(ResourceStrings.StringTable.GetString(44738), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
@@ -54,20 +54,20 @@ Partial Public Class ExcelToolboxForm11
                 End If
 
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelHelper.DebugLogSink.RecordRange(myrange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(myrange, 0)
                 Result = CountMatchingCells(myrange)
             End If
 
             If ActiveSheetRadio.Checked Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 myrange = ActSheet.UsedRange
-                ExcelHelper.DebugLogSink.RecordRange(myrange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(myrange, 0)
                 Result = CountMatchingCells(myrange)
             End If
 
             If WorkbookRadio.Checked Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelHelper.DebugLogSink.RecordWorkbook(bk, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(bk, 1)
 
                 ' Protected sheets are skipped silently and add nothing to the count.
                 For Each ActSheet In bk.Worksheets
@@ -79,9 +79,9 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelHelper.DebugLogSink.WriteEntry(ResourceStrings.StringTable.GetString(545694))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceStrings.StringTable.GetString(545694))
 
-            If PlNotClosingCheck.Checked = False Then
+            If chk_PLnotClosing.Checked = False Then
                 Me.Close()
             Else
                 Me.Activate()

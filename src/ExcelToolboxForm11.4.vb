@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxForm11
         ' GetKeyState sets the high bit for a held key, so a negative value means Ctrl is down and
         ' the click opens help without converting anything.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim dialog As New StatusReporter
+            Dim dialog As New MessageDialog
             dialog.Text = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             dialog.Show()
             Exit Sub
@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxForm11
                 rng = app.Intersect(CType(app.Selection, Excel.Range), sht.UsedRange)
                 If rng Is Nothing Then Exit Sub
                 ' Backup precedes the first write, so each cell the loop may change is saved.
-                ExcelBridge.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                 For Each cell In rng
                     If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
                         cell.Value = ToSimplifiedChinese(cell.Value)
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxForm11
                 rng = Nothing
             End If
             If ActiveSheetRadio.Checked Then
-                ExcelBridge.DebugLogSink.BackupRange(sht.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(sht.UsedRange, 0)
                 For Each cell In sht.UsedRange
                     If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
                         cell.Value = ToSimplifiedChinese(cell.Value)
@@ -39,7 +39,7 @@ Partial Public Class ExcelToolboxForm11
                 Next
             End If
             If WorkbookRadio.Checked Then
-                ExcelBridge.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sht In app.ActiveWorkbook.Sheets
                     For Each cell In sht.UsedRange
                         If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxForm11
                 Next
             End If
             app = Nothing
-            ApplyText(GetLocalizedString(543356))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(GetLocalizedString(543356))
             MsgBox(GetLocalizedString(543374), MsgBoxStyle.Information, GetLocalizedString(3290))
             If Not Me.chk_PLnotClosing.Checked Then
                 Me.Close()
@@ -59,7 +59,7 @@ Partial Public Class ExcelToolboxForm11
         Catch ex As Exception
             ' A failure partway through a loop skips the completion message, and cells already
             ' converted stay converted.
-            InitializeHelpers()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

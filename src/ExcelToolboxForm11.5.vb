@@ -6,15 +6,12 @@ Imports Microsoft.Office.Tools
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents FW3 As System.Windows.Forms.RadioButton
-    Public WithEvents FW2 As System.Windows.Forms.RadioButton
-    Public WithEvents FW1 As System.Windows.Forms.RadioButton
 
     Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Key code 17 is Ctrl; a negative state means it is held, so the click shows help for the
         ' clicked button and does nothing else.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
             Exit Sub
@@ -25,7 +22,7 @@ Partial Public Class ExcelToolboxForm11
         Try
             Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
 
-            If FW1.Checked Then
+            If SelectionRadio.Checked Then
                 ' Clipping the selection to this range keeps a whole-column selection from walking
                 ' every empty cell; with no overlap Intersect returns Nothing and the method
                 ' stops.
@@ -38,7 +35,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
                 ' The backup is taken after the protection check and before any hyperlink is
                 ' removed.
-                ExcelBridge.DebugLogSink.BackupRange(targetRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
                 ' Hyperlinks are removed one cell at a time, so a failure partway leaves the
                 ' earlier cells already cleared.
                 For Each cell As Excel.Range In targetRange
@@ -46,21 +43,21 @@ Partial Public Class ExcelToolboxForm11
                 Next
             End If
 
-            If FW2.Checked Then
+            If ActiveSheetRadio.Checked Then
                 sheet = CType(app.ActiveSheet, Excel.Worksheet)
                 If IsSheetProtected(sheet) Then
                     MsgBox(GetLocalizedString(543438), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     Exit Sub
                 End If
-                ExcelBridge.DebugLogSink.BackupRange(sheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(sheet.UsedRange, 0)
                 For Each cell As Excel.Range In CallByName(app.ActiveSheet, CStr(GetLocalizedString(52516)), CallType.Get)
                     DeleteHyperlinks(cell.Hyperlinks)
                 Next
             End If
 
-            If FW3.Checked Then
+            If WorkbookRadio.Checked Then
                 ' The whole workbook is backed up once, before any sheet is checked or changed.
-                ExcelBridge.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sheet In app.ActiveWorkbook.Sheets
                     ' A protected sheet stops the loop at that sheet; sheets already processed
                     ' keep their removals.
@@ -75,7 +72,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             app = Nothing
-            ExcelBridge.DebugLogSink.RecordAction(ResourceLoader.StringResources.GetString(543472))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(543472))
             MsgBox(GetLocalizedString(543490), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             ' With the option checked the form stays open for another run; otherwise it closes
             ' after success.
@@ -93,7 +90,7 @@ Partial Public Class ExcelToolboxForm11
 
     Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
             Exit Sub
@@ -110,34 +107,13 @@ Partial Public Class ExcelToolboxForm11
                 Call .Show()
             End With
         Catch ex As Exception
-            Call InitializeHelpers()
-        End Try
-    End Sub
-
-    Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
-            helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
-            Call helpForm.Show()
-            Exit Sub
-        End If
-        Try
-            Dim formComment As New CellCommentForm
-            With formComment
-                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Call Me.Hide()
-                Call .Instance(Me)
-                Call .Show()
-            End With
-        Catch ex As Exception
-            Call InitializeHelpers()
+            Call ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
             Call helpForm.Show()
             Exit Sub
@@ -148,9 +124,9 @@ Partial Public Class ExcelToolboxForm11
                 .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
                 ' The scope choice carries over, so the picture comment tool starts with the same
                 ' range option.
-                .FW1.Checked = FW1.Checked
-                .FW2.Checked = FW2.Checked
-                .FW3.Checked = FW3.Checked
+                .FW1.Checked = SelectionRadio.Checked
+                .FW2.Checked = ActiveSheetRadio.Checked
+                .FW3.Checked = WorkbookRadio.Checked
                 .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
                 Call Me.Hide()
                 Call .Instance(Me)

@@ -5,7 +5,7 @@ Partial Public Class ExcelToolboxForm11
         ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore
         ' shows help and opens no window.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim help As New StatusReporter
+            Dim help As New MessageDialog
             ' The help title is read from the clicked button, using the property named by resource
             ' 36224. The new window's title uses the same property.
             help.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
@@ -17,9 +17,9 @@ Partial Public Class ExcelToolboxForm11
             Dim fkf As New MainForm7
             ' Scope and keep-open choices are copied before this dialog hides, so the new window
             ' starts with them.
-            fkf.FW1.Checked = FW1.Checked
-            fkf.FW2.Checked = GetFw2Radio(Me).Checked
-            fkf.FW3.Checked = GetFw3Radio(Me).Checked
+            fkf.FW1.Checked = SelectionRadio.Checked
+            fkf.FW2.Checked = ActiveSheetRadio.Checked
+            fkf.FW3.Checked = WorkbookRadio.Checked
             fkf.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
             fkf.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
             Me.Hide()
@@ -34,7 +34,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub OpenOptionTwoDialog(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Same Ctrl+click help check as the first button.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim help As New StatusReporter
+            Dim help As New MessageDialog
             help.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
             help.Show()
             Exit Sub
@@ -42,10 +42,10 @@ Partial Public Class ExcelToolboxForm11
 
         Try
             Dim YSJS As New OptionsForm5
-            GetYsjsRadioButton1(YSJS).Checked = GetFw1Radio(Me).Checked
-            YSJS.RadioButton2.Checked = FW2.Checked
+            YSJS.RadioButton1.Checked = SelectionRadio.Checked
+            YSJS.RadioButton2.Checked = ActiveSheetRadio.Checked
             YSJS.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
-            GetYsjsPlNotClosingCheck(YSJS).Checked = chk_PLnotClosing.Checked
+            YSJS.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
             Me.Hide()
             YSJS.Instance(Me)
             YSJS.Show()

@@ -20,7 +20,7 @@ Partial Public Class ExcelToolboxForm11
         Dim rowsToDelete As Excel.Range
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             FormOwnerSetter.Invoke(helpForm, CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get), FormOwnerSetter.ValueOp)
             ControlBinder.Invoke(helpForm, ControlBinder.Slot13)
             Exit Sub
@@ -35,7 +35,7 @@ Partial Public Class ExcelToolboxForm11
             If ActiveSheetRadio.Checked Then
                 scopeText = CStr(GetLocalizedString(17972))
             End If
-            If GetFw3Radio(Me).Checked Then
+            If WorkbookRadio.Checked Then
                 scopeText = ResourceLoader.StringResources.GetString(90910)
             End If
 
@@ -59,13 +59,13 @@ Partial Public Class ExcelToolboxForm11
                 End If
 
                 rowsToDelete = Nothing
-                ExcelBridge.DebugLogSink.BackupRange(targetRange, 4)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 4)
                 For Each cell In targetRange
                     If cell.EntireRow.Hidden Then
                         If rowsToDelete Is Nothing Then
                             rowsToDelete = app.Rows(cell.Row)
                         Else
-                            rowsToDelete = app.Union(rowsToDelete, app.Rows(GetRangeRow(cell)))
+                            rowsToDelete = app.Union(rowsToDelete, app.Rows(cell.Row))
                         End If
                     End If
                 Next
@@ -74,19 +74,19 @@ Partial Public Class ExcelToolboxForm11
                 For Each cell In targetRange
                     If cell.EntireColumn.Hidden Then
                         If columnsToDelete Is Nothing Then
-                            columnsToDelete = app.Columns(GetRangeColumn(cell))
+                            columnsToDelete = app.Columns(cell.Column)
                         Else
-                            columnsToDelete = app.Union(columnsToDelete, app.Columns(GetRangeColumn(cell)))
+                            columnsToDelete = app.Union(columnsToDelete, app.Columns(cell.Column))
                         End If
                     End If
                 Next
 
                 If rowsToDelete IsNot Nothing Then
-                    ExcelBridge.DebugLogSink.PrepareDeletion(rowsToDelete, True)
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(rowsToDelete, True)
                     rowsToDelete.Delete()
                 End If
                 If columnsToDelete IsNot Nothing Then
-                    ExcelBridge.DebugLogSink.PrepareDeletion(columnsToDelete, False)
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(columnsToDelete, False)
                     columnsToDelete.Delete()
                 End If
 
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolboxForm11
                     Exit Sub
                 End If
 
-                ExcelBridge.DebugLogSink.BackupRange(workSheet.UsedRange, 4)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workSheet.UsedRange, 4)
                 lastRow = CInt(CallByName(workSheet.UsedRange.Cells(workSheet.UsedRange.Cells.Count), ResourceLoader.StringResources.GetString(12928), CallType.Get))
                 lastColumn = CInt(CallByName(workSheet.UsedRange.Cells(workSheet.UsedRange.Cells.Count), CStr(GetLocalizedString(13948)), CallType.Get))
 
@@ -130,11 +130,11 @@ Partial Public Class ExcelToolboxForm11
                 Next
 
                 If rowsToDelete IsNot Nothing Then
-                    ExcelBridge.DebugLogSink.PrepareDeletion(rowsToDelete, True)
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(rowsToDelete, True)
                     rowsToDelete.Delete()
                 End If
                 If columnsToDelete IsNot Nothing Then
-                    ExcelBridge.DebugLogSink.PrepareDeletion(columnsToDelete, False)
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(columnsToDelete, False)
                     columnsToDelete.Delete()
                 End If
 
@@ -144,7 +144,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelBridge.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 5)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 5)
                 For i = 1 To app.Sheets.Count
                     sheet = app.Sheets(i)
                     If CBool(CallByName(sheet, ResourceLoader.StringResources.GetString(45514), CallType.Get)) Then
@@ -178,11 +178,11 @@ Partial Public Class ExcelToolboxForm11
                         Next
 
                         If rowsToDelete IsNot Nothing Then
-                            ExcelBridge.DebugLogSink.PrepareDeletion(rowsToDelete, True)
+                            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(rowsToDelete, True)
                             rowsToDelete.Delete()
                         End If
                         If columnsToDelete IsNot Nothing Then
-                            ExcelBridge.DebugLogSink.PrepareDeletion(columnsToDelete, False)
+                            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(columnsToDelete, False)
                             columnsToDelete.Delete()
                         End If
 
@@ -194,15 +194,15 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             app = Nothing
-            ExcelBridge.DebugLogSink.RecordUsage(ResourceLoader.StringResources.GetString(543890))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(543890))
             MsgBox(scopeText & ResourceLoader.StringResources.GetString(543910), MsgBoxStyle.Information, GetLocalizedString(3290))
-            If GetPlNotClosingCheck(Me).Checked Then
+            If chk_PLnotClosing.Checked Then
                 ControlBinder.Invoke(Me, ControlBinder.Slot15)
             Else
                 ControlBinder.Invoke(Me, ControlBinder.Slot09)
             End If
         Catch ex As Exception
-            InitializeHelpers()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

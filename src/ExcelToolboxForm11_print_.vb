@@ -7,28 +7,6 @@ Partial Public Class ExcelToolboxForm11
     ''' Holding key 17 (negative state means it is down) shows help titled from the sender instead
     ''' of opening the dialog.
     ''' </summary>
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New StatusReporter
-            helpDialog.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-            helpDialog.Show()
-            Exit Sub
-        End If
-
-        Dim optionsDialog As New OptionsForm
-        optionsDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
-        ' The scope choice and keep-open flag are copied one to one, so the dialog opens with the
-        ' same choices as this window.
-        optionsDialog.GroupBox2Radio1.Checked = SelectionRadio.Checked
-        optionsDialog.GroupBox2Radio2.Checked = ActiveSheetRadio.Checked
-        optionsDialog.GroupBox2Radio3.Checked = WorkbookRadio.Checked
-        optionsDialog.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-        ' This window is hidden, not closed, before being handed to the dialog through Instance.
-        Me.Hide()
-        optionsDialog.Instance(Me)
-        optionsDialog.Show()
-    End Sub
-
     Private Sub ApplyOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim settingsForm As New ExcelToolboxForm8
@@ -59,16 +37,16 @@ Partial Public Class ExcelToolboxForm11
 
     Private Sub LoadOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New StatusReporter
+            Dim helpDialog As New MessageDialog
             helpDialog.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
             helpDialog.Show()
         Else
             Try
                 Dim deleteDialog As New DeleteContentDialog
                 deleteDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
-                deleteDialog.RadioModeOne.Checked = SelectionRadio.Checked
-                deleteDialog.RadioModeTwo.Checked = ActiveSheetRadio.Checked
-                deleteDialog.RadioModeThree.Checked = WorkbookRadio.Checked
+                deleteDialog.FW1.Checked = SelectionRadio.Checked
+                deleteDialog.FW2.Checked = ActiveSheetRadio.Checked
+                deleteDialog.FW3.Checked = WorkbookRadio.Checked
                 deleteDialog.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
                 Me.Hide()
                 deleteDialog.Instance(Me)
@@ -81,7 +59,7 @@ Partial Public Class ExcelToolboxForm11
 
     Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New StatusReporter
+            Dim helpDialog As New MessageDialog
             helpDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
             helpDialog.Show()
         Else
@@ -107,7 +85,7 @@ Partial Public Class ExcelToolboxForm11
             ' first character of resource 10220 is searched for.
             targetRange.Replace(Strings.Left(ResourceLoader.StringResources.GetString(10220), 1), GetLocalizedString(10226), Excel.XlLookAt.xlPart)
         Catch ex As Exception
-            InitializeHelpers()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -121,7 +99,7 @@ Partial Public Class ExcelToolboxForm11
     Private Sub WarnNoTabSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not _isInitialized Then
             ' The tab index is stored as a string, and only while _isInitialized is False.
-            SaveSetting(GetLocalizedString(543294), CStr(TabControl1.SelectedIndex))
+            ExcelTools.ExcelHelper.ShowMessage(GetLocalizedString(543294), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 

@@ -79,7 +79,7 @@ Partial Public Class FillOptionsForm
             End If
             If myRg Is Nothing Then Exit Sub
             If Me.KjCheck.Checked Then
-                myRg = ExcelHelper.DebugLogSink.GetVisibleCells(myRg)
+                myRg = ExcelTools.ExcelHelper.DebugLogSink.GetVisibleCells(myRg)
             End If
             ' Filtering to visible cells can leave nothing to process.
             If myRg Is Nothing Then Exit Sub

@@ -1,0 +1,87 @@
+Namespace Global.ExcelTools
+    Partial Friend Module ExcelHelper
+        ''' <summary>
+        ''' The undo record that the tools write around a change: the cells of a range or of every
+        ''' sheet of a workbook are kept as they were before the change (their formulas, so
+        ''' constants and formulas both come back), then the change is named when it is done.
+        ''' </summary>
+        Public NotInheritable Class DebugLogSink
+            Public Class Entry
+                Public Name As String
+                Public ReadOnly Cells As New List(Of KeyValuePair(Of Excel.Range, Object))
+            End Class
+
+            Private Shared _pending As New Entry
+            Public Shared ReadOnly Entries As New List(Of Entry)
+
+            ''' <summary>Keeps the range's formulas as they are now; the mode is the caller's kind of change.</summary>
+            Public Shared Sub BackupRange(ByVal rng As Excel.Range, ByVal mode As Integer)
+                If rng Is Nothing Then Exit Sub
+                For Each area As Excel.Range In rng.Areas
+                    _pending.Cells.Add(New KeyValuePair(Of Excel.Range, Object)(area, area.Formula))
+                Next
+            End Sub
+
+            ''' <summary>Keeps the used range of every worksheet of the workbook.</summary>
+            Public Shared Sub BackupWorkbook(ByVal wb As Excel.Workbook, ByVal mode As Integer)
+                If wb Is Nothing Then Exit Sub
+                For Each sht As Excel.Worksheet In wb.Worksheets
+                    BackupRange(sht.UsedRange, mode)
+                Next
+            End Sub
+
+            ''' <summary>Keeps whole rows (isRow) or whole columns of the range before they are deleted.</summary>
+            Public Shared Sub RecordDeletion(ByVal rng As Excel.Range, ByVal isRow As Boolean)
+                If rng Is Nothing Then Exit Sub
+                BackupRange(If(isRow, rng.EntireRow, rng.EntireColumn), 0)
+            End Sub
+
+            ''' <summary>Writes back the cells of the last named change and forgets it; False when there is none.</summary>
+            Public Shared Function UndoLast() As Boolean
+                If Entries.Count = 0 Then Return False
+                Dim last As Entry = Entries(Entries.Count - 1)
+                Entries.RemoveAt(Entries.Count - 1)
+                For i As Integer = last.Cells.Count - 1 To 0 Step -1
+                    last.Cells(i).Key.Formula = last.Cells(i).Value
+                Next
+                Return True
+            End Function
+
+            ''' <summary>Names the change whose cells were kept and closes its record.</summary>
+            Public Shared Sub RecordOperation(ByVal name As String)
+                _pending.Name = name
+                Entries.Add(_pending)
+                _pending = New Entry
+            End Sub
+        End Class
+
+        ''' <summary>The window that owns the add-in's tool windows: Excel's main window when it is a form of this process.</summary>
+        Public Function GetOwnerForm(ByVal form As Form) As Form
+            Return TryCast(Control.FromHandle(New IntPtr(ExcelApp.Hwnd)), Form)
+        End Function
+
+        ''' <summary>Shows the help of the tool that the form's Tag names.</summary>
+        Public Sub ShowHelp(ByVal form As Form)
+            Dim help As New Global.EXCEL必备工具箱.MessageDialog
+            help.Tag = form.Tag
+            help.Show()
+        End Sub
+
+        ''' <summary>The undo button of a tool window: brings back the cells of the last change the tools made.</summary>
+        Public Sub UndoLastChange(ByVal form As Form)
+            DebugLogSink.UndoLast()
+        End Sub
+
+        ''' <summary>Where a tool window opens: the middle of the screen's working area.</summary>
+        Public Function GetFormLocation(ByVal form As Form) As Point
+            Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
+            Return New Point(area.Left + (area.Width - form.Width) \ 2, area.Top + (area.Height - form.Height) \ 2)
+        End Function
+
+        ''' <summary>Places a tool window in the middle of the screen's working area.</summary>
+        Public Sub CenterForm(ByVal form As Form)
+            form.StartPosition = FormStartPosition.Manual
+            form.Location = GetFormLocation(form)
+        End Sub
+    End Module
+End Namespace
