@@ -55,18 +55,6 @@ Namespace Global.ExcelTools
             End Sub
         End Class
 
-        ''' <summary>The window that owns the add-in's tool windows: Excel's main window when it is a form of this process.</summary>
-        Public Function GetOwnerForm(ByVal form As Form) As Form
-            Return TryCast(Control.FromHandle(New IntPtr(ExcelApp.Hwnd)), Form)
-        End Function
-
-        ''' <summary>Shows the help of the tool that the form's Tag names.</summary>
-        Public Sub ShowHelp(ByVal form As Form)
-            Dim help As New Global.EXCEL必备工具箱.MessageDialog
-            help.Tag = form.Tag
-            help.Show()
-        End Sub
-
         ''' <summary>The undo button of a tool window: brings back the cells of the last change the tools made.</summary>
         Public Sub UndoLastChange(ByVal form As Form)
             DebugLogSink.UndoLast()
