@@ -278,7 +278,7 @@ Public Class OrgNameLookupForm
             Me.ProgressBar1.Value = 0
             Me.ProgressBar1.Maximum = ActiveRange.Cells.Count
 
-            ExcelHelper.DebugLogSink.RecordRange(ActiveRange, 0)
+            ExcelHelper.DebugLogSink.BackupRange(ActiveRange, 0)
 
             写入值 = ""
 
