@@ -11,7 +11,7 @@ Public Class ExcelToolboxRibbon
     Private Sub ReadTagAndRegister(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A result of zero or more counts as licensed. Any negative result opens the information
         ' window instead, which receives the same button image.
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New TagOnlyItem
             ' sender is typed Object, so Image is resolved at run time; wiring this handler to a
             ' control without an Image property throws here. Tag hands the clicked button's image
@@ -27,7 +27,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowReportForm2(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New PageForm
             frm.Tag = sender.Image
             frm.Show()
@@ -38,7 +38,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowSettingsDialog(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New ToolForm
             frm.Tag = sender.Image
             frm.Show()
@@ -49,7 +49,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowWorkbookForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New ListForm
             frm.Tag = sender.Image
             frm.Show()
@@ -60,7 +60,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowLookupDialog(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New LookupDialog
             frm.Tag = sender.Image
             frm.Show()
@@ -71,7 +71,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowSummaryForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New SearchForm
             frm.Tag = sender.Image
             frm.Show()
@@ -82,7 +82,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowHelpForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New MacroStorageItem
             frm.Tag = sender.Image
             frm.Show()
@@ -93,7 +93,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowCompareForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New NoteForm
             frm.Tag = sender.Image
             frm.Show()
@@ -104,11 +104,11 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub CheckWorkbooksOpen(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Checked only after the licence passes, so an unlicensed user gets the information
             ' window even with no workbook open. With zero workbooks, Return leaves before any
             ' tool window is created; style 64 shows the information icon.
-            If ActionHelper.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("请先选择一个Excel文件！", 64, "提示")
                 Return
             End If
@@ -122,10 +122,10 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowExportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Same guard as in CheckWorkbooksOpen: this tool never opens while Excel has zero
             ' workbooks.
-            If ActionHelper.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("请先选择一个Excel文件！", 64, "提示")
                 Return
             End If
@@ -139,7 +139,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowFilterForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New GSTY
             frm.Tag = sender.Image
             frm.Show()
@@ -150,7 +150,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowImportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New ReadVBA
             frm.Tag = sender.Image
             frm.Show()
@@ -161,7 +161,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowSheetForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New SheetForm
             frm.Tag = sender.Image
             frm.Show()
@@ -172,7 +172,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowIconForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New RibbonIco
             frm.Tag = sender.Image
             frm.Show()
@@ -183,7 +183,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowNameListForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckLicense(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New NameListForm
             frm.Tag = sender.Image
             frm.Show()

@@ -14,14 +14,14 @@ Partial Public Class ExcelToolboxRibbon
         Dim dzq() As String
         ' A negative level opens the registration window instead, with the button's property
         ' value as its tag.
-        If AppContext.Globals.FeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim aa As New ActionForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Show()
             Exit Sub
         End If
         Try
             Dim sr As String = ""
-            Dim myxlapp As Excel.Application = AppContext.Globals.ExcelApp
+            Dim myxlapp As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             Dim myWs As Excel.Worksheet = myxlapp.ActiveSheet
             ' This is checked before anything is changed, so nothing is touched on a protected
             ' sheet.
@@ -97,7 +97,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowRibbonForm(b As Object, e As RibbonControlEventArgs) Handles 自动填充小计公式.Click
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New ResultForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Show()
         Else
@@ -107,7 +107,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenMainDialog(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New TitledForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Text = StringLookup.GetString(203598)
             aa.Show()
@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenTitledForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New TitledForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Text = StringLookup.GetString(203616)
             aa.Show()
@@ -131,7 +131,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenFrameForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New TitledForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Text = StringLookup.GetString(203634)
             LBxh(aa.Frame2, True)
@@ -144,7 +144,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenSecondaryForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New ListForm
             aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             aa.Show()
@@ -156,7 +156,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenDetailForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New DetailForm
             aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             aa.Show()
@@ -168,9 +168,9 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenWarningForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' If no workbook is open, a message is shown instead of the form.
-            If AppContext.Globals.ExcelApp.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim aa As New WarningForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
                 aa.Show()
             Else
@@ -184,8 +184,8 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenInfoForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
-            If AppContext.Globals.ExcelApp.Workbooks.Count <> 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim aa As New InfoForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
                 aa.Show()
             Else
@@ -199,10 +199,10 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenSettingsForm(b As Object, e As RibbonControlEventArgs)
-        If AppContext.Globals.FeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' If there is no account name, the account window opens modally, and the settings
             ' form is not shown on this click.
-            If AppContext.Globals.AccountName <> "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser <> "" Then
                 Dim aa As New SettingsForm2
                 aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
                 aa.Show()

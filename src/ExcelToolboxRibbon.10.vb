@@ -18,7 +18,7 @@ Partial Public Class ExcelToolboxRibbon
 
         ' A negative feature state opens ContentForm instead of the command. Every handler below
         ' follows the same rule.
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim sel_text As String = ""
 
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowDetailForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New NoteForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         Else
@@ -113,7 +113,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowTitledForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 提取两表共同行.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New CaptionForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Text = StringLookup.GetString(234358)
             dx.Show()
@@ -124,7 +124,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowCaptionForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New CaptionForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Text = StringLookup.GetString(234376)
@@ -136,7 +136,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowVisibleForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 按共同列合并两表.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New CaptionForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Text = StringLookup.GetString(234394)
@@ -149,7 +149,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New OptionsForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
@@ -160,7 +160,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowReportOrMessage(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 隔行列求和.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New ReportForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         Else
@@ -171,7 +171,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowBrowseForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' These forms need an open workbook. With none, only the message is shown.
             If Globals.ExcelApplication.Workbooks.Count <> 0 Then
                 Dim dx As New BrowseForm
@@ -187,7 +187,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowWorkbookPanel(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles ButtonNine.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If Globals.ExcelApplication.Workbooks.Count <> 0 Then
                 Dim dx As New WorkbookForm
                 dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
@@ -203,7 +203,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSettingsDialog(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' An empty registration code shows ZCTIP as a modal dialog instead of AboutForm.
             If Globals.RegistrationCode <> "" Then
                 Dim dx As New AboutForm

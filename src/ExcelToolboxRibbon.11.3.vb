@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowWorkbookDialog(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A negative result opens the fallback form instead of the tool.
-        If State.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As New ActionForm()
             x.Tag = b.Tag
             x.Show()
@@ -27,7 +27,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSettingsDialog(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If State.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim x As New InstanceDialog()
             x.Tag = b.Tag
             x.Instance(Me)
@@ -41,7 +41,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddSelectedItems(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If State.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim x As New TaggedSelector()
             x.Tag = b.Tag
             x.Show()
@@ -54,7 +54,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowTaggedDialogs(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If State.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim x As New TaggedForm()
             x.Tag = b.Tag
             x.Show()
@@ -68,7 +68,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub RoundSelectedCells(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SrButton.Click
         Dim c As Microsoft.Office.Interop.Excel.Range
-        If State.CheckAccess(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim x As New ActionForm()
             x.Tag = b.Tag
             x.Show()
@@ -147,7 +147,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowValueForm(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SjzhButton.Click
-        If State.CheckAccess(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim x As New ValueForm()
             x.Tag = b.Tag
             x.Show()

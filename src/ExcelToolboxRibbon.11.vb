@@ -7,14 +7,14 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OpenItemClick(sender As Object, e As RibbonControlEventArgs)
         ' Below this feature level, the button opens the info window with the same Tag instead of
         ' the tool.
-        If ExcelHost.Globals.CompareLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
         End If
         Try
-            If ExcelHost.Globals.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
                 Exit Sub
             End If
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxRibbon
         digitChars = StringLookup.GetString(316106)
         ' Scaling by 100 and rounding with the worksheet ROUND leaves an integer whose last two
         ' digits are the fractional units, e.g. 12.345 gives "1235".
-        numberText = CStr(CDec(ExcelHost.Globals.ExcelApp.WorksheetFunction.Round(amount * 100, 0)))
+        numberText = CStr(CDec(ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Round(amount * 100, 0)))
         position = Len(numberText)
         length = position
         text = piece
@@ -92,14 +92,14 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ApplyNumberFormatClick(sender As Object, e As RibbonControlEventArgs) Handles FourthButton2.Click
         Dim cell As Microsoft.Office.Interop.Excel.Range
-        If ExcelHost.Globals.CompareLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
         End If
         Try
-            If ExcelHost.Globals.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
                 Exit Sub
             End If
@@ -107,7 +107,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim text As String
             Dim digits As Integer
             Dim rounded As Double
-            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelHost.Globals.ExcelApp
+            Dim app As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             If TypeName(app.Selection) <> StringLookup.GetString(1166) Then
                 MsgBox(StringLookup.GetString(45032), MsgBoxStyle.Critical, StringLookup.GetString(1158))
                 Exit Sub
@@ -164,7 +164,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowDetailClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CompareLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
             content.Show()
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSelectionClick(sender As Object, e As RibbonControlEventArgs) Handles SecondButton2.Click
-        If ExcelHost.Globals.CompareLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
             content.Show()
@@ -187,7 +187,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSummaryClick(sender As Object, e As RibbonControlEventArgs) Handles FirstButton2.Click
-        If ExcelHost.Globals.CompareLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim content As New ContentForm
             content.Tag = sender.Tag
             content.Show()
@@ -199,7 +199,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowListClick(sender As Object, e As RibbonControlEventArgs) Handles FifthButton2.Click
-        If ExcelHost.Globals.CompareLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim content As New ContentForm With {.Tag = sender.Tag}
             content.Show()
             Exit Sub

@@ -10,7 +10,7 @@ Public Class ExcelToolboxRibbon
 
         ' When the check is negative, ItemForm is shown instead of the feature form. The same rule
         ' applies in every handler here.
-        If ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New InsertRowForm
             SetFormIcon(form, sender.Image)
             ' Modal: the ribbon waits until the form closes.
@@ -24,7 +24,7 @@ Public Class ExcelToolboxRibbon
 
     Private Sub ShowPrimaryForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New DetailForm2
             SetFormIcon(form, sender.Image)
             form.Show()
@@ -36,19 +36,19 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ExportSheetsToFolder(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                If ActionHelper.Application.Workbooks.Count = 0 Then Exit Sub
-                Dim sht As Worksheet = ActionHelper.Application.ActiveSheet
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+                Dim sht As Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
 
                 ' GetRng and the loop expect a Range. A chart or shape selection is rejected here.
-                If TypeName(ActionHelper.Application.Selection) <> "Range" Then MsgBoxShow("请选择存储附件路径的范围", MsgBoxStyle.Information, PubTitle) : Exit Sub
-                Dim rng As Range = ActionHelper.GetRng(ActionHelper.Application.Selection, 7)
+                If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> "Range" Then MsgBoxShow("请选择存储附件路径的范围", MsgBoxStyle.Information, PubTitle) : Exit Sub
+                Dim rng As Range = ActionHelper.GetRng(ExcelTools.ExcelHelper.ExcelApp.Selection, 7)
                 ' Nothing means the selection was not accepted as a path range starting at the
                 ' attachment column.
                 If rng Is Nothing Then MsgBoxShow("请选择存储附件路径的范围，范围的起始位置应为““附件””列", MsgBoxStyle.Information, PubTitle) : Exit Sub
                 Dim dlg As New FolderBrowserDialog
-                Dim p As String = ActionHelper.ReadSetting(SettingsRelativePath)
+                Dim p As String = ExcelTools.ExcelHelper.GetLocalizedText(SettingsRelativePath)
                 ' The last base folder is preselected only if it still exists. It is saved after
                 ' OK, so the next run starts there.
                 If My.Computer.FileSystem.DirectoryExists(p) Then
@@ -83,7 +83,7 @@ Public Class ExcelToolboxRibbon
                     If Mid(Str1, 1, 1) = "\" Then Str1 = Right(Str1, Len(Str1) - 1)
                     ' Clean removes nonprintable characters that would otherwise end up in the
                     ' folder name.
-                    Str1 = ActionHelper.Application.WorksheetFunction.Clean(Str1)
+                    Str1 = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(Str1)
                     If Str1 <> "" Then
                         ' Drive names from DriveInfo look like "C:\", so the first three
                         ' characters are compared upper-cased. For example, "d:\a/b" matches "D:\"
@@ -140,7 +140,7 @@ Public Class ExcelToolboxRibbon
                     OpenPath(p)
                 End If
             Catch ex As Exception
-                ActionHelper.ShowErrorInfo()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         Else
             Dim aa As New ItemForm
@@ -151,7 +151,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSecondaryForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New TagForm
             form.Tag = sender.Image
             form.Show()

@@ -12,10 +12,10 @@ Partial Public Class ExcelToolboxRibbon
         ' the notice window instead of converting.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                Dim xlapp As Excel.Application = AddInHelper.ExcelApp
+                Dim xlapp As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
                 ' With no workbook open, ActiveSheet and Selection have nothing to work on, so
                 ' leave before touching them.
-                If AddInHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
                 Dim obj As Excel.Worksheet = xlapp.ActiveSheet
                 ' The selection can be a chart or shape; only a Range can be walked cell by
                 ' cell below.
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxRibbon
                 Dim RA As Integer = MsgBox("Yes---批量转换全局文字型数字；" + vbCrLf + vbCrLf + "NO---批量转换提取范围内文字型数字！", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "注意")
                 If RA = 2 Then Exit Sub
                 ' Screen updates are turned off so each cell write does not redraw the sheet.
-                AddInHelper.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 RangeTools.PrepareRange(Tr, 0)
                 Dim cell As Excel.Range, V
                 For Each cell In Tr
@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxRibbon
                                 ' Clean strips non-printing characters and Trim strips outer
                                 ' spaces. Without them, text such as " 12" copied from other
                                 ' sources would fail IsNumeric.
-                                V = AddInHelper.ExcelApp.WorksheetFunction.Clean(V)
+                                V = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(V)
                                 V = Trim(V)
                                 If IsNumeric(V) Then
                                     V = Replace(V, "'", "")
@@ -68,7 +68,7 @@ Partial Public Class ExcelToolboxRibbon
                     End If
                 Next cell
                 xlapp = Nothing
-                AddInHelper.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 YS("文字型数字已转换。")
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
@@ -182,9 +182,9 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Without a registration code, the modal ZCTIP prompt is shown instead, and the
             ' format window does not open.
-            If AddInHelper.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim NOPD As New ZCTIP : NOPD.ShowDialog()
-            ElseIf AddInHelper.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim NOPD As FormatForm = New FormatForm
                 NOPD.Tag = b.Tag
                 NOPD.Show()
@@ -198,9 +198,9 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowHelp(ByVal b As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AddInHelper.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim O As New ZCTIP : O.ShowDialog()
-            ElseIf AddInHelper.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim O As New HelpForm
                 O.Tag = b.Tag
                 O.Show()
@@ -214,9 +214,9 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowAbout(ByVal b As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AddInHelper.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim O As New ZCTIP : O.ShowDialog()
-            ElseIf AddInHelper.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim VBAMan As New AboutForm
                 VBAMan.Tag = b.Tag
                 VBAMan.Show()

@@ -11,15 +11,15 @@ Partial Public Class ExcelToolboxRibbon
         Dim text As String
         ' A negative result means the feature is not allowed; the information form gets the
         ' button's Tag instead.
-        If ExcelHost.Globals.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim contentForm As New ContentForm
             contentForm.Tag = sender.Tag
             contentForm.Show()
             Exit Sub
         End If
         Try
-            Dim app As Excel.Application = ExcelHost.Globals.ExcelApp
-            If ExcelHost.Globals.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
             Dim sheet As Excel.Worksheet = CType(app.ActiveSheet, Excel.Worksheet)
             ' Only a selection whose type name matches the looked-up string is processed; anything
             ' else returns silently.
@@ -34,7 +34,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim answer As Integer = MsgBox(StringLookup.GetString(316324), MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, StringLookup.GetString(1158))
             ' Cancel leaves the sheet untouched, and ScreenUpdating has not been switched off yet.
             If answer = 2 Then Exit Sub
-            ExcelHost.Globals.ExcelApp.ScreenUpdating = False
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             TextHelper.PrepareCells(targetRange, 0)
             For Each cell As Excel.Range In targetRange
                 ' The value is read once per cell, and every branch writes the cell back.
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxRibbon
                         ' Clean strips non-printing characters and Trim strips outer spaces, so
                         ' pasted text such as " 12 " with a stray control character still passes
                         ' IsNumeric.
-                        text = ExcelHost.Globals.ExcelApp.WorksheetFunction.Clean(CStr(cellValue))
+                        text = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(CStr(cellValue))
                         text = Trim(text)
                         If IsNumeric(text) Then
                             ' Val stops at the first character it cannot read as part of a number,
@@ -75,7 +75,7 @@ Partial Public Class ExcelToolboxRibbon
             ' This only drops the local reference; Excel is still reached through
             ' ExcelHost.Globals.
             app = Nothing
-            ExcelHost.Globals.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             TextHelper.ShowTip(StringLookup.GetString(316430))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowMessageForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles SecondButton.Click
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunGJyeStep()
         Else
             Dim contentForm As New ContentForm
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub StartBQStep(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunBQStep()
         Else
             Dim contentForm As New ContentForm
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub StartDJStep(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunDJStep()
         Else
             Dim contentForm As New ContentForm
@@ -114,7 +114,7 @@ Partial Public Class ExcelToolboxRibbon
 
     '选项设置
     Private Sub ShowOptionsForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles ButtonSix.Click
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim optionsForm As New OptionsForm
             optionsForm.Tag = sender.Tag
             optionsForm.Show()
@@ -126,7 +126,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowDetailForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim detailForm As New DetailForm3
             detailForm.Tag = sender.Tag
             detailForm.Show()
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxRibbon
 
     '切换按钮标题并显示状态窗体
     Private Sub ToggleRibbonLabel(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Checked already holds the new state when the click event runs, so the label follows
             ' it.
             If QuickToggleButton.Checked Then
@@ -159,7 +159,7 @@ Partial Public Class ExcelToolboxRibbon
 
     '帮助
     Private Sub ShowHelpForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim helpForm As New HelpForm2
             helpForm.Tag = sender.Tag
             helpForm.Show()
@@ -171,7 +171,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowProcessForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim processForm As New ProcessForm
             processForm.Tag = sender.Tag
             processForm.Show()
@@ -183,7 +183,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowExportForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim exportForm As New ExportForm
             exportForm.Tag = sender.Tag
             exportForm.Show()
@@ -196,10 +196,10 @@ Partial Public Class ExcelToolboxRibbon
 
     '未注册时显示注册提示
     Private Sub ShowAboutForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles VbaButton.Click
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' With no registration code the registration tip is shown modally instead of the tool
             ' window.
-            If ExcelHost.Globals.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim registerTip As New ZCTIP
                 registerTip.ShowDialog()
             Else
@@ -215,8 +215,8 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowPreviewForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If ExcelHost.Globals.CheckFeature(17) >= 0 Then
-            If ExcelHost.Globals.RegistrationCode = "" Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim registerTip As New ZCTIP
                 registerTip.ShowDialog()
             Else

@@ -15,18 +15,18 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnSelectionButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles QuickSortButton.Click
         ' A negative result from CheckLicense(17) counts as a failed licence, while zero or above
         ' lets the handler go on. The button's Tag is carried into the information form.
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f3 As New ActionForm With {.Tag = b.Tag}
             f3.Show()
             Exit Sub
         End If
-        If AppContext.AddInGlobals.ExcelApp.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox("没有要处理的表格，操作停止", MsgBoxStyle.Critical, "提示")
             Exit Sub
         End If
         ' An empty UserName stops the action after the modal ZCTIP dialog closes, and the
         ' selection form is not opened afterwards.
-        If AppContext.AddInGlobals.UserName = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Dim f As New ZCTIP
             f.ShowDialog()
             Exit Sub
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnTextEntryClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f2 As New ActionForm() With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnListButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles QuinaryButton.Click
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
@@ -60,7 +60,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnMessageButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub
@@ -70,15 +70,15 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnDetailButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
         ' Membership is checked only when RequiresVip is set. Otherwise any licensed user gets the
         ' detail form.
-        If AppContext.AddInGlobals.RequiresVip Then
-            If AppContext.AddInGlobals.IsVip() = True Then
+        If ExcelTools.ExcelHelper.RequiresVip Then
+            If ExcelTools.ExcelHelper.IsVip() = True Then
             Else
                 MsgBox("请联系购买小飞工具箱会员，解锁完整版功能", MsgBoxStyle.Information, "提示")
                 Exit Sub
@@ -90,7 +90,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnSetupButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PrimarySplitButton.Click
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub
@@ -107,12 +107,12 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnPathButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SenaryButton.Click
         Dim f As String
 
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
-        If AppContext.AddInGlobals.ExcelApp.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox("没有要处理的表格，操作停止", MsgBoxStyle.Critical, "提示")
             Exit Sub
         End If
@@ -129,7 +129,7 @@ Partial Public Class ExcelToolboxRibbon
         If f = "" Then
             f = ".\附加文件夹"
         End If
-        AppContext.AddInGlobals.SetPathSetting("eelbx附加路径", f)
+        ExcelTools.ExcelHelper.ShowMessage("eelbx附加路径", f)
 
         ' This runs only after both path settings have been written.
         BatchZip.ExcelAddComments()
@@ -137,12 +137,12 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnSetupDialogClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles OctonaryButton.Click
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
-        If AppContext.AddInGlobals.ExcelApp.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox("没有要处理的表格，操作停止", MsgBoxStyle.Critical, "提示")
             Exit Sub
         End If
@@ -152,22 +152,22 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnRefreshButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SeptenaryButton.Click
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f2 As New ActionForm With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
-        If AppContext.AddInGlobals.ExcelApp.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox("没有要处理的表格，操作停止", MsgBoxStyle.Critical, "提示")
             Exit Sub
         End If
         写入文件路径("eelbx附加保存路径", "")
-        AppContext.AddInGlobals.ExcelApp.ScreenUpdating = True
+        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         RefreshAddInState()
     End Sub
 
     Private Sub OnConfigButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub
@@ -177,7 +177,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnMailSetupClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub
@@ -187,7 +187,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnPreviewButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnMailButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.AddInGlobals.CheckLicense(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim f As New ActionForm With {.Tag = b.Tag}
             f.Show()
             Exit Sub

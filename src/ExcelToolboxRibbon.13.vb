@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub CBT_Click(sender As Object, e As RibbonControlEventArgs)
         ' Every handler starts with this guard. A negative W2reNeoG2iL(17) shows ContentForm in
         ' place of the tool and stops, so nothing below runs.
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             ' The notice form gets the button's Tag, the same value the tool form would have
             ' received.
@@ -16,15 +16,15 @@ Partial Public Class ExcelToolboxRibbon
         End If
         ' Tools that act on a workbook stop here when none is open. The message box is modal, so
         ' no form opens behind it.
-        If ExcelHost.Globals.PjDe3mPhXRH.Workbooks.Count = 0 Then '没有工作簿时
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then '没有工作簿时
             MsgBox("            这是一个没有数据的空文件，不能操作！！！", vbCritical, "提示")
         Else
             ' With u9fe3OaCM6Z empty, ZCTIP opens modally instead of SheetForm2. The tool only
             ' opens on a later click.
-            If ExcelHost.Globals.u9fe3OaCM6Z = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim ZCTIPG到C As New ZCTIP
                 ZCTIPG到C.ShowDialog()
-            ElseIf ExcelHost.Globals.u9fe3OaCM6Z <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim FZGLG到C1 As New SheetForm2
                 FZGLG到C1.Tag = sender.Tag
                 FZGLG到C1.Show()
@@ -34,7 +34,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenEditForm(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowTaggedForm(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -61,7 +61,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub LBset_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -73,7 +73,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowConfigForm(sender As Object, e As RibbonControlEventArgs) Handles MBTY.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -85,7 +85,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowInfoPanel(sender As Object, e As RibbonControlEventArgs) Handles ButtonSeven.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -93,8 +93,8 @@ Partial Public Class ExcelToolboxRibbon
         End If
         ' uoke30qLrPT is consulted only while MOSe37jEBss is true. A False result blocks InfoPanel
         ' after a message.
-        If ExcelHost.Globals.MOSe37jEBss Then
-            If Not ExcelHost.Globals.uoke30qLrPT() Then
+        If ExcelTools.ExcelHelper.RequiresVip Then
+            If Not ExcelTools.ExcelHelper.IsVip() Then
                 MsgBox(StringResources.StringLookup.T6heubNnbQ4(281584), vbInformation, "提示")
                 Exit Sub
             End If
@@ -105,7 +105,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowReportPanel(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -121,42 +121,42 @@ Partial Public Class ExcelToolboxRibbon
     ''' is replaced by its default and written back before DAj3kCRuYH runs.
     ''' </summary>
     Private Sub ApplyTextSetting(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
         End If
-        If ExcelHost.Globals.PjDe3mPhXRH.Workbooks.Count = 0 Then '没有工作簿时
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then '没有工作簿时
             MsgBox("            这是一个没有数据的空文件，不能操作！！！", vbCritical, "提示")
             Exit Sub
         End If
         Dim f As String
-        f = ExcelHost.Globals.dMCeNFj0edv(StringResources.StringLookup.T6heubNnbQ4(228344))
+        f = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.StringLookup.T6heubNnbQ4(228344))
         If f = "" Then
             f = StringResources.StringLookup.T6heubNnbQ4(256674)
         End If
-        ExcelHost.Globals.wA5eN2sAH74(StringResources.StringLookup.T6heubNnbQ4(228344), f)
+        ExcelTools.ExcelHelper.ShowMessage(StringResources.StringLookup.T6heubNnbQ4(228344), f)
         f = ""
-        f = ExcelHost.Globals.dMCeNFj0edv("公式的字符")
+        f = ExcelTools.ExcelHelper.GetLocalizedText("公式的字符")
         If f = "" Then
             ' In VB this literal is the three characters ="" which is a formula that returns empty
             ' text.
             f = "="""""
         End If
-        ExcelHost.Globals.wA5eN2sAH74("公式的字符", f)
+        ExcelTools.ExcelHelper.ShowMessage("公式的字符", f)
         ' This runs only after both settings are stored, so it sees the new values.
         CbYWWb8w59CJiSh7vB.BtpSTmoK3QMHfF73v1.DAj3kCRuYH()
     End Sub
 
     Private Sub Filter02_zz_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
         End If
-        If ExcelHost.Globals.PjDe3mPhXRH.Workbooks.Count = 0 Then '没有工作簿时
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then '没有工作簿时
             MsgBox("            这是一个没有数据的空文件，不能操作！！！", vbCritical, "提示")
         Else
             Dim KCHG到C As New ReportForm2
@@ -165,24 +165,24 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ResetTextSetting(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
         End If
-        If ExcelHost.Globals.PjDe3mPhXRH.Workbooks.Count = 0 Then '没有工作簿时
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then '没有工作簿时
             MsgBox("            这是一个没有数据的空文件，不能操作！！！", vbCritical, "提示")
             Exit Sub
         End If
         ' Storing an empty value means the next ApplyTextSetting falls back to the default again.
-        ExcelHost.Globals.wA5eN2sAH74(StringResources.StringLookup.T6heubNnbQ4(228344), "")
-        ExcelHost.Globals.PjDe3mPhXRH.ScreenUpdating = True
+        ExcelTools.ExcelHelper.ShowMessage(StringResources.StringLookup.T6heubNnbQ4(228344), "")
+        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         CbYWWb8w59CJiSh7vB.BtpSTmoK3QMHfF73v1.DAj3kCRuYH()
     End Sub
 
     Private Sub ShowPromptForm(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -194,7 +194,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowMailSetup(sender As Object, e As RibbonControlEventArgs) Handles YJSZ.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()
@@ -206,7 +206,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ZJ_Click(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New ContentForm
             tipForm.Tag = sender.Tag
             tipForm.Show()

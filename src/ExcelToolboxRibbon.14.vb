@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnSendMailClick(sender As Object, e As RibbonControlEventArgs) Handles PTYJ.Click
         ' A negative result from W2reNeoG2iL(17) sends every tool button to ContentForm instead of
         ' its tool. Each handler below repeats this test, so keep them in step.
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim mail As New PTMail()
             ' sender is typed Object, so Tag is read late bound. The button's Tag is passed on to
             ' whichever form opens.
@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnReplyMailClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim mail As New PTMail With {.Tag = sender.Tag}
             mail.Show()
         Else
@@ -33,7 +33,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnOpenFormClick(sender As Object, e As RibbonControlEventArgs) Handles rbFFYJ.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim bg As New SettingsForm()
             bg.Tag = sender.Tag
             bg.Show()
@@ -54,43 +54,43 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub HideGroupOnMismatch(sender As Object, e As RibbonControlEventArgs)
         ' Only the value "False" hides the group, and any other value leaves it as it is. Nothing
         ' here sets Visible back to True, so a hidden group stays hidden.
-        If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
             grpCS.Visible = False
         End If
     End Sub
 
     Private Sub HideSecondGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
             grpHZ.Visible = False
         End If
     End Sub
 
     Private Sub HideBgGroupOnMatch(sender As Object, e As RibbonControlEventArgs) Handles MainGroup2.DialogLauncherClick
-        If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
             MainGroup2.Visible = False
         End If
     End Sub
 
     Private Sub HideThirdGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
             grpPL.Visible = False
         End If
     End Sub
 
     Private Sub HideFourthGroupOnMismatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
             grpCLGJ.Visible = False
         End If
     End Sub
 
     Private Sub HideQueryGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.dMCeNFj0edv("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
             ToolsGroup2.Visible = False
         End If
     End Sub
 
     Private Sub OnResultClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim result As New ResultForm3()
             result.Tag = sender.Tag
             result.Show()
@@ -101,7 +101,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnPreviewClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim panel As New ItemPanel With {.Tag = sender.Tag}
             panel.Show()
         Else
@@ -114,14 +114,14 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnWorkbookCheckClick(sender As Object, e As RibbonControlEventArgs)
         ' The toggle is refreshed from HoBe3L2S5NB on every click, before the W2reNeoG2iL check,
         ' so it updates even when the tool does not open.
-        If ExcelHost.Globals.HoBe3L2S5NB Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             Me.ZBTS.Checked = True
         Else
             Me.ZBTS.Checked = False
         End If
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' With no workbook open the form is not created, and an error box is shown instead.
-            If ExcelHost.Globals.PjDe3mPhXRH.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim wb As New WorkbookForm With {.Tag = sender.Tag}
                 wb.Show()
             Else
@@ -134,7 +134,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnInputClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim input As New InputForm()
             input.Tag = sender.Tag
             input.Show()
@@ -145,7 +145,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs) Handles 公式助手.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim detail As New DetailForm2 With {.Tag = sender.Tag}
             detail.Show()
         Else
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnGenerateClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim job As New ExportJob()
             job.Tag = sender.Tag
             job.Show()
@@ -169,7 +169,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnExportClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim preview As New PreviewForm2()
             preview.Tag = sender.Tag
             preview.Show()
@@ -180,7 +180,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnRefreshClick(sender As Object, e As RibbonControlEventArgs) Handles Button6.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim message As New MessageForm With {.Tag = sender.Tag}
             message.Show()
         Else
@@ -191,7 +191,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnCopyClick(sender As Object, e As RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim zf As New CopyForm()
             zf.Tag = sender.Tag
             zf.Show()
@@ -203,7 +203,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnNotifyClick(sender As Object, e As RibbonControlEventArgs) Handles Button14.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim notice As New NoticeForm With {.Tag = sender.Tag}
             notice.Show()
         Else

@@ -25,11 +25,11 @@ Partial Public Class ExcelToolboxRibbon
             If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
                 ' This tool needs an open workbook. With none, a notice is shown and no window
                 ' opens.
-                If ExcelHost.Globals.ExcelApplication.Workbooks.Count <> 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                     Dim ZWSCDBGS2OPFGS2023 As New RangeForm2
                     ' If the active sheet is not a worksheet, this conversion throws and the Catch
                     ' below runs, so no window opens.
-                    Dim 行 As Microsoft.Office.Interop.Excel.Worksheet = ExcelHost.Globals.ExcelApplication.ActiveSheet
+                    Dim 行 As Microsoft.Office.Interop.Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
                     ' The spinner's upper bound is the active sheet's column count, so the chosen
                     ' column number cannot exceed the sheet's width.
                     CType(ZWSCDBGS2OPFGS2023.NumericUpDown1, System.Windows.Forms.NumericUpDown).Maximum = 行.Columns.Count
@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxRibbon
         Catch ex As Exception
             ' Any exception in this handler ends here: application properties are restored, no
             ' window opens and no message is shown.
-            ExcelHost.Globals.EnableApplicationProperties()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub sczd_Click(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' This tool needs an open workbook. With none, a notice is shown and no window opens.
-            If ExcelHost.Globals.ExcelApplication.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim WD As New LogForm2
                 WD.Tag = sender.Tag
                 WD.Show()

@@ -13,7 +13,7 @@ Public Class ExcelToolboxRibbon
         ' A negative result at index 17 sends the click to ContentForm instead of the tool. Every
         ' handler in this class repeats this same call and threshold, so changing the rule means
         ' editing each one.
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New ProgressForm
             ' CallByName reads a property of the sender by a name held in the string table. The
             ' lookup is late bound, so a sender without that property fails only at runtime, with
@@ -32,7 +32,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenSettingsFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New SettingsForm2
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -44,7 +44,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenReportFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New ReportForm3
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -56,7 +56,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenHelpFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New HelpForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -68,7 +68,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenExportFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New ExportForm3
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -80,7 +80,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenImportFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New ImportForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -96,10 +96,10 @@ Public Class ExcelToolboxRibbon
     ''' ContentForm opens even if no workbook is open.
     ''' </summary>
     Private Sub CheckWorkbooksAndShowSheetList(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button28.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' A count of zero means no workbook is open. In that case no form is built and the
             ' sender's property is never read.
-            If ExcelHost.Globals.PjDe3mPhXRH.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim form As New SheetListForm
                 form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
                 form.Show()
@@ -116,7 +116,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenFilterFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button31.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New FilterForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -128,7 +128,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenColumnFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New ColumnForm2
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -140,7 +140,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenErrorFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New ErrorForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -152,7 +152,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 另存为DBF文件.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New PreviewForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -164,7 +164,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenAboutFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button26.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New AboutForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -176,7 +176,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenSortFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New SortForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -188,7 +188,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenMergeFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button36.Click
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New MergeForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -200,7 +200,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenRangeFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New RangeForm
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
@@ -212,7 +212,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OpenTableFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelHost.Globals.W2reNeoG2iL(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New PLDY
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()

@@ -20,7 +20,7 @@ Public Class ExcelToolboxRibbon
     End Function
 
     Private Sub OnOpenToolClick(sender As Object, e As RibbonControlEventArgs) Handles RunButton.Click
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim toolFrm As New ToolForm With {.Tag = sender.Tag}
             toolFrm.OwnerRibbon = Me
             toolFrm.Show()
@@ -32,7 +32,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnAboutClick(sender As Object, e As RibbonControlEventArgs) Handles ExportButton2.Click
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aboutFrm As New About
             aboutFrm.Tag = sender.Tag
             aboutFrm.Show()
@@ -43,7 +43,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs) Handles GeneralButton.Click
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dialogFrm As New DialogForm
             dialogFrm.Tag = sender.Tag
             dialogFrm.Show()
@@ -54,7 +54,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim reportFrm As New ReportForm3 With {.Tag = sender.Tag}
             reportFrm.Show()
         Else
@@ -71,7 +71,7 @@ Public Class ExcelToolboxRibbon
         Dim cells As Excel.Range
 
         ' A negative feature check shows ItemForm and leaves the sheet untouched.
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemFrm As New ItemForm With {.Tag = sender.Tag}
             itemFrm.Show()
             Exit Sub
@@ -79,13 +79,13 @@ Public Class ExcelToolboxRibbon
 
         Try
             ' With no workbook open, this exits before ScreenUpdating is turned off.
-            If AppHost.ActionHelper.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(Messages.GetString(241056), MsgBoxStyle.Critical, Messages.GetString(572))
                 Exit Sub
             End If
 
             sheetAdded = False
-            app = AppHost.ActionHelper.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             app.ScreenUpdating = False
 
             ' These are the full grid's dimensions, taken before any sheet is added. So the
@@ -122,7 +122,7 @@ Public Class ExcelToolboxRibbon
 
             ' With title rows, the top 4 rows stay frozen; otherwise only 2. Column A is always
             ' frozen.
-            If AppHost.ActionHelper.UseTitleRows Then
+            If ExcelTools.ExcelHelper.UseTitleRows Then
                 app.ActiveWindow.SplitRow = 4
             Else
                 app.ActiveWindow.SplitRow = 2
@@ -130,11 +130,11 @@ Public Class ExcelToolboxRibbon
             app.ActiveWindow.SplitColumn = 1
             app.ActiveWindow.FreezePanes = True
 
-            If AppHost.ActionHelper.UseTitleRows Then
-                AppHost.ActionHelper.ExcelApp.ActiveWindow.ScrollRow = 2
+            If ExcelTools.ExcelHelper.UseTitleRows Then
+                ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.ScrollRow = 2
             End If
 
-            CallByName(AppHost.ActionHelper.ExcelApp.Cells(3, 1), Messages.GetString(27216), CallType.Method)
+            CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1), Messages.GetString(27216), CallType.Method)
             ExcelHelpers.SheetTools.RegisterSheet(CStr(CallByName(app.ActiveSheet, Messages.GetString(1356), CallType.Get)), sheetAdded)
             ExcelHelpers.SheetTools.ShowStatus(Messages.GetString(310950))
             app = Nothing
@@ -145,7 +145,7 @@ Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnShowHelpClick(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim noticeFrm As New NoticeForm With {.Tag = sender.Tag}
             noticeFrm.Show()
         Else

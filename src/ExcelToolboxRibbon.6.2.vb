@@ -8,14 +8,14 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub UnmergeAndFill(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Commands in this class go on only when GetAccessLevel(17) is zero or more. Otherwise
         ' ItemForm opens, carrying the clicked control's Tag.
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim Rng As Excel.Range
                 Dim OtherAddress As String
                 Dim OtherRange() As String
                 Dim OtherCode As String
                 Dim xldefaultformat As String = ""
-                Dim xlApp As Excel.Application = ActionHelper.ExA
+                Dim xlApp As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
                 With xlApp
                     Dim mysheet As Excel.Worksheet
                     mysheet = CType(.ActiveSheet, Excel.Worksheet)
@@ -91,7 +91,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub OpenDataForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xx As New HelpForm()
             xx.Tag = sender.Tag
             xx.Show()
@@ -102,7 +102,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowOptionsAndData(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim a As New OptionsForm2()
             a.Tag = sender.Tag
             a.Text = ""
@@ -114,7 +114,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub ShowSelectedOptions(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim a As New OptionsForm2()
             a.Tag = sender.Tag
             a.Text = ""
@@ -126,7 +126,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub OpenTitledOptions(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xx As New OptionsForm2()
             xx.Tag = sender.Tag
             xx.Text = ""
@@ -142,7 +142,7 @@ Partial Public Class ExcelToolboxRibbon
 #End Region
 #Region "关联引用功能区"
     Private Sub OpenReportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New ReportForm()
             aa.Tag = sender.Tag
             aa.Show()
@@ -153,7 +153,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub OpenPreviewForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New PreviewForm2
             aa.Tag = sender.Tag
             aa.Show()
@@ -164,9 +164,9 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub CheckWorkbookAndSelect(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles MergeButton2.Click
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' SelectionForm opens only when at least one workbook is open.
-            If ActionHelper.ExA.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim xx As New SelectionForm()
                 xx.Tag = sender.Tag
                 xx.Show()
@@ -181,9 +181,9 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
     Private Sub OpenAboutOrHelp(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SplitButton.Click
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xx As AboutForm
-            If ActionHelper.ExA.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 xx = New AboutForm()
                 xx.Tag = sender.Tag
                 xx.Show()

@@ -5,7 +5,7 @@ Partial Public Class ExcelToolboxRibbon
     Inherits RibbonBase
 
     Private Sub ShowPreviewFormOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xg = New PreviewForm3() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         Else
@@ -22,13 +22,13 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ConvertTextNumbersOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         Dim g As Object
         Dim s As Excel.Range
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim targetRange As Excel.Range
-                Dim app As Excel.Application = AppHost.ActionHelper.ExcelApp
+                Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
                 ' With no workbook open there is no active sheet or selection to read, so leave
                 ' without a message.
-                If AppHost.ActionHelper.ExcelApp.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     Return
                 End If
                 Dim sheet As Excel.Worksheet = CType(app.ActiveSheet, Excel.Worksheet)
@@ -55,7 +55,7 @@ Partial Public Class ExcelToolboxRibbon
                 End If
                 ' Screen updating is off so each cell write does not repaint; the normal path
                 ' turns it back on after the loop.
-                AppHost.ActionHelper.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 ExcelHelpers.SheetTools.PrepareRange(targetRange, 0)
                 For Each s In targetRange
                     g = s.Value
@@ -65,7 +65,7 @@ Partial Public Class ExcelToolboxRibbon
                         If CStr(GetTypeName(g)) = ResourceStrings.Messages.GetString(13904) Then
                             ' Clean strips non-printing characters before the trim, so the numeric
                             ' test sees only the visible text.
-                            g = AppHost.ActionHelper.ExcelApp.WorksheetFunction.Clean(CStr(g))
+                            g = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(CStr(g))
                             g = TrimText(ToText(g))
                             If IsNumeric(g) Then
                                 ' Val always reads "." as the decimal point and stops at the first
@@ -87,7 +87,7 @@ Partial Public Class ExcelToolboxRibbon
                     End If
                 Next
                 app = Nothing
-                AppHost.ActionHelper.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 ShowStatusMessage(ResourceStrings.Messages.GetString(311774))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information, ResourceStrings.Messages.GetString(572))
@@ -100,7 +100,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub RunDefaultToolOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunDefaultTool()
         Else
             Dim xg As New ItemForm()
@@ -110,7 +110,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddTaggedDetailItem(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles DataCleanButton.Click
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunSecondaryTool()
         Else
             Dim xg = New ItemForm() With {.Tag = sender.Tag}
@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddListFormItems(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles FilterButton3.Click
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xg As New ListForm2()
             SetFormTag(xg, sender.Tag)
             ShowToolForm(xg)
@@ -130,7 +130,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddDetailControlItem(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunTertiaryTool()
         Else
             Dim 窗体 As New ItemForm()
@@ -140,7 +140,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowInfoFormOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xg = New InfoForm2() With {.Tag = sender.Tag}
             xg.Show()
         Else
@@ -153,7 +153,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' The label follows the toggle's checked state, and the panel opens in either state.
     ''' </summary>
     Private Sub UpdateToggleButtonLabel(ByVal sender As Object, ByVal e As RibbonControlEventArgs) Handles AutoSaveToggle.Click
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If CType(GetToggleButton(Me), RibbonToggleButton).Checked Then
                 SetToggleLabel(AutoSaveToggle, ResourceStrings.Messages.GetString(311826))
             Else
@@ -168,7 +168,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSummaryFormOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xg = New SummaryForm3() With {.Tag = sender.Tag}
             xg.Show()
         Else
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowConfigFormOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xg = New ConfigForm() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         Else
@@ -189,7 +189,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddReportFormItem(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xg As New ReportForm4()
             SetFormTag(xg, sender.Tag)
             ShowToolForm(xg)
@@ -201,8 +201,8 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowOptionsDialogOnClick(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.GetFeatureLevel(17) >= 0 Then
-            If AppHost.ActionHelper.UserCode <> "" Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            If ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim xg = New DetailsForm() With {.Tag = sender.Tag}
                 xg.Show()
             Else

@@ -10,11 +10,11 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ShowProgressForm(sender As Object, e As RibbonControlEventArgs)
         ' A negative result means the feature is unavailable. The registration window gets the
         ' button's Tag so it can tell which button was pressed.
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemDialog As New ItemForm()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
-        ElseIf AppHost.ActionHelper.UserName = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Dim tipDialog As New ZCTIP()
             tipDialog.Show()
         Else
@@ -29,13 +29,13 @@ Partial Public Class ExcelToolboxRibbon
     ''' sees the error message before any registration prompt.
     ''' </summary>
     Private Sub ShowTaggedForm(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemDialog As New ItemForm()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
-        ElseIf AppHost.ActionHelper.ExcelApp.Workbooks.Count = 0 Then
+        ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(ResourceStrings.Messages.GetString(241056), MsgBoxStyle.Critical, ResourceStrings.Messages.GetString(572))
-        ElseIf AppHost.ActionHelper.UserName = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Dim tipDialog As New ZCTIP()
             tipDialog.Show()
         Else
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowAndFocusPanel(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim panel As New FocusPanelForm()
             panel.Tag = sender.Tag
             panel.Show()
@@ -60,7 +60,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowDataForm(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim optionsDialog As New OptionsForm3() With {.Tag = sender.Tag}
             optionsDialog.Show()
         Else
@@ -70,7 +70,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSettingsForm(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim summaryDialog As New SummaryForm2() With {.Tag = sender.Tag}
             summaryDialog.Show()
         Else
@@ -81,7 +81,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowImportForm2(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim importDialog As New ImportForm()
             importDialog.Tag = sender.Tag
             importDialog.Show()
@@ -97,7 +97,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' The message appears only for a configured add-in that cannot open setup.
     ''' </summary>
     Private Sub ShowSetupPrompt(sender As Object, e As RibbonControlEventArgs) Handles ClearButton2.Click
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemDialog As New ItemForm()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
@@ -111,7 +111,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSheetPicker(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim picker As New SheetPicker()
             picker.Tag = sender.Tag
             picker.Show()
@@ -128,13 +128,13 @@ Partial Public Class ExcelToolboxRibbon
     ''' </summary>
     Private Sub ExportSelectionToSheet(sender As Object, e As RibbonControlEventArgs)
         Dim value As String
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemDialog As New ItemForm()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
             Exit Sub
         End If
-        If AppHost.ActionHelper.ExcelApp.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(ResourceStrings.Messages.GetString(241056), MsgBoxStyle.Critical, ResourceStrings.Messages.GetString(572))
             Exit Sub
         End If
@@ -144,10 +144,10 @@ Partial Public Class ExcelToolboxRibbon
         If value = "" Then
             value = ResourceStrings.Messages.GetString(252032)
         End If
-        AppHost.ActionHelper.WriteSetting(ResourceStrings.Messages.GetString(223812), value)
+        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.Messages.GetString(223812), value)
         value = ""
         ' A missing setting read as Nothing also counts as empty here and gets the default.
-        value = AppHost.ActionHelper.ReadSetting(ResourceStrings.Messages.GetString(251608))
+        value = ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.Messages.GetString(251608))
         If value = "" Then
             value = ResourceStrings.Messages.GetString(251630)
         End If
@@ -157,10 +157,10 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSheetPickerForWorkbook(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
             itemDialog.Show()
-        ElseIf AppHost.ActionHelper.ExcelApp.Workbooks.Count <> 0 Then
+        ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
             Dim picker As New SheetPicker()
             picker.Show()
         Else
@@ -169,16 +169,16 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub RefreshScreenAndReport(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim itemDialog As New ItemForm()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
-        ElseIf AppHost.ActionHelper.ExcelApp.Workbooks.Count <> 0 Then
+        ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
             ' Writing an empty string here means the next export run treats this setting as
             ' unset and restores its default.
-            AppHost.ActionHelper.WriteSetting(ResourceStrings.Messages.GetString(223812), "")
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.Messages.GetString(223812), "")
             ' Screen updating is turned back on before RefreshState, so the refresh is drawn.
-            AppHost.ActionHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             RefreshState()
         Else
             MsgBox(ResourceStrings.Messages.GetString(241056), MsgBoxStyle.Critical, ResourceStrings.Messages.GetString(572))
@@ -186,7 +186,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowLogForm(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim logDialog As New LogForm()
             logDialog.Tag = sender.Tag
             logDialog.Show()
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowMailSetupAndSummary(sender As Object, e As RibbonControlEventArgs)
-        If AppHost.ActionHelper.CheckFeature(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim mailDialog As New MailSetup() With {.Tag = sender.Tag}
             mailDialog.Show()
         Else

@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub HBAT_Click(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Every handler branches on this same call: a result of zero or more opens the feature's
         ' own form, and a negative result opens an ItemForm carrying the same Tag.
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Because a is typed Object, a.Tag is resolved by late binding. This needs Option
             ' Strict Off, and a sender without a Tag member throws at run time.
             Dim CreatHB As New ItemPanel With {.Tag = a.Tag}
@@ -18,7 +18,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddMailFormForTag(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim FM As New PTMail With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(FM)
         Else
@@ -28,7 +28,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowMailAndActionForms(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim FM As New PTMail With {.Tag = a.Tag}
             FM.Show()
         Else
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowReportAndActionForms(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim A1 As New ReportForm2 With {.Tag = a.Tag}
             A1.Show()
         Else
@@ -57,7 +57,7 @@ Partial Public Class ExcelToolboxRibbon
         ' The group is hidden only on an exact match with this text. Under the default Option
         ' Compare Binary that match is case-sensitive. Any other value, including an empty string,
         ' leaves the group visible.
-        If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             ' None of these handlers ever sets Visible back to True, so a hidden group stays
             ' hidden as far as this class is concerned.
             CSgroup.Visible = False
@@ -66,20 +66,20 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub HideHzGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             HZgroup.Visible = False
         End If
     End Sub
 
     Private Sub HideBgGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             Me.BgGroup.Visible = False
 
         End If
     End Sub
 
     Private Sub HideOwnGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PrintLayoutGroup.DialogLauncherClick
-        If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             ' CType throws InvalidCastException if GetPrintGroup returns something that is not a
             ' RibbonGroup. If it returns Nothing, setting Visible throws instead.
             CType(GetPrintGroup(Me), RibbonGroup).Visible = False
@@ -88,14 +88,14 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub HideToolsGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             ToolsGroup.Visible = False
 
         End If
     End Sub
 
     Private Sub HideQtGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.c3WrIyMDiPt("EXCEL数据处理软件") = "注意：2010及以上版本" Then
+        If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
 
             ToolsGroup2.Visible = False
         End If
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSettingsAndActionForms(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim SF As New SettingsForm With {.Tag = a.Tag}
 
 
@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowProgressAndActionForms(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim FM As New ProgressForm With {.Tag = a.Tag}
             FM.Show()
         Else
@@ -131,16 +131,16 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub RefreshWorkbookPanel(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Each branch changes only one of the two buttons, so the other keeps whatever state it
         ' already had.
-        If AppHost.ActionHelper.C1YrjmFDm2L Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             Button2.Enabled = True
         Else
             ZBTS.Enabled = False
         End If
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' WorkbookForm is opened only when at least one workbook is open. With none, the user
             ' sees the prompt and no form is created. The ItemForm branch below does not make this
             ' check.
-            If AppHost.ActionHelper.tAAr45bsRfT.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("请先打开工作表，再切换面板!", vbCritical, "提示")
                 ' Return is needed here so that no form is opened after the prompt.
                 Return
@@ -156,7 +156,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowOptionsAndActionForms(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim JL As New OptionsForm With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(JL)
         Else
@@ -167,7 +167,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowSearchAndActionForms(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim DX = New SearchForm With {.Tag = a.Tag}
             DX.Show()
         Else
@@ -177,7 +177,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddTaskPanelForTag(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim SRKD As TaskPanel
             SRKD = New TaskPanel With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(SRKD)
@@ -189,7 +189,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub AddListPanelForTag(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim DX As New ListPanel With {.Tag = a.Tag}
 
             Globals.ThisAddIn.AddForm(DX)
@@ -202,7 +202,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ShowInputFormAndActionForm(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim MyInputBox As InputForm = Nothing
             MyInputBox = New InputForm With {.Tag = a.Tag}
             MyInputBox.Show()
@@ -214,7 +214,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub TOPVIEW_Click(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppHost.ActionHelper.Q2brIhHi6gl(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim FM As New ExportForm With {.Tag = a.Tag}
 
 

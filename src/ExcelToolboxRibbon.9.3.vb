@@ -20,7 +20,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnOpenPreviewButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A negative DS(17) sends every button to ActionForm instead of its own tool window.
-        If AppContext.State.DS(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim EF As New PreviewForm3 : EF.Tag = b.Tag : EF.T = Me : EF.Show()
         Else
             Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
@@ -28,7 +28,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnOpenAboutButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.State.DS(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim A As New About : A.Tag = b.Tag : A.Show()
         Else
             ' Unlike the other fallbacks, this ActionForm is not given the button's Tag.
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnOpenInfoButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SecondaryButton.Click
-        If AppContext.State.DS(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim SF As New SettingsForm : SF.Tag = b.Tag : SF.Show()
         Else
             Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnOpenReportButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles OptionButton.Click
-        If AppContext.State.DS(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
         Else
             Dim RF As New ReportForm : RF.Tag = b.Tag : RF.Show()
@@ -54,7 +54,7 @@ Partial Public Class ExcelToolboxRibbon
 #End Region
 
     Private Sub CreateFrozenHeaderSheet(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.State.DS(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
             Return
         End If
@@ -66,12 +66,12 @@ Partial Public Class ExcelToolboxRibbon
         Try
             ' With no workbook open there is no sheet to prepare, so the command stops after the
             ' message.
-            If AppContext.State.App.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(214382), MsgBoxStyle.Critical, StringLookup.GetString(652))
                 Return
             End If
             xjb = False
-            myapp = AppContext.State.App
+            myapp = ExcelTools.ExcelHelper.ExcelApp
 
             With myapp
                 .ScreenUpdating = False
@@ -106,11 +106,11 @@ Partial Public Class ExcelToolboxRibbon
                 .ScreenUpdating = True
 
                 ' A tall header moves the split to row 4. Column A is always frozen.
-                If AppContext.State.TallHeader Then .ActiveWindow.SplitRow = 4 Else .ActiveWindow.SplitRow = 2
+                If ExcelTools.ExcelHelper.UseTitleRows Then .ActiveWindow.SplitRow = 4 Else .ActiveWindow.SplitRow = 2
                 .ActiveWindow.SplitColumn = 1 : .ActiveWindow.FreezePanes = True
-                If AppContext.State.TallHeader Then SetWindowValue(AppContext.State.App.ActiveWindow, 2)
+                If ExcelTools.ExcelHelper.UseTitleRows Then SetWindowValue(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, 2)
 
-                CallByName(AppContext.State.App.Cells(3, 1), StringLookup.GetString(46570), CallType.Method)
+                CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1), StringLookup.GetString(46570), CallType.Method)
                 RangeHelper.SheetTools.MarkSheet(CStr(CallByName(.ActiveSheet, StringLookup.GetString(13082), CallType.Get)), xjb)
                 RangeHelper.SheetTools.ShowTip(StringLookup.GetString(281594))
             End With
@@ -120,7 +120,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnOpenViewerButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If AppContext.State.DS(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
         Else
             Dim VF As New ViewerForm : VF.Tag = b.Tag : VF.Show()

@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnAboutButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
         ' A negative feature level shows ContentForm in place of the tool window and stops here.
-        If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim fm0 As New ContentForm
             fm0.Show()
             Exit Sub
@@ -36,7 +36,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnInfoButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim fm0 As New ContentForm
             fm0.Tag = sender.tag
             fm0.Show()
@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnResultButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
 
-        If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim fm0 As New ContentForm
             fm0.Tag = sender.tag
             fm0.ShowDialog()
@@ -66,7 +66,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnHelpButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles ButtonFour.Click
 
-        If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim fm0 As New ContentForm
             fm0.Tag = sender.tag
             fm0.Show()
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub FormatSheetLayout(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
 
-        If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim fm As New ContentForm
             fm.Tag = sender.tag
             fm.Show()
@@ -96,13 +96,13 @@ Partial Public Class ExcelToolboxRibbon
 
         Try
             ' With no workbook open there is no sheet to lay out, so report it and stop.
-            If ExcelHost.Globals.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
                 Exit Sub
             End If
             ' sp records whether a new sheet was added; it is passed on to ApplySheetLayout.
             sp = False
-            ExcelApp = ExcelHost.Globals.ExcelApp
+            ExcelApp = ExcelTools.ExcelHelper.ExcelApp
             ExcelApp.ScreenUpdating = False
             ' n and M are the full row and column counts of a sheet, so the ranges below reach its
             ' last row and column.
@@ -141,18 +141,18 @@ Partial Public Class ExcelToolboxRibbon
 
             ' Freezes above row 5 when extra rows are set, otherwise above row 3, and always left
             ' of column B.
-            If ExcelHost.Globals.FreezeExtraRows Then
+            If ExcelTools.ExcelHelper.UseTitleRows Then
                 ExcelApp.ActiveWindow.SplitRow = 4
             Else
                 ExcelApp.ActiveWindow.SplitRow = 2
             End If
             ExcelApp.ActiveWindow.SplitColumn = 1
             ExcelApp.ActiveWindow.FreezePanes = True
-            If ExcelHost.Globals.FreezeExtraRows Then
-                ExcelHost.Globals.ExcelApp.ActiveWindow.ScrollRow = 2
+            If ExcelTools.ExcelHelper.UseTitleRows Then
+                ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.ScrollRow = 2
             End If
 
-            CallByName(ExcelHost.Globals.ExcelApp.Cells(3, 1), StringLookup.GetString(2242), CallType.Method)
+            CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1), StringLookup.GetString(2242), CallType.Method)
 
             TextHelper.ApplySheetLayout(CStr(CallByName(ExcelApp.ActiveSheet, StringLookup.GetString(4068), CallType.Get)), sp)
             RunTextCommand(StringLookup.GetString(315606))
@@ -165,7 +165,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 超级合并单元格.Click
 
-        If ExcelHost.Globals.GetFeatureLevel(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim fm22 As New ContentForm
             fm22.Tag = sender.tag
             fm22.ShowDialog()

@@ -5,7 +5,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowTagHolderForm(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If ExcelHost.Globals.CheckAuthorization(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New TagHolderForm With {.Tag = sender.Tag}
             frm.Show()
         Else
@@ -19,20 +19,20 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub 按类名(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
         ' Unlicensed users only see the information window, before any workbook access.
-        If ExcelHost.Globals.CheckAuthorization(17) < 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim info As New ContentForm With {.Tag = sender.Tag}
             info.Show()
             Exit Sub
         End If
 
         Try
-            If ExcelHost.Globals.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            Dim sht As Excel.Worksheet = ExcelHost.Globals.ExcelApp.ActiveSheet
-            If TypeName(ExcelHost.Globals.ExcelApp.Selection) <> StringResources.StringLookup.GetString(1166) Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+            Dim sht As Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
+            If TypeName(ExcelTools.ExcelHelper.ExcelApp.Selection) <> StringResources.StringLookup.GetString(1166) Then
                 MsgBox(StringResources.StringLookup.GetString(320220), vbInformation, "提示")
                 Exit Sub
             End If
-            Dim rgs As Excel.Range = ExcelHost.Globals.LimitToUsedRange(ExcelHost.Globals.ExcelApp.Selection, 7)
+            Dim rgs As Excel.Range = ExcelHost.Globals.LimitToUsedRange(ExcelTools.ExcelHelper.ExcelApp.Selection, 7)
             If rgs Is Nothing Then
                 MsgBox(StringResources.StringLookup.GetString(320264), vbInformation, "提示")
                 Exit Sub
@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxRibbon
             If fbd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 f = fbd.SelectedPath
                 ' Saved under the same key read above, so the next run starts in this folder.
-                ExcelHost.Globals.SaveUserSetting(StringResources.StringLookup.GetString(1056), f)
+                ExcelTools.ExcelHelper.ShowMessage(StringResources.StringLookup.GetString(1056), f)
             Else
                 Exit Sub
             End If
@@ -72,7 +72,7 @@ Partial Public Class ExcelToolboxRibbon
                 ' One leading backslash is dropped so "\sub" lands under the base folder rather
                 ' than the drive root.
                 If Mid(sn, 1, 1) = "\" Then sn = Right(sn, Len(sn) - 1)
-                sn = ExcelHost.Globals.ExcelApp.WorksheetFunction.Clean(sn)
+                sn = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(sn)
                 ' Empty cells, or cells that become empty after trimming and CLEAN, create
                 ' nothing.
                 If sn <> "" Then
@@ -126,13 +126,13 @@ Partial Public Class ExcelToolboxRibbon
             ' created with 2 drive-path cells gives 1, so it opens.
             If i - fto > 0 Then Process.Start(f)
         Catch ex As Exception
-            ExcelHost.Globals.ResetApplicationState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     Private Sub 按方法名(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If ExcelHost.Globals.CheckAuthorization(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New ActionForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -145,7 +145,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowDetailForm(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If ExcelHost.Globals.CheckAuthorization(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New DetailForm
             frm.Tag = sender.Tag
             frm.Show()
@@ -159,7 +159,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowHashForm(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        If ExcelHost.Globals.CheckAuthorization(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New HASHform With {.Tag = sender.Tag}
             frm.Show()
         Else

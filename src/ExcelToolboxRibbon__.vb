@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxRibbon
         ' A negative result opens ItemForm instead of the requested window, and every button
         ' here follows the same rule.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AppHost.ActionHelper.P7rrjfqubTS <> "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim resultFrm As New ResultForm
                 ' The Tag comes from a late-bound property read on sender, so a sender without
                 ' that property throws at run time.
@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxRibbon
             Try
                 ' This stops the window from opening when no workbook is open. Any exception
                 ' is reported in a message box instead of reaching the ribbon.
-                If AppHost.ActionHelper.tAAr45bsRfT.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox(ResourceStrings.Messages.nhor3BWZG7d(241056), MsgBoxStyle.Critical, ResourceStrings.Messages.nhor3BWZG7d(572))
                     Return
                 End If
@@ -111,7 +111,7 @@ Partial Public Class ExcelToolboxRibbon
         ' Excel's ROUND rounds halves away from zero, so 0.005 becomes 1 cent. The rounded
         ' Decimal converts to a plain digit string with no point or exponent, which the digit
         ' loop relies on.
-        cents = CStr(CDec(AppHost.ActionHelper.tAAr45bsRfT.WorksheetFunction.Round(amount * 100, 0)))
+        cents = CStr(CDec(ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Round(amount * 100, 0)))
         position = Len(cents)
         length = position
         text = digitChar
@@ -161,14 +161,14 @@ Partial Public Class ExcelToolboxRibbon
         Dim rounded As Double
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                If AppHost.ActionHelper.tAAr45bsRfT.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox(BoxRibbonPosition(241056), MsgBoxStyle.Critical, ResourceStrings.Messages.nhor3BWZG7d(572))
                     Return
                 End If
                 Dim rng As Excel.Range
                 Dim inputText As String
                 Dim decimals As Integer
-                Dim app As Excel.Application = AppHost.ActionHelper.tAAr45bsRfT
+                Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
                 If TypeName(app.Selection) <> ResourceStrings.Messages.nhor3BWZG7d(624) Then
                     MsgBox(BoxRibbonPosition(42492), MsgBoxStyle.Critical, ResourceStrings.Messages.nhor3BWZG7d(572))
                     Return

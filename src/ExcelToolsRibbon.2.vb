@@ -26,12 +26,12 @@ Partial Public Class ExcelToolsRibbon
             Exit Sub
         End If
         ' An empty registration code shows a modal tip and the report is not opened.
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim tip As New ZCTIP
             tip.ShowDialog()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode <> "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim report As New ReportForm
             report.Show()
         End If
@@ -52,12 +52,12 @@ Partial Public Class ExcelToolsRibbon
         Try
             ' With no workbook open there is no ActiveSheet to work on, so the method stops before
             ' touching it.
-            If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
             End If
             sheetAdded = False
-            excelApp = ExcelHost.ExcelApplication
+            excelApp = ExcelTools.ExcelHelper.ExcelApp
             ' Screen updating stays off while whole-sheet formatting runs and is turned back on
             ' before the window is split.
             excelApp.ScreenUpdating = False
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolsRibbon
             excelApp.ScreenUpdating = True
             ' The split rows and column must be set before FreezePanes so the freeze lands at row
             ' 4 or 2 and after column 1.
-            If ExcelHost.ShowTitleRows Then
+            If ExcelTools.ExcelHelper.UseTitleRows Then
                 excelApp.ActiveWindow.SplitRow = 4
             Else
                 excelApp.ActiveWindow.SplitRow = 2
@@ -101,10 +101,10 @@ Partial Public Class ExcelToolsRibbon
             excelApp.ActiveWindow.SplitColumn = 1
             excelApp.ActiveWindow.FreezePanes = True
             ' Scrolling happens after the freeze, so it only moves the area below the frozen rows.
-            If ExcelHost.ShowTitleRows Then
-                ExcelHost.ExcelApplication.ActiveWindow.ScrollRow = 2
+            If ExcelTools.ExcelHelper.UseTitleRows Then
+                ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.ScrollRow = 2
             End If
-            CallByName(ExcelHost.ExcelApplication.Cells(3, 1), StringLookup.GetString(18360), CallType.Method)
+            CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1), StringLookup.GetString(18360), CallType.Method)
             ' sheetAdded tells the setup step whether a new sheet was inserted or the active one
             ' reused.
             RangeHelper.RangeHelper.ApplySheetSetup(CStr(CallByName(excelApp.ActiveSheet, StringLookup.GetString(18376), CallType.Get)), sheetAdded)

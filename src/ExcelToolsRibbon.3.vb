@@ -13,7 +13,7 @@ Partial Public Class ExcelToolsRibbon
 
         Try
             Dim App As Excel.Application, SH As Excel.Worksheet
-            App = ExcelHost.Application
+            App = ExcelTools.ExcelHelper.ExcelApp
             SH = App.ActiveSheet
             If TypeName(App.Selection) <> StringLookup.GetString(18404) Then Exit Sub
             Dim Rng As Excel.Range = App.Intersect(App.Selection, SH.UsedRange)
@@ -74,7 +74,7 @@ Partial Public Class ExcelToolsRibbon
         End If
 
         Try
-            Dim App As Excel.Application = ExcelHost.Application
+            Dim App As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             Dim SH As Excel.Worksheet = App.ActiveSheet
             Dim i As Integer, rng As Excel.Range, str As String, k() As Int32, TrueFj As Integer, t As Integer, brj As Integer, h As Integer, res As MsgBoxResult
 

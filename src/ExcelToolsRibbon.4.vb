@@ -75,12 +75,12 @@ Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The registration prompt is modal, and the handler exits once it closes. The tool
             ' does not open in the same click even if the user registers; they must click again.
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Dim Prompt As New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Shape = New ShapeForm()
             Shape.Show()
@@ -111,16 +111,16 @@ Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The workbook check runs before the registration check. With no workbook open, the
             ' error box appears whether or not a user is registered.
-            If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
             End If
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Export = New ExportForm4()
             Export.Show()
@@ -136,16 +136,16 @@ Public Class ExcelToolsRibbon
         Dim Child As TagForm
         Dim Prompt As ZCTIP
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
             End If
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Filter = New FilterForm2()
             Filter.Show()
@@ -161,12 +161,12 @@ Public Class ExcelToolsRibbon
         Dim Child As TagForm
         Dim Prompt As ZCTIP
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Preview = New PreviewForm2()
             Preview.Show()
@@ -183,27 +183,27 @@ Public Class ExcelToolsRibbon
             ' Failures while building or configuring the form are shown as an information box
             ' rather than escaping the ribbon event.
             Try
-                If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                     Exit Sub
                 End If
 
                 ' DataFormInstance is replaced on every click. A DataForm from an earlier click
                 ' stays open, but ExcelHost no longer refers to it.
-                ExcelHost.DataFormInstance = New DataForm
-                ExcelHost.DataFormInstance.Text = StringLookup.GetString(5266)
-                ExcelHost.DataFormInstance.Label1.Text = StringLookup.GetString(18736)
-                ExcelHost.DataFormInstance.Text1.Visible = False
-                ExcelHost.DataFormInstance.Frame1.Visible = True
-                ExcelHost.DataFormInstance.Frame4.Visible = True
-                ExcelHost.DataFormInstance.Frame3.Visible = True
-                ExcelHost.DataFormInstance.Combo1.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance = New DataForm
+                ExcelTools.ExcelHelper.MainFormInstance.Text = StringLookup.GetString(5266)
+                ExcelTools.ExcelHelper.MainFormInstance.Label1.Text = StringLookup.GetString(18736)
+                ExcelTools.ExcelHelper.MainFormInstance.Text1.Visible = False
+                ExcelTools.ExcelHelper.MainFormInstance.Frame1.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Frame4.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Frame3.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Combo1.Visible = True
                 ' This throws ArgumentOutOfRangeException if Combo1 has no items. The Catch above
                 ' turns that into a message box, and the form is not shown.
-                ExcelHost.DataFormInstance.Combo1.SelectedIndex = 0
+                ExcelTools.ExcelHelper.MainFormInstance.Combo1.SelectedIndex = 0
                 ' The layout is set up before Show, so the form never appears in its designer
                 ' state.
-                ExcelHost.DataFormInstance.Show()
+                ExcelTools.ExcelHelper.MainFormInstance.Show()
             Catch x As Exception
                 MsgBox(x.Message, MsgBoxStyle.Information, StringLookup.GetString(18102))
             End Try

@@ -44,11 +44,11 @@ Partial Public Class ExcelToolsRibbon
         End If
 
         Try
-            If ExcelHost.Application.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Return
             End If
-            With ExcelHost.Application
+            With ExcelTools.ExcelHelper.ExcelApp
                 If TypeName(.Selection) <> StringLookup.GetString(18404) Then
                     MsgBox(StringLookup.GetString(19232), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                     Return
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolsRibbon
         End If
 
         Try
-            With ExcelHost.Application
+            With ExcelTools.ExcelHelper.ExcelApp
                 sheet = CType(.ActiveSheet, Excel.Worksheet)
                 ' A selection that is not a range ends the command without a message.
                 If TypeName(.Selection) <> StringLookup.GetString(18404) Then Return

@@ -16,13 +16,13 @@ Partial Public Class ExcelToolsRibbon
                 MsgBox(StringLookup.S0spXgFNZGA(24318), MsgBoxStyle.Information, StringLookup.S0spXgFNZGA(18102))
                 Exit Sub
             End If
-            If ExcelHost.VQVQTljewY = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
                 Exit Sub
             End If
             ' Only reached when the value is non-empty, since the empty case exits above.
-            If ExcelHost.VQVQTljewY <> "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 o = New InfoForm
                 o.Show()
             End If
@@ -41,13 +41,13 @@ Partial Public Class ExcelToolsRibbon
         Dim x As TagForm
         ' The toggle state is synced first, so it updates even when a later check exits early or
         ' TagForm is shown.
-        If ExcelHost.DoxQdPHVCT Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             ZBTS.Checked = True
         Else
             ZBTS.Checked = False
         End If
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelHost.Rq3QLna3EN.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.S0spXgFNZGA(18056), MsgBoxStyle.Critical, StringLookup.S0spXgFNZGA(18102))
                 Exit Sub
             End If
@@ -107,11 +107,11 @@ Partial Public Class ExcelToolsRibbon
             If o <> "" Then
                 ' InStr returns 0 when the text is absent. The match is case-sensitive because of
                 ' the binary compare.
-                If InStr(ExcelHost.Rq3QLna3EN.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
+                If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
                     MsgBox(StringLookup.S0spXgFNZGA(25292), MsgBoxStyle.Information, StringLookup.S0spXgFNZGA(18102))
                     Exit Sub
                 End If
-                Dim y As Microsoft.Office.Interop.Excel.Range = ExcelHost.Rq3QLna3EN.ActiveCell
+                Dim y As Microsoft.Office.Interop.Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
                 RangeHelper.TAvjmf5B4D(y)
                 ' This overwrites whatever the active cell held.
                 y.Formula = o
@@ -138,11 +138,11 @@ Partial Public Class ExcelToolsRibbon
                 o = StringLookup.S0spXgFNZGA(25332)
             End If
             If o <> "" Then
-                If InStr(ExcelHost.Rq3QLna3EN.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
+                If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
                     MsgBox(StringLookup.S0spXgFNZGA(25292), MsgBoxStyle.Information, StringLookup.S0spXgFNZGA(18102))
                     Exit Sub
                 End If
-                Dim y As Microsoft.Office.Interop.Excel.Range = ExcelHost.Rq3QLna3EN.ActiveCell
+                Dim y As Microsoft.Office.Interop.Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
                 RangeHelper.TAvjmf5B4D(y)
                 y.Formula = o
                 CompleteFormulaEntry(StringLookup.S0spXgFNZGA(25310))

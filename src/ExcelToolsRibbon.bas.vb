@@ -24,12 +24,12 @@ Partial Public Class ExcelToolsRibbon
         End If
         ' With no registration code, ZCTIP is shown modally and the handler returns. The tool
         ' opens only on a later click, once a code is set.
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim ZCTIPa As New ZCTIP
             ZCTIPa.ShowDialog()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Exit Sub
         End If
         Dim vBACaozuo4 As New ToolForm
@@ -43,12 +43,12 @@ Partial Public Class ExcelToolsRibbon
             w.Show()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim ZCTIPa As New ZCTIP
             ZCTIPa.ShowDialog()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Exit Sub
         End If
 
@@ -65,15 +65,15 @@ Partial Public Class ExcelToolsRibbon
         End If
         ' This tool needs an open workbook. With none, a critical message box is shown and the
         ' handler stops before any registration prompt.
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim ZCTIPa As New ZCTIP
             ZCTIPa.ShowDialog()
         Else
-            If ExcelHost.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Exit Sub
             End If
             Dim vBACaozuo As New ReportForm
@@ -156,17 +156,17 @@ Partial Public Class ExcelToolsRibbon
             w.Show()
             Exit Sub
         End If
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
         ' An empty stored value is replaced by the default from string 22712 and written back. A
         ' missing setting is therefore created on the first click.
-        o = ExcelHost.LoadValue(StringLookup.GetString(21716))
+        o = ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(21716))
         If o = "" Then
             o = StringLookup.GetString(22712)
         End If
-        ExcelHost.SaveValue(StringLookup.GetString(21716), o)
+        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(21716), o)
         ' The variable is cleared so the second setting cannot inherit the first value if the read
         ' returns nothing.
         o = ""
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolsRibbon
         If o = "" Then
             o = StringLookup.GetString(22748)
         End If
-        ExcelHost.SaveValue(StringLookup.GetString(22726), o)
+        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(22726), o)
         ' RefreshState runs only after both values are saved, so it sees what was stored.
         RefreshState()
     End Sub
@@ -189,7 +189,7 @@ Partial Public Class ExcelToolsRibbon
             Exit Sub
         End If
 
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
@@ -206,15 +206,15 @@ Partial Public Class ExcelToolsRibbon
             Exit Sub
         End If
 
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
 
         ' This clears the key that SaveSettingButton fills with a default, then switches Excel
         ' screen updating back on.
-        ExcelHost.SaveValue(StringLookup.GetString(21716), "")
-        ExcelHost.Application.ScreenUpdating = True
+        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(21716), "")
+        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         RefreshState()
     End Sub
 

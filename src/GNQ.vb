@@ -19,12 +19,12 @@ Partial Public Class GNQ
             Try
                 ' With no workbook open there is no sheet to work on. This exit happens before
                 ' ScreenUpdating is turned off, so nothing needs restoring.
-                If ExcelGlobals.Application2.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox("单位未安装工具箱。不能使用。", MsgBoxStyle.Critical, "提示")
                     Exit Sub
                 End If
                 sheetAdded = False
-                app = ExcelGlobals.Application2
+                app = ExcelTools.ExcelHelper.ExcelApp
                 app.ScreenUpdating = False
                 ' The same helper is applied to all rows and to all columns. These counts set the
                 ' far corner of the ranges used in the formulas below.
@@ -56,17 +56,17 @@ Partial Public Class GNQ
                 app.ScreenUpdating = True
                 ' SplitRow counts the rows above the split, so rows 1–4 or 1–2 stay frozen,
                 ' together with column A.
-                If ExcelGlobals.HasHeaderRows Then
+                If ExcelTools.ExcelHelper.UseTitleRows Then
                     app.ActiveWindow.SplitRow = 4
                 Else
                     app.ActiveWindow.SplitRow = 2
                 End If
                 app.ActiveWindow.SplitColumn = 1
                 app.ActiveWindow.FreezePanes = True
-                If ExcelGlobals.HasHeaderRows Then
-                    ExcelGlobals.Application2.ActiveWindow.ScrollRow = 2
+                If ExcelTools.ExcelHelper.UseTitleRows Then
+                    ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.ScrollRow = 2
                 End If
-                CallByName(ExcelGlobals.Application2.Cells(3, 1), StringTable.StringTable.GetText(16932), CallType.Method)
+                CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1), StringTable.StringTable.GetText(16932), CallType.Method)
                 ' The flag records whether this run created the sheet or reused the active one.
                 RangeOps.RegisterSheet(CStr(CallByName(app.ActiveSheet, StringTable.StringTable.GetText(16948), CallType.Get)), sheetAdded)
                 ShowStatusText(StringTable.StringTable.GetText(16960))

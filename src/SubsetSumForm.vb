@@ -42,7 +42,7 @@ Public Class SubsetSumForm
         ' Cancelling closes the form from inside the recursion, and each pending caller checks
         ' KEYiN again before going deeper.
         If KEYiN = True Then
-            AddInHost.pg5qLqo03ssMBIE2XK.Bfnf6gwvPV.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             Me.Close()
             System.Windows.Forms.Application.DoEvents()
             System.Windows.Forms.Application.DoEvents()
@@ -113,7 +113,7 @@ Public Class SubsetSumForm
         Next J
     End Sub
     Private Sub SetFormIcon(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Me.Icon = AddInHost.pg5qLqo03ssMBIE2XK.xJmQZe5GAa(Me)
+        Me.Icon = ExcelTools.ExcelHelper.GetAppIcon(Me)
     End Sub
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         Me.Close()
@@ -172,7 +172,7 @@ Public Class SubsetSumForm
             End If
 
             KEYiN = False
-            Dim xlDisp As Microsoft.Office.Interop.Excel.Application = AddInHost.pg5qLqo03ssMBIE2XK.Bfnf6gwvPV
+            Dim xlDisp As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             If R = 0 Then Exit Sub
             If T <= 0 Then Exit Sub
 
@@ -201,7 +201,7 @@ Public Class SubsetSumForm
                         If InStr(CStr(cel.Text), "万") > 0 Or InStr(cel.Text, "K") > 0 Then
                             Me.Close()
                             MsgBox("单元格【" + cel.Address(False, False) + "】数据含有万或K，已跳出。", MsgBoxStyle.Information, " 提 示 ")
-                            AddInHost.pg5qLqo03ssMBIE2XK.Bfnf6gwvPV.ScreenUpdating = True
+                            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                             Exit Sub
                         End If
                         ' With SummaryCheck on, the displayed text is used instead of the stored
@@ -365,11 +365,11 @@ Public Class SubsetSumForm
 
                 ' The SelectionSetting value is emptied while Select runs and then written back
                 ' unchanged.
-                Rr = AddInHost.pg5qLqo03ssMBIE2XK.aKMQSkHrN5("SelectionSetting")
+                Rr = ExcelTools.ExcelHelper.GetLocalizedText("SelectionSetting")
                 If (Rr <> "") Then
-                    AddInHost.pg5qLqo03ssMBIE2XK.iP1QjAlS1l("SelectionSetting", "")
+                    ExcelTools.ExcelHelper.ShowMessage("SelectionSetting", "")
                     zq.Select()
-                    AddInHost.pg5qLqo03ssMBIE2XK.iP1QjAlS1l("SelectionSetting", Rr)
+                    ExcelTools.ExcelHelper.ShowMessage("SelectionSetting", Rr)
                 Else
                     zq.Select()
                 End If

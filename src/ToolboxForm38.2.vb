@@ -3,12 +3,12 @@ Imports System.Runtime.InteropServices.Marshal
 Partial Public Class ToolboxForm38
     Inherits System.Windows.Forms.Form
 
-    Dim _rb1 As HostContext
+    Dim _rb1 As ExcelToolboxRibbon
     ''' <summary>
     ''' Must be called before any checkbox handler runs, because every handler reads _rb1. Always
     ''' returns Nothing.
     ''' </summary>
-    Public Function Instance(ByVal RB1 As HostContext) As Object
+    Public Function Instance(ByVal RB1 As ExcelToolboxRibbon) As Object
         Me._rb1 = RB1
         Return Nothing
     End Function

@@ -6,7 +6,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Class ToolboxForm38
     Inherits System.Windows.Forms.Form
 
-    Private RibbonContext As HostContext
+    Private RibbonContext As ExcelToolboxRibbon
 
     Private Sub RunFirstAction(sender As Object, e As EventArgs)
         YCribbon(sender, RibbonContext.YJ)

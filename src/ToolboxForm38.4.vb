@@ -1,7 +1,7 @@
 Partial Public Class ToolboxForm38
     Inherits System.Windows.Forms.Form
 
-    Private _hostContext As HostContext
+    Private _hostContext As ExcelToolboxRibbon
 
     Private Sub OnLsycCheckedChanged(sender As Object, e As EventArgs)
         ' The check state is read once for the message and again for the ribbon update rather than
@@ -19,19 +19,19 @@ Partial Public Class ToolboxForm38
             ' True here and False below, each reached by a different accessor path. A group added
             ' to one branch must also be added to the other, or it stays in its last state when
             ' the box is toggled back.
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetCsGroup(GetHpYuqTlgBab(ApplicationContext.AppContext.GetRibbons())), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(ApplicationContext.AppContext.GetRibbons().MainRibbon.HZgroup, RavenHolder.Secondary), True, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(GetCsGroup(GetHpYuqTlgBab(Globals.Ribbons)), RavenHolder.Secondary), True, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.HZgroup, RavenHolder.Secondary), True, SelfHolder052.Slot11)
             SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpBg(GetHpYuqTlgBab(GetHostInfo())), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(CType(GetHpYuqTlgBab(GetHostInfo()), HostContext).GrpPL, RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpClgj(CType(GetHostInfo(), SessionHost.SessionItem).MainRibbon), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(GetHpYuqTlgBab(ApplicationContext.AppContext.GetRibbons())), RavenHolder.Secondary), True, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(CType(GetHpYuqTlgBab(GetHostInfo()), ExcelToolboxRibbon).GrpPL, RavenHolder.Secondary), True, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), RavenHolder.Secondary), True, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(GetHpYuqTlgBab(Globals.Ribbons)), RavenHolder.Secondary), True, SelfHolder052.Slot11)
         Else
-            SelfHolder052.Invoke(RavenHolder.Invoke(ApplicationContext.AppContext.GetRibbons().MainRibbon.CSgroup, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetHzGroup(ApplicationContext.AppContext.GetRibbons().MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(ApplicationContext.AppContext.GetRibbons().MainRibbon.grpBG, RavenHolder.Secondary), False, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.CSgroup, RavenHolder.Secondary), False, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.grpBG, RavenHolder.Secondary), False, SelfHolder052.Slot11)
             SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpPl(GetHpYuqTlgBab(GetHostInfo())), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(ApplicationContext.AppContext.GetRibbons().MainRibbon.grpCLGJ, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(CType(GetHostInfo(), SessionHost.SessionItem).MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, RavenHolder.Secondary), False, SelfHolder052.Slot11)
+            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
         End If
     End Sub
 

@@ -220,23 +220,23 @@ Partial Class ToolboxForm38
     ''' InvalidCastException, and Nothing fails on member access.
     ''' </summary>
     Friend Shared Function GetHzGroup(a As Object) As Object
-        Return DirectCast(a, HostContext).HZgroup
+        Return DirectCast(a, ExcelToolboxRibbon).HZgroup
     End Function
 
     Friend Shared Function GetGrpPl(a As Object) As Object
-        Return DirectCast(a, HostContext).GrpPL
+        Return DirectCast(a, ExcelToolboxRibbon).GrpPL
     End Function
 
     Friend Shared Function GetHbd(a As Object) As Object
-        Return DirectCast(a, HostContext).HBD
+        Return DirectCast(a, ExcelToolboxRibbon).HBD
     End Function
 
     Friend Shared Function GetMb(a As Object) As Object
-        Return DirectCast(a, HostContext).MB
+        Return DirectCast(a, ExcelToolboxRibbon).MB
     End Function
 
     Friend Shared Function GetQt(a As Object) As Object
-        Return DirectCast(a, HostContext).QT
+        Return DirectCast(a, ExcelToolboxRibbon).QT
     End Function
 
     ''' <summary>
@@ -275,7 +275,7 @@ Partial Class ToolboxForm38
     End Sub
 
     Friend Shared Function GetTab1(a As Object) As Object
-        Return DirectCast(a, HostContext).Tab1
+        Return DirectCast(a, ExcelToolboxRibbon).Tab1
     End Function
 
     Friend Shared Sub SetDisplayGridlines(a As Object, b As Boolean)
@@ -296,11 +296,11 @@ Partial Class ToolboxForm38
     End Sub
 
     Friend Shared Function GetHostInfo() As Object
-        Return Global.ApplicationContext.AppContext.GetHostInfo()
+        Return Globals.Ribbons
     End Function
 
     Friend Shared Function GetHpYuqTlgBab(a As Object) As Object
-        Return DirectCast(a, SessionHost.SessionItem).SessionValue
+        Return DirectCast(a, RibbonHost.ExcelRibbonCollection).MainRibbon
     End Function
 
     ''' <summary>
@@ -316,19 +316,19 @@ Partial Class ToolboxForm38
     End Sub
 
     Friend Shared Function GetCsGroup(a As Object) As Object
-        Return DirectCast(a, HostContext).CSgroup
+        Return DirectCast(a, ExcelToolboxRibbon).CSgroup
     End Function
 
     Friend Shared Function GetGrpBg(a As Object) As Object
-        Return DirectCast(a, HostContext).grpBG
+        Return DirectCast(a, ExcelToolboxRibbon).grpBG
     End Function
 
     Friend Shared Function GetGrpClgj(a As Object) As Object
-        Return DirectCast(a, HostContext).grpCLGJ
+        Return DirectCast(a, ExcelToolboxRibbon).grpCLGJ
     End Function
 
     Friend Shared Function GetGrpQt(a As Object) As Object
-        Return DirectCast(a, HostContext).grpQT
+        Return DirectCast(a, ExcelToolboxRibbon).grpQT
     End Function
 
     Friend Shared Function IsReady() As Boolean

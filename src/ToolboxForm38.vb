@@ -51,7 +51,7 @@ Partial Public Class ToolboxForm38
     ''' <summary>
     ''' Nothing here assigns this field, so it stays Nothing until some other code sets it.
     ''' </summary>
-    Dim rb As HostContext
+    Dim rb As ExcelToolboxRibbon
     ''' <summary>
     ''' These flags start as True and the page index starts at 0. Any code that reads them before
     ''' they are set sees those starting values.

@@ -703,7 +703,7 @@ Public Class ToolboxRibbon
     ''' otherwise WorkbookForm opens, but only once an open workbook is confirmed.
     ''' </summary>
     Private Sub RunMainAction(sender As Object, e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.OptionEnabled Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             Me.OptionToggleButton.Checked = True
         Else
             Me.OptionToggleButton.Checked = False
@@ -720,7 +720,7 @@ Public Class ToolboxRibbon
         End If
         ' With no workbook open, WorkbookForm is not shown and the user gets a critical message
         ' box instead.
-        If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox("请先打开要操作的Excel文档！", vbCritical, "使用无效")
             Exit Sub
         End If

@@ -76,10 +76,10 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' VB compares Nothing as equal to "", so a missing name also opens the modal tip, and
             ' the ElseIf always holds when reached.
-            If AddInHost.Registration.UserName = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Tip = New ZCTIP
                 Tip.ShowDialog()
-            ElseIf AddInHost.Registration.UserName <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegisteredUser <> "" Then
                 Help = New HelpForm
                 Help.Show()
             End If

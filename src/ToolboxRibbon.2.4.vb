@@ -96,12 +96,12 @@ Partial Public Class ToolboxRibbon
         Dim rng As Excel.Range
         Try
             ' Without an open workbook there is no sheet to format.
-            If AddInHost.Current.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("前面没有保存为工作簿，请先设置好数据区域，保存文件后再，点按钮自动修饰!", MsgBoxStyle.Critical, "提示...")
                 Exit Sub
             End If
             有1个工作表 = False
-            app = AddInHost.Current.ExcelApp
+            app = ExcelTools.ExcelHelper.ExcelApp
             app.ScreenUpdating = False
             行数 = app.Cells.Rows.Count
             列数 = app.Cells.Columns.Count
@@ -131,7 +131,7 @@ Partial Public Class ToolboxRibbon
             ' the check above looks for.
             app.Cells(2, 1).AutoFill(app.Range(app.Cells(2, 1), app.Cells(2, IIf(列数 > 255, 100, 列数))))
             app.ScreenUpdating = True
-            If AddInHost.Current.UseAlternateLayout Then
+            If ExcelTools.ExcelHelper.UseTitleRows Then
                 ' Panes freeze below row 4 in the alternate layout, otherwise below row 2, with
                 ' column A kept fixed.
                 app.ActiveWindow.SplitRow = 4
@@ -140,10 +140,10 @@ Partial Public Class ToolboxRibbon
             End If
             app.ActiveWindow.SplitColumn = 1
             app.ActiveWindow.FreezePanes = True
-            If AddInHost.Current.UseAlternateLayout Then
-                AddInHost.Current.ExcelApp.ActiveWindow.ScrollRow = 2
+            If ExcelTools.ExcelHelper.UseTitleRows Then
+                ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.ScrollRow = 2
             End If
-            AddInHost.Current.ExcelApp.Cells(3, 1).Select()
+            ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1).Select()
             SheetHelpers.Default.RecordSheet(CStr(app.ActiveSheet.Name), 有1个工作表)
             SheetHelpers.Default.WriteStatus("已生成格式化工作表")
             app = Nothing

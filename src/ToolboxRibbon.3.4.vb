@@ -14,7 +14,7 @@ Public Class ToolboxRibbon
         End If
 
         Try
-            Dim ar As Excel.Application = AddInHost.Instance.objExcelApplication
+            Dim ar As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             Dim wsh As Excel.Worksheet = ar.ActiveSheet
 
             With ar
@@ -93,7 +93,7 @@ Public Class ToolboxRibbon
         End If
 
         Try
-            Dim ar As Excel.Application = AddInHost.Instance.objExcelApplication
+            Dim ar As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             Dim wsh As Excel.Worksheet = ar.ActiveSheet
 
             With ar

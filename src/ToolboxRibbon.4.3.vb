@@ -76,10 +76,10 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' An empty FilePath opens ZCTIP modally and blocks until it closes; any other
             ' value opens ReportForm without blocking.
-            If ExcelGlobals.FilePath = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 序列号 = New ZCTIP
                 序列号.ShowDialog()
-            ElseIf ExcelGlobals.FilePath <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim myform As New ReportForm
                 myform.Show()
             End If

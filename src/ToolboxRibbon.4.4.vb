@@ -63,12 +63,12 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' VB treats Nothing = "" as True, so a registration code that was never set also leads
             ' to the registration dialog.
-            If AddInHost.AddInState.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 ' ShowDialog is modal and blocks until the registration dialog closes. The tool
                 ' forms use Show and stay modeless.
                 y.ShowDialog()
-            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 o = New ExportForm
                 o.Show()
             End If
@@ -96,12 +96,12 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The open-workbook check runs before the registration check. With no workbook, only
             ' the error message appears, whatever the registration state.
-            If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
-            ElseIf AddInHost.AddInState.RegistrationCode = "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 y = New ZCTIP
                 y.ShowDialog()
-            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 o = New WorkbookForm
                 o.Show()
             End If
@@ -115,12 +115,12 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowSettingsOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim o As SettingsForm2, x As ProgressForm, y As ZCTIP
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
-            ElseIf AddInHost.AddInState.RegistrationCode = "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 y = New ZCTIP
                 y.ShowDialog()
-            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 o = New SettingsForm2
                 o.Show()
             End If
@@ -134,10 +134,10 @@ Partial Public Class ToolboxRibbon
     Private Sub ShowReportOnClick(sender As Object, e As RibbonControlEventArgs)
         Dim x As ProgressForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AddInHost.AddInState.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
-            ElseIf AddInHost.AddInState.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim o As New ReportForm3
                 o.Show()
             End If
@@ -152,24 +152,24 @@ Partial Public Class ToolboxRibbon
         Dim o As ProgressForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
                     Exit Sub
                 End If
                 ' This overwrites the shared MainFormInstance reference on every click. Only the
                 ' newest form stays reachable through AddInState.
-                AddInHost.AddInState.MainFormInstance = New MainForm
-                AddInHost.AddInState.MainFormInstance.Text = Global.Resources.Strings2.GetString(4536)
-                AddInHost.AddInState.MainFormInstance.Label1.Text = Global.Resources.Strings2.GetString(18736)
-                AddInHost.AddInState.MainFormInstance.Text1.Visible = False
-                AddInHost.AddInState.MainFormInstance.Frame3.Visible = True
-                AddInHost.AddInState.MainFormInstance.Frame4.Visible = True
-                AddInHost.AddInState.MainFormInstance.Check1.Visible = True
-                AddInHost.AddInState.MainFormInstance.Combo1.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance = New MainForm
+                ExcelTools.ExcelHelper.MainFormInstance.Text = Global.Resources.Strings2.GetString(4536)
+                ExcelTools.ExcelHelper.MainFormInstance.Label1.Text = Global.Resources.Strings2.GetString(18736)
+                ExcelTools.ExcelHelper.MainFormInstance.Text1.Visible = False
+                ExcelTools.ExcelHelper.MainFormInstance.Frame3.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Frame4.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Check1.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Combo1.Visible = True
                 ' SelectedIndex = 0 throws if Combo1 has no items. The Catch below then reports
                 ' the message, and the form is never shown.
-                AddInHost.AddInState.MainFormInstance.Combo1.SelectedIndex = 0
-                AddInHost.AddInState.MainFormInstance.Show()
+                ExcelTools.ExcelHelper.MainFormInstance.Combo1.SelectedIndex = 0
+                ExcelTools.ExcelHelper.MainFormInstance.Show()
             Catch ex As Exception
                 ' Any failure while building or showing the form is turned into an information box
                 ' instead of reaching the ribbon.

@@ -29,7 +29,7 @@ Partial Public Class ToolboxRibbon
             Return
         End If
         Try
-            Dim app As XL.Application = AddInHost.ExcelGlobals.Application2
+            Dim app As XL.Application = ExcelTools.ExcelHelper.ExcelApp
             sheet = CType(app.ActiveSheet, XL.Worksheet)
             ' Any selection whose type name differs from the string-table value ends the
             ' command without a message.
@@ -104,7 +104,7 @@ Partial Public Class ToolboxRibbon
             Return
         End If
         Try
-            Dim app As XL.Application = AddInHost.ExcelGlobals.Application2
+            Dim app As XL.Application = ExcelTools.ExcelHelper.ExcelApp
             sheet = CType(app.ActiveSheet, XL.Worksheet)
             If TypeName(app.Selection) <> StringTable.StringTable.GetString(16976) Then
                 Return

@@ -20,7 +20,7 @@ Partial Public Class ToolboxRibbon
     Private Sub RoundSelectedCells(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox("没有打开工作簿，不需要启用该功能。", MsgBoxStyle.Critical, "乾颐堂提示您！")
                     Exit Sub
                 End If
@@ -28,7 +28,7 @@ Partial Public Class ToolboxRibbon
                 Dim rng As Range
                 Dim n As String
                 Dim d As Integer '设置保留小数
-                With AddInHost.AddInState.ExcelApp
+                With ExcelTools.ExcelHelper.ExcelApp
 
                     If TypeName(.Selection) <> "Range" Then MsgBox("请选择需修改通用数字格式的单元区域。", MsgBoxStyle.Critical, "乾颐堂提示您！") : Exit Sub
                     ' This keeps only the part of the selection that lies on the active sheet.
@@ -101,7 +101,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ProcessSelectedCells(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                With AddInHost.AddInState.ExcelApp '定义引用以简化书写。
+                With ExcelTools.ExcelHelper.ExcelApp '定义引用以简化书写。
                     If TypeName(.Selection) <> "Range" Then
                         Exit Sub '选定非单元区域，退出过程
                     End If

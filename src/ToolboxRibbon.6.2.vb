@@ -54,12 +54,12 @@ Partial Public Class ToolboxRibbon
         End If
         ' Visual Basic treats Nothing as equal to "", so these two branches cover every FilePath
         ' value and exactly one window opens.
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             ' ZCTIP opens modally and blocks this handler until it is closed. The tool forms below
             ' open modelessly.
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New ProgressForm
             o.Show()
         End If
@@ -85,14 +85,14 @@ Partial Public Class ToolboxRibbon
         End If
         ' With no workbook open, the handler shows an error and returns before checking FilePath,
         ' so neither ZCTIP nor the tool form opens.
-        If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringTable.StringTable.GetString(16628), MsgBoxStyle.Critical, StringTable.StringTable.GetString(16674))
             Return
         End If
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New ReportForm6
             o.Show()
         End If
@@ -105,14 +105,14 @@ Partial Public Class ToolboxRibbon
             x.Show()
             Return
         End If
-        If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringTable.StringTable.GetString(16628), MsgBoxStyle.Critical, StringTable.StringTable.GetString(16674))
             Return
         End If
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New FilterForm2
             o.Show()
         End If
@@ -125,10 +125,10 @@ Partial Public Class ToolboxRibbon
             x.Show()
             Return
         End If
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New SummaryForm
             o.Show()
         End If
@@ -145,24 +145,24 @@ Partial Public Class ToolboxRibbon
         ' an information message rather than escaping the ribbon handler. The version fallback
         ' above is outside it.
         Try
-            If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringTable.StringTable.GetString(16628), MsgBoxStyle.Critical, StringTable.StringTable.GetString(16674))
                 Return
             End If
             ' This overwrites the shared CurrentPanel reference, so code elsewhere that reads it
             ' sees this new panel, not any panel opened earlier.
-            AddInHost.ExcelGlobals.CurrentPanel = New PanelForm
-            AddInHost.ExcelGlobals.CurrentPanel.Text = StringTable.StringTable.GetString(4536)
-            AddInHost.ExcelGlobals.CurrentPanel.Label1.Text = StringTable.StringTable.GetString(17308)
+            ExcelTools.ExcelHelper.MainFormInstance = New PanelForm
+            ExcelTools.ExcelHelper.MainFormInstance.Text = StringTable.StringTable.GetString(4536)
+            ExcelTools.ExcelHelper.MainFormInstance.Label1.Text = StringTable.StringTable.GetString(17308)
             ' The flags, frames and combo are set before Show, so the panel first appears already
             ' configured. Combo1 starts at index 0.
-            SetControlFlag(GetThirdPanelControl(AddInHost.ExcelGlobals.CurrentPanel), False)
-            AddInHost.ExcelGlobals.CurrentPanel.Frame3.Visible = True
-            AddInHost.ExcelGlobals.CurrentPanel.Frame4.Visible = True
-            SetControlFlag(GetFirstPanelControl(AddInHost.ExcelGlobals.CurrentPanel), True)
-            GetSecondPanelControl(AddInHost.ExcelGlobals.CurrentPanel).Visible = True
-            SetComboValue(AddInHost.ExcelGlobals.CurrentPanel.Combo1, 0)
-            AddInHost.ExcelGlobals.CurrentPanel.Show()
+            SetControlFlag(GetThirdPanelControl(ExcelTools.ExcelHelper.MainFormInstance), False)
+            ExcelTools.ExcelHelper.MainFormInstance.Frame3.Visible = True
+            ExcelTools.ExcelHelper.MainFormInstance.Frame4.Visible = True
+            SetControlFlag(GetFirstPanelControl(ExcelTools.ExcelHelper.MainFormInstance), True)
+            GetSecondPanelControl(ExcelTools.ExcelHelper.MainFormInstance).Visible = True
+            SetComboValue(ExcelTools.ExcelHelper.MainFormInstance.Combo1, 0)
+            ExcelTools.ExcelHelper.MainFormInstance.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringTable.StringTable.GetString(16674))
         End Try

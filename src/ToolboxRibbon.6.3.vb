@@ -71,11 +71,11 @@ Partial Public Class ToolboxRibbon
         End If
 
         ''激活账号输入
-        If AddInHost.ThisAddIn.ActivationAccount = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             LOU = New ZCTIP
             LOU.ShowDialog()
             Exit Sub
-        ElseIf AddInHost.ThisAddIn.ActivationAccount = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Exit Sub
         End If
 
@@ -96,11 +96,11 @@ Partial Public Class ToolboxRibbon
         End If
 
         ''激活账号输入
-        If AddInHost.ThisAddIn.ActivationAccount = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             LOU = New ZCTIP
             LOU.ShowDialog()
             Exit Sub
-        ElseIf AddInHost.ThisAddIn.ActivationAccount = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Exit Sub
         End If
 
@@ -128,11 +128,11 @@ Partial Public Class ToolboxRibbon
         End If
 
         ''激活账号输入
-        If AddInHost.ThisAddIn.ActivationAccount = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             LOU = New ZCTIP
             LOU.ShowDialog()
             Exit Sub
-        ElseIf AddInHost.ThisAddIn.ActivationAccount = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Exit Sub
         End If
 
@@ -246,11 +246,11 @@ Partial Public Class ToolboxRibbon
         Frm1 = ""
         ' ReadSetting may also return Nothing or "". Either way the default name is saved, so the
         ' next read finds a value.
-        Frm1 = AddInHost.ThisAddIn.ReadSetting("请输入工作薄名称！如:账务表")
+        Frm1 = ExcelTools.ExcelHelper.GetLocalizedText("请输入工作薄名称！如:账务表")
         If Frm1 = "" Then
             Frm1 = "未命名工作薄"
         End If
-        AddInHost.ThisAddIn.SaveSetting("请输入工作薄名称！如:账务表", Frm1)
+        ExcelTools.ExcelHelper.ShowMessage("请输入工作薄名称！如:账务表", Frm1)
 
         ' Runs only after both values are stored, so the refresh sees the defaults as well.
         RefreshWorkbookName()

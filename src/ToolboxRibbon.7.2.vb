@@ -17,8 +17,8 @@ Partial Public Class ToolboxRibbon
         Try
 
             ' This check comes before Selection is read, because Selection needs an open workbook.
-            If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then MsgBox("EXCEL没有打开任何表！", MsgBoxStyle.Critical, "注意") : Return
-            With AddInHost.ExcelGlobals.Application2
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then MsgBox("EXCEL没有打开任何表！", MsgBoxStyle.Critical, "注意") : Return
+            With ExcelTools.ExcelHelper.ExcelApp
                 If TypeName(.Selection) <> "Range" Then MsgBox("你选择的不是单元格！", MsgBoxStyle.Critical, "注意") : Return
                 '获取单元格范围      
                 Dim myRange As Range = .Intersect(.Selection, .ActiveSheet.UsedRange)
@@ -85,7 +85,7 @@ Partial Public Class ToolboxRibbon
 
         Try
 
-            With AddInHost.ExcelGlobals.Application2
+            With ExcelTools.ExcelHelper.ExcelApp
 
                 Dim activeSheet As Worksheet = .ActiveSheet
                 If TypeName(.Selection) <> "Range" Then Return
@@ -95,7 +95,7 @@ Partial Public Class ToolboxRibbon
                 ' Yes turns text into numbers, No turns numbers into text and Cancel stops.
                 Dim answer As Integer = MsgBox("强制自动把选择区域内的文本内容转为数字", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "提示")
                 If answer = MsgBoxResult.Cancel Then Return
-                AddInHost.ExcelGlobals.Application2.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 ExcelHelpers.RangeOps.ResetRange(myRange, 0)
                 For Each c As Range In myRange
                     Dim d As Object = c.Value
@@ -107,7 +107,7 @@ Partial Public Class ToolboxRibbon
                         End If
                         ' Clean and Trim strip non-printing characters and spaces first, so
                         ' IsNumeric and Val see only the number.
-                        d = AddInHost.ExcelGlobals.Application2.WorksheetFunction.Clean(d)
+                        d = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(d)
                         d = Trim(d)
                         If Not IsNumeric(d) Then Continue For
                         ' Commas are removed only after IsNumeric accepts the text, because Val
@@ -124,7 +124,7 @@ Partial Public Class ToolboxRibbon
                     End If
                 Next
             End With
-            AddInHost.ExcelGlobals.Application2.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ShowStatusMessage("已完成")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "注意")

@@ -50,7 +50,7 @@ Partial Public Class ToolboxRibbon
             End If
             ' Passing the licence check is not enough here: an empty registered user gets the
             ' modal ZCTIP dialog and no report.
-            If AddInHost.AddIn.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Dim C As New ZCTIP
                 C.ShowDialog()
                 Return
@@ -67,14 +67,14 @@ Partial Public Class ToolboxRibbon
     Private Sub OnWorkbooksCheckClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
         ' The ZBTS checkbox is synced with ToggleState on every click, before the licence check,
         ' so unlicensed clicks update it too.
-        If AddInHost.AddIn.ToggleState Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             Me.ZBTS.Checked = True
         Else
             Me.ZBTS.Checked = False
         End If
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' WorkbookForm2 needs an open workbook. With none, warn and stop.
-            If AddInHost.AddIn.Application.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("请打开一个工作簿", MsgBoxStyle.Critical, "EXCEL必备工具箱")
                 Return
             End If
@@ -127,11 +127,11 @@ Partial Public Class ToolboxRibbon
             If Select1 = "" Then Return
             ' InStr returns 0 when the marker is missing from the workbook's full name. That case
             ' is treated as not yet saved.
-            If InStr(AddInHost.AddIn.Application.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
+            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
                 MsgBox("工作簿保存后才能查看已保存的公式", MsgBoxStyle.Information, "EXCEL必备工具箱")
                 Return
             End If
-            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = AddInHost.AddIn.Application.ActiveCell
+            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ActiveCell.Select()
             ActiveCell.Formula = Select1
             ' The action is recorded only after the formula is written.
@@ -157,11 +157,11 @@ Partial Public Class ToolboxRibbon
                 Select1 = Strings2.GetString(25468)
             End If
             If Select1 = "" Then Return
-            If InStr(AddInHost.AddIn.Application.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
+            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
                 MsgBox("工作簿保存后才能查看已保存的公式", MsgBoxStyle.Information, "EXCEL必备工具箱")
                 Return
             End If
-            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = AddInHost.AddIn.Application.ActiveCell
+            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ActiveCell.Select()
             ActiveCell.Formula = Select1
             SheetHelpers.Actions.Record(Strings2.GetString(25446))

@@ -10,12 +10,12 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' With no stored path, ZCTIP opens modally and the handler ends. The tool does not
             ' open on this click, even if a path is set in the dialog.
-            If ExcelGlobals.FilePath = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
                 Exit Sub
             End If
-            If ExcelGlobals.FilePath = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then Exit Sub
             Dim o As New ReportForm
             o.Show()
         Else
@@ -28,12 +28,12 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunMergeAction(e As Object, m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelGlobals.FilePath = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
                 Exit Sub
             End If
-            If ExcelGlobals.FilePath = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then Exit Sub
             Dim o As New ExportForm
             o.Show()
         Else
@@ -47,16 +47,16 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The workbook check runs before the path check. With no workbook open, the warning
             ' appears and ZCTIP is never shown.
-            If ExcelGlobals.Application2.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
             End If
-            If ExcelGlobals.FilePath = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim y As New ZCTIP
                 y.ShowDialog()
                 Exit Sub
             End If
-            If ExcelGlobals.FilePath = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then Exit Sub
             Dim o As New MergeForm
             o.Show()
             o.Show()
@@ -136,25 +136,25 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunSettingsAction(e As Object, m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelGlobals.Application2.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
             End If
             ' Read, default if empty, then write back. Afterwards the key always holds a value,
             ' and an existing non-empty value is kept unchanged.
-            Dim o As String = ExcelGlobals.ReadValue(StringTable.StringTable.GetString(20262))
+            Dim o As String = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.StringTable.GetString(20262))
             If o = "" Then
                 o = StringTable.StringTable.GetString(21590)
             End If
-            ExcelGlobals.WriteValue(StringTable.StringTable.GetString(20262), o)
+            ExcelTools.ExcelHelper.ShowMessage(StringTable.StringTable.GetString(20262), o)
             o = ""
             ' This key uses ReadSetting/WriteSetting rather than ReadValue/WriteValue. Keep each
             ' key with its own pair.
-            o = ExcelGlobals.ReadSetting(StringTable.StringTable.GetString(21604))
+            o = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.StringTable.GetString(21604))
             If o = "" Then
                 o = StringTable.StringTable.GetString(21626)
             End If
-            ExcelGlobals.WriteSetting(StringTable.StringTable.GetString(21604), o)
+            ExcelTools.ExcelHelper.ShowMessage(StringTable.StringTable.GetString(21604), o)
             ' Refresh runs after both writes so the ribbon shows the stored values.
             AddInState.RibbonState.Refresh()
         Else
@@ -166,7 +166,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunSheetAction(e As Object, m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelGlobals.Application2.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
             End If
@@ -181,15 +181,15 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunScreenAction(e As Object, m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelGlobals.Application2.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("无数据可操作", MsgBoxStyle.Critical, "警告")
                 Exit Sub
             End If
             ' This clears the key that RunSettingsAction fills with a default. Running that
             ' handler again restores the default.
-            ExcelGlobals.WriteValue(StringTable.StringTable.GetString(20262), "")
+            ExcelTools.ExcelHelper.ShowMessage(StringTable.StringTable.GetString(20262), "")
             ' Turns screen redrawing back on in the host application.
-            ExcelGlobals.Application2.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             AddInState.RibbonState.Refresh()
         Else
             Dim o As New ToolForm

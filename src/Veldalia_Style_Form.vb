@@ -4,7 +4,7 @@ Public Class Veldalia_Style_Form
     ''' No Handles clause, so this runs only once attached with AddHandler.
     ''' </summary>
     Private Sub Veldalia_Style_Form_FormLoad(sender As Object, e As EventArgs)
-        Me.Icon = AddInHost.FormHelper.GetAppIcon(Me)
+        Me.Icon = ExcelTools.ExcelHelper.GetAppIcon(Me)
     End Sub
 
 End Class

@@ -106,7 +106,7 @@ Module PasteHookModule
                 Return c
             End If
 
-            strSelect = ExcelHost.Globals.ReadSetting(StringResources.StringLookup.GetString(225364))
+            strSelect = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.StringLookup.GetString(225364))
             Dim keyCode As Integer = 0
             ' For keyboard hooks, bit 31 of lParam is clear on key-down, so a positive value means
             ' a press rather than a release.
@@ -122,7 +122,7 @@ Module PasteHookModule
             End If
 
             If strSelect <> StringResources.StringLookup.GetString(4984) Then
-                strSelect = ExcelHost.Globals.ReadSetting(StringResources.StringLookup.GetString(215594))
+                strSelect = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.StringLookup.GetString(215594))
                 If strSelect = "" Then
                     strSelect = StringResources.StringLookup.GetString(30058)
                 End If
@@ -138,10 +138,10 @@ Module PasteHookModule
                     If Len(Clipboard.GetText()) = 0 Then
                         MsgBox(StringResources.StringLookup.GetString(215680), MsgBoxStyle.Information, StringResources.StringLookup.GetString(1158))
                     Else
-                        app = ExcelHost.Globals.ExcelApp
+                        app = ExcelTools.ExcelHelper.ExcelApp
                         If TypeName(app.Selection) = StringResources.StringLookup.GetString(1166) Then
-                            Dim rng As Excel.Range = CType(CallByName(ExcelHost.Globals.ExcelApp.Selection, StringResources.StringLookup.GetString(2080), CallType.Get, 1), Excel.Range)
-                            Dim sheet As Excel.Worksheet = CType(ExcelHost.Globals.ExcelApp.ActiveSheet, Excel.Worksheet)
+                            Dim rng As Excel.Range = CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.Selection, StringResources.StringLookup.GetString(2080), CallType.Get, 1), Excel.Range)
+                            Dim sheet As Excel.Worksheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
                             ' Stretches the range to the sheet's last row and column, e.g. a start
                             ' at row 3 of a 100-row sheet gives 98 rows.
                             rng = rng.Resize(sheet.Rows.Count - rng.Row + 1, sheet.Columns.Count - rng.Column + 1)
@@ -162,7 +162,7 @@ Module PasteHookModule
             ' Error numbers 0 and 5 fall through and pass the key on; any other resets the host
             ' state and swallows the key.
             If Not (Err.Number = 0 Or Err.Number = 5) Then
-                ExcelHost.Globals.ResetState()
+                ExcelTools.ExcelHelper.MsgErr()
                 _enableEvent = False
                 c = 1
                 Return c

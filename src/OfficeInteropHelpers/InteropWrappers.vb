@@ -46,7 +46,7 @@ Module InteropWrappers
                         Dim iposN As Integer = InStr(1, str1, StringTable.S0spXgFNZGA(19814))
                         If iposN > 0 Then
                             ''工作表名与单元格地址分开处理
-                            idxTmp = AppContext.ExcelApp.Rq3QLna3EN.Sheets(Left(str1, iposN - 1)).Range(Right(str1, Len(str1) - iposN))
+                            idxTmp = ExcelTools.ExcelHelper.ExcelApp.Sheets(Left(str1, iposN - 1)).Range(Right(str1, Len(str1) - iposN))
                             numberFormatText = CStr(idxTmp.NumberFormat)
                             ' Only formats whose first 8 characters match this entry are applied;
                             ' any other cell is shown by its raw value.
@@ -58,7 +58,7 @@ Module InteropWrappers
                             End If
                             idxTmp = Nothing
                         Else
-                            rng = AppContext.ExcelApp.Rq3QLna3EN.Range(str1)
+                            rng = ExcelTools.ExcelHelper.ExcelApp.Range(str1)
                             numberFormatText = CStr(rng.NumberFormat)
                             If Left(numberFormatText, 8) <> StringTable.S0spXgFNZGA(29040) Then
                                 str1 = CStr(rng.Value)
@@ -87,12 +87,12 @@ Module InteropWrappers
             End If
             i = i + 1
         Loop
-        numberFormatText = CStr(AppContext.ExcelApp.Rq3QLna3EN.ActiveCell.NumberFormat) ''为单元格格式
+        numberFormatText = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.NumberFormat) ''为单元格格式
         ' One trailing character is dropped from the active cell's format before it is applied.
         If Right(Trim(numberFormatText), 1) = StringTable.S0spXgFNZGA(29060) Then
             numberFormatText = Left(Trim(numberFormatText), Len(Trim(numberFormatText)) - 1)
         End If
-        BuildRangeText = str0 & Format(AppContext.ExcelApp.Rq3QLna3EN.ActiveCell.Value, numberFormatText)
+        BuildRangeText = str0 & Format(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value, numberFormatText)
     End Function
 
     Function FormatWordSelection(ByRef WordApp As Word.Application, ByVal idxWord As String) As Object '将文字写入word并逐字设置缩放与边框

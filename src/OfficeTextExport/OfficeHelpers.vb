@@ -46,7 +46,7 @@ Partial Module OfficeHelpers
                     ' A separator splits the token into sheet name and address. Without one, the
                     ' address is read from tAAr45bsRfT.
                     If Arr > 0 Then
-                        myCell = CallByName(AppHost.ActionHelper.tAAr45bsRfT.Sheets(Left(Ss, Arr - 1)), LookupString(624), CallType.Get, Right(Ss, Len(Ss) - Arr))
+                        myCell = CallByName(ExcelTools.ExcelHelper.ExcelApp.Sheets(Left(Ss, Arr - 1)), LookupString(624), CallType.Get, Right(Ss, Len(Ss) - Arr))
                         Strformat = CStr(CallByName(myCell, LookupString(252794), CallType.Get))
                         ' Only a format whose first 8 characters equal LookupString(210730) goes
                         ' through Format, and then with that whole string. Any other format yields
@@ -59,7 +59,7 @@ Partial Module OfficeHelpers
                         End If
                         myCell = Nothing
                     Else
-                        Rp = AppHost.ActionHelper.tAAr45bsRfT.Range(Ss)
+                        Rp = ExcelTools.ExcelHelper.ExcelApp.Range(Ss)
                         Strformat = CStr(Rp.NumberFormat)
                         If Left(Strformat, 8) <> LookupString(210730) Then
                             Ss = CStr(Rp.Value)
@@ -78,12 +78,12 @@ Partial Module OfficeHelpers
         Loop
 
         '获得单元格格式,做为显示使用
-        Strformat = CStr(AppHost.ActionHelper.tAAr45bsRfT.ActiveCell.NumberFormat)
+        Strformat = CStr(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.NumberFormat)
         ' A trailing LookupString(3752) is dropped from the format before it is applied.
         If Right(Trim(Strformat), 1) = LookupString(3752) Then
             Strformat = Left(Trim(Strformat), Len(Trim(Strformat)) - 1)
         End If
-        ReadCellText = B & Format(AppHost.ActionHelper.tAAr45bsRfT.ActiveCell.Value, Strformat)
+        ReadCellText = B & Format(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value, Strformat)
 
     End Function
 
@@ -266,7 +266,7 @@ Partial Module OfficeHelpers
                 Strsht = TypeName(Rng.Value)
                 ' TypeName is matched as a substring of LookupString(254490). Values for which
                 ' rkBr4AGC5B3 is true are not written.
-                If InStr(LookupString(254490), Strsht) > 0 And Not AppHost.ActionHelper.rkBr4AGC5B3(Rng.Value) Then
+                If InStr(LookupString(254490), Strsht) > 0 And Not ExcelToolbox.ToolboxModule.IsErrorValue(Rng.Value) Then
                     '按单元格的数字格式取值
                     Yy = CStr(Rng.NumberFormatLocal)
                     ' NumberFormatLocal follows Excel's display language, so these cases match
