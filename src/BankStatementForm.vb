@@ -25,7 +25,7 @@ Partial Public Class BankStatementForm
     ''' Assumes the combo box already has items and both scroll bar ranges are set.
     ''' </summary>
     Private Sub ApplySettings(sender As System.Object, e As System.EventArgs)
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Setting index 0 throws if the combo box holds no items.
         SelectionComboBox.SelectedIndex = 0
         Dim savedType As String = ExcelTools.ExcelHelper.GetLocalizedText("<SettingKey>")

@@ -32,7 +32,7 @@ Partial Public Class BatchOptionsForm
 
     Private Sub RefreshSelection(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ownerForm As System.Windows.Forms.Form = Me
-        WindowOwnerHelper.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerWindow(ownerForm), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(ownerForm), WindowOwnerHelper.Instance)
         _isCanceled = False
     End Sub
 

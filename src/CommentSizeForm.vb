@@ -115,7 +115,7 @@ Public Class CommentSizeForm
                 End If
 
                 ' Back up the used range before any change, so Button1 can undo this run.
-                ExcelBridge.DebugLogSink.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
 
                 For Each MyCT In MyApp.ActiveSheet.Comments
                     ' Intersect returns Nothing when the comment's cell lies outside the
@@ -133,7 +133,7 @@ Public Class CommentSizeForm
                     Exit Sub
                 End If
 
-                ExcelBridge.DebugLogSink.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
 
                 For Each MyCT In MyApp.ActiveSheet.Comments
                     MyB = Comments_Size(MyCT, KD, MyGD)
@@ -142,7 +142,7 @@ Public Class CommentSizeForm
 
             '作用于所有表的批注
             If ThirdRadio.Checked Then
-                ExcelBridge.DebugLogSink.BackupWorkbook(MyApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(MyApp.ActiveWorkbook, 1)
 
                 For X As Integer = 1 To MyApp.ActiveWorkbook.Sheets.Count
                     MySH = MyApp.ActiveWorkbook.Sheets(X)
@@ -162,7 +162,7 @@ Public Class CommentSizeForm
             MyApp = Nothing
             MySH = Nothing
 
-            ExcelBridge.DebugLogSink.LogUsage("批量调整批注大小")
+            ExcelTools.ExcelHelper.DebugLogSink.LogUsage("批量调整批注大小")
 
             ' MyB stays False when no comment was processed, so the success message appears only
             ' if at least one comment was resized.

@@ -35,7 +35,7 @@ Partial Public Class ComparisonToolForm
 
     Private Sub LoadForm(sender As Object, e As EventArgs)
         Try
-            Me.Owner = ExcelHelper.vc5A9HqKL3F(Me)
+            Me.Owner = ExcelHelper.GetOwnerForm(Me)
             With Me.DataGridView1
                 .AllowUserToAddRows = True
                 .ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxForm11
                     End If
 
                     ' This runs before the loop, so the saved state holds the cells as they were.
-                    ExcelBridge.DebugLogSink.SaveRangeState(rng, 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.SaveRangeState(rng, 0)
                     For Each cell As Range In rng
                         PadCellNumbers(cell, dgj, changed)
                     Next
@@ -61,14 +61,14 @@ Partial Public Class ExcelToolboxForm11
 
                 If ActiveSheetRadio.Checked Then
                     rng = pla.UsedRange
-                    ExcelBridge.DebugLogSink.SaveRangeState(rng, 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.SaveRangeState(rng, 0)
                     For Each cell As Range In rng
                         PadCellNumbers(cell, dgj, changed)
                     Next
                 End If
 
                 If WorkbookRadio.Checked Then
-                    ExcelBridge.DebugLogSink.SaveWorkbookState(.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.DebugLogSink.SaveWorkbookState(.ActiveWorkbook, 1)
                     For Each pla In .ActiveWorkbook.Sheets
                         rng = pla.UsedRange
                         ' Each sheet's used range is checked before its cells are visited.
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxForm11
             End With
 
             ' This is logged after every scope, even when no cell changed.
-            ExcelBridge.DebugLogSink.LogAction(CStr(GetLocalizedString(361916)))
+            ExcelTools.ExcelHelper.DebugLogSink.LogAction(CStr(GetLocalizedString(361916)))
 
             If changed Then
                 MsgBox(GetLocalizedString(545250), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))

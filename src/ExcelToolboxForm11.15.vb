@@ -80,7 +80,7 @@ Partial Public Class ExcelToolboxForm11
                     app.ScreenUpdating = True
                     Exit Sub
                 End If
-                ExcelBridge.DebugLogSink.PrepareRange(target, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(target, 0)
                 For Each cell In target
                     ReplaceTextInRange(cell, replaceFlag)
                 Next
@@ -88,14 +88,14 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If ActiveSheetRadio.Checked Then
-                ExcelBridge.DebugLogSink.PrepareRange(ws.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(ws.UsedRange, 0)
                 For Each cell In ws.UsedRange
                     ReplaceTextInRange(cell, replaceFlag)
                 Next
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' ws is reused as the loop variable, so after this loop it no longer holds the
                 ' active sheet.
                 For Each ws In app.ActiveWorkbook.Worksheets
@@ -109,7 +109,7 @@ Partial Public Class ExcelToolboxForm11
 
             app.ScreenUpdating = True
             app = Nothing
-            ExcelBridge.DebugLogSink.WriteLog(CStr(GetLocalizedString(361898)))
+            ExcelTools.ExcelHelper.DebugLogSink.WriteLog(CStr(GetLocalizedString(361898)))
             ' When checked, the form stays open for another run.
             If chk_PLnotClosing.Checked Then
                 Me.Activate()

@@ -56,7 +56,7 @@ Partial Public Class ExcelToolboxForm17
             sepStr = Replace(sepStr, "", "")
             sepStr = Replace(sepStr, "", "")
 
-            ExcelBridge.DebugLogSink.SetFontColorIndex(ws.UsedRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.SetFontColorIndex(ws.UsedRange, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim x, y As Integer
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxForm17
             Next
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelBridge.DebugLogSink.ShowStatus("")
+            ExcelTools.ExcelHelper.DebugLogSink.ShowStatus("")
         Catch ex As Exception
             InvokeStartup()
         End Try

@@ -63,7 +63,7 @@ Partial Public Class ExcelToolboxForm23
 
     Private Sub PrepareFormOnLoad(ByVal a As Object, ByVal b As EventArgs)
         Dim g As Form = Me
-        WindowOwnerHelper.ix8VX2ZgA(Me, ExcelTools.ExcelHelper.vc5A9HqKL3F(g), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.ix8VX2ZgA(Me, ExcelTools.ExcelHelper.GetOwnerForm(g), WindowOwnerHelper.Instance)
         ' Cleared on load so the conflict check in ProcessButtonClick can run.
         _inProgress = False
 

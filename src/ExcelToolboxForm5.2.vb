@@ -10,7 +10,7 @@ Partial Public Class ExcelToolboxForm5
     Inherits System.Windows.Forms.Form
 
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
-        PathHolder.Invoke(Me, ExcelTools.ExcelHelper.ResolveOwner(Me), PathHolder.Instance)
+        PathHolder.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me), PathHolder.Instance)
         ' Fix truncates the stored number before CInt, so a stored 2.7 opens tab index 2 rather
         ' than rounding to 3.
         EmberHolder.Invoke(TabControl1, CInt(Fix(SelfHolder021.Invoke(NumberConverter.Invoke(CStr(ResolveRange(GetSupportValue(172364))), NumberConverter.Handler), SelfHolder021.Slot01))), EmberHolder.Epsilon)

@@ -23,7 +23,7 @@ Public Class ExcelToolboxForm8
     ' form加载
     Private Sub ExcelToolboxForm8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Me.Owner = ExcelHelper.GetOwnerWindow(Me)
+            Me.Owner = ExcelHelper.GetOwnerForm(Me)
 
             Dim sColor As Integer
             Dim bColor As Integer

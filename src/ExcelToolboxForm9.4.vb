@@ -101,9 +101,9 @@ Partial Public Class ExcelToolboxForm9
             Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ' The cell is cleared before the formula is written. The usage log runs only after the
             ' write has succeeded.
-            ExcelBridge.DebugLogSink.清除宏格式(cell)
+            ExcelTools.ExcelHelper.DebugLogSink.清除宏格式(cell)
             cell.Formula = formula
-            ExcelBridge.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))
+            ExcelTools.ExcelHelper.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))
         End If
         Me.Close()
     End Sub
@@ -126,9 +126,9 @@ Partial Public Class ExcelToolboxForm9
                 Exit Sub
             End If
             Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
-            ExcelBridge.DebugLogSink.清除宏格式(cell)
+            ExcelTools.ExcelHelper.DebugLogSink.清除宏格式(cell)
             cell.Formula = formula
-            ExcelBridge.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))
+            ExcelTools.ExcelHelper.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))
         End If
         Me.Close()
     End Sub

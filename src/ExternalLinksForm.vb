@@ -13,7 +13,7 @@ Partial Public Class ExternalLinksForm
     End Function
 
     Private Sub ExternalLinksForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

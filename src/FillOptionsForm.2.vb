@@ -108,24 +108,24 @@ Partial Public Class FillOptionsForm
                             Exit Sub
                         End If
                     Next
-                    ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
                     ' False limits the fill to S_sheet's current selection. The calls below pass
                     ' True to work on the whole sheet.
                     Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, False, noVValue, Once, S_sheet)
                 End If
                 If Not cBlankCell.Checked Then
-                    ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
                     Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
                 End If
             End If
 
             If FillModeTwo.Checked Then
-                ExcelBridge.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedText(53152)), CallType.Get), Excel.Range), 0)
+                ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedText(53152)), CallType.Get), Excel.Range), 0)
                 Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
             End If
 
             If ReadFirstFormatOption(Me).Checked Then
-                ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' Every worksheet in the active workbook gets the same settings, one sheet at a
                 ' time.
                 For Each sht As Excel.Worksheet In ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets

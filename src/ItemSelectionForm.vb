@@ -2,7 +2,7 @@ Public Class ItemSelectionForm
     Public IsExit As Boolean
 
     Private Sub InitializeOwner(a As Object, b As EventArgs)
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     Private Sub SelectAllButton_Click(a As Object, b As EventArgs) Handles SelectAllButton.Click, ClearAllButton.Click

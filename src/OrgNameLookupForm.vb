@@ -16,7 +16,7 @@ Public Class OrgNameLookupForm
     End Sub
 
     Private Sub OrgNameLookupForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     Private Sub OrgNameLookupForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

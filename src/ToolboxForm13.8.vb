@@ -47,7 +47,7 @@ Partial Public Class ToolboxForm13
                     ' 7 is the No result of the Yes/No box.
                     If i = 7 Then Exit Sub
                     Me.Close()
-                    ExcelBridge.DebugLogSink.BackupRange(CType(app.ActiveSheet, Excel.Worksheet).UsedRange, 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(app.ActiveSheet, Excel.Worksheet).UsedRange, 0)
                     For Each cell In cells
                         ' Cells whose value type name is not in the listed string are skipped
                         ' without output.

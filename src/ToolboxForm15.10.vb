@@ -250,7 +250,7 @@ Partial Public Class ToolboxForm15
 
             Next
 
-            ExcelBridge.DebugLogSink.Write(CStr(BoxInt(521996)))
+            ExcelTools.ExcelHelper.DebugLogSink.Write(CStr(BoxInt(521996)))
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             SetBusyState(False)

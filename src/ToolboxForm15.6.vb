@@ -63,7 +63,7 @@ Partial Public Class ToolboxForm15
                 End If
             Next
 
-            ExcelBridge.DebugLogSink.Record(RNG, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.Record(RNG, 0)
 
             If Option1.Checked Then
                 超级合并(RNG)

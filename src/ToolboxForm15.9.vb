@@ -174,7 +174,7 @@ Partial Public Class ToolboxForm15
             xw = Nothing
             qsh = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelBridge.DebugLogSink.ProcessRange(ActSheet.UsedRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.ProcessRange(ActSheet.UsedRange, 0)
             下边线 = 0
             上边线 = 0
             左边线 = 0

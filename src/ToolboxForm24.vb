@@ -185,7 +185,7 @@ Partial Public Class ToolboxForm24
             Dim writeIndex As Integer = 0
             If results.Count > 0 Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelBridge.DebugLogSink.PrepareRange(_selectedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(_selectedRange, 0)
                 For Each cell As Range In _selectedRange
                     cell.Value = results(writeIndex)
                     writeIndex += 1
@@ -193,7 +193,7 @@ Partial Public Class ToolboxForm24
                     If writeIndex >= results.Count Then Exit For
                 Next
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-                ExcelBridge.DebugLogSink.ShowStatus(ResourceLoader.StringResources.GetString(359534))
+                ExcelTools.ExcelHelper.DebugLogSink.ShowStatus(ResourceLoader.StringResources.GetString(359534))
             End If
             Me.Close()
         Catch ex As Exception

@@ -40,7 +40,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.Intersect(xla.Selection, xla.ActiveSheet.UsedRange)
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelBridge.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
                         rng.NumberFormatLocal = _lastPath
                     End If
                 End If
@@ -53,13 +53,13 @@ Partial Public Class ToolboxForm25
                     rng = xla.ActiveSheet.UsedRange
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelBridge.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
                         rng.NumberFormatLocal = _lastPath
                     End If
                 End If
 
                 If RadioFormatThree.Checked Then
-                    ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                     For Each wks In xla.Worksheets
                         If wks.ProtectContents = True Then
                             MsgBox(CStr(GetStringResource(90580)) & wks.Name & CStr(GetStringResource(551326)), MsgBoxStyle.Information, GetStringResource(3290))
@@ -96,7 +96,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.Intersect(xla.Selection, xla.ActiveSheet.UsedRange)
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelBridge.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
                         For Each cell In rng
                             ApplyRangeFormat(cell, bPercent, baseStr, "")
                         Next
@@ -111,7 +111,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.ActiveSheet.UsedRange
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelBridge.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
                         For Each cell In rng
                             ApplyRangeFormat(cell, bPercent, baseStr, "")
                         Next
@@ -120,7 +120,7 @@ Partial Public Class ToolboxForm25
 
                 If GetRadioFormatThree(Me).Checked Then
                     sheetName = Nothing
-                    ExcelBridge.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                     For Each wks In xla.Worksheets
                         If wks.ProtectContents = True Then
                             MsgBox(CStr(GetStringResource(90580)) & wks.Name & CStr(GetStringResource(551326)), MsgBoxStyle.Information, GetStringResource(3290))
@@ -140,7 +140,7 @@ Partial Public Class ToolboxForm25
 
             xla = Nothing
             Me.Close()
-            ExcelBridge.DebugLogSink.WriteLog(CStr(GetStringResource(551414)))
+            ExcelTools.ExcelHelper.DebugLogSink.WriteLog(CStr(GetStringResource(551414)))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

@@ -18,7 +18,7 @@ Partial Public Class ToolboxForm26
 
     Private Sub HandleFormLoad(sender As Object, ByVal e As System.EventArgs)
 
-        Me.Owner = vc5A9HqKL3F(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Reads the index stored under the same key RefreshTabTitle writes; Val gives 0 for text
         ' without a leading number, so the first tab opens.
         TabControl1.SelectedIndex = CInt(Val(GetLocalizedText(ResourceStrings.StringTable.MNqA3mNKj59(47314))))

@@ -57,7 +57,7 @@ Partial Public Class ToolboxForm26
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationManual
             app.ScreenUpdating = False
             ' Runs before any cell is written.
-            ExcelBridge.DebugLogSink.BackupRange(workRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workRange, 0)
             processed = New List(Of String)()
             target = Nothing
             writeBeside = GetTsFs2(Me).Checked
@@ -111,7 +111,7 @@ Partial Public Class ToolboxForm26
             app.Calculation = CType(calcMode, Microsoft.Office.Interop.Excel.XlCalculation)
             app.ScreenUpdating = True
             app = Nothing
-            ExcelBridge.DebugLogSink.RegisterAction(CStr(BoxInt(47694)))
+            ExcelTools.ExcelHelper.DebugLogSink.RegisterAction(CStr(BoxInt(47694)))
             MsgBox(BoxInt(47714), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             RunInitialization()

@@ -113,7 +113,7 @@ Partial Public Class ToolboxForm29
             cellValue = Nothing
             cellAddress = ""
             shouldFormat = False
-            ExcelBridge.DebugLogSink.Prepare(targetRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.Prepare(targetRange, 0)
 
             For blockIndex As Integer = 0 To blocks.Count - 1
                 block = blocks(blockIndex)

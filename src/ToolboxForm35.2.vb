@@ -103,7 +103,7 @@ Partial Public Class ToolboxForm35
             lastRow = CInt(NewLateBinding.LateGet(Nothing, GetType(Math), ResourceLoader.StringResources.GetString(12918), New Object() {lastRow, CallByName(workRange.Rows(GetRangeCount(workRange.Rows)), ResourceLoader.StringResources.GetString(12928), CallType.Get)}, Nothing, Nothing, Nothing))
             firstRow = CInt(CallByName(workRange.Rows(1), CStr(GetResourceString(12928)), CallType.Get))
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelBridge.DebugLogSink.PrepareRange(workRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(workRange, 0)
             ' When the selection covers every sheet column, a new first column is inserted.
             ' Otherwise it is inserted at the first column of the work range, shifting the
             ' data right.

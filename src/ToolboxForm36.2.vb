@@ -13,7 +13,7 @@ Partial Public Class ToolboxForm36
         Dim frm As Form = Me
         ' An owned form stays above its owner and minimizes with it, so this window stays with the
         ' window returned for it.
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(frm)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(frm)
     End Sub
 
     Private Sub OnFormClosed(sender As Object, e As EventArgs)

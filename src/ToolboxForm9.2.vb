@@ -54,7 +54,7 @@ Partial Public Class ToolboxForm9
     End Sub
 
     Private Sub HandleLinkClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Show(ExcelTools.ExcelHelper.GetOwnerWindow(Me))
+        Me.Show(ExcelTools.ExcelHelper.GetOwnerForm(Me))
     End Sub
 
     ''' <summary>

@@ -1,0 +1,32 @@
+Namespace Global.ExcelTools
+Partial Module ExcelHelper
+
+    ''' <summary>The window a tool window is shown over: the active window when it is another
+    ''' form of this process (the host's), else none.</summary>
+    Public Function GetOwnerForm(ByVal form As Form) As Form
+        Dim owner As Form = Form.ActiveForm
+        If owner Is form Then Return Nothing
+        Return owner
+    End Function
+
+    ''' <summary>The last used row of a sheet; with a column number above 0, the last row of that
+    ''' column holding a value.</summary>
+    Public Function GetLastRow(ByVal sheet As Excel.Worksheet, Optional ByVal column As Integer = 0) As Integer
+        Dim used As Excel.Range = sheet.UsedRange
+        Dim last As Integer = used.Row + used.Rows.Count - 1
+        If column > 0 Then
+            Do While last > 1 AndAlso IsEmptyValue(CType(sheet.Cells(last, column), Excel.Range).Value)
+                last -= 1
+            Loop
+        End If
+        Return last
+    End Function
+
+    ''' <summary>The last used column of a sheet.</summary>
+    Public Function GetLastColumn(ByVal sheet As Excel.Worksheet) As Integer
+        Dim used As Excel.Range = sheet.UsedRange
+        Return used.Column + used.Columns.Count - 1
+    End Function
+
+End Module
+End Namespace
