@@ -13,7 +13,7 @@ Public Class ExcelToolForm4
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ExcelTools.ExcelHelper.ShowInstructions(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click

@@ -11,7 +11,7 @@ Partial Class ExcelToolboxForm12
 
     Private Sub OnHelpClick(ByVal a As Object, ByVal b As EventArgs)
 
-        ExcelTools.ExcelHelper.pRvAoHvrsFH(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
 
     End Sub
 

@@ -6,7 +6,7 @@ Public Class ShapeCountForm
     End Sub
 
     Private Sub T2P_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ExcelTools.ExcelHelper.OpenHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub CD_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click

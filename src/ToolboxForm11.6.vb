@@ -21,7 +21,7 @@ Partial Public Class ToolboxForm11
     End Sub
 
     Private Sub OnSettingsClick(ByVal a As Object, ByVal b As System.EventArgs)
-        ExcelTools.ExcelHelper.pRvAoHvrsFH(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnCloseClick(ByVal a As Object, ByVal b As System.EventArgs)

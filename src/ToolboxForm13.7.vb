@@ -2,7 +2,7 @@ Partial Class ToolboxForm13
     Inherits System.Windows.Forms.Form
 
     Private Sub OnFirstButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ExcelTools.ExcelHelper.HelpDoc(Me)
+        Call ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnSecondButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -22,7 +22,7 @@ Partial Class ToolboxForm13
     End Sub
 
     Private Sub OnFifthButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ExcelTools.ExcelHelper.HelpDoc(Me)
+        Call ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnLinkLabelClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

@@ -313,7 +313,7 @@ Public Class ToolboxForm20
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ExcelTools.ExcelHelper.OpenHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
 End Class

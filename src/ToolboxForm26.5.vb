@@ -125,6 +125,6 @@ Partial Public Class ToolboxForm26
     End Sub
 
     Private Sub OnHelpClick(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.pRvAoHvrsFH(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 End Class

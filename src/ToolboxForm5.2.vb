@@ -72,7 +72,7 @@ Partial Public Class ToolboxForm5
     End Sub
 
     Private Sub OnShowHelpClick(sender As System.Object, e As System.EventArgs)
-        ExcelTools.ExcelHelper.pRvAoHvrsFH(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnCenterFormClick(sender As System.Object, e As System.EventArgs)
@@ -119,6 +119,6 @@ Partial Public Class ToolboxForm5
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As System.Object, e As System.EventArgs)
-        ExcelTools.ExcelHelper.pRvAoHvrsFH(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 End Class

@@ -1,14 +1,6 @@
 Namespace Global.ExcelTools
 Partial Module ExcelHelper
 
-    ''' <summary>The window a tool window is shown over: the active window when it is another
-    ''' form of this process (the host's), else none.</summary>
-    Public Function GetOwnerForm(ByVal form As Form) As Form
-        Dim owner As Form = Form.ActiveForm
-        If owner Is form Then Return Nothing
-        Return owner
-    End Function
-
     ''' <summary>The last used row of a sheet; with a column number above 0, the last row of that
     ''' column holding a value.</summary>
     Public Function GetLastRow(ByVal sheet As Excel.Worksheet, Optional ByVal column As Integer = 0) As Integer
