@@ -14,7 +14,7 @@ Public Class OptionsDialog
         P = Frm
     End Function
     Private Sub OptionsDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = ExcelTools.ExcelHelper.GetOwner(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         InstantiatingCtrl = False
     End Sub
 

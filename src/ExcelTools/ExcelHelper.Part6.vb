@@ -12,14 +12,6 @@ Partial Module ExcelHelper
         ExcelApp.StatusBar = False
     End Sub
 
-    ''' <summary>The last row in use on a sheet: in the given column, or over all columns when it is 0.</summary>
-    Public Function GetLastRow(ByVal sheet As Excel.Worksheet, ByVal column As Integer) As Integer
-        If column = 0 Then
-            Dim used As Excel.Range = sheet.UsedRange
-            Return used.Row + used.Rows.Count - 1
-        End If
-        Return sheet.Cells(sheet.Rows.Count, column).End(Excel.XlDirection.xlUp).Row
-    End Function
 
     ''' <summary>Asks for the files a batch job works on: a folder's files that fit the pattern (its subfolders too
     ''' when asked) or files picked in a dialog. State then holds False when cancelled, else the paths
