@@ -4,7 +4,7 @@ Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New StatusReporter
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
             Call helpForm.Show()
             Exit Sub
@@ -51,7 +51,7 @@ Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11_print_.vb
     Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New StatusReporter
+            Dim helpDialog As New MessageDialog
             helpDialog.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
             helpDialog.Show()
             Exit Sub

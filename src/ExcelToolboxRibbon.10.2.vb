@@ -19,7 +19,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             ' The fallback also reads sender.Image late-bound, so it needs the same kind of sender
             ' as the licensed branch.
             frm.Tag = sender.Image
@@ -32,7 +32,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -43,7 +43,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -54,7 +54,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -65,7 +65,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -76,7 +76,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -87,7 +87,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -98,7 +98,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -116,7 +116,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -133,7 +133,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -144,7 +144,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -155,7 +155,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -166,7 +166,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -177,7 +177,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If
@@ -188,7 +188,7 @@ Public Class ExcelToolboxRibbon
             frm.Tag = sender.Image
             frm.Show()
         Else
-            Dim frm As New ItemForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Image
             frm.Show()
         End If

@@ -15,7 +15,7 @@ Partial Public Class ExcelToolboxRibbon
         ' A negative level opens the registration window instead, with the button's property
         ' value as its tag.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim aa As New ActionForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
+            Dim aa As New MessageDialog With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Show()
             Exit Sub
         End If
@@ -101,7 +101,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim aa As New ResultForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             aa.Show()
         Else
-            Dim s As New ActionForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
+            Dim s As New MessageDialog With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             s.Show()
         End If
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Text = StringLookup.GetString(203598)
             aa.Show()
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -124,7 +124,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Text = StringLookup.GetString(203616)
             aa.Show()
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -137,7 +137,7 @@ Partial Public Class ExcelToolboxRibbon
             LBxh(aa.Frame2, True)
             aa.Show()
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -149,7 +149,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             aa.Show()
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             aa.Show()
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -177,7 +177,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(214382), MsgBoxStyle.Critical, StringLookup.GetString(652))
             End If
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -192,7 +192,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(214382), MsgBoxStyle.Critical, StringLookup.GetString(652))
             End If
         Else
-            Dim s As New ActionForm
+            Dim s As New MessageDialog
             s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
             s.Show()
         End If
@@ -211,7 +211,7 @@ Partial Public Class ExcelToolboxRibbon
                 f.ShowDialog()
             End If
         Else
-            Dim s As New ActionForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
+            Dim s As New MessageDialog With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
             s.Show()
         End If
     End Sub

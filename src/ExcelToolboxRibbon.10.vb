@@ -97,7 +97,7 @@ Partial Public Class ExcelToolboxRibbon
         Else
             ' Tag takes a property of the clicked ribbon control, read by name, so the form can
             ' tell which button opened it.
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -107,7 +107,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim dx As New NoteForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -118,7 +118,7 @@ Partial Public Class ExcelToolboxRibbon
             dx.Text = StringLookup.GetString(234358)
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -130,7 +130,7 @@ Partial Public Class ExcelToolboxRibbon
             dx.Text = StringLookup.GetString(234376)
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -143,7 +143,7 @@ Partial Public Class ExcelToolboxRibbon
             dx.PictureBox1.Visible = True
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -154,7 +154,7 @@ Partial Public Class ExcelToolboxRibbon
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -164,7 +164,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim dx As New ReportForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         Else
-            Dim dx As New ContentForm
+            Dim dx As New MessageDialog
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
         End If
@@ -181,7 +181,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
             End If
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
@@ -196,7 +196,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
             End If
         Else
-            Dim dx As New ContentForm
+            Dim dx As New MessageDialog
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
         End If
@@ -214,7 +214,7 @@ Partial Public Class ExcelToolboxRibbon
                 dlg.ShowDialog()
             End If
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub

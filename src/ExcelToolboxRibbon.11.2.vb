@@ -24,7 +24,7 @@ Public Class ExcelToolboxRibbon
         Else
             ' The fallback window receives the same Tag value the tool window would have
             ' received, so both branches hand over identical data.
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -37,7 +37,7 @@ Public Class ExcelToolboxRibbon
             ' Assigning Tag after construction has the same effect as the object initializer
             ' used in other handlers. In both forms Tag is set before Show, so the form can
             ' read it from its Load event onward.
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -52,7 +52,7 @@ Public Class ExcelToolboxRibbon
             Dim detail As New DetailForm3 With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             detail.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -63,7 +63,7 @@ Public Class ExcelToolboxRibbon
             wordForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             wordForm.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -74,7 +74,7 @@ Public Class ExcelToolboxRibbon
             table.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             table.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -85,7 +85,7 @@ Public Class ExcelToolboxRibbon
             chart.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             chart.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -95,7 +95,7 @@ Public Class ExcelToolboxRibbon
             Dim filter As New FilterForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             filter.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -107,7 +107,7 @@ Public Class ExcelToolboxRibbon
             export.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             export.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -118,7 +118,7 @@ Public Class ExcelToolboxRibbon
             Dim print As New PrintForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             print.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -129,7 +129,7 @@ Public Class ExcelToolboxRibbon
             Dim search As New SearchForm2 With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             search.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -140,7 +140,7 @@ Public Class ExcelToolboxRibbon
             regexForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             regexForm.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -152,7 +152,7 @@ Public Class ExcelToolboxRibbon
             sort.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             sort.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -163,7 +163,7 @@ Public Class ExcelToolboxRibbon
             Dim options As New OptionForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             options.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -174,7 +174,7 @@ Public Class ExcelToolboxRibbon
             valueDialog.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             valueDialog.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If
@@ -185,7 +185,7 @@ Public Class ExcelToolboxRibbon
             Dim help As New HelpForm2 With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             help.Show()
         Else
-            Dim infoForm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()
         End If
     End Sub
@@ -196,7 +196,7 @@ Public Class ExcelToolboxRibbon
             import.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             import.Show()
         Else
-            Dim infoForm As New ItemForm()
+            Dim infoForm As New MessageDialog()
             infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
             infoForm.Show()
         End If

@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ShowWorkbookDialog(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' A negative result opens the fallback form instead of the tool.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As New ActionForm()
+            Dim x As New MessageDialog()
             x.Tag = b.Tag
             x.Show()
             Exit Sub
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxRibbon
             x.Tag = b.Tag
             x.Show()
         Else
-            Dim c As New ActionForm()
+            Dim c As New MessageDialog()
             c.Tag = b.Tag
             c.Show()
         End If
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub RoundSelectedCells(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SrButton.Click
         Dim c As Microsoft.Office.Interop.Excel.Range
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As New ActionForm()
+            Dim x As New MessageDialog()
             x.Tag = b.Tag
             x.Show()
             Exit Sub

@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxRibbon
         ' Below this feature level, the button opens the info window with the same Tag instead of
         ' the tool.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New ContentForm
+            Dim content As New MessageDialog
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ApplyNumberFormatClick(sender As Object, e As RibbonControlEventArgs) Handles FourthButton2.Click
         Dim cell As Microsoft.Office.Interop.Excel.Range
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New ContentForm
+            Dim content As New MessageDialog
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
@@ -165,7 +165,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowDetailClick(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New ContentForm
+            Dim content As New MessageDialog
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
@@ -177,7 +177,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowSelectionClick(sender As Object, e As RibbonControlEventArgs) Handles SecondButton2.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New ContentForm
+            Dim content As New MessageDialog
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
@@ -188,7 +188,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowSummaryClick(sender As Object, e As RibbonControlEventArgs) Handles FirstButton2.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New ContentForm
+            Dim content As New MessageDialog
             content.Tag = sender.Tag
             content.Show()
             Exit Sub
@@ -200,7 +200,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowListClick(sender As Object, e As RibbonControlEventArgs) Handles FifthButton2.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New ContentForm With {.Tag = sender.Tag}
+            Dim content As New MessageDialog With {.Tag = sender.Tag}
             content.Show()
             Exit Sub
         End If

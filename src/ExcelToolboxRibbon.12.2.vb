@@ -16,7 +16,7 @@ Public Class ExcelToolboxRibbon
             ' Modal: the ribbon waits until the form closes.
             form.ShowDialog()
         Else
-            Dim aa As New ItemForm
+            Dim aa As New MessageDialog
             aa.Tag = sender.Image
             aa.ShowDialog()
         End If
@@ -29,7 +29,7 @@ Public Class ExcelToolboxRibbon
             SetFormIcon(form, sender.Image)
             form.Show()
         Else
-            Dim aa As New ItemForm
+            Dim aa As New MessageDialog
             SetFormIcon(aa, sender.Image)
             aa.Show()
         End If
@@ -143,7 +143,7 @@ Public Class ExcelToolboxRibbon
                 ExcelTools.ExcelHelper.MsgErr()
             End Try
         Else
-            Dim aa As New ItemForm
+            Dim aa As New MessageDialog
             aa.Tag = sender.Image
             aa.ShowDialog()
         End If
@@ -156,7 +156,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = sender.Image
             form.Show()
         Else
-            Dim aa As New ItemForm
+            Dim aa As New MessageDialog
             SetFormIcon(aa, sender.Image)
             aa.Show()
         End If

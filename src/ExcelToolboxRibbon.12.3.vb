@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
             End Try
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             ' The button's Tag goes to the notice window so it knows which button was pressed.
             RA.Tag = b.Tag
             RA.Show()
@@ -85,7 +85,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.ShowContent()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.AddContent()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -105,7 +105,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.QuickAction()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -117,7 +117,7 @@ Partial Public Class ExcelToolboxRibbon
             RAr.Tag = b.Tag
             RAr.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -129,7 +129,7 @@ Partial Public Class ExcelToolboxRibbon
             O.Tag = b.Tag
             O.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolboxRibbon
             P.Tag = b.Tag
             P.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -160,7 +160,7 @@ Partial Public Class ExcelToolboxRibbon
             Har.Tag = b.Tag
             Har.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -172,7 +172,7 @@ Partial Public Class ExcelToolboxRibbon
             xlxlx.Tag = b.Tag
             xlxlx.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -190,7 +190,7 @@ Partial Public Class ExcelToolboxRibbon
                 NOPD.Show()
             End If
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -206,7 +206,7 @@ Partial Public Class ExcelToolboxRibbon
                 O.Show()
             End If
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -222,7 +222,7 @@ Partial Public Class ExcelToolboxRibbon
                 VBAMan.Show()
             End If
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If

@@ -12,7 +12,7 @@ Partial Public Class ExcelToolboxRibbon
         ' A negative result means the feature is not allowed; the information form gets the
         ' button's Tag instead.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
             Exit Sub
@@ -86,7 +86,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunGJyeStep()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunBQStep()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -106,7 +106,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunDJStep()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxRibbon
             optionsForm.Tag = sender.Tag
             optionsForm.Show()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -131,7 +131,7 @@ Partial Public Class ExcelToolboxRibbon
             detailForm.Tag = sender.Tag
             detailForm.Show()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -151,7 +151,7 @@ Partial Public Class ExcelToolboxRibbon
             toggleStateForm.Tag = sender.Tag
             toggleStateForm.Show()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -164,7 +164,7 @@ Partial Public Class ExcelToolboxRibbon
             helpForm.Tag = sender.Tag
             helpForm.Show()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolboxRibbon
             processForm.Tag = sender.Tag
             processForm.Show()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -188,7 +188,7 @@ Partial Public Class ExcelToolboxRibbon
             exportForm.Tag = sender.Tag
             exportForm.Show()
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -208,7 +208,7 @@ Partial Public Class ExcelToolboxRibbon
                 logForm.Show()
             End If
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If
@@ -225,7 +225,7 @@ Partial Public Class ExcelToolboxRibbon
                 previewForm.Show()
             End If
         Else
-            Dim contentForm As New ContentForm
+            Dim contentForm As New MessageDialog
             contentForm.Tag = sender.Tag
             contentForm.Show()
         End If

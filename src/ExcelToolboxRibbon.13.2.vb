@@ -16,7 +16,7 @@ Partial Public Class ExcelToolboxRibbon
         ' A negative result from CheckLicense(17) counts as a failed licence, while zero or above
         ' lets the handler go on. The button's Tag is carried into the information form.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f3 As New ActionForm With {.Tag = b.Tag}
+            Dim f3 As New MessageDialog With {.Tag = b.Tag}
             f3.Show()
             Exit Sub
         End If
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnTextEntryClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f2 As New ActionForm() With {.Tag = b.Tag}
+            Dim f2 As New MessageDialog() With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnListButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles QuinaryButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f2 As New ActionForm With {.Tag = b.Tag}
+            Dim f2 As New MessageDialog With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
@@ -61,7 +61,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnMessageButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
@@ -71,7 +71,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnDetailButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
@@ -91,7 +91,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnSetupButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PrimarySplitButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
@@ -108,7 +108,7 @@ Partial Public Class ExcelToolboxRibbon
         Dim f As String
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f2 As New ActionForm With {.Tag = b.Tag}
+            Dim f2 As New MessageDialog With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnSetupDialogClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles OctonaryButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f2 As New ActionForm With {.Tag = b.Tag}
+            Dim f2 As New MessageDialog With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
@@ -153,7 +153,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnRefreshButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SeptenaryButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f2 As New ActionForm With {.Tag = b.Tag}
+            Dim f2 As New MessageDialog With {.Tag = b.Tag}
             f2.Show()
             Exit Sub
         End If
@@ -168,7 +168,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnConfigButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
@@ -178,7 +178,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnMailSetupClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
@@ -188,7 +188,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnPreviewButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If
@@ -198,7 +198,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnMailButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ActionForm With {.Tag = b.Tag}
+            Dim f As New MessageDialog With {.Tag = b.Tag}
             f.Show()
             Exit Sub
         End If

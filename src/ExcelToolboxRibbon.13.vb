@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxRibbon
         ' Every handler starts with this guard. A negative W2reNeoG2iL(17) shows ContentForm in
         ' place of the tool and stops, so nothing below runs.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             ' The notice form gets the button's Tag, the same value the tool form would have
             ' received.
             tipForm.Tag = sender.Tag
@@ -35,7 +35,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OpenEditForm(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowTaggedForm(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -62,7 +62,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub LBset_Click(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowConfigForm(sender As Object, e As RibbonControlEventArgs) Handles MBTY.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -86,7 +86,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowInfoPanel(sender As Object, e As RibbonControlEventArgs) Handles ButtonSeven.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -106,7 +106,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowReportPanel(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -122,7 +122,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' </summary>
     Private Sub ApplyTextSetting(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -151,7 +151,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub Filter02_zz_Click(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -166,7 +166,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ResetTextSetting(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -183,7 +183,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowPromptForm(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -195,7 +195,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowMailSetup(sender As Object, e As RibbonControlEventArgs) Handles YJSZ.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub
@@ -207,7 +207,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ZJ_Click(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New ContentForm
+            Dim tipForm As New MessageDialog
             tipForm.Tag = sender.Tag
             tipForm.Show()
             Exit Sub

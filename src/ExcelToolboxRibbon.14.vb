@@ -15,7 +15,7 @@ Partial Public Class ExcelToolboxRibbon
             ' window.
             mail.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -26,7 +26,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim mail As New PTMail With {.Tag = sender.Tag}
             mail.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxRibbon
             bg.Tag = sender.Tag
             bg.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxRibbon
             result.Tag = sender.Tag
             result.Show()
         Else
-            Dim bg1 As New ContentForm With {.Tag = sender.Tag}
+            Dim bg1 As New MessageDialog With {.Tag = sender.Tag}
             bg1.Show()
         End If
     End Sub
@@ -105,7 +105,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim panel As New ItemPanel With {.Tag = sender.Tag}
             panel.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringResources.StringLookup.T6heubNnbQ4(245714), MsgBoxStyle.Critical, StringResources.StringLookup.T6heubNnbQ4(1158))
             End If
         Else
-            Dim bg1 As New ContentForm With {.Tag = sender.Tag}
+            Dim bg1 As New MessageDialog With {.Tag = sender.Tag}
             bg1.Show()
         End If
     End Sub
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxRibbon
             input.Tag = sender.Tag
             input.Show()
         Else
-            Dim bg1 As New ContentForm With {.Tag = sender.Tag}
+            Dim bg1 As New MessageDialog With {.Tag = sender.Tag}
             bg1.Show()
         End If
     End Sub
@@ -151,7 +151,7 @@ Partial Public Class ExcelToolboxRibbon
         Else
             ' Here the Tag is read through CallByName using a property name from the string table.
             ' If sender has no member of that name, the call throws at run time.
-            Dim bg1 As New ContentForm With {.Tag = CallByName(sender, StringResources.StringLookup.T6heubNnbQ4(8434), CallType.Get)}
+            Dim bg1 As New MessageDialog With {.Tag = CallByName(sender, StringResources.StringLookup.T6heubNnbQ4(8434), CallType.Get)}
             bg1.Show()
         End If
     End Sub
@@ -162,7 +162,7 @@ Partial Public Class ExcelToolboxRibbon
             job.Tag = sender.Tag
             job.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -174,7 +174,7 @@ Partial Public Class ExcelToolboxRibbon
             preview.Tag = sender.Tag
             preview.Show()
         Else
-            Dim bg1 As New ContentForm With {.Tag = sender.Tag}
+            Dim bg1 As New MessageDialog With {.Tag = sender.Tag}
             bg1.Show()
         End If
     End Sub
@@ -184,7 +184,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim message As New MessageForm With {.Tag = sender.Tag}
             message.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -196,7 +196,7 @@ Partial Public Class ExcelToolboxRibbon
             zf.Tag = sender.Tag
             zf.Show()
         Else
-            Dim bg1 As New ContentForm()
+            Dim bg1 As New MessageDialog()
             bg1.Tag = sender.Tag
             bg1.Show()
         End If
@@ -207,7 +207,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim notice As New NoticeForm With {.Tag = sender.Tag}
             notice.Show()
         Else
-            Dim bg1 As New ContentForm With {.Tag = sender.Tag}
+            Dim bg1 As New MessageDialog With {.Tag = sender.Tag}
             bg1.Show()
         End If
     End Sub

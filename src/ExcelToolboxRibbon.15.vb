@@ -14,7 +14,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Show()
         Else
             ' The help window gets the same Tag as the tool would have.
-            Dim ZWSCDBGS2OPFGS As New ContentForm
+            Dim ZWSCDBGS2OPFGS As New MessageDialog
             ZWSCDBGS2OPFGS.Tag = sender.Tag
             ZWSCDBGS2OPFGS.Show()
         End If
@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxRibbon
                     Exit Sub
                 End If
             Else
-                Dim ZWSCDBGS2OPFGS As New ContentForm
+                Dim ZWSCDBGS2OPFGS As New MessageDialog
                 ZWSCDBGS2OPFGS.Tag = sender.Tag
                 ZWSCDBGS2OPFGS.Show()
             End If
@@ -57,7 +57,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -81,7 +81,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -105,7 +105,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -123,7 +123,7 @@ Partial Public Class ExcelToolboxRibbon
                 Exit Sub
             End If
         Else
-            Dim ZWSCDBGS2OPFGS As New ContentForm
+            Dim ZWSCDBGS2OPFGS As New MessageDialog
             ZWSCDBGS2OPFGS.Tag = sender.Tag
             ZWSCDBGS2OPFGS.Show()
         End If
@@ -142,7 +142,7 @@ Partial Public Class ExcelToolboxRibbon
                 Exit Sub
             End If
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -154,7 +154,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -166,7 +166,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -178,7 +178,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -190,7 +190,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -202,7 +202,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -214,7 +214,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If

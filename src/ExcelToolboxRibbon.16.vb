@@ -25,7 +25,7 @@ Public Class ExcelToolboxRibbon
         Else
             ' The fallback gets the same Tag value as the tool form would have, so it still knows
             ' which button was clicked.
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -37,7 +37,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -49,7 +49,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -61,7 +61,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -73,7 +73,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -85,7 +85,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -109,7 +109,7 @@ Public Class ExcelToolboxRibbon
                 MsgBox(StringResources.StringLookup.T6heubNnbQ4(319370), MsgBoxStyle.Information, StringResources.StringLookup.T6heubNnbQ4(1158))
             End If
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -121,7 +121,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -133,7 +133,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -145,7 +145,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -157,7 +157,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -169,7 +169,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -181,7 +181,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -193,7 +193,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -205,7 +205,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If
@@ -217,7 +217,7 @@ Public Class ExcelToolboxRibbon
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
-            Dim form As New ContentForm
+            Dim form As New MessageDialog
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         End If

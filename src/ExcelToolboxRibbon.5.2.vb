@@ -25,7 +25,7 @@ Public Class ExcelToolboxRibbon
             toolFrm.OwnerRibbon = Me
             toolFrm.Show()
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Tag = sender.Tag
             itemFrm.Show()
         End If
@@ -37,7 +37,7 @@ Public Class ExcelToolboxRibbon
             aboutFrm.Tag = sender.Tag
             aboutFrm.Show()
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Show()
         End If
     End Sub
@@ -48,7 +48,7 @@ Public Class ExcelToolboxRibbon
             dialogFrm.Tag = sender.Tag
             dialogFrm.Show()
         Else
-            Dim itemFrm As New ItemForm With {.Tag = sender.Tag}
+            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
             itemFrm.Show()
         End If
     End Sub
@@ -58,7 +58,7 @@ Public Class ExcelToolboxRibbon
             Dim reportFrm As New ReportForm3 With {.Tag = sender.Tag}
             reportFrm.Show()
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Tag = sender.Tag
             itemFrm.Show()
         End If
@@ -72,7 +72,7 @@ Public Class ExcelToolboxRibbon
 
         ' A negative feature check shows ItemForm and leaves the sheet untouched.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemFrm As New ItemForm With {.Tag = sender.Tag}
+            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
             itemFrm.Show()
             Exit Sub
         End If
@@ -149,7 +149,7 @@ Public Class ExcelToolboxRibbon
             Dim noticeFrm As New NoticeForm With {.Tag = sender.Tag}
             noticeFrm.Show()
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Tag = sender.Tag
             itemFrm.Show()
         End If

@@ -85,7 +85,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, Msgex)
             End Try
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxRibbon
             xx.Tag = sender.Tag
             xx.Show()
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If
@@ -108,7 +108,7 @@ Partial Public Class ExcelToolboxRibbon
             a.Text = ""
             a.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
@@ -120,7 +120,7 @@ Partial Public Class ExcelToolboxRibbon
             a.Text = ""
             a.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
@@ -134,7 +134,7 @@ Partial Public Class ExcelToolboxRibbon
             xx.Frame2.Visible = True
             xx.Show()
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If
@@ -147,7 +147,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Tag = sender.Tag
             aa.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
@@ -158,7 +158,7 @@ Partial Public Class ExcelToolboxRibbon
             aa.Tag = sender.Tag
             aa.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
@@ -175,7 +175,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox("未打开任何工作表!", MsgBoxStyle.Critical, Msgex)
             End If
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If
@@ -191,7 +191,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox("未打开任何工作表!", MsgBoxStyle.Critical, Msgex)
             End If
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If

@@ -9,7 +9,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim xg = New PreviewForm3() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             xg.Show()
         End If
     End Sub
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, ResourceStrings.Messages.GetString(572))
             End Try
         Else
-            Dim xg As New ItemForm()
+            Dim xg As New MessageDialog()
             SetFormTag(xg, sender.Tag)
             xg.Show()
         End If
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunDefaultTool()
         Else
-            Dim xg As New ItemForm()
+            Dim xg As New MessageDialog()
             SetFormTag(xg, sender.Tag)
             xg.Show()
         End If
@@ -113,7 +113,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunSecondaryTool()
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         End If
     End Sub
@@ -124,7 +124,7 @@ Partial Public Class ExcelToolboxRibbon
             SetFormTag(xg, sender.Tag)
             ShowToolForm(xg)
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         End If
     End Sub
@@ -133,7 +133,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             RunTertiaryTool()
         Else
-            Dim 窗体 As New ItemForm()
+            Dim 窗体 As New MessageDialog()
             SetFormTag(窗体, sender.Tag)
             ShowToolForm(窗体)
         End If
@@ -144,7 +144,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim xg = New InfoForm2() With {.Tag = sender.Tag}
             xg.Show()
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         End If
     End Sub
@@ -162,7 +162,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim xg = New TaggedPanel() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         End If
     End Sub
@@ -172,7 +172,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim xg = New SummaryForm3() With {.Tag = sender.Tag}
             xg.Show()
         Else
-            Dim xg As New ItemForm()
+            Dim xg As New MessageDialog()
             SetFormTag(xg, sender.Tag)
             xg.Show()
         End If
@@ -183,7 +183,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim xg = New ConfigForm() With {.Tag = sender.Tag}
             ShowToolForm(xg)
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             xg.Show()
         End If
     End Sub
@@ -194,7 +194,7 @@ Partial Public Class ExcelToolboxRibbon
             SetFormTag(xg, sender.Tag)
             ShowToolForm(xg)
         Else
-            Dim xg As New ItemForm()
+            Dim xg As New MessageDialog()
             SetFormTag(xg, sender.Tag)
             ShowToolForm(xg)
         End If
@@ -210,7 +210,7 @@ Partial Public Class ExcelToolboxRibbon
                 xg.ShowDialog()
             End If
         Else
-            Dim xg = New ItemForm() With {.Tag = sender.Tag}
+            Dim xg = New MessageDialog() With {.Tag = sender.Tag}
             xg.Show()
         End If
     End Sub

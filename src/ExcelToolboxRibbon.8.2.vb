@@ -11,7 +11,7 @@ Partial Public Class ExcelToolboxRibbon
         ' A negative result means the feature is unavailable. The registration window gets the
         ' button's Tag so it can tell which button was pressed.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
         ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' </summary>
     Private Sub ShowTaggedForm(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
         ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
@@ -54,7 +54,7 @@ Partial Public Class ExcelToolboxRibbon
             ' control on a form that is not yet visible.
             CType(GetFocusTarget(panel), System.Windows.Forms.Control).Focus()
         Else
-            Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()
         End If
     End Sub
@@ -64,7 +64,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim optionsDialog As New OptionsForm3() With {.Tag = sender.Tag}
             optionsDialog.Show()
         Else
-            Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()
         End If
     End Sub
@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim summaryDialog As New SummaryForm2() With {.Tag = sender.Tag}
             summaryDialog.Show()
         Else
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
         End If
@@ -86,7 +86,7 @@ Partial Public Class ExcelToolboxRibbon
             importDialog.Tag = sender.Tag
             importDialog.Show()
         Else
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
         End If
@@ -98,7 +98,7 @@ Partial Public Class ExcelToolboxRibbon
     ''' </summary>
     Private Sub ShowSetupPrompt(sender As Object, e As RibbonControlEventArgs) Handles ClearButton2.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
         ElseIf AppHost.ActionHelper.IsConfigured AndAlso Not CanOpenSetup() Then
@@ -116,7 +116,7 @@ Partial Public Class ExcelToolboxRibbon
             picker.Tag = sender.Tag
             picker.Show()
         Else
-            Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()
         End If
     End Sub
@@ -129,7 +129,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub ExportSelectionToSheet(sender As Object, e As RibbonControlEventArgs)
         Dim value As String
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
             Exit Sub
@@ -158,7 +158,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowSheetPickerForWorkbook(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()
         ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
             Dim picker As New SheetPicker()
@@ -170,7 +170,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub RefreshScreenAndReport(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim itemDialog As New ItemForm()
+            Dim itemDialog As New MessageDialog()
             itemDialog.Tag = sender.Tag
             itemDialog.Show()
         ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
@@ -191,7 +191,7 @@ Partial Public Class ExcelToolboxRibbon
             logDialog.Tag = sender.Tag
             logDialog.Show()
         Else
-            Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()
         End If
     End Sub
@@ -201,7 +201,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim mailDialog As New MailSetup() With {.Tag = sender.Tag}
             mailDialog.Show()
         Else
-            Dim itemDialog As New ItemForm() With {.Tag = sender.Tag}
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()
         End If
     End Sub

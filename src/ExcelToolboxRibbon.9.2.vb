@@ -12,7 +12,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim CreatHB As New ItemPanel With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(CreatHB)
         Else
-            Dim CreatH As New ItemForm With {.Tag = a.Tag}
+            Dim CreatH As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(CreatH)
         End If
     End Sub
@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim FM As New PTMail With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(FM)
         Else
-            Dim CreatH As New ItemForm With {.Tag = a.Tag}
+            Dim CreatH As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(CreatH)
         End If
     End Sub
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim FM As New PTMail With {.Tag = a.Tag}
             FM.Show()
         Else
-            Dim aFM As New ItemForm With {.Tag = a.Tag}
+            Dim aFM As New MessageDialog With {.Tag = a.Tag}
             aFM.Show()
         End If
     End Sub
@@ -42,7 +42,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim A1 As New ReportForm2 With {.Tag = a.Tag}
             A1.Show()
         Else
-            Dim FM As New ItemForm With {.Tag = a.Tag}
+            Dim FM As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(FM)
         End If
     End Sub
@@ -109,9 +109,9 @@ Partial Public Class ExcelToolboxRibbon
 
             SF.Show()
         Else
-            Dim ShtCZ As ItemForm = Nothing
+            Dim ShtCZ As MessageDialog = Nothing
 
-            ShtCZ = New ItemForm With {.Tag = a.Tag}
+            ShtCZ = New MessageDialog With {.Tag = a.Tag}
 
 
             ShtCZ.Show()
@@ -123,7 +123,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim FM As New ProgressForm With {.Tag = a.Tag}
             FM.Show()
         Else
-            Dim CreatH As New ItemForm With {.Tag = a.Tag}
+            Dim CreatH As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(CreatH)
         End If
     End Sub
@@ -149,7 +149,7 @@ Partial Public Class ExcelToolboxRibbon
                 SQLDB.Show()
             End If
         Else
-            Dim CreatH As New ItemForm With {.Tag = a.Tag}
+            Dim CreatH As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(CreatH)
         End If
     End Sub
@@ -160,7 +160,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim JL As New OptionsForm With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(JL)
         Else
-            Dim aFM As New ItemForm With {.Tag = a.Tag}
+            Dim aFM As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(aFM)
         End If
 
@@ -171,7 +171,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim DX = New SearchForm With {.Tag = a.Tag}
             DX.Show()
         Else
-            Dim Y9 = New ItemForm With {.Tag = a.Label}
+            Dim Y9 = New MessageDialog With {.Tag = a.Label}
             Y9.Show()
         End If
     End Sub
@@ -182,8 +182,8 @@ Partial Public Class ExcelToolboxRibbon
             SRKD = New TaskPanel With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(SRKD)
         Else
-            Dim OK As ItemForm = Nothing
-            OK = New ItemForm With {.Tag = a.Tag}
+            Dim OK As MessageDialog = Nothing
+            OK = New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(OK)
         End If
     End Sub
@@ -194,7 +194,7 @@ Partial Public Class ExcelToolboxRibbon
 
             Globals.ThisAddIn.AddForm(DX)
         Else
-            Dim CS As New ItemForm With {.Tag = a.Tag}
+            Dim CS As New MessageDialog With {.Tag = a.Tag}
 
 
             CS.Show()
@@ -207,8 +207,8 @@ Partial Public Class ExcelToolboxRibbon
             MyInputBox = New InputForm With {.Tag = a.Tag}
             MyInputBox.Show()
         Else
-            Dim Rc As ItemForm = Nothing
-            Rc = New ItemForm With {.Tag = a.Tag}
+            Dim Rc As MessageDialog = Nothing
+            Rc = New MessageDialog With {.Tag = a.Tag}
             Rc.Show()
         End If
     End Sub
@@ -220,7 +220,7 @@ Partial Public Class ExcelToolboxRibbon
 
             FM.Show()
         Else
-            Dim BT As New ItemForm With {.Tag = a.Tag}
+            Dim BT As New MessageDialog With {.Tag = a.Tag}
             Globals.ThisAddIn.AddForm(BT)
         End If
 

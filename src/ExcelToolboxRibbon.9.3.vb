@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim EF As New PreviewForm3 : EF.Tag = b.Tag : EF.T = Me : EF.Show()
         Else
-            Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
+            Dim JX As New MessageDialog : JX.Tag = b.Tag : JX.Show()
         End If
     End Sub
 
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim A As New About : A.Tag = b.Tag : A.Show()
         Else
             ' Unlike the other fallbacks, this ActionForm is not given the button's Tag.
-            Dim JX As New ActionForm : JX.Show()
+            Dim JX As New MessageDialog : JX.Show()
         End If
     End Sub
 
@@ -40,13 +40,13 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim SF As New SettingsForm : SF.Tag = b.Tag : SF.Show()
         Else
-            Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
+            Dim JX As New MessageDialog : JX.Tag = b.Tag : JX.Show()
         End If
     End Sub
 
     Private Sub OnOpenReportButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles OptionButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
+            Dim JX As New MessageDialog : JX.Tag = b.Tag : JX.Show()
         Else
             Dim RF As New ReportForm : RF.Tag = b.Tag : RF.Show()
         End If
@@ -55,7 +55,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub CreateFrozenHeaderSheet(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
+            Dim JX As New MessageDialog : JX.Tag = b.Tag : JX.Show()
             Return
         End If
 
@@ -121,7 +121,7 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnOpenViewerButtonClick(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim JX As New ActionForm : JX.Tag = b.Tag : JX.Show()
+            Dim JX As New MessageDialog : JX.Tag = b.Tag : JX.Show()
         Else
             Dim VF As New ViewerForm : VF.Tag = b.Tag : VF.Show()
         End If

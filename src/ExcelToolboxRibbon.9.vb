@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxRibbon
 
         ' A negative feature level shows ContentForm in place of the tool window and stops here.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm0 As New ContentForm
+            Dim fm0 As New MessageDialog
             fm0.Show()
             Exit Sub
         End If
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnInfoButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm0 As New ContentForm
+            Dim fm0 As New MessageDialog
             fm0.Tag = sender.tag
             fm0.Show()
             Exit Sub
@@ -54,7 +54,7 @@ Partial Public Class ExcelToolboxRibbon
 
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm0 As New ContentForm
+            Dim fm0 As New MessageDialog
             fm0.Tag = sender.tag
             fm0.ShowDialog()
             Exit Sub
@@ -67,7 +67,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnHelpButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles ButtonFour.Click
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm0 As New ContentForm
+            Dim fm0 As New MessageDialog
             fm0.Tag = sender.tag
             fm0.Show()
             Exit Sub
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxRibbon
 
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm As New ContentForm
+            Dim fm As New MessageDialog
             fm.Tag = sender.tag
             fm.Show()
             Exit Sub
@@ -166,7 +166,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 超级合并单元格.Click
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm22 As New ContentForm
+            Dim fm22 As New MessageDialog
             fm22.Tag = sender.tag
             fm22.ShowDialog()
             Exit Sub

@@ -9,7 +9,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim frm As New TagHolderForm With {.Tag = sender.Tag}
             frm.Show()
         Else
-            Dim info As New ContentForm With {.Tag = sender.Tag}
+            Dim info As New MessageDialog With {.Tag = sender.Tag}
             info.Show()
         End If
 
@@ -20,7 +20,7 @@ Partial Public Class ExcelToolboxRibbon
 
         ' Unlicensed users only see the information window, before any workbook access.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim info As New ContentForm With {.Tag = sender.Tag}
+            Dim info As New MessageDialog With {.Tag = sender.Tag}
             info.Show()
             Exit Sub
         End If
@@ -137,7 +137,7 @@ Partial Public Class ExcelToolboxRibbon
             frm.Tag = sender.Tag
             frm.Show()
         Else
-            Dim info As New ContentForm With {.Tag = sender.Tag}
+            Dim info As New MessageDialog With {.Tag = sender.Tag}
             info.Show()
         End If
 
@@ -150,7 +150,7 @@ Partial Public Class ExcelToolboxRibbon
             frm.Tag = sender.Tag
             frm.Show()
         Else
-            Dim info As New ContentForm
+            Dim info As New MessageDialog
             info.Tag = sender.Tag
             info.Show()
         End If
@@ -163,7 +163,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim frm As New HASHform With {.Tag = sender.Tag}
             frm.Show()
         Else
-            Dim info As New ContentForm With {.Tag = sender.Tag}
+            Dim info As New MessageDialog With {.Tag = sender.Tag}
             info.Show()
         End If
 

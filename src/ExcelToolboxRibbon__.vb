@@ -19,7 +19,7 @@ Partial Public Class ExcelToolboxRibbon
                 registerFrm.ShowDialog()
             End If
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Tag = CallByName(sender, CStr(BoxRibbonPosition(63412)), CallType.Get)
             itemFrm.Show()
         End If
@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, ResourceStrings.Messages.nhor3BWZG7d(572))
             End Try
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)
             itemFrm.Show()
         End If
@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxRibbon
             previewFrm.Ribbon = Me
             previewFrm.Show()
         Else
-            Dim itemFrm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
+            Dim itemFrm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
             itemFrm.Show()
         End If
     End Sub
@@ -63,7 +63,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim detailFrm As New DetailForm With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
             detailFrm.Show()
         Else
-            Dim itemFrm As New ItemForm With {.Tag = CallByName(sender, CStr(BoxRibbonPosition(63412)), CallType.Get)}
+            Dim itemFrm As New MessageDialog With {.Tag = CallByName(sender, CStr(BoxRibbonPosition(63412)), CallType.Get)}
             itemFrm.Show()
         End If
     End Sub
@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxRibbon
             listFrm.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)
             listFrm.Show()
         Else
-            Dim itemFrm As New ItemForm With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
+            Dim itemFrm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.nhor3BWZG7d(63412), CallType.Get)}
             itemFrm.Show()
         End If
     End Sub
@@ -230,7 +230,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, BoxRibbonPosition(572))
             End Try
         Else
-            Dim itemFrm As New ItemForm
+            Dim itemFrm As New MessageDialog
             itemFrm.Tag = CallByName(sender, CStr(BoxRibbonPosition(63412)), CallType.Get)
             itemFrm.Show()
         End If

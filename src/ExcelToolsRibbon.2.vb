@@ -12,7 +12,7 @@ Partial Public Class ExcelToolsRibbon
             Dim aboutForm As New About
             aboutForm.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -20,7 +20,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ApplyTagAndShowDialog(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
             Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class ExcelToolsRibbon
         Dim excelApp As Excel.Application
         Dim allCells As Excel.Range
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            panel = New TagForm
+            panel = New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
             Exit Sub
@@ -120,7 +120,7 @@ Partial Public Class ExcelToolsRibbon
             Dim settings As New SettingsForm
             settings.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -131,7 +131,7 @@ Partial Public Class ExcelToolsRibbon
             Dim help As New HelpForm2
             help.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -142,7 +142,7 @@ Partial Public Class ExcelToolsRibbon
             Dim export As New ExportForm
             export.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -153,7 +153,7 @@ Partial Public Class ExcelToolsRibbon
             Dim search As New SearchForm
             search.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -164,7 +164,7 @@ Partial Public Class ExcelToolsRibbon
             Dim format As New FormatForm2
             format.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -175,7 +175,7 @@ Partial Public Class ExcelToolsRibbon
             Dim sort As New SortForm2
             sort.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -186,7 +186,7 @@ Partial Public Class ExcelToolsRibbon
             Dim columns As New ColumnForm
             columns.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If

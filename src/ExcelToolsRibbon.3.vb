@@ -5,7 +5,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub FillMergedCellValues(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim GQZ As New TagForm
+            Dim GQZ As New MessageDialog
             GQZ.Tag = e.Tag
             GQZ.Show()
             Exit Sub
@@ -67,7 +67,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub MergeGroupedRows(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim GQZ As New TagForm
+            Dim GQZ As New MessageDialog
             GQZ.Tag = e.Tag
             GQZ.Show()
             Exit Sub

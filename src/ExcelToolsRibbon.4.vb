@@ -16,7 +16,7 @@ Public Class ExcelToolsRibbon
             Report.Text = StringLookup.GetString(6884)
             Report.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             ' Reads a property of the clicked control (the sender), using a name from string
             ' 17908, through late binding. CallByName throws MissingMemberException if the sender
             ' has no such member.
@@ -33,7 +33,7 @@ Public Class ExcelToolsRibbon
             Report.Text = StringLookup.GetString(6922)
             Report.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -50,7 +50,7 @@ Public Class ExcelToolsRibbon
             Report.Frame2.Visible = True
             Report.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -63,7 +63,7 @@ Public Class ExcelToolsRibbon
             Settings = New GSTY()
             Settings.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -85,7 +85,7 @@ Public Class ExcelToolsRibbon
             Shape = New ShapeForm()
             Shape.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -98,7 +98,7 @@ Public Class ExcelToolsRibbon
             Chart = New ChartForm()
             Chart.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -125,7 +125,7 @@ Public Class ExcelToolsRibbon
             Export = New ExportForm4()
             Export.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -150,7 +150,7 @@ Public Class ExcelToolsRibbon
             Filter = New FilterForm2()
             Filter.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -171,7 +171,7 @@ Public Class ExcelToolsRibbon
             Preview = New PreviewForm2()
             Preview.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -208,7 +208,7 @@ Public Class ExcelToolsRibbon
                 MsgBox(x.Message, MsgBoxStyle.Information, StringLookup.GetString(18102))
             End Try
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -223,7 +223,7 @@ Public Class ExcelToolsRibbon
             Panel.SetRibbon(Me)
             Panel.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -236,7 +236,7 @@ Public Class ExcelToolsRibbon
             Sync = New SyncForm()
             Sync.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If

@@ -16,7 +16,7 @@ Partial Public Class ExcelToolsRibbon
             frm = New SecondaryForm()
             frm.Show()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             ' The notice gets its Tag from a property of the sender, read late-bound by a
             ' looked-up name.
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolsRibbon
         Dim text As String
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
             Return
@@ -122,7 +122,7 @@ Partial Public Class ExcelToolsRibbon
             frm = New SettingsForm2()
             frm.Show()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
         End If
@@ -141,7 +141,7 @@ Partial Public Class ExcelToolsRibbon
         Dim sheet As Excel.Worksheet
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
             Return
@@ -185,7 +185,7 @@ Partial Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ExcelHost.ShowMainForm()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
         End If
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ExcelHost.LoadForm()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
         End If
@@ -209,7 +209,7 @@ Partial Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             OpenPanel()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
         End If
@@ -222,7 +222,7 @@ Partial Public Class ExcelToolsRibbon
             Dim frm As New AboutForm()
             frm.Show()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
         End If
@@ -236,7 +236,7 @@ Partial Public Class ExcelToolsRibbon
             frm = New ReportForm2()
             frm.Show()
         Else
-            tagFrm = New TagForm()
+            tagFrm = New MessageDialog()
             tagFrm.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             tagFrm.Show()
         End If

@@ -21,7 +21,7 @@ Partial Public Class ExcelToolsRibbon
             ' window is created on each click, so repeated clicks open several independent copies.
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             ' The parameter named e is the clicked ribbon control, and m holds the event
             ' arguments. Copying its Tag onto the notice window tells that window which button was
             ' refused. Every handler follows this pattern, so a button reaching this point must
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolsRibbon
             k = New ReportForm4
             k.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -51,7 +51,7 @@ Partial Public Class ExcelToolsRibbon
             k = New ExportForm2
             k.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -64,7 +64,7 @@ Partial Public Class ExcelToolsRibbon
             C = New ImportForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -81,7 +81,7 @@ Partial Public Class ExcelToolsRibbon
             C = New OptionsForm2
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -94,7 +94,7 @@ Partial Public Class ExcelToolsRibbon
             C = New AboutForm2
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -107,7 +107,7 @@ Partial Public Class ExcelToolsRibbon
             C = New FormatForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -120,7 +120,7 @@ Partial Public Class ExcelToolsRibbon
             C = New FilterForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -133,7 +133,7 @@ Partial Public Class ExcelToolsRibbon
             C = New ChartForm2
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -145,7 +145,7 @@ Partial Public Class ExcelToolsRibbon
             Dim C As New ColorForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -158,7 +158,7 @@ Partial Public Class ExcelToolsRibbon
             C = New SortForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -171,7 +171,7 @@ Partial Public Class ExcelToolsRibbon
             h = New PrintForm
             h.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -184,7 +184,7 @@ Partial Public Class ExcelToolsRibbon
             h = New MacroForm
             h.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -197,7 +197,7 @@ Partial Public Class ExcelToolsRibbon
             C = New LogForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -209,7 +209,7 @@ Partial Public Class ExcelToolsRibbon
             Dim C As New ProgressForm
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -222,7 +222,7 @@ Partial Public Class ExcelToolsRibbon
             h = New TableForm
             h.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -235,7 +235,7 @@ Partial Public Class ExcelToolsRibbon
             C = New SearchForm2
             C.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If

@@ -16,7 +16,7 @@ Partial Public Class ExcelToolsRibbon
         Else
             ' The fallback window is created only on a failed check. On a passing check this
             ' variable is never assigned.
-            i = New TagForm
+            i = New MessageDialog
             ' The Tag is read late-bound because sender is typed Object, so the fallback
             ' window gets whatever tag the clicked control carries. A sender with no Tag
             ' member fails at run time.
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolsRibbon
             f = New ReportSetupForm
             f.Show()
         Else
-            Dim i As New TagForm
+            Dim i As New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -43,7 +43,7 @@ Partial Public Class ExcelToolsRibbon
             Dim newform As New PTMail
             newform.Show()
         Else
-            Dim i As New TagForm
+            Dim i As New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -54,7 +54,7 @@ Partial Public Class ExcelToolsRibbon
             Dim newform As New PTMail
             newform.Show()
         Else
-            Dim i As New TagForm
+            Dim i As New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -66,7 +66,7 @@ Partial Public Class ExcelToolsRibbon
             newform = New OptionsForm
             newform.Show()
         Else
-            Dim i As New TagForm
+            Dim i As New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolsRibbon
             Dim j As New ScanForm
             j.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -141,7 +141,7 @@ Partial Public Class ExcelToolsRibbon
             j = New SummaryForm
             j.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -154,7 +154,7 @@ Partial Public Class ExcelToolsRibbon
             j = New ResultForm
             j.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -167,7 +167,7 @@ Partial Public Class ExcelToolsRibbon
             newform = New ExportForm3
             newform.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -180,7 +180,7 @@ Partial Public Class ExcelToolsRibbon
             j = New PLDY
             j.Show()
         Else
-            I = New TagForm
+            I = New MessageDialog
             I.Tag = sender.Tag
             I.Show()
         End If
@@ -193,7 +193,7 @@ Partial Public Class ExcelToolsRibbon
             j = New ColumnForm2
             j.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -205,7 +205,7 @@ Partial Public Class ExcelToolsRibbon
             Dim h As New QuickForm
             h.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If
@@ -217,7 +217,7 @@ Partial Public Class ExcelToolsRibbon
             Dim J As New HelpForm3
             J.Show()
         Else
-            i = New TagForm
+            i = New MessageDialog
             i.Tag = sender.Tag
             i.Show()
         End If

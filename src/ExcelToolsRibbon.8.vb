@@ -27,7 +27,7 @@ Partial Public Class ExcelToolsRibbon
                 o.Show()
             End If
         Else
-            x = New TagForm
+            x = New MessageDialog
             ' CallByName reads the sender's property by name at run time, so a sender without that
             ' property raises an error here.
             x.Tag = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
@@ -54,7 +54,7 @@ Partial Public Class ExcelToolsRibbon
             o = New ConfigForm
             o.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
             x.Show()
         End If
@@ -68,7 +68,7 @@ Partial Public Class ExcelToolsRibbon
             o = New DetailForm
             o.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
             x.Show()
         End If
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolsRibbon
             o.Tag = CallByName(e, StringLookup.S0spXgFNZGA(17908), CallType.Get)
             o.Show()
         Else
-            x = New TagForm
+            x = New MessageDialog
             ' This rejection path reads a different property name than the accepted path does.
             x.Tag = CallByName(e, StringLookup.S0spXgFNZGA(24908), CallType.Get)
             x.Show()
@@ -118,7 +118,7 @@ Partial Public Class ExcelToolsRibbon
                 CompleteFormulaEntry(StringLookup.S0spXgFNZGA(25310))
             End If
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = CallByName(e, StringLookup.S0spXgFNZGA(24908), CallType.Get)
             x.Show()
         End If
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolsRibbon
                 CompleteFormulaEntry(StringLookup.S0spXgFNZGA(25310))
             End If
         Else
-            x = New TagForm
+            x = New MessageDialog
             x.Tag = CallByName(e, StringLookup.S0spXgFNZGA(24908), CallType.Get)
             x.Show()
         End If

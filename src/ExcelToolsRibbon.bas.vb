@@ -6,7 +6,7 @@ Partial Public Class ExcelToolsRibbon
         ' TagForm, carrying the clicked control's Tag, and the tool window is not opened. Zero or
         ' more counts as passing.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -17,7 +17,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowDialogButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub RunPanelButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -58,7 +58,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ReportButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub FocusPanelButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -98,7 +98,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ListButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -109,7 +109,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub MessageButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub OpenHelpButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub InfoButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -151,7 +151,7 @@ Partial Public Class ExcelToolsRibbon
     Private Sub SaveSettingButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As String
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -183,7 +183,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowTaggedButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -200,7 +200,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ResetScreenButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -220,7 +220,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ExportButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub

@@ -39,7 +39,7 @@ Partial Public Class ExcelToolsRibbon
             F.Instance(Me)
             F.Show()
         Else
-            Dim F As New TagForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
         End If
@@ -57,7 +57,7 @@ Partial Public Class ExcelToolsRibbon
             Dim F As New TagForm
             F.Show()
         Else
-            Dim F As New TagForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
         End If

@@ -75,7 +75,7 @@ Partial Public Class GNQ
                 MsgBox(ex.Message, MsgBoxStyle.Information, "提示")
             End Try
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -92,7 +92,7 @@ Partial Public Class GNQ
             frm = New ProgressDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -105,7 +105,7 @@ Partial Public Class GNQ
             frm = New RecordDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -118,7 +118,7 @@ Partial Public Class GNQ
             frm = New ExportDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -131,7 +131,7 @@ Partial Public Class GNQ
             frm = New FilterDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -144,7 +144,7 @@ Partial Public Class GNQ
             frm = New HelpDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -156,7 +156,7 @@ Partial Public Class GNQ
             Dim frm As New AboutDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If
@@ -169,7 +169,7 @@ Partial Public Class GNQ
             frm = New OptionsDialog
             frm.Show()
         Else
-            toolFrm = New ToolForm
+            toolFrm = New MessageDialog
             toolFrm.Tag = sender.Tag
             toolFrm.Show()
         End If

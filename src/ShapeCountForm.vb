@@ -17,7 +17,7 @@ Public Class ShapeCountForm
         ' Key code 17 is Ctrl; a negative GetKeyState means it is held down, so a Ctrl+click opens
         ' StatusReporter with this button's text instead of counting.
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim frm As New StatusReporter
+            Dim frm As New MessageDialog
             frm.Tag = eventSender.Text
             frm.Show()
             Exit Sub

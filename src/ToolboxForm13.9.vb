@@ -171,7 +171,7 @@ Partial Public Class ToolboxForm13
 
     Private Sub SwitchFormClick(ByVal sender As Object, ByVal e As EventArgs)
         If ExcelHelper.GetKeyState(17) < 0 Then
-            Dim 提示窗 As New StatusReporter
+            Dim 提示窗 As New MessageDialog
             提示窗.Tag = CallByName(sender, "", CallType.Get)
             提示窗.Show()
             Me.Close()

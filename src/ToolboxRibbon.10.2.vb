@@ -711,7 +711,7 @@ Public Class ToolboxRibbon
         ' This check comes before the workbook count, so a negative result opens the tool window
         ' even when no workbook is open.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             ' sender is typed Object, so Tag is read late-bound. The control's Tag string, such as
             ' "E" or "ZHBG", goes to ToolForm unchanged.
             x.Tag = sender.Tag
@@ -737,7 +737,7 @@ Public Class ToolboxRibbon
             Dim o As New DetailForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If
@@ -751,7 +751,7 @@ Public Class ToolboxRibbon
             Dim o As New ReportForm2
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             ' The lower-case tag still binds, because Visual Basic looks up members without regard
             ' to case.
             x.Tag = sender.tag

@@ -10,7 +10,7 @@ Partial Public Class ToolboxRibbon
         ' Key code 17 is Ctrl. GetKeyState is negative while it is held, so a Ctrl+click opens
         ' DataForm and leaves the sheet untouched.
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm
+            Dim frm As New MessageDialog
             frm.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)
             frm.Show()
             Exit Sub

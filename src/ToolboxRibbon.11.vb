@@ -7,7 +7,7 @@ Partial Public Class ToolboxRibbon
         ' 17 is the Windows virtual-key code for Ctrl, and a negative state means the key is held
         ' down. Ctrl-click opens the data window with the same Tag, even when no workbook is open.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim myform As New DataForm() With {.Tag = sender.Tag}
+            Dim myform As New MessageDialog() With {.Tag = sender.Tag}
             myform.Show()
             Exit Sub
         End If
@@ -24,7 +24,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub OpenPanelForm(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim myform As New DataForm() With {.Tag = sender.Tag}
+            Dim myform As New MessageDialog() With {.Tag = sender.Tag}
             myform.Show()
             Exit Sub
         End If
@@ -36,7 +36,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowMixedForms(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim myform As New DataForm
+            Dim myform As New MessageDialog
             myform.Tag = sender.Tag
             myform.Show()
             Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowSummaryOrTaggedForm(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim myform As New DataForm
+            Dim myform As New MessageDialog
             myform.Tag = sender.Tag
             myform.Show()
             Exit Sub
@@ -60,7 +60,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RoundSelectedCells(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim myform As New DataForm
+            Dim myform As New MessageDialog
             myform.Tag = sender.Tag
             myform.Show()
             Exit Sub
@@ -122,7 +122,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowTaggedForms(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim myform As New DataForm() With {.Tag = sender.Tag}
+            Dim myform As New MessageDialog() With {.Tag = sender.Tag}
             myform.Show()
             Exit Sub
         End If

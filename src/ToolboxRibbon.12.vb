@@ -15,7 +15,7 @@ Partial Public Class ToolboxRibbon
         If AddInHelpers.GetKeyState(17) < 0 Then
             ' The Tag is a property of the clicked control, read by name at run time, so the
             ' opened form can tell which button opened it.
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -91,7 +91,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFormForSender(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -101,7 +101,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowToolAction(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -111,7 +111,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub AddFormWithChecks(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)
             helpForm.Show()
             Exit Sub
@@ -121,7 +121,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowPrimaryForms(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -132,7 +132,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFormAndRegisterAction(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -142,7 +142,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub SyncCheckboxState(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -158,7 +158,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowSettingsForm2(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -169,7 +169,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowExportForm2(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -180,7 +180,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFilterForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -191,7 +191,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowVbaForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
+            Dim helpForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)}
             helpForm.Show()
             Exit Sub
         End If
@@ -209,7 +209,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowVbaPreviewForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New DataForm
+            Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceStrings.GetString(60378), CallType.Get)
             helpForm.Show()
             Exit Sub

@@ -15,7 +15,7 @@ Partial Public Class ToolboxRibbon
         ' workbook open. 17 is the Ctrl virtual-key code, and a negative key state means the
         ' key is down.
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim n As New DataForm()
+            Dim n As New MessageDialog()
             ' sender is typed As Object, so Tag is read late-bound. The tag tells the window
             ' which button opened it.
             n.Tag = sender.Tag
@@ -42,7 +42,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ProcessTextInput(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -56,7 +56,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub OpenFormWithTag(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -68,7 +68,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowTaggedForm(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -80,7 +80,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub CreateTaggedControls(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -92,7 +92,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFormOnCondition(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -111,7 +111,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowMainForms(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -128,7 +128,7 @@ Partial Public Class ToolboxRibbon
     Private Sub SaveSheetText(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim u As String
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -154,7 +154,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowPreviewForms(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -169,7 +169,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RefreshWorkbook(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -189,7 +189,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowDetailForm(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -201,7 +201,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowMailSetup(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return
@@ -213,7 +213,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowHelpForm(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New DataForm()
+            Dim f As New MessageDialog()
             f.Tag = sender.Tag
             f.Show()
             Return

@@ -22,7 +22,7 @@ Partial Public Class ToolboxRibbon
             settingsForm.Tag = sender.Tag
             settingsForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -56,7 +56,7 @@ Partial Public Class ToolboxRibbon
             workbookForm.Tag = sender.Tag
             workbookForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -72,7 +72,7 @@ Partial Public Class ToolboxRibbon
             helpForm.Tag = sender.Tag
             helpForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -89,7 +89,7 @@ Partial Public Class ToolboxRibbon
             reviewForm.Tag = sender.Tag
             reviewForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             ' This branch reads the Tag through a property named at run time by CallByName instead
             ' of using sender.Tag. If the sender has no such member, a late-bound error is raised.
             dataForm.Tag = CallByName(sender, CStr(GetHelperItem(4930)), CallType.Get)
@@ -105,7 +105,7 @@ Partial Public Class ToolboxRibbon
             searchForm.Tag = sender.Tag
             searchForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -125,7 +125,7 @@ Partial Public Class ToolboxRibbon
             exportForm.Tag = sender.Tag
             exportForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -137,7 +137,7 @@ Partial Public Class ToolboxRibbon
             detailForm.Tag = sender.Tag
             detailForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -149,7 +149,7 @@ Partial Public Class ToolboxRibbon
             listForm.Tag = sender.Tag
             listForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -161,7 +161,7 @@ Partial Public Class ToolboxRibbon
             importForm.Tag = sender.Tag
             importForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -173,7 +173,7 @@ Partial Public Class ToolboxRibbon
             reportForm.Tag = sender.Tag
             reportForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -185,7 +185,7 @@ Partial Public Class ToolboxRibbon
             mailForm.Tag = sender.Tag
             mailForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -197,7 +197,7 @@ Partial Public Class ToolboxRibbon
             mailForm.Tag = sender.Tag
             mailForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If
@@ -209,7 +209,7 @@ Partial Public Class ToolboxRibbon
             folderForm.Tag = sender.Tag
             folderForm.Show()
         Else
-            Dim dataForm As New DataForm
+            Dim dataForm As New MessageDialog
             dataForm.Tag = sender.Tag
             dataForm.Show()
         End If

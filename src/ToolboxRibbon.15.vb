@@ -30,7 +30,7 @@ Public Class ToolboxRibbon
         Else
             ' The Ctrl branch skips the per-button checks. The workbook and printer checks in
             ' other handlers never run here.
-            Dim jsBT As New DataForm With {.Tag = sender.Tag}
+            Dim jsBT As New MessageDialog With {.Tag = sender.Tag}
             jsBT.Show()
         End If
     End Sub
@@ -41,7 +41,7 @@ Public Class ToolboxRibbon
             tsgl.Tag = sender.Tag
             tsgl.Show()
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -53,7 +53,7 @@ Public Class ToolboxRibbon
             sbjs.Tag = sender.Tag
             sbjs.Show()
         Else
-            Dim cpBT As New DataForm
+            Dim cpBT As New MessageDialog
             cpBT.Tag = sender.Tag
             cpBT.Show()
         End If
@@ -64,7 +64,7 @@ Public Class ToolboxRibbon
             Dim bzBT As New HelpDialog With {.Tag = sender.Tag}
             bzBT.Show()
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -75,7 +75,7 @@ Public Class ToolboxRibbon
             Dim sbjs As New ActionButton With {.Tag = sender.Tag}
             sbjs.Show()
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -87,7 +87,7 @@ Public Class ToolboxRibbon
             cgBT.Tag = sender.Tag
             cgBT.Show()
         Else
-            Dim jsBT As New DataForm With {.Tag = sender.Tag}
+            Dim jsBT As New MessageDialog With {.Tag = sender.Tag}
             jsBT.Show()
         End If
     End Sub
@@ -97,7 +97,7 @@ Public Class ToolboxRibbon
             Dim gyBT As New AboutDialog With {.Tag = sender.Tag}
             gyBT.Show()
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -114,7 +114,7 @@ Public Class ToolboxRibbon
                 yjBT.Show()
             End If
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -131,7 +131,7 @@ Public Class ToolboxRibbon
                 MsgBox("不可切换, 发现0台打印机", vbOKOnly + vbInformation, "注意:")
             End If
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -143,7 +143,7 @@ Public Class ToolboxRibbon
             jsBT.Tag = sender.Tag
             jsBT.Show()
         Else
-            Dim cpBT As New DataForm With {.Tag = sender.Tag}
+            Dim cpBT As New MessageDialog With {.Tag = sender.Tag}
             cpBT.Show()
         End If
     End Sub
@@ -154,7 +154,7 @@ Public Class ToolboxRibbon
             vbaBT.Tag = sender.Tag
             vbaBT.Show()
         Else
-            Dim jsBT As New DataForm
+            Dim jsBT As New MessageDialog
             jsBT.Tag = sender.Tag
             jsBT.Show()
         End If
@@ -166,7 +166,7 @@ Public Class ToolboxRibbon
             cgBT.Tag = sender.Tag
             cgBT.Show()
         Else
-            Dim jsBT As New DataForm With {.Tag = sender.Tag}
+            Dim jsBT As New MessageDialog With {.Tag = sender.Tag}
             jsBT.Show()
         End If
     End Sub
@@ -176,7 +176,7 @@ Public Class ToolboxRibbon
             Dim jsBT As New RibbonIco With {.Tag = sender.Tag}
             jsBT.Show()
         Else
-            Dim cpBT As New DataForm
+            Dim cpBT As New MessageDialog
             cpBT.Tag = sender.Tag
             cpBT.Show()
         End If
@@ -187,7 +187,7 @@ Public Class ToolboxRibbon
             Dim cgBT As New FilterDialog With {.Tag = sender.Tag}
             cgBT.Show()
         Else
-            Dim jsBT As New DataForm With {.Tag = sender.Tag}
+            Dim jsBT As New MessageDialog With {.Tag = sender.Tag}
             jsBT.Show()
         End If
     End Sub
@@ -198,7 +198,7 @@ Public Class ToolboxRibbon
             cpBT.Tag = sender.Tag
             cpBT.Show()
         Else
-            Dim jsBT As New DataForm With {.Tag = sender.Tag}
+            Dim jsBT As New MessageDialog With {.Tag = sender.Tag}
             jsBT.Show()
         End If
     End Sub
@@ -208,7 +208,7 @@ Public Class ToolboxRibbon
             Dim VbEpFrmBT As New NoteDialog With {.Tag = sender.Tag}
             VbEpFrmBT.Show()
         Else
-            Dim jsBT As New DataForm With {.Tag = sender.Tag}
+            Dim jsBT As New MessageDialog With {.Tag = sender.Tag}
             jsBT.Show()
         End If
     End Sub

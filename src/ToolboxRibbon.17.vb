@@ -30,7 +30,7 @@ Partial Public Class ToolboxRibbon
             MyForm.Tag = Me
             MyForm.Show()
         Else
-            Progress = New ProgressForm
+            Progress = New MessageDialog
             ' The property is read from the sender by name at run time, so a sender without it
             ' throws instead of opening a form.
             Progress.Tag = CallByName(sender, Strings2.GetString(17908), CallType.Get)
@@ -50,7 +50,7 @@ Partial Public Class ToolboxRibbon
             Dim MyForm As New ProgressForm
             MyForm.Show()
         Else
-            Progress = New ProgressForm
+            Progress = New MessageDialog
             Progress.Tag = CallByName(sender, Strings2.GetString(17908), CallType.Get)
             Progress.Show()
         End If
@@ -63,7 +63,7 @@ Partial Public Class ToolboxRibbon
             AboutForm = New About
             AboutForm.Show()
         Else
-            Progress = New ProgressForm
+            Progress = New MessageDialog
             Progress.Tag = CallByName(sender, Strings2.GetString(17908), CallType.Get)
             Progress.Show()
         End If
@@ -84,7 +84,7 @@ Partial Public Class ToolboxRibbon
                 Help.Show()
             End If
         Else
-            Progress = New ProgressForm
+            Progress = New MessageDialog
             Progress.Tag = CallByName(sender, Strings2.GetString(17908), CallType.Get)
             Progress.Show()
         End If

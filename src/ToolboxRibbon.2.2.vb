@@ -6,7 +6,7 @@ Partial Public Class ToolboxRibbon
         ' Key code 17 is Ctrl. A negative GetKeyState means it is held, so DataForm opens instead
         ' of the tool.
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm
+            Dim frm As New MessageDialog
             frm.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)
             frm.Show()
             Exit Sub
@@ -22,7 +22,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub 打开工作簿窗体(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim frm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             frm.Show()
             Exit Sub
         End If

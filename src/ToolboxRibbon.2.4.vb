@@ -8,7 +8,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ExportForm2
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -19,7 +19,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New FilterForm2
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -30,7 +30,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New PrintForm
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -41,7 +41,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New SettingsForm
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -52,7 +52,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ListForm
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -63,7 +63,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ViewForm
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -74,7 +74,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ReportForm2
             o.Show()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = e.tag
             f.Show()
         End If
@@ -84,7 +84,7 @@ Partial Public Class ToolboxRibbon
         ' A negative licence state opens the notice window, which carries the button's tag, and
         ' formats nothing.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim ff As New ProgressForm
+            Dim ff As New MessageDialog
             ff.Tag = e.tag
             ff.Show()
             Exit Sub

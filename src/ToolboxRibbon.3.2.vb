@@ -7,7 +7,7 @@ Partial Public Class ToolboxRibbon
         ' Holding Ctrl (key 17, negative state) opens DataForm and skips the tool window. Every
         ' handler here checks this first.
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim frm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             frm.Show()
             Exit Sub
         End If
@@ -21,7 +21,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub 打开属性窗体1(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm
+            Dim frm As New MessageDialog
             frm.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)
             frm.Show()
             Exit Sub
@@ -35,7 +35,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub 打开属性窗体2(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim frm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             frm.Show()
             Exit Sub
         End If
@@ -46,7 +46,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub 打开属性窗体3(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim frm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             frm.Show()
             Exit Sub
         End If
@@ -59,7 +59,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub 打开报表窗体(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim frm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             frm.Show()
             Exit Sub
         End If
@@ -70,7 +70,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub 打开设置窗体(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
+            Dim frm As New MessageDialog With {.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)}
             frm.Show()
             Exit Sub
         End If

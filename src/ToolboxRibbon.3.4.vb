@@ -7,7 +7,7 @@ Public Class ToolboxRibbon
         ' Unlicensed users get the notice form, titled by the button's label, and nothing on the
         ' sheet changes.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim _FrmTips As New ProgressForm
+            Dim _FrmTips As New MessageDialog
             _FrmTips.Tag = sender.Label
             _FrmTips.Show()
             Exit Sub
@@ -86,7 +86,7 @@ Public Class ToolboxRibbon
     '================================================================================================================
     Private Sub GenerateSubtotals(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim _FrmTips As New ProgressForm
+            Dim _FrmTips As New MessageDialog
             _FrmTips.Tag = sender.Label
             _FrmTips.Show()
             Exit Sub

@@ -3,7 +3,7 @@ Imports WorkbookHelpers
 Partial Public Class ToolboxRibbon
     Private Sub 打开工作表窗体(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New DataForm
+            Dim frm As New MessageDialog
             frm.Tag = CallByName(sender, GetHelperItem(60378), CallType.Get)
             frm.Show()
             Exit Sub

@@ -31,7 +31,7 @@ Partial Public Class ToolboxRibbon
             myform.Instance(Me)
             myform.Show()
         Else
-            x = New ToolForm
+            x = New MessageDialog
             ' sender is typed Object, so Tag is resolved at run time.
             x.Tag = sender.Tag
             x.Show()
@@ -49,7 +49,7 @@ Partial Public Class ToolboxRibbon
             Dim myform As New ToolForm
             myform.Show()
         Else
-            x = New ToolForm
+            x = New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If
@@ -63,7 +63,7 @@ Partial Public Class ToolboxRibbon
             myform = New About
             myform.Show()
         Else
-            x = New ToolForm
+            x = New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If
@@ -84,7 +84,7 @@ Partial Public Class ToolboxRibbon
                 myform.Show()
             End If
         Else
-            x = New ToolForm
+            x = New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If

@@ -11,7 +11,7 @@ Partial Public Class ToolboxRibbon
             o.Text = Global.Resources.Strings2.GetString(6154)
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             ' sender is typed Object, so Id is resolved by late binding at run time. This works
             ' only because every ribbon control carries an Id.
             x.Tag = sender.Id
@@ -26,7 +26,7 @@ Partial Public Class ToolboxRibbon
             o.Text = Global.Resources.Strings2.GetString(6192)
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -40,7 +40,7 @@ Partial Public Class ToolboxRibbon
             o.Check1.Visible = True
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -52,7 +52,7 @@ Partial Public Class ToolboxRibbon
             o = New GSTY
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -73,7 +73,7 @@ Partial Public Class ToolboxRibbon
                 o.Show()
             End If
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -85,7 +85,7 @@ Partial Public Class ToolboxRibbon
             o = New FilterForm
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -106,7 +106,7 @@ Partial Public Class ToolboxRibbon
                 o.Show()
             End If
         Else
-            Dim x As New ProgressForm
+            Dim x As New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -125,7 +125,7 @@ Partial Public Class ToolboxRibbon
                 o.Show()
             End If
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -142,7 +142,7 @@ Partial Public Class ToolboxRibbon
                 o.Show()
             End If
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -176,7 +176,7 @@ Partial Public Class ToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, Global.Resources.Strings2.GetString(18102))
             End Try
         Else
-            o = New ProgressForm
+            o = New MessageDialog
             o.Tag = sender.Id
             o.Show()
         End If
@@ -191,7 +191,7 @@ Partial Public Class ToolboxRibbon
             o.Instance(Me)
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If
@@ -205,7 +205,7 @@ Partial Public Class ToolboxRibbon
             o = New Global.ProgressForm
             o.Show()
         Else
-            x = New ProgressForm
+            x = New MessageDialog
             x.Tag = sender.Id
             x.Show()
         End If

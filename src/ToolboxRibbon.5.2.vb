@@ -23,7 +23,7 @@ Partial Public Class ToolboxRibbon
         ' A negative feature check opens the toolbox form with this control's tag and changes
         ' nothing in the sheet.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ToolForm()
+            Dim f As New MessageDialog()
             f.Tag = e.Tag
             f.Show()
             Return
@@ -98,7 +98,7 @@ Partial Public Class ToolboxRibbon
         Dim markRows() As Integer
         Dim sheet As XL.Worksheet
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim f As New ToolForm()
+            Dim f As New MessageDialog()
             f.Tag = e.Tag
             f.Show()
             Return
@@ -219,7 +219,7 @@ Partial Public Class ToolboxRibbon
             f.Text = "单元格内容提取"
             f.Show()
         Else
-            k = New ToolForm()
+            k = New MessageDialog()
             k.Tag = e.Tag
             k.Show()
         End If

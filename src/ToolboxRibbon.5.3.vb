@@ -11,7 +11,7 @@ Partial Public Class ToolboxRibbon
             f.Show()
 
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -81,7 +81,7 @@ Partial Public Class ToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, "乾颐堂提示您！")
             End Try
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -92,7 +92,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ResultForm
             o.Show()
         Else
-            Dim o As New ProgressForm
+            Dim o As New MessageDialog
             o.Tag = sender.tag
             o.Show()
         End If
@@ -144,7 +144,7 @@ Partial Public Class ToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, "乾颐堂提示您！")
             End Try
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -154,7 +154,7 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ShowFeature()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -164,7 +164,7 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHost.AddInState.ResetFeature()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -174,7 +174,7 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHost.AddInState.ClearFeature()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If

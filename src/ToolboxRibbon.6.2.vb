@@ -6,7 +6,7 @@ Partial Public Class ToolboxRibbon
         ' Only a CompareVersion(17) result below zero takes the fallback path. Zero or above opens
         ' the dedicated form.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             ' CallByName reads, at run time, the property of the clicked control whose name is
             ' stored in the string table. The fallback window gets that value in its Tag instead
             ' of the dedicated form opening. Every handler repeats this fallback.
@@ -21,7 +21,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFrameForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -36,7 +36,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowGstyForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -47,7 +47,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunWorkbookAction(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -67,7 +67,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub OpenGhqhForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -78,7 +78,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowZctipDialog(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -100,7 +100,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowWjhbForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -120,7 +120,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowXtxForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -136,7 +136,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub InitializeFlhzPanel(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim o As ToolForm = New ToolForm
+            Dim o As MessageDialog = New MessageDialog
             o.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             o.Show()
             Return
@@ -170,7 +170,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowCtcxForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -184,7 +184,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowCcbzForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -195,7 +195,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFlxsForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return

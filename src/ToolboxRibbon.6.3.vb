@@ -10,7 +10,7 @@ Partial Public Class ToolboxRibbon
         ' button stops here before any other prompt. The sender object e is late-bound, so
         ' CVkWnKdbk is looked up at run time and its value tags the notice window.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -23,7 +23,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As SummaryForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -36,7 +36,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As ChartForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -49,7 +49,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As FormatForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -64,7 +64,7 @@ Partial Public Class ToolboxRibbon
         Dim LOU As ZCTIP
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -89,7 +89,7 @@ Partial Public Class ToolboxRibbon
         Dim LOU As ZCTIP
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -114,7 +114,7 @@ Partial Public Class ToolboxRibbon
         Dim LOU As ZCTIP
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -145,7 +145,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As InputForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -160,7 +160,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As FilterForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -173,7 +173,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As PrintForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -192,7 +192,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As ColumnForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -205,7 +205,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As AboutForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -220,7 +220,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm1 As String
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub

@@ -8,7 +8,7 @@ Partial Public Class ToolboxRibbon
         ' A negative feature state opens ToolForm with the button's Tag instead of running the
         ' command.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -66,7 +66,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowTaggedSettingsForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -77,7 +77,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub CleanSelectedText(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -133,7 +133,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub LaunchToolForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -145,7 +145,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFormWithTag(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -156,7 +156,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunAndShowForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -167,7 +167,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowReportForm2(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return
@@ -191,7 +191,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowAboutForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim frm As New ToolForm
+            Dim frm As New MessageDialog
             frm.Tag = sender.Tag
             frm.Show()
             Return

@@ -18,7 +18,7 @@ Partial Public Class ToolboxRibbon
                 Fx.Show()
             End If
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             ' The sender arrives as the first parameter, named e, so e.Tag is the clicked
             ' control's Tag. It is read late-bound, so a sender without a Tag property fails
             ' at run time.
@@ -44,7 +44,7 @@ Partial Public Class ToolboxRibbon
                 AppState.Current.Refresh()
             End If
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -55,7 +55,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New ReportDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -66,7 +66,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New MailSetup
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -77,7 +77,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New SettingsDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -88,7 +88,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New PTMail
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -102,7 +102,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New PTMail
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -113,7 +113,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New ExportDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -168,7 +168,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New SortDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -179,7 +179,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New ConfigDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -190,7 +190,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New ImportDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -201,7 +201,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New FilterDialog
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If
@@ -212,7 +212,7 @@ Partial Public Class ToolboxRibbon
             Dim Sz As New PLDY
             Sz.Show()
         Else
-            Dim Wbi As New ProgressForm
+            Dim Wbi As New MessageDialog
             Wbi.Tag = e.Tag
             Wbi.Show()
         End If

@@ -16,7 +16,7 @@ Partial Public Class ToolboxRibbon
             ' looked up on the sender at run time. A sender without that property fails here with
             ' a runtime exception, not at compile time. Changing that table entry changes which
             ' property every handler reads.
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -30,7 +30,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New ExportForm2()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -41,7 +41,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New ImportForm3()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -67,7 +67,7 @@ Partial Public Class ToolboxRibbon
         Else
             ' On this branch the label is not touched, so it keeps whatever text it had before the
             ' click.
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -78,7 +78,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New FilterForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -89,7 +89,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New SheetForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -100,7 +100,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New ChartForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -111,7 +111,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New PrintForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -122,7 +122,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New ColorForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -133,7 +133,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New StyleForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -144,7 +144,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New TableForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -155,7 +155,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New FormulaForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -166,7 +166,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New LogForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -177,7 +177,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New MacroForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -188,7 +188,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New GridForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -199,7 +199,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New NoteForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If
@@ -210,7 +210,7 @@ Partial Public Class ToolboxRibbon
             Dim 窗口 As New ReviewForm()
             窗口.Show()
         Else
-            Dim 窗口 As New ToolForm()
+            Dim 窗口 As New MessageDialog()
             窗口.Tag = CallByName(sender, StringTable.StringTable.GetString(16480), CallType.Get)
             窗口.Show()
         End If

@@ -11,7 +11,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New SubsetSumForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             ' The notice window gets the clicked button's Tag, so it knows which tool was asked
             ' for.
             B.Tag = sender.Tag
@@ -24,7 +24,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New OptionsForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -35,7 +35,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New HelpForm2
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -58,7 +58,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New ReportForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -81,7 +81,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New WorkbookForm2
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -92,7 +92,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New PanelForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -104,7 +104,7 @@ Partial Public Class ToolboxRibbon
             GSKey.Tag = sender.Tag
             GSKey.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             ' The Tag is read by a late-bound property get, using a name from the string table.
             B.Tag = CallByName(sender, Strings2.GetString(25044), CallType.Get)
             B.Show()
@@ -137,7 +137,7 @@ Partial Public Class ToolboxRibbon
             ' The action is recorded only after the formula is written.
             SheetHelpers.Actions.Record(Strings2.GetString(25446))
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = CallByName(sender, Strings2.GetString(25044), CallType.Get)
             B.Show()
         End If
@@ -166,7 +166,7 @@ Partial Public Class ToolboxRibbon
             ActiveCell.Formula = Select1
             SheetHelpers.Actions.Record(Strings2.GetString(25446))
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = CallByName(sender, Strings2.GetString(25044), CallType.Get)
             B.Show()
         End If

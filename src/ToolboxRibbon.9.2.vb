@@ -19,7 +19,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ReportForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             ' Here e is the clicked ribbon control, so ToolForm receives that button's Tag.
             x.Tag = e.Tag
             x.Show()
@@ -37,7 +37,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ExportForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -61,7 +61,7 @@ Partial Public Class ToolboxRibbon
             o.Show()
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -74,7 +74,7 @@ Partial Public Class ToolboxRibbon
             ' Focus brings the new filter window to the front after Show.
             o.Focus()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -85,7 +85,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New PrintForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -96,7 +96,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ChartForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -116,7 +116,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ColumnForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -128,7 +128,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New SheetForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -158,7 +158,7 @@ Partial Public Class ToolboxRibbon
             ' Refresh runs after both writes so the ribbon shows the stored values.
             AddInState.RibbonState.Refresh()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -173,7 +173,7 @@ Partial Public Class ToolboxRibbon
             Dim x As New SheetForm
             x.Show()
         Else
-            Dim o As New ToolForm
+            Dim o As New MessageDialog
             o.Tag = e.Tag
             o.Show()
         End If
@@ -192,7 +192,7 @@ Partial Public Class ToolboxRibbon
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             AddInState.RibbonState.Refresh()
         Else
-            Dim o As New ToolForm
+            Dim o As New MessageDialog
             o.Tag = e.Tag
             o.Show()
         End If
@@ -203,7 +203,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ImportForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If
@@ -214,7 +214,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New MailSetup
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = e.Tag
             x.Show()
         End If

@@ -31,7 +31,7 @@ L:
         ' Virtual key 17 is Ctrl. A negative state means it is held down, so a Ctrl-click opens
         ' the data form instead.
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim F As New DataForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
         Else
@@ -45,7 +45,7 @@ L:
     Private Sub ShowAboutForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
             ' Unlike the other handlers, this data form is given no Tag.
-            Dim F As New DataForm
+            Dim F As New MessageDialog
             F.Show()
         Else
             Dim F As New About
@@ -56,7 +56,7 @@ L:
 
     Private Sub ShowInfoForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim F As New DataForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
         Else
@@ -68,7 +68,7 @@ L:
 
     Private Sub ShowPanelDialog(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim F As New DataForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
         Else
@@ -84,7 +84,7 @@ L:
         Dim App As Excel.Application
         Dim Rg As Excel.Range
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim F As New DataForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
             Exit Sub
@@ -147,7 +147,7 @@ L:
 
     Private Sub ShowViewForm(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If AddInHelpers.GetKeyState(17) < 0 Then
-            Dim F As New DataForm
+            Dim F As New MessageDialog
             F.Tag = sender.Tag
             F.Show()
         Else
