@@ -17,7 +17,7 @@ Public Class ExcelToolboxForm7
 
     Private Sub ExcelToolboxForm7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Giving the dialog the Excel window as owner keeps it above that window.
-        Me.Owner = ExcelHelper.GetExcelOwnerForm(Me)
+        Me.Owner = ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
