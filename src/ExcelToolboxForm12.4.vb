@@ -56,7 +56,7 @@ Partial Class ExcelToolboxForm12
                 End If
             End If
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub
@@ -158,7 +158,7 @@ Partial Class ExcelToolboxForm12
             Me.Show()
 
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

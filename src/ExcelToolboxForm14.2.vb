@@ -30,22 +30,22 @@ Partial Public Class ExcelToolboxForm14
         If cTOP.Checked = True Then
             页面.TopMargin = ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(vTOP.Text) / 2.54)
         End If
-        If GetBottomCheckBox(Me).Checked = True Then
-            页面.BottomMargin = ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(GetVBottom(Me).Text) / 2.54)
+        If BottomBorderToggle.Checked = True Then
+            页面.BottomMargin = ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(BottomMarginBox.Text) / 2.54)
         End If
-        If GetLeftCheckBox(Me).Checked = True Then
+        If cLEFT.Checked = True Then
             SetLeftMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(vLEFT.Text) / 2.54))
         End If
         If cRIGHT.Checked = True Then
-            SetRightMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(GetVRight(Me).Text) / 2.54))
+            SetRightMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(vRIGHT.Text) / 2.54))
         End If
         If EnableYmToggle.Checked = True Then
             SetHeaderMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(MarginUnitBox.Text) / 2.54))
         End If
-        If GetYjCheckBox(Me).Checked = True Then
+        If EnableYjToggle.Checked = True Then
             SetFooterMargin(页面, ExcelTools.ExcelHelper.ExcelApp.InchesToPoints(Val(ValueText.Text) / 2.54))
         End If
-        If GetCSfbl(Me).Checked = True Then
+        If SpacingToggle.Checked = True Then
             尺寸 = CInt(SpacingSpinner.Value)
             页面.Zoom = 尺寸
             If ExcelTools.ExcelHelper.IsDirty Then
@@ -60,12 +60,12 @@ Partial Public Class ExcelToolboxForm14
             页面.FitToPagesWide = 1
             页面.FitToPagesTall = False
         End If
-        If Not GetSwkCheckBox(Me).Checked And SwgToggle.Checked Then
+        If Not SwkToggle.Checked And SwgToggle.Checked Then
             页面.Zoom = False
             页面.FitToPagesWide = False
             页面.FitToPagesTall = 1
         End If
-        If GetSwkCheckBox(Me).Checked And SwgToggle.Checked Then
+        If SwkToggle.Checked And SwgToggle.Checked Then
             页面.Zoom = False
             页面.FitToPagesWide = 1
             页面.FitToPagesTall = 1
@@ -77,7 +77,7 @@ Partial Public Class ExcelToolboxForm14
         Else
             页面.CenterHorizontally = False
         End If
-        If GetCzjzCheckBox(Me).Checked = True Then
+        If AllPagesCheckBox.Checked = True Then
             页面.CenterVertically = True
         Else
             页面.CenterVertically = False
@@ -102,8 +102,8 @@ Partial Public Class ExcelToolboxForm14
             TempDoc = Nothing
         End If
         ' Header and footer text is written from all six boxes on every call, with no check box.
-        SetHeaderFooterText(ressheet, GetYmLeftTextBox(Me))
-        SetHeaderFooterText(ressheet, GetYmMiddleTextBox(Me))
+        SetHeaderFooterText(ressheet, YMleft)
+        SetHeaderFooterText(ressheet, YMmiddle)
         SetHeaderFooterText(ressheet, YMright)
         SetHeaderFooterText(ressheet, FooterLeftTextBox)
         SetHeaderFooterText(ressheet, YJmiddle)
@@ -117,22 +117,22 @@ Partial Public Class ExcelToolboxForm14
         If ScaleCheckBox.Checked = True Then
             页面.PrintTitleRows = ScaleTextBox.Text
         End If
-        If GetCZdbt(Me).Checked = True Then
-            页面.PrintTitleColumns = GetTZdbth(Me).Text
+        If ActionCheckBox.Checked = True Then
+            页面.PrintTitleColumns = ActionTextBox.Text
         End If
         页面 = Nothing
     End Sub
 
-    Private Sub MhToggle_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub MhToggle_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MhToggle.CheckedChanged
         If MhToggle.Checked = True Then
-            GetThirdOptionButton(Me).Text = GetResourceText(182852)
+            Option3.Text = GetResourceText(182852)
         End If
         If MhToggle.Checked = False Then
             Option3.Text = GetResourceText(180488)
         End If
     End Sub
 
-    Private Sub FitToPage_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub FitToPage_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SwkToggle.CheckedChanged, SwgToggle.CheckedChanged
         ' Events before the first paint are ignored, so the form's initial values do not flip
         ' other controls.
         If _isInitialized = False Then Exit Sub
@@ -143,20 +143,20 @@ Partial Public Class ExcelToolboxForm14
         End If
     End Sub
 
-    Private Sub SpacingToggle_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SpacingToggle_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SpacingToggle.CheckedChanged
         If _isInitialized = True Then
             ' Turning zoom on clears both fit-to-page boxes, for the same reason.
-            If GetCSfbl(Me).Checked = True Then
-                GetSwkCheckBox(Me).Checked = False
-                GetSwg(Me).Checked = False
-                GetVSfbl(Me).Enabled = True
+            If SpacingToggle.Checked = True Then
+                SwkToggle.Checked = False
+                SwgToggle.Checked = False
+                SpacingSpinner.Enabled = True
             Else
-                GetVSfbl(Me).Enabled = False
+                SpacingSpinner.Enabled = False
             End If
         End If
     End Sub
 
-    Private Sub SpacingSpinner_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SpacingSpinner_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SpacingSpinner.ValueChanged
         If _isInitialized = True Then
             ' Editing a value ticks its check box, so the new value is applied without a separate
             ' tick.
@@ -164,82 +164,82 @@ Partial Public Class ExcelToolboxForm14
         End If
     End Sub
 
-    Private Sub SelectOption2_Changed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SelectOption2_Changed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles NumericUpDown1.ValueChanged
         If _isInitialized = True Then
             Option2.Checked = True
         End If
     End Sub
 
-    Private Sub vTOP_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub vTOP_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles vTOP.TextChanged
         If _isInitialized = True Then
             cTOP.Checked = True
         End If
     End Sub
 
-    Private Sub VBottom_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub VBottom_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BottomMarginBox.TextChanged
         If _isInitialized = True Then
-            GetBottomCheckBox(Me).Checked = True
+            BottomBorderToggle.Checked = True
         End If
     End Sub
 
-    Private Sub vLEFT_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub vLEFT_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles vLEFT.TextChanged
         If _isInitialized = True Then
-            GetLeftCheckBox(Me).Checked = True
+            cLEFT.Checked = True
         End If
     End Sub
 
-    Private Sub VRight_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub VRight_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles vRIGHT.TextChanged
         If _isInitialized = True Then
             cRIGHT.Checked = True
         End If
     End Sub
 
-    Private Sub MarginUnitBox_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub MarginUnitBox_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MarginUnitBox.TextChanged
         If _isInitialized = True Then
             EnableYmToggle.Checked = True
         End If
     End Sub
 
-    Private Sub ValueText_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ValueText_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ValueText.TextChanged
         If _isInitialized = True Then
             EnableYjToggle.Checked = True
         End If
     End Sub
 
-    Private Sub SelectOption3_Changed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SelectOption3_Changed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text2.TextChanged
         If _isInitialized = True Then
             Option3.Checked = True
         End If
     End Sub
 
-    Private Sub VS_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs)
+    Private Sub VS_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Runs only once. The first paint selects the default option and then enables the change
         ' handlers above.
         If _isInitialized = True Then Exit Sub
-        GetFirstOptionButton(Me).Checked = True
+        Option1.Checked = True
         _isInitialized = True
     End Sub
 
-    Private Sub ApplyButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ApplyButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
         ApplyPageLayout(Me)
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel2_LinkClicked(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         MsgBox("有时，打印表格在要求，区域选择只能在打印或打印预览正常模式下。（此功能，用于内容超过一页时，添加表头）", MsgBoxStyle.Information, "提示")
     End Sub
 
-    Private Sub MenuButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub MenuButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
         ' Opens the menu directly below the button. The vertical offset is read from a property of
         ' the button by name.
-        GetContextMenu(Me).Show(eventSender, New System.Drawing.Point(0, CInt(CallByName(eventSender, ResourceLoader.StringResources.GetString(36160), CallType.Get))))
+        MyContextMenu.Show(eventSender, New System.Drawing.Point(0, CInt(CallByName(eventSender, ResourceLoader.StringResources.GetString(36160), CallType.Get))))
     End Sub
 
-    Private Sub HeaderMiddleMenuItem1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        GetYmMiddleTextBox(Me).Text = ResourceLoader.StringResources.GetString(183522)
+    Private Sub HeaderMiddleMenuItem1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripMenuItem1.Click
+        YMmiddle.Text = ResourceLoader.StringResources.GetString(183522)
     End Sub
 
-    Private Sub HeaderMiddleMenuItem2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        GetYmMiddleTextBox(Me).Text = GetResourceText(183544)
+    Private Sub HeaderMiddleMenuItem2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripMenuItem2.Click
+        YMmiddle.Text = GetResourceText(183544)
     End Sub
 
 End Class

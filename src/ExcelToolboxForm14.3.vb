@@ -3,27 +3,27 @@ Imports ExcelTools
 Partial Class ExcelToolboxForm14
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnMiddleTextLoad(sender As Object, e As EventArgs)
+    Private Sub OnMiddleTextLoad(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
         YMmiddle.Text = ""
     End Sub
 
-    Private Sub OnMiddleTextHelp(sender As Object, e As EventArgs)
+    Private Sub OnMiddleTextHelp(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
         YJmiddle.Text = ""
     End Sub
 
-    Private Sub OnRightTextLoad(sender As Object, e As EventArgs)
+    Private Sub OnRightTextLoad(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
         YJmiddle.Text = ""
     End Sub
 
-    Private Sub OnRightTextHelp(sender As Object, e As EventArgs)
+    Private Sub OnRightTextHelp(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
         YJmiddle.Text = ""
     End Sub
 
-    Private Sub OnMiddleTextInsert(sender As Object, e As EventArgs)
+    Private Sub OnMiddleTextInsert(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
         YJmiddle.Text = ""
     End Sub
 
-    Private Sub OnClearCheckChanged(sender As Object, e As EventArgs)
+    Private Sub OnClearCheckChanged(sender As Object, e As EventArgs) Handles ExtraCheckBox.CheckedChanged
         ' Unchecking only disables CzmlCheckBox; its checked state is left as it was.
         If ExtraCheckBox.Checked Then
             CzmlCheckBox.Enabled = True
@@ -32,21 +32,21 @@ Partial Class ExcelToolboxForm14
         End If
     End Sub
 
-    Private Sub OnApplyClick(sender As Object, e As EventArgs)
+    Private Sub OnApplyClick(sender As Object, e As EventArgs) Handles 带换行符的示例ToolStripMenuItem.Click
         Clipboard.SetText("")
         MsgBox("", MsgBoxStyle.Information, "")
     End Sub
 
-    Private Sub OnPreviewClick(sender As Object, e As EventArgs)
+    Private Sub OnPreviewClick(sender As Object, e As EventArgs) Handles 页眉页脚中使用图片示例ToolStripMenuItem.Click
         Clipboard.SetText("")
         MsgBox("", MsgBoxStyle.Information, "")
     End Sub
 
-    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         MsgBox("", MsgBoxStyle.OkOnly, Nothing)
     End Sub
 
-    Private Sub OnPaintBorders(sender As Object, e As EventArgs)
+    Private Sub OnPaintBorders(sender As Object, e As EventArgs) Handles PictureBox1.MouseLeave
         Try
             Dim gr As Graphics = GroupBox5.CreateGraphics()
             Dim rect As Rectangle = PictureBox1.Bounds
@@ -59,11 +59,11 @@ Partial Class ExcelToolboxForm14
             gr.Dispose()
             borderPen.Dispose()
         Catch ex As Exception
-            ExcelHelper.RNhA9JPpL0b()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
-    Private Sub OnGroupBoxMouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub OnGroupBoxMouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseMove
         Try
             ' Drawing through CreateGraphics is not kept, so the next repaint of GroupBox5 wipes
             ' the outline.
@@ -79,7 +79,7 @@ Partial Class ExcelToolboxForm14
             gr.DrawRectangle(Pens.Red, rect)
             gr.Dispose()
         Catch ex As Exception
-            ExcelHelper.RNhA9JPpL0b()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

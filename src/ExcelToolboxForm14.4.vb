@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxForm14
     End Sub
 
     Friend Shared Sub LaunchMainDialog()
-        EmbeddedResources.ResourceLoader.EnsureInitialized()
+        ResourceStrings.StringTable.Initialize()
     End Sub
 
 End Class

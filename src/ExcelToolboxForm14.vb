@@ -9,22 +9,21 @@ Partial Public Class ExcelToolboxForm14
     ''' Acts only when Option1 is checked. Clearing it changes nothing here, so re-enabling must
     ''' come from another handler.
     ''' </summary>
-    Private Sub UpdateTextBoxState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateTextBoxState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Option1.CheckedChanged
         If _isInitialized Then
             If Option1.Checked Then
                 Text2.Enabled = False
-                GetHeaderCheckBox(Me).Enabled = False
+                MhToggle.Enabled = False
             End If
         End If
     End Sub
 
     ''' <summary>
-    ''' Same gate as UpdateTextBoxState, but disables MhToggle instead of the control from
-    ''' GetHeaderCheckBox.
+    ''' Same gate and the same controls as UpdateTextBoxState, for Option2.
     ''' </summary>
-    Private Sub ApplyOptionState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyOptionState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Option2.CheckedChanged
         If _isInitialized Then
-            If GetSecondOptionButton(Me).Checked Then
+            If Option2.Checked Then
                 Text2.Enabled = False
                 MhToggle.Enabled = False
             End If
@@ -34,7 +33,7 @@ Partial Public Class ExcelToolboxForm14
     ''' <summary>
     ''' The only handler here that re-enables Text2, and only once Option3 is checked.
     ''' </summary>
-    Private Sub RestoreOptionState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RestoreOptionState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Option3.CheckedChanged
         If _isInitialized Then
             If Option3.Checked Then
                 Text2.Enabled = True

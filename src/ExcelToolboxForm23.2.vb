@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm23
 
         Catch ex As Exception
             ' Exceptions are passed to this call rather than escaping the event handler.
-            ExcelTools.ExcelHelper.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.MsgErr()
 
         End Try
 

@@ -1,4 +1,5 @@
 Imports EXCEL必备工具箱
+Imports System.Windows.Forms
 
 ' Part 5 (issue 9): each form's job through the form's own handlers, on a workbook made in the test.
 <Collection("AddIn")>
@@ -28,5 +29,30 @@ Public Class Part9Tests
         Assert.True(form.IsDisposed)
 
         Assert.Equal("$B$2:$D$2", CType(_fixture.App.Selection, Excel.Range).Address)
+    End Sub
+
+    <Fact>
+    Public Sub PageSetupFormSetsMarginAndHeaderOnTheSheetsWhoseNamesContainTheText()
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.Worksheets(1), Excel.Worksheet).Name = "A"
+        For Each name In {"B1", "B2"}
+            CType(book.Worksheets.Add(After:=book.Worksheets(book.Worksheets.Count)), Excel.Worksheet).Name = name
+        Next
+
+        Dim form As New ExcelToolboxForm14()
+        form.Show()
+        Application.DoEvents()
+        form.Option3.Checked = True
+        form.MhToggle.Checked = True
+        form.Text2.Text = "B"
+        form.cTOP.Checked = True
+        form.vTOP.Text = "2.54"
+        form.YMleft.Text = "head"
+        form.Command1.PerformClick()
+
+        Dim sheets = book.Worksheets.Cast(Of Excel.Worksheet)().ToList()
+        Assert.Equal({"", "head", "head"}, sheets.Select(Function(s) s.PageSetup.LeftHeader).ToArray())
+        Assert.Equal(72.0, sheets(2).PageSetup.TopMargin, 3)
+        Assert.NotEqual(72.0, sheets(0).PageSetup.TopMargin)
     End Sub
 End Class

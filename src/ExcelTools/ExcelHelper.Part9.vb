@@ -17,3 +17,14 @@ Partial Module ExcelHelper
 
 End Module
 End Namespace
+
+Namespace Global.ExcelTools
+Partial Module ExcelHelper
+
+    ''' <summary>The page-setup form's OK button: its settings applied to the sheets it names.</summary>
+    Public Sub ApplyPageSettings(ByVal form As ExcelToolboxForm14)
+        form.ApplyToSheets()
+    End Sub
+
+End Module
+End Namespace
