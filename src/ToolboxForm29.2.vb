@@ -3,7 +3,7 @@ Imports ExcelTools
 Partial Public Class ToolboxForm29
     Inherits System.Windows.Forms.Form
 
-    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _isClosing = True
     End Sub
     ''' <summary>
@@ -26,12 +26,12 @@ Partial Public Class ToolboxForm29
 
     ''' <summary>
     ''' Runs the opening setup. Any exception skips the remaining steps, including the reset of
-    ''' _isProcessing, and is passed to ExcelHelper.XTCS_CWCL.
+    ''' _isProcessing, and is passed to ExcelHelper.MsgErr.
     ''' </summary>
-    Private Sub ProcessSelectedRange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcessSelectedRange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim selectedRange As Excel.Range
         Try
-            Me.Owner = ExcelHelper.XTCS_XGYCS(Me)
+            Me.Owner = ExcelHelper.GetOwnerForm(Me)
             ' SheetComboBox needs at least one item here, or this line throws into the Catch.
             SheetComboBox.SelectedIndex = 0
             '检测选择区域是否有效
@@ -52,7 +52,7 @@ Partial Public Class ToolboxForm29
             SheetComboBox.SelectedIndex = 0
             _isProcessing = False
         Catch ex As Exception
-            ExcelHelper.XTCS_CWCL()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

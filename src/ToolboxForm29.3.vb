@@ -4,7 +4,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class ToolboxForm29
     Inherits Form
 
-    Private Sub BuildFormattedSheet(sender As Object, e As EventArgs)
+    Private Sub BuildFormattedSheet(sender As Object, e As EventArgs) Handles Button4.Click
         Dim Sheet As Excel.Worksheet
         Try
             ' Adding a workbook makes it active, so the next line picks up its first sheet rather
@@ -58,7 +58,7 @@ Partial Public Class ToolboxForm29
             ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
             ' The split at row 1 must exist before FreezePanes is turned on, because Excel freezes
             ' at the window's current split; without it the freeze lands at the active cell.
-            SetWindowSplitRow(ExcelHelper.ExcelApp.ActiveWindow, 1)
+            SetSplitRow(ExcelHelper.ExcelApp.ActiveWindow, 1)
             ExcelHelper.ExcelApp.ActiveWindow.FreezePanes = True
         Catch ex As Exception
             ' Any failure stops the remaining steps, and a workbook added before the failure is

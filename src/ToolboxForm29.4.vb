@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm29
     ''' Reformats the numbers in the used range, or in its overlap with the selection, either in
     ''' place or one column to the right.
     ''' </summary>
-    Private Sub ExportButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim columnOffset As Integer
         Dim keepDecimals As Boolean
         Dim decimalCount As Integer
@@ -113,7 +113,7 @@ Partial Public Class ToolboxForm29
             cellValue = Nothing
             cellAddress = ""
             shouldFormat = False
-            ExcelTools.ExcelHelper.DebugLogSink.Prepare(targetRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
 
             For blockIndex As Integer = 0 To blocks.Count - 1
                 block = blocks(blockIndex)
@@ -184,7 +184,7 @@ Partial Public Class ToolboxForm29
             blocks = Nothing
             app.ScreenUpdating = True
             SetControlsEnabled(False)
-            ProcessInputText(GetStringResource(29184))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(GetStringResource(29184))
             MsgBox(GetStringResource(29204), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             app = Nothing
         Catch ex As Exception
