@@ -4,7 +4,7 @@ Imports Microsoft.VisualBasic.CompilerServices
 Partial Public Class ToolboxForm35
     Inherits System.Windows.Forms.Form
 
-    Private Sub SortButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SortButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles SZ_Button2.Click
         Dim valueColumn As Integer
         Dim trimSpaces As Boolean
         Dim values As List(Of String)
@@ -36,14 +36,14 @@ Partial Public Class ToolboxForm35
                 MsgBox(GetResourceString(101146), MsgBoxStyle.Information, GetResourceString(3290))
                 Exit Sub
             End If
-            If GetSecondaryComboBox(Me).SelectedIndex < 0 Then
+            If SZ_ComboBox1.SelectedIndex < 0 Then
                 MsgBox(ResourceLoader.StringResources.GetString(101214), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
             ' Read before the selection may be widened to whole rows, so the chosen column
             ' stays the one picked within the original selection.
             valueColumn = CInt(CallByName(_currentRange.Columns(SZ_ComboBox1.SelectedIndex + 1), CStr(GetResourceString(101254)), CallType.Get))
-            If GetSecondaryCheckBox2(Me).Checked Then
+            If SZ_CheckBox2.Checked Then
                 _currentRange = _currentRange.EntireRow
             End If
             workRange = _currentRange
@@ -55,7 +55,7 @@ Partial Public Class ToolboxForm35
                 MsgBox(GetResourceString(101270), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            trimSpaces = GetSecondaryOptionCheckBox(Me).Checked
+            trimSpaces = SZ_cSW.Checked
             removeChars = SZ_CQB.Checked
             values = New List(Of String)
             itemText = ""
@@ -85,7 +85,7 @@ Partial Public Class ToolboxForm35
                     End If
                 End If
             Next
-            If GetListCount(values) = 0 Then
+            If values.Count = 0 Then
                 Exit Sub
             End If
             sortedValues = values.ToArray()
@@ -103,7 +103,7 @@ Partial Public Class ToolboxForm35
             lastRow = CInt(NewLateBinding.LateGet(Nothing, GetType(Math), ResourceLoader.StringResources.GetString(12918), New Object() {lastRow, CallByName(workRange.Rows(GetRangeCount(workRange.Rows)), ResourceLoader.StringResources.GetString(12928), CallType.Get)}, Nothing, Nothing, Nothing))
             firstRow = CInt(CallByName(workRange.Rows(1), CStr(GetResourceString(12928)), CallType.Get))
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(workRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workRange, 0)
             ' When the selection covers every sheet column, a new first column is inserted.
             ' Otherwise it is inserted at the first column of the work range, shifting the
             ' data right.
@@ -150,7 +150,7 @@ Partial Public Class ToolboxForm35
             sourceBook = CType(sourceSheet.Parent, Workbook)
             ' Select only works on the active workbook and sheet.
             If sourceBook.FullName <> ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName Then
-                ActivateWorkbook(sourceBook)
+                sourceBook.Activate()
             End If
             sourceSheet.Activate()
             _currentRange.Select()
@@ -162,19 +162,19 @@ Partial Public Class ToolboxForm35
             Dim sheetSort As Sort = targetSheet.Sort
             sheetSort.SetRange(_currentRange)
             ' xlNo sorts the first row as data instead of treating it as a header.
-            SetSortHeader(sheetSort, XlYesNoGuess.xlNo)
-            ApplySort(sheetSort)
+            sheetSort.Header = XlYesNoGuess.xlNo
+            sheetSort.Apply()
             CallByName(targetSheet.Columns(helperColumn), CStr(GetResourceString(53062)), CallType.Method)
             ' Cleared so the Catch block cannot delete a column that has already been removed.
             helperColumn = 0
             If sourceBook.FullName <> ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName Then
-                ActivateWorkbook(sourceBook)
+                sourceBook.Activate()
             End If
             sourceSheet.Activate()
             _currentRange.Select()
             targetSheet = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            WriteLogEntry(ResourceLoader.StringResources.GetString(101344))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(101344))
             Me.Close()
             MsgBox(GetResourceString(101362), MsgBoxStyle.Information, GetResourceString(3290))
         Catch ex As Exception
@@ -182,7 +182,7 @@ Partial Public Class ToolboxForm35
             If helperColumn > 0 Then
                 CallByName(sourceSheet.Columns(helperColumn), ResourceLoader.StringResources.GetString(53062), CallType.Method)
             End If
-            ResetExcelHandles()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 

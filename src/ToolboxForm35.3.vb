@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class ToolboxForm35
     Inherits System.Windows.Forms.Form
 
-    Private Sub RunColumnExtraction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunColumnExtraction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SZ_Button4.Click
         Try
             Me.Hide()
             Dim xjqx

@@ -1,4 +1,4 @@
-Partial Public Class ZDYPX
+Partial Public Class ToolboxForm35
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
