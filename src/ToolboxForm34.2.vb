@@ -31,47 +31,23 @@ Partial Class ToolboxForm34
 
     Private _workbookState As Object
 
-    Private Sub SaveSelectedTab(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveSelectedTab(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         ' The tab index is saved only while _workbookState compares equal to False. Because the
         ' field is an Object, the comparison is resolved at run time rather than checked at
         ' compile time.
         If _workbookState = False Then
             ' The setting key comes from a resource text, so changing that text makes earlier
             ' saved tab choices unreachable.
-            SetSettingValue(GetResourceText(490410), TabControl1.SelectedIndex)
+            ExcelTools.ExcelHelper.ShowMessage(GetResourceText(490410), TabControl1.SelectedIndex)
         End If
     End Sub
 
-    Private Sub OpenMainForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenMainForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command6.Click
         Me.Close()
     End Sub
 
-    Private Sub CloseToolbox(ByVal sender As Object, ByVal e As System.EventArgs)
-        ReleaseObject(Me)
-    End Sub
-
-    Private Sub OpenLinkedForm(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Try
-            Dim frm As New RangeHighlightForm()
-            frm.Text = ResourceLoader.StringResources.GetText(360806)
-            frm.Show()
-        Catch ex As Exception
-            ' A failure while creating or showing the form is swallowed here; only the Excel
-            ' application accessor is reset, and the user sees no message.
-            ExcelTools.ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
-    Private Sub OpenSecondaryForm(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Try
-            Dim frm As New ExcelCompareForm()
-            frm.Text = GetResourceText(329770)
-            frm.Show()
-        Catch ex As Exception
-            ' Errors are swallowed after ResetState, so a form that fails to open gives no
-            ' feedback.
-            ResetState()
-        End Try
+    Private Sub CloseToolbox(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click, HL_Help.Click
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     ''' <summary>

@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm34
     ''' This handler builds a sample table on a new workbook. It does not read the sender or event
     ''' arguments, so it can be wired to any control's click-style event.
     ''' </summary>
-    Private Sub BuildFormattedSheet(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BuildFormattedSheet(ByVal sender As Object, ByVal e As System.EventArgs) Handles SlButton.Click
         Try
             ' Redrawing is switched off so that the many single-cell writes below do not each
             ' repaint the window. It is switched back on only after the last formatting step.
@@ -275,7 +275,7 @@ Partial Public Class ToolboxForm34
             ' Every failure ends here, whether from an address Excel cannot parse, a failed cast
             ' or a busy Excel instance. The exception is neither rethrown nor shown. Any cells
             ' already written stay in the new workbook, which remains open.
-            ResetState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 End Class

@@ -6,7 +6,7 @@ Partial Public Class ToolboxForm34
     Private _selectedRange As Excel.Range
     Private _targetRange As Excel.Range
 
-    Private Sub SelectFirstRange(a As Object, b As EventArgs)
+    Private Sub SelectFirstRange(a As Object, b As EventArgs) Handles Button18.Click
         Try
             ' The dialog is hidden so the user can select cells on the sheet while the prompt
             ' is open.
@@ -38,7 +38,7 @@ Partial Public Class ToolboxForm34
         End Try
     End Sub
 
-    Private Sub SelectSecondRange(a As Object, b As EventArgs)
+    Private Sub SelectSecondRange(a As Object, b As EventArgs) Handles Button2.Click
         Try
             Me.Hide()
             Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp

@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm34
     ''' Tables are matched by header text, not by position, so rows and columns may be in any
     ''' order in either table.
     ''' </summary>
-    Private Sub HighlightDifferences(sender As Object, e As EventArgs)
+    Private Sub HighlightDifferences(sender As Object, e As EventArgs) Handles XtxButton.Click, BtxButton.Click
         Dim cellText As String, key As String
         Dim headerRows As Integer, headerCols As Integer
         Dim sourceColumns As Dictionary(Of String, Integer), sourceRows As Dictionary(Of String, Integer)
@@ -29,7 +29,7 @@ Partial Public Class ToolboxForm34
             headerRows = CInt(Numeric1.Value)
             ' headerRows counts the header rows at the top, and headerCols counts the header
             ' columns at the left.
-            headerCols = CInt(GetHL_N2(Me).Value)
+            headerCols = CInt(Numeric2.Value)
             sourceColumns = New Dictionary(Of String, Integer)
             sourceRows = New Dictionary(Of String, Integer)
             targetColumns = New Dictionary(Of String, Integer)
@@ -181,19 +181,19 @@ Partial Public Class ToolboxForm34
                     If Not targetColumns.Keys.Contains(colKey) Then
                         ' A source column with no counterpart is filled down its whole data
                         ' area, not cell by cell.
-                        sourceSheet.Range(_selectedRange.Cells(headerRows + 1, sourceColumns(colKey)), _selectedRange.Cells(_selectedRange.Rows.Count, sourceColumns(colKey))).Interior.Color = ColorTranslator.ToOle(GetTysLabel(Me).BackColor)
+                        sourceSheet.Range(_selectedRange.Cells(headerRows + 1, sourceColumns(colKey)), _selectedRange.Cells(_selectedRange.Rows.Count, sourceColumns(colKey))).Interior.Color = ColorTranslator.ToOle(HighlightTysLabel.BackColor)
                     Else
                         For Each rowKey As String In sourceRows.Keys
                             If targetRows.Keys.Contains(rowKey) Then
                                 If CStr(sourceValues(sourceRows(rowKey), sourceColumns(colKey))) <> CStr(targetValues(targetRows(rowKey), targetColumns(colKey))) Then
                                     CallByName(CallByName(_selectedRange.Cells(sourceRows(rowKey), sourceColumns(colKey)), GetResourceText(44130), CallType.Get), GetResourceText(163550), CallType.Let, ColorTranslator.ToOle(ExtraLabel.BackColor))
-                                    CallByName(CallByName(_targetRange.Cells(targetRows(rowKey), targetColumns(colKey)), GetResourceText(44130), CallType.Get), GetResourceText(163550), CallType.Let, ColorTranslator.ToOle(GetTysLabel(Me).BackColor))
+                                    CallByName(CallByName(_targetRange.Cells(targetRows(rowKey), targetColumns(colKey)), GetResourceText(44130), CallType.Get), GetResourceText(163550), CallType.Let, ColorTranslator.ToOle(HighlightTysLabel.BackColor))
                                 End If
                             Else
                                 ' A source row missing from the target is coloured only within
                                 ' columns that both tables share. Source-only columns were
                                 ' already filled whole.
-                                CallByName(CallByName(_selectedRange.Cells(sourceRows(rowKey), sourceColumns(colKey)), GetResourceText(44130), CallType.Get), GetResourceText(163550), CallType.Let, ColorTranslator.ToOle(GetTysLabel(Me).BackColor))
+                                CallByName(CallByName(_selectedRange.Cells(sourceRows(rowKey), sourceColumns(colKey)), GetResourceText(44130), CallType.Get), GetResourceText(163550), CallType.Let, ColorTranslator.ToOle(HighlightTysLabel.BackColor))
                             End If
                         Next
                     End If
@@ -215,7 +215,7 @@ Partial Public Class ToolboxForm34
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
-            ResetState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 End Class
