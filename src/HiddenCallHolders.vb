@@ -305,7 +305,7 @@ Friend NotInheritable Class ControlTextSetter
 End Class
 
 Friend NotInheritable Class FormTitleWriter
-    Friend Shared ReadOnly Setter As Action(Of Object, Object) = ControlTextSetter.Instance17
+    Friend Shared ReadOnly Setter As Action(Of Object, Object) = Sub(target, value) target.Cursor = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)

@@ -1,0 +1,49 @@
+Imports System.Reflection
+Imports EXCEL必备工具箱
+
+' Part 10 (issue 14): the forms' jobs through their own methods and handlers, on workbooks made here.
+<Collection("AddIn")>
+Public Class Part14Tests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    Private Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    Private Shared Sub SetField(target As Object, name As String, value As Object)
+        target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
+    End Sub
+
+    <Fact>
+    Public Sub AmountInChineseNumeralsReadsDigitsTimesTheirUnits()
+        Using form As New ToolboxForm29()
+            Assert.Equal("35000", CStr(Run(form, "SumNumbersInText", "三万五千")))
+            Assert.Equal("0", CStr(Run(form, "SumNumbersInText", "")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompareClearsTheOldFillsOfBothDataAreasAndGivesExcelBackItsRedraw()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        For Each address In {"A1:C3", "E1:G3"}
+            sheet.Range(address).Value = New Object(,) {{"k", "x", "y"}, {"a", 1, 2}, {"b", 3, 4}}
+        Next
+        sheet.Range("B2:C3").Interior.Color = 255
+        sheet.Range("F2:G3").Interior.Color = 255
+
+        Using form As New ToolboxForm34()
+            form.Show()
+            SetField(form, "_selectedRange", sheet.Range("A1:C3"))
+            SetField(form, "_targetRange", sheet.Range("E1:G3"))
+            Run(form, "HighlightDifferences", form.XtxButton, EventArgs.Empty)
+        End Using
+
+        Assert.Equal(Excel.XlColorIndex.xlColorIndexNone, CType(sheet.Range("B2").Interior.ColorIndex, Excel.XlColorIndex))
+        Assert.Equal(Excel.XlColorIndex.xlColorIndexNone, CType(sheet.Range("G3").Interior.ColorIndex, Excel.XlColorIndex))
+        Assert.True(_fixture.App.ScreenUpdating)
+    End Sub
+End Class
