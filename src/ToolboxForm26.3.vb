@@ -12,7 +12,7 @@ Partial Class ToolboxForm26
     ''' Turns numeric cells in the selection into rounding formulas or rounded values. The mode
     ''' comes from _choiceText and _defaultPrefix, and the digit count from _decimalPlaces.
     ''' </summary>
-    Private Sub ExportFormulasToSheet(sender As Object, e As EventArgs)
+    Private Sub ExportFormulasToSheet(sender As Object, e As EventArgs) Handles Button1.Click
         Dim cellValue As Object
         Dim formulaText As String
         Dim app As Excel.Application
@@ -36,7 +36,7 @@ Partial Class ToolboxForm26
                 MsgBox(ResourceLoader.StringResources.GetString(47386), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            targetRange = ExcelTools.ExcelHelper.IntersectUsedRange(CType(app.Selection, Excel.Range), 7)
+            targetRange = ExcelTools.ExcelHelper.TrimRange(CType(app.Selection, Excel.Range), 7)
             If targetRange Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(47410), MsgBoxStyle.Critical, BoxInt(3290))
                 Exit Sub
@@ -48,10 +48,10 @@ Partial Class ToolboxForm26
                 If MsgBox(CStr(BoxInt(47432)) & cellCount, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(3290)) = MsgBoxResult.No Then Exit Sub
             End If
             ' The mode is saved before switching to manual, so it can be put back after the loop.
-            oldCalculation = CInt(GetCalculationMode(ExcelTools.ExcelHelper.ExcelApp))
+            oldCalculation = CInt(ExcelTools.ExcelHelper.ExcelApp.Calculation)
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             app.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.LogRange(targetRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
             usedAddresses = New List(Of String)
             targetCell = Nothing
             writeToRight = RadioButton7.Checked
@@ -73,7 +73,7 @@ Partial Class ToolboxForm26
                 cellValue = cell.Value
                 formulaText = CStr(cell.Formula)
                 If Not IsNumeric(cellValue) Then Continue For
-                If ExcelTools.ExcelHelper.IsExcludedValue(cellValue) Then Continue For
+                If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then Continue For
                 targetCell = cell
                 ' Each target address is recorded, and a cell already written as a target is
                 ' skipped as a source. Example: with A1:B1 selected, A1 writes into B1, so B1 is
@@ -142,7 +142,7 @@ Partial Class ToolboxForm26
             app.Calculation = CType(oldCalculation, Excel.XlCalculation)
             app.ScreenUpdating = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.LogMessage(ResourceLoader.StringResources.GetString(47694))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(47694))
             MsgBox(ResourceLoader.StringResources.GetString(47714), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             ' Any error ends the run without the completion message; cells written so far are not

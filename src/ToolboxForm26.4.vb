@@ -72,25 +72,25 @@ Partial Public Class ToolboxForm26
         Return 0
     End Function
 
-    Private Sub OnOpenClicked(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.ShowForm(Me)
+    Private Sub OnOpenClicked(sender As Object, e As EventArgs) Handles TS_HELP.Click
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles FirstNumeric.ValueChanged
         If Not _isInitialized Then
             WidthOption1.Checked = True
             参数()
         End If
     End Sub
 
-    Private Sub OnOptionOneChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionOneChanged(sender As Object, e As EventArgs) Handles SecondNumeric.ValueChanged
         If Not _isInitialized Then
             WidthOption2.Checked = True
             参数()
         End If
     End Sub
 
-    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs)
+    Private Sub OnOptionTwoChanged(sender As Object, e As EventArgs) Handles ThirdNumeric.ValueChanged
         If Not _isInitialized Then
             WidthOption3.Checked = True
             参数()

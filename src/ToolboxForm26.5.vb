@@ -36,7 +36,7 @@ Partial Public Class ToolboxForm26
             _decimalPlaces = CInt(SecondNumeric.Value)
         End If
         If WidthOption3.Checked Then
-            _decimalPlaces = CInt(N3.Value)
+            _decimalPlaces = CInt(ThirdNumeric.Value)
         End If
 
         If ScaleOption1.Checked Then
@@ -75,7 +75,7 @@ Partial Public Class ToolboxForm26
         End If
     End Sub
 
-    Private Sub OnApplyClick(sender As Object, e As EventArgs)
+    Private Sub OnApplyClick(sender As Object, e As EventArgs) Handles WidthOption1.CheckedChanged, WidthOption2.CheckedChanged, WidthOption3.CheckedChanged, ScaleOption1.CheckedChanged, ScaleOption2.CheckedChanged, ScaleOption3.CheckedChanged, ScaleOption4.CheckedChanged, FourthModeRadio.CheckedChanged
         参数()
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public Class ToolboxForm26
     ''' Unlike 参数, this does not re-read the options. It previews only the box that raised the
     ''' event, using the settings stored by the last 参数 call.
     ''' </summary>
-    Private Sub OnProcessClick(sender As Object, e As EventArgs)
+    Private Sub OnProcessClick(sender As Object, e As EventArgs) Handles TextBox1.TextChanged, TextBox2.TextChanged
         If _isInitialized Then
             Exit Sub
         End If
@@ -120,11 +120,11 @@ Partial Public Class ToolboxForm26
         ScaleOption4.Checked = True
     End Sub
 
-    Private Sub OnCloseClick(sender As Object, e As EventArgs)
+    Private Sub OnCloseClick(sender As Object, e As EventArgs) Handles Button3.Click
         Close()
     End Sub
 
-    Private Sub OnHelpClick(sender As Object, e As EventArgs)
+    Private Sub OnHelpClick(sender As Object, e As EventArgs) Handles Button2.Click
         ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 End Class

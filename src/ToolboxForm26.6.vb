@@ -1,7 +1,7 @@
 Partial Public Class ToolboxForm26
     Inherits System.Windows.Forms.Form
 
-    Private Sub RoundSelectedCells(ByVal a As System.Object, ByVal b As System.EventArgs)
+    Private Sub RoundSelectedCells(ByVal a As System.Object, ByVal b As System.EventArgs) Handles QuickRunButton.Click
         Dim multipleText As String
         Dim multiple As Decimal
         Dim cellValue As Object
@@ -21,10 +21,10 @@ Partial Public Class ToolboxForm26
                 MsgBox(BoxInt(47340), MsgBoxStyle.Critical, BoxInt(3290))
                 Exit Sub
             End If
-            multipleText = Trim(GetTsJs(Me).Text)
+            multipleText = Trim(TS_JS.Text)
             If Not IsNumeric(multipleText) Then
                 MsgBox(BoxInt(47732), MsgBoxStyle.Information, BoxInt(3290))
-                GetTsJs(Me).Focus()
+                TS_JS.Focus()
                 Exit Sub
             End If
             ' Parses through Double first, so the text accepted by IsNumeric is converted as a
@@ -37,7 +37,7 @@ Partial Public Class ToolboxForm26
                 MsgBox(ResourceLoader.StringResources.GetString(47386), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            workRange = ExcelTools.ExcelHelper.GetUsableRange(CType(app.Selection, Microsoft.Office.Interop.Excel.Range), 7)
+            workRange = ExcelTools.ExcelHelper.TrimRange(CType(app.Selection, Microsoft.Office.Interop.Excel.Range), 7)
             If workRange Is Nothing Then
                 MsgBox(ResourceLoader.StringResources.GetString(47410), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
@@ -60,8 +60,8 @@ Partial Public Class ToolboxForm26
             ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workRange, 0)
             processed = New List(Of String)()
             target = Nothing
-            writeBeside = GetTsFs2(Me).Checked
-            roundDown = GetTsXx2Radio(Me).Checked
+            writeBeside = SecondToolbarRadio.Checked
+            roundDown = ExtraRadioTwo.Checked
             For Each cell As Microsoft.Office.Interop.Excel.Range In workRange
                 ' Lets the form handle clicks during the loop, which is the only way
                 ' _cancelRequested can change before the loop ends.
@@ -79,7 +79,7 @@ Partial Public Class ToolboxForm26
                 ' Text, empty and excluded values are left untouched and never reach the
                 ' write.
                 If Not IsNumeric(cellValue) Then Continue For
-                If ExcelTools.ExcelHelper.IsExcludedValue(cellValue) Then Continue For
+                If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then Continue For
                 target = cell
                 If writeBeside Then
                     target = cell.Offset(0, 1)
@@ -111,10 +111,10 @@ Partial Public Class ToolboxForm26
             app.Calculation = CType(calcMode, Microsoft.Office.Interop.Excel.XlCalculation)
             app.ScreenUpdating = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RegisterAction(CStr(BoxInt(47694)))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(BoxInt(47694)))
             MsgBox(BoxInt(47714), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
-            RunInitialization()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -157,15 +157,15 @@ Partial Public Class ToolboxForm26
             inputText = Me.TS_text2.Text
             inputText = inputText.Replace(CStr(BoxInt(10872)), ResourceLoader.StringResources.GetString(29170))
             If IsNumeric(inputText) Then
-                GetTsJg2Label(Me).Text = CStr(RoundToMultiple(CDec(inputText), CDec(multipleText), roundDown))
+                ResultLabelTwo.Text = CStr(RoundToMultiple(CDec(inputText), CDec(multipleText), roundDown))
             Else
-                GetTsJg2Label(Me).Text = ""
+                ResultLabelTwo.Text = ""
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OnCalculateClick(ByVal a As System.Object, ByVal b As System.EventArgs)
+    Private Sub OnCalculateClick(ByVal a As System.Object, ByVal b As System.EventArgs) Handles TS_text1.TextChanged, TS_text2.TextChanged, TS_JS.TextChanged, ExtraRadioOne.CheckedChanged, ExtraRadioTwo.CheckedChanged
         CalculateResult()
     End Sub
 End Class
