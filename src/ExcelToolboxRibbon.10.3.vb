@@ -203,7 +203,7 @@ Partial Public Class ExcelToolboxRibbon
             ' If there is no account name, the account window opens modally, and the settings
             ' form is not shown on this click.
             If ExcelTools.ExcelHelper.RegisteredUser <> "" Then
-                Dim aa As New SettingsForm2
+                Dim aa As New ToolboxForm24
                 aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
                 aa.Show()
             Else

@@ -33,7 +33,7 @@ Public Class ExcelToolboxRibbon
 
     Private Sub OpenSettingsFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim form As New SettingsForm2
+            Dim form As New ToolboxForm24
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else

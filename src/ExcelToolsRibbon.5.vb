@@ -116,10 +116,10 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ApplyFormSettings(ByVal e As Object, ByVal m As RibbonControlEventArgs)
         Dim tagFrm As TagForm
-        Dim frm As SettingsForm2
+        Dim frm As ToolboxForm24
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            frm = New SettingsForm2()
+            frm = New ToolboxForm24()
             frm.Show()
         Else
             tagFrm = New MessageDialog()

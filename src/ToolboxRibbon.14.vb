@@ -18,7 +18,7 @@ Partial Public Class ToolboxRibbon
         ' A result of 0 or more means Ctrl (key 17) is not held, so the settings window opens.
         ' Otherwise the data window opens, carrying the same Tag.
         If AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim settingsForm As New SettingsForm2
+            Dim settingsForm As New ToolboxForm24
             settingsForm.Tag = sender.Tag
             settingsForm.Show()
         Else

@@ -113,7 +113,7 @@ Partial Public Class ToolboxRibbon
     End Sub
 
     Private Sub ShowSettingsOnClick(sender As Object, e As RibbonControlEventArgs)
-        Dim o As SettingsForm2, x As ProgressForm, y As ZCTIP
+        Dim o As ToolboxForm24, x As ProgressForm, y As ZCTIP
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(Global.Resources.Strings2.GetString(18056), MsgBoxStyle.Critical, Global.Resources.Strings2.GetString(18102))
@@ -121,7 +121,7 @@ Partial Public Class ToolboxRibbon
                 y = New ZCTIP
                 y.ShowDialog()
             ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
-                o = New SettingsForm2
+                o = New ToolboxForm24
                 o.Show()
             End If
         Else
