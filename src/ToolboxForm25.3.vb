@@ -3,7 +3,7 @@ Partial Public Class ToolboxForm25
 
     Public WithEvents FirstFormatRadio As RadioButton
 
-    Private Sub ProcessSelection(sender As Object, e As EventArgs)
+    Private Sub ProcessSelection(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             DesktopLocation = ExcelTools.ExcelHelper.GetFormLocation(Me)
             ' The two late-bound values read from the selection are multiplied, and for
@@ -12,7 +12,7 @@ Partial Public Class ToolboxForm25
             If CallByName(CallByName(ExcelTools.ExcelHelper.ExcelApp.Selection, CStr(GetStringResource(317386)), CallType.Get), ResourceLoader.StringResources.GetString(35678), CallType.Get) * CallByName(CallByName(ExcelTools.ExcelHelper.ExcelApp.Selection, CStr(GetStringResource(158820)), CallType.Get), ResourceLoader.StringResources.GetString(35678), CallType.Get) = 1 Then
                 FirstFormatRadio.Checked = True
             End If
-            GetTargetCombo(Me).TabIndex = 3
+            Combo1.TabIndex = 3
             _isBusy = False
         Catch ex As Exception
             ' Any failure above skips the rest, so _isBusy is not reset here.
@@ -20,7 +20,7 @@ Partial Public Class ToolboxForm25
         End Try
     End Sub
 
-    Private Sub HandleFormEvent(sender As Object, e As EventArgs)
+    Private Sub HandleFormEvent(sender As Object, e As EventArgs) Handles Command2.Click
         Me.Close()
     End Sub
 End Class

@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ToolboxForm25
     Inherits System.Windows.Forms.Form
 
-    Private Sub ApplyNumberFormatClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplyNumberFormatClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command1.Click
         Dim rng As Excel.Range, wks As Excel.Worksheet
         Dim bKeep, bHeader, bPercent As Boolean
         Dim baseStr, sheetName As String
@@ -16,16 +16,16 @@ Partial Public Class ToolboxForm25
             wks = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
             bKeep = KeepOpenCheckBox.Checked
             bHeader = HeaderCheckBox.Checked
-            bPercent = GetRadioPercent(Me).Checked
-            baseStr = GetTargetCombo(Me).Text
+            bPercent = RadioButton7.Checked
+            baseStr = Combo1.Text
             ClearStringList(_processedSheets)
             xla = ExcelTools.ExcelHelper.ExcelApp
 
-            If GetRadioNoScale(Me).Checked Then
+            If DetailRadio.Checked Then
                 If ColumnRadio.Checked Then
                     _lastPath = CStr(GetStringResource(551230))
                 End If
-                If GetRadioTenThousand(Me).Checked Then
+                If RadioTenThousand.Checked Then
                     _lastPath = CStr(GetStringResource(551244))
                 End If
                 If RadioSingle.Checked Then
@@ -40,7 +40,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.Intersect(xla.Selection, xla.ActiveSheet.UsedRange)
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                         rng.NumberFormatLocal = _lastPath
                     End If
                 End If
@@ -53,13 +53,13 @@ Partial Public Class ToolboxForm25
                     rng = xla.ActiveSheet.UsedRange
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                         rng.NumberFormatLocal = _lastPath
                     End If
                 End If
 
                 If RadioFormatThree.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                     For Each wks In xla.Worksheets
                         If wks.ProtectContents = True Then
                             MsgBox(CStr(GetStringResource(90580)) & wks.Name & CStr(GetStringResource(551326)), MsgBoxStyle.Information, GetStringResource(3290))
@@ -84,8 +84,8 @@ Partial Public Class ToolboxForm25
                     _lastPath = CStr(GetStringResource(551390))
                 End If
                 If RadioCombined.Checked Then
-                    _roundDigits = CDec(Val(GetAmountTextBox(Me).Text))
-                    _lastPath = CStr(GetStringResource(21716)) & GetAmountTextBox(Me).Text
+                    _roundDigits = CDec(Val(AmountTextBox.Text))
+                    _lastPath = CStr(GetStringResource(21716)) & AmountTextBox.Text
                 End If
 
                 If FirstFormatRadio.Checked Then
@@ -96,7 +96,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.Intersect(xla.Selection, xla.ActiveSheet.UsedRange)
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                         For Each cell In rng
                             ApplyRangeFormat(cell, bPercent, baseStr, "")
                         Next
@@ -111,16 +111,16 @@ Partial Public Class ToolboxForm25
                     rng = xla.ActiveSheet.UsedRange
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(rng, 0)
+                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                         For Each cell In rng
                             ApplyRangeFormat(cell, bPercent, baseStr, "")
                         Next
                     End If
                 End If
 
-                If GetRadioFormatThree(Me).Checked Then
+                If RadioFormatThree.Checked Then
                     sheetName = Nothing
-                    ExcelTools.ExcelHelper.DebugLogSink.PrepareWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                     For Each wks In xla.Worksheets
                         If wks.ProtectContents = True Then
                             MsgBox(CStr(GetStringResource(90580)) & wks.Name & CStr(GetStringResource(551326)), MsgBoxStyle.Information, GetStringResource(3290))
@@ -140,7 +140,7 @@ Partial Public Class ToolboxForm25
 
             xla = Nothing
             Me.Close()
-            ExcelTools.ExcelHelper.DebugLogSink.WriteLog(CStr(GetStringResource(551414)))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetStringResource(551414)))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

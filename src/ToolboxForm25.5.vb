@@ -46,10 +46,10 @@ Partial Class ToolboxForm25
                         zdz = Strings.Right(zdz, Len(zdz) - 1)
                         TargetCell.Formula = ResourceLoader.StringResources.GetString(551434) & zdz & GetStringResource(17132) & _lastPath
                     Else
-                        ' _roundDigits is the unit divisor, not a digit count. For example,
-                        ' 123456789 / 10000 = 12345.6789, and rounding to 2 decimals gives
+                        ' _roundDigits is the unit's factor, not a digit count, as in the preview:
+                        ' 123456789 * 0.0001 = 12345.6789, and rounding to 2 decimals gives
                         ' 12345.68.
-                        ResultCell = ResultCell / _roundDigits
+                        ResultCell = ResultCell * _roundDigits
                         ' Any choice other than the no-rounding one goes through CInt, so it must
                         ' be a whole number of digits.
                         If StrXSW <> ResourceLoader.StringResources.GetString(161594) Then
@@ -82,33 +82,33 @@ Partial Class ToolboxForm25
     End Sub
 #End Region
 #Region "记录选择状态"
-    Private Sub OnRadioSheetChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRadioSheetChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupingRadio.CheckedChanged
         If _isBusy = True Then
             Return
         End If
         ' RadioButton7 is only available with the other-scale option. Otherwise RadioButton6 is
         ' checked so that no disabled option stays selected.
-        If GetRadioScaleOther(Me).Checked = True Then
+        If GroupingRadio.Checked = True Then
             Label2.Visible = True
-            GetTargetCombo(Me).Visible = True
+            Combo1.Visible = True
             RadioButton7.Enabled = True
         Else
-            GetPromptLabel(Me).Visible = False
-            GetTargetCombo(Me).Visible = False
+            Label2.Visible = False
+            Combo1.Visible = False
             RadioButton7.Enabled = False
             RadioButton6.Checked = True
         End If
     End Sub
 #End Region
 #Region "窗体运行时的初始属性"
-    Private Sub OnRadioGlobalChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If GetRadioHundredMillion(Me).Checked = True Then
+    Private Sub OnRadioGlobalChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColumnRadio.CheckedChanged, RadioTenThousand.CheckedChanged, RadioSingle.CheckedChanged, RadioCombined.CheckedChanged
+        If RadioCombined.Checked = True Then
             GroupingRadio.Checked = True
         End If
         ConvertAndWrite()
     End Sub
 
-    Private Sub OnApplyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailRadio.CheckedChanged
         If _isBusy = True Then
             Return
         End If
@@ -117,26 +117,26 @@ Partial Class ToolboxForm25
         If DetailRadio.Checked = True Then
             If RadioCombined.Checked = True Then
                 MsgBox("请选择使用本法后的保留位数？", MsgBoxStyle.Critical, "警 告")
-                GetRadioScaleOther(Me).Checked = True
+                GroupingRadio.Checked = True
             End If
         End If
 
-        If GetRadioNoScale(Me).Checked = True Then
-            GetPromptLabel(Me).Visible = False
-            GetTargetCombo(Me).Visible = False
+        If DetailRadio.Checked = True Then
+            Label2.Visible = False
+            Combo1.Visible = False
             RadioButton7.Enabled = False
             RadioButton6.Checked = True
         Else
             Me.Label2.Visible = True
-            GetTargetCombo(Me).Visible = True
-            GetRadioPercent(Me).Enabled = True
+            Combo1.Visible = True
+            RadioButton7.Enabled = True
         End If
     End Sub
-    Private Sub OnRadioCombinedChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetRadioHundredMillion(Me).Checked = True
+    Private Sub OnRadioCombinedChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AmountTextBox.Click
+        RadioCombined.Checked = True
     End Sub
-    Private Sub OnFormShown(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetRadioHundredMillion(Me).Checked = True
+    Private Sub OnFormShown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AmountTextBox.Enter
+        RadioCombined.Checked = True
     End Sub
 #End Region
 #Region "重新获取单元格（去隐藏或者公式得值）"
@@ -180,7 +180,7 @@ Partial Class ToolboxForm25
     End Function
 #End Region
 
-    Private Sub OnFormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         ExcelTools.ExcelHelper.ActivateExcel(Me)
     End Sub
 

@@ -91,22 +91,22 @@ Partial Public Class ToolboxForm25
         End Try
     End Sub
 
-    Private Sub RunButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RunButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.TextChanged
         ConvertAndWrite()
     End Sub
 
-    Private Sub ResetDefaults(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetDefaults(ByVal sender As Object, ByVal e As EventArgs) Handles AmountTextBox.TextChanged
         If Not _isBusy Then
             RadioCombined.Checked = True
         End If
         ConvertAndWrite()
     End Sub
 
-    Private Sub ExportButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExportButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles Combo1.SelectedIndexChanged
         ConvertAndWrite()
     End Sub
 
-    Private Sub ButtonOneClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonOneClick(ByVal sender As Object, ByVal e As EventArgs) Handles Combo1.TextChanged
         If _isBusy Then
             Return
         End If

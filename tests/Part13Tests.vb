@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports EXCEL必备工具箱
 
 ' Part 9 (issue 13): each form's job through the form's own handlers, on a workbook made in the test.
@@ -7,6 +8,27 @@ Public Class Part13Tests
 
     Public Sub New(fixture As AddInFixture)
         _fixture = fixture
+    End Sub
+
+    Private Shared Sub Run(target As Object, name As String, ParamArray args() As Object)
+        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    <Fact>
+    Public Sub UnitFormConvertsTheSheetsNumbersToTenThousandsAndLeavesFormulas()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 123456789
+        sheet.Range("A2").Value = 250000
+        sheet.Range("A3").Formula = "=A2"
+        sheet.Range("B1").Value = "text"
+        Using form As New ToolboxForm25()
+            form.Combo1.SelectedIndex = 0
+            Run(form, "ApplyNumberFormatClick", form.Command1, EventArgs.Empty)
+        End Using
+        Assert.Equal(12345.6789, CDbl(sheet.Range("A1").Value), 6)
+        Assert.Equal(25.0, CDbl(sheet.Range("A2").Value))
+        Assert.Equal("=A2", CStr(sheet.Range("A3").Formula))
+        Assert.Equal("text", CStr(sheet.Range("B1").Value))
     End Sub
 
     <Fact>

@@ -9,5 +9,11 @@ Namespace Global.ExcelTools
             If rng Is Nothing Then Return Nothing
             Return rng.Application.Intersect(rng, rng.Worksheet.UsedRange)
         End Function
+
+        ''' <summary>Gives Excel's window the focus again once a tool form is closed.</summary>
+        Public Sub ActivateExcel(ByVal form As Form)
+            Dim owner As Form = GetOwnerForm(form)
+            If owner IsNot Nothing Then owner.Activate()
+        End Sub
     End Module
 End Namespace
