@@ -9,5 +9,10 @@ Partial Module ToolboxModule
     Friend Sub ClearStringList(ByVal list As List(Of String))
         list.Clear()
     End Sub
+
+    ''' <summary>Hidden text by number (see HiddenStrings.vb): an opaque token, nothing decoded.</summary>
+    Friend Function BoxValue(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
 End Module
 End Namespace

@@ -8,7 +8,7 @@ Partial Public Class ToolboxForm28
     ''' and formats it with the option picked. The options are read into locals first because
     ''' the form is closed before the loop runs.
     ''' </summary>
-    Private Sub ProcessSelectedDates(sender As System.Object, e As System.EventArgs)
+    Private Sub ProcessSelectedDates(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim wks As Excel.Worksheet
         Dim m_str As String
         Dim m_bln1 As Boolean
@@ -39,10 +39,10 @@ Partial Public Class ToolboxForm28
             m_str = ""
             m_bln1 = WorkbookOption.Checked
             m_bln2 = ClearFormatCheck.Checked
-            m_bln3 = GetSkipHeaderCheckBox(Me).Checked
-            m_bln4 = GetAutoSaveCheckBox(Me).Checked
-            s_str = CStr(IIf(GetYesCheckBox(Me).Checked, ComboYS.Text, ""))
-            m_bln5 = GetYesRadioButton(Me).Checked
+            m_bln3 = ExcludeSheetsCheck.Checked
+            m_bln4 = SortCheck.Checked
+            s_str = CStr(IIf(YearCheck.Checked, ComboYS.Text, ""))
+            m_bln5 = YearOptionThree.Checked
             s_fun = ""
             m_num = 0
             ' The checks run in order, so if several are checked the last one wins. If none is
@@ -51,7 +51,7 @@ Partial Public Class ToolboxForm28
                 s_fun = ResourceLoader.StringResources.MNqA3mNKj59(150526)
                 m_num = 1
             End If
-            If GetRadioButton2(Me).Checked Then
+            If RadioButton2.Checked Then
                 s_fun = ResourceLoader.StringResources.MNqA3mNKj59(150550)
                 m_num = 2
             End If
@@ -63,11 +63,11 @@ Partial Public Class ToolboxForm28
                 s_fun = ResourceLoader.StringResources.MNqA3mNKj59(150596)
                 m_num = 4
             End If
-            If GetRadioButton5(Me).Checked Then
+            If RadioButton5.Checked Then
                 s_fun = ResourceLoader.StringResources.MNqA3mNKj59(150620)
                 m_num = 5
             End If
-            If GetRadioButton6(Me).Checked Then
+            If RadioButton6.Checked Then
                 s_fun = CStr(BoxValue(150638))
                 m_num = 6
             End If
@@ -85,7 +85,7 @@ Partial Public Class ToolboxForm28
                 MsgBox("没有找到任何工作表，不能使用本功能！", MsgBoxStyle.Information, "友情提示")
                 Exit Sub
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.bC6UFO7jcs3(rng, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             m_bln6 = False
             For Each rng1 In rng
@@ -156,7 +156,7 @@ Partial Public Class ToolboxForm28
                                 End If
                             End If
                         Catch ex1 As Exception
-                            RunStartupTasks()
+                            ExcelTools.ExcelHelper.RestoreExcelState()
                             Continue For
                         End Try
                     End If
@@ -245,9 +245,9 @@ Partial Public Class ToolboxForm28
                 End If
             Next
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ShowMessage(BoxValue(150766))
+            ExcelTools.ExcelHelper.ShowMessage(CStr(BoxValue(150766)))
         Catch ex As Exception
-            RunStartupTasks()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 End Class

@@ -4,8 +4,8 @@ Imports System.Globalization
 Partial Public Class ToolboxForm28
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnExportButtonClick(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.SubAreaCopy(Me)
+    Private Sub OnExportButtonClick(sender As Object, e As EventArgs) Handles Button3.Click
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     ''' <summary>
@@ -22,13 +22,13 @@ Partial Public Class ToolboxForm28
             If WBbzlw Then
                 Select Case XH
                     Case 1
-                        XG = CStr(BoxValue(19512)) & Year(D) & ResourceLoader.StringResources.GetString(4082) & Format(Month(D), CStr(BoxValue(54536))) & CStr(BoxValue(4082)) & Format(Day(D), ResourceLoader.StringResources.GetString(54536))
+                        XG = CStr(BoxValue(19512)) & Year(D) & ResourceLoader.StringResources.GetString(4082) & Format(Month(D), CStr(BoxValue(54536))) & CStr(BoxValue(4082)) & Format(DateAndTime.Day(D), ResourceLoader.StringResources.GetString(54536))
                     Case 2
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(5236) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & ResourceLoader.StringResources.GetString(5236) & Format(Day(D), CStr(BoxValue(54536)))
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(5236) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & ResourceLoader.StringResources.GetString(5236) & Format(DateAndTime.Day(D), CStr(BoxValue(54536)))
                     Case 3
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(10194) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & ResourceLoader.StringResources.GetString(10200) & Format(Day(D), CStr(BoxValue(54536))) & ResourceLoader.StringResources.GetString(15928)
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(10194) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & ResourceLoader.StringResources.GetString(10200) & Format(DateAndTime.Day(D), CStr(BoxValue(54536))) & ResourceLoader.StringResources.GetString(15928)
                     Case 4
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(29170) & Format(Month(D), CStr(BoxValue(54536))) & CStr(BoxValue(29170)) & Format(Day(D), CStr(BoxValue(54536)))
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(29170) & Format(Month(D), CStr(BoxValue(54536))) & CStr(BoxValue(29170)) & Format(DateAndTime.Day(D), CStr(BoxValue(54536)))
                     ' Layouts 5, 6 and 8 carry no day part.
                     Case 5
                         XG = CStr(BoxValue(19512)) & Year(D) & CStr(BoxValue(10194)) & Format(Month(D), CStr(BoxValue(54536))) & ResourceLoader.StringResources.GetString(10200)
@@ -37,26 +37,26 @@ Partial Public Class ToolboxForm28
                     ' Layouts 7 and 8 have no separators, so they are padded even when WBbzlw is
                     ' off. Unpadded, 2024-1-11 and 2024-11-1 would both read 2024111.
                     Case 7
-                        XG = CStr(BoxValue(19512)) & Year(D) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & Format(Day(D), CStr(BoxValue(54536)))
+                        XG = CStr(BoxValue(19512)) & Year(D) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & Format(DateAndTime.Day(D), CStr(BoxValue(54536)))
                     Case 8
                         XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & Format(Month(D), ResourceLoader.StringResources.GetString(54536))
                 End Select
             Else
                 Select Case XH
                     Case 1
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(4082) & Month(D) & CStr(BoxValue(4082)) & Day(D)
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(4082) & Month(D) & CStr(BoxValue(4082)) & DateAndTime.Day(D)
                     Case 2
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(5236) & Month(D) & CStr(BoxValue(5236)) & Day(D)
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(5236) & Month(D) & CStr(BoxValue(5236)) & DateAndTime.Day(D)
                     Case 3
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(10194) & Month(D) & ResourceLoader.StringResources.GetString(10200) & Day(D) & ResourceLoader.StringResources.GetString(15928)
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(10194) & Month(D) & ResourceLoader.StringResources.GetString(10200) & DateAndTime.Day(D) & ResourceLoader.StringResources.GetString(15928)
                     Case 4
-                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(29170) & Month(D) & CStr(BoxValue(29170)) & Day(D)
+                        XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & ResourceLoader.StringResources.GetString(29170) & Month(D) & CStr(BoxValue(29170)) & DateAndTime.Day(D)
                     Case 5
                         XG = ResourceLoader.StringResources.GetString(19512) & Year(D) & CStr(BoxValue(10194)) & Month(D) & CStr(BoxValue(10200))
                     Case 6
                         XG = CStr(BoxValue(19512)) & Year(D) & ResourceLoader.StringResources.GetString(29170) & Month(D)
                     Case 7
-                        XG = CStr(BoxValue(19512)) & Year(D) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & Format(Day(D), ResourceLoader.StringResources.GetString(54536))
+                        XG = CStr(BoxValue(19512)) & Year(D) & Format(Month(D), ResourceLoader.StringResources.GetString(54536)) & Format(DateAndTime.Day(D), ResourceLoader.StringResources.GetString(54536))
                     Case 8
                         XG = CStr(BoxValue(19512)) & Year(D) & Format(Month(D), ResourceLoader.StringResources.GetString(54536))
                 End Select
@@ -81,18 +81,18 @@ Partial Public Class ToolboxForm28
         Rx.NumberFormatLocal = GS
     End Sub
 
-    Private Sub OnFormActivated(sender As Object, e As EventArgs)
-        ' This only turns TCS on and never clears it.
-        If TextTimelist.Checked = True Then
-            TCS.Checked = True
+    Private Sub OnFormActivated(sender As Object, e As EventArgs) Handles SortCheck.CheckedChanged
+        ' Keeping the time (written only on the text path) turns text on and never clears it.
+        If SortCheck.Checked = True Then
+            WorkbookOption.Checked = True
         End If
 
     End Sub
 
-    Private Sub OnFormShown(sender As Object, e As EventArgs)
-        ' Turning on TCS also turns on DateTextCell, its dependent option.
-        If TCS.Checked Then
-            DateTextCell.Checked = True
+    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles WorkbookOption.CheckedChanged
+        ' Turning on text also turns on zero-padding, its dependent option.
+        If WorkbookOption.Checked Then
+            ClearFormatCheck.Checked = True
         End If
 
     End Sub

@@ -35,7 +35,11 @@ Partial Public Class ToolboxForm28
 
     Private _isInitialized As Boolean
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs)
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim currentForm As ToolboxForm28 = Me
         Dim hostForm As System.Windows.Forms.Form = Me
         ' Both locals refer to this same form. The accessor looks up the host spreadsheet window

@@ -31,6 +31,18 @@ Public Class Part13Tests
         Assert.Equal("text", CStr(sheet.Range("B1").Value))
     End Sub
 
+    ' The date form's run (ProcessSelectedDates) first compares TypeName(Selection) with a hidden
+    ' string, so here it stops there; its writer of one cell runs.
+    <Fact>
+    Public Sub DateFormWritesTheDateAsTextWithTheFormatGiven()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        Using form As New ToolboxForm28()
+            form.ApplyCellFormat(sheet.Range("A1"), "@", 7, True, New Date(2023, 6, 15), True, False)
+        End Using
+        Assert.Contains("2023", CStr(sheet.Range("A1").Value))
+        Assert.Equal("@", CStr(sheet.Range("A1").NumberFormatLocal))
+    End Sub
+
     <Fact>
     Public Sub RoundingFormPreviewsBothNumbersToTheMultipleUpOrDown()
         Dim form As New ToolboxForm26()

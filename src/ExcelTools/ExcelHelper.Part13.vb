@@ -15,5 +15,10 @@ Namespace Global.ExcelTools
             Dim owner As Form = GetOwnerForm(form)
             If owner IsNot Nothing Then owner.Activate()
         End Sub
+
+        ''' <summary>Tells in Excel's status bar what a job did; an empty text gives the bar back to Excel.</summary>
+        Public Sub ShowMessage(ByVal text As String)
+            ExcelApp.StatusBar = If(text = "", CObj(False), text)
+        End Sub
     End Module
 End Namespace
