@@ -5,67 +5,6 @@ Imports Microsoft.Office.Tools.Ribbon
 Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    Private Sub ShowWorkbookDialog(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        ' A negative result opens the fallback form instead of the tool.
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As New MessageDialog()
-            x.Tag = b.Tag
-            x.Show()
-            Exit Sub
-        End If
-        Try
-            If State.Excelapp.Workbooks.Count = 0 Then
-                MsgBox("Excel中未打开任何工作簿！", MsgBoxStyle.Critical, "【CYVORIA】提示")
-                Exit Sub
-            End If
-            Dim z As New ValueDialog()
-            z.Tag = b.Tag
-            z.Show()
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Information, "【CYVORIA】提示")
-        End Try
-    End Sub
-
-    Private Sub ShowSettingsDialog(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim x As New InstanceDialog()
-            x.Tag = b.Tag
-            x.Instance(Me)
-            x.Show()
-            Exit Sub
-        End If
-        Dim c As New ActionForm()
-        c.Tag = b.Tag
-        c.Show()
-        Exit Sub
-    End Sub
-
-    Private Sub AddSelectedItems(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim x As New TaggedSelector()
-            x.Tag = b.Tag
-            x.Show()
-        Else
-            Dim c As New MessageDialog()
-            c.Tag = b.Tag
-            c.Show()
-        End If
-        Exit Sub
-    End Sub
-
-    Private Sub ShowTaggedDialogs(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim x As New TaggedForm()
-            x.Tag = b.Tag
-            x.Show()
-            Exit Sub
-        End If
-        Dim c As New ActionForm()
-        c.Tag = b.Tag
-        c.Show()
-        Exit Sub
-    End Sub
-
     Private Sub RoundSelectedCells(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SrButton.Click
         Dim c As Microsoft.Office.Interop.Excel.Range
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
@@ -75,7 +14,7 @@ Partial Public Class ExcelToolboxRibbon
             Exit Sub
         End If
         Try
-            If State.Excelapp.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("Excel中未打开任何工作簿！", MsgBoxStyle.Critical, "【CYVORIA】提示")
                 Exit Sub
             End If
@@ -83,7 +22,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim rs As String
             Dim xs As Integer
             Dim a As Double
-            With State.Excelapp
+            With ExcelTools.ExcelHelper.ExcelApp
                 ' Selection can be a chart or shape, which Intersect would not accept.
                 If TypeName(.Selection) <> "Range" Then
                     MsgBox("请先选取单元格区域！", MsgBoxStyle.Critical, "【CYVORIA】提示")
@@ -111,7 +50,7 @@ Partial Public Class ExcelToolboxRibbon
                 End If
                 .ScreenUpdating = False
                 ' This runs before any cell in the range is changed.
-                RangeTools.BackupRange(zongdan, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(zongdan, 0)
                 For Each c In zongdan
                     ' TypeName must be a substring of "Double", so only numeric cells are changed;
                     ' text, empty, error and boolean cells are skipped.
@@ -139,23 +78,11 @@ Partial Public Class ExcelToolboxRibbon
                 Next
                 .ScreenUpdating = True
             End With
-            RangeTools.ncms("将选取区域数值四舍五入")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("将选取区域数值四舍五入")
             MsgBox("转化成功！", MsgBoxStyle.Information, "【CYVORIA】提示")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "【CYVORIA】提示")
         End Try
     End Sub
 
-    Private Sub ShowValueForm(ByVal b As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SjzhButton.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim x As New ValueForm()
-            x.Tag = b.Tag
-            x.Show()
-            Exit Sub
-        End If
-        Dim c As New ActionForm()
-        c.Tag = b.Tag
-        c.Show()
-        Exit Sub
-    End Sub
 End Class

@@ -4,27 +4,6 @@ Imports StringResources
 Partial Public Class ExcelToolboxRibbon
     Inherits RibbonBase
 
-    Private Sub OpenItemClick(sender As Object, e As RibbonControlEventArgs)
-        ' Below this feature level, the button opens the info window with the same Tag instead of
-        ' the tool.
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New MessageDialog
-            content.Tag = sender.Tag
-            content.Show()
-            Exit Sub
-        End If
-        Try
-            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
-                MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
-                Exit Sub
-            End If
-            Dim detail As New DetailForm With {.Tag = sender.Tag}
-            detail.Show()
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
-        End Try
-    End Sub
-
     Private Function ToChineseCapital(ByVal amount As Decimal) As String
         Dim unitChars As String, digitChars As String, text As String, numberText As String, piece As String, unitChar As String
         Dim position As Integer, digit As Integer, length As Integer
@@ -129,7 +108,7 @@ Partial Public Class ExcelToolboxRibbon
                 Exit Sub
             End If
             app.ScreenUpdating = False
-            Utilities.TextHelper.StartTiming(targetRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
             For Each cell In targetRange
                 If InStr(StringLookup.GetString(228264), TypeName(cell.Value)) > 0 Then
                     ' Formulas are wrapped rather than overwritten, so they stay live. The leading
@@ -156,56 +135,11 @@ Partial Public Class ExcelToolboxRibbon
             Next
             app.ScreenUpdating = True
             app = Nothing
-            Utilities.TextHelper.StopTiming(StringLookup.GetString(316246))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(316246))
             MsgBox(StringLookup.GetString(316266), MsgBoxStyle.Information, StringLookup.GetString(1158))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
         End Try
     End Sub
 
-    Private Sub ShowDetailClick(sender As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New MessageDialog
-            content.Tag = sender.Tag
-            content.Show()
-            Exit Sub
-        End If
-        Dim item As New ItemForm With {.Tag = sender.Tag}
-        GetTransformInstance(item, Me)
-        item.Show()
-    End Sub
-
-    Private Sub ShowSelectionClick(sender As Object, e As RibbonControlEventArgs) Handles SecondButton2.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New MessageDialog
-            content.Tag = sender.Tag
-            content.Show()
-            Exit Sub
-        End If
-        Dim selection As New SelectionForm With {.Tag = sender.Tag}
-        selection.Show()
-    End Sub
-
-    Private Sub ShowSummaryClick(sender As Object, e As RibbonControlEventArgs) Handles FirstButton2.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New MessageDialog
-            content.Tag = sender.Tag
-            content.Show()
-            Exit Sub
-        End If
-        Dim summary As New SummaryForm
-        summary.Tag = sender.Tag
-        summary.Show()
-    End Sub
-
-    Private Sub ShowListClick(sender As Object, e As RibbonControlEventArgs) Handles FifthButton2.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim content As New MessageDialog With {.Tag = sender.Tag}
-            content.Show()
-            Exit Sub
-        End If
-        Dim list As New ListForm
-        list.Tag = sender.Tag
-        list.Show()
-    End Sub
 End Class
