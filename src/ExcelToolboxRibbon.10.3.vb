@@ -25,7 +25,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim myWs As Excel.Worksheet = myxlapp.ActiveSheet
             ' This is checked before anything is changed, so nothing is touched on a protected
             ' sheet.
-            If 是工作表保护状态(myWs) Then
+            If myWs.ProtectContents Then
                 MsgBox("检查到当前工作表有保护，""与""操作无法执行.", MsgBoxStyle.Information, StringLookup.GetString(652))
                 Exit Sub
             End If
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxRibbon
             If r Is Nothing Then
                 Exit Sub
             End If
-            RangeHelper.Selection.开始选定区域(r, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(r, 0)
             ' Index 0 is never used, and the last slot is always an empty spare, so found
             ' addresses sit at 1 to UBound-1. If UBound stays 1, none were found.
             ReDim dzq(1)
@@ -90,130 +90,10 @@ Partial Public Class ExcelToolboxRibbon
                 End If
             Next
             myxlapp = Nothing
-            RangeHelper.Selection.结束选定区域("合并区域转换")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("合并区域转换")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(652))
         End Try
-    End Sub
-
-    Private Sub ShowRibbonForm(b As Object, e As RibbonControlEventArgs) Handles 自动填充小计公式.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim aa As New ResultForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-            aa.Show()
-        Else
-            Dim s As New MessageDialog With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenMainDialog(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim aa As New TitledForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-            aa.Text = StringLookup.GetString(203598)
-            aa.Show()
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenTitledForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim aa As New TitledForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-            aa.Text = StringLookup.GetString(203616)
-            aa.Show()
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenFrameForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim aa As New TitledForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-            aa.Text = StringLookup.GetString(203634)
-            LBxh(aa.Frame2, True)
-            aa.Show()
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenSecondaryForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim aa As New ListForm
-            aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            aa.Show()
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenDetailForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim aa As New DetailForm
-            aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            aa.Show()
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenWarningForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' If no workbook is open, a message is shown instead of the form.
-            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
-                Dim aa As New WarningForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-                aa.Show()
-            Else
-                MsgBox(StringLookup.GetString(214382), MsgBoxStyle.Critical, StringLookup.GetString(652))
-            End If
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenInfoForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
-                Dim aa As New InfoForm With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-                aa.Show()
-            Else
-                MsgBox(StringLookup.GetString(214382), MsgBoxStyle.Critical, StringLookup.GetString(652))
-            End If
-        Else
-            Dim s As New MessageDialog
-            s.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-            s.Show()
-        End If
-    End Sub
-
-    Private Sub OpenSettingsForm(b As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' If there is no account name, the account window opens modally, and the settings
-            ' form is not shown on this click.
-            If ExcelTools.ExcelHelper.RegisteredUser <> "" Then
-                Dim aa As New SettingsForm2
-                aa.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)
-                aa.Show()
-            Else
-                Dim f As New AccountForm
-                f.ShowDialog()
-            End If
-        Else
-            Dim s As New MessageDialog With {.Tag = CallByName(b, StringLookup.GetString(46414), CallType.Get)}
-            s.Show()
-        End If
     End Sub
 
 End Class

@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxRibbon
             Try
                 Dim sel_text As String = ""
 
-                xlApp = Globals.ExcelApplication
+                xlApp = ExcelTools.ExcelHelper.ExcelApp
                 sht = CType(xlApp.ActiveSheet, Excel.Worksheet)
                 ' Unmerging and setting number formats fail on a protected sheet, so this check
                 ' runs before any change.
@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxRibbon
                 ' from visiting every empty cell. No overlap gives Nothing.
                 rng = xlApp.Intersect(CType(xlApp.Selection, Excel.Range), sht.UsedRange)
                 If rng Is Nothing Then Exit Sub
-                TextHelper.MarkProgress(rng, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                 ' Slot 0 is never used. The last slot is always the empty next-free slot, so
                 ' UBound(s) = 1 means no merged area was found.
                 Dim s(1) As String '合并单元格合并区域字符集合
@@ -89,7 +89,7 @@ Partial Public Class ExcelToolboxRibbon
                 xlApp = Nothing    '使用完毕释放
                 ' Usage is recorded only when every area has been processed. Early exits and
                 ' exceptions skip it.
-                TextHelper.RecordUsage(StringLookup.GetString(234320))
+                ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(234320))
             Catch ex As Exception
                 ' Areas processed before an error stay unmerged. Nothing is rolled back.
                 MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
@@ -102,120 +102,4 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowDetailForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New NoteForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowTitledForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 提取两表共同行.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New CaptionForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Text = StringLookup.GetString(234358)
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowCaptionForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New CaptionForm
-            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-            dx.Text = StringLookup.GetString(234376)
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowVisibleForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 按共同列合并两表.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New CaptionForm
-            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-            dx.Text = StringLookup.GetString(234394)
-            dx.PictureBox1.Visible = True
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New OptionsForm
-            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowReportOrMessage(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 隔行列求和.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New ReportForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog
-            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowBrowseForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' These forms need an open workbook. With none, only the message is shown.
-            If Globals.ExcelApplication.Workbooks.Count <> 0 Then
-                Dim dx As New BrowseForm
-                dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-                dx.Show()
-            Else
-                MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
-            End If
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowWorkbookPanel(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles ButtonNine.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If Globals.ExcelApplication.Workbooks.Count <> 0 Then
-                Dim dx As New WorkbookForm
-                dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-                dx.Show()
-            Else
-                MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
-            End If
-        Else
-            Dim dx As New MessageDialog
-            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-            dx.Show()
-        End If
-    End Sub
-
-    Private Sub ShowSettingsDialog(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' An empty registration code shows ZCTIP as a modal dialog instead of AboutForm.
-            If Globals.RegistrationCode <> "" Then
-                Dim dx As New AboutForm
-                dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-                dx.Show()
-            Else
-                Dim dlg As New ZCTIP
-                dlg.ShowDialog()
-            End If
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
 End Class

@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxRibbon
                 ' Writing values into a protected sheet would fail, so stop here with a
                 ' notice.
                 If obj.ProtectContents Then MsgBox("选定单元格在有保护的工作表中，不可进行本项操作。请按 ENTER 键关闭消息框。", MsgBoxStyle.Information, "注意") : Exit Sub
-                Dim Tr As Excel.Range = AddInHelper.GetUsedRange(xlapp.Selection, 3)
+                Dim Tr As Excel.Range = ExcelTools.ExcelHelper.GetUsedRange(xlapp.Selection, 3)
                 '批量转换文字型数字
                 If Tr Is Nothing Then Exit Sub
                 ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel; RA keeps that code to
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxRibbon
                 If RA = 2 Then Exit Sub
                 ' Screen updates are turned off so each cell write does not redraw the sheet.
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                RangeTools.PrepareRange(Tr, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Tr, 0)
                 Dim cell As Excel.Range, V
                 For Each cell In Tr
                     V = cell.Value
@@ -69,160 +69,13 @@ Partial Public Class ExcelToolboxRibbon
                 Next cell
                 xlapp = Nothing
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-                YS("文字型数字已转换。")
+                ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("文字型数字已转换。")
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
             End Try
         Else
             Dim RA As MessageDialog = New MessageDialog
             ' The button's Tag goes to the notice window so it knows which button was pressed.
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ShowContentForm(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            AddInHelper.ShowContent()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub AddContentItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            AddInHelper.AddContent()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub RunQuickAction(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            AddInHelper.QuickAction()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub AddListItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim RAr As ListForm2 = New ListForm2
-            RAr.Tag = b.Tag
-            RAr.Show()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub AddOptionsItem(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim O As New OptionsForm
-            O.Tag = b.Tag
-            O.Show()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ConfigurePreviewButton(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' The toggle label is set to match its checked state before the preview window
-            ' opens.
-            If ToggleOption2.Checked Then
-                ToggleOption2.Label = "ToggleLabelChecked"
-            Else
-                ToggleOption2.Label = "ToggleLabelUnchecked"
-            End If
-            Dim P As New PreviewForm
-            P.Tag = b.Tag
-            P.Show()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ExportData(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim Har As New ExportForm
-            Har.Tag = b.Tag
-            Har.Show()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ShowReport(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim xlxlx As ReportForm2 = New ReportForm2
-            xlxlx.Tag = b.Tag
-            xlxlx.Show()
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ShowFormatForm(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' Without a registration code, the modal ZCTIP prompt is shown instead, and the
-            ' format window does not open.
-            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
-                Dim NOPD As New ZCTIP : NOPD.ShowDialog()
-            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
-                Dim NOPD As FormatForm = New FormatForm
-                NOPD.Tag = b.Tag
-                NOPD.Show()
-            End If
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ShowHelp(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
-                Dim O As New ZCTIP : O.ShowDialog()
-            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
-                Dim O As New HelpForm
-                O.Tag = b.Tag
-                O.Show()
-            End If
-        Else
-            Dim RA As MessageDialog = New MessageDialog
-            RA.Tag = b.Tag
-            RA.Show()
-        End If
-    End Sub
-
-    Private Sub ShowAbout(ByVal b As Object, ByVal e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
-                Dim O As New ZCTIP : O.ShowDialog()
-            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
-                Dim VBAMan As New AboutForm
-                VBAMan.Tag = b.Tag
-                VBAMan.Show()
-            End If
-        Else
-            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
