@@ -7,62 +7,6 @@ Partial Public Class ExcelToolboxRibbon
 #Region "页面加载"
 
 
-    Private Sub bPLDYword_Click(sender As Object, e As RibbonControlEventArgs) Handles bPLDYword.Click
-        需求_通用.批量导出_basex.Show()
-    End Sub
-    Private Sub Button47_Click(sender As Object, e As RibbonControlEventArgs)
-        需求_通用.导出图片_basex.Show()
-    End Sub
-    Private Sub Button45_Click(sender As Object, e As RibbonControlEventArgs) Handles Button45.Click
-        需求_通用.合并工作簿_Basex.Show()
-    End Sub
-    Private Sub Button42_Click(sender As Object, e As RibbonControlEventArgs) Handles Button42.Click
-        需求_通用.转置工作表_Basex.Show()
-    End Sub
-    ''' <summary>
-    ''' This button, ThirdToolButton, 批量去除受保护的视图, bPLDY and 統一加减乘除 all open the same 批量处理_basex
-    ''' form. To send one button to a different tool, change only its own handler.
-    ''' </summary>
-    Private Sub FifthToolButton_Click(sender As Object, e As RibbonControlEventArgs) Handles FifthToolButton.Click
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub ThirdToolButton_Click(sender As Object, e As RibbonControlEventArgs) Handles ThirdToolButton.Click
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub 批量去除受保护的视图_Click(sender As Object, e As RibbonControlEventArgs) Handles 批量去除受保护的视图.Click
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub 批量去除工作表保护_Click(sender As Object, e As RibbonControlEventArgs)
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub bPLDY_Click(sender As Object, e As RibbonControlEventArgs) Handles bPLDY.Click
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub 统一加减乘除_Click(sender As Object, e As RibbonControlEventArgs) Handles 统一加减乘除.Click
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub Button9_Click(sender As Object, e As RibbonControlEventArgs) Handles Button9.Click
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub 牵线侠工具将对齐_Click(sender As Object, e As RibbonControlEventArgs)
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub 牵线侠工具将对齐_Click_1(sender As Object, e As RibbonControlEventArgs)
-        批量处理汇总.批量处理_basex.Show()
-    End Sub
-    Private Sub Button39_Click(sender As Object, e As RibbonControlEventArgs) Handles Button39.Click
-        需求_通用.人员_basex.Show()
-    End Sub
-    Private Sub Button40_Click(sender As Object, e As RibbonControlEventArgs) Handles Button40.Click
-        需求_通用.置文总_basex.Show()
-    End Sub
-    Private Sub Button41_Click(sender As Object, e As RibbonControlEventArgs) Handles Button41.Click
-        需求_通用.格式_Basex.Show()
-    End Sub
-    Private Sub Button16_Click(sender As Object, e As RibbonControlEventArgs) Handles Button16.Click
-        需求_通用.钱金_Basex.Show()
-    End Sub
-
     ''' <summary>
     ''' Each setting is inverted from its own current value, not set from the toggle's pressed
     ''' state. Settings that differ before a click (gridlines shown, headings hidden) stay opposite
@@ -70,17 +14,17 @@ Partial Public Class ExcelToolboxRibbon
     ''' only for the active window.
     ''' </summary>
     Private Sub OptionToggle_Click(sender As Object, e As RibbonControlEventArgs) Handles OptionToggle.Click
-        With Application
+        With ExcelTools.ExcelHelper.ExcelApp
             .DisplayFormulaBar = Not .DisplayFormulaBar
-            ActiveWindow.DisplayGridlines = Not ActiveWindow.DisplayGridlines
-            ActiveWindow.DisplayHeadings = Not ActiveWindow.DisplayHeadings
+            .ActiveWindow.DisplayGridlines = Not .ActiveWindow.DisplayGridlines
+            .ActiveWindow.DisplayHeadings = Not .ActiveWindow.DisplayHeadings
         End With
 
     End Sub
 
-    Private Sub Mtab_Click(sender As Object, e As RibbonControlEventArgs)
+    Private Sub Mtab_Click(sender As Object, e As RibbonControlEventArgs) Handles Mtab.Click
         ' Only the active window's sheet tab setting is flipped; other open windows keep theirs.
-        ActiveWindow.DisplayWorkbookTabs = Not ActiveWindow.DisplayWorkbookTabs
+        ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayWorkbookTabs = Not ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayWorkbookTabs
     End Sub
 #End Region
 

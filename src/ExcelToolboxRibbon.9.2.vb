@@ -21,7 +21,7 @@ Partial Public Class ExcelToolboxRibbon
 
     End Sub
 
-    Private Sub HideHzGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub HideHzGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles HZgroup.DialogLauncherClick
         If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             HZgroup.Visible = False
         End If
@@ -43,7 +43,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub HideToolsGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub HideToolsGroupWhenUnset(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles ToolsGroup.DialogLauncherClick
         If ExcelTools.ExcelHelper.GetLocalizedText("EXCEL数据处理软件") = "注意：2010及以上版本" Then
             ToolsGroup.Visible = False
 
