@@ -20,4 +20,27 @@ Public Class RibbonTests
         FindControl("DBJM").PerformClick()
         Assert.Equal(before + 1, _fixture.App.Workbooks.Count)
     End Sub
+
+    <Fact>
+    Public Sub ViewToggleFlipsFormulaBarGridlinesAndHeadings()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim window = _fixture.App.ActiveWindow
+        Dim formulaBar = _fixture.App.DisplayFormulaBar
+        FindControl("OptionToggle").PerformClick()
+        Assert.Equal(Not formulaBar, _fixture.App.DisplayFormulaBar)
+        Assert.False(window.DisplayGridlines)
+        Assert.False(window.DisplayHeadings)
+        FindControl("OptionToggle").PerformClick()
+        Assert.Equal(formulaBar, _fixture.App.DisplayFormulaBar)
+        Assert.True(window.DisplayGridlines)
+        book.Close(False)
+    End Sub
+
+    <Fact>
+    Public Sub SheetTabToggleHidesTheWorkbookTabs()
+        Dim book = _fixture.App.Workbooks.Add()
+        FindControl("Mtab").PerformClick()
+        Assert.False(_fixture.App.ActiveWindow.DisplayWorkbookTabs)
+        book.Close(False)
+    End Sub
 End Class
