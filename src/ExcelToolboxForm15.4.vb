@@ -3,6 +3,15 @@ Partial Public Class ExcelToolboxForm15
     ''' <summary>The range whose cells name the sheets in the order wanted (the fourth option).</summary>
     Friend SelectedRange As Excel.Range
 
+    ''' <summary>SourceTextBox holds that range's address on the active sheet; SheetPX reads both.</summary>
+    Private Sub ReadSelectedRange(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            SelectedRange = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet.Range(SourceTextBox.Text)
+        Catch ex As Exception
+            SelectedRange = Nothing
+        End Try
+    End Sub
+
     Private Shared Function GetOptionFirst(ByVal form As ExcelToolboxForm15) As RadioButton
         Return form.Option1
     End Function

@@ -146,18 +146,6 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowSortOptions(sender As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim sort As New SortForm()
-            sort.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
-            sort.Show()
-        Else
-            Dim infoForm As New MessageDialog()
-            infoForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
-            infoForm.Show()
-        End If
-    End Sub
-
     Private Sub ShowOptionsDialog(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim options As New OptionForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}

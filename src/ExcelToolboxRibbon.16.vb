@@ -177,7 +177,7 @@ Public Class ExcelToolboxRibbon
 
     Private Sub OpenSortFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim form As New SortForm
+            Dim form As New ExcelToolboxForm15
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else

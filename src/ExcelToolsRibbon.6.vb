@@ -152,10 +152,10 @@ Partial Public Class ExcelToolsRibbon
     End Sub
 
     Private Sub HandleSearchClick(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
-        Dim C As SortForm
+        Dim C As ExcelToolboxForm15
         Dim x As TagForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            C = New SortForm
+            C = New ExcelToolboxForm15
             C.Show()
         Else
             x = New MessageDialog

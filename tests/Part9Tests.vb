@@ -55,4 +55,26 @@ Public Class Part9Tests
         Assert.Equal(72.0, sheets(2).PageSetup.TopMargin, 3)
         Assert.NotEqual(72.0, sheets(0).PageSetup.TopMargin)
     End Sub
+    <Fact>
+    Public Sub SheetSortFormOrdersTheSheetsByTheValueInTheGivenCell()
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.Worksheets(1), Excel.Worksheet).Name = "S10"
+        For Each name In {"S2", "S1"}
+            CType(book.Worksheets.Add(After:=book.Worksheets(book.Worksheets.Count)), Excel.Worksheet).Name = name
+        Next
+        Dim keys = {"k10", "k2", "k1"}
+        For i = 1 To 3
+            CType(book.Worksheets(i), Excel.Worksheet).Range("C3").Value = keys(i - 1)
+        Next
+
+        Dim form As New ExcelToolboxForm15()
+        form.Show()
+        form.Option1.Checked = True
+        form.Text1.Text = "C3"
+        form.Command1.PerformClick()
+
+        Assert.Equal({"S1", "S2", "S10"}, book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(s) s.Name).ToArray())
+        Assert.Equal({"S1", "S2", "S10"}, form.List1.Items.Cast(Of String)().ToArray())
+        form.Close()
+    End Sub
 End Class
