@@ -193,18 +193,6 @@ Partial Public Class ExcelToolboxRibbon
         GNQ.Show()
     End Sub
 
-    Private Sub ShowMailSetup(sender As Object, e As RibbonControlEventArgs) Handles YJSZ.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim tipForm As New MessageDialog
-            tipForm.Tag = sender.Tag
-            tipForm.Show()
-            Exit Sub
-        End If
-        Dim GNQ As New MailSetup
-        GNQ.Tag = sender.Tag
-        GNQ.Show()
-    End Sub
-
     Private Sub ZJ_Click(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New MessageDialog

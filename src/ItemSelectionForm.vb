@@ -1,7 +1,7 @@
 Public Class ItemSelectionForm
     Public IsExit As Boolean
 
-    Private Sub InitializeOwner(a As Object, b As EventArgs)
+    Private Sub InitializeOwner(a As Object, b As EventArgs) Handles MyBase.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 

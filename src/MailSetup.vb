@@ -40,7 +40,7 @@ Partial Public Class MailSetup
     ''' Each setting goes to ShowMessage under a key read from the string resources, and then the
     ''' form closes. Every value is handed over in this one pass before the form goes away.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnFormLoad(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 
         ' Text values are trimmed, so leading and trailing spaces entered by the user are not
         ' passed on.
@@ -73,7 +73,7 @@ Partial Public Class MailSetup
     ''' <summary>
     ''' Closing here skips every ShowMessage call, so nothing entered on the form is passed on.
     ''' </summary>
-    Private Sub OnCancelClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnCancelClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         Me.Close()
     End Sub
 
@@ -81,9 +81,9 @@ Partial Public Class MailSetup
         System.Diagnostics.Process.Start(ResourceLoader.StringResources.GetString(385998))
     End Sub
 
-  Private Sub OnFormShown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+  Private Sub OnFormShown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Shown
     ' Styling runs on Shown, once all controls exist.
-    ExcelTools.ExcelHelper.ApplyFormStyle(Me)
+    ExcelTools.ExcelHelper.SetupForm(Me)
   End Sub
 
     Private Sub OnAboutLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

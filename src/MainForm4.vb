@@ -19,7 +19,7 @@ Public Class MainForm4
         End Try
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Close()
     End Sub
 
@@ -95,7 +95,7 @@ Public Class MainForm4
             End Try
 
             If dynamicRng IsNot Nothing Then
-                dynamicRng = ExcelHelper.LimitToUsedRange(dynamicRng, 7)
+                dynamicRng = ExcelHelper.TrimRange(dynamicRng, 7)
             End If
             ' A range reduced to Nothing means there are no usable cells.
             If dynamicRng Is Nothing Then

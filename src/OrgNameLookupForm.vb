@@ -219,9 +219,9 @@ Public Class OrgNameLookupForm
         Dim ORGName As String
 
         Try
-            ' Conversion mode is available only when IsRegistered returns True.
+            ' Conversion mode is available only when the add-in is registered.
             If RadioButton2.Checked Then
-                If Not ExcelTools.ExcelHelper.IsRegistered() Then
+                If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                     MsgBox(GetLocalizedText(25112), MsgBoxStyle.Information, "REM EXCEL必备工具箱")
                     Exit Sub
                 End If
@@ -253,7 +253,7 @@ Public Class OrgNameLookupForm
                 MsgBox("非有效范围！", MsgBoxStyle.Information, "REM EXCEL必备工具箱")
             End If
 
-            ActiveRange = ExcelTools.ExcelHelper.TrimToUsedRange(ActiveRange, 7)
+            ActiveRange = ExcelTools.ExcelHelper.TrimRange(ActiveRange, 7)
 
             ' The trimmed range is Nothing when there is nothing to check. The form closes before
             ' the message is shown.
@@ -278,7 +278,7 @@ Public Class OrgNameLookupForm
             Me.ProgressBar1.Value = 0
             Me.ProgressBar1.Maximum = ActiveRange.Cells.Count
 
-            ExcelHelper.DebugLogSink.BackupRange(ActiveRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ActiveRange, 0)
 
             写入值 = ""
 
@@ -329,7 +329,7 @@ Public Class OrgNameLookupForm
             xlWMs.ScreenUpdating = True
             Start(False)
 
-            ExcelHelper.DebugLogSink.ShowMessage("验证完毕！")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("验证完毕！")
 
             Me.Close()
             xlWMs = Nothing

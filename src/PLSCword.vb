@@ -82,7 +82,7 @@ Partial Public Class PLSCword
                 Exit Sub
             End If
             sheet = CType(xlApp.ActiveSheet, Excel.Worksheet)
-            baseName = ExcelTools.ExcelHelper.GetFileBaseName(xlApp.ActiveWorkbook.Name)
+            baseName = ExcelTools.ExcelHelper.GetFileTitle(xlApp.ActiveWorkbook.Name)
             names = New List(Of String)
             If column <> "" Then
                 For i = startRow To endRow
