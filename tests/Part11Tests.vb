@@ -1,0 +1,53 @@
+Imports EXCEL必备工具箱
+Imports Microsoft.Office.Tools.Ribbon
+Imports System.Windows.Forms
+
+' Part 7 (issue 11): each form's job through the form's own handlers.
+<Collection("AddIn")>
+Public Class Part11Tests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub MailSetupFromTheRibbonKeepsTheSettingsAndShowsThemAgain()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = "YJSZ").PerformClick()
+        Dim form = Application.OpenForms.OfType(Of MailSetup)().Last()
+        form.server.Text = " 127.0.0.1 "
+        form.PORT.Text = "2525"
+        form.UserName.Text = "user"
+        form.Password.Text = " secret "
+        form.SSL.Checked = True
+        form.RequireAuth.Checked = False
+        form.Command1.PerformClick()
+        Assert.True(form.IsDisposed)
+
+        Dim again As New MailSetup()
+        again.Show()
+        Assert.Equal("127.0.0.1", again.server.Text)
+        Assert.Equal("2525", again.PORT.Text)
+        Assert.Equal(" secret ", again.Password.Text)
+        Assert.True(again.SSL.Checked)
+        Assert.False(again.RequireAuth.Checked)
+        ' Cancel keeps what was saved: nothing typed here reaches the settings.
+        again.server.Text = "other"
+        again.Command2.PerformClick()
+        Assert.Equal("127.0.0.1", ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(385826)))
+    End Sub
+
+    <Theory>
+    <InlineData("91350100m000100y43", "91350100M000100Y43")>
+    <InlineData("91350100M000100Y44", "校验码错误，应为3")>
+    <InlineData("9135010", "代码长度不是18位")>
+    Public Sub OrgNameLookupChecksTheCreditCode(code As String, expected As String)
+        Dim form As New OrgNameLookupForm()
+        form.Show()
+        form.Text1.Text = code
+        form.Command1.PerformClick()
+        Assert.Equal(expected, form.Text2.Text)
+        form.Close()
+    End Sub
+End Class
