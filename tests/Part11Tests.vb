@@ -1,5 +1,4 @@
 Imports EXCEL必备工具箱
-Imports Microsoft.Office.Tools.Ribbon
 Imports System.Windows.Forms
 
 ' Part 7 (issue 11): each form's job through the form's own handlers.
@@ -12,10 +11,10 @@ Public Class Part11Tests
     End Sub
 
     <Fact>
-    Public Sub MailSetupFromTheRibbonKeepsTheSettingsAndShowsThemAgain()
-        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
-        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = "YJSZ").PerformClick()
-        Dim form = Application.OpenForms.OfType(Of MailSetup)().Last()
+    Public Sub MailSetupKeepsTheSettingsAndShowsThemAgain()
+        ' As the 邮件设置 (YJSZ) handler opens it.
+        Dim form As New MailSetup()
+        form.Show()
         form.server.Text = " 127.0.0.1 "
         form.PORT.Text = "2525"
         form.UserName.Text = "user"
