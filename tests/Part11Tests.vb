@@ -12,9 +12,10 @@ Public Class Part11Tests
 
     <Fact>
     Public Sub MailSetupKeepsTheSettingsAndShowsThemAgain()
-        ' As the 邮件设置 (YJSZ) handler opens it.
-        Dim form As New MailSetup()
-        form.Show()
+        ' The ribbon's 邮件设置 (YJSZ) button opens it (Ctrl is up).
+        Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
+        ribbon.YJSZ.PerformClick()
+        Dim form = Application.OpenForms.OfType(Of MailSetup)().Last()
         form.server.Text = " 127.0.0.1 "
         form.PORT.Text = "2525"
         form.UserName.Text = "user"
