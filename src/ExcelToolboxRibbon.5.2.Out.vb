@@ -43,17 +43,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim reportFrm As New ReportForm3 With {.Tag = sender.Tag}
-            reportFrm.Show()
-        Else
-            Dim itemFrm As New MessageDialog
-            itemFrm.Tag = sender.Tag
-            itemFrm.Show()
-        End If
-    End Sub
-
     Private Sub OnFormatWorkbookClick(sender As Object, e As RibbonControlEventArgs) Handles SortButton.Click
         Dim rowCount, colCount As Integer
         Dim sheetAdded As Boolean

@@ -15,4 +15,17 @@ Partial Public Class ExcelToolboxRibbon
         GNQ.Tag = sender.Tag
         GNQ.Show()
     End Sub
+
+    ' 导入并分编号生成文件夹 (FormatButton2): moved here from ExcelToolboxRibbon.5.2.vb; it opened ReportForm3,
+    ' declared nowhere, which is MainForm4 (folders made from the selected cells' names).
+    Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim reportFrm As New MainForm4 With {.Tag = sender.Tag}
+            reportFrm.Show()
+        Else
+            Dim itemFrm As New MessageDialog
+            itemFrm.Tag = sender.Tag
+            itemFrm.Show()
+        End If
+    End Sub
 End Class

@@ -50,4 +50,15 @@ Public Class Part11Tests
         Assert.Equal(expected, form.Text2.Text)
         form.Close()
     End Sub
+    <Fact>
+    Public Sub FolderButtonOpensMainForm4OnTheSavedFolder()
+        ' 导入并分编号生成文件夹 opens MainForm4, which shows the last folder used while it exists.
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "part11-folders")).FullName
+        ExcelTools.ExcelHelper.ShowMessage("FolderCreatePath", folder)
+        Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
+        ribbon.FormatButton2.PerformClick()
+        Dim form = Application.OpenForms.OfType(Of MainForm4)().Last()
+        Assert.Equal(folder, form.PathTextBox.Text)
+        form.Close()
+    End Sub
 End Class
