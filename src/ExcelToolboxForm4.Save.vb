@@ -2,7 +2,7 @@
 ' workbook of its own and saved in the chosen folder under the chosen main name and format.
 Partial Public Class ExcelToolboxForm4
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim app As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
         Try
             If app.Workbooks.Count = 0 OrElse CheckedListBox1.CheckedItems.Count = 0 Then
@@ -43,7 +43,6 @@ Partial Public Class ExcelToolboxForm4
             app.ScreenUpdating = True
             book.Activate()
             SetRunning()
-            If Not EventVar Then MsgBox("已保存到：" & folder, MsgBoxStyle.Information, "提示：")
         Catch Exs As Exception
             app.ScreenUpdating = True
             app.DisplayAlerts = True

@@ -1,0 +1,38 @@
+Imports EXCEL必备工具箱
+
+' Part 4 (issue 8): the forms' jobs, run through the forms on workbooks the Excel stand-in holds.
+<Collection("AddIn")>
+Public Class Part8Tests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub SaveSheetsWritesEachCheckedSheetToAWorkbookOfItsOwn()
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.Worksheets(1), Excel.Worksheet).Name = "North"
+        CType(book.Worksheets(1), Excel.Worksheet).Range("A1").Value = "n1"
+        Dim south = CType(book.Worksheets.Add(After:=book.Worksheets(1)), Excel.Worksheet)
+        south.Name = "South"
+        south.Range("B2").Value = 42
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part8-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Using form As New ExcelToolboxForm4()
+            form.Show()
+            Assert.Equal({"North", "South"}, form.CheckedListBox1.Items.Cast(Of String)().ToArray())
+            ' The "check all" link's own handler.
+            GetType(ExcelToolboxForm4).GetMethod("Checksw", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form, Nothing})
+            form.SaveMLtext.Text = folder
+            form.NameText.Text = "Q1"
+            form.Button1_Click(form, EventArgs.Empty)
+            form.Close()
+        End Using
+        Assert.Equal({"Q1_North.xlsx", "Q1_South.xlsx"}, IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(n) n).ToArray())
+        Dim saved = _fixture.App.Workbooks.Open(IO.Path.Combine(folder, "Q1_South.xlsx"))
+        Assert.Equal(42.0, CDbl(CType(saved.Worksheets(1), Excel.Worksheet).Range("B2").Value))
+        saved.Close(False)
+        book.Close(False)
+    End Sub
+End Class
