@@ -14,7 +14,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Show()
         Else
             ' The help window gets the same Tag as the tool would have.
-            Dim ZWSCDBGS2OPFGS As New ContentForm
+            Dim ZWSCDBGS2OPFGS As New MessageDialog
             ZWSCDBGS2OPFGS.Tag = sender.Tag
             ZWSCDBGS2OPFGS.Show()
         End If
@@ -25,11 +25,11 @@ Partial Public Class ExcelToolboxRibbon
             If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
                 ' This tool needs an open workbook. With none, a notice is shown and no window
                 ' opens.
-                If ExcelHost.Globals.ExcelApplication.Workbooks.Count <> 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                     Dim ZWSCDBGS2OPFGS2023 As New RangeForm2
                     ' If the active sheet is not a worksheet, this conversion throws and the Catch
                     ' below runs, so no window opens.
-                    Dim 行 As Microsoft.Office.Interop.Excel.Worksheet = ExcelHost.Globals.ExcelApplication.ActiveSheet
+                    Dim 行 As Microsoft.Office.Interop.Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
                     ' The spinner's upper bound is the active sheet's column count, so the chosen
                     ' column number cannot exceed the sheet's width.
                     CType(ZWSCDBGS2OPFGS2023.NumericUpDown1, System.Windows.Forms.NumericUpDown).Maximum = 行.Columns.Count
@@ -40,14 +40,14 @@ Partial Public Class ExcelToolboxRibbon
                     Exit Sub
                 End If
             Else
-                Dim ZWSCDBGS2OPFGS As New ContentForm
+                Dim ZWSCDBGS2OPFGS As New MessageDialog
                 ZWSCDBGS2OPFGS.Tag = sender.Tag
                 ZWSCDBGS2OPFGS.Show()
             End If
         Catch ex As Exception
             ' Any exception in this handler ends here: application properties are restored, no
             ' window opens and no message is shown.
-            ExcelHost.Globals.EnableApplicationProperties()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -57,7 +57,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -81,7 +81,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -105,7 +105,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -114,7 +114,7 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub sczd_Click(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' This tool needs an open workbook. With none, a notice is shown and no window opens.
-            If ExcelHost.Globals.ExcelApplication.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim WD As New LogForm2
                 WD.Tag = sender.Tag
                 WD.Show()
@@ -123,7 +123,7 @@ Partial Public Class ExcelToolboxRibbon
                 Exit Sub
             End If
         Else
-            Dim ZWSCDBGS2OPFGS As New ContentForm
+            Dim ZWSCDBGS2OPFGS As New MessageDialog
             ZWSCDBGS2OPFGS.Tag = sender.Tag
             ZWSCDBGS2OPFGS.Show()
         End If
@@ -142,7 +142,7 @@ Partial Public Class ExcelToolboxRibbon
                 Exit Sub
             End If
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -154,7 +154,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -166,7 +166,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -178,7 +178,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -190,7 +190,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -202,7 +202,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If
@@ -214,7 +214,7 @@ Partial Public Class ExcelToolboxRibbon
             WD.Tag = sender.Tag
             WD.Show()
         Else
-            Dim WD As New ContentForm
+            Dim WD As New MessageDialog
             WD.Tag = sender.Tag
             WD.Show()
         End If

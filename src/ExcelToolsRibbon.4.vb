@@ -16,7 +16,7 @@ Public Class ExcelToolsRibbon
             Report.Text = StringLookup.GetString(6884)
             Report.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             ' Reads a property of the clicked control (the sender), using a name from string
             ' 17908, through late binding. CallByName throws MissingMemberException if the sender
             ' has no such member.
@@ -33,7 +33,7 @@ Public Class ExcelToolsRibbon
             Report.Text = StringLookup.GetString(6922)
             Report.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -50,7 +50,7 @@ Public Class ExcelToolsRibbon
             Report.Frame2.Visible = True
             Report.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -63,7 +63,7 @@ Public Class ExcelToolsRibbon
             Settings = New GSTY()
             Settings.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -75,17 +75,17 @@ Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The registration prompt is modal, and the handler exits once it closes. The tool
             ' does not open in the same click even if the user registers; they must click again.
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Dim Prompt As New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Shape = New ShapeForm()
             Shape.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -98,7 +98,7 @@ Public Class ExcelToolsRibbon
             Chart = New ChartForm()
             Chart.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -111,21 +111,21 @@ Public Class ExcelToolsRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' The workbook check runs before the registration check. With no workbook open, the
             ' error box appears whether or not a user is registered.
-            If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
             End If
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Export = New ExportForm4()
             Export.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -136,21 +136,21 @@ Public Class ExcelToolsRibbon
         Dim Child As TagForm
         Dim Prompt As ZCTIP
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
             End If
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Filter = New FilterForm2()
             Filter.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -161,17 +161,17 @@ Public Class ExcelToolsRibbon
         Dim Child As TagForm
         Dim Prompt As ZCTIP
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If ExcelHost.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Prompt = New ZCTIP()
                 Prompt.ShowDialog()
                 Exit Sub
             Else
-                If ExcelHost.RegisteredUser = "" Then Exit Sub
+                If ExcelTools.ExcelHelper.RegisteredUser = "" Then Exit Sub
             End If
             Preview = New PreviewForm2()
             Preview.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -183,32 +183,32 @@ Public Class ExcelToolsRibbon
             ' Failures while building or configuring the form are shown as an information box
             ' rather than escaping the ribbon event.
             Try
-                If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                     Exit Sub
                 End If
 
                 ' DataFormInstance is replaced on every click. A DataForm from an earlier click
                 ' stays open, but ExcelHost no longer refers to it.
-                ExcelHost.DataFormInstance = New DataForm
-                ExcelHost.DataFormInstance.Text = StringLookup.GetString(5266)
-                ExcelHost.DataFormInstance.Label1.Text = StringLookup.GetString(18736)
-                ExcelHost.DataFormInstance.Text1.Visible = False
-                ExcelHost.DataFormInstance.Frame1.Visible = True
-                ExcelHost.DataFormInstance.Frame4.Visible = True
-                ExcelHost.DataFormInstance.Frame3.Visible = True
-                ExcelHost.DataFormInstance.Combo1.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance = New DataForm
+                ExcelTools.ExcelHelper.MainFormInstance.Text = StringLookup.GetString(5266)
+                ExcelTools.ExcelHelper.MainFormInstance.Label1.Text = StringLookup.GetString(18736)
+                ExcelTools.ExcelHelper.MainFormInstance.Text1.Visible = False
+                ExcelTools.ExcelHelper.MainFormInstance.Frame1.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Frame4.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Frame3.Visible = True
+                ExcelTools.ExcelHelper.MainFormInstance.Combo1.Visible = True
                 ' This throws ArgumentOutOfRangeException if Combo1 has no items. The Catch above
                 ' turns that into a message box, and the form is not shown.
-                ExcelHost.DataFormInstance.Combo1.SelectedIndex = 0
+                ExcelTools.ExcelHelper.MainFormInstance.Combo1.SelectedIndex = 0
                 ' The layout is set up before Show, so the form never appears in its designer
                 ' state.
-                ExcelHost.DataFormInstance.Show()
+                ExcelTools.ExcelHelper.MainFormInstance.Show()
             Catch x As Exception
                 MsgBox(x.Message, MsgBoxStyle.Information, StringLookup.GetString(18102))
             End Try
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -223,7 +223,7 @@ Public Class ExcelToolsRibbon
             Panel.SetRibbon(Me)
             Panel.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If
@@ -236,7 +236,7 @@ Public Class ExcelToolsRibbon
             Sync = New SyncForm()
             Sync.Show()
         Else
-            Child = New TagForm()
+            Child = New MessageDialog()
             Child.Tag = CallByName(e, StringLookup.GetString(17908), CallType.Get)
             Child.Show()
         End If

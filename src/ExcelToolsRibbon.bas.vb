@@ -6,7 +6,7 @@ Partial Public Class ExcelToolsRibbon
         ' TagForm, carrying the clicked control's Tag, and the tool window is not opened. Zero or
         ' more counts as passing.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -17,19 +17,19 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ShowDialogButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
         End If
         ' With no registration code, ZCTIP is shown modally and the handler returns. The tool
         ' opens only on a later click, once a code is set.
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim ZCTIPa As New ZCTIP
             ZCTIPa.ShowDialog()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Exit Sub
         End If
         Dim vBACaozuo4 As New ToolForm
@@ -38,17 +38,17 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub RunPanelButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim ZCTIPa As New ZCTIP
             ZCTIPa.ShowDialog()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Exit Sub
         End If
 
@@ -58,22 +58,22 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ReportButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
         End If
         ' This tool needs an open workbook. With none, a critical message box is shown and the
         ' handler stops before any registration prompt.
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim ZCTIPa As New ZCTIP
             ZCTIPa.ShowDialog()
         Else
-            If ExcelHost.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Exit Sub
             End If
             Dim vBACaozuo As New ReportForm
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub FocusPanelButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -98,7 +98,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ListButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -109,7 +109,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub MessageButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub OpenHelpButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub InfoButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
@@ -151,22 +151,22 @@ Partial Public Class ExcelToolsRibbon
     Private Sub SaveSettingButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim o As String
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
         End If
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
         ' An empty stored value is replaced by the default from string 22712 and written back. A
         ' missing setting is therefore created on the first click.
-        o = ExcelHost.LoadValue(StringLookup.GetString(21716))
+        o = ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(21716))
         If o = "" Then
             o = StringLookup.GetString(22712)
         End If
-        ExcelHost.SaveValue(StringLookup.GetString(21716), o)
+        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(21716), o)
         ' The variable is cleared so the second setting cannot inherit the first value if the read
         ' returns nothing.
         o = ""
@@ -176,20 +176,20 @@ Partial Public Class ExcelToolsRibbon
         If o = "" Then
             o = StringLookup.GetString(22748)
         End If
-        ExcelHost.SaveValue(StringLookup.GetString(22726), o)
+        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(22726), o)
         ' RefreshState runs only after both values are saved, so it sees what was stored.
         RefreshState()
     End Sub
 
     Private Sub ShowTaggedButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
         End If
 
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
@@ -200,27 +200,27 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ResetScreenButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub
         End If
 
-        If ExcelHost.Application.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringLookup.GetString(18056), vbCritical, StringLookup.GetString(18102))
             Exit Sub
         End If
 
         ' This clears the key that SaveSettingButton fills with a default, then switches Excel
         ' screen updating back on.
-        ExcelHost.SaveValue(StringLookup.GetString(21716), "")
-        ExcelHost.Application.ScreenUpdating = True
+        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(21716), "")
+        ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         RefreshState()
     End Sub
 
     Private Sub ExportButton(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim w As New TagForm
+            Dim w As New MessageDialog
             w.Tag = e.Tag
             w.Show()
             Exit Sub

@@ -703,7 +703,7 @@ Public Class ToolboxRibbon
     ''' otherwise WorkbookForm opens, but only once an open workbook is confirmed.
     ''' </summary>
     Private Sub RunMainAction(sender As Object, e As RibbonControlEventArgs)
-        If AddInHost.ExcelGlobals.OptionEnabled Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             Me.OptionToggleButton.Checked = True
         Else
             Me.OptionToggleButton.Checked = False
@@ -711,7 +711,7 @@ Public Class ToolboxRibbon
         ' This check comes before the workbook count, so a negative result opens the tool window
         ' even when no workbook is open.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             ' sender is typed Object, so Tag is read late-bound. The control's Tag string, such as
             ' "E" or "ZHBG", goes to ToolForm unchanged.
             x.Tag = sender.Tag
@@ -720,7 +720,7 @@ Public Class ToolboxRibbon
         End If
         ' With no workbook open, WorkbookForm is not shown and the user gets a critical message
         ' box instead.
-        If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox("请先打开要操作的Excel文档！", vbCritical, "使用无效")
             Exit Sub
         End If
@@ -737,7 +737,7 @@ Public Class ToolboxRibbon
             Dim o As New DetailForm
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If
@@ -751,7 +751,7 @@ Public Class ToolboxRibbon
             Dim o As New ReportForm2
             o.Show()
         Else
-            Dim x As New ToolForm
+            Dim x As New MessageDialog
             ' The lower-case tag still binds, because Visual Basic looks up members without regard
             ' to case.
             x.Tag = sender.tag

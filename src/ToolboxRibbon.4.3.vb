@@ -31,7 +31,7 @@ Partial Public Class ToolboxRibbon
             myform.Instance(Me)
             myform.Show()
         Else
-            x = New ToolForm
+            x = New MessageDialog
             ' sender is typed Object, so Tag is resolved at run time.
             x.Tag = sender.Tag
             x.Show()
@@ -49,7 +49,7 @@ Partial Public Class ToolboxRibbon
             Dim myform As New ToolForm
             myform.Show()
         Else
-            x = New ToolForm
+            x = New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If
@@ -63,7 +63,7 @@ Partial Public Class ToolboxRibbon
             myform = New About
             myform.Show()
         Else
-            x = New ToolForm
+            x = New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If
@@ -76,15 +76,15 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' An empty FilePath opens ZCTIP modally and blocks until it closes; any other
             ' value opens ReportForm without blocking.
-            If ExcelGlobals.FilePath = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 序列号 = New ZCTIP
                 序列号.ShowDialog()
-            ElseIf ExcelGlobals.FilePath <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim myform As New ReportForm
                 myform.Show()
             End If
         Else
-            x = New ToolForm
+            x = New MessageDialog
             x.Tag = sender.Tag
             x.Show()
         End If

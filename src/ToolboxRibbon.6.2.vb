@@ -6,7 +6,7 @@ Partial Public Class ToolboxRibbon
         ' Only a CompareVersion(17) result below zero takes the fallback path. Zero or above opens
         ' the dedicated form.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             ' CallByName reads, at run time, the property of the clicked control whose name is
             ' stored in the string table. The fallback window gets that value in its Tag instead
             ' of the dedicated form opening. Every handler repeats this fallback.
@@ -21,7 +21,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFrameForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -36,7 +36,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowGstyForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -47,19 +47,19 @@ Partial Public Class ToolboxRibbon
 
     Private Sub RunWorkbookAction(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
         End If
         ' Visual Basic treats Nothing as equal to "", so these two branches cover every FilePath
         ' value and exactly one window opens.
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             ' ZCTIP opens modally and blocks this handler until it is closed. The tool forms below
             ' open modelessly.
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New ProgressForm
             o.Show()
         End If
@@ -67,7 +67,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub OpenGhqhForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -78,21 +78,21 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowZctipDialog(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
         End If
         ' With no workbook open, the handler shows an error and returns before checking FilePath,
         ' so neither ZCTIP nor the tool form opens.
-        If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringTable.StringTable.GetString(16628), MsgBoxStyle.Critical, StringTable.StringTable.GetString(16674))
             Return
         End If
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New ReportForm6
             o.Show()
         End If
@@ -100,19 +100,19 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowWjhbForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
         End If
-        If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+        If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
             MsgBox(StringTable.StringTable.GetString(16628), MsgBoxStyle.Critical, StringTable.StringTable.GetString(16674))
             Return
         End If
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New FilterForm2
             o.Show()
         End If
@@ -120,15 +120,15 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowXtxForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
         End If
-        If AddInHost.ExcelGlobals.FilePath = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim y As New ZCTIP
             y.ShowDialog()
-        ElseIf AddInHost.ExcelGlobals.FilePath <> "" Then
+        ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim o As New SummaryForm
             o.Show()
         End If
@@ -136,7 +136,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub InitializeFlhzPanel(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim o As ToolForm = New ToolForm
+            Dim o As MessageDialog = New MessageDialog
             o.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             o.Show()
             Return
@@ -145,24 +145,24 @@ Partial Public Class ToolboxRibbon
         ' an information message rather than escaping the ribbon handler. The version fallback
         ' above is outside it.
         Try
-            If AddInHost.ExcelGlobals.Application2.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringTable.StringTable.GetString(16628), MsgBoxStyle.Critical, StringTable.StringTable.GetString(16674))
                 Return
             End If
             ' This overwrites the shared CurrentPanel reference, so code elsewhere that reads it
             ' sees this new panel, not any panel opened earlier.
-            AddInHost.ExcelGlobals.CurrentPanel = New PanelForm
-            AddInHost.ExcelGlobals.CurrentPanel.Text = StringTable.StringTable.GetString(4536)
-            AddInHost.ExcelGlobals.CurrentPanel.Label1.Text = StringTable.StringTable.GetString(17308)
+            ExcelTools.ExcelHelper.MainFormInstance = New PanelForm
+            ExcelTools.ExcelHelper.MainFormInstance.Text = StringTable.StringTable.GetString(4536)
+            ExcelTools.ExcelHelper.MainFormInstance.Label1.Text = StringTable.StringTable.GetString(17308)
             ' The flags, frames and combo are set before Show, so the panel first appears already
             ' configured. Combo1 starts at index 0.
-            SetControlFlag(GetThirdPanelControl(AddInHost.ExcelGlobals.CurrentPanel), False)
-            AddInHost.ExcelGlobals.CurrentPanel.Frame3.Visible = True
-            AddInHost.ExcelGlobals.CurrentPanel.Frame4.Visible = True
-            SetControlFlag(GetFirstPanelControl(AddInHost.ExcelGlobals.CurrentPanel), True)
-            GetSecondPanelControl(AddInHost.ExcelGlobals.CurrentPanel).Visible = True
-            SetComboValue(AddInHost.ExcelGlobals.CurrentPanel.Combo1, 0)
-            AddInHost.ExcelGlobals.CurrentPanel.Show()
+            SetControlFlag(GetThirdPanelControl(ExcelTools.ExcelHelper.MainFormInstance), False)
+            ExcelTools.ExcelHelper.MainFormInstance.Frame3.Visible = True
+            ExcelTools.ExcelHelper.MainFormInstance.Frame4.Visible = True
+            SetControlFlag(GetFirstPanelControl(ExcelTools.ExcelHelper.MainFormInstance), True)
+            GetSecondPanelControl(ExcelTools.ExcelHelper.MainFormInstance).Visible = True
+            SetComboValue(ExcelTools.ExcelHelper.MainFormInstance.Combo1, 0)
+            ExcelTools.ExcelHelper.MainFormInstance.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringTable.StringTable.GetString(16674))
         End Try
@@ -170,7 +170,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowCtcxForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -184,7 +184,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowCcbzForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return
@@ -195,7 +195,7 @@ Partial Public Class ToolboxRibbon
 
     Private Sub ShowFlxsForm(ByVal e As System.Object, ByVal m As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim x As ToolForm = New ToolForm
+            Dim x As MessageDialog = New MessageDialog
             x.Tag = CallByName(e, StringTable.StringTable.GetString(16480), CallType.Get)
             x.Show()
             Return

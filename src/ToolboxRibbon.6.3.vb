@@ -10,7 +10,7 @@ Partial Public Class ToolboxRibbon
         ' button stops here before any other prompt. The sender object e is late-bound, so
         ' CVkWnKdbk is looked up at run time and its value tags the notice window.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -23,7 +23,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As SummaryForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -36,7 +36,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As ChartForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -49,7 +49,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As FormatForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -64,18 +64,18 @@ Partial Public Class ToolboxRibbon
         Dim LOU As ZCTIP
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
         End If
 
         ''激活账号输入
-        If AddInHost.ThisAddIn.ActivationAccount = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             LOU = New ZCTIP
             LOU.ShowDialog()
             Exit Sub
-        ElseIf AddInHost.ThisAddIn.ActivationAccount = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Exit Sub
         End If
 
@@ -89,18 +89,18 @@ Partial Public Class ToolboxRibbon
         Dim LOU As ZCTIP
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
         End If
 
         ''激活账号输入
-        If AddInHost.ThisAddIn.ActivationAccount = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             LOU = New ZCTIP
             LOU.ShowDialog()
             Exit Sub
-        ElseIf AddInHost.ThisAddIn.ActivationAccount = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Exit Sub
         End If
 
@@ -114,7 +114,7 @@ Partial Public Class ToolboxRibbon
         Dim LOU As ZCTIP
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -128,11 +128,11 @@ Partial Public Class ToolboxRibbon
         End If
 
         ''激活账号输入
-        If AddInHost.ThisAddIn.ActivationAccount = "" Then
+        If ExcelTools.ExcelHelper.RegisteredUser = "" Then
             LOU = New ZCTIP
             LOU.ShowDialog()
             Exit Sub
-        ElseIf AddInHost.ThisAddIn.ActivationAccount = "" Then
+        ElseIf ExcelTools.ExcelHelper.RegisteredUser = "" Then
             Exit Sub
         End If
 
@@ -145,7 +145,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As InputForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -160,7 +160,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As FilterForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -173,7 +173,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As PrintForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -192,7 +192,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As ColumnForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -205,7 +205,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm As ProgressForm
         Dim Frm1 As AboutForm
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -220,7 +220,7 @@ Partial Public Class ToolboxRibbon
         Dim Frm1 As String
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Frm = New ProgressForm
+            Frm = New MessageDialog
             Frm.Tag = e.CVkWnKdbk
             Frm.Show()
             Exit Sub
@@ -246,11 +246,11 @@ Partial Public Class ToolboxRibbon
         Frm1 = ""
         ' ReadSetting may also return Nothing or "". Either way the default name is saved, so the
         ' next read finds a value.
-        Frm1 = AddInHost.ThisAddIn.ReadSetting("请输入工作薄名称！如:账务表")
+        Frm1 = ExcelTools.ExcelHelper.GetLocalizedText("请输入工作薄名称！如:账务表")
         If Frm1 = "" Then
             Frm1 = "未命名工作薄"
         End If
-        AddInHost.ThisAddIn.SaveSetting("请输入工作薄名称！如:账务表", Frm1)
+        ExcelTools.ExcelHelper.ShowMessage("请输入工作薄名称！如:账务表", Frm1)
 
         ' Runs only after both values are stored, so the refresh sees the defaults as well.
         RefreshWorkbookName()

@@ -11,7 +11,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New SubsetSumForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             ' The notice window gets the clicked button's Tag, so it knows which tool was asked
             ' for.
             B.Tag = sender.Tag
@@ -24,7 +24,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New OptionsForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -35,7 +35,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New HelpForm2
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -50,7 +50,7 @@ Partial Public Class ToolboxRibbon
             End If
             ' Passing the licence check is not enough here: an empty registered user gets the
             ' modal ZCTIP dialog and no report.
-            If AddInHost.AddIn.RegisteredUser = "" Then
+            If ExcelTools.ExcelHelper.RegisteredUser = "" Then
                 Dim C As New ZCTIP
                 C.ShowDialog()
                 Return
@@ -58,7 +58,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New ReportForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -67,21 +67,21 @@ Partial Public Class ToolboxRibbon
     Private Sub OnWorkbooksCheckClick(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
         ' The ZBTS checkbox is synced with ToggleState on every click, before the licence check,
         ' so unlicensed clicks update it too.
-        If AddInHost.AddIn.ToggleState Then
+        If ExcelTools.ExcelHelper.ToggleState Then
             Me.ZBTS.Checked = True
         Else
             Me.ZBTS.Checked = False
         End If
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' WorkbookForm2 needs an open workbook. With none, warn and stop.
-            If AddInHost.AddIn.Application.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox("请打开一个工作簿", MsgBoxStyle.Critical, "EXCEL必备工具箱")
                 Return
             End If
             Dim A As New WorkbookForm2
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -92,7 +92,7 @@ Partial Public Class ToolboxRibbon
             Dim A As New PanelForm
             A.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = sender.Tag
             B.Show()
         End If
@@ -104,7 +104,7 @@ Partial Public Class ToolboxRibbon
             GSKey.Tag = sender.Tag
             GSKey.Show()
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             ' The Tag is read by a late-bound property get, using a name from the string table.
             B.Tag = CallByName(sender, Strings2.GetString(25044), CallType.Get)
             B.Show()
@@ -127,17 +127,17 @@ Partial Public Class ToolboxRibbon
             If Select1 = "" Then Return
             ' InStr returns 0 when the marker is missing from the workbook's full name. That case
             ' is treated as not yet saved.
-            If InStr(AddInHost.AddIn.Application.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
+            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
                 MsgBox("工作簿保存后才能查看已保存的公式", MsgBoxStyle.Information, "EXCEL必备工具箱")
                 Return
             End If
-            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = AddInHost.AddIn.Application.ActiveCell
+            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ActiveCell.Select()
             ActiveCell.Formula = Select1
             ' The action is recorded only after the formula is written.
             SheetHelpers.Actions.Record(Strings2.GetString(25446))
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = CallByName(sender, Strings2.GetString(25044), CallType.Get)
             B.Show()
         End If
@@ -157,16 +157,16 @@ Partial Public Class ToolboxRibbon
                 Select1 = Strings2.GetString(25468)
             End If
             If Select1 = "" Then Return
-            If InStr(AddInHost.AddIn.Application.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
+            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
                 MsgBox("工作簿保存后才能查看已保存的公式", MsgBoxStyle.Information, "EXCEL必备工具箱")
                 Return
             End If
-            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = AddInHost.AddIn.Application.ActiveCell
+            Dim ActiveCell As Microsoft.Office.Interop.Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ActiveCell.Select()
             ActiveCell.Formula = Select1
             SheetHelpers.Actions.Record(Strings2.GetString(25446))
         Else
-            Dim B As New ProgressForm
+            Dim B As New MessageDialog
             B.Tag = CallByName(sender, Strings2.GetString(25044), CallType.Get)
             B.Show()
         End If
