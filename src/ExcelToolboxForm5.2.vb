@@ -9,7 +9,7 @@ Imports System.Text
 Partial Public Class ExcelToolboxForm5
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         PathHolder.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me), PathHolder.Instance)
         ' Fix truncates the stored number before CInt, so a stored 2.7 opens tab index 2 rather
         ' than rounding to 3.
@@ -18,23 +18,23 @@ Partial Public Class ExcelToolboxForm5
         _isInitialized = False
     End Sub
 
-    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles CG_HELP.Click
         SelfTypedHolder26.Invoke(Me, SelfTypedHolder26.Slot09)
     End Sub
 
-    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles CG_EXIT.Click
         ' Cancel and the close button release the form the same way.
         ExcelTools.ExcelHelper.ReleaseForm(Me)
     End Sub
 
-    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' While the flag is set, Apply reports nothing.
         If Not _isInitialized Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(172364), SelfHolder082.Invoke(SelfHolder066.Invoke(TabControl1, SelfHolder066.Slot03), SelfHolder082.Handler))
         End If
     End Sub
 
-    Private Sub ProcessSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ProcessSelection(ByVal sender As Object, ByVal e As EventArgs) Handles KeepHighlightCheckBox.CheckedChanged
         ' Unchecking the keep option both clears the highlight box and sets the GetCgHllzControl
         ' control false, so neither stays on alone.
         If SelfTypedHolder15.Invoke(KeepHighlightCheckBox, SelfTypedHolder15.Slot03) Then
@@ -45,11 +45,11 @@ Partial Public Class ExcelToolboxForm5
         End If
     End Sub
 
-    Private Sub OnHelpRequested(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnHelpRequested(ByVal sender As Object, ByVal e As EventArgs) Handles Z_HELP.Click
         SelfTypedHolder26.Invoke(Me, SelfTypedHolder26.Slot09)
     End Sub
 
-    Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles Z_EXIT.Click
         ExcelTools.ExcelHelper.ReleaseForm(Me)
     End Sub
 

@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm5
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnExportSelectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnExportSelectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AltOkButton.Click
         Dim rng, target As Excel.Range
         Dim sheet As Excel.Worksheet
         Dim picked As Object
@@ -137,7 +137,7 @@ Partial Public Class ExcelToolboxForm5
                     Next
                 Next
             End If
-            ExcelHelper.DebugLogSink.Log(target, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(target, 0)
             z.ScreenUpdating = False
             destRow = GetRangeRow(target)
             destCol = GetRangeColumn(target)

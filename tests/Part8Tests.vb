@@ -35,4 +35,18 @@ Public Class Part8Tests
         saved.Close(False)
         book.Close(False)
     End Sub
+    <Fact>
+    Public Sub WideTableFormReopensOnTheTabLastChosen()
+        Using form As New ExcelToolboxForm5()
+            form.Show()
+            form.TabControl1.SelectedIndex = 1
+            form.Close()
+        End Using
+        Using form As New ExcelToolboxForm5()
+            form.Show()
+            Assert.Equal(1, form.TabControl1.SelectedIndex)
+            form.TabControl1.SelectedIndex = 0
+            form.Close()
+        End Using
+    End Sub
 End Class
