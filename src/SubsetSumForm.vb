@@ -20,7 +20,7 @@ Public Class SubsetSumForm
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Command1.Click, AddressOf Command1_Click
+        AddHandler Command1.Click, AddressOf RunSearch
     End Sub
 
     Public Sub RecordSubset(ByVal R As Decimal, ByVal S As String, ByVal I As Integer, ByVal T As Integer)
@@ -112,7 +112,7 @@ Public Class SubsetSumForm
             End If
         Next J
     End Sub
-    Private Sub SetFormIcon(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SetFormIcon(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Me.Icon = ExcelTools.ExcelHelper.GetAppIcon(Me)
     End Sub
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
