@@ -1,0 +1,109 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports EXCEL必备工具箱
+
+' Part 8 (issue 12): each form's job, run through the form's own handlers on a workbook made here.
+<Collection("AddIn")>
+Public Class Part12Tests
+    Private ReadOnly _fixture As AddInFixture
+
+    Public Sub New(fixture As AddInFixture)
+        _fixture = fixture
+    End Sub
+
+    Private Function NewSheet() As Excel.Worksheet
+        Return CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+    End Function
+
+    ''' <summary>
+    ''' Runs a job that ends in a message box, closing each box as it opens; returns the boxes'
+    ''' captions so the test never waits on a modal dialog.
+    ''' </summary>
+    Private Shared Function DismissingMessages(job As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
+                        captions.Add(box.Text)
+                        box.Close()
+                    Next
+                End Sub
+            closer.Start()
+            job()
+        End Using
+        Return captions
+    End Function
+
+    <Fact>
+    Public Sub PageBreakFormBreaksWhereTheChosenColumnChanges()
+        Dim sheet = NewSheet()
+        For Each r In {1, 2, 3}
+            sheet.Cells(r, 1).Value = "x"
+        Next
+        For Each r In {4, 5}
+            sheet.Cells(r, 1).Value = "y"
+        Next
+        sheet.Cells(6, 1).Value = "z"
+        Using form As New PageBreakForm()
+            form.Show()
+            Assert.Equal("A", form.cCOL.Text)
+            Assert.Equal(6D, form.IntervalNumeric.Value)
+            form.RadioButton2.Checked = True
+            DismissingMessages(AddressOf form.Button1.PerformClick)
+        End Using
+        Assert.Equal({4, 6}, sheet.HPageBreaks.Cast(Of Excel.HPageBreak)().Select(Function(b) b.Location.Row).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SubsetSumFormListsTheGroupsOfSelectedCellsThatMakeTheTarget()
+        Dim sheet = NewSheet()
+        For r = 1 To 4
+            sheet.Cells(r, 1).Value = r
+        Next
+        sheet.Range("A1:A4").Select()
+        Using form As New SubsetSumForm()
+            form.Show()
+            form.TargetTextBox.Text = "5"
+            form.ResultTextBox.Text = "2"
+            DismissingMessages(AddressOf form.Command1.PerformClick)
+        End Using
+        Dim results = CType(sheet.Parent.Worksheets(1), Excel.Worksheet)
+        Assert.NotSame(sheet, results)
+        Assert.Equal({"组1", "2", "3", "组2", "1", "4"}, {results.Cells(2, 1), results.Cells(3, 1), results.Cells(4, 1), results.Cells(2, 2), results.Cells(3, 2), results.Cells(4, 2)}.Select(Function(c) CStr(c.Value)).ToArray())
+        Assert.Equal({"$A$2", "$A$3"}, CType(_fixture.App.Selection, Excel.Range).Cells.Cast(Of Excel.Range)().Select(Function(c) c.Address).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SubsetSumFormWithNoTargetLeavesTheSheetAlone()
+        Dim sheet = NewSheet()
+        sheet.Cells(1, 1).Value = 5
+        sheet.Range("A1").Select()
+        Using form As New SubsetSumForm()
+            form.Show()
+            form.TargetTextBox.Text = ""
+            Assert.Empty(DismissingMessages(AddressOf form.Command1.PerformClick))
+            Assert.False(form.IsDisposed)
+        End Using
+        Assert.Equal(1, CInt(sheet.Parent.Worksheets.Count))
+    End Sub
+
+    <Fact>
+    Public Sub PictureNamingWritesEachPictureNameInItsTopLeftCell()
+        Dim sheet = NewSheet()
+        Dim names As New List(Of String)
+        For Each address In {"B2", "D5"}
+            Dim cell = sheet.Range(address)
+            names.Add(sheet.Shapes.AddShape(Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle, CSng(cell.Left) + 1, CSng(cell.Top) + 1, 5, 5).Name)
+        Next
+        sheet.Range("A1").Select()
+        Dim captions As List(Of String)
+        Using form As New ToolboxForm8()
+            form.Show()
+            form.RadioButton2.Checked = True
+            captions = DismissingMessages(AddressOf form.Button1.PerformClick)
+        End Using
+        Assert.Equal({"提示"}, captions.ToArray())
+        Assert.Equal(names.ToArray(), {CStr(sheet.Range("B2").Value), CStr(sheet.Range("D5").Value)})
+    End Sub
+End Class
