@@ -153,7 +153,7 @@ Public Class ExcelToolboxRibbon
 
     Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 另存为DBF文件.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim form As New PreviewForm
+            Dim form As New ToolboxForm17
             form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
             form.Show()
         Else
