@@ -106,4 +106,17 @@ Public Class Part12Tests
         Assert.Equal({"提示"}, captions.ToArray())
         Assert.Equal(names.ToArray(), {CStr(sheet.Range("B2").Value), CStr(sheet.Range("D5").Value)})
     End Sub
+
+    <Fact>
+    Public Sub PasswordFormKeepsThePasswordOnlyWhenItMatchesTheFirstEntry()
+        Dim form As New PasswordForm With {.FistMM = "abc"}
+        form.Show()
+        form.PasswordBox.Text = "abd"
+        Assert.Single(DismissingMessages(AddressOf form.Button1.PerformClick))
+        Assert.Equal("", form.Password)
+        form.PasswordBox.Text = "abc"
+        form.Button1.PerformClick()
+        Assert.True(form.IsDisposed)
+        Assert.Equal("abc", form.Password)
+    End Sub
 End Class
