@@ -17,7 +17,7 @@ Public Class Part12Tests
 
     ''' <summary>
     ''' Runs a job that ends in a message box, closing each box as it opens; returns the boxes'
-    ''' captions so the test never waits on a modal dialog.
+    ''' messages so the test never waits on a modal dialog.
     ''' </summary>
     Private Shared Function DismissingMessages(job As Action) As List(Of String)
         Dim captions As New List(Of String)
@@ -25,7 +25,7 @@ Public Class Part12Tests
             AddHandler closer.Tick,
                 Sub()
                     For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
-                        captions.Add(box.Text)
+                        captions.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                         box.Close()
                     Next
                 End Sub
@@ -103,7 +103,7 @@ Public Class Part12Tests
             form.RadioButton2.Checked = True
             captions = DismissingMessages(AddressOf form.Button1.PerformClick)
         End Using
-        Assert.Equal({"提示"}, captions.ToArray())
+        Assert.Equal({"图片命名完成！"}, captions.ToArray())
         Assert.Equal(names.ToArray(), {CStr(sheet.Range("B2").Value), CStr(sheet.Range("D5").Value)})
     End Sub
 
@@ -118,5 +118,22 @@ Public Class Part12Tests
         form.Button1.PerformClick()
         Assert.True(form.IsDisposed)
         Assert.Equal("abc", form.Password)
+    End Sub
+
+    <Fact>
+    Public Sub ShapeCountFormCountsOnlyTheShapesWhoseCornerIsInTheSelection()
+        Dim sheet = NewSheet()
+        For Each address In {"B2", "H20"}
+            Dim cell = sheet.Range(address)
+            sheet.Shapes.AddShape(Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle, CSng(cell.Left) + 1, CSng(cell.Top) + 1, 5, 5)
+        Next
+        sheet.Range("A1:C3").Select()
+        Dim messages As List(Of String)
+        Using form As New ShapeCountForm()
+            form.Show()
+            form.ActiveSheetRadio.Checked = True
+            messages = DismissingMessages(AddressOf form.Button1.PerformClick)
+        End Using
+        Assert.Contains(messages, Function(t) t.StartsWith("格式复制共有对象1个") AndAlso t.Contains("自选图形1个"))
     End Sub
 End Class
