@@ -5,16 +5,6 @@ Public Class RibbonIco
     Private GroupSelectIndex As Integer = 0
     Public GroupStr As String = ""      ''窗体中选中的组名的获取
 
-#Region "实例化"
-    Public Sub New()
-        'This call is required by the designer.
-        InitializeComponent()
-
-        AddHandler Me.Load, AddressOf RibbonIco_Load
-    End Sub
-
-#End Region
-
     ''' <summary>
     ''' Button1 is also the form's CancelButton, so pressing Esc runs this too.
     ''' </summary>
@@ -29,7 +19,4 @@ Public Class RibbonIco
         Return DirectCast(x, ListViewItem).ImageIndex - DirectCast(y, ListViewItem).ImageIndex
     End Function
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
-        ExcelTools.ExcelHelper.Application_Quit(Me)
-    End Sub
 End Class
