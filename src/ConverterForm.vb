@@ -272,7 +272,7 @@ Public Class ConverterForm
         End Try
     End Sub
 
-    Private Function ConvertValue(ByVal value As Object, ByVal toNumber As Boolean) As Object
+    Friend Shared Function ConvertValue(ByVal value As Object, ByVal toNumber As Boolean) As Object
         Dim prefix As String
         Dim result As Object = value
         Dim text As String = ""

@@ -10,6 +10,16 @@ Partial Module ToolboxModule
         Return HiddenText.Token.Of_(id)
     End Function
 
+    ''' <summary>Hidden text by number, as GetStringResource.</summary>
+    Friend Function GetResourceByIndex(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
+
+    ''' <summary>Whether the cells can be changed: False on a protected sheet unless they are unlocked.</summary>
+    Friend Function IsRangeEditable(ByVal range As Excel.Range) As Boolean
+        Return range.AllowEdit
+    End Function
+
     ''' <summary>One character of a number written in Chinese: a digit gives its digit (isUnit False),
     ''' a unit (十 百 千 万 亿) gives its multiplier (isUnit True); any other character gives "".</summary>
     Friend Function ResolveCommandText(ByVal ch As String, ByRef isUnit As Boolean) As String

@@ -39,7 +39,7 @@ Partial Public Class VlookupDialog
             TabControl1.TabIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceByIndex(30990)))))
             是否点击标识 = False
         Catch ex As Exception
-            InitializeToolbox()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -87,7 +87,7 @@ Partial Public Class VlookupDialog
                 TVR.Text = _sourceRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
                 ' Both column limits start at the width of the trimmed range, so picking A:D
                 ' gives 4.
-                NumericInput1.Value = range2getColumnCount.Columns.Count
+                N1.Value = range2getColumnCount.Columns.Count
                 N2.Value = range2getColumnCount.Columns.Count
 
                 ' Picking a range in the prompt can switch the active workbook or sheet, so
@@ -105,7 +105,7 @@ Partial Public Class VlookupDialog
             End If
 
         Catch ex As Exception
-            InitializeToolbox()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

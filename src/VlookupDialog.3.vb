@@ -28,7 +28,7 @@ Partial Public Class VlookupDialog
             DataBook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
             ' Type 8 makes Excel's InputBox return a cell reference as a Range.
             SelObj = ExcelTools.ExcelHelper.ExcelApp.InputBox("请选择数据源列（整列）", "请选择数据源", , Me.Left, Me.Top, , , 8)
-            If TypeName(SelObj) <> "" Then
+            If Not TypeOf SelObj Is Excel.Range Then
                 Me.Show()
                 Exit Sub
             End If
@@ -91,7 +91,7 @@ Partial Public Class VlookupDialog
             Mysheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
             DataBook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
             SelObj = ExcelTools.ExcelHelper.ExcelApp.InputBox("请选择数据源列（整列）", "请选择数据源", , Me.Left, Me.Top, , , 8)
-            If TypeName(SelObj) <> "" Then
+            If Not TypeOf SelObj Is Excel.Range Then
                 Me.Show()
                 Exit Sub
             End If

@@ -164,7 +164,7 @@ Partial Public Class VlookupDialog
         Catch ex As Exception
             ' Any failure from the interop calls lands here. The new workbook stays open with
             ' whatever was written before the failure.
-            InitializeToolbox()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

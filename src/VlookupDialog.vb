@@ -37,13 +37,13 @@ Partial Class VlookupDialog
     Friend WithEvents Label17 As Label
     Friend WithEvents Label16 As Label
     Friend WithEvents Label15 As Label
-    Friend WithEvents NumericInput2 As NumericUpDown
+    Friend WithEvents N2 As NumericUpDown
     Friend WithEvents Label14 As Label
-    Friend WithEvents NumericInput1 As NumericUpDown
+    Friend WithEvents N1 As NumericUpDown
     Friend WithEvents Label13 As Label
     Friend WithEvents Label12 As Label
     Friend WithEvents TabPage2 As TabPage
-    Friend WithEvents PageTwoTextBox As TextBox
+    Friend WithEvents TVR As TextBox
     Friend WithEvents PageTwoButton As Button
 
     ''' <summary>
