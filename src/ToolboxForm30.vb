@@ -1,11 +1,4 @@
 Partial Public Class ToolboxForm30
-    Public Sub New()
-        InitializeComponent()
-        ' Hooked up here rather than by Handles, so adding a Handles clause to Command2_Click
-        ' would run it twice per click.
-        AddHandler Command2.Click, AddressOf Command2_Click
-    End Sub
-
     ''' <summary>
     ''' An Indeterminate state matches neither branch, so Frame1 and the caption stay as they were.
     ''' </summary>
