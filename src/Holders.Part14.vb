@@ -20,6 +20,16 @@ Partial Module ToolboxModule
         Return range.AllowEdit
     End Function
 
+    ''' <summary>Hidden text by number, as GetStringResource.</summary>
+    Friend Function ToVariant(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
+
+    ''' <summary>Splits a merged area back into single cells.</summary>
+    Friend Sub UnmergeRange(ByVal range As Excel.Range)
+        range.UnMerge()
+    End Sub
+
     ''' <summary>One character of a number written in Chinese: a digit gives its digit (isUnit False),
     ''' a unit (十 百 千 万 亿) gives its multiplier (isUnit True); any other character gives "".</summary>
     Friend Function ResolveCommandText(ByVal ch As String, ByRef isUnit As Boolean) As String

@@ -11,14 +11,7 @@ Partial Public Class ToolboxForm32
         ProgressBar1.Visible = busy
         ZDY_Button2.Enabled = Not busy
     End Sub
-    Private Sub HandleRefreshRequest(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        RefreshLBT()
-    End Sub
 
-
-    Private Sub HandleHelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call 打开其他按钮自定义工具库(Me)
-    End Sub
     Public Sub MoveAction(ByRef I As Integer, ByRef WY As Integer)
         Dim xlApp As Excel.Application
         Dim ws As Excel.Worksheet
@@ -114,20 +107,9 @@ Partial Public Class ToolboxForm32
         Loop
         sh1 = Nothing
     End Function
-    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Text = ResourceStrings.StringTable.GetString(361354)
-        ExcelTools.ExcelHelper.ResetForm(Me)
-    End Sub
-    Private Sub HandleButton4Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZDY_Button4.Click
-        Call 打开其他按钮自定义工具库(Me)
-    End Sub
-    Private Sub HandleButton3Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.ResetForm(Me)
-    End Sub
     Private Sub HandleStartupCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If _isLoaded Then Exit Sub
         ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(425148), CStr(TabControl1.SelectedIndex))
     End Sub
-
 
 End Class

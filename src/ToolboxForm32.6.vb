@@ -162,7 +162,7 @@ Partial Public Class ToolboxForm32
             SetBusyState(False)
             targetSheet = Nothing
         Catch ex As Exception
-            ResetExcelBridge()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
