@@ -46,4 +46,39 @@ Public Class Part14Tests
         Assert.Equal(Excel.XlColorIndex.xlColorIndexNone, CType(sheet.Range("G3").Interior.ColorIndex, Excel.XlColorIndex))
         Assert.True(_fixture.App.ScreenUpdating)
     End Sub
+
+    <Fact>
+    Public Sub PickingOneCellAsTheLookupColumnTakesItsColumnWithinTheUsedRange()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1:C4").Value = New Object(,) {{"k", "v", "w"}, {"a", 1, 2}, {"b", 3, 4}, {"c", 5, 6}}
+        Using form As New VlookupDialog()
+            _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("C2"))
+            Run(form, "ExecuteFirstLookup", form.btnR2, EventArgs.Empty)
+            Assert.Equal("C1:C4", form.txtR2.Text)
+            ' Cancel (InputBox answers False) keeps the earlier pick.
+            Run(form, "ExecuteFirstLookup", form.btnR2, EventArgs.Empty)
+            Assert.Equal("C1:C4", form.txtR2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheLookupWindowStopsARunBeforeAnythingIsWritten()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        For row = 1 To 300
+            sheet.Cells(row, 1).Value = "k" & row
+            sheet.Cells(row, 2).Value = row
+        Next
+        sheet.Range("D1:D2").Value = New Object(,) {{"k5"}, {"k7"}}
+        Using form As New VlookupDialog()
+            SetField(form, "_headerRange", sheet.Range("D1:D2"))
+            SetField(form, "_sourceRange", sheet.Range("A1:B300"))
+            form.N1.Value = 1
+            form.N2.Value = 2
+            SetField(form, "_isBusy", True)
+            Run(form, "RunLookup", form.Button1, EventArgs.Empty)
+        End Using
+        Assert.Equal("k5", CStr(sheet.Range("D1").Value))
+        Assert.Equal("k7", CStr(sheet.Range("D2").Value))
+        Assert.True(_fixture.App.ScreenUpdating)
+    End Sub
 End Class
