@@ -14,5 +14,10 @@ Partial Module ToolboxModule
     Friend Function BoxValue(ByVal id As Integer) As Object
         Return HiddenText.Token.Of_(id)
     End Function
+
+    ''' <summary>Hidden text by number, as BoxValue.</summary>
+    Friend Function GetResourceObject(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
 End Module
 End Namespace

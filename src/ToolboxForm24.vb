@@ -10,46 +10,41 @@ Partial Public Class ToolboxForm24
     Private _isCancelled As Boolean
     Private _candidateItems() As String
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs)
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' While _isCancelled is set, these handlers do nothing.
         If _isCancelled = True Then Exit Sub
         ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(342610), CStr(TabControl1.SelectedIndex))
     End Sub
 
-    Private Sub CloseForm(sender As Object, e As EventArgs)
+    Private Sub CloseForm(sender As Object, e As EventArgs) Handles XM_exit.Click
         Me.Close()
     End Sub
 
-    Private Sub OnActionClicked(sender As Object, e As EventArgs)
-        ExecuteAction(sender, e)
-    End Sub
-
-    Private Sub HandleRefreshClick(sender As Object, e As EventArgs)
+    Private Sub HandleRefreshClick(sender As Object, e As EventArgs) Handles SJS_Button1.Click
         HandleHelperObject(Me)
     End Sub
 
-    Private Sub SyncFirstTextOnScroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub SyncFirstTextOnScroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs) Handles VScroll1.Scroll
         SJS_Text1.Text = CStr(VScroll1.Value)
     End Sub
 
-    Private Sub SyncSecondTextOnScroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs)
+    Private Sub SyncSecondTextOnScroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs) Handles VScroll2.Scroll
         SJS_Text2.Text = CStr(VScroll2.Value)
     End Sub
 
-    Private Sub CheckCtOption(sender As Object, e As EventArgs)
-        If _isCancelled = True Then Exit Sub
-        SJS_CTc.Checked = True
-    End Sub
-
-    Private Sub CancelAndClose(sender As Object, e As EventArgs)
+    Private Sub CancelAndClose(sender As Object, e As EventArgs) Handles SJS_Button3.Click
         Me.Close()
     End Sub
 
-    Private Sub HandleRefreshButton(sender As Object, e As EventArgs)
+    Private Sub HandleRefreshButton(sender As Object, e As EventArgs) Handles XM_Button1.Click
         HandleHelperObject(Me)
     End Sub
 
-    Private Sub GenerateAndExportRows(sender As Object, e As EventArgs)
+    Private Sub GenerateAndExportRows(sender As Object, e As EventArgs) Handles QdButton.Click
         Try
             Dim maleChars As String = CStr(GetResourceObject(342756))
             Dim maleNames As String = ResourceLoader.StringResources.GetString(343692)
@@ -57,7 +52,7 @@ Partial Public Class ToolboxForm24
             Dim femaleNames As String = ResourceLoader.StringResources.GetString(352244)
             Dim isMale As Boolean = XM_Male.Checked
             Dim isFemale As Boolean = XM_female.Checked
-            Dim noDuplicates As Boolean = XM_Bcf.Checked
+            Dim noDuplicates As Boolean = AcceptCheckBox.Checked
             Dim twoChars As Boolean = False
             Dim useList As Boolean = False
 
@@ -185,7 +180,7 @@ Partial Public Class ToolboxForm24
             Dim writeIndex As Integer = 0
             If results.Count > 0 Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.PrepareRange(_selectedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(_selectedRange, 0)
                 For Each cell As Range In _selectedRange
                     cell.Value = results(writeIndex)
                     writeIndex += 1
@@ -193,7 +188,7 @@ Partial Public Class ToolboxForm24
                     If writeIndex >= results.Count Then Exit For
                 Next
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-                ExcelTools.ExcelHelper.DebugLogSink.ShowStatus(ResourceLoader.StringResources.GetString(359534))
+                ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(359534))
             End If
             Me.Close()
         Catch ex As Exception
@@ -201,6 +196,19 @@ Partial Public Class ToolboxForm24
             ' RestoreExcelState.
             ExcelTools.ExcelHelper.MsgErr()
         End Try
+    End Sub
+
+    ''' <summary>The range the jobs fill: picked on the sheet while the form steps aside, and shown
+    ''' beside the button of the open tab; a cancelled pick keeps the range there was.</summary>
+    Private Sub HandleHelperObject(ByVal form As ToolboxForm24)
+        form.Hide()
+        Dim picked As Object = ExcelTools.ExcelHelper.ExcelApp.InputBox("", Type:=8)
+        form.Show()
+        If TypeOf picked Is Range Then
+            _selectedRange = CType(picked, Range)
+            Dim box As System.Windows.Forms.TextBox = If(TabControl1.SelectedTab Is TabPage2, XM_TextBox1, SJS_TextBox1)
+            box.Text = _selectedRange.Address(False, False)
+        End If
     End Sub
 
     Private Sub XM_ZDXing_CheckedChanged(sender As Object, e As EventArgs) Handles XM_ZDXing.CheckedChanged

@@ -31,6 +31,27 @@ Public Class Part13Tests
         Assert.Equal("text", CStr(sheet.Range("B1").Value))
     End Sub
 
+    ' With its surname fixed, the random-name tab fills each cell of the range picked by its + button
+    ' with a name of that surname, none twice.
+    <Fact>
+    Public Sub RandomNameTabFillsThePickedRangeWithDistinctNamesOfTheFixedSurname()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        Using form As New ToolboxForm24()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage2
+            _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("B2:B4"))
+            Run(form, "HandleRefreshButton", form.XM_Button1, EventArgs.Empty)
+            Assert.Equal("B2:B4", form.XM_TextBox1.Text)
+            form.XM_ZDXing.Checked = True
+            form.XinComboBox.Text = "王"
+            form.AcceptCheckBox.Checked = True
+            Run(form, "GenerateAndExportRows", form.QdButton, EventArgs.Empty)
+        End Using
+        Dim names = {"B2", "B3", "B4"}.Select(Function(a) CStr(sheet.Range(a).Value)).ToList()
+        Assert.All(names, Sub(n) Assert.StartsWith("王", n))
+        Assert.Equal(3, names.Distinct().Count())
+    End Sub
+
     ' The date form's run (ProcessSelectedDates) first compares TypeName(Selection) with a hidden
     ' string, so here it stops there; its writer of one cell runs.
     <Fact>
