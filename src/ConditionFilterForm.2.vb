@@ -27,7 +27,7 @@ Partial Public Class ConditionFilterForm
             ' Names are split on commas, so a column name cannot itself contain a comma. Split
             ' always returns at least one item, so SelectedIndex = 0 below has an entry to
             ' select.
-            Dim columnNames() As String = ExcelHelper.urAAoGtRSpn(True).Split(","c)
+            Dim columnNames() As String = ExcelHelper.GetColumnLetters(True).Split(","c)
 
             cCOL1.Items.AddRange(columnNames)
             cCOL1.SelectedIndex = 0
@@ -53,7 +53,7 @@ Partial Public Class ConditionFilterForm
             comAndOR3.SelectedIndex = 0
 
             Dim cell As Excel.Range = ExcelHelper.ExcelApp.ActiveCell
-            Dim columnName As String = CStr(GetHostItem(cell.Column))
+            Dim columnName As String = ExcelHelper.ColumnNumberToLetters(cell.Column)
 
             ' The active cell's column is only taken when the list holds that name; otherwise
             ' index 0 stays selected.

@@ -9,7 +9,7 @@ Partial Class ConditionFilterForm
     End Sub
 
     Private Sub HandleOpenSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.OpenSettings(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
 

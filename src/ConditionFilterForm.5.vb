@@ -85,6 +85,6 @@ Partial Public Class ConditionFilterForm
     End Function
 
     Private Shared Sub ReleaseExcel()
-        ExcelTools.ExcelHelper.RNhA9JPpL0b()
+        ExcelTools.ExcelHelper.MsgErr()
     End Sub
 End Class

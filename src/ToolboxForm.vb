@@ -6,13 +6,6 @@ Partial Public Class ToolboxForm
     Dim _InputRange As Excel.Range
     Private PausedWaiting As Boolean
 
-    Public Sub New()
-        InitializeComponent()
-        ' Wired by hand because Button1 has no Handles clause; adding one as well would make each
-        ' click run the handler twice.
-        AddHandler Button1.Click, AddressOf Button1_Click
-    End Sub
-
     Private Sub TabControl1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         ' Stops tab changes made while restoring the saved tab from being written back.
         If PausedWaiting Then Exit Sub
