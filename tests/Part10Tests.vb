@@ -43,4 +43,27 @@ Public Class Part10Tests
         Assert.Equal("abc", CStr(sheet.Range("A2").Value))
         Assert.Equal("@", CStr(sheet.Range("A1").NumberFormatLocal))
     End Sub
+
+    <Fact>
+    Public Sub ConditionFilterListsTheSheetsColumnsAndKeepsItsConditionsPerSheet()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "name"
+        sheet.Range("C1").Value = "amount"
+        sheet.Range("B2").Value = "north"
+        sheet.Range("B2").Select()
+        Using form As New ConditionFilterForm()
+            Run(form, "ExportDocumentProperties", form, EventArgs.Empty)
+            Assert.Equal({"A", "B", "C"}, form.cCOL1.Items.Cast(Of String)().ToArray())
+            Assert.Equal("B", form.cCOL1.Text)
+            Assert.Equal("north", form.valueBox1.Text)
+            form.valueBox1.Text = "south"
+            form.cCOL1.Text = "C"
+            Run(form, "ApplyFilter")
+        End Using
+        Using form As New ConditionFilterForm()
+            Run(form, "ExportDocumentProperties", form, EventArgs.Empty)
+            Assert.Equal("C", form.cCOL1.Text)
+            Assert.Equal("south", form.valueBox1.Text)
+        End Using
+    End Sub
 End Class
