@@ -1,3 +1,5 @@
+Imports System.Windows.Forms
+Imports EXCEL必备工具箱
 Imports Microsoft.Office.Tools.Ribbon
 
 <Collection("AddIn")>
@@ -42,5 +44,18 @@ Public Class RibbonTests
         FindControl("Mtab").PerformClick()
         Assert.False(_fixture.App.ActiveWindow.DisplayWorkbookTabs)
         book.Close(False)
+    End Sub
+
+    <Fact>
+    Public Sub IconButtonOpensTheIconWindow()
+        ' Button17 (both 功能对照表 dispatchers send it to the icon window) opens RibbonIco, handing it
+        ' the button's image; Ctrl is up.
+        Dim before = Application.OpenForms.OfType(Of RibbonIco)().Count()
+        Dim button = FindControl("Button17")
+        button.PerformClick()
+        Dim icons = Application.OpenForms.OfType(Of RibbonIco)().ToList()
+        Assert.Equal(before + 1, icons.Count)
+        Assert.Same(DirectCast(button, RibbonButton).Image, icons.Last().Tag)
+        icons.Last().Close()
     End Sub
 End Class
