@@ -28,7 +28,7 @@ Public Class ToolboxForm20
     End Function
 
     Private Sub ToolboxForm20_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Location = ExcelTools.ExcelHelper.GetCenterLocation(Me)
+        Me.Location = ExcelTools.ExcelHelper.GetFormLocation(Me)
     End Sub
 
     Private Sub Command2_Click(sender As Object, e As EventArgs) Handles Command2.Click
@@ -46,7 +46,7 @@ Public Class ToolboxForm20
         If sender.Checked Then Check1.Text = "遇到重要性不一样的单元格范围时继续"
     End Sub
 
-    Private Sub Option2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub Option2_CheckedChanged(sender As Object, e As EventArgs) Handles Option2.CheckedChanged
         If sender.Checked Then Check1.Text = "遇到重要性不一样的单元格范围时继续（按列）"
     End Sub
 

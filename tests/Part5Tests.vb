@@ -28,4 +28,39 @@ Public Class Part5Tests
             Assert.Equal("y", CStr(sheet.Range("A1").Value))
         End Using
     End Sub
+
+    ''' <summary>Runs the action while a timer closes each message box it shows, as a user pressing OK would.</summary>
+    Private Shared Function WithMessageBoxesClosed(action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                           seen.Add(box.Text)
+                                           box.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub BlankRowsFormDeletesTheEmptyRowsOfTheSelection()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "a"
+        sheet.Range("A3").Value = "b"
+        sheet.Range("B5").Value = "c"
+        sheet.Range("A1:B5").Select()
+
+        Dim form As New EXCEL必备工具箱.ToolboxForm20
+        form.Show()
+        form.FW1.Checked = True
+        form.Option1.Checked = True
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Assert.Single(seen)
+
+        Assert.Equal({"a", "b", Nothing}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value), CStr(sheet.Range("A3").Value)})
+        Assert.Equal("c", CStr(sheet.Range("B3").Value))
+    End Sub
 End Class

@@ -676,18 +676,20 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         Public Function Delete(Optional Shift As Object = Nothing) As Object
-            Dim a = First
-            Dim up As Boolean
-            If a.C1 = 1 AndAlso a.C2 = MaxCols Then
-                up = True
-            ElseIf a.R1 = 1 AndAlso a.R2 = MaxRows Then
-                up = False
-            ElseIf Not IsMissing(Shift) Then
-                up = CInt(Shift) = XlDirection.xlUp
-            Else
-                up = a.Cols >= a.Rows
-            End If
-            Sheet.ShiftCells(a, up, False)
+            ' Each area of a union goes, the lowest and rightmost first, so the others keep their place.
+            For Each a In AreaList.OrderByDescending(Function(x) x.R1).ThenByDescending(Function(x) x.C1).ToList()
+                Dim up As Boolean
+                If a.C1 = 1 AndAlso a.C2 = MaxCols Then
+                    up = True
+                ElseIf a.R1 = 1 AndAlso a.R2 = MaxRows Then
+                    up = False
+                ElseIf Not IsMissing(Shift) Then
+                    up = CInt(Shift) = XlDirection.xlUp
+                Else
+                    up = a.Cols >= a.Rows
+                End If
+                Sheet.ShiftCells(a, up, False)
+            Next
             Return True
         End Function
 
