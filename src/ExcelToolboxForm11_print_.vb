@@ -3,38 +3,6 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Holding key 17 (negative state means it is down) shows help titled from the sender instead
-    ''' of opening the dialog.
-    ''' </summary>
-    Private Sub ApplyOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            Dim settingsForm As New ExcelToolboxForm8
-
-            ' Each checked radio overwrites the index, so the last one checked wins; with none
-            ' checked, FW keeps its default index.
-            If SelectionRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 0
-            End If
-            If ActiveSheetRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 1
-            End If
-            If WorkbookRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 2
-            End If
-
-            settingsForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-            settingsForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-            Me.Hide()
-            settingsForm.Instance(Me)
-            settingsForm.Show()
-        Catch ex As Exception
-            ' Any failure while building or showing the form only restores the Excel window;
-            ' nothing is reported.
-            ExcelTools.ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
     Private Sub LoadOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpDialog As New MessageDialog
@@ -57,28 +25,6 @@ Partial Public Class ExcelToolboxForm11
         End If
     End Sub
 
-    Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New MessageDialog
-            helpDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
-            helpDialog.Show()
-        Else
-            Try
-                Dim actionForm As New ToolboxForm36
-                actionForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-                actionForm.FwOption1.Checked = SelectionRadio.Checked
-                actionForm.FwOption2.Checked = ActiveSheetRadio.Checked
-                actionForm.FwOption3.Checked = WorkbookRadio.Checked
-                actionForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Me.Hide()
-                actionForm.Instance(Me)
-                actionForm.Show()
-            Catch ex As Exception
-                ExcelTools.ExcelHelper.MsgErr()
-            End Try
-        End If
-    End Sub
-
     Private Sub ReplaceTextInRange(ByRef targetRange As Excel.Range)
         Try
             ' xlPart matches the text anywhere inside a cell, not only whole-cell values. Only the
@@ -89,21 +35,21 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub ShowKeepOpenNotice(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowKeepOpenNotice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_PLnotClosing.CheckedChanged
         If Not _isInitialized Then
             ' The second argument is empty when the keep-open box is unchecked.
             ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(543266), CStr(IIf(chk_PLnotClosing.Checked, ResourceLoader.StringResources.GetString(7694), "")))
         End If
     End Sub
 
-    Private Sub WarnNoTabSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WarnNoTabSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If Not _isInitialized Then
             ' The tab index is stored as a string, and only while _isInitialized is False.
             ExcelTools.ExcelHelper.ShowMessage(GetLocalizedString(543294), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 
-    Private Sub HandleTabMouseDown(ByVal sender As System.Object, ByVal e As MouseEventArgs)
+    Private Sub HandleTabMouseDown(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles TabControl1.MouseDown
         Try
             Dim location As New Point(e.X, e.Y)
             Dim lastIndex As Integer = TabControl1.TabCount - 1
@@ -124,7 +70,7 @@ Partial Public Class ExcelToolboxForm11
         Me.Close()
     End Sub
 
-    Private Sub CenterForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CenterForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ExcelTools.ExcelHelper.CenterForm(Me)
     End Sub
 End Class

@@ -63,4 +63,40 @@ Public Class Part5Tests
         Assert.Equal({"a", "b", Nothing}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value), CStr(sheet.Range("A3").Value)})
         Assert.Equal("c", CStr(sheet.Range("B3").Value))
     End Sub
+
+    <Fact>
+    Public Sub DeleteContentDialogCutsCharactersAtAFixedPositionOfTheSheetsTexts()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "abcdef"
+        sheet.Range("A2").Value = "xyz"
+        sheet.Range("A3").Formula = "=A1"
+
+        Dim form As New EXCEL必备工具箱.DeleteContentDialog
+        form.Show()
+        form.FW2.Checked = True
+        form.oBefore.Checked = True
+        form.nPosition.Value = 2
+        form.nSCcount.Value = 2
+        form.oPosition.Checked = True
+        form.Command1.PerformClick()
+
+        Assert.Equal({"adef", "x", "=A1"}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value), CStr(sheet.Range("A3").Formula)})
+    End Sub
+
+    <Fact>
+    Public Sub DeleteContentDialogAsksForTheSeparatorAndChangesNothingWithoutIt()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "ab-cd"
+
+        Dim form As New EXCEL必备工具箱.DeleteContentDialog
+        form.Show()
+        form.FW2.Checked = True
+        form.oDJF.Checked = True
+        form.tDJF.Text = ""
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("ab-cd", CStr(sheet.Range("A1").Value))
+        Assert.False(form.IsDisposed)
+    End Sub
 End Class

@@ -47,6 +47,15 @@ Namespace Global.ExcelTools
                 Return True
             End Function
 
+            ''' <summary>The cells of the range that hold constants (no formulas, no blanks); Nothing when there are none.</summary>
+            Public Shared Function GetConstantCells(ByVal rng As Excel.Range) As Excel.Range
+                Try
+                    Return rng.SpecialCells(Excel.XlCellType.xlCellTypeConstants)
+                Catch ex As Exception
+                    Return Nothing
+                End Try
+            End Function
+
             ''' <summary>Names the change whose cells were kept and closes its record.</summary>
             Public Shared Sub RecordOperation(ByVal name As String)
                 _pending.Name = name
