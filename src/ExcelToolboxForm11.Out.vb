@@ -1,6 +1,6 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
 ' SheetToolForm, OptionsForm), or forms still out of the build (FillOptionsForm, ExcelToolboxForm8,
-' ToolboxForm36). They stay out of the build (README names them).
+' ToolboxForm36, PLpicComment). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -149,5 +149,33 @@ Partial Public Class ExcelToolboxForm11
                 ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
+    End Sub
+
+    ' from ExcelToolboxForm11.5.vb: PLpicComment's job starts behind the registration form ZCTIP, which
+    ' no file declares
+    Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim helpForm As New MessageDialog
+            helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+            Call helpForm.Show()
+            Exit Sub
+        End If
+        Try
+            Dim formPicComment As New PLpicComment
+            With formPicComment
+                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+                ' The scope choice carries over, so the picture comment tool starts with the same
+                ' range option.
+                .FW1.Checked = SelectionRadio.Checked
+                .FW2.Checked = ActiveSheetRadio.Checked
+                .FW3.Checked = WorkbookRadio.Checked
+                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+                Call Me.Hide()
+                Call .Instance(Me)
+                Call .Show()
+            End With
+        Catch ex As Exception
+            Call ExcelTools.ExcelHelper.MsgErr()
+        End Try
     End Sub
 End Class

@@ -26,7 +26,7 @@ Public Class HyperlinkBuilderForm
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        ExcelTools.ExcelHelper.RunAction(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
 
     End Sub
 

@@ -99,4 +99,24 @@ Public Class Part5Tests
         Assert.Equal("ab-cd", CStr(sheet.Range("A1").Value))
         Assert.False(form.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub HyperlinkBuilderLinksEachSelectedCellToTheAddressBesideIt()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "Site"
+        sheet.Range("B1").Value = "www.example.com"
+        sheet.Range("A2").Value = "Place"
+        sheet.Range("B2").Value = "Sheet1!C3"
+        sheet.Range("A1:A2").Select()
+
+        Dim form As New EXCEL必备工具箱.HyperlinkBuilderForm
+        form.Show()
+        form.RadioButton1.Checked = True
+        Dim seen = WithMessageBoxesClosed(Sub() form.Button3.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("http://www.example.com", sheet.Range("A1").Hyperlinks(1).Address)
+        Assert.Equal("Sheet1!C3", sheet.Range("A2").Hyperlinks(1).SubAddress)
+        Assert.Equal("Site", CStr(sheet.Range("A1").Value))
+    End Sub
 End Class
