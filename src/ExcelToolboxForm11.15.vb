@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs)
+    Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs) Handles Button14.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)

@@ -1,6 +1,6 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
 ' SheetToolForm, OptionsForm), or forms still out of the build (FillOptionsForm, ExcelToolboxForm8,
-' ToolboxForm36, PLpicComment). They stay out of the build (README names them).
+' ToolboxForm36, PLpicComment, ExternalLinksForm). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -177,5 +177,25 @@ Partial Public Class ExcelToolboxForm11
         Catch ex As Exception
             Call ExcelTools.ExcelHelper.MsgErr()
         End Try
+    End Sub
+
+    ' from ExcelToolboxForm11.16.vb: ExternalLinksForm's job (OnRunClick, its Button1) stands in no file
+    Private Sub HandleFullOptionsDialogClick(sender As System.Object, e As System.EventArgs)
+        ' The test is reversed here: Ctrl not held opens the form.
+        If ExcelTools.ExcelHelper.GetKeyState(17) >= 0 Then
+            Dim linksForm As New ExternalLinksForm()
+            linksForm.Tag = CallByName(sender, GetLocalizedString(36224), CallType.Get)
+            linksForm.OptionOne.Checked = SelectionRadio.Checked
+            linksForm.OptionTwo.Checked = ActiveSheetRadio.Checked
+            linksForm.OptionThree.Checked = WorkbookRadio.Checked
+            linksForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            linksForm.Instance(Me)
+            linksForm.ShowDialog()
+        Else
+            Dim helpDialog As New MessageDialog()
+            helpDialog.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
+            helpDialog.ShowDialog()
+        End If
     End Sub
 End Class

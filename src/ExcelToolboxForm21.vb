@@ -156,7 +156,7 @@ Public Class ExcelToolboxForm21
             Dim s As String = ""
             前段 = ""
             后段 = ""
-            区域 = ExcelTools.ExcelHelper.GetCellRange(rng, 3)
+            区域 = ExcelTools.ExcelHelper.TrimRange(rng, 3)
             If 区域 Is Nothing Then Exit Sub
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ' Both bounds are reset for every cell because clamping changes them per cell.
@@ -173,14 +173,14 @@ Public Class ExcelToolboxForm21
                     If 开始 > Len(s) Then
                         开始 = Len(s)
                     End If
-                    单元格.Value = StrDup(开始, "") & Strings.Right(s, Len(s) - 开始)
+                    单元格.Value = StrDup(开始, "*") & Strings.Right(s, Len(s) - 开始)
                 End If
 
                 If 模式 = 2 Then
                     If 开始 > Len(s) Then
                         开始 = Len(s)
                     End If
-                    单元格.Value = Strings.Left(s, Len(s) - 开始) & StrDup(开始, "")
+                    单元格.Value = Strings.Left(s, Len(s) - 开始) & StrDup(开始, "*")
                 End If
 
                 If 模式 = 3 Then
@@ -194,7 +194,7 @@ Public Class ExcelToolboxForm21
                         If Len(s) > 结束 Then
                             后段 = Strings.Right(s, Len(s) - 结束)
                         End If
-                        单元格.Value = 前段 & StrDup(结束 - 开始 + 1, "") & 后段
+                        单元格.Value = 前段 & StrDup(结束 - 开始 + 1, "*") & 后段
                     End If
                 End If
             Next

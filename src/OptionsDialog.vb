@@ -19,7 +19,7 @@ Public Class OptionsDialog
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ExcelTools.ExcelHelper.ShowMainDialog(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
@@ -70,19 +70,19 @@ Public Class OptionsDialog
                     MsgBox("", MsgBoxStyle.Information, "易用宝")
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.UnLockFormulas(Q, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Q, 0)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 PeopleCount = XlCtrnF(Q, Countjs)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             If Me.FW2.Checked = True Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.UnLockFormulas(XlShPL.UsedRange, 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(XlShPL.UsedRange, 0)
                 PeopleCount = XlCtrnF(XlShPL.UsedRange, Countjs)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             If Me.FW3.Checked = True Then
-                ExcelTools.ExcelHelper.DebugLogSink.UnLockFormulas(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 For CountOG = 1 To ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
                     XlShPL = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets(CountOG)
@@ -94,7 +94,7 @@ Public Class OptionsDialog
                 Next
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.ShowMessage("所选区域下一个单元格是空白，将结果放入空一位的单元格")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("所选区域下一个单元格是空白，将结果放入空一位的单元格")
             If chk_PLnotClosing.Checked = True Then
                 Me.Activate()
             Else

@@ -119,4 +119,54 @@ Public Class Part5Tests
         Assert.Equal("Sheet1!C3", sheet.Range("A2").Hyperlinks(1).SubAddress)
         Assert.Equal("Site", CStr(sheet.Range("A1").Value))
     End Sub
+
+    <Fact>
+    Public Sub MaskFormHidesTheGivenSpanOfEachTextOfTheSheet()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "123456"
+        sheet.Range("A2").Value = "abc"
+
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm21
+        form.Show()
+        form.FwOption2.Checked = True
+        form.Spin31.Value = 2
+        form.Spin32.Value = 4
+        Assert.True(form.YOption3.Checked)
+        form.Command1.PerformClick()
+
+        Assert.Equal({"1***56", "a**"}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value)})
+    End Sub
+
+    <Fact>
+    Public Sub MaskFormRefusesASpanThatEndsBeforeItStarts()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "123456"
+
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm21
+        form.Show()
+        form.FwOption2.Checked = True
+        form.Spin32.Value = 2
+        form.Spin31.Value = 4
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("123456", CStr(sheet.Range("A1").Value))
+    End Sub
+
+    <Fact>
+    Public Sub ReferenceStyleDialogMakesTheSheetsFormulasAbsolute()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("C1").Formula = "=A1+B2"
+        sheet.Range("C2").Formula = "=SUM(A1:A3)"
+        sheet.Range("C3").Value = 5
+
+        Dim form As New EXCEL必备工具箱.OptionsDialog
+        form.Show()
+        form.FW2.Checked = True
+        form.FS1.Checked = True
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal({"=$A$1+$B$2", "=SUM($A$1:$A$3)", "5"}, {CStr(sheet.Range("C1").Formula), CStr(sheet.Range("C2").Formula), CStr(sheet.Range("C3").Formula)})
+    End Sub
 End Class

@@ -64,6 +64,11 @@ Namespace Global.ExcelTools
             End Sub
         End Class
 
+        ''' <summary>The name of the active workbook's worksheet at the index (1 = the first).</summary>
+        Public Function GetSheetByIndex(ByVal index As Integer) As String
+            Return CType(ExcelApp.ActiveWorkbook.Worksheets(index), Excel.Worksheet).Name
+        End Function
+
         ''' <summary>The undo button of a tool window: brings back the cells of the last change the tools made.</summary>
         Public Sub UndoLastChange(ByVal form As Form)
             DebugLogSink.UndoLast()
