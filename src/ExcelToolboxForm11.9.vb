@@ -111,4 +111,26 @@ Partial Public Class ExcelToolboxForm11
             End If
         Next
     End Sub
+
+    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command100.Click
+        If ExcelHelper.GetKeyState(17) < 0 Then
+            Dim helpF As New MessageDialog
+            helpF.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
+            helpF.ShowDialog()
+            Exit Sub
+        End If
+        Try
+            Dim thisF As New FillOptionsForm
+            thisF.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
+            thisF.FillModeOne.Checked = Me.SelectionRadio.Checked
+            thisF.FillModeTwo.Checked = Me.ActiveSheetRadio.Checked
+            thisF.FillModeThree.Checked = Me.WorkbookRadio.Checked
+            thisF.chk_PLnotClosing.Checked = Me.chk_PLnotClosing.Checked
+            Me.Hide()
+            thisF.Instance(Me)
+            thisF.ShowDialog()
+        Catch ex As Exception
+            ExcelHelper.MsgErr()
+        End Try
+    End Sub
 End Class

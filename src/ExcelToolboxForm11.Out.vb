@@ -1,6 +1,6 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
-' SheetToolForm, OptionsForm), or forms still out of the build (FillOptionsForm, ExcelToolboxForm8,
-' ToolboxForm36, PLpicComment, ExternalLinksForm). They stay out of the build (README names them).
+' SheetToolForm, OptionsForm), or forms still out of the build (ExcelToolboxForm8, ToolboxForm36,
+' PLpicComment, ExternalLinksForm). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -70,29 +70,6 @@ Partial Public Class ExcelToolboxForm11
         Me.Hide()
         optionsDialog.Instance(Me)
         optionsDialog.Show()
-    End Sub
-
-    ' from ExcelToolboxForm11.9.vb: opens FillOptionsForm, still out (see README)
-    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpF As New MessageDialog
-            helpF.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
-            helpF.ShowDialog()
-            Exit Sub
-        End If
-        Try
-            Dim thisF As New FillOptionsForm
-            thisF.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
-            thisF.FillModeOne.Checked = Me.SelectionRadio.Checked
-            thisF.FillModeTwo.Checked = Me.ActiveSheetRadio.Checked
-            thisF.FillModeThree.Checked = Me.WorkbookRadio.Checked
-            thisF.chk_PLnotClosing.Checked = Me.chk_PLnotClosing.Checked
-            Me.Hide()
-            thisF.Instance(Me)
-            thisF.ShowDialog()
-        Catch ex As Exception
-            ExcelHelper.MsgErr()
-        End Try
     End Sub
 
     ' from ExcelToolboxForm11_print_.vb: ExcelToolboxForm8 (its 查找替换 job, Button3/Button4 handlers and

@@ -38,7 +38,7 @@ Partial Public Class FillOptionsForm
         Return source
     End Function
 
-    Private Sub ApplyFillToSheets(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyFillToSheets(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         Dim a_Rng As Excel.Range
         Dim a As Boolean
         Dim B_startCount As Integer
@@ -57,31 +57,31 @@ Partial Public Class FillOptionsForm
             ' failures.
             _errorCount = 0
             a = QmCheck.Checked
-            s3 = ReadHMCell(Me).Checked
-            B_startCount = CInt(ReadFirstSetting(Me).Value)
-            N_startCount = CInt(ReadSecondValue(Me).Value)
+            s3 = HmCheck.Checked
+            B_startCount = CInt(FirstNumeric.Value)
+            N_startCount = CInt(SecondNumeric.Value)
             startStr = ""
-            If a Then startStr = ReadSourceText(Me).Text
+            If a Then startStr = Text1.Text
             midStr = ""
-            If s3 Then midStr = ReadTargetText(Me).Text
+            If s3 Then midStr = Text2.Text
 
             ' Checks run in this order: at least one of prefix or suffix is chosen, then each
             ' chosen text is non-empty. Each check focuses its box and leaves before anything is
             ' changed.
             If Not a AndAlso Not s3 Then
-                MsgBox(GetLocalizedText(538608), MsgBoxStyle.Information, GetLocalizedText(3290))
+                MsgBox(GetLocalizedString(538608), MsgBoxStyle.Information, GetLocalizedString(3290))
                 Exit Sub
             End If
             If a Then
                 If startStr = "" Then
-                    MsgBox(ResourceLoader.StringResources.GetString(538652), MsgBoxStyle.Information, GetLocalizedText(3290))
+                    MsgBox(ResourceLoader.StringResources.GetString(538652), MsgBoxStyle.Information, GetLocalizedString(3290))
                     Text1.Focus()
                     Exit Sub
                 End If
             End If
             If s3 Then
                 If midStr = "" Then
-                    MsgBox(GetLocalizedText(538684), MsgBoxStyle.Information, GetLocalizedText(3290))
+                    MsgBox(GetLocalizedString(538684), MsgBoxStyle.Information, GetLocalizedString(3290))
                     Text2.Focus()
                     Exit Sub
                 End If
@@ -103,8 +103,8 @@ Partial Public Class FillOptionsForm
                     For j = 1 To counts
                         ' An area as tall or as wide as the sheet is a whole column or row. Such
                         ' an area is refused rather than filled cell by cell.
-                        If ReadRangeCount(a_Rng.Areas(j).Rows) = S_sheet.Rows.Count OrElse a_Rng.Areas(j).Columns.Count = S_sheet.Columns.Count Then
-                            MsgBox(ResourceLoader.StringResources.GetString(538716), MsgBoxStyle.Information, GetLocalizedText(3290))
+                        If a_Rng.Areas(j).Rows.Count = S_sheet.Rows.Count OrElse a_Rng.Areas(j).Columns.Count = S_sheet.Columns.Count Then
+                            MsgBox(ResourceLoader.StringResources.GetString(538716), MsgBoxStyle.Information, GetLocalizedString(3290))
                             Exit Sub
                         End If
                     Next
@@ -120,11 +120,11 @@ Partial Public Class FillOptionsForm
             End If
 
             If FillModeTwo.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedText(53152)), CallType.Get), Excel.Range), 0)
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedString(53152)), CallType.Get), Excel.Range), 0)
                 Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
             End If
 
-            If ReadFirstFormatOption(Me).Checked Then
+            If FillModeThree.Checked Then
                 ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' Every worksheet in the active workbook gets the same settings, one sheet at a
                 ' time.
@@ -133,10 +133,10 @@ Partial Public Class FillOptionsForm
                 Next
             End If
 
-            DisplayMessage(ResourceLoader.StringResources.GetString(332664))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(332664))
             ' The failure wording is added only when failures occurred, but the count is always
             ' appended.
-            MsgBox(GetLocalizedText(538778) & IIf(_errorCount > 0, ResourceLoader.StringResources.GetString(538806), "") & _errorCount, MsgBoxStyle.Information, GetLocalizedText(3290))
+            MsgBox(GetLocalizedString(538778) & IIf(_errorCount > 0, ResourceLoader.StringResources.GetString(538806), "") & _errorCount, MsgBoxStyle.Information, GetLocalizedString(3290))
             ' When checked, the dialog stays open for another run instead of closing.
             If chk_PLnotClosing.Checked Then
                 Me.Activate()
@@ -144,52 +144,52 @@ Partial Public Class FillOptionsForm
                 Me.Close()
             End If
         Catch ex As Exception
-            RunSharedStartup()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
-    Private Sub OpenHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenHelp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub UpdateBlankCellState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateBlankCellState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBlankCell.CheckedChanged
         ' _pendingState guards these handlers so they do not set linked options while it is set.
         If _pendingState = False Then
             ' Choosing the blank-cell option also forces the third format option on.
             If cBlankCell.Checked = True Then
-                ReadThirdFormatOption(Me).Checked = True
+                FillModeOne.Checked = True
             End If
         End If
     End Sub
 
-    Private Sub UpdateSelectionState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateSelectionState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FillModeTwo.CheckedChanged, FillModeThree.CheckedChanged
         If _pendingState = False Then
             ' The blank-cell option applies only to the selection mode, so the whole-sheet and
             ' whole-workbook choices clear it.
-            If FillModeTwo.Checked OrElse ReadFirstFormatOption(Me).Checked Then
-                ReadBlankCell(Me).Checked = False
+            If FillModeTwo.Checked OrElse FillModeThree.Checked Then
+                cBlankCell.Checked = False
             End If
         End If
     End Sub
 
-    Private Sub RefreshPreviewState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshPreviewState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text1.TextChanged, FirstNumeric.ValueChanged
         If _pendingState = False Then
-            ReadQMCell(Me).Checked = True
+            QmCheck.Checked = True
         End If
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text2.TextChanged, SecondNumeric.ValueChanged
         If _pendingState = False Then
-            ReadHMCell(Me).Checked = True
+            HmCheck.Checked = True
         End If
     End Sub
 
-    Private Sub FormulaOption_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormulaOption_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Oformula.CheckedChanged
         ' OnlyFormula can be used only while the formula option is chosen.
-        OnlyFormula.Enabled = ReadFormulaOption(Me).Checked
+        OnlyFormula.Enabled = Oformula.Checked
     End Sub
 
-    Private Sub ValueOption_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ValueOption_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OValue.CheckedChanged
         ' OnlyValue can be used only while the value option is chosen.
         OnlyValue.Enabled = OValue.Checked
     End Sub

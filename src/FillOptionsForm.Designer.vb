@@ -16,33 +16,33 @@ Partial Class FillOptionsForm
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Frame2 = New System.Windows.Forms.GroupBox()
-        Me.FW3 = New System.Windows.Forms.RadioButton()
-        Me.FW2 = New System.Windows.Forms.RadioButton()
-        Me.FW1 = New System.Windows.Forms.RadioButton()
+        Me.FillModeThree = New System.Windows.Forms.RadioButton()
+        Me.FillModeTwo = New System.Windows.Forms.RadioButton()
+        Me.FillModeOne = New System.Windows.Forms.RadioButton()
         Me.chk_PLnotClosing = New System.Windows.Forms.CheckBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.cBlankCell = New System.Windows.Forms.CheckBox()
-        Me.cKJ = New System.Windows.Forms.CheckBox()
+        Me.KjCheck = New System.Windows.Forms.CheckBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.N1 = New System.Windows.Forms.NumericUpDown()
+        Me.FirstNumeric = New System.Windows.Forms.NumericUpDown()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.cQM = New System.Windows.Forms.CheckBox()
+        Me.QmCheck = New System.Windows.Forms.CheckBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Text2 = New System.Windows.Forms.TextBox()
-        Me.N2 = New System.Windows.Forms.NumericUpDown()
+        Me.SecondNumeric = New System.Windows.Forms.NumericUpDown()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.cHM = New System.Windows.Forms.CheckBox()
+        Me.HmCheck = New System.Windows.Forms.CheckBox()
         Me.OnlyFormula = New System.Windows.Forms.CheckBox()
         Me.OnlyValue = New System.Windows.Forms.CheckBox()
         Me.Frame3.SuspendLayout()
         Me.Frame2.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
-        CType(Me.N1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.FirstNumeric, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox2.SuspendLayout()
-        CType(Me.N2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SecondNumeric, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Frame3
@@ -158,9 +158,9 @@ Partial Class FillOptionsForm
         'Frame2
         '
         Me.Frame2.BackColor = System.Drawing.SystemColors.Control
-        Me.Frame2.Controls.Add(Me.FW3)
-        Me.Frame2.Controls.Add(Me.FW2)
-        Me.Frame2.Controls.Add(Me.FW1)
+        Me.Frame2.Controls.Add(Me.FillModeThree)
+        Me.Frame2.Controls.Add(Me.FillModeTwo)
+        Me.Frame2.Controls.Add(Me.FillModeOne)
         Me.Frame2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Frame2.Location = New System.Drawing.Point(10, 4)
         Me.Frame2.Margin = New System.Windows.Forms.Padding(2)
@@ -174,50 +174,50 @@ Partial Class FillOptionsForm
         '
         'FW3
         '
-        Me.FW3.AutoSize = True
-        Me.FW3.BackColor = System.Drawing.SystemColors.Control
-        Me.FW3.Cursor = System.Windows.Forms.Cursors.Default
-        Me.FW3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FW3.Location = New System.Drawing.Point(284, 14)
-        Me.FW3.Margin = New System.Windows.Forms.Padding(2)
-        Me.FW3.Name = "FW3"
-        Me.FW3.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.FW3.Size = New System.Drawing.Size(155, 16)
-        Me.FW3.TabIndex = 7
-        Me.FW3.Text = "自定义"
-        Me.FW3.UseVisualStyleBackColor = False
+        Me.FillModeThree.AutoSize = True
+        Me.FillModeThree.BackColor = System.Drawing.SystemColors.Control
+        Me.FillModeThree.Cursor = System.Windows.Forms.Cursors.Default
+        Me.FillModeThree.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FillModeThree.Location = New System.Drawing.Point(284, 14)
+        Me.FillModeThree.Margin = New System.Windows.Forms.Padding(2)
+        Me.FillModeThree.Name = "FW3"
+        Me.FillModeThree.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.FillModeThree.Size = New System.Drawing.Size(155, 16)
+        Me.FillModeThree.TabIndex = 7
+        Me.FillModeThree.Text = "自定义"
+        Me.FillModeThree.UseVisualStyleBackColor = False
         '
         'FW2
         '
-        Me.FW2.AutoSize = True
-        Me.FW2.BackColor = System.Drawing.SystemColors.Control
-        Me.FW2.Cursor = System.Windows.Forms.Cursors.Default
-        Me.FW2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FW2.Location = New System.Drawing.Point(150, 14)
-        Me.FW2.Margin = New System.Windows.Forms.Padding(2)
-        Me.FW2.Name = "FW2"
-        Me.FW2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.FW2.Size = New System.Drawing.Size(83, 16)
-        Me.FW2.TabIndex = 6
-        Me.FW2.Text = "分别制作表"
-        Me.FW2.UseVisualStyleBackColor = False
+        Me.FillModeTwo.AutoSize = True
+        Me.FillModeTwo.BackColor = System.Drawing.SystemColors.Control
+        Me.FillModeTwo.Cursor = System.Windows.Forms.Cursors.Default
+        Me.FillModeTwo.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FillModeTwo.Location = New System.Drawing.Point(150, 14)
+        Me.FillModeTwo.Margin = New System.Windows.Forms.Padding(2)
+        Me.FillModeTwo.Name = "FW2"
+        Me.FillModeTwo.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.FillModeTwo.Size = New System.Drawing.Size(83, 16)
+        Me.FillModeTwo.TabIndex = 6
+        Me.FillModeTwo.Text = "分别制作表"
+        Me.FillModeTwo.UseVisualStyleBackColor = False
         '
         'FW1
         '
-        Me.FW1.AutoSize = True
-        Me.FW1.BackColor = System.Drawing.SystemColors.Control
-        Me.FW1.Checked = True
-        Me.FW1.Cursor = System.Windows.Forms.Cursors.Default
-        Me.FW1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FW1.Location = New System.Drawing.Point(7, 14)
-        Me.FW1.Margin = New System.Windows.Forms.Padding(2)
-        Me.FW1.Name = "FW1"
-        Me.FW1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.FW1.Size = New System.Drawing.Size(71, 16)
-        Me.FW1.TabIndex = 5
-        Me.FW1.TabStop = True
-        Me.FW1.Text = "选择区域"
-        Me.FW1.UseVisualStyleBackColor = False
+        Me.FillModeOne.AutoSize = True
+        Me.FillModeOne.BackColor = System.Drawing.SystemColors.Control
+        Me.FillModeOne.Checked = True
+        Me.FillModeOne.Cursor = System.Windows.Forms.Cursors.Default
+        Me.FillModeOne.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FillModeOne.Location = New System.Drawing.Point(7, 14)
+        Me.FillModeOne.Margin = New System.Windows.Forms.Padding(2)
+        Me.FillModeOne.Name = "FW1"
+        Me.FillModeOne.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.FillModeOne.Size = New System.Drawing.Size(71, 16)
+        Me.FillModeOne.TabIndex = 5
+        Me.FillModeOne.TabStop = True
+        Me.FillModeOne.Text = "选择区域"
+        Me.FillModeOne.UseVisualStyleBackColor = False
         '
         'chk_PLnotClosing
         '
@@ -252,21 +252,21 @@ Partial Class FillOptionsForm
         '
         'cKJ
         '
-        Me.cKJ.AutoSize = True
-        Me.cKJ.Checked = True
-        Me.cKJ.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cKJ.Location = New System.Drawing.Point(7, 273)
-        Me.cKJ.Name = "cKJ"
-        Me.cKJ.Size = New System.Drawing.Size(264, 16)
-        Me.cKJ.TabIndex = 52
-        Me.cKJ.Text = ""
-        Me.cKJ.UseVisualStyleBackColor = True
+        Me.KjCheck.AutoSize = True
+        Me.KjCheck.Checked = True
+        Me.KjCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.KjCheck.Location = New System.Drawing.Point(7, 273)
+        Me.KjCheck.Name = "cKJ"
+        Me.KjCheck.Size = New System.Drawing.Size(264, 16)
+        Me.KjCheck.TabIndex = 52
+        Me.KjCheck.Text = ""
+        Me.KjCheck.UseVisualStyleBackColor = True
         '
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.Text1)
-        Me.GroupBox1.Controls.Add(Me.N1)
+        Me.GroupBox1.Controls.Add(Me.FirstNumeric)
         Me.GroupBox1.Controls.Add(Me.Label6)
         Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Location = New System.Drawing.Point(10, 69)
@@ -287,14 +287,14 @@ Partial Class FillOptionsForm
         '
         'N1
         '
-        Me.N1.Location = New System.Drawing.Point(53, 18)
-        Me.N1.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
-        Me.N1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.N1.Name = "N1"
-        Me.N1.Size = New System.Drawing.Size(49, 21)
-        Me.N1.TabIndex = 13
-        Me.N1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.N1.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.FirstNumeric.Location = New System.Drawing.Point(53, 18)
+        Me.FirstNumeric.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.FirstNumeric.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.FirstNumeric.Name = "N1"
+        Me.FirstNumeric.Size = New System.Drawing.Size(49, 21)
+        Me.FirstNumeric.TabIndex = 13
+        Me.FirstNumeric.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.FirstNumeric.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label6
         '
@@ -316,18 +316,18 @@ Partial Class FillOptionsForm
         '
         'cQM
         '
-        Me.cQM.AutoSize = True
-        Me.cQM.Location = New System.Drawing.Point(28, 54)
-        Me.cQM.Name = "cQM"
-        Me.cQM.Size = New System.Drawing.Size(96, 16)
-        Me.cQM.TabIndex = 54
-        Me.cQM.Text = "依次粘贴到列"
-        Me.cQM.UseVisualStyleBackColor = True
+        Me.QmCheck.AutoSize = True
+        Me.QmCheck.Location = New System.Drawing.Point(28, 54)
+        Me.QmCheck.Name = "cQM"
+        Me.QmCheck.Size = New System.Drawing.Size(96, 16)
+        Me.QmCheck.TabIndex = 54
+        Me.QmCheck.Text = "依次粘贴到列"
+        Me.QmCheck.UseVisualStyleBackColor = True
         '
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.Text2)
-        Me.GroupBox2.Controls.Add(Me.N2)
+        Me.GroupBox2.Controls.Add(Me.SecondNumeric)
         Me.GroupBox2.Controls.Add(Me.Label1)
         Me.GroupBox2.Controls.Add(Me.Label2)
         Me.GroupBox2.Location = New System.Drawing.Point(7, 164)
@@ -352,14 +352,14 @@ Partial Class FillOptionsForm
         '
         'N2
         '
-        Me.N2.Location = New System.Drawing.Point(73, 16)
-        Me.N2.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
-        Me.N2.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.N2.Name = "N2"
-        Me.N2.Size = New System.Drawing.Size(49, 21)
-        Me.N2.TabIndex = 13
-        Me.N2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.N2.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.SecondNumeric.Location = New System.Drawing.Point(73, 16)
+        Me.SecondNumeric.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.SecondNumeric.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.SecondNumeric.Name = "N2"
+        Me.SecondNumeric.Size = New System.Drawing.Size(49, 21)
+        Me.SecondNumeric.TabIndex = 13
+        Me.SecondNumeric.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.SecondNumeric.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label1
         '
@@ -381,13 +381,13 @@ Partial Class FillOptionsForm
         '
         'cHM
         '
-        Me.cHM.AutoSize = True
-        Me.cHM.Location = New System.Drawing.Point(25, 150)
-        Me.cHM.Name = "cHM"
-        Me.cHM.Size = New System.Drawing.Size(96, 16)
-        Me.cHM.TabIndex = 54
-        Me.cHM.Text = "依次粘贴到行"
-        Me.cHM.UseVisualStyleBackColor = True
+        Me.HmCheck.AutoSize = True
+        Me.HmCheck.Location = New System.Drawing.Point(25, 150)
+        Me.HmCheck.Name = "cHM"
+        Me.HmCheck.Size = New System.Drawing.Size(96, 16)
+        Me.HmCheck.TabIndex = 54
+        Me.HmCheck.Text = "依次粘贴到行"
+        Me.HmCheck.UseVisualStyleBackColor = True
         '
         'OnlyFormula
         '
@@ -420,11 +420,11 @@ Partial Class FillOptionsForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Command2
         Me.ClientSize = New System.Drawing.Size(492, 361)
-        Me.Controls.Add(Me.cQM)
-        Me.Controls.Add(Me.cHM)
+        Me.Controls.Add(Me.QmCheck)
+        Me.Controls.Add(Me.HmCheck)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.cKJ)
+        Me.Controls.Add(Me.KjCheck)
         Me.Controls.Add(Me.cBlankCell)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.chk_PLnotClosing)
@@ -445,10 +445,10 @@ Partial Class FillOptionsForm
         Me.Frame2.PerformLayout()
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
-        CType(Me.N1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.FirstNumeric, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
-        CType(Me.N2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SecondNumeric, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

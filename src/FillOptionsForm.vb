@@ -13,10 +13,15 @@ Partial Public Class FillOptionsForm
     Private _isClosing As Boolean 'windows窗体动作为：正在关闭窗体
 
     Private _parentForm As ExcelToolboxForm11
-    Private _pendingState As Object
+    Private _pendingState As Object = True
     Private _errorCount As Integer
+    Private components As System.ComponentModel.IContainer
 
-    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _isClosing = True
     End Sub
 
@@ -24,12 +29,12 @@ Partial Public Class FillOptionsForm
         _parentForm = Frm
     End Function
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         _pendingState = False
     End Sub
 
-    Private Sub OnRunClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRunClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command2.Click
         Me.Hide()
         ' With the parent's checkbox ticked, the toolbox stays open and is brought forward;
         ' otherwise it closes.
@@ -57,13 +62,13 @@ Partial Public Class FillOptionsForm
                 SH = myApp.ActiveSheet
             End If
             If SH.ProtectContents = True Then
-                MsgBox(GetLocalString(90580) & SH.Name & GetLocalString(44534), MsgBoxStyle.Information, GetLocalString(3290))
+                MsgBox(GetLocalizedString(90580) & SH.Name & GetLocalizedString(44534), MsgBoxStyle.Information, GetLocalizedString(3290))
                 Exit Sub
             End If
             If Me.FillModeOne.Checked Then
                 ' In selection mode, a selection that is not of this type name ends the run
                 ' silently.
-                If TypeName(myApp.Selection) <> GetLocalString(3388) Then
+                If TypeName(myApp.Selection) <> GetLocalizedString(3388) Then
                     Exit Sub
                 End If
             End If
@@ -88,7 +93,7 @@ Partial Public Class FillOptionsForm
                 ' Only selection mode asks before large runs; used-range mode never asks, whatever
                 ' its size.
                 If cellCount > 10000 Then
-                    If MsgBox(GetLocalString(336884) & Format(cellCount, GetLocalString(16266)) & GetLocalString(336910), MsgBoxStyle.Question + MsgBoxStyle.YesNo, GetLocalString(3290)) = MsgBoxResult.No Then
+                    If MsgBox(GetLocalizedString(336884) & Format(cellCount, GetLocalizedString(16266)) & GetLocalizedString(336910), MsgBoxStyle.Question + MsgBoxStyle.YesNo, GetLocalizedString(3290)) = MsgBoxResult.No Then
                         Exit Sub
                     End If
                 End If
@@ -115,10 +120,10 @@ Partial Public Class FillOptionsForm
                 If cc.Value IsNot Nothing Then
                     oldS = cc.Formula
                     ' Without isSZ, the formula text is edited. Cells starting with
-                    ' GetLocalString(5196) are written back as formulas; other cells are written
+                    ' GetLocalizedString(5196) are written back as formulas; other cells are written
                     ' as values and are skipped when IsOnlyFormula is set.
                     If Not isSZ Then
-                        If Strings.Left(oldS, 1) <> GetLocalString(5196) Then
+                        If Strings.Left(oldS, 1) <> GetLocalizedString(5196) Then
                             If Not IsOnlyFormula Then
                                 If ExcelTools.ExcelHelper.IsTextNumber(vList) Then
                                     vList = ExcelTools.ExcelHelper.TextToNumberOrOtherObject(vList, True)
@@ -136,7 +141,7 @@ Partial Public Class FillOptionsForm
                         ' the added text.
                         flagNotStringAndNumber = False
                         If IsOnlyValue Then
-                            If Mid(oldS, 1, 1) <> GetLocalString(5196) Then
+                            If Mid(oldS, 1, 1) <> GetLocalizedString(5196) Then
                                 flagNotStringAndNumber = True
                             End If
                         Else
@@ -164,17 +169,17 @@ Partial Public Class FillOptionsForm
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             myApp = Nothing
         Catch ex As Exception
-            RunSharedStartup()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     ''' <summary>
-    ''' Only failures in the GetLocalString(5196) branch are counted in _errorCount and coloured
+    ''' Only failures in the GetLocalizedString(5196) branch are counted in _errorCount and coloured
     ''' with ColorIndex 3. Other write errors only show the generic error message.
     ''' </summary>
     Private Sub WriteCell(ByRef myRg As Excel.Range, ByVal s As String, ByVal IsValue As Boolean)
         Try
-            If Mid(s, 1, 1) <> GetLocalString(5196) Then
+            If Mid(s, 1, 1) <> GetLocalizedString(5196) Then
                 If IsValue Then
                     myRg.Value = s
                 Else

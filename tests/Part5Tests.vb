@@ -169,4 +169,43 @@ Public Class Part5Tests
         Assert.Single(seen)
         Assert.Equal({"=$A$1+$B$2", "=SUM($A$1:$A$3)", "5"}, {CStr(sheet.Range("C1").Formula), CStr(sheet.Range("C2").Formula), CStr(sheet.Range("C3").Formula)})
     End Sub
+
+    <Fact>
+    Public Sub FillOptionsFormPutsTheTextInFrontOfTheCellsOfEverySheet()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim first = CType(book.Worksheets(1), Excel.Worksheet)
+        Dim second = CType(book.Worksheets.Add(After:=first), Excel.Worksheet)
+        first.Range("A1").Value = "ab"
+        second.Range("B2").Value = "cd"
+
+        Dim form As New EXCEL必备工具箱.FillOptionsForm
+        form.Show()
+        form.FillModeThree.Checked = True
+        form.Oformula.Checked = True
+        form.OnlyFormula.Checked = False
+        form.Text1.Text = "X-"
+        form.FirstNumeric.Value = 1
+        Assert.True(form.QmCheck.Checked)
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal({"X-ab", "X-cd"}, {CStr(first.Range("A1").Value), CStr(second.Range("B2").Value)})
+        Assert.Null(first.Range("A2").Value)
+    End Sub
+
+    <Fact>
+    Public Sub FillOptionsFormAsksForATextAndChangesNothingWithoutOne()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "ab"
+
+        Dim form As New EXCEL必备工具箱.FillOptionsForm
+        form.Show()
+        form.FillModeThree.Checked = True
+        form.QmCheck.Checked = True
+        form.Text1.Text = ""
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("ab", CStr(sheet.Range("A1").Value))
+    End Sub
 End Class

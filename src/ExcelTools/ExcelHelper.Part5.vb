@@ -56,6 +56,15 @@ Namespace Global.ExcelTools
                 End Try
             End Function
 
+            ''' <summary>The cells of the range that are not in hidden rows or columns; Nothing when there are none.</summary>
+            Public Shared Function GetVisibleCells(ByVal rng As Excel.Range) As Excel.Range
+                Try
+                    Return rng.SpecialCells(Excel.XlCellType.xlCellTypeVisible)
+                Catch ex As Exception
+                    Return Nothing
+                End Try
+            End Function
+
             ''' <summary>Names the change whose cells were kept and closes its record.</summary>
             Public Shared Sub RecordOperation(ByVal name As String)
                 _pending.Name = name
@@ -67,6 +76,17 @@ Namespace Global.ExcelTools
         ''' <summary>The name of the active workbook's worksheet at the index (1 = the first).</summary>
         Public Function GetSheetByIndex(ByVal index As Integer) As String
             Return CType(ExcelApp.ActiveWorkbook.Worksheets(index), Excel.Worksheet).Name
+        End Function
+
+        ''' <summary>True for a text that reads as a number ("12", "3.5"), which a tool writes back as a number.</summary>
+        Public Function IsTextNumber(ByVal value As Object) As Boolean
+            Return TypeOf value Is String AndAlso IsNumeric(value)
+        End Function
+
+        ''' <summary>A text that reads as a number becomes that number (with convert); any other value comes back as it is.</summary>
+        Public Function TextToNumberOrOtherObject(ByVal value As Object, Optional ByVal convert As Boolean = True) As Object
+            If convert AndAlso IsTextNumber(value) Then Return CDbl(value)
+            Return value
         End Function
 
         ''' <summary>The undo button of a tool window: brings back the cells of the last change the tools made.</summary>
