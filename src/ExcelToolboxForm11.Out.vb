@@ -1,6 +1,6 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
 ' SheetToolForm, OptionsForm), or forms still out of the build (ExcelToolboxForm8, ToolboxForm36,
-' PLpicComment, ExternalLinksForm). They stay out of the build (README names them).
+' PLpicComment, ExternalLinksForm, MainForm7). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -174,5 +174,36 @@ Partial Public Class ExcelToolboxForm11
             helpDialog.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
             helpDialog.ShowDialog()
         End If
+    End Sub
+
+    ' from ExcelToolboxForm11.6.vb: MainForm7's jobs (Button3_Click, Button4_Click, OptionCheckBox_Click) stand in no file
+    Private Sub OpenOptionOneDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore
+        ' shows help and opens no window.
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim help As New MessageDialog
+            ' The help title is read from the clicked button, using the property named by resource
+            ' 36224. The new window's title uses the same property.
+            help.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            help.Show()
+            Exit Sub
+        End If
+
+        Try
+            Dim fkf As New MainForm7
+            ' Scope and keep-open choices are copied before this dialog hides, so the new window
+            ' starts with them.
+            fkf.FW1.Checked = SelectionRadio.Checked
+            fkf.FW2.Checked = ActiveSheetRadio.Checked
+            fkf.FW3.Checked = WorkbookRadio.Checked
+            fkf.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            fkf.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            fkf.Instance(Me)
+            fkf.Show()
+        Catch ex As Exception
+            ' If the failure comes after Hide, this dialog stays hidden.
+            ExcelTools.ExcelHelper.MsgErr()
+        End Try
     End Sub
 End Class

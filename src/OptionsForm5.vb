@@ -11,7 +11,7 @@ Public Class OptionsForm5
     End Function
 #End Region
 
-    Private Sub OptionsForm5_Load(sender As Object, e As EventArgs)
+    Private Sub OptionsForm5_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
