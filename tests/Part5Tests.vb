@@ -28,4 +28,184 @@ Public Class Part5Tests
             Assert.Equal("y", CStr(sheet.Range("A1").Value))
         End Using
     End Sub
+
+    ''' <summary>Runs the action while a timer closes each message box it shows, as a user pressing OK would.</summary>
+    Private Shared Function WithMessageBoxesClosed(action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                           seen.Add(box.Text)
+                                           box.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub BlankRowsFormDeletesTheEmptyRowsOfTheSelection()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "a"
+        sheet.Range("A3").Value = "b"
+        sheet.Range("B5").Value = "c"
+        sheet.Range("A1:B5").Select()
+
+        Dim form As New EXCEL必备工具箱.ToolboxForm20
+        form.Show()
+        form.FW1.Checked = True
+        form.Option1.Checked = True
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Assert.Single(seen)
+
+        Assert.Equal({"a", "b", Nothing}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value), CStr(sheet.Range("A3").Value)})
+        Assert.Equal("c", CStr(sheet.Range("B3").Value))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteContentDialogCutsCharactersAtAFixedPositionOfTheSheetsTexts()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "abcdef"
+        sheet.Range("A2").Value = "xyz"
+        sheet.Range("A3").Formula = "=A1"
+
+        Dim form As New EXCEL必备工具箱.DeleteContentDialog
+        form.Show()
+        form.FW2.Checked = True
+        form.oBefore.Checked = True
+        form.nPosition.Value = 2
+        form.nSCcount.Value = 2
+        form.oPosition.Checked = True
+        form.Command1.PerformClick()
+
+        Assert.Equal({"adef", "x", "=A1"}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value), CStr(sheet.Range("A3").Formula)})
+    End Sub
+
+    <Fact>
+    Public Sub DeleteContentDialogAsksForTheSeparatorAndChangesNothingWithoutIt()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "ab-cd"
+
+        Dim form As New EXCEL必备工具箱.DeleteContentDialog
+        form.Show()
+        form.FW2.Checked = True
+        form.oDJF.Checked = True
+        form.tDJF.Text = ""
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("ab-cd", CStr(sheet.Range("A1").Value))
+        Assert.False(form.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub HyperlinkBuilderLinksEachSelectedCellToTheAddressBesideIt()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "Site"
+        sheet.Range("B1").Value = "www.example.com"
+        sheet.Range("A2").Value = "Place"
+        sheet.Range("B2").Value = "Sheet1!C3"
+        sheet.Range("A1:A2").Select()
+
+        Dim form As New EXCEL必备工具箱.HyperlinkBuilderForm
+        form.Show()
+        form.RadioButton1.Checked = True
+        Dim seen = WithMessageBoxesClosed(Sub() form.Button3.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("http://www.example.com", sheet.Range("A1").Hyperlinks(1).Address)
+        Assert.Equal("Sheet1!C3", sheet.Range("A2").Hyperlinks(1).SubAddress)
+        Assert.Equal("Site", CStr(sheet.Range("A1").Value))
+    End Sub
+
+    <Fact>
+    Public Sub MaskFormHidesTheGivenSpanOfEachTextOfTheSheet()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "123456"
+        sheet.Range("A2").Value = "abc"
+
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm21
+        form.Show()
+        form.FwOption2.Checked = True
+        form.Spin31.Value = 2
+        form.Spin32.Value = 4
+        Assert.True(form.YOption3.Checked)
+        form.Command1.PerformClick()
+
+        Assert.Equal({"1***56", "a**"}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value)})
+    End Sub
+
+    <Fact>
+    Public Sub MaskFormRefusesASpanThatEndsBeforeItStarts()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "123456"
+
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm21
+        form.Show()
+        form.FwOption2.Checked = True
+        form.Spin32.Value = 2
+        form.Spin31.Value = 4
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("123456", CStr(sheet.Range("A1").Value))
+    End Sub
+
+    <Fact>
+    Public Sub ReferenceStyleDialogMakesTheSheetsFormulasAbsolute()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("C1").Formula = "=A1+B2"
+        sheet.Range("C2").Formula = "=SUM(A1:A3)"
+        sheet.Range("C3").Value = 5
+
+        Dim form As New EXCEL必备工具箱.OptionsDialog
+        form.Show()
+        form.FW2.Checked = True
+        form.FS1.Checked = True
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal({"=$A$1+$B$2", "=SUM($A$1:$A$3)", "5"}, {CStr(sheet.Range("C1").Formula), CStr(sheet.Range("C2").Formula), CStr(sheet.Range("C3").Formula)})
+    End Sub
+
+    <Fact>
+    Public Sub FillOptionsFormPutsTheTextInFrontOfTheCellsOfEverySheet()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim first = CType(book.Worksheets(1), Excel.Worksheet)
+        Dim second = CType(book.Worksheets.Add(After:=first), Excel.Worksheet)
+        first.Range("A1").Value = "ab"
+        second.Range("B2").Value = "cd"
+
+        Dim form As New EXCEL必备工具箱.FillOptionsForm
+        form.Show()
+        form.FillModeThree.Checked = True
+        form.Oformula.Checked = True
+        form.OnlyFormula.Checked = False
+        form.Text1.Text = "X-"
+        form.FirstNumeric.Value = 1
+        Assert.True(form.QmCheck.Checked)
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal({"X-ab", "X-cd"}, {CStr(first.Range("A1").Value), CStr(second.Range("B2").Value)})
+        Assert.Null(first.Range("A2").Value)
+    End Sub
+
+    <Fact>
+    Public Sub FillOptionsFormAsksForATextAndChangesNothingWithoutOne()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "ab"
+
+        Dim form As New EXCEL必备工具箱.FillOptionsForm
+        form.Show()
+        form.FillModeThree.Checked = True
+        form.QmCheck.Checked = True
+        form.Text1.Text = ""
+        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("ab", CStr(sheet.Range("A1").Value))
+    End Sub
 End Class
