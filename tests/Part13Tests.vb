@@ -31,6 +31,24 @@ Public Class Part13Tests
         Assert.Equal("text", CStr(sheet.Range("B1").Value))
     End Sub
 
+    ' Written to the right of each number, a result is not converted again when the selection also
+    ' holds the cell it was written to.
+    <Fact>
+    Public Sub UnitFormWritingToTheRightSkipsTheCellsItWrote()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 10000
+        sheet.Range("B1").Value = 20000
+        sheet.Range("A1:B1").Select()
+        Using form As New ToolboxForm25()
+            form.Combo1.SelectedIndex = 0
+            form.FirstFormatRadio.Checked = True
+            form.RadioButton7.Checked = True
+            Run(form, "ApplyNumberFormatClick", form.Command1, EventArgs.Empty)
+        End Using
+        Assert.Equal({10000.0, 1.0}, {CDbl(sheet.Range("A1").Value), CDbl(sheet.Range("B1").Value)})
+        Assert.Null(sheet.Range("C1").Value)
+    End Sub
+
     ' With its surname fixed, the random-name tab fills each cell of the range picked by its + button
     ' with a name of that surname, none twice.
     <Fact>
