@@ -77,4 +77,45 @@ Public Class Part9Tests
         Assert.Equal({"S1", "S2", "S10"}, form.List1.Items.Cast(Of String)().ToArray())
         form.Close()
     End Sub
+    Private Function BookWithSheets(ParamArray names As String()) As Excel.Workbook
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.Worksheets(1), Excel.Worksheet).Name = names(0)
+        For Each name In names.Skip(1)
+            CType(book.Worksheets.Add(After:=book.Worksheets(book.Worksheets.Count)), Excel.Worksheet).Name = name
+        Next
+        Return book
+    End Function
+
+    Private Shared Function SheetNames(book As Excel.Workbook) As String()
+        Return book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(s) s.Name).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SheetRenameFormPutsThePrefixBeforeEverySheetName()
+        Dim book = BookWithSheets("A", "B", "C")
+        Dim form As New ExcelToolboxForm12()
+        form.Show()
+        form.SSTab1.SelectedIndex = 2
+        form.Czf.Text = "X_"
+        form.Button1.PerformClick()
+        form.Close()
+        Assert.Equal({"X_A", "X_B", "X_C"}, SheetNames(book))
+    End Sub
+
+    <Fact>
+    Public Sub SheetRenameFormReportsNamesCutToNothingAndRenamesOnlyTheSheetNumbered()
+        Dim book = BookWithSheets("Ab", "Cdef", "Gh")
+        Dim form As New ExcelToolboxForm12()
+        form.Show()
+        form.SSTab1.SelectedIndex = 3
+        form.ColumnsUpDown.Value = 3
+        Assert.NotEqual("", form.RenameSheets())
+        Assert.Equal({"Ab", "f", "Gh"}, SheetNames(book))
+        form.StartRowUpDown.Value = 3
+        Assert.True(form.Option4.Checked)
+        form.ColumnsUpDown.Value = 1
+        Assert.Equal("", form.RenameSheets())
+        form.Close()
+        Assert.Equal({"Ab", "f", "h"}, SheetNames(book))
+    End Sub
 End Class
