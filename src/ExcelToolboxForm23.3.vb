@@ -225,10 +225,10 @@ Partial Public Class ExcelToolboxForm23
                 reportSheet.Range(reportSheet.Cells(2, 1), reportSheet.Cells(reportSheet.UsedRange.Rows.Count, resultCol - 1)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
                 reportSheet.Range(reportSheet.Cells(2, 1), reportSheet.Cells(reportSheet.UsedRange.Rows.Count, resultCol - 1)).Borders.Weight = Excel.XlBorderWeight.xlThin
                 reportSheet = Nothing
-                SetWindowGridlines(app.ActiveWindow, False)
+                SetDisplayGridlines(app.ActiveWindow, False)
                 SetWindowDisplayZeros(app.ActiveWindow, False)
                 app.ScreenUpdating = True
-                SetWindowSplitRow(app.ActiveWindow, 2)
+                SetSplitRow(app.ActiveWindow, 2)
                 app.ActiveWindow.FreezePanes = True
                 app.ScreenUpdating = True
             End If
@@ -246,9 +246,9 @@ Partial Public Class ExcelToolboxForm23
                     End If
                 Next
                 ' The stored message is cleared before it is shown, so it appears only once.
-                msgText = CStr(ReadSettingValue(ResourceStrings.StringTable.GetString(329424)))
+                msgText = CStr(ExcelToolboxForm14.ReadSettingValue(ResourceStrings.StringTable.GetString(329424)))
                 If msgText <> "" Then
-                    WriteSettingValue(ResourceStrings.StringTable.GetString(329424), "")
+                    ExcelToolboxForm14.WriteSettingValue(ResourceStrings.StringTable.GetString(329424), "")
                     rng.Select()
                     ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(329424), msgText)
                 Else

@@ -116,7 +116,7 @@ Partial Public Class ExcelToolboxForm23
         Next
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ExecuteHelperAction(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
     Private Sub OnSelectionChanged(sender As Object, e As EventArgs)
 

@@ -118,4 +118,18 @@ Public Class Part9Tests
         form.Close()
         Assert.Equal({"Ab", "f", "h"}, SheetNames(book))
     End Sub
+    <Fact>
+    Public Sub SubsetSumFormOpensInTheFifthModeAndStopsOnAnEmptyTarget()
+        Dim book = BookWithSheets("Data")
+        Dim form As New ExcelToolboxForm23()
+        form.Show()
+        Assert.True(form.RadioButton5.Checked)
+        Assert.False(form.KsTextBox.Enabled)
+        form.RadioButton6.Checked = True
+        Assert.True(form.JsTextBox.Enabled)
+        form.Command1.PerformClick()
+        Assert.Equal(1, book.Worksheets.Count)
+        Assert.True(form.Command1.Visible)
+        form.Close()
+    End Sub
 End Class
