@@ -20,18 +20,6 @@ Partial Public Class ExcelToolboxRibbon
         Return index
     End Function
 
-    Private Sub OnOpenToolClick(sender As Object, e As RibbonControlEventArgs) Handles RunButton.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim toolFrm As New ToolForm With {.Tag = sender.Tag}
-            toolFrm.OwnerRibbon = Me
-            toolFrm.Show()
-        Else
-            Dim itemFrm As New MessageDialog
-            itemFrm.Tag = sender.Tag
-            itemFrm.Show()
-        End If
-    End Sub
-
     Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs) Handles GeneralButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dialogFrm As New DialogForm

@@ -31,65 +31,7 @@ Partial Class RegistrationForm
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label14 As System.Windows.Forms.Label
 
-    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        HandleFormLoad()
-    End Sub
-
     Private Sub OnPlaceholderLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-    End Sub
-
-    Private Sub OnRegisterButtonClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        button5_con()
-    End Sub
-
-    Private Sub OnApplyClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Button3_click()
-    End Sub
-
-    Private Sub OnOptionsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' Changing the combo box reruns the same routine as Button3, but only while _initialized
-        ' is False.
-        If Not _initialized Then
-            Button3_click()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Defaults to False, so the combo box and submit paths are active until something sets it.
-    ''' </summary>
-    Private _initialized As Boolean
-    ''' <summary>
-    ''' This has no Handles clause, so it runs only if attached with AddHandler.
-    ''' </summary>
-    Private Sub OnSubmitClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            ' Once _initialized is True this handler does nothing, so no tab's action runs.
-            If _initialized = True Then
-                Exit Sub
-            End If
-            ' Only tab indices 0, 1 and 2 have an action; any other index falls through and does
-            ' nothing.
-            Select Case TabControl1.SelectedIndex
-                Case 0
-                    ' Concatenating with "" turns a Nothing result into an empty string, so the
-                    ' text box never receives Nothing.
-                    TextBox13.Text = ExcelTools.ExcelHelper.GetMachineCode() & ""
-                Case 1
-                    button5_con()
-                Case 2
-                    Button3_click()
-            End Select
-        Catch ex As Exception
-            ' Any exception from the branches above leads to RunSetup instead of reaching the
-            ' caller.
-            RunSetup()
-        End Try
-    End Sub
-
-    Private Sub OnShowOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        ' The caption is cleared before the form is passed to RefreshForm.
-        Me.Text = ""
-        ExcelTools.ExcelHelper.RefreshForm(Me)
     End Sub
 
     Private Sub OnEmptyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -44,7 +44,7 @@ Partial Public Class ToolboxForm38
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        YCribbon(sender, _rb1.grpBG)
+        YCribbon(sender, _rb1.BgGroup)
     End Sub
 
     Private Sub OnFallbackGroupChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -52,18 +52,7 @@ Partial Public Class ToolboxForm38
     End Sub
 
     Private Sub OnSecondaryGroupChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        YCribbon(sender, _rb1.grpCLGJ)
-    End Sub
-
-    Private Sub OnQtGroupToggled(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        YCribbon(sender, _rb1.grpQT)
-        ' Runs after YCribbon. While CheckBox10 is unchecked, grpQT is enabled; when it is
-        ' checked, the control from GetQtTarget is disabled instead.
-        If CheckBox10.Checked = False Then
-            grpQT.Enabled = True
-        Else
-            GetQtTarget(Me).Enabled = False
-        End If
+        YCribbon(sender, _rb1.ToolsGroup)
     End Sub
 
     Private Sub OnFormActivated(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -1,86 +1,6 @@
 Partial Public Class ToolboxForm38
     Inherits System.Windows.Forms.Form
 
-    Private _hostContext As ExcelToolboxRibbon
-
-    Private Sub OnLsycCheckedChanged(sender As Object, e As EventArgs)
-        ' The check state is read once for the message and again for the ribbon update rather than
-        ' cached, so both steps follow the box as it is at that moment.
-        If SelfTypedHolder15.Invoke(GetLsycCheckBox(Me), SelfTypedHolder15.Slot03) Then
-            ' The same key goes out with resource string 7694 when checked and an empty string
-            ' when unchecked, matching the pattern that OnCheckBox8CheckedChanged uses for
-            ' WriteConfigValue.
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceString(458376)), ResourceStrings.StringTable.GetString(7694))
-        Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(458376), "")
-        End If
-        If SelfTypedHolder15.Invoke(GetLsycCheckBox(Me), SelfTypedHolder15.Slot03) Then
-            ' Both branches switch the same six ribbon groups (CS, HZ, BG, PL, CLGJ, QT), only
-            ' True here and False below, each reached by a different accessor path. A group added
-            ' to one branch must also be added to the other, or it stays in its last state when
-            ' the box is toggled back.
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetCsGroup(GetHpYuqTlgBab(Globals.Ribbons)), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.HZgroup, RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpBg(GetHpYuqTlgBab(GetHostInfo())), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(CType(GetHpYuqTlgBab(GetHostInfo()), ExcelToolboxRibbon).GrpPL, RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(GetHpYuqTlgBab(Globals.Ribbons)), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-        Else
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.CSgroup, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.grpBG, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpPl(GetHpYuqTlgBab(GetHostInfo())), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-        End If
-    End Sub
-
-    Private Sub OnCheckBox8CheckedChanged(sender As Object, e As EventArgs)
-        If SelfTypedHolder15.Invoke(CheckBox8, SelfTypedHolder15.Slot03) Then
-            ' Turning the box on writes resource string 7694 and calls ApplyFlag(True). Turning it
-            ' off writes an empty string and calls ExcelHelper.SetState(False), so the two
-            ' directions go through different calls.
-            WriteConfigValue(ResourceStrings.StringTable.GetString(458742), ResourceStrings.StringTable.GetString(7694))
-            ApplyFlag(True)
-        Else
-            WriteConfigValue(ResourceStrings.StringTable.GetString(458742), "")
-            ExcelTools.ExcelHelper.SetState(False)
-        End If
-    End Sub
-
-    Private Sub OnNewestVersionLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        Dim splitForm As New SplitItemsForm()
-        ' This form is handled before the new SplitItemsForm, and the new form is only acted on
-        ' after that first call returns.
-        SelfTypedHolder26.Invoke(Me, SelfTypedHolder26.Slot09)
-        SelfTypedHolder26.Invoke(splitForm, SelfTypedHolder26.Slot13)
-    End Sub
-
-    Private Sub OnApplyClick(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.ApplySettings(Me)
-    End Sub
-
-    Private Sub OnResetClick(sender As Object, e As EventArgs)
-        If SelfTypedHolder15.Invoke(CheckBox19, SelfTypedHolder15.Slot03) Then
-            ' The message uses resource string 7694 when CheckBox19 is checked and 3142 otherwise,
-            ' under the same key 503838.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(7694)))
-        Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(3142)))
-        End If
-        ' When IsDirty is True only the message above appears. Shortcut tasks are neither reset
-        ' nor run.
-        If Not ExcelTools.ExcelHelper.IsDirty Then
-            ShortcutTasks.Reset()
-            ' Reset always comes before the run, so RunShortcutTask starts from the freshly reset
-            ' task list. CheckBox19 is read again here and must still be checked for the run to
-            ' happen.
-            If SelfTypedHolder15.Invoke(GetCheckBox19(Me), SelfTypedHolder15.Slot03) Then
-                RunShortcutTask()
-            End If
-        End If
-    End Sub
-
     Private Sub OnRegisterClick(sender As Object, e As EventArgs)
         ' Whatever SelfTypedHolder08 reads from ComboBox2 is stored under key 503866. Nothing here
         ' checks that a value is selected.
@@ -91,39 +11,9 @@ Partial Public Class ToolboxForm38
     End Sub
 
     Private Sub OnShortcutClick(sender As Object, e As EventArgs)
-        ' _hostContext has to be assigned before any shortcut button is clicked. If it is Nothing,
+        ' _rb1 (Instance) has to be assigned before any shortcut button is clicked. If it is Nothing,
         ' reading Mbq throws NullReferenceException.
-        YCribbon(InstanceHolder64.Invoke(sender, InstanceHolder64.Instance01), _hostContext.Mbq)
-    End Sub
-
-    Private Sub OnZtblCheckedChanged(sender As Object, e As EventArgs)
-        ' While _isLoaded is True the change is ignored: SF_group is not touched and
-        ' UpdateSettings is not called. OnSaveSettings uses the same flag, so setting boxes from
-        ' code under that flag writes nothing back.
-        If _isLoaded Then Exit Sub
-        If SelfTypedHolder15.Invoke(ChkZTBL, SelfTypedHolder15.Slot03) Then
-            ' The checked branch passes the SF_group field and the unchecked branch passes
-            ' GetSfGroup(Me). Both yield the same group box.
-            GroveHolder.SetControlState(SF_group, True, GroveHolder.Omicron)
-        Else
-            GroveHolder.SetControlState(GetSfGroup(Me), False, GroveHolder.Omicron)
-        End If
-        UpdateSettings()
-    End Sub
-
-    ''' <summary>
-    ''' UpdateSettings runs only when _isLoaded is False, the same condition OnZtblCheckedChanged
-    ''' applies.
-    ''' </summary>
-    Private Sub OnSaveSettings(sender As Object, e As EventArgs)
-        If Not _isLoaded Then
-            UpdateSettings()
-        End If
-    End Sub
-
-    Private Sub OnUninstallClick(sender As Object, e As EventArgs)
-        ' This handler does not check _isLoaded, unlike OnSaveSettings and OnZtblCheckedChanged.
-        UpdateSettings()
+        YCribbon(InstanceHolder64.Invoke(sender, InstanceHolder64.Instance01), _rb1.MainToggleButton)
     End Sub
 
     Private Sub OnMouseDownTab(sender As Object, e As MouseEventArgs)
@@ -151,10 +41,6 @@ Partial Public Class ToolboxForm38
     Shared Sub New()
         RunStartupTask()
         EmbeddedResources.ResourceLoader.EnsureInitialized()
-    End Sub
-
-    Friend Shared Sub Initialize()
-        Startup.Initializer.Execute()
     End Sub
 
     Friend Shared Function IsInstanceNull() As Boolean

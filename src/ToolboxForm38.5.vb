@@ -168,14 +168,6 @@ Partial Class ToolboxForm38
     End Function
 
     ''' <summary>
-    ''' This accepts any Control, including the form itself. The result is the control's own child
-    ''' collection, not a snapshot.
-    ''' </summary>
-    Friend Shared Function GetControls(a As Object) As Object
-        Return DirectCast(a, Control).Controls
-    End Function
-
-    ''' <summary>
     ''' This passes both strings to ExcelHelper.ShowMessage and stores nothing itself. Either
     ''' argument may be Nothing, but a value that is not a String throws InvalidCastException.
     ''' </summary>
@@ -224,28 +216,8 @@ Partial Class ToolboxForm38
     End Function
 
     Friend Shared Function GetGrpPl(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).GrpPL
+        Return DirectCast(a, ExcelToolboxRibbon).PrintLayoutGroup
     End Function
-
-    Friend Shared Function GetHbd(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).HBD
-    End Function
-
-    Friend Shared Function GetMb(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).MB
-    End Function
-
-    Friend Shared Function GetQt(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).QT
-    End Function
-
-    ''' <summary>
-    ''' The Run*Task, IsReady and ApplyFlag members only forward to the shared helpers. They add no
-    ''' checks or error handling of their own, so any exception from the helper reaches the caller.
-    ''' </summary>
-    Friend Shared Sub RunWorkbookTask()
-        ExcelWindowHooks.WindowHooks.RunWorkbookTask()
-    End Sub
 
     ''' <summary>
     ''' This returns 0 when no workbook is open.
@@ -264,10 +236,6 @@ Partial Class ToolboxForm38
 
     Friend Shared Sub SetDisplayHorizontalScrollBar(a As Object, b As Boolean)
         DirectCast(a, Microsoft.Office.Interop.Excel.Window).DisplayHorizontalScrollBar = b
-    End Sub
-
-    Friend Shared Sub RunSheetTask()
-        ExcelTools.ExcelHelper.RunSheetTask()
     End Sub
 
     Friend Shared Sub SetDisplayVerticalScrollBar(a As Object, b As Boolean)
@@ -311,39 +279,23 @@ Partial Class ToolboxForm38
         Return Environment.GetFolderPath(a)
     End Function
 
-    Friend Shared Sub RunSbdTask()
-        ExcelTools.ExcelHelper.RunSbdTask()
-    End Sub
-
     Friend Shared Function GetCsGroup(a As Object) As Object
         Return DirectCast(a, ExcelToolboxRibbon).CSgroup
     End Function
 
     Friend Shared Function GetGrpBg(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).grpBG
+        Return DirectCast(a, ExcelToolboxRibbon).BgGroup
     End Function
 
     Friend Shared Function GetGrpClgj(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).grpCLGJ
-    End Function
-
-    Friend Shared Function GetGrpQt(a As Object) As Object
-        Return DirectCast(a, ExcelToolboxRibbon).grpQT
+        Return DirectCast(a, ExcelToolboxRibbon).ToolsGroup
     End Function
 
     Friend Shared Function IsReady() As Boolean
-        Return WorkbookHelpers.AddInHelpers.IsReady()
+        Return WorkbookHelpers.AddInHelpers.IsReady
     End Function
 
-    Friend Shared Sub ApplyFlag(a As Boolean)
-        ExcelTools.ExcelHelper.ApplyFlag(a)
-    End Sub
-
-    Friend Shared Sub RunShortcutTask()
-        HotkeyTools.ShortcutTasks.RunShortcutTask()
-    End Sub
-
     Friend Shared Sub RunStartupTask()
-        ResourceStrings.StringTable.RunStartupTask()
+        ResourceStrings.StringTable.Initialize()
     End Sub
 End Class
