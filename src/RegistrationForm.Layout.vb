@@ -29,27 +29,29 @@ Partial Class RegistrationForm
             Dim c = TryCast(f.GetValue(Me), Control)
             If c IsNot Nothing Then c.Name = f.Name.TrimStart("_"c)
         Next
-        Place(GroupBox1, 8, Label1, TextBox1, Button1)
-        Place(GroupBox3, 84, Label4, KeyTextBox, Button3)
-        Place(GroupBox5, 160, Label5, ComboBox1, TextBox30, TextBox31, Button5)
-        Place(GroupBox9, 264, Button4, Label6, Label7, LinkLabel1, Label8, LinkLabel2, Label9)
-        Place(GroupBox10, 422, Label10, Label11, Label12, Label13, Label14)
-        GroupBox2.SetBounds(4, 0, 472, 548) : GroupBox2.Text = GroupBox2.Name
+        Dim top As Integer = 20
+        top = Place(GroupBox1, top, Label1, TextBox1, Button1)
+        top = Place(GroupBox3, top, Label4, KeyTextBox, Button3)
+        top = Place(GroupBox5, top, Label5, ComboBox1, TextBox30, TextBox31, Button5)
+        top = Place(GroupBox9, top, Button4, Label6, Label7, LinkLabel1, Label8, LinkLabel2, Label9)
+        top = Place(GroupBox10, top, Label10, Label11, Label12, Label13, Label14)
+        GroupBox2.SetBounds(4, 0, 472, top + 4) : GroupBox2.Text = GroupBox2.Name
         GroupBox2.Controls.AddRange(New Control() {GroupBox1, GroupBox3, GroupBox5, GroupBox9, GroupBox10})
-        ClientSize = New Size(480, 552)
+        ClientSize = New Size(480, top + 8)
         Controls.Add(GroupBox2)
         StartPosition = FormStartPosition.CenterScreen
         ResumeLayout(False)
     End Sub
 
-    ''' <summary>Lays the controls two to a row in their group box, each showing its name.</summary>
-    Private Sub Place(box As GroupBox, top As Integer, ParamArray items As Control())
+    ''' <summary>Lays the controls two to a row in their group box, each showing its name; returns the top of the next box.</summary>
+    Private Function Place(box As GroupBox, top As Integer, ParamArray items As Control()) As Integer
         For i As Integer = 0 To items.Length - 1
-            items(i).SetBounds(10 + (i Mod 2) * 228, 20 + (i \ 2) * 26, 220, 22)
+            items(i).SetBounds(10 + (i Mod 2) * 220, 20 + (i \ 2) * 26, 210, 22)
             If Not TypeOf items(i) Is TextBox AndAlso Not TypeOf items(i) Is ComboBox Then items(i).Text = items(i).Name
         Next
-        box.SetBounds(8, top + 16, 456, 30 + ((items.Length + 1) \ 2) * 26)
+        box.SetBounds(8, top, 456, 26 + ((items.Length + 1) \ 2) * 26)
         box.Text = box.Name
         box.Controls.AddRange(items)
-    End Sub
+        Return box.Bottom + 6
+    End Function
 End Class

@@ -84,7 +84,7 @@ Partial Class ToolboxForm38
             End If
             top += c.Height + 2
         Next
-        If TypeOf parent Is GroupBox Then parent.Text = parent.Name
+        parent.Text = parent.Name
         parent.Controls.AddRange(items)
     End Sub
 End Class

@@ -49,4 +49,30 @@ Public Class Part8Tests
             form.Close()
         End Using
     End Sub
+    <Fact>
+    Public Sub SettingsShowFullPathInTheWindowCaptionWhileTheBoxIsChecked()
+        Dim book = _fixture.App.Workbooks.Add()
+        ' The ribbon's 综合设置 (RunButton) opens it (Ctrl is up).
+        _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single().RunButton.PerformClick()
+        Using form = System.Windows.Forms.Application.OpenForms.OfType(Of ToolboxForm38)().Last()
+            form.ConfirmCheckBox.Checked = True
+            Assert.Equal(book.FullName, _fixture.App.ActiveWindow.Caption)
+            form.ConfirmCheckBox.Checked = False
+            Assert.Equal(book.Name, _fixture.App.ActiveWindow.Caption)
+            form.Close()
+        End Using
+        book.Close(False)
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationFormLetsNoKeyThrough()
+        Using form As New RegistrationForm()
+            form.Show()
+            form.KeyTextBox.Text = "0000-1111-2222-3333"
+            form.Button3.PerformClick()
+            form.Close()
+        End Using
+        Assert.Equal("", ExcelTools.ExcelHelper.RegistrationCode)
+        Assert.Equal("", ExcelTools.ExcelHelper.RegisteredUser)
+    End Sub
 End Class
