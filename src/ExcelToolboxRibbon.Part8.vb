@@ -16,4 +16,17 @@ Partial Public Class ExcelToolboxRibbon
             itemFrm.Show()
         End If
     End Sub
+
+    ''' <summary>二维表转一维表: the click that the ribbon's dispatchers (.4.2, .8, .8.3) send to 二维表转一维表_Click,
+    ''' which no file wrote: it opens the wide-table-to-rows window (ExcelToolboxForm5) as the other
+    ''' launchers open theirs, and its help window on a Ctrl-click.</summary>
+    Private Sub 二维表转一维表_Click(sender As Object, e As RibbonControlEventArgs) Handles 二维表转一维表.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim toolFrm As New ExcelToolboxForm5 With {.Tag = sender.Tag}
+            toolFrm.Show()
+        Else
+            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
+            itemFrm.Show()
+        End If
+    End Sub
 End Class

@@ -37,8 +37,9 @@ Public Class Part8Tests
     End Sub
     <Fact>
     Public Sub WideTableFormReopensOnTheTabLastChosen()
-        Using form As New ExcelToolboxForm5()
-            form.Show()
+        ' The ribbon's 二维表转一维表 button opens it (Ctrl is up).
+        _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single().二维表转一维表.PerformClick()
+        Using form = System.Windows.Forms.Application.OpenForms.OfType(Of ExcelToolboxForm5)().Last()
             form.TabControl1.SelectedIndex = 1
             form.Close()
         End Using
