@@ -167,7 +167,7 @@ Partial Public Class ExcelToolboxForm
         Catch ex As Exception
             ' Any failure in the block ends here with no message. The partly built workbook is
             ' left open.
-            ResetSettings()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 

@@ -43,29 +43,6 @@ Partial Public Class ExcelToolboxForm
         ExcelHelper.State = Nothing
     End Sub
 
-    Private Sub ProcessComboData(sender As Object, e As EventArgs)
-        Try
-            Me.Location = ExcelHelper.GetFormLocation(Me)
-            Dim List As String
-            ' The stored text must parse as a number. Non-numeric text or an out-of-range tab
-            ' index throws and goes to the Catch block.
-            TabControl1.SelectedIndex = CInt(CDbl(ExcelHelper.GetLocalizedText("配置表!D6")))
-            Call ExcelHelper.GetNameList(True).Split(","c)
-            CG_Combo1.SelectedIndex = 0
-            KZ_Combo1.SelectedIndex = 0
-            List = ExcelHelper.GetLocalizedText("配置表!D5")
-            ' Only a positive saved count is applied; zero or negative keeps the control's current
-            ' value. A value outside NumberOne's Minimum/Maximum throws and goes to the Catch
-            ' block.
-            If CDbl(List) > 0 Then NumberOne.Value = CDec(CDbl(List))
-            ' Cleared only after every value is restored. If an earlier step throws, the flag
-            ' keeps its previous value.
-            _isPaused = False
-        Catch ex As Exception
-            ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
     Private Sub ShowPrimaryForm(sender As Object, e As EventArgs)
         Me.Close()
     End Sub
@@ -101,7 +78,7 @@ Partial Public Class ExcelToolboxForm
     End Sub
 
     Private Sub InitializeForm(sender As Object, e As EventArgs)
-        ExcelHelper.ApplyFormSettings(Me)
+        ExcelHelper.SetupForm(Me)
     End Sub
 
     Private Sub ShowLinkInfo(sender As Object, e As LinkLabelLinkClickedEventArgs)
@@ -161,10 +138,6 @@ Partial Public Class ExcelToolboxForm
         ' Skipped during loading so restoring D5 does not rewrite it.
         If _isPaused Then Exit Sub
         WriteSetting("配置表!D5", CStr(NumberOne.Value))
-    End Sub
-
-    Private Sub SaveSettings(sender As Object, e As EventArgs)
-        ProcessWorkbook(Me)
     End Sub
 
 End Class

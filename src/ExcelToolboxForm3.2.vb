@@ -70,16 +70,6 @@ Partial Public Class ExcelToolboxForm3
         End Try
     End Sub
 
-    Private Sub RunKeywordLookup(ByVal sender As Object, ByVal e As EventArgs)
-        Try
-            Dim keywordForm As New CZGZB_GetKeyWord()
-            keywordForm.Instance(Me)
-            keywordForm.Show()
-        Catch ex As Exception
-            ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
     Private Sub CreateSheetFromInput(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Object
         Try
