@@ -1,5 +1,6 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
-' SheetToolForm, OptionsForm). They can't do their job and stay out of the build (README names them).
+' SheetToolForm, OptionsForm), or forms still out of the build (ExcelToolboxForm8, ToolboxForm36,
+' PLpicComment, ExternalLinksForm, MainForm7). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -69,5 +70,140 @@ Partial Public Class ExcelToolboxForm11
         Me.Hide()
         optionsDialog.Instance(Me)
         optionsDialog.Show()
+    End Sub
+
+    ' from ExcelToolboxForm11_print_.vb: ExcelToolboxForm8 (its 查找替换 job, Button3/Button4 handlers and
+    ' RegExTest stand in no file) and ToolboxForm36 (its 选择分离 job stands in no file)
+    ''' <summary>
+    ''' Holding key 17 (negative state means it is down) shows help titled from the sender instead
+    ''' of opening the dialog.
+    ''' </summary>
+    Private Sub ApplyOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Dim settingsForm As New ExcelToolboxForm8
+
+            ' Each checked radio overwrites the index, so the last one checked wins; with none
+            ' checked, FW keeps its default index.
+            If SelectionRadio.Checked Then
+                settingsForm.FW.SelectedIndex = 0
+            End If
+            If ActiveSheetRadio.Checked Then
+                settingsForm.FW.SelectedIndex = 1
+            End If
+            If WorkbookRadio.Checked Then
+                settingsForm.FW.SelectedIndex = 2
+            End If
+
+            settingsForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            settingsForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            settingsForm.Instance(Me)
+            settingsForm.Show()
+        Catch ex As Exception
+            ' Any failure while building or showing the form only restores the Excel window;
+            ' nothing is reported.
+            ExcelTools.ExcelHelper.MsgErr()
+        End Try
+    End Sub
+
+    Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
+            Dim helpDialog As New MessageDialog
+            helpDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
+            helpDialog.Show()
+        Else
+            Try
+                Dim actionForm As New ToolboxForm36
+                actionForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+                actionForm.FwOption1.Checked = SelectionRadio.Checked
+                actionForm.FwOption2.Checked = ActiveSheetRadio.Checked
+                actionForm.FwOption3.Checked = WorkbookRadio.Checked
+                actionForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+                Me.Hide()
+                actionForm.Instance(Me)
+                actionForm.Show()
+            Catch ex As Exception
+                ExcelTools.ExcelHelper.MsgErr()
+            End Try
+        End If
+    End Sub
+
+    ' from ExcelToolboxForm11.5.vb: PLpicComment's job starts behind the registration form ZCTIP, which
+    ' no file declares
+    Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim helpForm As New MessageDialog
+            helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+            Call helpForm.Show()
+            Exit Sub
+        End If
+        Try
+            Dim formPicComment As New PLpicComment
+            With formPicComment
+                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+                ' The scope choice carries over, so the picture comment tool starts with the same
+                ' range option.
+                .FW1.Checked = SelectionRadio.Checked
+                .FW2.Checked = ActiveSheetRadio.Checked
+                .FW3.Checked = WorkbookRadio.Checked
+                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+                Call Me.Hide()
+                Call .Instance(Me)
+                Call .Show()
+            End With
+        Catch ex As Exception
+            Call ExcelTools.ExcelHelper.MsgErr()
+        End Try
+    End Sub
+
+    ' from ExcelToolboxForm11.16.vb: ExternalLinksForm's job (OnRunClick, its Button1) stands in no file
+    Private Sub HandleFullOptionsDialogClick(sender As System.Object, e As System.EventArgs)
+        ' The test is reversed here: Ctrl not held opens the form.
+        If ExcelTools.ExcelHelper.GetKeyState(17) >= 0 Then
+            Dim linksForm As New ExternalLinksForm()
+            linksForm.Tag = CallByName(sender, GetLocalizedString(36224), CallType.Get)
+            linksForm.OptionOne.Checked = SelectionRadio.Checked
+            linksForm.OptionTwo.Checked = ActiveSheetRadio.Checked
+            linksForm.OptionThree.Checked = WorkbookRadio.Checked
+            linksForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            linksForm.Instance(Me)
+            linksForm.ShowDialog()
+        Else
+            Dim helpDialog As New MessageDialog()
+            helpDialog.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
+            helpDialog.ShowDialog()
+        End If
+    End Sub
+
+    ' from ExcelToolboxForm11.6.vb: MainForm7's jobs (Button3_Click, Button4_Click, OptionCheckBox_Click) stand in no file
+    Private Sub OpenOptionOneDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore
+        ' shows help and opens no window.
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim help As New MessageDialog
+            ' The help title is read from the clicked button, using the property named by resource
+            ' 36224. The new window's title uses the same property.
+            help.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            help.Show()
+            Exit Sub
+        End If
+
+        Try
+            Dim fkf As New MainForm7
+            ' Scope and keep-open choices are copied before this dialog hides, so the new window
+            ' starts with them.
+            fkf.FW1.Checked = SelectionRadio.Checked
+            fkf.FW2.Checked = ActiveSheetRadio.Checked
+            fkf.FW3.Checked = WorkbookRadio.Checked
+            fkf.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            fkf.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            fkf.Instance(Me)
+            fkf.Show()
+        Catch ex As Exception
+            ' If the failure comes after Hide, this dialog stays hidden.
+            ExcelTools.ExcelHelper.MsgErr()
+        End Try
     End Sub
 End Class

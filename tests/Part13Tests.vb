@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports EXCEL必备工具箱
 
 ' Part 9 (issue 13): each form's job through the form's own handlers, on a workbook made in the test.
@@ -7,6 +8,78 @@ Public Class Part13Tests
 
     Public Sub New(fixture As AddInFixture)
         _fixture = fixture
+    End Sub
+
+    Private Shared Sub Run(target As Object, name As String, ParamArray args() As Object)
+        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    <Fact>
+    Public Sub UnitFormConvertsTheSheetsNumbersToTenThousandsAndLeavesFormulas()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 123456789
+        sheet.Range("A2").Value = 250000
+        sheet.Range("A3").Formula = "=A2"
+        sheet.Range("B1").Value = "text"
+        Using form As New ToolboxForm25()
+            form.Combo1.SelectedIndex = 0
+            Run(form, "ApplyNumberFormatClick", form.Command1, EventArgs.Empty)
+        End Using
+        Assert.Equal(12345.6789, CDbl(sheet.Range("A1").Value), 6)
+        Assert.Equal(25.0, CDbl(sheet.Range("A2").Value))
+        Assert.Equal("=A2", CStr(sheet.Range("A3").Formula))
+        Assert.Equal("text", CStr(sheet.Range("B1").Value))
+    End Sub
+
+    ' Written to the right of each number, a result is not converted again when the selection also
+    ' holds the cell it was written to.
+    <Fact>
+    Public Sub UnitFormWritingToTheRightSkipsTheCellsItWrote()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 10000
+        sheet.Range("B1").Value = 20000
+        sheet.Range("A1:B1").Select()
+        Using form As New ToolboxForm25()
+            form.Combo1.SelectedIndex = 0
+            form.FirstFormatRadio.Checked = True
+            form.RadioButton7.Checked = True
+            Run(form, "ApplyNumberFormatClick", form.Command1, EventArgs.Empty)
+        End Using
+        Assert.Equal({10000.0, 1.0}, {CDbl(sheet.Range("A1").Value), CDbl(sheet.Range("B1").Value)})
+        Assert.Null(sheet.Range("C1").Value)
+    End Sub
+
+    ' With its surname fixed, the random-name tab fills each cell of the range picked by its + button
+    ' with a name of that surname, none twice.
+    <Fact>
+    Public Sub RandomNameTabFillsThePickedRangeWithDistinctNamesOfTheFixedSurname()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        Using form As New ToolboxForm24()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage2
+            _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("B2:B4"))
+            Run(form, "HandleRefreshButton", form.XM_Button1, EventArgs.Empty)
+            Assert.Equal("B2:B4", form.XM_TextBox1.Text)
+            form.XM_ZDXing.Checked = True
+            form.XinComboBox.Text = "王"
+            form.AcceptCheckBox.Checked = True
+            Run(form, "GenerateAndExportRows", form.QdButton, EventArgs.Empty)
+        End Using
+        Dim names = {"B2", "B3", "B4"}.Select(Function(a) CStr(sheet.Range(a).Value)).ToList()
+        Assert.All(names, Sub(n) Assert.StartsWith("王", n))
+        Assert.Equal(3, names.Distinct().Count())
+    End Sub
+
+    ' The date form's run (ProcessSelectedDates) first compares TypeName(Selection) with a hidden
+    ' string, so here it stops there; its writer of one cell runs.
+    <Fact>
+    Public Sub DateFormWritesTheDateAsTextWithTheFormatGiven()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        Using form As New ToolboxForm28()
+            form.ApplyCellFormat(sheet.Range("A1"), "@", 7, True, New Date(2023, 6, 15), True, False)
+        End Using
+        Assert.Contains("2023", CStr(sheet.Range("A1").Value))
+        Assert.Equal("@", CStr(sheet.Range("A1").NumberFormatLocal))
     End Sub
 
     <Fact>
