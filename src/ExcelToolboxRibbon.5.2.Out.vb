@@ -32,17 +32,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs) Handles GeneralButton.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dialogFrm As New DialogForm
-            dialogFrm.Tag = sender.Tag
-            dialogFrm.Show()
-        Else
-            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
-            itemFrm.Show()
-        End If
-    End Sub
-
     Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim reportFrm As New ReportForm3 With {.Tag = sender.Tag}

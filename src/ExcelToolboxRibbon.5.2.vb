@@ -16,4 +16,15 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
+    Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs) Handles GeneralButton.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim dialogFrm As New About
+            dialogFrm.Tag = sender.Tag
+            dialogFrm.Show()
+        Else
+            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
+            itemFrm.Show()
+        End If
+    End Sub
+
 End Class

@@ -11,9 +11,13 @@ Public Class Part6Tests
         _fixture = fixture
     End Sub
 
-    Private Function ClickDrtp() As ExcelToolboxForm13
+    Private Sub Click(name As String)
         Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
-        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = "DRTP").PerformClick()
+        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = name).PerformClick()
+    End Sub
+
+    Private Function ClickDrtp() As ExcelToolboxForm13
+        Click("DRTP")
         Return Application.OpenForms.OfType(Of ExcelToolboxForm13)().Last()
     End Function
 
@@ -48,10 +52,10 @@ Public Class Part6Tests
     End Sub
 
     <Fact>
-    Public Sub AboutShowsTheRegisterCaptionAndTheFirstOptionWithNoFolderKept()
+    Public Sub TheAboutButtonShowsTheRegisterCaptionAndTheFirstOptionWithNoFolderKept()
         ExcelTools.ExcelHelper.SourceFolder = ""
-        Dim about As New About()
-        about.Show()
+        Click("GeneralButton")
+        Dim about = Application.OpenForms.OfType(Of About)().Last()
         Assert.Equal(CStr(ExcelTools.ExcelHelper.GetResourceString(502150)), about.ZCHE.Text)
         Assert.True(about.RadioButton1.Checked)
         Assert.False(about.Label6.Visible)
