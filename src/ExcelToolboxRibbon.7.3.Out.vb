@@ -9,10 +9,6 @@ Partial Public Class ExcelToolboxRibbon
         需求_通用.批量导出_basex.Show()
     End Sub
 
-    Private Sub Button47_Click(sender As Object, e As RibbonControlEventArgs)
-        需求_通用.导出图片_basex.Show()
-    End Sub
-
     Private Sub Button45_Click(sender As Object, e As RibbonControlEventArgs) Handles Button45.Click
         需求_通用.合并工作簿_Basex.Show()
     End Sub

@@ -28,4 +28,8 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 #End Region
 
+    Private Sub Button47_Click(sender As Object, e As RibbonControlEventArgs) Handles Button47.Click
+        Call New ToolboxForm5().Show()
+    End Sub
+
 End Class

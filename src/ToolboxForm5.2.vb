@@ -24,7 +24,7 @@ Partial Public Class ToolboxForm5
             ' to the Catch.
             _isLocked = False
         Catch ex As Exception
-            InvokeHostAction()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

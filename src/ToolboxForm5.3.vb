@@ -18,7 +18,7 @@ Partial Public Class ToolboxForm5
         Dim fileName As String
         Dim book As Excel.Workbook
         Try
-            ExcelTools.ExcelHelper.LogFeatureUse(RadioFold.Checked, Czml.Checked, True, "", StringResources.GetString(58262), StringResources.GetString(19214))
+            ExcelTools.ExcelHelper.CollectFiles(RadioFold.Checked, Czml.Checked, True, "", StringResources.GetString(58262), StringResources.GetString(19214))
             ' State can also be a Boolean, and False closes the dialog before anything runs.
             If TypeName(ExcelTools.ExcelHelper.State) = StringResources.GetString(34912) Then
                 If ExcelTools.ExcelHelper.State = False Then
@@ -58,7 +58,7 @@ Partial Public Class ToolboxForm5
                 fileType = StringResources.GetString(57412)
             End If
             If PositionOption4.Checked Then
-                fileType = CStr(GetIndexedObject(57426))
+                fileType = CStr(GetIndexedItem(57426))
             End If
             If PositionOption5.Checked Then
                 fileType = StringResources.GetString(57434)
@@ -67,7 +67,7 @@ Partial Public Class ToolboxForm5
             exportedCount = 0
             folder = ""
             dialog = New FolderBrowserDialog
-            If CStr(GetMissingArgument()) <> CStr(ReadStoredText(StringResources.GetString(19518))) Then
+            If CStr(GetMissingArgument()) <> CStr(ExcelTools.ExcelHelper.GetLocalizedText(StringResources.GetString(19518))) Then
                 dialog.SelectedPath = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.GetString(19518))
             End If
             dialog.Description = StringResources.GetString(58306)
@@ -133,8 +133,8 @@ Partial Public Class ToolboxForm5
             Me.Hide()
             ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = False
             If exportedCount <= 0 Then
-                Dim detail As String = CStr(GetIndexedObject(58338))
-                MsgBox(StringResources.GetString(57882) & detail, MsgBoxStyle.Information, GetIndexedObject(3290))
+                Dim detail As String = CStr(GetIndexedItem(58338))
+                MsgBox(StringResources.GetString(57882) & detail, MsgBoxStyle.Information, GetIndexedItem(3290))
             Else
                 MsgBox(String.Format(StringResources.GetString(57650), exportedCount), MsgBoxStyle.Information, StringResources.GetString(3290))
             End If
@@ -144,7 +144,7 @@ Partial Public Class ToolboxForm5
             End If
             app = Nothing
         Catch ex As Exception
-            InvokeHostAction()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -161,7 +161,7 @@ Partial Public Class ToolboxForm5
             _currentText = ""
             prefix = ""
             If GetHasFNname(Me).Checked Then
-                prefix = IO.Path.GetFileNameWithoutExtension(workbook.FullName) & CStr(GetIndexedObject(5242))
+                prefix = IO.Path.GetFileNameWithoutExtension(workbook.FullName) & CStr(GetIndexedItem(5242))
             End If
             For Each sheet In workbook.Worksheets
                 sheet.Activate()

@@ -1,24 +1,8 @@
 Partial Public Class ToolboxForm5
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnRunLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ' Any exception from building the context or either helper call is swallowed, and the host
-        ' fallback runs instead without showing an error.
-        Try
-            Dim jeg As New ToolContext
-            FormOwnerSetter(jeg, jeg.dbzhwj)
-            ControlBinder(jeg)
-        Catch ex As Exception
-            InvokeHostAction()
-        End Try
-    End Sub
-
-    Private Sub GJ_bnewserver_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        skin(Me)
-    End Sub
-
     Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        DisposeHandle(Me)
+        DisposeObject(Me)
     End Sub
 
     Private Sub UpdateOptionState(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -27,7 +11,7 @@ Partial Public Class ToolboxForm5
         If _isLocked = True Then
             Exit Sub
         End If
-        ControlFlagWriter(OptionRadio, True)
+        ControlFlagWriter.Invoke(OptionRadio, True, ControlFlagWriter.Omicron)
     End Sub
 
     Private Sub ValidateAndWarn(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -37,11 +21,11 @@ Partial Public Class ToolboxForm5
         End If
 
         ' GJ_ZML's flag follows GJ_R7's checked state each time this runs.
-        ControlFlagWriter(GJ_ZML, CheckedStateReader(GJ_R7))
+        ControlFlagWriter.Invoke(GJ_ZML, CheckedStateReader.Invoke(GJ_R7, CheckedStateReader.Slot01), ControlFlagWriter.Omicron)
     End Sub
 
     Private Sub GJ_fuzh1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        MsgBox(GetIndexedObject(58408), MsgBoxStyle.Information, GetIndexedObject(3290))
+        MsgBox(GetIndexedItem(58408), MsgBoxStyle.Information, GetIndexedItem(3290))
     End Sub
 
 End Class

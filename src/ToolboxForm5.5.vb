@@ -97,11 +97,11 @@ Partial Public Class ToolboxForm5
             nsmgr = New XmlNamespaceManager(New NameTable())
             ' These prefixes must match the ones used in the XPath queries below; a query that
             ' names an unregistered prefix throws.
-            nsmgr.AddNamespace(ResourceStrings.StringTable.GetString(13964), CStr(GetIndexedObject(13976)))
-            nsmgr.AddNamespace(CStr(GetIndexedObject(14094)), ResourceStrings.StringTable.GetString(14100))
-            nsmgr.AddNamespace(ResourceStrings.StringTable.GetString(14210), CStr(GetIndexedObject(14216)))
-            nsmgr.AddNamespace(CStr(GetIndexedObject(14354)), ResourceStrings.StringTable.GetString(14366))
-            nsmgr.AddNamespace(ResourceStrings.StringTable.GetString(14490), CStr(GetIndexedObject(14500)))
+            nsmgr.AddNamespace(ResourceStrings.StringTable.GetString(13964), CStr(GetIndexedItem(13976)))
+            nsmgr.AddNamespace(CStr(GetIndexedItem(14094)), ResourceStrings.StringTable.GetString(14100))
+            nsmgr.AddNamespace(ResourceStrings.StringTable.GetString(14210), CStr(GetIndexedItem(14216)))
+            nsmgr.AddNamespace(CStr(GetIndexedItem(14354)), ResourceStrings.StringTable.GetString(14366))
+            nsmgr.AddNamespace(ResourceStrings.StringTable.GetString(14490), CStr(GetIndexedItem(14500)))
 
             ' An empty offset means pictures are named by their shape title; any non-empty
             ' value switches naming to the text of a cell.
@@ -113,19 +113,19 @@ Partial Public Class ToolboxForm5
             ' title.
             If OptionRadio.Checked Then
                 If GJ_ComboBox1.SelectedIndex = 0 Then
-                    nameOffset = CStr(GetIndexedObject(57390))
+                    nameOffset = CStr(GetIndexedItem(57390))
                 End If
                 If GJ_ComboBox1.SelectedIndex = 1 Then
                     nameOffset = ResourceStrings.StringTable.GetString(57400)
                 End If
                 If GJ_ComboBox1.SelectedIndex = 2 Then
-                    nameOffset = CStr(GetIndexedObject(57412))
+                    nameOffset = CStr(GetIndexedItem(57412))
                 End If
                 If GJ_ComboBox1.SelectedIndex = 3 Then
-                    nameOffset = CStr(GetIndexedObject(57426))
+                    nameOffset = CStr(GetIndexedItem(57426))
                 End If
                 If GJ_ComboBox1.SelectedIndex = 4 Then
-                    nameOffset = CStr(GetIndexedObject(57434))
+                    nameOffset = CStr(GetIndexedItem(57434))
                 End If
             End If
 
@@ -136,7 +136,7 @@ Partial Public Class ToolboxForm5
             ' workbook files.
             If modeRange OrElse modeRangeEx OrElse modeSelectedShapes OrElse modeActiveSheet OrElse modeAllSheets Then
                 If ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
-                    MsgBox(GetIndexedObject(58614), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+                    MsgBox(GetIndexedItem(58614), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
                 End If
                 wb = ExcelHelper.ExcelApp.ActiveWorkbook
@@ -147,12 +147,12 @@ Partial Public Class ToolboxForm5
                 ' An empty path means the workbook has never been saved, so there is no file
                 ' to open as a package.
                 If wb.Path = "" Then
-                    MsgBox(GetIndexedObject(58650), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+                    MsgBox(GetIndexedItem(58650), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
                 End If
                 ' The file is read as a zip package, so only the two extensions compared here
                 ' are accepted.
-                If Not (LCase(Path.GetExtension(wb.Name)) = CStr(GetIndexedObject(58700)) Or LCase(Path.GetExtension(wb.Name)) = ResourceStrings.StringTable.GetString(58714)) Then
+                If Not (LCase(Path.GetExtension(wb.Name)) = CStr(GetIndexedItem(58700)) Or LCase(Path.GetExtension(wb.Name)) = ResourceStrings.StringTable.GetString(58714)) Then
                     MsgBox(ResourceStrings.StringTable.GetString(58728), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
                 End If
@@ -160,14 +160,14 @@ Partial Public Class ToolboxForm5
                 ' may still hold pictures.
                 If sht1.Shapes.Count = 0 Then
                     If modeRange OrElse modeRangeEx OrElse modeSelectedShapes OrElse modeActiveSheet Then
-                        MsgBox(GetIndexedObject(58810), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+                        MsgBox(GetIndexedItem(58810), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                         Exit Sub
                     End If
                 End If
                 ' Pictures are read from the file on disk, so unsaved changes would not appear
                 ' in the export.
                 If Not wb.Saved Then
-                    If MsgBox(GetIndexedObject(58846), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then
+                    If MsgBox(GetIndexedItem(58846), MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then
                         Exit Sub
                     End If
                 End If
@@ -182,12 +182,12 @@ Partial Public Class ToolboxForm5
                         ' The extended range mode is refused on a protected sheet; a Nothing
                         ' result from ReadRangeText also ends the run.
                         If sht1.ProtectContents Then
-                            MsgBox(ResourceStrings.StringTable.GetString(59012), MsgBoxStyle.Information, GetIndexedObject(3290))
+                            MsgBox(ResourceStrings.StringTable.GetString(59012), MsgBoxStyle.Information, GetIndexedItem(3290))
                             Exit Sub
                         End If
-                        rng0 = ReadRangeText(rng0)
+                        rng0 = ExcelHelper.GetUsedRange(rng0, 3)
                         If rng0 Is Nothing Then
-                            MsgBox(ResourceStrings.StringTable.GetString(59072), MsgBoxStyle.Information, GetIndexedObject(3290))
+                            MsgBox(ResourceStrings.StringTable.GetString(59072), MsgBoxStyle.Information, GetIndexedItem(3290))
                             Exit Sub
                         End If
                     End If
@@ -234,12 +234,12 @@ Partial Public Class ToolboxForm5
                                 ' Left and up moves stop at column 1 and row 1; right and down
                                 ' moves have no bound here.
                                 If nameOffset <> "" Then
-                                    If nameOffset = CStr(GetIndexedObject(57400)) Then
+                                    If nameOffset = CStr(GetIndexedItem(57400)) Then
                                         If colIndex > 1 Then
                                             colIndex -= 1
                                         End If
                                     End If
-                                    If nameOffset = CStr(GetIndexedObject(57412)) Then
+                                    If nameOffset = CStr(GetIndexedItem(57412)) Then
                                         colIndex += 1
                                     End If
                                     If nameOffset = ResourceStrings.StringTable.GetString(57426) Then
@@ -253,7 +253,7 @@ Partial Public Class ToolboxForm5
                                     ' The adjusted cell's value, passed through
                                     ' GetValidFileName, replaces the shape name; an empty
                                     ' result later falls back to the shape title.
-                                    shpName = CStr(ExcelHelper.GetValidFileName(CallByName(sht1.Cells(rowIndex, colIndex), CStr(GetIndexedObject(10206)), CallType.Get), True))
+                                    shpName = CStr(ExcelHelper.GetValidFileName(CallByName(sht1.Cells(rowIndex, colIndex), CStr(GetIndexedItem(10206)), CallType.Get), True))
                                 End If
                                 ' Keyed by shape ID, which is matched against the id in the
                                 ' drawing XML; a repeated ID keeps the last name.
@@ -281,7 +281,7 @@ Partial Public Class ToolboxForm5
                 If modeSelectedShapes Then
                     ' The selected shapes are counted first so the progress bar can be sized
                     ' before the naming pass.
-                    If TypeName(ExcelHelper.ExcelApp.Selection) = ResourceStrings.StringTable.GetString(59202) OrElse TypeName(ExcelHelper.ExcelApp.Selection) = CStr(GetIndexedObject(59220)) Then
+                    If TypeName(ExcelHelper.ExcelApp.Selection) = ResourceStrings.StringTable.GetString(59202) OrElse TypeName(ExcelHelper.ExcelApp.Selection) = CStr(GetIndexedItem(59220)) Then
                         selectedCount = 0
                         shpRange = CallByName(ExcelHelper.ExcelApp.Selection, ResourceStrings.StringTable.GetString(59252), CallType.Get)
                         For Each shp1 In shpRange
@@ -327,7 +327,7 @@ Partial Public Class ToolboxForm5
                                             row1 -= 1
                                         End If
                                     End If
-                                    If nameOffset = CStr(GetIndexedObject(57434)) Then
+                                    If nameOffset = CStr(GetIndexedItem(57434)) Then
                                         row1 += 1
                                     End If
                                     shp1Name = CStr(ExcelHelper.GetValidFileName(CallByName(sht1.Cells(row1, col1), ResourceStrings.StringTable.GetString(10206), CallType.Get), True))
@@ -341,7 +341,7 @@ Partial Public Class ToolboxForm5
                     ' This also triggers when the selection is not one of the two accepted
                     ' types, since nothing was collected.
                     If picCount = 0 Then
-                        MsgBox(ResourceStrings.StringTable.GetString(59276), MsgBoxStyle.Information, GetIndexedObject(3290))
+                        MsgBox(ResourceStrings.StringTable.GetString(59276), MsgBoxStyle.Information, GetIndexedItem(3290))
                         Exit Sub
                     End If
                 End If
@@ -369,7 +369,7 @@ Partial Public Class ToolboxForm5
                         Next
                     Next
                     If picCount = 0 Then
-                        MsgBox(GetIndexedObject(59342), MsgBoxStyle.Information, GetIndexedObject(3290))
+                        MsgBox(GetIndexedItem(59342), MsgBoxStyle.Information, GetIndexedItem(3290))
                         Exit Sub
                     End If
                 End If
@@ -378,7 +378,7 @@ Partial Public Class ToolboxForm5
                 ' below runs once.
                 fileList.Add(wb.FullName)
             Else
-                fileList = ExcelHelper.ShowFilePicker(GJ_R7.Checked, GJ_ZML.Checked, CStr(GetIndexedObject(59378)), "", ResourceStrings.StringTable.GetString(59400), CStr(GetIndexedObject(59470)))
+                fileList = ExcelHelper.ShowFilePicker(GJ_R7.Checked, GJ_ZML.Checked, CStr(GetIndexedItem(59378)), "", ResourceStrings.StringTable.GetString(59400), CStr(GetIndexedItem(59470)))
                 If fileList.Count = 0 Then
                     MsgBox(ResourceStrings.StringTable.GetString(59532), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
@@ -389,21 +389,21 @@ Partial Public Class ToolboxForm5
             folderDialog = New FolderBrowserDialog
             ' The last folder used is offered again if it still exists; a new choice is stored
             ' at OK.
-            If My.Computer.FileSystem.DirectoryExists(CStr(ReadStoredText(GetIndexedObject(19518)))) Then
+            If My.Computer.FileSystem.DirectoryExists(CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetIndexedItem(19518)))) Then
                 folderDialog.SelectedPath = ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(19518))
             End If
             folderDialog.Description = ResourceStrings.StringTable.GetString(58306)
             folderDialog.ShowNewFolderButton = True
             If folderDialog.ShowDialog() = DialogResult.OK Then
                 targetFolder = folderDialog.SelectedPath
-                ExcelHelper.ShowMessage(CStr(GetIndexedObject(19518)), targetFolder)
+                ExcelHelper.ShowMessage(CStr(GetIndexedItem(19518)), targetFolder)
             End If
             If targetFolder = "" Then
                 Exit Sub
             End If
             ' The separator is stripped because it is appended again when each output path is
             ' built.
-            If Strings.Right(targetFolder, 1) = CStr(GetIndexedObject(17706)) Then
+            If Strings.Right(targetFolder, 1) = CStr(GetIndexedItem(17706)) Then
                 targetFolder = Strings.Left(targetFolder, Len(targetFolder) - 1)
             End If
 
@@ -431,7 +431,7 @@ Partial Public Class ToolboxForm5
             lastFile = fileList.Count - 1
             For fileIndex = 0 To lastFile
                 fileName = fileList(fileIndex)
-                filePrefix = CStr(IIf(addFileName, Path.GetFileNameWithoutExtension(fileName) & CStr(GetIndexedObject(5242)), ""))
+                filePrefix = CStr(IIf(addFileName, Path.GetFileNameWithoutExtension(fileName) & CStr(GetIndexedItem(5242)), ""))
                 If nameOffset <> "" Then
                     ' Only an already-open workbook is used through Excel; wb is otherwise
                     ' left unchanged.
@@ -445,7 +445,7 @@ Partial Public Class ToolboxForm5
                     ' reported and skipped.
                     zip = New ZipFile(fileName, Encoding.Default)
                 Catch ex As Exception
-                    MsgBox(ResourceStrings.StringTable.GetString(59590) & fileName & CStr(GetIndexedObject(59600)), MsgBoxStyle.Information)
+                    MsgBox(ResourceStrings.StringTable.GetString(59590) & fileName & CStr(GetIndexedItem(59600)), MsgBoxStyle.Information)
                     Continue For
                 End Try
 
@@ -486,7 +486,7 @@ Partial Public Class ToolboxForm5
                         If addSheetName Then
                             ' The removed characters are dropped from the prefix; an empty
                             ' result gets no joiner.
-                            sheetPrefix = sheetName.Replace(ResourceStrings.StringTable.GetString(16586), "").Replace(CStr(GetIndexedObject(21734)), "").Replace(ResourceStrings.StringTable.GetString(12510), "")
+                            sheetPrefix = sheetName.Replace(ResourceStrings.StringTable.GetString(16586), "").Replace(CStr(GetIndexedItem(21734)), "").Replace(ResourceStrings.StringTable.GetString(12510), "")
                             If sheetPrefix <> "" Then
                                 sheetPrefix = sheetPrefix & ResourceStrings.StringTable.GetString(5242)
                             End If
@@ -510,17 +510,17 @@ Partial Public Class ToolboxForm5
                             xmlClass.LoadXml(rangeXMLfile, zip, tmp)
 
                             For Each anchorNode In rangeXMLfile.SelectNodes(ResourceStrings.StringTable.GetString(59674), nsmgr)
-                                node1 = anchorNode.SelectSingleNode(CStr(GetIndexedObject(59732)), nsmgr)
+                                node1 = anchorNode.SelectSingleNode(CStr(GetIndexedItem(59732)), nsmgr)
                                 ' Anchors without this node are not pictures of interest and
                                 ' are skipped.
                                 If node1 IsNot Nothing Then
-                                    shapeIdText = node1.Attributes(CStr(GetIndexedObject(2220))).Value
-                                    shapeTitle = node1.Attributes(CStr(GetIndexedObject(14736))).Value
-                                    node1 = anchorNode.SelectSingleNode(CStr(GetIndexedObject(59794)), nsmgr)
+                                    shapeIdText = node1.Attributes(CStr(GetIndexedItem(2220))).Value
+                                    shapeTitle = node1.Attributes(CStr(GetIndexedItem(14736))).Value
+                                    node1 = anchorNode.SelectSingleNode(CStr(GetIndexedItem(59794)), nsmgr)
                                     ' Drawing XML counts columns and rows from 0, Excel from
                                     ' 1. Example: column 0 becomes 1.
                                     picCol = CInt(CDbl(node1.InnerText) + 1)
-                                    node1 = anchorNode.SelectSingleNode(CStr(GetIndexedObject(59830)), nsmgr)
+                                    node1 = anchorNode.SelectSingleNode(CStr(GetIndexedItem(59830)), nsmgr)
                                     picRow = CInt(CDbl(node1.InnerText) + 1)
                                     node1 = anchorNode.SelectSingleNode(ResourceStrings.StringTable.GetString(59866), nsmgr)
                                     embedId = node1.Attributes(ResourceStrings.StringTable.GetString(59924)).Value
@@ -555,20 +555,20 @@ Partial Public Class ToolboxForm5
                                                 picRow += 1
                                             End If
                                         End If
-                                        If nameOffset = CStr(GetIndexedObject(57400)) Then
+                                        If nameOffset = CStr(GetIndexedItem(57400)) Then
                                             If picCol > 1 Then
                                                 picCol -= 1
                                             End If
                                         End If
-                                        If nameOffset = CStr(GetIndexedObject(57412)) Then
+                                        If nameOffset = CStr(GetIndexedItem(57412)) Then
                                             picCol += 1
                                         End If
-                                        If nameOffset = CStr(GetIndexedObject(57426)) Then
+                                        If nameOffset = CStr(GetIndexedItem(57426)) Then
                                             If picRow > 1 Then
                                                 picRow -= 1
                                             End If
                                         End If
-                                        If nameOffset = CStr(GetIndexedObject(57434)) Then
+                                        If nameOffset = CStr(GetIndexedItem(57434)) Then
                                             picRow += 1
                                         End If
                                         ' The cell is read from the package XML; a sheet
@@ -590,21 +590,21 @@ Partial Public Class ToolboxForm5
                                         If LCase(Strings.Right(picName, 4)) = ResourceStrings.StringTable.GetString(57904) Or LCase(Strings.Right(picName, 4)) = ResourceStrings.StringTable.GetString(57916) Or LCase(Strings.Right(picName, 4)) = ResourceStrings.StringTable.GetString(57928) Or LCase(Strings.Right(picName, 4)) = ResourceStrings.StringTable.GetString(57940) Or LCase(Strings.Right(picName, 4)) = ResourceStrings.StringTable.GetString(57952) Then
                                             picName = Strings.Left(picName, Len(picName) - 4)
                                         End If
-                                        If LCase(Strings.Right(picName, 5)) = CStr(GetIndexedObject(57964)) Or LCase(Strings.Right(picName, 5)) = ResourceStrings.StringTable.GetString(57978) Then
+                                        If LCase(Strings.Right(picName, 5)) = CStr(GetIndexedItem(57964)) Or LCase(Strings.Right(picName, 5)) = ResourceStrings.StringTable.GetString(57978) Then
                                             picName = Strings.Left(picName, Len(picName) - 5)
                                         End If
                                         ' _currentText is prefixed to every picture name.
                                         picName = _currentText & picName
                                         ' Each of these characters is replaced by the same
                                         ' joiner used after the file and sheet prefixes.
-                                        picName = Replace(picName, CStr(GetIndexedObject(17706)), CStr(GetIndexedObject(5242)))
+                                        picName = Replace(picName, CStr(GetIndexedItem(17706)), CStr(GetIndexedItem(5242)))
                                         picName = Replace(picName, ResourceStrings.StringTable.GetString(4082), ResourceStrings.StringTable.GetString(5242))
-                                        picName = Replace(picName, ResourceStrings.StringTable.GetString(12522), CStr(GetIndexedObject(5242)))
+                                        picName = Replace(picName, ResourceStrings.StringTable.GetString(12522), CStr(GetIndexedItem(5242)))
                                         picName = Replace(picName, ResourceStrings.StringTable.GetString(21716), ResourceStrings.StringTable.GetString(5242))
-                                        picName = Replace(picName, CStr(GetIndexedObject(21722)), ResourceStrings.StringTable.GetString(5242))
-                                        picName = Replace(picName, CStr(GetIndexedObject(21728)), ResourceStrings.StringTable.GetString(5242))
+                                        picName = Replace(picName, CStr(GetIndexedItem(21722)), ResourceStrings.StringTable.GetString(5242))
+                                        picName = Replace(picName, CStr(GetIndexedItem(21728)), ResourceStrings.StringTable.GetString(5242))
                                         picName = Replace(picName, ResourceStrings.StringTable.GetString(16586), ResourceStrings.StringTable.GetString(5242))
-                                        picName = Replace(picName, CStr(GetIndexedObject(21734)), CStr(GetIndexedObject(5242)))
+                                        picName = Replace(picName, CStr(GetIndexedItem(21734)), CStr(GetIndexedItem(5242)))
                                         picName = Replace(picName, ResourceStrings.StringTable.GetString(12510), ResourceStrings.StringTable.GetString(5242))
 
                                         ' Final name: folder, separator, file prefix, sheet
@@ -624,7 +624,7 @@ Partial Public Class ToolboxForm5
                                         fso = New FileStream(tmp, FileMode.Create)
                                         ' The stored picture is looked up by its path inside
                                         ' the package and written straight into the stream.
-                                        zip(CStr(GetIndexedObject(60010)) & picFileName).Extract(fso)
+                                        zip(CStr(GetIndexedItem(60010)) & picFileName).Extract(fso)
                                         fso.Close()
                                         savedCount += 1
 
@@ -656,14 +656,14 @@ Partial Public Class ToolboxForm5
             If savedCount > 0 Then
                 Me.Close()
             End If
-            MsgBox(String.Format(ResourceStrings.StringTable.GetString(60032), savedCount, existingCount), MsgBoxStyle.Information, GetIndexedObject(3290))
+            MsgBox(String.Format(ResourceStrings.StringTable.GetString(60032), savedCount, existingCount), MsgBoxStyle.Information, GetIndexedItem(3290))
 
         Catch ex As Exception
             ' Releases the package that was open when the failure happened.
             If zip IsNot Nothing Then
                 zip.Dispose()
             End If
-            InvokeHostAction()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -61,4 +61,22 @@ Public Class Part6Tests
         Assert.False(about.Label6.Visible)
         about.Close()
     End Sub
+
+    <Fact>
+    Public Sub TheExportPicturesWindowReopensOnTheLastTabAndOffersSubfoldersOnlyForAFolder()
+        Click("Button47")
+        Dim export = Application.OpenForms.OfType(Of ToolboxForm5)().Last()
+        export.TabControl1.SelectedIndex = 2
+        export.RadioFold.Checked = True
+        Assert.True(export.Czml.Enabled)
+        export.Radiofiles.Checked = True
+        export.RadioFold.Checked = False
+        Assert.False(export.Czml.Enabled)
+        export.Close()
+        Click("Button47")
+        Dim again = Application.OpenForms.OfType(Of ToolboxForm5)().Last()
+        Assert.NotSame(export, again)
+        Assert.Equal(2, again.TabControl1.SelectedIndex)
+        again.Close()
+    End Sub
 End Class

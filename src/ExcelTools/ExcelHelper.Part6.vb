@@ -49,5 +49,14 @@ Partial Module ExcelHelper
         Next
     End Sub
 
+    ''' <summary>A cell's value as a file name: characters a file name can't hold become "_" (or are dropped).</summary>
+    Public Function GetValidFileName(ByVal value As Object, ByVal replace As Boolean) As String
+        Dim name As String = CStr(value)
+        For Each c As Char In IO.Path.GetInvalidFileNameChars()
+            name = name.Replace(c, If(replace, "_", ""))
+        Next
+        Return name.Trim()
+    End Function
+
 End Module
 End Namespace
