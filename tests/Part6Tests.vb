@@ -11,9 +11,13 @@ Public Class Part6Tests
         _fixture = fixture
     End Sub
 
-    Private Function ClickDrtp() As ExcelToolboxForm13
+    Private Sub Click(name As String)
         Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
-        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = "DRTP").PerformClick()
+        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = name).PerformClick()
+    End Sub
+
+    Private Function ClickDrtp() As ExcelToolboxForm13
+        Click("DRTP")
         Return Application.OpenForms.OfType(Of ExcelToolboxForm13)().Last()
     End Function
 
@@ -48,13 +52,31 @@ Public Class Part6Tests
     End Sub
 
     <Fact>
-    Public Sub AboutShowsTheRegisterCaptionAndTheFirstOptionWithNoFolderKept()
+    Public Sub TheAboutButtonShowsTheRegisterCaptionAndTheFirstOptionWithNoFolderKept()
         ExcelTools.ExcelHelper.SourceFolder = ""
-        Dim about As New About()
-        about.Show()
+        Click("GeneralButton")
+        Dim about = Application.OpenForms.OfType(Of About)().Last()
         Assert.Equal(CStr(ExcelTools.ExcelHelper.GetResourceString(502150)), about.ZCHE.Text)
         Assert.True(about.RadioButton1.Checked)
         Assert.False(about.Label6.Visible)
         about.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheExportPicturesWindowReopensOnTheLastTabAndOffersSubfoldersOnlyForAFolder()
+        Click("Button47")
+        Dim export = Application.OpenForms.OfType(Of ToolboxForm5)().Last()
+        export.TabControl1.SelectedIndex = 2
+        export.RadioFold.Checked = True
+        Assert.True(export.Czml.Enabled)
+        export.Radiofiles.Checked = True
+        export.RadioFold.Checked = False
+        Assert.False(export.Czml.Enabled)
+        export.Close()
+        Click("Button47")
+        Dim again = Application.OpenForms.OfType(Of ToolboxForm5)().Last()
+        Assert.NotSame(export, again)
+        Assert.Equal(2, again.TabControl1.SelectedIndex)
+        again.Close()
     End Sub
 End Class
