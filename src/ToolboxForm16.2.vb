@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 
 Partial Public Class ToolboxForm16
     Inherits Form
@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm16
     Friend WithEvents LinkLabel10 As LinkLabel
     Public WithEvents Label51 As Label
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.Load
         Try
             ' Parenting the form to the host keeps it tied to that window.
             Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
@@ -24,23 +24,23 @@ Partial Public Class ToolboxForm16
             End If
             Me.ImeMode = ImeMode.Off
         Catch ex As Exception
-            ClearPendingState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
-    Private Sub ShowMainMenu(sender As Object, e As EventArgs)
+    Private Sub ShowMainMenu(sender As Object, e As EventArgs) Handles Command12.Click
         Me.Close()
     End Sub
 
-    Private Sub OpenHelpDocument(sender As Object, e As EventArgs)
+    Private Sub OpenHelpDocument(sender As Object, e As EventArgs) Handles LinkLabel52.Click
         Shell("", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub OpenReadmeFile(sender As Object, e As EventArgs)
+    Private Sub OpenReadmeFile(sender As Object, e As EventArgs) Handles LinkLabel62.Click
         Shell("", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub InstallVbaModule(sender As Object, e As EventArgs)
+    Private Sub InstallVbaModule(sender As Object, e As EventArgs) Handles Command22.Click
         Dim g As String
         Dim m As Object, n As Object
         Dim r As Integer
@@ -86,7 +86,7 @@ Partial Public Class ToolboxForm16
             End Try
             ' This applies only when Excel was started by this method.
             If Not excelRunning Then
-                SetUiEnabled(False)
+                ExcelTools.ExcelHelper.SetUiEnabled(False)
             End If
             Me.Close()
             MsgBox("", MsgBoxStyle.Information, "")
@@ -97,41 +97,35 @@ Partial Public Class ToolboxForm16
                 If Err.Number = 91 Then
                     MsgBox("", MsgBoxStyle.Critical, "")
                 Else
-                    ClearPendingState()
+                    ExcelTools.ExcelHelper.MsgErr()
                 End If
             End If
         End Try
     End Sub
 
-    Private Sub OpenGuideFile(sender As Object, e As EventArgs)
+    Private Sub OpenGuideFile(sender As Object, e As EventArgs) Handles LinkLabel82.Click
         Shell("", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub OpenWebsite(sender As Object, e As EventArgs)
+    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles LinkLabel92.Click
         Shell("", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub ShowAboutForm(sender As Object, e As EventArgs)
-        ApplyUiState(Me)
+    Private Sub ShowAboutForm(sender As Object, e As EventArgs) Handles Button16.Click
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OpenSupportLink(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OpenSupportLink(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel22.LinkClicked
         Shell("", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub OpenDetailForm(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OpenDetailForm(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel12.LinkClicked
         Dim frm As New ComparisonToolForm()
         frm.Text = ""
         frm.Show()
     End Sub
 
-    Private Sub OpenRegExTestForm(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        Dim frm As New RegExTest()
-        frm.Text = ""
-        frm.Show()
-    End Sub
-
-    Private Sub ShowDonationInfo(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub ShowDonationInfo(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel42.LinkClicked
         MsgBox("", MsgBoxStyle.Information, "")
     End Sub
 End Class

@@ -1,4 +1,4 @@
-' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
+﻿' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
 <Collection("AddIn")>
 Public Class Part7Tests
     Private ReadOnly _fixture As AddInFixture
@@ -41,6 +41,24 @@ Public Class Part7Tests
             Assert.False(form.multiLineCheckBox.Enabled)
         Finally
             form.Close()
+        End Try
+    End Sub
+    ''' <summary>Raises a link's LinkClicked as a click on it does.</summary>
+    Private Shared Sub ClickLink(link As Windows.Forms.LinkLabel)
+        If link.Links.Count = 0 Then link.Links.Add(0, 0)
+        GetType(Windows.Forms.LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New Windows.Forms.LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    <Fact>
+    Public Sub FunctionListOpensTheLookupTableForm()
+        Dim form As New EXCEL必备工具箱.ToolboxForm16()
+        Try
+            ClickLink(form.LinkLabel12)
+            Dim opened = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ComparisonToolForm)().ToList()
+            Assert.Single(opened)
+            opened(0).Close()
+        Finally
+            form.Dispose()
         End Try
     End Sub
 End Class

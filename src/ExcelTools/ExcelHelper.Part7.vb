@@ -1,4 +1,4 @@
-Namespace Global.ExcelTools
+﻿Namespace Global.ExcelTools
 Partial Module ExcelHelper
 
     ''' <summary>The window a tool form is shown over: Excel's main window when it is a form of
@@ -16,6 +16,26 @@ Partial Module ExcelHelper
         Else
             MsgBox(page, MsgBoxStyle.Information, msgTitle)
         End If
+    End Sub
+    ''' <summary>Whether the file a tool needs stands at the path.</summary>
+    Public Function CheckFile(ByVal path As String) As Boolean
+        Return IO.File.Exists(path)
+    End Function
+
+    ''' <summary>Whether an Excel application is at hand.</summary>
+    Public Function CheckExcelApp() As Boolean
+        Return ExcelApp IsNot Nothing
+    End Function
+
+    ''' <summary>Starts an Excel application when none is at hand, shown or not.</summary>
+    Public Sub StartExcelApp(ByVal visible As Boolean)
+        If ExcelApp Is Nothing Then ExcelApp = CreateObject("Excel.Application")
+        ExcelApp.Visible = visible
+    End Sub
+
+    ''' <summary>Shows or hides the Excel application to the user.</summary>
+    Public Sub SetUiEnabled(ByVal enabled As Boolean)
+        ExcelApp.Visible = enabled
     End Sub
 End Module
 End Namespace
