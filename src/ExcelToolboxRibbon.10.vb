@@ -18,7 +18,7 @@ Partial Public Class ExcelToolboxRibbon
 
         ' A negative feature state opens ContentForm instead of the command. Every handler below
         ' follows the same rule.
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim sel_text As String = ""
 
@@ -97,81 +97,81 @@ Partial Public Class ExcelToolboxRibbon
         Else
             ' Tag takes a property of the clicked ribbon control, read by name, so the form can
             ' tell which button opened it.
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowDetailForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New NoteForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowTitledForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 提取两表共同行.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New CaptionForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Text = StringLookup.GetString(234358)
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowCaptionForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New CaptionForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Text = StringLookup.GetString(234376)
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowVisibleForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 按共同列合并两表.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New CaptionForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Text = StringLookup.GetString(234394)
             dx.PictureBox1.Visible = True
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New OptionsForm
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowReportOrMessage(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 隔行列求和.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New ReportForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         Else
-            Dim dx As New ContentForm
+            Dim dx As New MessageDialog
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowBrowseForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' These forms need an open workbook. With none, only the message is shown.
             If Globals.ExcelApplication.Workbooks.Count <> 0 Then
                 Dim dx As New BrowseForm
@@ -181,13 +181,13 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
             End If
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowWorkbookPanel(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles ButtonNine.Click
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             If Globals.ExcelApplication.Workbooks.Count <> 0 Then
                 Dim dx As New WorkbookForm
                 dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
@@ -196,14 +196,14 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(245714), MsgBoxStyle.Critical, StringLookup.GetString(1158))
             End If
         Else
-            Dim dx As New ContentForm
+            Dim dx As New MessageDialog
             dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
             dx.Show()
         End If
     End Sub
 
     Private Sub ShowSettingsDialog(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
-        If Globals.GetFeatureState(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' An empty registration code shows ZCTIP as a modal dialog instead of AboutForm.
             If Globals.RegistrationCode <> "" Then
                 Dim dx As New AboutForm
@@ -214,7 +214,7 @@ Partial Public Class ExcelToolboxRibbon
                 dlg.ShowDialog()
             End If
         Else
-            Dim dx As New ContentForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
             dx.Show()
         End If
     End Sub

@@ -12,10 +12,10 @@ Partial Public Class ExcelToolboxRibbon
         ' the notice window instead of converting.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                Dim xlapp As Excel.Application = AddInHelper.ExcelApp
+                Dim xlapp As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
                 ' With no workbook open, ActiveSheet and Selection have nothing to work on, so
                 ' leave before touching them.
-                If AddInHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
                 Dim obj As Excel.Worksheet = xlapp.ActiveSheet
                 ' The selection can be a chart or shape; only a Range can be walked cell by
                 ' cell below.
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxRibbon
                 Dim RA As Integer = MsgBox("Yes---批量转换全局文字型数字；" + vbCrLf + vbCrLf + "NO---批量转换提取范围内文字型数字！", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "注意")
                 If RA = 2 Then Exit Sub
                 ' Screen updates are turned off so each cell write does not redraw the sheet.
-                AddInHelper.ExcelApp.ScreenUpdating = False
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 RangeTools.PrepareRange(Tr, 0)
                 Dim cell As Excel.Range, V
                 For Each cell In Tr
@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxRibbon
                                 ' Clean strips non-printing characters and Trim strips outer
                                 ' spaces. Without them, text such as " 12" copied from other
                                 ' sources would fail IsNumeric.
-                                V = AddInHelper.ExcelApp.WorksheetFunction.Clean(V)
+                                V = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(V)
                                 V = Trim(V)
                                 If IsNumeric(V) Then
                                     V = Replace(V, "'", "")
@@ -68,13 +68,13 @@ Partial Public Class ExcelToolboxRibbon
                     End If
                 Next cell
                 xlapp = Nothing
-                AddInHelper.ExcelApp.ScreenUpdating = True
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 YS("文字型数字已转换。")
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
             End Try
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             ' The button's Tag goes to the notice window so it knows which button was pressed.
             RA.Tag = b.Tag
             RA.Show()
@@ -85,7 +85,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.ShowContent()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.AddContent()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -105,7 +105,7 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHelper.QuickAction()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -117,7 +117,7 @@ Partial Public Class ExcelToolboxRibbon
             RAr.Tag = b.Tag
             RAr.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -129,7 +129,7 @@ Partial Public Class ExcelToolboxRibbon
             O.Tag = b.Tag
             O.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolboxRibbon
             P.Tag = b.Tag
             P.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -160,7 +160,7 @@ Partial Public Class ExcelToolboxRibbon
             Har.Tag = b.Tag
             Har.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -172,7 +172,7 @@ Partial Public Class ExcelToolboxRibbon
             xlxlx.Tag = b.Tag
             xlxlx.Show()
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -182,15 +182,15 @@ Partial Public Class ExcelToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' Without a registration code, the modal ZCTIP prompt is shown instead, and the
             ' format window does not open.
-            If AddInHelper.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim NOPD As New ZCTIP : NOPD.ShowDialog()
-            ElseIf AddInHelper.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim NOPD As FormatForm = New FormatForm
                 NOPD.Tag = b.Tag
                 NOPD.Show()
             End If
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -198,15 +198,15 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowHelp(ByVal b As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AddInHelper.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim O As New ZCTIP : O.ShowDialog()
-            ElseIf AddInHelper.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim O As New HelpForm
                 O.Tag = b.Tag
                 O.Show()
             End If
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If
@@ -214,15 +214,15 @@ Partial Public Class ExcelToolboxRibbon
 
     Private Sub ShowAbout(ByVal b As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            If AddInHelper.RegistrationCode = "" Then
+            If ExcelTools.ExcelHelper.RegistrationCode = "" Then
                 Dim O As New ZCTIP : O.ShowDialog()
-            ElseIf AddInHelper.RegistrationCode <> "" Then
+            ElseIf ExcelTools.ExcelHelper.RegistrationCode <> "" Then
                 Dim VBAMan As New AboutForm
                 VBAMan.Tag = b.Tag
                 VBAMan.Show()
             End If
         Else
-            Dim RA As ActionForm = New ActionForm
+            Dim RA As MessageDialog = New MessageDialog
             RA.Tag = b.Tag
             RA.Show()
         End If

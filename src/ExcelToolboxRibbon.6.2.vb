@@ -8,14 +8,14 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub UnmergeAndFill(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Commands in this class go on only when GetAccessLevel(17) is zero or more. Otherwise
         ' ItemForm opens, carrying the clicked control's Tag.
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
                 Dim Rng As Excel.Range
                 Dim OtherAddress As String
                 Dim OtherRange() As String
                 Dim OtherCode As String
                 Dim xldefaultformat As String = ""
-                Dim xlApp As Excel.Application = ActionHelper.ExA
+                Dim xlApp As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
                 With xlApp
                     Dim mysheet As Excel.Worksheet
                     mysheet = CType(.ActiveSheet, Excel.Worksheet)
@@ -85,48 +85,48 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, Msgex)
             End Try
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
     End Sub
     Private Sub OpenDataForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xx As New HelpForm()
             xx.Tag = sender.Tag
             xx.Show()
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If
     End Sub
     Private Sub ShowOptionsAndData(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim a As New OptionsForm2()
             a.Tag = sender.Tag
             a.Text = ""
             a.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
     End Sub
     Private Sub ShowSelectedOptions(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim a As New OptionsForm2()
             a.Tag = sender.Tag
             a.Text = ""
             a.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
     End Sub
     Private Sub OpenTitledOptions(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xx As New OptionsForm2()
             xx.Tag = sender.Tag
             xx.Text = ""
@@ -134,7 +134,7 @@ Partial Public Class ExcelToolboxRibbon
             xx.Frame2.Visible = True
             xx.Show()
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If
@@ -142,31 +142,31 @@ Partial Public Class ExcelToolboxRibbon
 #End Region
 #Region "关联引用功能区"
     Private Sub OpenReportForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New ReportForm()
             aa.Tag = sender.Tag
             aa.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
     End Sub
     Private Sub OpenPreviewForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim aa As New PreviewForm2
             aa.Tag = sender.Tag
             aa.Show()
         Else
-            Dim xx As New ItemForm()
+            Dim xx As New MessageDialog()
             xx.Tag = sender.Tag
             xx.Show()
         End If
     End Sub
     Private Sub CheckWorkbookAndSelect(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles MergeButton2.Click
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ' SelectionForm opens only when at least one workbook is open.
-            If ActionHelper.ExA.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 Dim xx As New SelectionForm()
                 xx.Tag = sender.Tag
                 xx.Show()
@@ -175,15 +175,15 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox("未打开任何工作表!", MsgBoxStyle.Critical, Msgex)
             End If
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If
     End Sub
     Private Sub OpenAboutOrHelp(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SplitButton.Click
-        If ActionHelper.GetAccessLevel(17) >= 0 Then
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim xx As AboutForm
-            If ActionHelper.ExA.Workbooks.Count <> 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 xx = New AboutForm()
                 xx.Tag = sender.Tag
                 xx.Show()
@@ -191,7 +191,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox("未打开任何工作表!", MsgBoxStyle.Critical, Msgex)
             End If
         Else
-            Dim aa As New ItemForm()
+            Dim aa As New MessageDialog()
             aa.Tag = sender.Tag
             aa.Show()
         End If

@@ -12,7 +12,7 @@ Partial Public Class ExcelToolsRibbon
             Dim aboutForm As New About
             aboutForm.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -20,18 +20,18 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub ApplyTagAndShowDialog(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
             Exit Sub
         End If
         ' An empty registration code shows a modal tip and the report is not opened.
-        If ExcelHost.RegistrationCode = "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode = "" Then
             Dim tip As New ZCTIP
             tip.ShowDialog()
             Exit Sub
         End If
-        If ExcelHost.RegistrationCode <> "" Then
+        If ExcelTools.ExcelHelper.RegistrationCode <> "" Then
             Dim report As New ReportForm
             report.Show()
         End If
@@ -44,7 +44,7 @@ Partial Public Class ExcelToolsRibbon
         Dim excelApp As Excel.Application
         Dim allCells As Excel.Range
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            panel = New TagForm
+            panel = New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
             Exit Sub
@@ -52,12 +52,12 @@ Partial Public Class ExcelToolsRibbon
         Try
             ' With no workbook open there is no ActiveSheet to work on, so the method stops before
             ' touching it.
-            If ExcelHost.ExcelApplication.Workbooks.Count = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                 MsgBox(StringLookup.GetString(18056), MsgBoxStyle.Critical, StringLookup.GetString(18102))
                 Exit Sub
             End If
             sheetAdded = False
-            excelApp = ExcelHost.ExcelApplication
+            excelApp = ExcelTools.ExcelHelper.ExcelApp
             ' Screen updating stays off while whole-sheet formatting runs and is turned back on
             ' before the window is split.
             excelApp.ScreenUpdating = False
@@ -93,7 +93,7 @@ Partial Public Class ExcelToolsRibbon
             excelApp.ScreenUpdating = True
             ' The split rows and column must be set before FreezePanes so the freeze lands at row
             ' 4 or 2 and after column 1.
-            If ExcelHost.ShowTitleRows Then
+            If ExcelTools.ExcelHelper.UseTitleRows Then
                 excelApp.ActiveWindow.SplitRow = 4
             Else
                 excelApp.ActiveWindow.SplitRow = 2
@@ -101,10 +101,10 @@ Partial Public Class ExcelToolsRibbon
             excelApp.ActiveWindow.SplitColumn = 1
             excelApp.ActiveWindow.FreezePanes = True
             ' Scrolling happens after the freeze, so it only moves the area below the frozen rows.
-            If ExcelHost.ShowTitleRows Then
-                ExcelHost.ExcelApplication.ActiveWindow.ScrollRow = 2
+            If ExcelTools.ExcelHelper.UseTitleRows Then
+                ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.ScrollRow = 2
             End If
-            CallByName(ExcelHost.ExcelApplication.Cells(3, 1), StringLookup.GetString(18360), CallType.Method)
+            CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(3, 1), StringLookup.GetString(18360), CallType.Method)
             ' sheetAdded tells the setup step whether a new sheet was inserted or the active one
             ' reused.
             RangeHelper.RangeHelper.ApplySheetSetup(CStr(CallByName(excelApp.ActiveSheet, StringLookup.GetString(18376), CallType.Get)), sheetAdded)
@@ -120,7 +120,7 @@ Partial Public Class ExcelToolsRibbon
             Dim settings As New SettingsForm
             settings.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -131,7 +131,7 @@ Partial Public Class ExcelToolsRibbon
             Dim help As New HelpForm2
             help.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -142,7 +142,7 @@ Partial Public Class ExcelToolsRibbon
             Dim export As New ExportForm
             export.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -153,7 +153,7 @@ Partial Public Class ExcelToolsRibbon
             Dim search As New SearchForm
             search.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -164,7 +164,7 @@ Partial Public Class ExcelToolsRibbon
             Dim format As New FormatForm2
             format.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -175,7 +175,7 @@ Partial Public Class ExcelToolsRibbon
             Dim sort As New SortForm2
             sort.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If
@@ -186,7 +186,7 @@ Partial Public Class ExcelToolsRibbon
             Dim columns As New ColumnForm
             columns.Show()
         Else
-            Dim panel As New TagForm
+            Dim panel As New MessageDialog
             panel.Tag = CallByName(sender, StringLookup.GetString(17908), CallType.Get)
             panel.Show()
         End If

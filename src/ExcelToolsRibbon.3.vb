@@ -5,7 +5,7 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub FillMergedCellValues(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim GQZ As New TagForm
+            Dim GQZ As New MessageDialog
             GQZ.Tag = e.Tag
             GQZ.Show()
             Exit Sub
@@ -13,7 +13,7 @@ Partial Public Class ExcelToolsRibbon
 
         Try
             Dim App As Excel.Application, SH As Excel.Worksheet
-            App = ExcelHost.Application
+            App = ExcelTools.ExcelHelper.ExcelApp
             SH = App.ActiveSheet
             If TypeName(App.Selection) <> StringLookup.GetString(18404) Then Exit Sub
             Dim Rng As Excel.Range = App.Intersect(App.Selection, SH.UsedRange)
@@ -67,14 +67,14 @@ Partial Public Class ExcelToolsRibbon
 
     Private Sub MergeGroupedRows(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim GQZ As New TagForm
+            Dim GQZ As New MessageDialog
             GQZ.Tag = e.Tag
             GQZ.Show()
             Exit Sub
         End If
 
         Try
-            Dim App As Excel.Application = ExcelHost.Application
+            Dim App As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             Dim SH As Excel.Worksheet = App.ActiveSheet
             Dim i As Integer, rng As Excel.Range, str As String, k() As Int32, TrueFj As Integer, t As Integer, brj As Integer, h As Integer, res As MsgBoxResult
 

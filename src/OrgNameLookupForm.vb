@@ -16,7 +16,7 @@ Public Class OrgNameLookupForm
     End Sub
 
     Private Sub OrgNameLookupForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     Private Sub OrgNameLookupForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -278,7 +278,7 @@ Public Class OrgNameLookupForm
             Me.ProgressBar1.Value = 0
             Me.ProgressBar1.Maximum = ActiveRange.Cells.Count
 
-            ExcelHelper.DebugLogSink.RecordRange(ActiveRange, 0)
+            ExcelHelper.DebugLogSink.BackupRange(ActiveRange, 0)
 
             写入值 = ""
 

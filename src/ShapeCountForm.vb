@@ -6,7 +6,7 @@ Public Class ShapeCountForm
     End Sub
 
     Private Sub T2P_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ExcelTools.ExcelHelper.OpenHelp(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub CD_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
@@ -17,7 +17,7 @@ Public Class ShapeCountForm
         ' Key code 17 is Ctrl; a negative GetKeyState means it is held down, so a Ctrl+click opens
         ' StatusReporter with this button's text instead of counting.
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim frm As New StatusReporter
+            Dim frm As New MessageDialog
             frm.Tag = eventSender.Text
             frm.Show()
             Exit Sub

@@ -11,7 +11,7 @@ Partial Public Class ToolboxRibbon
             f.Show()
 
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -20,7 +20,7 @@ Partial Public Class ToolboxRibbon
     Private Sub RoundSelectedCells(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                If AddInHost.AddInState.ExcelApp.Workbooks.Count = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
                     MsgBox("没有打开工作簿，不需要启用该功能。", MsgBoxStyle.Critical, "乾颐堂提示您！")
                     Exit Sub
                 End If
@@ -28,7 +28,7 @@ Partial Public Class ToolboxRibbon
                 Dim rng As Range
                 Dim n As String
                 Dim d As Integer '设置保留小数
-                With AddInHost.AddInState.ExcelApp
+                With ExcelTools.ExcelHelper.ExcelApp
 
                     If TypeName(.Selection) <> "Range" Then MsgBox("请选择需修改通用数字格式的单元区域。", MsgBoxStyle.Critical, "乾颐堂提示您！") : Exit Sub
                     ' This keeps only the part of the selection that lies on the active sheet.
@@ -81,7 +81,7 @@ Partial Public Class ToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, "乾颐堂提示您！")
             End Try
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -92,7 +92,7 @@ Partial Public Class ToolboxRibbon
             Dim o As New ResultForm
             o.Show()
         Else
-            Dim o As New ProgressForm
+            Dim o As New MessageDialog
             o.Tag = sender.tag
             o.Show()
         End If
@@ -101,7 +101,7 @@ Partial Public Class ToolboxRibbon
     Private Sub ProcessSelectedCells(ByVal sender As Object, ByVal e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Try
-                With AddInHost.AddInState.ExcelApp '定义引用以简化书写。
+                With ExcelTools.ExcelHelper.ExcelApp '定义引用以简化书写。
                     If TypeName(.Selection) <> "Range" Then
                         Exit Sub '选定非单元区域，退出过程
                     End If
@@ -144,7 +144,7 @@ Partial Public Class ToolboxRibbon
                 MsgBox(ex.Message, MsgBoxStyle.Information, "乾颐堂提示您！")
             End Try
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -154,7 +154,7 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             ShowFeature()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -164,7 +164,7 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHost.AddInState.ResetFeature()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
@@ -174,7 +174,7 @@ Partial Public Class ToolboxRibbon
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             AddInHost.AddInState.ClearFeature()
         Else
-            Dim f As New ProgressForm
+            Dim f As New MessageDialog
             f.Tag = sender.tag
             f.Show()
         End If
