@@ -1,11 +1,11 @@
-Imports System.IO
+﻿Imports System.IO
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Core
 Partial Public Class ToolboxForm23
     Inherits System.Windows.Forms.Form
 
     Private Sub ExportSheets(ByVal sender As System.Object, _
-ByVal e As System.EventArgs)
+ByVal e As System.EventArgs) Handles BT_edit.Click
         Dim ListDir() As String
         Dim index As Integer
         Dim PathName As String

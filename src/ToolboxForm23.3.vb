@@ -12,7 +12,7 @@ Partial Public Class ToolboxForm23
     End Sub
 
     Friend Shared Sub RunSharedInitializer()
-        ExcelTools.ExcelHelper.Initialize()
+        ExcelTools.ExcelHelper.MsgErr()
     End Sub
 
 End Class

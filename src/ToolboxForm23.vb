@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 
 Partial Public Class ToolboxForm23
     Inherits System.Windows.Forms.Form
@@ -43,7 +43,7 @@ Partial Public Class ToolboxForm23
     ''' </summary>
     Dim _fileList() As String
     Private _isClosing As Boolean
-    Private Overloads Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Overloads Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _isClosing = True
     End Sub
     ''' <summary>
@@ -95,13 +95,13 @@ Partial Public Class ToolboxForm23
         Loop
         ListFilesRecursive = _fileList
     End Function
-    Private Sub OnAboutClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAboutClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
         ExcelTools.ExcelHelper.ShowAbout(Me)
     End Sub
     Private Sub OnExitClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_exit.Click
         Me.Close()
     End Sub
     Private Sub OnHelpClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_help.Click
-        sysup(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 End Class

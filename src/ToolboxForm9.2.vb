@@ -1,4 +1,4 @@
-Partial Public Class ToolboxForm9
+﻿Partial Public Class ToolboxForm9
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Button1 As System.Windows.Forms.Button
@@ -26,7 +26,7 @@ Partial Public Class ToolboxForm9
     ''' </summary>
     Dim ISClose As Boolean
 
-    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ISClose = True
     End Sub
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 
@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm9
 
     Private 执行中 As Boolean
 
-    Private Sub ResizeSelectedImages(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResizeSelectedImages(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             Call 同时支持按文件夹或所选文件获取所有图片全名函数(RadioFold.Checked, Czml.Checked, True, "", ResourceLoader.StringResources.GetString(37454), ResourceLoader.StringResources.GetString(37476))
 
@@ -43,7 +43,7 @@ Partial Public Class ToolboxForm9
                 ' changed.
                 Application.DoEvents()
 
-                If 执行中 Then
+                If ISClose Then
                     ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True

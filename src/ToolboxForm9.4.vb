@@ -1,4 +1,4 @@
-Imports System.Drawing.Imaging
+﻿Imports System.Drawing.Imaging
 Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class ToolboxForm9
@@ -8,9 +8,9 @@ Partial Public Class ToolboxForm9
     ''' Lists every selected image as one row on a new worksheet: path parts, file dates, pixel
     ''' size, resolution, GPS position, camera make and model, and the date taken.
     ''' </summary>
-    Private Sub ExportImageInfoToExcel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportImageInfoToExcel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Try
-            同时支持按文件夹或所选文件获取所有图片全名函数(GetRadioFold(Me).Checked, Czml.Checked, True, "", LookupString(37454), LookupString(37476))
+            同时支持按文件夹或所选文件获取所有图片全名函数(RadioFold.Checked, Czml.Checked, True, "", LookupString(37454), LookupString(37476))
             ' State does not always hold an array. When its type name matches this string and
             ' it equals False, the form closes and nothing is written.
             If TypeName(ExcelTools.ExcelHelper.State) = CStr(LookupString(34912)) Then
@@ -22,7 +22,7 @@ Partial Public Class ToolboxForm9
             ' File paths sit at indexes 1 to UBound and index 0 is never read, so an upper
             ' bound of 0 means there are no files to list.
             If ExcelTools.ExcelHelper.State Is Nothing OrElse UBound(ExcelTools.ExcelHelper.State) = 0 Then
-                If Not GetRadiofiles(Me).Checked Then
+                If Not Radiofiles.Checked Then
                     MsgBox(LookupString(34930), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
                 Me.Close()
@@ -46,7 +46,7 @@ Partial Public Class ToolboxForm9
             Dim seconds As Double = 0
 
             ToggleProgressView(True)
-            GetProgressBar1(Me).Value = 0
+            ProgressBar1.Value = 0
             ' Value starts at 0 and rises by one per file, so it reaches Maximum exactly on
             ' the last file.
             ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State)
@@ -93,7 +93,7 @@ Partial Public Class ToolboxForm9
                 ' DoEvents lets a click on the stop control run, so CancelRequested can change
                 ' between files. Rows written before a stop stay on the sheet.
                 Application.DoEvents()
-                If CancelRequested Then
+                If ISClose Then
                     ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True

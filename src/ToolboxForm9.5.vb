@@ -1,4 +1,4 @@
-Imports System.Drawing.Imaging
+﻿Imports System.Drawing.Imaging
 Imports EXCEL必备工具箱.ToolboxForm9
 Imports EXCEL必备工具箱.My
 Imports Microsoft.Office.Interop
@@ -47,11 +47,11 @@ Partial Public Class ToolboxForm9
 #End Region
 
 
-    Private Sub OnFoldRadioClick(sender As Object, e As EventArgs)
+    Private Sub OnFoldRadioClick(sender As Object, e As EventArgs) Handles RadioFold.CheckedChanged
         Czml.Enabled = RadioFold.Checked
     End Sub
 
-    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Try
             Dim f As New ToolboxForm23
             f.Text = ""

@@ -1,4 +1,4 @@
-Imports System.Drawing.Imaging
+﻿Imports System.Drawing.Imaging
 Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class ToolboxForm9
@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm9
     Private stopRequested As Boolean
 
     '把表格中的坐标写入照片
-    Private Sub WritePhotoCoordinates(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WritePhotoCoordinates(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim sheet As Excel.Worksheet
         Dim targetSheet As Excel.Worksheet
         Dim lastRow As Integer
@@ -73,7 +73,7 @@ Partial Public Class ToolboxForm9
                 Me.ProgressBar1.Value += 1
                 ' This lets the stop button's click run between rows.
                 Application.DoEvents()
-                If stopRequested Then
+                If ISClose Then
                     ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True

@@ -1,33 +1,9 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+﻿<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class ToolboxForm9
     Inherits System.Windows.Forms.Form
 
     'Windows 窗体设计器所必需的
     Private _components As System.ComponentModel.IContainer
-
-    ''' <summary>
-    ''' WithEvents attaches and detaches Handles methods automatically whenever these fields are
-    ''' reassigned.
-    ''' </summary>
-    Friend WithEvents _button1Control As System.Windows.Forms.Button
-    Friend WithEvents _button2Control As System.Windows.Forms.Button
-    Friend WithEvents _button3Control As System.Windows.Forms.Button
-    Friend WithEvents _exportProgress As System.Windows.Forms.ProgressBar
-    Friend WithEvents _groupBox1Control As System.Windows.Forms.GroupBox
-    Friend WithEvents _foldRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents _label17Control As System.Windows.Forms.Label
-    Friend WithEvents _czmlCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents _filesRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents _button4Control As System.Windows.Forms.Button
-    Friend WithEvents _button5Control As System.Windows.Forms.Button
-    Friend WithEvents _firstLabel As System.Windows.Forms.Label
-    Friend WithEvents _optionsPanel As System.Windows.Forms.Panel
-    Friend WithEvents _label2Control As System.Windows.Forms.Label
-    Friend WithEvents _label3Control As System.Windows.Forms.Label
-    Friend WithEvents _helpLink As System.Windows.Forms.LinkLabel
-    Friend WithEvents _fourthLabel As System.Windows.Forms.Label
-    Friend WithEvents _fifthLabel As System.Windows.Forms.Label
-    Friend WithEvents _label6Control As System.Windows.Forms.Label
 
     Private DQTPSXB As Boolean = False
     ''' <summary>

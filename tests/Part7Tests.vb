@@ -61,4 +61,32 @@ Public Class Part7Tests
             form.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub PictureFormLinkOpensTheWorkbookListForm()
+        Dim form As New EXCEL必备工具箱.ToolboxForm9()
+        Try
+            ClickLink(form.LinkLabel1)
+            Dim opened = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ToolboxForm23)().ToList()
+            Assert.Single(opened)
+            Assert.NotNull(opened(0).BT_edit)
+            opened(0).Close()
+        Finally
+            form.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PictureDateIsReadFromTheExifBytesAndABadOneGivesNothing()
+        Dim item = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Drawing.Imaging.PropertyItem)), Drawing.Imaging.PropertyItem)
+        item.Value = Text.Encoding.ASCII.GetBytes("2021:07:15 14:03:09" & vbNullChar)
+        item.Len = item.Value.Length
+        Dim form As New EXCEL必备工具箱.ToolboxForm9()
+        Try
+            Assert.Equal(New DateTime(2021, 7, 15, 14, 3, 9), form.GetImgDate(item))
+            item.Value = Text.Encoding.ASCII.GetBytes("2021:13:45 14:03:09" & vbNullChar)
+            Assert.Equal(Nothing, form.GetImgDate(item))
+        Finally
+            form.Dispose()
+        End Try
+    End Sub
 End Class

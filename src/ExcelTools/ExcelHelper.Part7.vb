@@ -37,5 +37,11 @@ Partial Module ExcelHelper
     Public Sub SetUiEnabled(ByVal enabled As Boolean)
         ExcelApp.Visible = enabled
     End Sub
+    ''' <summary>Shows the add-in's About window over a tool form.</summary>
+    Public Sub ShowAbout(ByVal form As Form)
+        Using about As New Global.EXCEL必备工具箱.About()
+            about.ShowDialog(form)
+        End Using
+    End Sub
 End Module
 End Namespace
