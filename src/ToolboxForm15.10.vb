@@ -1,4 +1,4 @@
-Imports Microsoft.Office.Interop.Excel
+﻿Imports Microsoft.Office.Interop.Excel
 
 Partial Public Class ToolboxForm15
     Inherits System.Windows.Forms.Form
@@ -34,7 +34,7 @@ Partial Public Class ToolboxForm15
 
             Dim wrapText As Boolean
             wrapText = HG_WrapText.Checked
-            hbFirst = GetHgHbFirst(Me).Checked
+            hbFirst = HG_HBfirst.Checked
 
             sheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Worksheet)
 
@@ -43,7 +43,7 @@ Partial Public Class ToolboxForm15
                 Exit Sub
             End If
 
-            If GetSheetProtectContents(sheet) Then
+            If sheet.ProtectContents Then
                 MsgBox(BoxInt(521912), MsgBoxStyle.Information, BoxInt(3290))
                 Exit Sub
             End If
@@ -141,7 +141,7 @@ Partial Public Class ToolboxForm15
 
                                         ' Unmerging leaves the content in a single row, where
                                         ' AutoFit can measure it.
-                                        UnmergeRange(mergeArea)
+                                        mergeArea.UnMerge()
 
                                         firstRow = CType(mergeArea.Rows(1), Range)
                                         firstRow.HorizontalAlignment = XlHAlign.xlHAlignCenterAcrossSelection
@@ -250,7 +250,7 @@ Partial Public Class ToolboxForm15
 
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.Write(CStr(BoxInt(521996)))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(BoxInt(521996)))
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             SetBusyState(False)
@@ -258,7 +258,7 @@ Partial Public Class ToolboxForm15
             ' Brings the form back to the front after the work in Excel.
             Me.Activate()
 
-            MsgBox(CStr(BoxInt(522028)) & GetListCount(mergedAddresses), MsgBoxStyle.Information, BoxInt(3290))
+            MsgBox(CStr(BoxInt(522028)) & mergedAddresses.Count, MsgBoxStyle.Information, BoxInt(3290))
 
         Catch ex As System.Exception
 

@@ -1,4 +1,4 @@
-Imports Microsoft.VisualBasic.ControlChars
+﻿Imports Microsoft.VisualBasic.ControlChars
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Core
 Imports System.Text
@@ -9,9 +9,9 @@ Imports System.Windows.Forms
 Partial Public Class ToolboxForm15
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnAboutLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnAboutLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Dim obj As New WorksheetToolForm()
-        FormOwnerSetter.Invoke(obj, ObjectAccessor.Invoke(GetLinkLabel2(Me), ObjectAccessor.Instance06), FormOwnerSetter.ValueOp)
+        FormOwnerSetter.Invoke(obj, ObjectAccessor.Invoke(LinkLabel2, ObjectAccessor.Instance06), FormOwnerSetter.ValueOp)
         ControlBinder.Invoke(obj, ControlBinder.Slot13)
     End Sub
 
@@ -19,7 +19,7 @@ Partial Public Class ToolboxForm15
     ''' Builds a practice workbook: fills a sample table, then sets the formula, borders, merged
     ''' header, fills and bold text.
     ''' </summary>
-    Private Sub OnTemplateLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnTemplateLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         Try
             ExcelTools.ExcelHelper.ExcelApp.Workbooks.Add()
             ' Read straight after Workbooks.Add, while the new workbook is still the active one,

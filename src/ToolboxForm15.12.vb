@@ -1,9 +1,9 @@
-Imports Microsoft.Office.Interop.Excel
+﻿Imports Microsoft.Office.Interop.Excel
 
 Partial Public Class ToolboxForm15
     Inherits System.Windows.Forms.Form
 
-    Private Sub HandleLinkLabelClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub HandleLinkLabelClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles XH_SL.LinkClicked
     End Sub
 
     '***合并单元格序号编号***
@@ -64,7 +64,7 @@ Partial Public Class ToolboxForm15
                 i += 1
             Loop
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ProcessString("[提示4]")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("[提示4]")
             MsgBox("[提示5]", vbInformation, "警告")
             myapp = Nothing
         Catch ex As Exception

@@ -1,9 +1,9 @@
-Imports Excel = Microsoft.Office.Interop.Excel
+﻿Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Class ToolboxForm15
     Inherits System.Windows.Forms.Form
 
-    Private Sub GenerateExcelReport(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub GenerateExcelReport(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles TC_HF.LinkClicked
 
         Try
             ' Style 36 is Yes/No buttons plus a question icon. Answering No returns before any

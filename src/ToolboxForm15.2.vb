@@ -1,4 +1,4 @@
-Imports Excel = Microsoft.Office.Interop.Excel
+﻿Imports Excel = Microsoft.Office.Interop.Excel
 Imports xt = ExcelTools.ExcelHelper
 
 Partial Public Class ToolboxForm15
@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm15
     Public WithEvents Option2 As RadioButton
     Public WithEvents Option1 As RadioButton
 
-    Private Sub LoadSelectionData(a As Object, b As EventArgs)
+    Private Sub LoadSelectionData(a As Object, b As EventArgs) Handles Me.Load
         Dim o As String()
         Try
             Me.Owner = xt.GetOwnerForm(Me)
@@ -45,7 +45,7 @@ Partial Public Class ToolboxForm15
             ' shows the generic error instead.
             _cachedValue = False
         Catch ex As Exception
-            xt.ShowErrorMessage()
+            xt.MsgErr()
         End Try
     End Sub
 
@@ -53,11 +53,11 @@ Partial Public Class ToolboxForm15
         Me.Close()
     End Sub
 
-    Private Sub EnableSelectedOption(a As Object, b As EventArgs)
+    Private Sub EnableSelectedOption(a As Object, b As EventArgs) Handles CG_N_each.ValueChanged
         Me.CG_Opt_Each.Checked = True
     End Sub
 
-    Private Sub UpdateOptionFrames(a As Object, b As EventArgs)
+    Private Sub UpdateOptionFrames(a As Object, b As EventArgs) Handles CG_Opt_LX.CheckedChanged, OptionMergeFill.CheckedChanged
         ' The sender is late-bound, so a sender without Checked fails at run time. Acting only
         ' when the sender is checked ignores events from the button being cleared.
         If a.Checked Then
@@ -69,7 +69,7 @@ Partial Public Class ToolboxForm15
         End If
     End Sub
 
-    Private Sub ToggleFrame1Visibility(a As Object, b As EventArgs)
+    Private Sub ToggleFrame1Visibility(a As Object, b As EventArgs) Handles CG_Opt_Each.CheckedChanged
         If a.Checked Then
             If Me.CG_Opt_Each.Checked Then
                 Me.Frame1.Visible = True
@@ -79,7 +79,7 @@ Partial Public Class ToolboxForm15
         End If
     End Sub
 
-    Private Sub RefreshOptionState(a As Object, b As EventArgs)
+    Private Sub RefreshOptionState(a As Object, b As EventArgs) Handles Option2.CheckedChanged
         If a.Checked Then
             ' Option1 and Option2 are kept opposite. Frame2 and Frame3 are shown only while
             ' Option2 is checked.
@@ -100,7 +100,7 @@ Partial Public Class ToolboxForm15
         End If
     End Sub
 
-    Private Sub ResetFrameVisibility(a As Object, b As EventArgs)
+    Private Sub ResetFrameVisibility(a As Object, b As EventArgs) Handles Option1.CheckedChanged
         If a.Checked Then
             Me.Frame1.Visible = True
             Me.Option2.Checked = Not Me.Option1.Checked
@@ -115,7 +115,7 @@ Partial Public Class ToolboxForm15
         End If
     End Sub
 
-    Private Sub UpdateCheckboxStates(a As Object, b As EventArgs)
+    Private Sub UpdateCheckboxStates(a As Object, b As EventArgs) Handles Check1.CheckedChanged
         ' Check1 alone decides whether these four controls can be used.
         If Me.Check1.Checked Then
             Me.Check2.Enabled = True
@@ -132,6 +132,6 @@ Partial Public Class ToolboxForm15
     End Sub
 
     Private Sub OpenMainWindow(a As Object, b As EventArgs)
-        xt.OpenHelp(Me)
+        xt.ShowHelp(Me)
     End Sub
 End Class

@@ -1,4 +1,4 @@
-Imports Excel = Microsoft.Office.Interop.Excel
+﻿Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class ToolboxForm15
     Inherits System.Windows.Forms.Form
@@ -8,7 +8,7 @@ Partial Public Class ToolboxForm15
     ''' formats the sheet, then hides the gridlines. Nothing is read from the sheet, so running
     ''' it twice just gives two identical new workbooks.
     ''' </summary>
-    Private Sub BuildReportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BuildReportClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TJ_XGSL.Click
         Try
             Dim appexcel As Excel.Application = ExcelTools.ExcelHelper.ExcelApp
             ' Workbooks.Add creates the workbook and makes it active. ActiveSheet comes back
@@ -226,7 +226,7 @@ Partial Public Class ToolboxForm15
             ' Any failure from any step above ends up here. Whatever was already written or
             ' formatted stays in the new workbook, and the steps after the failing one do not
             ' run.
-            ExecuteDefault()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

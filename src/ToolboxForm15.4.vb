@@ -1,4 +1,4 @@
-Imports Microsoft.Office.Interop
+﻿Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Excel
 Imports System.Management
 Imports ExcelTools
@@ -8,7 +8,7 @@ Partial Public Class ToolboxForm15
     Private _selectedRange As Range
     Friend WithEvents Label9 As System.Windows.Forms.Label
 
-    Private Sub OnApplyClick(sender As Object, e As EventArgs)
+    Private Sub OnApplyClick(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         Try
             ' The hint label is hidden on tab 4 and the tabs after it.
             If TabControl1.SelectedIndex >= 4 Then
@@ -32,14 +32,14 @@ Partial Public Class ToolboxForm15
                 End If
             End If
         Catch ee As Exception
-            ExecuteDefault()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     ''' <summary>
     ''' Each tab index from 0 to 8 runs one action. Any other index does nothing.
     ''' </summary>
-    Private Sub RunButton_Click(sender As Object, e As EventArgs)
+    Private Sub RunButton_Click(sender As Object, e As EventArgs) Handles Command1.Click
         If TabControl1.SelectedIndex = 0 Then
             MergeSelectedRanges()
         End If
@@ -59,7 +59,7 @@ Partial Public Class ToolboxForm15
             合并单元格填充值()
         End If
         If TabControl1.SelectedIndex = 6 Then
-            RunTabPage6()
+            汇编打印表格添加换页符_Click()
         End If
         If TabControl1.SelectedIndex = 7 Then
             AutoFitSelectedRows()
@@ -141,7 +141,7 @@ Partial Public Class ToolboxForm15
             ExcelHelper.ExcelApp.ScreenUpdating = True
             Return q
         Catch ee As Exception
-            ExecuteDefault()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Function
 

@@ -1,4 +1,4 @@
-Imports System.Security.Cryptography
+﻿Imports System.Security.Cryptography
 Imports Microsoft.Office.Interop.Excel
 Imports ExcelTools
 
@@ -117,7 +117,7 @@ Partial Public Class ToolboxForm15
         End Try
     End Sub
 
-    Private Sub OnFillModeChanged(sender As Object, e As EventArgs)
+    Private Sub OnFillModeChanged(sender As Object, e As EventArgs) Handles CG_Opt_ZX.CheckedChanged, CG_Opt_HX.CheckedChanged, CG_chk_FBHBNR.CheckedChanged
         ' A true _cachedValue suppresses relabeling. When it is unset, CBool gives False and
         ' relabeling runs.
         If CBool(_cachedValue) Then Exit Sub

@@ -1,4 +1,4 @@
-Imports Microsoft.Office.Interop.Excel
+﻿Imports Microsoft.Office.Interop.Excel
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.Runtime.InteropServices
 
@@ -18,7 +18,7 @@ Partial Public Class ToolboxForm15
         Dim S As Microsoft.Office.Interop.Excel.Worksheet
         Try
             Dim app As Microsoft.Office.Interop.Excel.Application = ExcelTools.ExcelHelper.ExcelApp
-            If TypeName(app.Selection) <> "Nothing" Then
+            If TypeName(app.Selection) <> "Range" Then
                 Exit Sub
             End If
             S = app.ActiveSheet
@@ -63,7 +63,7 @@ Partial Public Class ToolboxForm15
                 End If
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.Record(RNG, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(RNG, 0)
 
             If Option1.Checked Then
                 超级合并(RNG)
@@ -228,7 +228,7 @@ Partial Public Class ToolboxForm15
 
             app.DisplayAlerts = True
             app = Nothing
-            ProcessString("[功能名称]")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("[功能名称]")
             MsgBox("[完成提示]", MsgBoxStyle.Information, "[提示标题]")
 
         Catch ex As Exception

@@ -1,4 +1,4 @@
-Imports Microsoft.Office.Interop
+﻿Imports Microsoft.Office.Interop
 Imports ExcelTools
 
 Partial Public Class ToolboxForm15
@@ -8,7 +8,7 @@ Partial Public Class ToolboxForm15
     ''' Opens a new workbook and fills its active sheet with the approval form. On any exception
     ''' only ExcelHelper.RestoreAfterError runs.
     ''' </summary>
-    Private Sub HandleLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub HandleLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles TC_YY.LinkClicked
         Try
 
             ' Adding the workbook makes it active, so this must come before reading ActiveSheet

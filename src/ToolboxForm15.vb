@@ -1,4 +1,4 @@
-Partial Public Class ToolboxForm15
+﻿Partial Public Class ToolboxForm15
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label23 As System.Windows.Forms.Label
@@ -49,7 +49,7 @@ Partial Public Class ToolboxForm15
     ''' <summary>
     ''' Only records the request; the close itself goes ahead, since e.Cancel is left unchanged.
     ''' </summary>
-    Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '点任务栏按钮或点关闭按钮会运行关闭前程序..但使用END 结束程序则不会执行退出窗体事件..
         _isClosing = True
     End Sub

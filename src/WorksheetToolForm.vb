@@ -1,4 +1,4 @@
-Imports Excel = Microsoft.Office.Interop.Excel
+﻿Imports Excel = Microsoft.Office.Interop.Excel
 Public Class WorksheetToolForm
     ''' <summary>
     ''' mbStaterun starts True so that the ValueChanged and TextChanged events raised while the
@@ -189,11 +189,5 @@ Public Class WorksheetToolForm
         UrlFY.Text = "EXCEL必备工具箱/标题与批注/查找表格标题行及查找图标注行.asp"
         ExcelTools.ExcelHelper.ShowMessage("请在打开的窗口中查看详细说明。", "提示")
         UrlFY.Show()
-    End Sub
-
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim UrlFY_ZJHG As New ToolboxForm31
-        UrlFY_ZJHG.Text = "说明：更多sample_user"
-        UrlFY_ZJHG.Show()
     End Sub
 End Class

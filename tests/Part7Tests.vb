@@ -89,4 +89,32 @@ Public Class Part7Tests
             form.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub RowHeightFormMultipliesTheRowsHeights()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 1
+        sheet.Range("A2").Value = 2
+        sheet.Range("A1:A2").RowHeight = 15
+        Using form As New EXCEL必备工具箱.WorksheetToolForm()
+            form.RadioByBS.Checked = True
+            form.TextBox1.Text = "2"
+            Dim args As Object() = {sheet.Range("A1:A2")}
+            GetType(EXCEL必备工具箱.WorksheetToolForm).GetMethod("SetRowHeight", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
+        End Using
+        Assert.Equal(30.0, CDbl(sheet.Range("A1").RowHeight))
+        Assert.Equal(30.0, CDbl(sheet.Range("A2").RowHeight))
+    End Sub
+
+    <Fact>
+    Public Sub MergeToolOptionsFollowTheModeAndTheDirection()
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Option1.Checked = True
+            merge.Option2.Checked = True
+            Assert.False(merge.Option1.Checked)
+            merge.CG_Opt_ZX.Checked = True
+            Assert.Equal("按列合并", merge.CG_Opt_LX.Text)
+            merge.CG_chk_FBHBNR.Checked = True
+            Assert.Equal("合并相同内容", merge.CG_Opt_LX.Text)
+        End Using
+    End Sub
 End Class

@@ -43,5 +43,18 @@ Partial Module ExcelHelper
             about.ShowDialog(form)
         End Using
     End Sub
+    ''' <summary>The letters of the active sheet's used columns, comma-separated ("A,B,C"); "A" when
+    ''' no sheet is open. With letters False, the columns' numbers instead.</summary>
+    Public Function GetColumnNames(ByVal letters As Boolean) As String
+        Dim names As New List(Of String)
+        If ExcelApp.Workbooks.Count > 0 Then
+            Dim used As Excel.Range = CType(ExcelApp.ActiveSheet, Excel.Worksheet).UsedRange
+            For Each col As Excel.Range In used.Columns
+                names.Add(If(letters, Split(col.Address(False, False), ":")(0).TrimEnd("0123456789".ToCharArray()), CStr(col.Column)))
+            Next
+        End If
+        If names.Count = 0 Then names.Add(If(letters, "A", "1"))
+        Return String.Join(",", names)
+    End Function
 End Module
 End Namespace
