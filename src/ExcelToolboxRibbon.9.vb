@@ -1,4 +1,4 @@
-Imports System.Windows.Forms
+﻿Imports System.Windows.Forms
 Imports Microsoft.Office.Interop
 Imports StringResources
 Partial Public Class ExcelToolboxRibbon
@@ -161,20 +161,6 @@ Partial Public Class ExcelToolboxRibbon
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
         End Try
-    End Sub
-
-    Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 超级合并单元格.Click
-
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm22 As New MessageDialog
-            fm22.Tag = sender.tag
-            fm22.ShowDialog()
-            Exit Sub
-        End If
-        Dim fm As New ToolForm
-        fm.Tag = sender.tag
-        fm.Show()
-
     End Sub
 
 End Class
