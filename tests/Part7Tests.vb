@@ -117,4 +117,15 @@ Public Class Part7Tests
             Assert.Equal("合并相同内容", merge.CG_Opt_LX.Text)
         End Using
     End Sub
+    <Fact>
+    Public Sub MergeToolOpensOnTheTabItSavedLast()
+        Using first As New EXCEL必备工具箱.ToolboxForm15()
+            first.Show()
+            first.TabControl1.SelectedIndex = 7
+        End Using
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Show()
+            Assert.Equal(7, merge.TabControl1.SelectedIndex)
+        End Using
+    End Sub
 End Class
