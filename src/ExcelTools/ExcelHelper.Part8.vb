@@ -1,0 +1,16 @@
+Namespace Global.ExcelTools
+Partial Module ExcelHelper
+
+    ''' <summary>A wizard form's step back ("上一步"): its page control goes to the page before.</summary>
+    Public Sub RunExcelAction(ByVal form As Form)
+        Dim pages As TabControl = form.Controls.OfType(Of TabControl)().FirstOrDefault()
+        If pages IsNot Nothing AndAlso pages.SelectedIndex > 0 Then pages.SelectedIndex -= 1
+    End Sub
+
+    ''' <summary>Closes a tool form: its cancel and close buttons.</summary>
+    Public Sub ReleaseForm(ByVal form As Form)
+        form.Close()
+    End Sub
+
+End Module
+End Namespace
