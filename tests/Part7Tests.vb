@@ -128,4 +128,12 @@ Public Class Part7Tests
             Assert.Equal(7, merge.TabControl1.SelectedIndex)
         End Using
     End Sub
+    <Fact>
+    Public Sub MergeCellsButtonOpensTheMergeTool()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "超级合并单元格")
+        button.PerformClick()
+        Dim merge = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ToolboxForm15)().Single()
+        merge.Close()
+    End Sub
 End Class
