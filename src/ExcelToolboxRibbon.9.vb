@@ -1,4 +1,4 @@
-Imports System.Windows.Forms
+﻿Imports System.Windows.Forms
 Imports Microsoft.Office.Interop
 Imports StringResources
 Partial Public Class ExcelToolboxRibbon
@@ -50,5 +50,18 @@ Partial Public Class ExcelToolboxRibbon
 
     End Sub
 
+    Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 超级合并单元格.Click
+
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim fm22 As New MessageDialog
+            fm22.Tag = sender.tag
+            fm22.ShowDialog()
+            Exit Sub
+        End If
+        Dim fm As New ToolboxForm15
+        fm.Tag = sender.tag
+        fm.Show()
+
+    End Sub
 
 End Class

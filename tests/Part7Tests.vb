@@ -1,4 +1,4 @@
-' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
+﻿' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
 <Collection("AddIn")>
 Public Class Part7Tests
     Private ReadOnly _fixture As AddInFixture
@@ -42,5 +42,98 @@ Public Class Part7Tests
         Finally
             form.Close()
         End Try
+    End Sub
+    ''' <summary>Raises a link's LinkClicked as a click on it does.</summary>
+    Private Shared Sub ClickLink(link As Windows.Forms.LinkLabel)
+        If link.Links.Count = 0 Then link.Links.Add(0, 0)
+        GetType(Windows.Forms.LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New Windows.Forms.LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    <Fact>
+    Public Sub FunctionListOpensTheLookupTableForm()
+        Dim form As New EXCEL必备工具箱.ToolboxForm16()
+        Try
+            ClickLink(form.LinkLabel12)
+            Dim opened = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ComparisonToolForm)().ToList()
+            Assert.Single(opened)
+            opened(0).Close()
+        Finally
+            form.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub PictureFormLinkOpensTheWorkbookListForm()
+        Dim form As New EXCEL必备工具箱.ToolboxForm9()
+        Try
+            ClickLink(form.LinkLabel1)
+            Dim opened = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ToolboxForm23)().ToList()
+            Assert.Single(opened)
+            Assert.NotNull(opened(0).BT_edit)
+            opened(0).Close()
+        Finally
+            form.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PictureDateIsReadFromTheExifBytesAndABadOneGivesNothing()
+        Dim item = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Drawing.Imaging.PropertyItem)), Drawing.Imaging.PropertyItem)
+        item.Value = Text.Encoding.ASCII.GetBytes("2021:07:15 14:03:09" & vbNullChar)
+        item.Len = item.Value.Length
+        Dim form As New EXCEL必备工具箱.ToolboxForm9()
+        Try
+            Assert.Equal(New DateTime(2021, 7, 15, 14, 3, 9), form.GetImgDate(item))
+            item.Value = Text.Encoding.ASCII.GetBytes("2021:13:45 14:03:09" & vbNullChar)
+            Assert.Equal(Nothing, form.GetImgDate(item))
+        Finally
+            form.Dispose()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub RowHeightFormMultipliesTheRowsHeights()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 1
+        sheet.Range("A2").Value = 2
+        sheet.Range("A1:A2").RowHeight = 15
+        Using form As New EXCEL必备工具箱.WorksheetToolForm()
+            form.RadioByBS.Checked = True
+            form.TextBox1.Text = "2"
+            Dim args As Object() = {sheet.Range("A1:A2")}
+            GetType(EXCEL必备工具箱.WorksheetToolForm).GetMethod("SetRowHeight", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
+        End Using
+        Assert.Equal(30.0, CDbl(sheet.Range("A1").RowHeight))
+        Assert.Equal(30.0, CDbl(sheet.Range("A2").RowHeight))
+    End Sub
+
+    <Fact>
+    Public Sub MergeToolOptionsFollowTheModeAndTheDirection()
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Option1.Checked = True
+            merge.Option2.Checked = True
+            Assert.False(merge.Option1.Checked)
+            merge.CG_Opt_ZX.Checked = True
+            Assert.Equal("按列合并", merge.CG_Opt_LX.Text)
+            merge.CG_chk_FBHBNR.Checked = True
+            Assert.Equal("合并相同内容", merge.CG_Opt_LX.Text)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub MergeToolOpensOnTheTabItSavedLast()
+        Using first As New EXCEL必备工具箱.ToolboxForm15()
+            first.Show()
+            first.TabControl1.SelectedIndex = 7
+        End Using
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Show()
+            Assert.Equal(7, merge.TabControl1.SelectedIndex)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub MergeCellsButtonOpensTheMergeTool()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "超级合并单元格")
+        button.PerformClick()
+        Dim merge = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ToolboxForm15)().Single()
+        merge.Close()
     End Sub
 End Class
