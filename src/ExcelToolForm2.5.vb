@@ -209,7 +209,7 @@ Partial Public Class ExcelToolForm2
             fileList = New List(Of String)
             For Each tempText In fileArray
                 ' FilterWorkbookPath returns an empty string for files that are not scanned.
-                tempText = ExcelHelper.FilterWorkbookPath(tempText)
+                tempText = ExcelHelper.FilterExcelFileName(tempText)
                 If tempText <> "" Then fileList.Add(tempText)
             Next
             ' If no file qualifies, the run ends silently after the report sheet has been

@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxForm11
             sht = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
 
             If ExcelTools.ExcelHelper.SourceFolder = "" Then
-                ExcelTools.ExcelHelper.RefreshSourceFolder()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Dim registerForm As New ZCTIP
                     registerForm.ShowDialog()

@@ -68,7 +68,7 @@ Partial Public Class ExcelToolboxForm17
                             End If
                         End If
 
-                        If Not ExcelTools.ExcelHelper.CheckValue(rngAddress.Value) And TypeName(rngAddress.Value) <> ResourceStrings.StringTable.GetString(21124) Then
+                        If Not ExcelToolbox.ToolboxModule.IsErrorValue(rngAddress.Value) And TypeName(rngAddress.Value) <> ResourceStrings.StringTable.GetString(21124) Then
 
                             m = CStr(rngAddress.Value)
 

@@ -37,10 +37,10 @@ Partial Public Class ExcelToolboxForm6
         Dim partsNeeded As Integer
         Dim groupValues() As Object
         Try
-            ' When SourceFolder is empty, RunStartupAction gets one chance to set it. Otherwise
+            ' When SourceFolder is empty, LoadSourceFolder gets one chance to set it. Otherwise
             ' the form closes and ZCTIP is shown.
             If ExcelTools.ExcelHelper.SourceFolder = "" Then
-                RunStartupAction()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Call New ZCTIP().ShowDialog()
@@ -119,7 +119,7 @@ Partial Public Class ExcelToolboxForm6
             ' Compares the sum of the used range's width and a value read from its first column,
             ' minus one, with the sheet's total column count. On a match the user may cancel.
             If sheet.UsedRange.Columns.Count + CallByName(sheet.UsedRange.Columns(1), GetLocalizedText(13948), CallType.Get) - 1 = sheet.Columns.Count Then
-                If MsgBox(ResourceLoader.StringResources.GetString(495446) & ExcelTools.ExcelHelper.GetColumnLetter(sheet.Columns.Count) & GetLocalizedText(495482), vbYesNo + vbQuestion) = vbYes Then
+                If MsgBox(ResourceLoader.StringResources.GetString(495446) & ExcelTools.ExcelHelper.ColumnNumberToLetters(sheet.Columns.Count) & GetLocalizedText(495482), vbYesNo + vbQuestion) = vbYes Then
                     Me.Close()
                     Exit Sub
                 End If

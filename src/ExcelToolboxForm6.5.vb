@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm6
                     Dim wbExisting As Excel._Workbook = ExcelTools.ExcelHelper.ExcelApp.Workbooks.Open(f_NewFile, False)
                     Dim shExisting As Excel.Worksheet = CType(wbExisting.Sheets(1), Excel.Worksheet)
                     Dim shSource As Excel.Worksheet = CType(wbTarget.Sheets(1), Excel.Worksheet)
-                    lastRow = ExcelTools.ExcelHelper.GetLastUsedRow(shExisting, 0)
+                    lastRow = ExcelTools.ExcelHelper.GetLastRow(shExisting, 0)
                     ' Whole rows of the first sheet's used range go directly below the last used
                     ' row of the target's first sheet.
                     shSource.UsedRange.EntireRow.Copy(shExisting.Rows(lastRow + 1))

@@ -9,7 +9,7 @@ Partial Public Class ExcelToolboxForm6
     ''' Writes one new workbook per distinct value in the key column of the active sheet. Title rows
     ''' are copied to the top of each book, then that value's data rows, then the footer rows, each
     ''' taking the source formats if chosen. Every early exit clears JdLabel. Any exception is
-    ''' caught below and ends in ExcelHelper.RestoreExcel.
+    ''' caught below and ends in ExcelHelper.MsgErr.
     ''' </summary>
     Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs)
         Dim activeBook As Excel.Workbook
@@ -68,7 +68,7 @@ Partial Public Class ExcelToolboxForm6
 
         Try
             If ExcelHelper.SourceFolder = "" Then
-                RunStartupAction()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Call New ZCTIP().ShowDialog()
@@ -327,7 +327,7 @@ Partial Public Class ExcelToolboxForm6
                 End If
                 keyCell = dataValues(rowIndex, keyColumn)
                 If keyCell IsNot Nothing Then
-                    keyText = CStr(ExcelHelper.ToCellText(keyCell, True))
+                    keyText = CStr(ExcelHelper.ConvertCellValue(keyCell, True))
                 Else
                     keyText = ""
                 End If
@@ -365,7 +365,7 @@ Partial Public Class ExcelToolboxForm6
 
             For Each groupKey In groups.Keys
                 bookCount += 1
-                JdLabel.Text = String.Format(CStr(GetLocalizedText(497190)), bookCount, ExcelHelper.FormatElapsed(Now.Subtract(startTime)))
+                JdLabel.Text = String.Format(CStr(GetLocalizedText(497190)), bookCount, ExcelHelper.FormatTimeSpan(Now.Subtract(startTime)))
                 newBook = ExcelHelper.ExcelApp.Workbooks.Add()
                 newSheet = newBook.Sheets(1)
                 KS_ProgressBar1.Value = bookCount
@@ -450,9 +450,9 @@ Partial Public Class ExcelToolboxForm6
                         ' If the key column is excluded, its cells stay Nothing. The column then
                         ' remains in place but empty.
                         If includeKeyColumn Then
-                            groupValues(groupIndex, columnIndex) = ExcelHelper.ToCellText(dataValues(sourceRow, columnIndex + 1), True)
+                            groupValues(groupIndex, columnIndex) = ExcelHelper.ConvertCellValue(dataValues(sourceRow, columnIndex + 1), True)
                         ElseIf columnIndex + 1 <> keyColumn Then
-                            groupValues(groupIndex, columnIndex) = ExcelHelper.ToCellText(dataValues(sourceRow, columnIndex + 1), True)
+                            groupValues(groupIndex, columnIndex) = ExcelHelper.ConvertCellValue(dataValues(sourceRow, columnIndex + 1), True)
                         End If
                     Next
                 Next
@@ -526,7 +526,7 @@ Partial Public Class ExcelToolboxForm6
             SetOptionControlsEnabled(False)
             CType(activeBook, Excel._Workbook).Activate()
             JdLabel.Text = ResourceStrings.StringTable.GetString(497346)
-            MsgBox(String.Format(ResourceStrings.StringTable.GetString(497362), bookCount, ExcelHelper.FormatElapsed(Now.Subtract(startTime))), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+            MsgBox(String.Format(ResourceStrings.StringTable.GetString(497362), bookCount, ExcelHelper.FormatTimeSpan(Now.Subtract(startTime))), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
         Catch ex As Exception
             JdLabel.Text = ""
             ExcelHelper.MsgErr()

@@ -48,10 +48,10 @@ Partial Public Class ImageDownloadForm
         Dim response As HttpWebResponse
 
         Try
-            ' An empty SourceFolder triggers one ResetStorage attempt; if it is still empty,
+            ' An empty SourceFolder triggers one LoadSourceFolder attempt; if it is still empty,
             ' the form closes and a tip window is shown instead of downloading.
             If ExcelHelper.SourceFolder = "" Then
-                ResetStorage()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Dim tip As New ZCTIP()

@@ -5,7 +5,7 @@ Partial Public Class ImageDownloadForm
     Inherits System.Windows.Forms.Form
 
     Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        ' Exceptions go to ExcelHelper.ErrorLog and are not rethrown, so a failure here does not
+        ' Exceptions go to ExcelHelper.MsgErr and are not rethrown, so a failure here does not
         ' leave the handler.
         Try
             MsgBox(My.Resources.小众软件官网图片)

@@ -29,7 +29,7 @@ Partial Public Class MergeToolForm
 
         ' If setup still leaves no source folder, the form closes and nothing is merged.
         If ExcelHelper.SourceFolder = "" Then
-            RunSetupStep()
+            ExcelTools.ExcelHelper.LoadSourceFolder()
             If ExcelHelper.SourceFolder = "" Then
                 Me.Close()
                 Call New ZCTIP().Show()
@@ -58,7 +58,7 @@ Partial Public Class MergeToolForm
             End If
             活动表 = ExcelHelper.ExcelApp.ActiveSheet
             ExcelHelper.IsSheetBlank(活动表, True)
-            ExcelHelper.SelectSourceFiles(CwjjCheck.Checked, CzmlCheck.Checked, True, "", CStr(GetResourceText(19196)), CStr(GetResourceText(19214)))
+            ExcelHelper.CollectFiles(CwjjCheck.Checked, CzmlCheck.Checked, True, "", CStr(GetResourceText(19196)), CStr(GetResourceText(19214)))
 
             ' The comparison with False is made only when the type-name test passes, and it sends
             ' the user back to the form.

@@ -195,6 +195,6 @@ Partial Class QrBarcodeForm
     End Sub
 
     Private Sub ShowAboutDialog(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelTools.ExcelHelper.ShowAboutDialog(Me)
+        ExcelTools.ExcelHelper.ShowAbout(Me)
     End Sub
 End Class

@@ -12,6 +12,10 @@ Public Class RibbonIco
         Me.Close()
     End Sub
 
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        ExcelTools.ExcelHelper.CloseForm(Me)
+    End Sub
+
     '列表排序算法
     Public Function Compare(x As Object, y As Object) As Integer
         ' Sorts items by ImageIndex, ascending; both arguments must be ListViewItem, or DirectCast

@@ -8,7 +8,7 @@ Partial Public Class ToolboxForm13
 
     Private Sub Calculate(ByVal a As Object, ByVal b As System.EventArgs)
         If ExcelHelper.SourceFolder = "" Then
-            RunSecondStep()
+            ExcelTools.ExcelHelper.LoadSourceFolder()
             If ExcelHelper.SourceFolder = "" Then
                 Me.Close()
                 Dim RChart As New ZCTIP

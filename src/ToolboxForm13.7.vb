@@ -37,7 +37,7 @@ Partial Class ToolboxForm13
         Dim MonthCnt As Integer = ComYF.SelectedIndex + 1
 
         If ExcelTools.ExcelHelper.SourceFolder = "" Then
-            Call ExcelTools.ExcelHelper.InitSourceFolder()
+            Call ExcelTools.ExcelHelper.LoadSourceFolder()
             If ExcelTools.ExcelHelper.SourceFolder = "" Then
                 Me.Close()
                 Dim tipForm As New ZCTIP

@@ -48,10 +48,10 @@ Partial Public Class ToolboxForm18
         Dim 数据表 As Excel.Worksheet
         Dim 名称区域 As Excel.Range
 
-        ' When no source folder is set, a shutdown task runs and the folder is checked again. If
+        ' When no source folder is set, LoadSourceFolder runs and the folder is checked again. If
         ' it is still empty, the form closes.
         If ExcelTools.ExcelHelper.SourceFolder = "" Then
-            InvokeShutdownTask()
+            ExcelTools.ExcelHelper.LoadSourceFolder()
             If ExcelTools.ExcelHelper.SourceFolder = "" Then
                 Me.Close()
                 Call New ZCTIP().ShowDialog()
@@ -168,7 +168,7 @@ Partial Public Class ToolboxForm18
                     Return
                 End If
 
-                列字母 = ExcelTools.ExcelHelper.ColumnLetter(标题列号)
+                列字母 = ExcelTools.ExcelHelper.ColumnNumberToLetters(标题列号)
 
                 If 起始名称 = "" Then
                     MsgBox(LookupResource(103926), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))

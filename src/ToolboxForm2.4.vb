@@ -92,7 +92,7 @@ Partial Public Class ToolboxForm2
             sht = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch er As Exception
-            ExcelTools.ExcelHelper.ExitApp()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -85,7 +85,7 @@ Partial Public Class ToolboxForm21
             End If
             For ii = myl.Count - 1 To 0 Step -1
                 ' This filter is the inverse: names containing the text are dropped.
-                If InStr(ExcelTools.ExcelHelper.GetNamePart(myl(ii)), kzmList) > 0 Then
+                If InStr(GetShortMLname(myl(ii)), kzmList) > 0 Then
                     myl.RemoveAt(ii)
                 End If
             Next

@@ -66,7 +66,7 @@ Partial Class ToolboxForm21
         Catch ex As Exception
             ' Any other error ends the method here, and the list stays as far as filtering had
             ' reached.
-            ExcelTools.ExcelHelper.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -28,10 +28,10 @@ Partial Public Class ToolboxForm27
         Dim colIndex As Integer
 
         Try
-            ' ReleaseResources may set SourceFolder. The form closes only if it is still empty
+            ' LoadSourceFolder may set SourceFolder. The form closes only if it is still empty
             ' afterwards.
             If ExcelTools.ExcelHelper.SourceFolder = "" Then
-                ReleaseResources()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Close()
                     Call New ZCTIP().Show()
@@ -70,7 +70,7 @@ Partial Public Class ToolboxForm27
             sheet = Nothing
             ' After this call State is read as an array of file paths from index 1 to its
             ' upper bound.
-            ExcelTools.ExcelHelper.ScanFolderFiles(RadioFold.Checked, ExportCzmlCheck.Checked, True, currentPath, "", "")
+            ExcelTools.ExcelHelper.CollectFiles(RadioFold.Checked, ExportCzmlCheck.Checked, True, currentPath, "", "")
 
             If TypeName(ExcelTools.ExcelHelper.State) = "" Then
                 If ExcelTools.ExcelHelper.State = False Then

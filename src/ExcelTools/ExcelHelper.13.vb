@@ -20,5 +20,12 @@ Partial Module ExcelHelper
         Return used.Column + used.Columns.Count - 1
     End Function
 
+    ''' <summary>Loads the registration that the licensed tools find in SourceFolder ("" = not
+    ''' registered: they show the registration form and stop). A registration is checked by the
+    ''' native licence library (ValidateLicense), which is not to be had here, so none is loaded
+    ''' and SourceFolder stays as it is.</summary>
+    Public Sub LoadSourceFolder()
+    End Sub
+
 End Module
 End Namespace
