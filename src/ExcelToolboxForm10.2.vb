@@ -51,7 +51,7 @@ Partial Public Class ExcelToolboxForm10
     End Sub
 
     Private Sub OnToolboxOpened(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.AttachForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     ''' <summary>

@@ -121,6 +121,6 @@ Partial Public Class ExcelToolboxForm17
     End Sub
 
     Private Sub AttachToApplication(sender As System.Object, e As System.EventArgs)
-        Call ExcelTools.ExcelHelper.AttachForm(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 End Class
