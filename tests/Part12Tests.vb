@@ -136,4 +136,17 @@ Public Class Part12Tests
         End Using
         Assert.Contains(messages, Function(t) t.StartsWith("格式复制共有对象1个") AndAlso t.Contains("自选图形1个"))
     End Sub
+    <Fact>
+    Public Sub CompoundInterestFormFillsTheSixFactorsAndAsksForAMissingRate()
+        Using form As New ToolboxForm12()
+            form.Show()
+            form.AmountBox.Text = "10"
+            Assert.Equal({"请输入利率"}, DismissingMessages(AddressOf form.Command1.PerformClick))
+            Assert.Equal("", form.Text2.Text)
+            form.LinkBox.Text = "5"
+            form.Command1.PerformClick()
+            Assert.Equal({1.6289, 0.6139, 12.5779, 7.7217, 0.1295, 0.0795},
+                         {form.Text2, form.Text4, form.Text6, form.Text8, form.Text10, form.Text12}.Select(Function(t) Math.Round(CDbl(t.Text), 4)).ToArray())
+        End Using
+    End Sub
 End Class
