@@ -14,7 +14,7 @@ Partial Public Class ToolboxForm7
     ''' </summary>
     Private Sub SetControlsEnabled(Optional tag As Boolean = False)
         GroupBox1.Enabled = Not tag
-        GetGroupBox2(Me).Enabled = Not tag
+        GroupBox2.Enabled = Not tag
         GroupBox3.Enabled = Not tag
         ProgressBar1.Visible = tag
         Button1.Enabled = Not tag
@@ -23,13 +23,13 @@ Partial Public Class ToolboxForm7
     Private Sub OnFormLoad2(sender As System.Object, e As System.EventArgs)
         Dim lang As String
         Try
-            ExcelTools.ExcelHelper.SetTXT(Me)
-            lang = GetResourceText("language")
+            ExcelTools.ExcelHelper.SetupForm(Me)
+            lang = ExcelTools.ExcelHelper.GetLocalizedText("language")
             If lang = "简体中文" Then
                 RadioGoogle.Checked = False
                 RadioYouDao.Checked = True
             Else
-                GetBoundRadioGoogle(Me).Checked = True
+                RadioGoogle.Checked = True
                 RadioYouDao.Checked = False
             End If
 
@@ -41,13 +41,13 @@ Partial Public Class ToolboxForm7
                 _activeLanguages = _engineNames
             End If
 
-            lang = GetResourceText("")
+            lang = ExcelTools.ExcelHelper.GetLocalizedText("")
             If lang = "简体中文" Then
-                GetRadioGoogle(Me).Checked = True
+                RadioOutputRight.Checked = True
                 PrimaryRadioButton.Checked = False
             Else
-                RadioGoogle2.Checked = False
-                GetRadioYouDao(Me).Checked = True
+                RadioOutputRight.Checked = False
+                PrimaryRadioButton.Checked = True
             End If
 
             ComboBox1.Items.AddRange(_activeLanguages.Keys.ToArray())
@@ -68,7 +68,7 @@ Partial Public Class ToolboxForm7
                 End If
             End If
 
-            lang = GetResourceText("")
+            lang = ExcelTools.ExcelHelper.GetLocalizedText("")
             If lang <> "" Then
                 If _activeLanguages.Keys.Contains(lang) Then
                     ComboBox2.Text = lang

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Imports System.Net
 Imports Microsoft.Office.Interop
 
@@ -55,7 +56,7 @@ Partial Public Class ToolboxForm7
             Dim inputLine As Object = Nothing
             Dim t, temp As String
             ' Keys are the combo box display texts; an unknown text throws and ends in
-            ' ResetState.
+            ' RestoreExcelState.
             t = _activeLanguages(Me.ComboBox1.Text)
             temp = _activeLanguages(Me.ComboBox2.Text)
             Dim writeRight As Boolean = RadioOutputRight.Checked
@@ -67,7 +68,7 @@ Partial Public Class ToolboxForm7
             ProgressBar1.Maximum = CInt(iNum)
             ' A new container per run keeps cookies from an earlier run out of this one.
             _cookieContainer = New CookieContainer()
-            ExcelHelper.DebugLogSink.Record(rng, 0)
+            ExcelHelper.DebugLogSink.BackupRange(rng, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             For Each cell In rng
                 ProgressBar1.Value = ProgressBar1.Value + 1
@@ -112,10 +113,10 @@ Partial Public Class ToolboxForm7
             ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
             SetControlsEnabled(False)
-            OpenUrl(GetResourceString(3582))
+            StartProcess(GetResourceString(3582))
             MsgBox(GetResourceString(3602), MsgBoxStyle.Information, GetResourceString(3290))
         Catch ex As Exception
-            ResetState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Imports System.IO
 Imports System.Net
 
@@ -134,7 +135,7 @@ Partial Public Class ToolboxForm7
 
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
         '窗体加载
-        LogException(Me)
+        ExcelTools.ExcelHelper.SetupForm(Me)
     End Sub
 
     Private Sub OnCloseClicked(ByVal sender As Object, ByVal e As EventArgs)
@@ -156,9 +157,9 @@ Partial Public Class ToolboxForm7
                     End If
                 End If
             End If
-            ShowMessageBox(ResourceLoader.StringResources.GetString(3174), ComboBox1.Text)
+            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(3174), ComboBox1.Text)
         Catch ex As Exception
-            ResetState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 
@@ -175,9 +176,9 @@ Partial Public Class ToolboxForm7
                     End If
                 End If
             End If
-            ShowMessageBox(ResourceLoader.StringResources.GetString(3212), ComboBox2.Text)
+            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(3212), ComboBox2.Text)
         Catch ex As Exception
-            ResetState()
+            ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 End Class

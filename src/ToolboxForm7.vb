@@ -18,7 +18,7 @@ Partial Public Class ToolboxForm7
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents PrimaryRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioGoogle2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioOutputRight As System.Windows.Forms.RadioButton
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button

@@ -149,4 +149,18 @@ Public Class Part12Tests
                          {form.Text2, form.Text4, form.Text6, form.Text8, form.Text10, form.Text12}.Select(Function(t) Math.Round(CDbl(t.Text), 4)).ToArray())
         End Using
     End Sub
+    <Fact>
+    Public Sub TranslationFormRefusesTheSameSourceAndTargetLanguage()
+        Dim sheet = NewSheet()
+        sheet.Cells(1, 1).Value = "你好"
+        sheet.Range("A1").Select()
+        Using form As New ToolboxForm7()
+            ' Its Load stops at a setting whose name was taken out of the file (GetSetting refuses "").
+            DismissingMessages(AddressOf form.Show)
+            form.ComboBox1.Text = "英语"
+            form.ComboBox2.Text = "英语"
+            Assert.Equal({"源语言与目标语言一样，无需翻译！"}, DismissingMessages(AddressOf form.Button1.PerformClick))
+        End Using
+        Assert.Equal("你好", CStr(sheet.Cells(1, 1).Value))
+    End Sub
 End Class
