@@ -43,15 +43,8 @@ Partial Public Class ToolboxForm11
         End If
     End Function
 
-    Private Sub OnActionButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.RunAction(Me)
-    End Sub
-
     Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
 
-    Private Sub OnRefreshButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ProcessValue(Me)
-    End Sub
 End Class

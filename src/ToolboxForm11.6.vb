@@ -16,10 +16,6 @@ Partial Public Class ToolboxForm11
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Button7 As System.Windows.Forms.Button
 
-    Private Sub OnHelpClick(ByVal a As Object, ByVal b As System.EventArgs)
-        TransferFile(LookupText(109560), TabControl1.SelectedTab.Text)
-    End Sub
-
     Private Sub OnSettingsClick(ByVal a As Object, ByVal b As System.EventArgs)
         ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
@@ -145,7 +141,7 @@ Partial Public Class ToolboxForm11
                 End Try
             Next i
 
-            ExcelHelper.DebugLogSink.MmhUFI54HEt(wu, True)
+            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(wu, True)
 
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
             ' EntireRow removes whole sheet rows, not just the first-column cells. Alerts are off
@@ -157,7 +153,7 @@ Partial Public Class ToolboxForm11
             ShowMessage(LookupText(115058))
             MsgBox(LookupText(115078), MsgBoxStyle.Information, LookupText(3290))
         Catch ex As Exception
-            ExcelTools.ExcelHelper.RNhA9JPpL0b()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
