@@ -112,7 +112,7 @@ Partial Public Class ExcelToolboxForm11
         Next
     End Sub
 
-    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOptionsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command100.Click
         If ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpF As New MessageDialog
             helpF.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
