@@ -32,7 +32,7 @@ Partial Public Class ToolboxForm6
 
     Private Sub OnFormShown(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Shown fires only on the first display, so this runs once per form instance.
-        ExcelTools.ExcelHelper.SetOwnerWindow(Me)
+        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
     End Sub
 
     ''' <summary>
@@ -53,17 +53,5 @@ Partial Public Class ToolboxForm6
     Private Overloads Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
         ' Set on any closing request, so it stays True even if the close is cancelled.
         _isClosing = True
-    End Sub
-
-
-    Private Sub OnHelpLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Me.Close()
-
-
-        ' Shown modeless as a separate form.
-        Dim X = New ScrollRangeForm
-        X.Text = ""
-        X.Show()
-
     End Sub
 End Class

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Partial Public Class ToolboxForm6
     Inherits System.Windows.Forms.Form
 
