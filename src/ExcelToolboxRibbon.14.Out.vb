@@ -33,18 +33,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenFormClick(sender As Object, e As RibbonControlEventArgs) Handles rbFFYJ.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim bg As New SettingsForm()
-            bg.Tag = sender.Tag
-            bg.Show()
-        Else
-            Dim bg1 As New MessageDialog()
-            bg1.Tag = sender.Tag
-            bg1.Show()
-        End If
-    End Sub
-
     Private Sub HideGroupOnMismatch(sender As Object, e As RibbonControlEventArgs)
         ' Only the value "False" hides the group, and any other value leaves it as it is. Nothing
         ' here sets Visible back to True, so a hidden group stays hidden.

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class ToolboxForm10
@@ -210,7 +211,7 @@ Partial Public Class ToolboxForm10
         Catch ex As Exception
             ' Any failure in the steps above, including a late-bound name that cannot be
             ' resolved, ends here with the workbook partly built.
-            QuitExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Imports Microsoft.Office.Interop.Excel
 
 Partial Class ToolboxForm10
@@ -38,7 +39,7 @@ Partial Class ToolboxForm10
                 Exit Sub
             End If
         Catch ex As Exception
-            QuitExcel()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Imports Microsoft.Office.Interop
 Imports System.IO
 Imports System.Text
@@ -52,7 +53,7 @@ Partial Public Class ToolboxForm10
                 Exit Sub
             End If
 
-            inputValue = sht.Range(GetInputTextBox(Me).Text).Value
+            inputValue = sht.Range(InputTextBox2.Text).Value
             period = ""
             ' A date cell becomes year plus month text; any other value is used as written.
             If IsDate(inputValue) Then
@@ -66,7 +67,7 @@ Partial Public Class ToolboxForm10
             Dim firstHeaderRow As Integer = CInt(FirstNumericUpDown2.Value)
             headerRow = CInt(SecondNumericUpDown2.Value)
             lastRow = ExcelTools.ExcelHelper.GetLastRow(sht, 0)
-            lastCol = GetWorksheetIndex(sht)
+            lastCol = ExcelTools.ExcelHelper.GetLastColumn(sht)
             nameCol = 0
             mailCol = 0
             ccCol = 0
@@ -173,12 +174,12 @@ Partial Public Class ToolboxForm10
                 Exit Sub
             End If
 
-            cellText = String.Format(CStr(GetResourceString(10452)), GetWorkbookItem(nameCol), ExcelTools.ExcelHelper.GetColumnLetter(mailCol)) & CStr(GetResourceString(10494))
+            cellText = String.Format(CStr(GetResourceString(10452)), ExcelTools.ExcelHelper.ColumnNumberToLetters(nameCol), ExcelTools.ExcelHelper.ColumnNumberToLetters(mailCol)) & CStr(GetResourceString(10494))
             If ccCol > 0 Then
-                cellText = cellText & String.Format(CStr(GetResourceString(10502)), GetWorkbookItem(ccCol)) & ResourceLoader.StringResources.GetString(10494)
+                cellText = cellText & String.Format(CStr(GetResourceString(10502)), ExcelTools.ExcelHelper.ColumnNumberToLetters(ccCol)) & ResourceLoader.StringResources.GetString(10494)
             End If
             If bccCol > 0 Then
-                cellText = cellText & String.Format(CStr(GetResourceString(10526)), ExcelTools.ExcelHelper.GetColumnLetter(bccCol)) & ResourceLoader.StringResources.GetString(10494)
+                cellText = cellText & String.Format(CStr(GetResourceString(10526)), ExcelTools.ExcelHelper.ColumnNumberToLetters(bccCol)) & ResourceLoader.StringResources.GetString(10494)
             End If
 
             If MsgBox(ResourceLoader.StringResources.GetString(10550) & cellText & ResourceLoader.StringResources.GetString(10586), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(3290)) <> MsgBoxResult.Yes Then
@@ -217,7 +218,7 @@ Partial Public Class ToolboxForm10
             ' At least one row must contain the marker text in the address column; otherwise the
             ' address column is probably wrong.
             For scanRow = lastRow To headerRow + 1 Step -1
-                cellText = CStr(GetArrayItem(data, scanRow, mailCol))
+                cellText = CStr(data(scanRow, mailCol))
                 If cellText Is Nothing Then
                     cellText = ""
                 End If
@@ -228,7 +229,7 @@ Partial Public Class ToolboxForm10
             Next
 
             If Not hasMail Then
-                MsgBox(ResourceLoader.StringResources.GetString(10682) & ExcelTools.ExcelHelper.GetColumnLetter(mailCol) & CStr(GetResourceString(10692)), MsgBoxStyle.Critical, GetResourceString(3290))
+                MsgBox(ResourceLoader.StringResources.GetString(10682) & ExcelTools.ExcelHelper.ColumnNumberToLetters(mailCol) & CStr(GetResourceString(10692)), MsgBoxStyle.Critical, GetResourceString(3290))
                 Exit Sub
             End If
 
@@ -258,7 +259,7 @@ Partial Public Class ToolboxForm10
 
             ' A non-empty value is written back after the run. Leaving early through closing, a
             ' setup failure or an exception skips that write-back.
-            savedValue = CStr(GetWorkbookByName(GetResourceString(10788)))
+            savedValue = CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetResourceString(10788)))
             If savedValue <> "" Then
                 ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(10788), "")
             End If
@@ -269,7 +270,7 @@ Partial Public Class ToolboxForm10
             value = Nothing
             StatusLabel.Text = ""
             StatusLabel.ForeColor = Color.Red
-            SetFormBusy(True)
+            SetProtectValue(True)
             ProgressBar1.Minimum = 0
             ' The maximum includes hidden rows.
             ProgressBar1.Maximum = lastRow - headerRow
@@ -289,19 +290,19 @@ Partial Public Class ToolboxForm10
                         Exit Sub
                     End If
 
-                    recipientName = CStr(ExcelTools.ExcelHelper.CleanValue(data(row, nameCol), False))
+                    recipientName = CStr(ExcelTools.ExcelHelper.NormalizeValue(data(row, nameCol), False))
                     subject = recipientName & ResourceLoader.StringResources.GetString(10816) & period & CStr(GetResourceString(10830))
-                    mailTo = CStr(ExcelTools.ExcelHelper.CleanValue(data(row, mailCol), True))
+                    mailTo = CStr(ExcelTools.ExcelHelper.NormalizeValue(data(row, mailCol), True))
                     If mailTo Is Nothing Then
                         mailTo = ""
                     End If
                     cc = ""
                     If ccCol > 0 Then
-                        cc = CStr(ExcelTools.ExcelHelper.CleanValue(data(row, ccCol), True))
+                        cc = CStr(ExcelTools.ExcelHelper.NormalizeValue(data(row, ccCol), True))
                     End If
                     bcc = ""
                     If bccCol > 0 Then
-                        bcc = CStr(ExcelTools.ExcelHelper.CleanValue(data(row, bccCol), True))
+                        bcc = CStr(ExcelTools.ExcelHelper.NormalizeValue(data(row, bccCol), True))
                     End If
 
                     ' Only addresses containing the marker text are mailed. Other rows get a log
@@ -310,11 +311,11 @@ Partial Public Class ToolboxForm10
                         body = ResourceLoader.StringResources.GetString(10928) & IIf(optionChecked, GetResourceString(11050), ResourceLoader.StringResources.GetString(11056)) & GetResourceString(11062) & IIf(optionChecked, ResourceLoader.StringResources.GetString(11074), "") & ResourceLoader.StringResources.GetString(11120) & recipientName & ResourceLoader.StringResources.GetString(11160) & GetResourceString(11172) & period & ResourceLoader.StringResources.GetString(11204) & GetResourceString(10494)
                         body = body & ResourceLoader.StringResources.GetString(11244) & IIf(optionChecked, GetResourceString(11256), "") & ResourceLoader.StringResources.GetString(11294) & Trim(CStr(data(row, nameCol))) & GetResourceString(11386) & ResourceLoader.StringResources.GetString(10494)
 
-                        For dataCol = 1 To GetListCount(titles)
+                        For dataCol = 1 To titles.Count
                             ' A missing CC or BCC column is 0 and never equals a column number, so
                             ' it excludes nothing.
                             If Not hiddenCols.Contains(dataCol) AndAlso Not (dataCol = nameCol OrElse dataCol = mailCol OrElse dataCol = ccCol OrElse dataCol = bccCol) Then
-                                cellText = Trim(CStr(ExcelTools.ExcelHelper.CleanValue(titles(dataCol - 1), False)))
+                                cellText = Trim(CStr(ExcelTools.ExcelHelper.NormalizeValue(titles(dataCol - 1), False)))
                                 value = data(row, dataCol)
                                 ' Numeric values whose type name matches the listed one are kept
                                 ' as plain text. All others are formatted and get a suffix.
@@ -371,7 +372,7 @@ Partial Public Class ToolboxForm10
                         End If
 
                         StatusLabel.Text = ResourceLoader.StringResources.GetString(11754) & waitSeconds & CStr(GetResourceString(11762))
-                        StatusLabel.Font = New Font(GetToolStrip(Me).Font.Name, GetToolStrip(Me).Font.Size, FontStyle.Bold)
+                        StatusLabel.Font = New Font(StatusLabel.Font.Name, StatusLabel.Font.Size, FontStyle.Bold)
                         Application.DoEvents()
 
                         If row < lastRow Then
@@ -387,11 +388,11 @@ Partial Public Class ToolboxForm10
             Next
 
             StatusLabel.Text = ""
-            SetFormBusy(False)
+            SetProtectValue(False)
             Me.Activate()
 
             If MsgBox(String.Format(CStr(GetResourceString(11790)), sentCount, okCount) & CStr(GetResourceString(11842)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, GetResourceString(3290)) = MsgBoxResult.Yes Then
-                logFile = Path.Combine(CStr(GetSpecialFolderPath(Environment.SpecialFolder.Desktop)), CStr(GetResourceString(11876)))
+                logFile = Path.Combine(CStr(Environment.GetFolderPath(Environment.SpecialFolder.Desktop)), CStr(GetResourceString(11876)))
                 Try
                     ' Deletion can fail, for example when the file is open. The error is ignored
                     ' and the name is changed below until no file exists under it.
@@ -407,13 +408,13 @@ Partial Public Class ToolboxForm10
             End If
 
             If savedValue <> "" Then
-                SaveWorkbookAs(ResourceLoader.StringResources.GetString(10788), savedValue)
+                ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(10788), savedValue)
             End If
 
         Catch ex As Exception
             ' Any error during the run ends here without showing the summary or offering the log.
-            GetToolStrip(Me).Text = ""
-            QuitExcel()
+            StatusLabel.Text = ""
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class ToolboxForm10
     Friend WithEvents FourthLabel As System.Windows.Forms.Label
     Friend WithEvents FirstLinkLabel As System.Windows.Forms.LinkLabel
     Friend WithEvents ThirdGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents YxLink As System.Windows.Forms.LinkLabel
     Friend WithEvents SixthLabel As System.Windows.Forms.Label
     Friend WithEvents FifthLabel As System.Windows.Forms.Label
@@ -39,7 +39,7 @@ Partial Class ToolboxForm10
     Friend WithEvents SecondNumericUpDown2 As System.Windows.Forms.NumericUpDown
     Friend WithEvents EighthLabel As System.Windows.Forms.Label
     Friend WithEvents HlycCheckBox2 As System.Windows.Forms.CheckBox
-    Friend WithEvents MainTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents FirstTabPage As System.Windows.Forms.TabPage
     Friend WithEvents FirstPictureBox As System.Windows.Forms.PictureBox
     Friend WithEvents SecondTabPage As System.Windows.Forms.TabPage

@@ -1,3 +1,4 @@
+Imports ExcelTools
 Imports Microsoft.Office.Core
 
 Partial Public Class ToolboxForm10
@@ -16,14 +17,14 @@ Partial Public Class ToolboxForm10
     ''' </summary>
     Private Sub SetProtectValue(Optional success As Boolean = False)
 
-        GetGroupBox1(Me).Enabled = Not success
-        GetGroupBox3(Me).Enabled = Not success
+        GroupBox1.Enabled = Not success
+        GroupBox3.Enabled = Not success
         ProgressBar1.Visible = success
         Button1.Enabled = Not success
         If success Then
             Return
         End If
-        GetToolStrip(Me).Text = ""
+        StatusLabel.Text = ""
 
     End Sub
 
@@ -32,7 +33,7 @@ Partial Public Class ToolboxForm10
     End Sub
 
     Private Sub RunUpdate(sender As Object, e As EventArgs)
-        ReleaseComObject(Me)
+        ExcelTools.ExcelHelper.ReleaseForm(Me)
     End Sub
 
     Private Sub LoadDocumentProperties(sender As Object, e As EventArgs)
@@ -63,7 +64,7 @@ Partial Public Class ToolboxForm10
                         If p.Value IsNot Nothing Then
                             ' NumericUpDown throws on values outside its range; Math.Round rounds
                             ' halves to even, so 2.5 gives 2 and 3.5 gives 4.
-                            GetStartNumeric(Me).Value = CDec(Math.Round(CDbl(p.Value)))
+                            FirstNumericUpDown2.Value = CDec(Math.Round(CDbl(p.Value)))
                         End If
 
                     Case ResourceStrings.StringTable.GetString(7682)
@@ -75,7 +76,7 @@ Partial Public Class ToolboxForm10
                         If p.Value IsNot Nothing Then
                             ' This only ever checks the box; any other value leaves it as it was.
                             If p.Value = ResourceStrings.StringTable.GetString(7694) Then
-                                GetHighlightCheckBox(Me).Checked = True
+                                HlycCheckBox2.Checked = True
                             End If
                         End If
 

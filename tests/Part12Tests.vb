@@ -163,4 +163,23 @@ Public Class Part12Tests
         End Using
         Assert.Equal("你好", CStr(sheet.Cells(1, 1).Value))
     End Sub
+    <Fact>
+    Public Sub PayslipMailFormKeepsTheHeaderRowsInTheWorkbookAndAsksForThePeriodCell()
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.ActiveSheet, Excel.Worksheet).Cells(1, 1).Value = "x"
+        ' The ribbon's 发送邮件 button opens the window (Ctrl is up).
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "rbFFYJ").PerformClick()
+        Using form = Application.OpenForms.OfType(Of ToolboxForm10)().Single()
+            form.FirstNumericUpDown2.Value = 3
+            form.SecondNumericUpDown2.Value = 7
+            Assert.Equal(4D, form.SecondNumericUpDown2.Value)
+            Dim kept = CType(book.CustomDocumentProperties, IEnumerable).Cast(Of Microsoft.Office.Core.DocumentProperty)().ToDictionary(Function(p) p.Name, Function(p) CStr(p.Value))
+            Assert.Equal("3", kept("冻结行"))
+            Assert.Equal("4", kept("冻结列"))
+            Dim before = _fixture.App.Workbooks.Count
+            Assert.Equal({CStr(ResourceLoader.StringResources.GetString(10092))}, DismissingMessages(AddressOf form.Button1.PerformClick))
+            Assert.Equal(before, _fixture.App.Workbooks.Count)
+        End Using
+    End Sub
 End Class
