@@ -1,13 +1,5 @@
 Imports System.Text
 Partial Public Class ToolboxForm17
-    Public Sub New()
-        InitializeComponent()
-        AddHandler Me.Load, AddressOf ToolboxForm17_Load
-        AddHandler Button1.Click, AddressOf Button1_Click
-        AddHandler Button3.Click, AddressOf Button3_Click
-        AddHandler Button4.Click, AddressOf Button4_Click
-    End Sub
-
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
@@ -94,10 +86,6 @@ Partial Public Class ToolboxForm17
         MsgBox("文件导入模板标准：" & vbCrLf & " 1、标题行" & vbCrLf & " 2、内容行" & vbCrLf & "	字段名	类型	   长度 	 小数位", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "EXCEL必备工具箱")
     End Sub
 
-
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        ExcelTools.ExcelHelper.NavigateBack(Me)
-    End Sub
 
     Public Structure FieldDefinition
         Public FieldName As String
