@@ -20,39 +20,6 @@ Partial Public Class ExcelToolboxRibbon
         Return index
     End Function
 
-<<<<<<< HEAD
-    Private Sub OnOpenSettingsClick(sender As Object, e As RibbonControlEventArgs) Handles GeneralButton.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dialogFrm As New DialogForm
-            dialogFrm.Tag = sender.Tag
-            dialogFrm.Show()
-        Else
-            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
-=======
-    Private Sub OnOpenToolClick(sender As Object, e As RibbonControlEventArgs) Handles RunButton.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim toolFrm As New ToolForm With {.Tag = sender.Tag}
-            toolFrm.OwnerRibbon = Me
-            toolFrm.Show()
-        Else
-            Dim itemFrm As New MessageDialog
-            itemFrm.Tag = sender.Tag
-            itemFrm.Show()
-        End If
-    End Sub
-
-    Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim reportFrm As New ReportForm3 With {.Tag = sender.Tag}
-            reportFrm.Show()
-        Else
-            Dim itemFrm As New MessageDialog
-            itemFrm.Tag = sender.Tag
->>>>>>> part6
-            itemFrm.Show()
-        End If
-    End Sub
-
     Private Sub OnFormatWorkbookClick(sender As Object, e As RibbonControlEventArgs) Handles SortButton.Click
         Dim rowCount, colCount As Integer
         Dim sheetAdded As Boolean
