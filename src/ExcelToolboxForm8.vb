@@ -109,7 +109,7 @@ Public Class ExcelToolboxForm8
         markFontColor = ColorTranslator.ToOle(LogoPictureBox.BackColor)
         markBackColor = ColorTranslator.ToOle(StatusPictureBox.BackColor)
 
-        cR = ExcelHelper.GetUsedRange(Rng1, 7)
+        cR = ExcelHelper.TrimRange(Rng1, 7)
         If cR Is Nothing Then
             Exit Sub
         End If

@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxRibbon
                 ' Writing values into a protected sheet would fail, so stop here with a
                 ' notice.
                 If obj.ProtectContents Then MsgBox("选定单元格在有保护的工作表中，不可进行本项操作。请按 ENTER 键关闭消息框。", MsgBoxStyle.Information, "注意") : Exit Sub
-                Dim Tr As Excel.Range = ExcelTools.ExcelHelper.GetUsedRange(xlapp.Selection, 3)
+                Dim Tr As Excel.Range = ExcelTools.ExcelHelper.TrimRange(xlapp.Selection, 3)
                 '批量转换文字型数字
                 If Tr Is Nothing Then Exit Sub
                 ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel; RA keeps that code to

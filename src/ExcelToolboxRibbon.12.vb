@@ -29,7 +29,7 @@ Partial Public Class ExcelToolboxRibbon
                 MsgBox(StringLookup.GetString(316288), MsgBoxStyle.Information, StringLookup.GetString(1158))
                 Exit Sub
             End If
-            Dim targetRange As Excel.Range = ExcelTools.ExcelHelper.GetUsedRange(CType(app.Selection, Excel.Range), 3)
+            Dim targetRange As Excel.Range = ExcelTools.ExcelHelper.TrimRange(CType(app.Selection, Excel.Range), 3)
             If targetRange Is Nothing Then Exit Sub
             Dim answer As Integer = MsgBox(StringLookup.GetString(316324), MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, StringLookup.GetString(1158))
             ' Cancel leaves the sheet untouched, and ScreenUpdating has not been switched off yet.

@@ -185,7 +185,7 @@ Partial Public Class ToolboxForm5
                             MsgBox(ResourceStrings.StringTable.GetString(59012), MsgBoxStyle.Information, GetIndexedItem(3290))
                             Exit Sub
                         End If
-                        rng0 = ExcelHelper.GetUsedRange(rng0, 3)
+                        rng0 = ExcelHelper.TrimRange(rng0, 3)
                         If rng0 Is Nothing Then
                             MsgBox(ResourceStrings.StringTable.GetString(59072), MsgBoxStyle.Information, GetIndexedItem(3290))
                             Exit Sub

@@ -89,7 +89,7 @@ Partial Public Class ToolboxRibbon
 
                 Dim activeSheet As Worksheet = .ActiveSheet
                 If TypeName(.Selection) <> "Range" Then Return
-                Dim myRange As Range = AddInHost.ExcelGlobals.GetUsedRange(.Selection, 3)
+                Dim myRange As Range = AddInHost.ExcelGlobals.TrimRange(.Selection, 3)
                 If myRange Is Nothing Then Return
                 ' AbortRetryIgnore (2) plus OkCancel (1) adds up to 3, which is YesNoCancel, so
                 ' Yes turns text into numbers, No turns numbers into text and Cancel stops.
