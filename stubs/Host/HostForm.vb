@@ -38,13 +38,25 @@ Public Class HostForm
         Dim row As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .WrapContents = False}
         For Each group In tab.Groups
             If Not group.Visible Then Continue For
-            Dim box As New GroupBox With {.Text = If(group.Label, group.Name), .AutoSize = True, .Height = 140}
-            Dim items As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .AutoSize = True, .WrapContents = True, .Height = 115}
+            ' Three controls a column, as a ribbon group lays out its buttons.
+            Dim box As New GroupBox With {.Text = If(group.Label, group.Name), .Height = 140}
+            Dim x = 6, y = 18, columnWidth = 0, shown = 0
             For Each control In group.Items
                 Dim c = BuildControl(control)
-                If c IsNot Nothing Then items.Controls.Add(c)
+                If c Is Nothing Then Continue For
+                If shown > 0 AndAlso shown Mod 3 = 0 Then
+                    x += columnWidth + 4
+                    y = 18
+                    columnWidth = 0
+                End If
+                c.Location = New Point(x, y)
+                c.Size = c.GetPreferredSize(Size.Empty)
+                columnWidth = Math.Max(columnWidth, c.Width)
+                y += c.Height + 4
+                box.Controls.Add(c)
+                shown += 1
             Next
-            box.Controls.Add(items)
+            box.Width = Math.Max(x + columnWidth + 6, 60)
             row.Controls.Add(box)
         Next
         page.Controls.Add(row)
