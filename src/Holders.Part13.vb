@@ -19,5 +19,10 @@ Partial Module ToolboxModule
     Friend Function GetResourceObject(ByVal id As Integer) As Object
         Return HiddenText.Token.Of_(id)
     End Function
+
+    ''' <summary>Hidden text by number, as BoxValue.</summary>
+    Friend Function LookupResource(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
 End Module
 End Namespace

@@ -15,9 +15,9 @@ Partial Public Class ToolboxForm18
     Friend WithEvents Label7 As Label
 
     Private Sub OnHelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call PDFLYBBHandler(Me)
+        Call ShowHelp(Me)
     End Sub
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
 
         If Button1.Text = "" Then
             _closeRequested = True
@@ -47,7 +47,7 @@ Partial Public Class ToolboxForm18
             ' Overwrites the whole stored value on every save, even when the list box is empty.
             ox.Value = If(ss Is Nothing, "", ss)
         Catch ex As Exception
-            RunStartupTask()
+            MsgErr()
         End Try
     End Sub
 End Class

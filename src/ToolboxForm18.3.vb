@@ -41,7 +41,7 @@ Partial Public Class ToolboxForm18
                 srcwbk = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
                 If ExcelTools.ExcelHelper.HasSheet(srcwbk, "") Then
                     curSht = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets("")
-                    Erow = GetWorksheetIndex(curSht)
+                    Erow = ExcelTools.ExcelHelper.GetLastColumn(curSht)
                     ' Every row-1 header that matches copies its row-2 format, so the last
                     ' matching column wins.
                     For i = 1 To Erow
@@ -60,14 +60,10 @@ Partial Public Class ToolboxForm18
             If Err.Number <> 0 Then
                 Me.Show()
                 If Err.Number <> 424 Then
-                    RunStartupTask()
+                    ExcelTools.ExcelHelper.MsgErr()
                 End If
             End If
         End Try
-    End Sub
-
-    Private Sub OnLinkLabelClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Deletedatas(False)
     End Sub
 
     Private Function FindTextInFormula(ByRef cell As Excel.Range, ByVal text As String) As Boolean

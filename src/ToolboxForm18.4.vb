@@ -4,7 +4,7 @@ Partial Public Class ToolboxForm18
     Inherits System.Windows.Forms.Form
 
     '按名称区间批量填充模板并输出
-    Private Sub ProcessWorksheets(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ProcessWorksheets(ByVal sender As Object, ByVal e As EventArgs) Handles bDY.Click, bPDF.Click
         Dim 模板表 As Excel.Worksheet
         Dim 找到单元格 As Excel.Range
         Dim 单元格地址 As String
@@ -65,7 +65,7 @@ Partial Public Class ToolboxForm18
                     Return
                 End If
 
-                If CStr(GetPrintButton(Me).Text) = ResourceLoader.StringResources.GetString(103082) Then
+                If CStr(bDY.Text) = ResourceLoader.StringResources.GetString(103082) Then
                     MsgBox(ResourceLoader.StringResources.GetString(103436), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     Return
                 End If
@@ -147,7 +147,7 @@ Partial Public Class ToolboxForm18
                     Return
                 End If
 
-                末列 = GetWorksheetIndex(数据表)
+                末列 = ExcelTools.ExcelHelper.GetLastColumn(数据表)
                 末行 = ExcelTools.ExcelHelper.GetLastRow(数据表, 0)
                 首行 = CInt(CallByName(数据表.UsedRange.Cells(1), CStr(LookupResource(12928)), CallType.Get))
                 ' Only the first 11 rows of the used range are searched for the header. Exit For
@@ -209,7 +209,7 @@ Partial Public Class ToolboxForm18
                 _closeRequested = False
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
-                锁定色 = CInt(Val(CStr(ResolveText(ResourceLoader.StringResources.GetString(103008)))))
+                锁定色 = CInt(Val(CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(103008)))))
                 If 锁定色 = 0 Then
                     锁定色 = 14277081
                 End If
@@ -218,7 +218,7 @@ Partial Public Class ToolboxForm18
                 ' Copy with the sheet as Before inserts the copy and activates it, so ActiveSheet
                 ' now refers to the copy. Clearing and filling then change only the copy, which is
                 ' deleted after the run.
-                If CheckBox1.Checked OrElse GetCheckBox3(Me).Checked Then
+                If CheckBox1.Checked OrElse CheckBox2.Checked Then
                     原模板表 = 模板表
                     模板表.Copy(模板表)
                     模板表 = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
@@ -374,7 +374,7 @@ Partial Public Class ToolboxForm18
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
                     模板表.Delete()
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
-                    ActivateSheet(原模板表)
+                    原模板表.Activate()
                 End If
 
                 Button1.Text = ResourceLoader.StringResources.GetString(2838)
@@ -391,7 +391,7 @@ Partial Public Class ToolboxForm18
             Catch ex As Exception
                 Button1.Text = ResourceLoader.StringResources.GetString(2838)
                 ProgressBar1.Visible = False
-                RunStartupTask()
+                ExcelTools.ExcelHelper.MsgErr()
             End Try
         End If
     End Sub

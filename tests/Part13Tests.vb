@@ -99,4 +99,34 @@ Public Class Part13Tests
         Assert.Equal("7", form.ResultLabelOne.Text)
         form.Close()
     End Sub
+
+    ' Runs a job whose licence gate shows the registration form modally: the form is closed as soon
+    ' as it shows, and whether it showed is returned.
+    Private Shared Function ShowsRegistrationForm(job As Action) As Boolean
+        Dim shown = False
+        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each gate In System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+                                            shown = True
+                                            gate.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            job()
+        End Using
+        Return shown
+    End Function
+
+    ' The name-range print (ProcessWorksheets, on the print button) begins with the licence gate:
+    ' unregistered, it closes, shows the registration form and fills nothing.
+    <Fact>
+    Public Sub NameRangePrintStopsAtTheRegistrationForm()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        Dim form As New ToolboxForm18()
+        form.Show()
+        form.ListBox1.Items.Add("A1")
+        Assert.True(ShowsRegistrationForm(Sub() form.bDY.PerformClick()))
+        Assert.True(form.IsDisposed)
+        Assert.Null(sheet.Range("A1").Value)
+    End Sub
 End Class
