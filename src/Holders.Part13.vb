@@ -24,5 +24,10 @@ Partial Module ToolboxModule
     Friend Function LookupResource(ByVal id As Integer) As Object
         Return HiddenText.Token.Of_(id)
     End Function
+
+    ''' <summary>Hidden text by number, as BoxValue.</summary>
+    Friend Function ConvertIndexToObject(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
 End Module
 End Namespace

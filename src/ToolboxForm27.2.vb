@@ -4,7 +4,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ToolboxForm27
     Inherits Form
 
-    Private Sub UpdateWorkbookFormulas()
+    Private Sub UpdateWorkbookFormulas() Handles Command1.Click
         Dim cellCount As Integer
         Dim warned As Boolean
         Dim workbook As Excel.Workbook
@@ -146,7 +146,7 @@ Partial Public Class ToolboxForm27
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
-            ExcelTools.ExcelHelper.DebugLogSink.ProcessWorkbook(workbook, 1)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(workbook, 1)
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State, 1)
 
@@ -288,7 +288,7 @@ Partial Public Class ToolboxForm27
 
             ' Excel settings are restored before the form closes and the final message is
             ' shown.
-            ShowMessage("")
+            ExcelTools.ExcelHelper.ShowMessage("")
             SetControlsEnabled(False)
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True

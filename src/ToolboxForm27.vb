@@ -60,7 +60,7 @@ Partial Public Class ToolboxForm27
     End Sub
 
     Private Sub OnBrowseClick(sender As Object, e As EventArgs) Handles Button1.Click
-        Help32(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     ''' <summary>
@@ -75,9 +75,5 @@ Partial Public Class ToolboxForm27
             ' This only greys ExportCzmlCheck out; its Checked value stays as it was.
             ExportCzmlCheck.Enabled = False
         End If
-    End Sub
-
-    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        MsgBox(tag462, MsgBoxStyle.Information, tag9)
     End Sub
 End Class

@@ -129,4 +129,21 @@ Public Class Part13Tests
         Assert.True(form.IsDisposed)
         Assert.Null(sheet.Range("A1").Value)
     End Sub
+
+    ' The links job (UpdateWorkbookFormulas, on Command1) begins with the licence gate:
+    ' unregistered, it closes and shows the registration form, and the marked cell keeps its value.
+    <Fact>
+    Public Sub MarkedCellLinksStopAtTheRegistrationForm()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 5
+        sheet.Range("A1").Interior.Color = 255
+        Dim form As New ToolboxForm27()
+        form.Show()
+        form.Command1.PerformClick()
+        Dim gates = System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+        gates.ForEach(Sub(g) g.Close())
+        Assert.True(form.IsDisposed)
+        Assert.NotEmpty(gates)
+        Assert.Equal(5.0, CDbl(sheet.Range("A1").Value))
+    End Sub
 End Class
