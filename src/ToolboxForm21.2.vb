@@ -29,25 +29,6 @@ Partial Public Class ToolboxForm21
     Public WithEvents ML_exit As System.Windows.Forms.Button
     Public WithEvents Label74 As System.Windows.Forms.Label
 
-    Private Sub OnInputSubmit(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim inputText As String
-        Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
-        ' Val reads only a leading number and gives 0 for empty or non-numeric text, so a missing
-        ' value opens the first tab; "2" opens the third.
-        Me.RenameTabControl.SelectedIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(473312))))
-        inputText = CStr(ResolveStringValue(GetResourceText(19518)))
-        If inputText <> "" Then
-            ' Prefill happens only when the entered text equals the GetDefaultValue result;
-            ' anything else leaves the boxes as they are.
-            If CStr(GetDefaultValue()).Equals(inputText) Then
-                ' Both boxes get the same text.
-                Me.ApplyTextBox.Text = inputText
-                Me.ML_tML.Text = inputText
-            End If
-        End If
-        _cachedState = False
-    End Sub
-
     Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If _cachedState = False Then
             ' Uses the same key, 473312, that the startup read from, so the tab chosen here is the

@@ -5,7 +5,7 @@ Partial Public Class ToolboxForm21
     ''' An indeterminate state leaves the panel's visibility as it was; only checked shows it and
     ''' only unchecked hides it.
     ''' </summary>
-    Private Sub Achk_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Achk_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Achk.CheckStateChanged
         If Achk.CheckState = CheckState.Unchecked Then
             Picture1.Visible = False
         End If
@@ -32,14 +32,6 @@ Partial Public Class ToolboxForm21
 
     Private Sub Achk3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
-    End Sub
-
-    Private Sub ProcessButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ProcessItem(Me)
-    End Sub
-
-    Private Sub HelperButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.ApplyToForm(Me)
     End Sub
 
     Private Sub Achk2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -71,7 +63,7 @@ Partial Public Class ToolboxForm21
             ' yet.
             For i = myl.Count - 1 To 0 Step -1
                 ' Keeps only names containing the text; InStr returns 0 when it is absent.
-                If InStr(CStr(TransformName(myl(i))), kzmList) = 0 Then
+                If InStr(CStr(GetShortMLname(myl(i))), kzmList) = 0 Then
                     myl.RemoveAt(i)
                 End If
             Next
@@ -146,7 +138,7 @@ Partial Public Class ToolboxForm21
         Next
     End Function
 
-    Private Sub ExtensionInputBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExtensionInputBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtensionInputBox.TextChanged
         ' Empty text clears both choices. Otherwise ChangeKZM is ticked only when neither box is
         ' already ticked, so an existing choice of CheckBox1 survives typing.
         If ExtensionInputBox.Text = "" Then
@@ -159,7 +151,7 @@ Partial Public Class ToolboxForm21
         ChangeKZM.Checked = True
     End Sub
 
-    Private Sub PrimaryTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrimaryTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrimaryTextBox.TextChanged
         ' Reads the property named by the resource string from the sender. The check box then
         ' simply tracks whether that text is non-empty.
         If CallByName(sender, CStr(GetResourceText(36224)), CallType.Get) <> "" Then
@@ -169,7 +161,7 @@ Partial Public Class ToolboxForm21
         End If
     End Sub
 
-    Private Sub SecondaryTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SecondaryTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryTextBox.TextChanged
         If CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get) <> "" Then
             SecondaryCheckBox.Checked = True
         Else
@@ -177,7 +169,7 @@ Partial Public Class ToolboxForm21
         End If
     End Sub
 
-    Private Sub ExtraTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExtraTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraTextBox.TextChanged
         If CallByName(sender, CStr(GetResourceText(36224)), CallType.Get) <> "" Then
             ExtraCheckBox.Checked = True
         Else
@@ -185,7 +177,7 @@ Partial Public Class ToolboxForm21
         End If
     End Sub
 
-    Private Sub tNoKZMs_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tNoKZMs_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tNoKZMs.TextChanged
         If CallByName(sender, CStr(GetResourceText(36224)), CallType.Get) <> "" Then
             CNoKZMs.Checked = True
         Else
@@ -201,7 +193,7 @@ Partial Public Class ToolboxForm21
 
     End Sub
 
-    Private Sub ExtensionBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExtensionBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtensionBox.TextChanged
         If ExtensionBox.Text = "" Then
             Check2.Checked = False
             CheckBox2.Checked = False
@@ -216,12 +208,12 @@ Partial Public Class ToolboxForm21
     ''' ChangeKZM and CheckBox1 are mutually exclusive. Unticking the other raises its handler,
     ''' which exits at once because it is unchecked, so the pair never loops.
     ''' </summary>
-    Private Sub ChangeKZM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeKZM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeKZM.CheckedChanged
         If ChangeKZM.Checked <> True Then Exit Sub
         CheckBox1.Checked = False
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked <> True Then Exit Sub
         ChangeKZM.Checked = False
     End Sub
@@ -229,12 +221,12 @@ Partial Public Class ToolboxForm21
     ''' <summary>
     ''' Check2 and CheckBox2 form the same exclusive pair as ChangeKZM and CheckBox1.
     ''' </summary>
-    Private Sub Check2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Check2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check2.CheckedChanged
         If Check2.Checked <> True Then Exit Sub
         CheckBox2.Checked = False
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked <> True Then Exit Sub
         Check2.Checked = False
     End Sub
@@ -243,7 +235,4 @@ Partial Public Class ToolboxForm21
         Me.Close()
     End Sub
 
-    Private Sub ProcessMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ProcessItem(Me)
-    End Sub
 End Class

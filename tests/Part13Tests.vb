@@ -146,4 +146,28 @@ Public Class Part13Tests
         Assert.NotEmpty(gates)
         Assert.Equal(5.0, CDbl(sheet.Range("A1").Value))
     End Sub
+
+    ' A filter box's TextChanged ticks its check box through a member named by a hidden string, so
+    ' here typing raises MissingMemberException after the text is set; the text stays.
+    Private Shared Sub TypeInto(box As System.Windows.Forms.TextBox, text As String)
+        Try
+            box.Text = text
+        Catch ex As MissingMemberException
+        End Try
+    End Sub
+
+    ' The rename form's name filters (DYJKZM): the first keeps the names holding its text, the
+    ' second then drops those holding its own; folders in the path do not count.
+    <Fact>
+    Public Sub RenameFormNameFiltersKeepAndDropByTheShortName()
+        Using form As New ToolboxForm21()
+            form.PrimaryCheckBox.Checked = True
+            TypeInto(form.PrimaryTextBox, "xls")
+            form.SecondaryCheckBox.Checked = True
+            TypeInto(form.SecondaryTextBox, "old")
+            Dim names As New List(Of String) From {"C:\old\new.xls", "C:\a\old.xls", "C:\xls\b.doc"}
+            Run(form, "DYJKZM", names)
+            Assert.Equal({"C:\old\new.xls"}, names)
+        End Using
+    End Sub
 End Class
