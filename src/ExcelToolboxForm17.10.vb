@@ -106,8 +106,8 @@ Partial Class ExcelToolboxForm17
     ''' raise TypeInitializationException.
     ''' </summary>
     Shared Sub New()
-        RefreshRangeData()
-        Global.EmbeddedResources.ResourceLoader.EnsureInitialized()
+        ResourceStrings.StringTable.Initialize()
+        EmbeddedResources.ResourceLoader.EnsureInitialized()
     End Sub
 
     ''' <summary>
@@ -253,11 +253,11 @@ Partial Class ExcelToolboxForm17
     End Sub
 
     Friend Shared Sub SetLBQD(ByVal instance As Object, ByVal control As Object)
-        DirectCast(instance, ExcelToolboxForm17).LB_QD = DirectCast(control, Button)
+        DirectCast(instance, ExcelToolboxForm17).lbQuitButton = DirectCast(control, Button)
     End Sub
 
     Friend Shared Sub SetLBHelp(ByVal instance As Object, ByVal control As Object)
-        DirectCast(instance, ExcelToolboxForm17).LB_help = DirectCast(control, Button)
+        DirectCast(instance, ExcelToolboxForm17).lbHelpButton = DirectCast(control, Button)
     End Sub
 
     Friend Shared Sub SetGroupBox7(ByVal instance As Object, ByVal control As Object)
@@ -265,7 +265,7 @@ Partial Class ExcelToolboxForm17
     End Sub
 
     Friend Shared Sub SetLBCHLGS(ByVal instance As Object, ByVal control As Object)
-        DirectCast(instance, ExcelToolboxForm17).LB_cHLGS = DirectCast(control, CheckBox)
+        DirectCast(instance, ExcelToolboxForm17).lbCheckBox = DirectCast(control, CheckBox)
     End Sub
 
     Friend Shared Sub SetButton5(ByVal instance As Object, ByVal control As Object)
@@ -390,15 +390,15 @@ Partial Class ExcelToolboxForm17
     End Sub
 
     Friend Shared Sub SetDCQD(ByVal instance As Object, ByVal control As Object)
-        DirectCast(instance, ExcelToolboxForm17).DC_QD = DirectCast(control, Button)
+        DirectCast(instance, ExcelToolboxForm17).dcQuitButton = DirectCast(control, Button)
     End Sub
 
     Friend Shared Sub SetDCHelp(ByVal instance As Object, ByVal control As Object)
-        DirectCast(instance, ExcelToolboxForm17).DC_help = DirectCast(control, Button)
+        DirectCast(instance, ExcelToolboxForm17).dcHelpButton = DirectCast(control, Button)
     End Sub
 
     Friend Shared Sub SetDCExit(ByVal instance As Object, ByVal control As Object)
-        DirectCast(instance, ExcelToolboxForm17).DC_exit = DirectCast(control, Button)
+        DirectCast(instance, ExcelToolboxForm17).dcExitButton = DirectCast(control, Button)
     End Sub
 
     Friend Shared Sub SetIgnoreCaseCheckBox(ByVal instance As Object, ByVal control As Object)

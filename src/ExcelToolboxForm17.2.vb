@@ -17,7 +17,7 @@ Partial Public Class ExcelToolboxForm17
                 lblSL.ForeColor = ReadColorButton(Me).BackColor
             End If
         Catch ex As Exception
-            InvokeStartup()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Me.Owner = ExcelHelper.GetOwnerForm(Me)
         ' This reads the same key ShowTabMessage writes, so the dialog reopens on the last

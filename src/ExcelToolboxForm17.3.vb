@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm17
             dec = ""
             t = ""
             toSelf = RadioButton12.Checked
-            ExcelTools.ExcelHelper.DebugLogSink.SetRangeState(xSheet.UsedRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(xSheet.UsedRange, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim rng As Range
@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxForm17
                 ' An empty result leaves both cells untouched, so a cell with no matching text is
                 ' never overwritten.
                 If t <> "" Then
-                    t = CStr(ExcelTools.ExcelHelper.ConvertText(t, True))
+                    t = CStr(ExcelTools.ExcelHelper.ConvertValue(t, True))
                     If toSelf Then
                         rng.Value = t
                     Else
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxForm17
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ' The form closes only on success. After an error it stays open.
             Me.Close()
-            ExcelTools.ExcelHelper.DebugLogSink.WriteLog(CStr(BoxInt(338288)))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(BoxInt(338288)))
         Catch ex As Exception
             ' The error is not shown. Only RestoreApplication runs.
             ExcelTools.ExcelHelper.MsgErr()
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolboxForm17
     End Sub
 
     Private Sub DetachHost(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.DetachForm(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub ResetSession(sender As Object, e As EventArgs)

@@ -24,16 +24,16 @@ Partial Public Class ExcelToolboxForm17
                 Exit Sub
             End If
 
-            Dim TX1 As String = DCDJF.Text
+            Dim TX1 As String = SeparatorTextBox.Text
             If TX1 = "" Then
                 MsgBox(ResourceLoader.StringResources.GetString(338396), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
-                DCDJF.Focus()
+                SeparatorTextBox.Focus()
                 Exit Sub
             End If
 
             If OptionTwoRadio.Checked Then
                 ' With option two, the second count may not be below the first.
-                If OptionTwoSecondCount.Value < DC_R2_N1.Value Then
+                If OptionTwoSecondCount.Value < OptionTwoFirstCount.Value Then
                     MsgBox(ResourceLoader.StringResources.GetString(338426), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     OptionTwoSecondCount.Focus()
                     Exit Sub
@@ -42,7 +42,7 @@ Partial Public Class ExcelToolboxForm17
 
             Dim XY As Range = Nothing
             Dim KK As Range = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.SJSL(Sht.UsedRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Sht.UsedRange, 0)
             Dim TX4 As String = ""
             Dim TX8 As String = ""
 
@@ -53,11 +53,11 @@ Partial Public Class ExcelToolboxForm17
                     ' it later.
                     If Not ExcelTools.ExcelHelper.ExcelApp.Intersect(C, XY) Is Nothing Then Continue For
                 End If
-                If DCcHLGS.Checked Then
+                If HighlightCheck.Checked Then
                     ' With the skip option checked, formula cells are left untouched.
                     If Mid(CStr(C.Formula), 1, 1) = ResourceLoader.StringResources.GetString(5196) Then Continue For
                 End If
-                If Not CheckWorkbookState(C.Value) And TypeName(C.Value) <> ResourceLoader.StringResources.GetString(21124) Then
+                If Not IsErrorValue(C.Value) And TypeName(C.Value) <> ResourceLoader.StringResources.GetString(21124) Then
                     TX4 = CStr(C.Value)
                     ' Empty text is skipped, so blank cells are never written and get no
                     ' result to their right.
@@ -80,7 +80,7 @@ Partial Public Class ExcelToolboxForm17
                 End If
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.WriteLog(ResourceLoader.StringResources.GetString(338482))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(338482))
         Catch ex As Exception
             ' Cells written before the error keep their new values; only the application state
             ' is reset.

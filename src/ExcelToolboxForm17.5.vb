@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxForm17
 
                 If OptionTwoRadio.Checked Then
                     startPos = ExcelTools.ExcelHelper.FindNthOccurrence(S, DJF, CInt(OptionTwoFirstCount.Value))
-                    r2End = CInt(DC_R2_N2.Value)
+                    r2End = CInt(OptionTwoSecondCount.Value)
                     If DC_R2_com.Text = ResourceStrings.StringTable.GetString(156528) Then
                         ' Counting from the end turns N into a position from the start. With 4
                         ' delimiters, N=1 picks the 4th. N=5 gives 0, and the check below then
@@ -111,7 +111,7 @@ Partial Public Class ExcelToolboxForm17
 
                 If OptionTwoRadio.Checked Then
                     startPos = ExcelTools.ExcelHelper.FindNthOccurrence(S, DJF, CInt(OptionTwoFirstCount.Value))
-                    r2EndIndex = CInt(DC_R2_N2.Value)
+                    r2EndIndex = CInt(OptionTwoSecondCount.Value)
                     If DC_R2_com.Text = ResourceStrings.StringTable.GetString(156528) Then
                         r2EndIndex = getDJFcount(S, DJF) - r2EndIndex + 1
                     End If

@@ -29,7 +29,7 @@ Partial Public Class ExcelToolboxForm17
 #End Region
 #Region "用户窗体移动"
     Private Sub OnShowAbout(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExcelTools.ExcelHelper.MoveTarget(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -446,7 +446,7 @@ Partial Public Class ExcelToolboxForm17
         Catch ex As Exception
             ' Any exception from the steps above ends processing here, and the function
             ' returns whatever result held at that moment.
-            InvokeStartup()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return result
     End Function

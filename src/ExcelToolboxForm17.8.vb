@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxForm17
                     doneRange = Nothing
                     targetCell = Nothing
 
-                    ExcelHelper.DebugLogSink.PrepareRange(ws.UsedRange, 0)
+                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
 
                     m = ""
                     r = ""
@@ -62,7 +62,7 @@ Partial Public Class ExcelToolboxForm17
                             End If
                         End If
 
-                        If LBcHLGS.Checked Then
+                        If lbCheckBox.Checked Then
                             If Mid(CStr(rngAddress.Formula), 1, 1) = ResourceStrings.StringTable.GetString(5196) Then
                                 Continue For
                             End If
@@ -77,7 +77,7 @@ Partial Public Class ExcelToolboxForm17
                             If m <> "" Then
                                 r = ConvertFormulaNotation(m)
 
-                                If LBFG.Checked Then
+                                If lbFgRadio.Checked Then
                                     ' In-place writes need no tracking, because the loop has
                                     ' already visited this cell.
                                     rngAddress.Value = r
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxForm17
                         End If
                     Next rngAddress
 
-                    ExcelHelper.DebugLogSink.ShowMessage(ResourceStrings.StringTable.GetString(338574))
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceStrings.StringTable.GetString(338574))
 
                 End If
 
@@ -107,13 +107,9 @@ Partial Public Class ExcelToolboxForm17
             End If
 
         Catch ex As Exception
-            InvokeStartup()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
-    End Sub
-
-    Private Sub OpenRegexTest(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        SelfTypedHolder26.Invoke(New RegExTest, SelfTypedHolder26.Slot13)
     End Sub
 
     Private Sub ExcelToolboxForm17_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)

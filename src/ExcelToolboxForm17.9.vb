@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxForm17
             Dim rgLN As Excel.Range = Nothing
             Dim rgYZ As Excel.Range = Nothing
             Dim coll_kw As New Generic.List(Of String)
-            Dim blAddnew As Boolean = Me.ZZ_YCCF.Checked
+            Dim blAddnew As Boolean = Me.YccfCheckBox.Checked
             Dim kw As Object = Nothing
             Dim replaceV As String = ""
             Dim result As String = ""
@@ -56,7 +56,7 @@ Partial Public Class ExcelToolboxForm17
             sepStr = Replace(sepStr, "", "")
             sepStr = Replace(sepStr, "", "")
 
-            ExcelTools.ExcelHelper.DebugLogSink.SetFontColorIndex(ws.UsedRange, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim x, y As Integer
@@ -179,9 +179,9 @@ Partial Public Class ExcelToolboxForm17
             Next
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.ShowStatus("")
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("")
         Catch ex As Exception
-            InvokeStartup()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
 
     End Sub

@@ -1,0 +1,9 @@
+' Out of the build: RegExTest, the form this handler opens, is declared in no file (see README).
+Partial Public Class ExcelToolboxForm17
+
+    Private Sub OpenRegexTest(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        SelfTypedHolder26.Invoke(New RegExTest, SelfTypedHolder26.Slot13)
+    End Sub
+
+    ' Wiring once RegExTest exists: AddHandler ZZ_TestTool.LinkClicked
+End Class
