@@ -79,4 +79,41 @@ Public Class Part6Tests
         Assert.Equal(2, again.TabControl1.SelectedIndex)
         again.Close()
     End Sub
+
+    <Fact>
+    Public Sub CharacterToolRemovesNoKindTheHiddenPatternsNameAndKeepsTheTextToTheRight()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.Worksheets(1), Excel.Worksheet)
+        sheet.Range("A1").Value = "ab12"
+        sheet.Range("A2").Value = "c3d4"
+        sheet.Range("A1:A2").Select()
+        Using form As New ExcelToolboxForm17()
+            form.Show()
+            ' 去除 into the next column: the kind's pattern is hidden here, so no character is removed.
+            form.RadioButton7.Checked = True
+            form.RadioOption2.Checked = True
+            form.Button1.PerformClick()
+            Assert.Equal("ab12", CStr(sheet.Range("B1").Value))
+            Assert.Equal("c3d4", CStr(sheet.Range("B2").Value))
+            ' 取出 in place keeps only matched characters: none.
+            form.RadioButton6.Checked = True
+            form.RadioOption1.Checked = True
+            form.Button1.PerformClick()
+            Assert.Null(sheet.Range("A1").Value)
+            form.Close()
+        End Using
+        book.Close(False)
+    End Sub
+
+    <Fact>
+    Public Sub AClickOnTheScreenshotGivesTheCharacterToolItsColourAndKeepsIt()
+        Using form As New ExcelToolboxForm17(), capture As New 截图窗体(), shot As New Drawing.Bitmap(20, 20)
+            shot.SetPixel(5, 6, Drawing.Color.Blue)
+            capture.Instance(form)
+            capture.SetImage(shot)
+            GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(capture, {New MouseEventArgs(MouseButtons.Left, 1, 5, 6, 0)})
+            Assert.Equal(Drawing.Color.Blue.ToArgb(), form.PictureBox1.BackColor.ToArgb())
+            Assert.Equal(CStr(Drawing.Color.Blue.ToArgb()), ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(336714)))
+        End Using
+    End Sub
 End Class
