@@ -89,6 +89,7 @@ Public Class Part6Tests
         sheet.Range("A1:A2").Select()
         Using form As New ExcelToolboxForm17()
             form.Show()
+            form.TabControl1.SelectedIndex = 0
             ' 去除 into the next column: the kind's pattern is hidden here, so no character is removed.
             form.RadioButton7.Checked = True
             form.RadioOption2.Checked = True
