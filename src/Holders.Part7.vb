@@ -20,6 +20,11 @@ Partial Module ToolboxModule
         Return HiddenText.Token.Of_(id)
     End Function
 
+    ''' <summary>Hidden text by number, as GetIndexedItem.</summary>
+    Friend Function GetIndexedObject(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
+
     ''' <summary>Shows a form over the window it belongs to.</summary>
     Friend Sub subForm(ByVal form As Object, ByVal owner As Object)
         WindowOwnerHelper.Invoke(form, owner, WindowOwnerHelper.Instance)

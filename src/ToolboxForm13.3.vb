@@ -1,7 +1,7 @@
 Partial Public Class ToolboxForm13
     Inherits Form
 
-    Private Sub CalculateButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CalculateButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton1.Click
         Dim yingna As Decimal, shuilv As Decimal, kouchu As Decimal, shuie As Decimal, pingjun As Decimal '应纳税所得额、税率、速算扣除数、税额、平均月收入
         Dim shuihou As Decimal, qizheng As Decimal, shengchengliang As Short, jieguo As Decimal
         Try
@@ -121,7 +121,7 @@ Partial Public Class ToolboxForm13
         Catch ex As Exception
             ' Non-numeric text in either box makes CDbl throw, which leads here.
             Me.TopMost = False
-            RunFirstStep()
+            ExcelTools.ExcelHelper.MsgErr()
             Me.TopMost = True
         End Try
     End Sub

@@ -6,7 +6,7 @@ Partial Public Class ToolboxForm13
     Friend WithEvents Text1 As System.Windows.Forms.TextBox
     Friend WithEvents Option3 As System.Windows.Forms.RadioButton
 
-    Private Sub Calculate(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub Calculate(ByVal a As Object, ByVal b As System.EventArgs) Handles Button2.Click
         If ExcelHelper.SourceFolder = "" Then
             ExcelTools.ExcelHelper.LoadSourceFolder()
             If ExcelHelper.SourceFolder = "" Then
@@ -138,16 +138,16 @@ Partial Public Class ToolboxForm13
             End If
         Catch ex As Exception
             Me.TopMost = False
-            RunFirstStep()
+            ExcelTools.ExcelHelper.MsgErr()
             Me.TopMost = True
         End Try
     End Sub
 
-    Private Sub ResetInputs(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub ResetInputs(ByVal a As Object, ByVal b As System.EventArgs) Handles NewOption1.CheckedChanged, NewOption2.CheckedChanged, NewOption3.CheckedChanged
         newTZ()
     End Sub
 
-    Private Sub CloseForm(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub CloseForm(ByVal a As Object, ByVal b As System.EventArgs) Handles Option1.CheckedChanged, Option2.CheckedChanged, Option3.CheckedChanged
         UpdateControlStates()
     End Sub
 

@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ToolboxForm13
     Inherits Form
 
-    Private Sub GenerateReportClick(sender As Object, e As EventArgs)
+    Private Sub GenerateReportClick(sender As Object, e As EventArgs) Handles NewButton3.Click
         Dim i, calcType As Integer
         Dim kcs, ynse, sl, shgz As Decimal
         Dim sqzd As Decimal
@@ -157,7 +157,7 @@ Partial Public Class ToolboxForm13
             Next
 
             xlApp = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.CommitBackup(ResourceLoader.StringResources.GetString(560120))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(560120))
             MsgBox(ResourceLoader.StringResources.GetString(560140), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             Me.TopMost = False

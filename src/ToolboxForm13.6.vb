@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class ToolboxForm13
     Inherits System.Windows.Forms.Form
 
-    Private Sub CalculateTaxClick(sender As Object, e As EventArgs)
+    Private Sub CalculateTaxClick(sender As Object, e As EventArgs) Handles Button1.Click
         Dim i As Integer
         Dim mode As Integer
         Dim monthlyAverage, taxable, rate, afterTax, threshold As Decimal
@@ -173,14 +173,14 @@ Partial Public Class ToolboxForm13
                     Next
 
                     app = Nothing
-                    ExcelTools.ExcelHelper.DebugLogSink.LogAction(CStr(GetIndexedObject(560120)))
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetIndexedObject(560120)))
                     MsgBox(ResourceLoader.StringResources.GetString(560140), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
             End If
         Catch ex As Exception
-            ' TopMost is dropped so RunFirstStep is not covered by the form, then restored.
+            ' TopMost is dropped so the error message is not covered by the form, then restored.
             Me.TopMost = False
-            RunFirstStep()
+            ExcelTools.ExcelHelper.MsgErr()
             Me.TopMost = True
         End Try
     End Sub

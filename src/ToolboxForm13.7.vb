@@ -1,35 +1,31 @@
 Partial Class ToolboxForm13
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnFirstButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFirstButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Call ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OnSecondButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Me.Close()
     End Sub
 
-    Private Sub OnThirdButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Call ProcessTarget(Me)
+    Private Sub OnThirdButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LWbutton1.Click
+        Call ExcelTools.ExcelHelper.ShowAbout(Me)
     End Sub
 
     Private Sub OnPlaceholderClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
 
-    Private Sub OnFourthButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFourthButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LWbutton3.Click
         Me.Close()
     End Sub
 
-    Private Sub OnFifthButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFifthButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Call ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OnLinkLabelClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        MsgBox(WCTool.Link, 64, Title)
-    End Sub
-
-    Private Sub RunCalculation(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunCalculation(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         Dim TaxBase, tRate, tQuick, tTax, AfT, tDeduct, MGap As Decimal
         Dim i As Short
         Dim TT(), tNum(), TaxMount() As Decimal

@@ -3,7 +3,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class ToolboxForm13
     Inherits System.Windows.Forms.Form
 
-    Private Sub CalculateIncomeTax(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CalculateIncomeTax(ByVal sender As Object, ByVal e As System.EventArgs) Handles NButton3.Click
         Dim i As Integer, mode As Integer
         Dim cells As Excel.Range
         Dim quickDeduction As Decimal, taxable As Decimal, rate As Decimal, afterTax As Decimal
@@ -129,7 +129,7 @@ Partial Public Class ToolboxForm13
                         End If
                     Next
                     app = Nothing
-                    RecordFunctionUse(GetIndexedObject(560968))
+                    ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(GetIndexedObject(560968))
                     MsgBox(ResourceLoader.StringResources.GetString(560992), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
             End If

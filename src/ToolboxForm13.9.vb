@@ -3,7 +3,7 @@ Imports ExcelTools
 Partial Public Class ToolboxForm13
     Inherits System.Windows.Forms.Form
 
-    Private Sub CalculateClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CalculateClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button16.Click
         Dim 税率 As Decimal
         Dim 应纳税额 As Decimal
         Dim 计税额 As Decimal
@@ -77,11 +77,11 @@ Partial Public Class ToolboxForm13
 
     End Sub
 
-    Private Sub ShowInfoLinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
+    Private Sub ShowInfoLinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         MsgBox("以廣告的介面為中心，以財務及廣告的群組、計劃、關鍵字為基礎，把廣告的投入和結果密切緊扣，以區別市場、行業及客戶的分類，透過個別診斷、優劣分析、多層次分析、趨勢流程、成效分析、進展差異及策略優化等核心方法，讓人容易找到廣告中表現最佳及表現最差的部份，以追蹤廣告世界的脈搏，若要像專業人士般，發現你的廣告帳戶近期表現波動，却又聚焦我們賬戶報告中的獨特洞察功能：廣告帳戶統計數據。當你開始從你廣告帳戶中的成效差異 開始，獨特洞察功能會很快把相同的詳細介面繪畫成一組組不一樣的排列組合，以突出尚未發掘的優劣分析、多層次分析、趨勢流程、成效分析、進展差異及策略優化等機會！", MsgBoxStyle.Information, "資訊")
     End Sub
 
-    Private Sub LoadActiveCell(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LoadActiveCell(ByVal sender As Object, ByVal e As EventArgs) Handles QNButton2.Click
         Try
             ' With no workbook open there is no active cell to read.
             If ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
@@ -96,15 +96,15 @@ Partial Public Class ToolboxForm13
         End Try
     End Sub
 
-    Private Sub OpenPanelClick(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHelper.OpenPanel(Me)
+    Private Sub OpenPanelClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button14.Click
+        ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub CloseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button15.Click
         Me.Close()
     End Sub
 
-    Private Sub ReadSelectionOnActivate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ReadSelectionOnActivate(ByVal sender As Object, ByVal e As EventArgs) Handles NButton2.Click
         Try
             If ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
                 If IsNumeric(ExcelHelper.ExcelApp.ActiveCell.Value) Then
@@ -117,18 +117,18 @@ Partial Public Class ToolboxForm13
         End Try
     End Sub
 
-    Private Sub ForwardBaseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ForwardBaseClick(ByVal sender As Object, ByVal e As EventArgs) Handles comYF.SelectedIndexChanged
         ' While _initializing is set, events raised during control setup must not recalculate.
         If _initializing Then Exit Sub
         Call RunCalculation(Me, e)
     End Sub
 
-    Private Sub InputKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub InputKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles NText1.KeyPress, NJS.KeyPress, Nyjgs.KeyPress
         ' Chr(13) is the Enter key, so pressing Enter recalculates without a click.
         If e.KeyChar = Chr(13) Then Call RunCalculation(Me, e)
     End Sub
 
-    Private Sub UpdateControlStates(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateControlStates(ByVal sender As Object, ByVal e As EventArgs) Handles NOption1.CheckedChanged, NOption3.CheckedChanged
         If _initializing Then Exit Sub
         ' If neither option is checked, the layout stays as it is, but the calculation still
         ' runs.
@@ -161,15 +161,15 @@ Partial Public Class ToolboxForm13
         Call RunCalculation(Me, e)
     End Sub
 
-    Private Sub CancelClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button7.Click
         Me.Close()
     End Sub
 
-    Private Sub ProcessTargetClick(ByVal sender As Object, ByVal e As EventArgs)
-        ProcessTarget(Me)
+    Private Sub ProcessTargetClick(ByVal sender As Object, ByVal e As EventArgs) Handles QNButton3.Click
+        ExcelHelper.ShowAbout(Me)
     End Sub
 
-    Private Sub SwitchFormClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SwitchFormClick(ByVal sender As Object, ByVal e As EventArgs) Handles LWbutton2.Click
         If ExcelHelper.GetKeyState(17) < 0 Then
             Dim 提示窗 As New MessageDialog
             提示窗.Tag = CallByName(sender, "", CallType.Get)

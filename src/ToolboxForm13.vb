@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm13
     Friend WithEvents Label57 As System.Windows.Forms.Label
     Friend WithEvents Button5 As System.Windows.Forms.Button
 
-    Private Sub HandleExitClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleExitClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.Close()
     End Sub
 
@@ -25,7 +25,7 @@ Partial Public Class ToolboxForm13
     ''' Copies the active cell into NewText1 and reruns CalculateButtonClick, so the result follows
     ''' the sheet selection.
     ''' </summary>
-    Private Sub ApplyActiveCellValue(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyActiveCellValue(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton2.Click
         Try
             ' With no workbook open there is no active cell to read, so leave before touching
             ' ActiveCell.
@@ -44,7 +44,7 @@ Partial Public Class ToolboxForm13
     ''' <summary>
     ''' Same as ApplyActiveCellValue, but fills Text1 and runs Calculate.
     ''' </summary>
-    Private Sub RefreshWorkbookState(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshWorkbookState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Try
             If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
             If (ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value) Then
