@@ -7,6 +7,7 @@ Partial Class ToolboxForm13
 
     Public Sub New()
         InitializeComponent()
+        _initializing = False
     End Sub
 
     '窗体重写释放以清理组件列表。

@@ -136,4 +136,43 @@ Public Class Part7Tests
         Dim merge = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ToolboxForm15)().Single()
         merge.Close()
     End Sub
+
+    <Fact>
+    Public Sub TaxCalculatorWorksOutTheMonthlyTaxByTheBrackets()
+        Using form As New EXCEL必备工具箱.ToolboxForm13()
+            form.Show()
+            form.NewOption1.Checked = True
+            form.NewJS.Text = "3500"
+            form.NewText1.Text = "8500"
+            form.NewButton1.PerformClick()
+            Assert.Equal({"445", "0.2", "555"}, {form.NewText2.Text, form.NewText3.Text, form.NewText4.Text})
+            form.NewText1.Text = "3000"
+            form.NewButton1.PerformClick()
+            Assert.Equal("0", form.NewText2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TaxCalculatorsBehindTheRegistrationShowItAndStop()
+        Dim form As New EXCEL必备工具箱.ToolboxForm13()
+        form.Show()
+        form.TabControl1.SelectedTab = form.TabPage3
+        form.NText1.Text = "100000"
+        form.Button13.PerformClick()
+        Assert.True(form.IsDisposed)
+        Assert.Equal("", form.NText2.Text)
+        Dim prompt = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.RegistrationForm)().Single()
+        prompt.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TaxCalculatorOpensTheAmountForm()
+        Dim form As New EXCEL必备工具箱.ToolboxForm13()
+        form.Show()
+        form.TabControl1.SelectedTab = form.TabPage4
+        form.LWbutton2.PerformClick()
+        Assert.True(form.IsDisposed)
+        Dim amount = Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ExcelToolboxForm16)().Single()
+        amount.Close()
+    End Sub
 End Class
