@@ -1,4 +1,5 @@
 Imports Microsoft.Office.Interop.Excel
+Imports ExcelTools
 Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Public Class BatchOptionsForm
@@ -8,23 +9,23 @@ Partial Public Class BatchOptionsForm
     Public WithEvents SheetNameTextBox As System.Windows.Forms.TextBox
     Public WithEvents OptionThreeRadio As System.Windows.Forms.RadioButton
     Friend WithEvents CountUpDown As System.Windows.Forms.NumericUpDown
-    Public WithEvents OptionTwoRadio As System.Windows.Forms.RadioButton
+    Public WithEvents SecondOptionRadio As System.Windows.Forms.RadioButton
     Public WithEvents CountLabel As System.Windows.Forms.Label
     Public WithEvents OptionOneRadio As System.Windows.Forms.RadioButton
     Friend WithEvents CountUnitLabel As System.Windows.Forms.Label
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
     Friend WithEvents FolderGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents OpenAfterCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents FolderRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents Czml As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioFold As System.Windows.Forms.RadioButton
     Friend WithEvents FilesRadio As System.Windows.Forms.RadioButton
     Friend WithEvents FolderLabel As System.Windows.Forms.Label
     Friend WithEvents FileCountLabel As System.Windows.Forms.Label
     Friend WithEvents FileTypeLabel As System.Windows.Forms.Label
     Friend WithEvents FilterGroup As System.Windows.Forms.GroupBox
     Friend WithEvents FilterLabel As System.Windows.Forms.Label
-    Friend WithEvents FolderRadio2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioFold2 As System.Windows.Forms.RadioButton
     Friend WithEvents FilesRadio2 As System.Windows.Forms.RadioButton
-    Friend WithEvents OpenAfterCheck2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Czml2 As System.Windows.Forms.CheckBox
 
     Dim _selectedRange As Excel.Range
     Dim _isCanceled As Boolean
@@ -56,7 +57,7 @@ Partial Public Class BatchOptionsForm
     End Function
 
     Private Sub OnLayoutRequested(ByVal sender As Object, ByVal e As System.EventArgs)
-        ReleaseObject(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub RunSelectedAction(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -83,12 +84,12 @@ Partial Public Class BatchOptionsForm
                 End If
                 _selectedRange = CType(result, Excel.Range)
                 ' Relative A1 form without dollar signs, e.g. "B2:D5".
-                ControlTextSetter.Invoke(GetTDZB(Me), _selectedRange.Address(False, False, XlReferenceStyle.xlA1), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(TextBox1, _selectedRange.Address(False, False, XlReferenceStyle.xlA1), ControlTextSetter.Instance17)
             End If
             ControlBinder.Invoke(Me, ControlBinder.Slot15)
         Catch ex As Exception
-            ' Slot15 is not run on this path; only ClearSettings is.
-            ClearSettings()
+            ' Slot15 is not run on this path; only MsgErr is.
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 

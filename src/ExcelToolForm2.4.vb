@@ -5,14 +5,14 @@ Partial Public Class ExcelToolForm2
     Inherits Form
 
 	Private Sub OnFormLoad(ByVal a As System.Object, ByVal b As System.EventArgs)
-		ReleaseComObject(Me)
+		ExcelTools.ExcelHelper.ShowHelp(Me)
 	End Sub
 
 	Private Sub ImportButton_Click(ByVal a As System.Object, ByVal b As System.EventArgs)
 		Try
 			Dim path As String = ""
 			Dim OPF As New OpenFileDialog
-			Dim folder As String = CStr(ResolveHelperPath(GetExcelItem(19518)))
+			Dim folder As String = CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetExcelItem(19518)))
 			If My.Computer.FileSystem.DirectoryExists(folder) Then
 				OPF.InitialDirectory = folder
 			End If

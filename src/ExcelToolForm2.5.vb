@@ -107,7 +107,7 @@ Partial Public Class ExcelToolForm2
                     DUO_TextBox2.Focus()
                     Exit Sub
                 End If
-                rangeCheckResult = CheckRangeAddress(targetWorkbook, tempText)
+                rangeCheckResult = OfficeTools.OfficeHelper.ResolveReference(targetWorkbook, tempText)
                 If rangeCheckResult = "" Then
                     MsgBox(GetExcelItem(466038), MsgBoxStyle.Information, GetExcelItem(3290))
                     DUO_TextBox2.Focus()
@@ -205,10 +205,10 @@ Partial Public Class ExcelToolForm2
                 End Try
             End With
 
-            fileArray = My.Computer.FileSystem.GetFiles(folderPath, CType(IIf(Not DUO_ZWJJ.Checked, FileIO.SearchOption.SearchTopLevelOnly, FileIO.SearchOption.SearchAllSubDirectories), FileIO.SearchOption)).ToArray()
+            fileArray = My.Computer.FileSystem.GetFiles(folderPath, CType(IIf(Not DUO_ChildDir.Checked, FileIO.SearchOption.SearchTopLevelOnly, FileIO.SearchOption.SearchAllSubDirectories), FileIO.SearchOption)).ToArray()
             fileList = New List(Of String)
             For Each tempText In fileArray
-                ' FilterWorkbookPath returns an empty string for files that are not scanned.
+                ' FilterExcelFileName returns an empty string for files that are not scanned.
                 tempText = ExcelHelper.FilterExcelFileName(tempText)
                 If tempText <> "" Then fileList.Add(tempText)
             Next
@@ -232,7 +232,7 @@ Partial Public Class ExcelToolForm2
             For fileIndex = 0 To fileList.Count - 1
                 ExcelHelper.State = fileList(fileIndex)
                 ' An already open workbook is reused by name instead of being opened again.
-                If Not openWorkbookNames.Contains(GetNativeName(CStr(ExcelHelper.State))) Then
+                If Not openWorkbookNames.Contains(ExcelHelper.GetLastPathSegment(CStr(ExcelHelper.State))) Then
                     ExcelHelper.IsSheetBlank(ExcelHelper.ExcelApp.ActiveSheet, True)
                     ' The False argument stops external links from being updated on open.
                     sourceWorkbook = ExcelHelper.ExcelApp.Workbooks.Open(CStr(ExcelHelper.State), False)
@@ -353,7 +353,7 @@ Partial Public Class ExcelToolForm2
                                                 logSheet.Hyperlinks.Add(.Cells(logRow, 4), CStr(IIf(sameFolder, sourceWorkbook.Name, sourceWorkbook.FullName)), GetExcelItem(19512) & currentSheet.Name & GetExcelItem(402430) & foundCell.Address(False, False), , foundCell.Address(False, False))
                                             Catch ex As Exception
                                             End Try
-                                            .Cells(logRow, 5).Value = FormatCellValue(cellValue)
+                                            .Cells(logRow, 5).Value = ExcelToolbox.ToolboxModule.GetObjectValue(cellValue)
                                             ' The formula is read before any replacement, so
                                             ' column 6 holds the original text and column 7 the
                                             ' result.
@@ -377,7 +377,7 @@ Partial Public Class ExcelToolForm2
                                                     If lookAt = 1 Then
                                                         ' A whole-cell match is overwritten directly with
                                                         ' the formatted replacement.
-                                                        foundCell.Value = FormatCellValue(replaceText)
+                                                        foundCell.Value = ExcelToolbox.ToolboxModule.GetObjectValue(replaceText)
                                                     Else
                                                         ' For a partial match the value is prefixed first
                                                         ' and addedQuote is set. The prefix is stripped from
@@ -395,7 +395,7 @@ Partial Public Class ExcelToolForm2
                                                     cellValue = Strings.Right(CStr(cellValue), Len(cellValue) - 1)
                                                 End If
                                                 If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
-                                                cellValue = FormatCellValue(cellValue)
+                                                cellValue = ExcelToolbox.ToolboxModule.GetObjectValue(cellValue)
                                                 ' The value is written back only when this run added
                                                 ' the prefix. A whole-cell or formula replacement is
                                                 ' left as Excel stored it.
@@ -438,7 +438,7 @@ Partial Public Class ExcelToolForm2
                                                 foundCell = firstCell
                                                 With logSheet
                                                     cellValue = foundCell.Value
-                                                    If IsNativeFlagSet(cellValue) Then cellValue = GetExcelItem(466502)
+                                                    If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
                                                     .Cells(logRow, 1).Value = sourceWorkbook.Name
                                                     .Cells(logRow, 2).Value = workbookPath
                                                     .Cells(logRow, 3).Value = sheetName
@@ -447,7 +447,7 @@ Partial Public Class ExcelToolForm2
                                                         logSheet.Hyperlinks.Add(.Cells(logRow, 4), CStr(IIf(sameFolder, sourceWorkbook.Name, sourceWorkbook.FullName)), GetExcelItem(19512) & currentSheet.Name & GetExcelItem(402430) & foundCell.Address(False, False), , foundCell.Address(False, False))
                                                     Catch ex As Exception
                                                     End Try
-                                                    .Cells(logRow, 5).Value = FormatCellValue(cellValue)
+                                                    .Cells(logRow, 5).Value = ExcelToolbox.ToolboxModule.GetObjectValue(cellValue)
                                                     tempText = CStr(foundCell.Formula)
                                                     If Strings.Left(tempText, 1) = GetExcelItem(5196) Then
                                                         .Cells(logRow, 6).Value = GetExcelItem(19512) & tempText
@@ -460,7 +460,7 @@ Partial Public Class ExcelToolForm2
                                                             mergedReplaceRange.Replace(findText, replaceText, lookAt)
                                                         Else
                                                             If lookAt = 1 Then
-                                                                foundCell.Value = FormatCellValue(replaceText)
+                                                                foundCell.Value = ExcelToolbox.ToolboxModule.GetObjectValue(replaceText)
                                                             Else
                                                                 foundCell.Value = GetExcelItem(19512) & foundCell.Value
                                                                 mergedAddedQuote = True
@@ -472,7 +472,7 @@ Partial Public Class ExcelToolForm2
                                                             cellValue = Strings.Right(CStr(cellValue), Len(cellValue) - 1)
                                                         End If
                                                         If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then cellValue = GetExcelItem(466502)
-                                                        cellValue = FormatCellValue(cellValue)
+                                                        cellValue = ExcelToolbox.ToolboxModule.GetObjectValue(cellValue)
                                                         If mergedAddedQuote Then foundCell.Value = cellValue
                                                         .Cells(logRow, 7).Value = cellValue
                                                     End If
@@ -488,7 +488,7 @@ Partial Public Class ExcelToolForm2
 
                 ' Only workbooks this run opened are closed. Close(True) saves them, in find
                 ' mode as well.
-                If Not openWorkbookNames.Contains(GetNativeName(CStr(ExcelHelper.State))) Then
+                If Not openWorkbookNames.Contains(ExcelHelper.GetLastPathSegment(CStr(ExcelHelper.State))) Then
                     sourceWorkbook.Close(True)
                 End If
             Next

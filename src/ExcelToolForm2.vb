@@ -42,16 +42,16 @@ Partial Public Class ExcelToolForm2
         GroupBox1.Enabled = Not busy
         ' GroupBox2 is also toggled by SetModeControlsEnabled, so whichever method ran last
         ' decides its state.
-        GetGroupBox2(Me).Enabled = Not busy
-        GetYiThButton(Me).Enabled = Not busy
+        GroupBox2.Enabled = Not busy
+        YI_THbutton.Enabled = Not busy
         YI_CZbutton.Enabled = Not busy
 
         If Not busy Then
             Me.Ts1Label.Text = ""
-            GetYiStatusLabel2(Me).Text = ""
+            Ts2Label.Text = ""
         End If
 
-        GetYiProgressBar1(Me).Visible = busy
+        YI_ProgressBar1.Visible = busy
     End Sub
 
     ''' <summary>
@@ -61,23 +61,23 @@ Partial Public Class ExcelToolForm2
     Private Sub SetModeControlsEnabled(Optional ByVal busy As Boolean = False)
         GroupBox3.Enabled = Not busy
         DataGridView1.Enabled = Not busy
-        GetGroupBox4(Me).Enabled = Not busy
+        GroupBox4.Enabled = Not busy
         Me.GroupBox5.Enabled = Not busy
-        GetGroupBox2(Me).Enabled = Not busy
+        GroupBox2.Enabled = Not busy
         DUO_THbutton.Enabled = Not busy
-        GetDuoClearButton(Me).Enabled = Not busy
-        GetDuoPpCheck(Me).Enabled = Not busy
+        DUO_CZbutton.Enabled = Not busy
+        DUO_PP.Enabled = Not busy
         DUO_RadioButton1.Enabled = Not busy
-        GetDuoRadioButton2(Me).Enabled = Not busy
-        GetDuoDzb(Me).Enabled = Not busy
+        DUO_RadioButton2.Enabled = Not busy
+        DUO_DZB.Enabled = Not busy
         DUO_PictureBox1.Enabled = Not busy
 
         If Not busy Then
-            GetDuoStatusLabel1(Me).Text = ""
-            GetDuoStatusLabel2(Me).Text = ""
+            DuoStatusLabel1.Text = ""
+            DuoStatusLabel2.Text = ""
         End If
 
-        GetDuoProgressBar1(Me).Visible = busy
+        DUO_ProgressBar1.Visible = busy
     End Sub
 
     Private Sub OnFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
@@ -90,17 +90,17 @@ Partial Public Class ExcelToolForm2
     End Sub
 
     Private Sub OnResetButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReleaseComObject(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub OnCheckBox4Changed(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Unticking always re-enables the sheet-name box; the checks below run only for a new
         ' tick.
-        If Not GetYiCheckBox4(Me).Checked Then YI_Text2.Enabled = True : Exit Sub
+        If Not YI_CheckBox4.Checked Then YI_Text2.Enabled = True : Exit Sub
 
         ' A tick is kept only while the second range choice is selected, and the sheet-name box is
         ' then locked.
-        If GetYiRangeRadio2(Me).Checked Then YI_Text2.Enabled = False : Exit Sub
+        If YI_RangeR2.Checked Then YI_Text2.Enabled = False : Exit Sub
 
         ' Any other range choice refuses the tick: the notice is shown and the box is unticked.
         MsgBox("請確認是否选择个人指定的工作表", MsgBoxStyle.Information, "提示")
@@ -112,7 +112,7 @@ Partial Public Class ExcelToolForm2
         ' Whitespace-only text counts as empty, so blanking the box falls back to the first range
         ' choice.
         If Trim(YI_TextBox2.Text) <> "" Then
-            GetYiRangeRadio2(Me).Checked = True
+            YI_RangeR2.Checked = True
         Else
             YI_RangeR1.Checked = True
         End If

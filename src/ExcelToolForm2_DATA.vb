@@ -33,6 +33,7 @@ Partial Public Class ExcelToolForm2
         Dim replaceArea2 As Excel.Range
         Dim rootFolder As String
         Dim outRow As Integer
+        Dim FindText, ReplaceText As String
 
         Try
             ' A source folder is required. One load attempt is made, and if it still fails the
@@ -70,7 +71,7 @@ Partial Public Class ExcelToolForm2
             Else
                 lookAt = Excel.XlLookAt.xlPart
             End If
-            fillMode = GetYiCheckBox4(Me).Checked
+            fillMode = YI_CheckBox4.Checked
             mergeAsked = False
             unmergeCells = True
 
@@ -87,7 +88,7 @@ Partial Public Class ExcelToolForm2
             End If
             rootFolder = text
 
-            FindText = GetYiInputText2(Me).Text
+            FindText = YI_Text2.Text
             ReplaceText = YI_Text3.Text
             ' Search text may be empty only in fill mode.
             If Not fillMode AndAlso FindText = "" Then
@@ -96,7 +97,7 @@ Partial Public Class ExcelToolForm2
                 Exit Sub
             End If
             ' The third sheet option needs a sheet name.
-            If YI_sheetR3.Checked AndAlso GetYiSheetNameBox(Me).Text = "" Then
+            If YI_sheetR3.Checked AndAlso YI_TextBox1.Text = "" Then
                 MsgBox(ResourceLoader.StringResources.GetString(465880), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 YI_TextBox1.Focus()
                 Exit Sub
@@ -107,10 +108,10 @@ Partial Public Class ExcelToolForm2
                 ExcelHelper.ExcelApp.Workbooks.Add()
             End If
             activeBook = ExcelHelper.ExcelApp.ActiveWorkbook
-            ' sameFolder is True only when the active workbook's FullName equals the typed
+            ' sameFolder is True only when the active workbook's folder equals the typed
             ' folder path. It picks the hyperlink target below: book name when True, full path
             ' otherwise.
-            If CStr(GetNativeValue(activeBook.FullName)) <> text Then
+            If CStr(ExcelHelper.GetDirectoryPath(activeBook.FullName)) <> text Then
                 sameFolder = False
             Else
                 sameFolder = True
@@ -120,7 +121,7 @@ Partial Public Class ExcelToolForm2
                 text = Trim(YI_TextBox2.Text)
                 If text = "" Then
                     MsgBox(GetExcelItem(465926), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
-                    GetYiRangeBox(Me).Focus()
+                    YI_TextBox2.Focus()
                     Exit Sub
                 End If
                 ' Range texts longer than 256 characters are refused before they reach Range
@@ -133,15 +134,15 @@ Partial Public Class ExcelToolForm2
                 ' An empty result from CheckRangeText means the text is not usable. The two
                 ' resource-named results below are also refused, the second one only in fill
                 ' mode.
-                rangeType = CheckRangeText(activeBook, text)
+                rangeType = OfficeTools.OfficeHelper.ResolveReference(activeBook, text)
                 If rangeType = "" Then
                     MsgBox(GetExcelItem(466038), MsgBoxStyle.Information, GetExcelItem(3290))
-                    GetYiRangeBox(Me).Focus()
+                    YI_TextBox2.Focus()
                     Exit Sub
                 End If
                 If rangeType = ResourceLoader.StringResources.GetString(465598) Then
                     MsgBox(ResourceLoader.StringResources.GetString(466086), MsgBoxStyle.Information, GetExcelItem(3290))
-                    GetYiRangeBox(Me).Focus()
+                    YI_TextBox2.Focus()
                     Exit Sub
                 End If
                 If rangeType = ResourceLoader.StringResources.GetString(465632) AndAlso fillMode Then
@@ -167,7 +168,7 @@ Partial Public Class ExcelToolForm2
             End If
             ' Fill works only with the second range option. The fill box is unchecked before
             ' leaving.
-            If fillMode AndAlso Not GetYiRangeRadio2(Me).Checked Then
+            If fillMode AndAlso Not YI_RangeR2.Checked Then
                 MsgBox(ResourceLoader.StringResources.GetString(466298), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 YI_CheckBox4.Checked = False
                 Exit Sub
@@ -227,24 +228,24 @@ Partial Public Class ExcelToolForm2
                 If Not searchOnly Then
                     CallByName(.Columns(7), ResourceLoader.StringResources.GetString(9766), CallType.Let, 25)
                 End If
-                SetWindowSplitRow(ExcelHelper.ExcelApp.ActiveWindow, 1)
+                SetSplitRow(ExcelHelper.ExcelApp.ActiveWindow, 1)
                 ExcelHelper.ExcelApp.ScreenUpdating = True
-                SetWindowFreezePanes(ExcelHelper.ExcelApp.ActiveWindow, True)
+                SetFreezePanes(ExcelHelper.ExcelApp.ActiveWindow, True)
             End With
 
             ' Subfolders are included only when the child-folder box is checked. No file-type
             ' filter is applied here.
-            Dim allFiles As String() = My.Computer.FileSystem.GetFiles(rootFolder, CType(IIf(Not GetYiChildDirCheck(Me).Checked, FileIO.SearchOption.SearchTopLevelOnly, FileIO.SearchOption.SearchAllSubDirectories), FileIO.SearchOption)).ToArray
+            Dim allFiles As String() = My.Computer.FileSystem.GetFiles(rootFolder, CType(IIf(Not YI_ChildDir.Checked, FileIO.SearchOption.SearchTopLevelOnly, FileIO.SearchOption.SearchAllSubDirectories), FileIO.SearchOption)).ToArray
             files = New List(Of String)
             For Each text In allFiles
                 ' Entries mapped to an empty string by GetNativeText are dropped. An empty
                 ' list ends the run before any Excel setting is changed.
-                text = CStr(GetNativeText(text))
+                text = CStr(ExcelHelper.FilterExcelFileName(text))
                 If text <> "" Then
                     files.Add(text)
                 End If
             Next
-            If GetListCount(files) = 0 Then Exit Sub
+            If files.Count = 0 Then Exit Sub
 
             ' Alerts, link-update prompts and screen updating stay off while workbooks are
             ' opened in bulk. Every exit path after this must turn them back on.
@@ -264,7 +265,7 @@ Partial Public Class ExcelToolForm2
                 ' is also left open at the end, because the close below checks the same name
                 ' list.
                 If openNames.Contains(ExcelHelper.GetLastPathSegment(filePath)) Then
-                    book = ExcelHelper.ExcelApp.Workbooks(GetNativeName(filePath))
+                    book = ExcelHelper.ExcelApp.Workbooks(ExcelHelper.GetLastPathSegment(filePath))
                 Else
                     currentSheet = ExcelHelper.ExcelApp.ActiveSheet
                     ExcelHelper.IsSheetBlank(currentSheet, True)
@@ -276,7 +277,7 @@ Partial Public Class ExcelToolForm2
                 Me.Refresh()
                 Me.TopMost = False
                 folderPath = book.Path
-                CType(GetYiProgressBar1(Me), ProgressBar).Value += 1
+                CType(YI_ProgressBar1, ProgressBar).Value += 1
                 Ts1Label.Text = ResourceLoader.StringResources.GetString(92496) & book.Name
                 Ts2Label.Text = ResourceLoader.StringResources.GetString(158626) & folderPath
                 Application.DoEvents()
@@ -298,21 +299,21 @@ Partial Public Class ExcelToolForm2
                         If YI_sheetR2.Checked Then
                             ' With the second sheet option only the sheet at the index given
                             ' by the numeric control is processed.
-                            If sheetIndex <> GetY1N1(Me).Value Then Continue For
+                            If sheetIndex <> N1NumericUpDown.Value Then Continue For
                         End If
                         If YI_sheetR3.Checked Then
-                            If GetYiHeaderCheck(Me).Checked Then
+                            If MhCheckBox.Checked Then
                                 ' Substring match on the sheet name is binary, so it is
                                 ' case-sensitive. Without the checkbox the name must match
                                 ' exactly.
-                                If Not (InStr(sheetName, GetYiSheetNameBox(Me).Text, CompareMethod.Binary) > 0) Then Continue For
+                                If Not (InStr(sheetName, YI_TextBox1.Text, CompareMethod.Binary) > 0) Then Continue For
                             Else
                                 If sheetName <> YI_TextBox1.Text Then Continue For
                             End If
                         End If
 
                         Ts1Label.Text = ResourceLoader.StringResources.GetString(92496) & book.Name & ResourceLoader.StringResources.GetString(466400) & sheetName
-                        GetYiStatusLabel2(Me).Text = CStr(GetExcelItem(158626)) & folderPath
+                        Ts2Label.Text = CStr(GetExcelItem(158626)) & folderPath
                         Me.Refresh()
                         Application.DoEvents()
                         ' Same cancel check per sheet, with the same restore.
@@ -344,7 +345,7 @@ Partial Public Class ExcelToolForm2
                             ' A range text that a sheet rejects logs a row for that sheet and
                             ' moves on instead of aborting the run.
                             Try
-                                searchRange = sheet.Range(GetYiRangeBox(Me).Text)
+                                searchRange = sheet.Range(YI_TextBox2.Text)
                             Catch ex As Exception
                                 outRow += 1
                                 With resultSheet
@@ -366,7 +367,7 @@ Partial Public Class ExcelToolForm2
                                         cellValue = cell.Value
                                         ' Values flagged by IsNativeFlagSet are listed as the
                                         ' resource 466502 text instead.
-                                        If IsNativeFlagSet(cellValue) Then
+                                        If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                             cellValue = GetExcelItem(466502)
                                         End If
                                         CallByName(.Cells(outRow, 1), CStr(GetExcelItem(38136)), CallType.Let, book.Name)
@@ -379,7 +380,7 @@ Partial Public Class ExcelToolForm2
                                             resultSheet.Hyperlinks.Add(.Cells(outRow, 4), CStr(IIf(sameFolder, book.Name, book.FullName)), ResourceLoader.StringResources.GetString(19512) & sheet.Name & CStr(GetExcelItem(402430)) & cell.Address(False, False), , cell.Address(False, False))
                                         Catch ex As Exception
                                         End Try
-                                        CallByName(.Cells(outRow, 5), ResourceLoader.StringResources.GetString(38136), CallType.Let, FormatCellValue(cellValue))
+                                        CallByName(.Cells(outRow, 5), ResourceLoader.StringResources.GetString(38136), CallType.Let, ExcelToolbox.ToolboxModule.GetObjectValue(cellValue))
                                         text = CStr(cell.Formula)
                                         ' Column 6 gets the formula text behind the resource
                                         ' 19512 prefix, only when the formula starts with the
@@ -408,16 +409,16 @@ Partial Public Class ExcelToolForm2
                                                         ' gets the fill value. Otherwise the whole merge
                                                         ' area is written.
                                                         cell.MergeArea.UnMerge()
-                                                        cell.Value = FormatCellValue(ReplaceText)
-                                                        CallByName(.Cells(outRow, 7), ResourceLoader.StringResources.GetString(38136), CallType.Let, FormatCellValue(ReplaceText))
+                                                        cell.Value = ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText)
+                                                        CallByName(.Cells(outRow, 7), ResourceLoader.StringResources.GetString(38136), CallType.Let, ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText))
                                                     Else
-                                                        cell.MergeArea.Value = FormatCellValue(ReplaceText)
-                                                        CallByName(.Cells(outRow, 7), CStr(GetExcelItem(38136)), CallType.Let, FormatCellValue(ReplaceText))
+                                                        cell.MergeArea.Value = ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText)
+                                                        CallByName(.Cells(outRow, 7), CStr(GetExcelItem(38136)), CallType.Let, ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText))
                                                     End If
                                                 End If
                                             Else
-                                                cell.Value = FormatCellValue(ReplaceText)
-                                                CallByName(.Cells(outRow, 7), ResourceLoader.StringResources.GetString(38136), CallType.Let, FormatCellValue(ReplaceText))
+                                                cell.Value = ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText)
+                                                CallByName(.Cells(outRow, 7), ResourceLoader.StringResources.GetString(38136), CallType.Let, ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText))
                                             End If
                                         End If
                                     End With
@@ -483,7 +484,7 @@ Partial Public Class ExcelToolForm2
                                                         resultSheet.Hyperlinks.Add(.Cells(outRow, 4), CStr(IIf(sameFolder, book.Name, book.FullName)), ResourceLoader.StringResources.GetString(19512) & sheet.Name & ResourceLoader.StringResources.GetString(402430) & cell.Address(False, False), , cell.Address(False, False))
                                                     Catch ex As Exception
                                                     End Try
-                                                    CallByName(.Cells(outRow, 5), ResourceLoader.StringResources.GetString(38136), CallType.Let, FormatCellValue(cellValue))
+                                                    CallByName(.Cells(outRow, 5), ResourceLoader.StringResources.GetString(38136), CallType.Let, ExcelToolbox.ToolboxModule.GetObjectValue(cellValue))
                                                     text = CStr(cell.Formula)
                                                     If Strings.Left(text, 1) = ResourceLoader.StringResources.GetString(5196) Then
                                                         CallByName(.Cells(outRow, 6), CStr(GetExcelItem(38136)), CallType.Let, CStr(GetExcelItem(19512)) & text)
@@ -499,7 +500,7 @@ Partial Public Class ExcelToolForm2
                                                         If lookIn = Excel.XlFindLookIn.xlFormulas AndAlso text.StartsWith(ResourceLoader.StringResources.GetString(5196)) Then
                                                             replaceArea2.Replace(FindText, ReplaceText, lookAt)
                                                         ElseIf lookAt = Excel.XlLookAt.xlWhole Then
-                                                            cell.Value = FormatCellValue(ReplaceText)
+                                                            cell.Value = ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText)
                                                         Else
                                                             ' Same temporary prefix as the Find loop. prefixed2
                                                             ' records that it must be stripped after Replace.
@@ -521,7 +522,7 @@ Partial Public Class ExcelToolForm2
                                                         If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                                             cellValue = GetExcelItem(466502)
                                                         End If
-                                                        cellValue = FormatCellValue(cellValue)
+                                                        cellValue = ExcelToolbox.ToolboxModule.GetObjectValue(cellValue)
                                                         If prefixed2 Then
                                                             cell.Value = cellValue
                                                         End If
@@ -541,7 +542,7 @@ Partial Public Class ExcelToolForm2
                                         outRow += 1
                                         With resultSheet
                                             cellValue = cell.Value
-                                            If IsNativeFlagSet(cellValue) Then
+                                            If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                                 cellValue = GetExcelItem(466502)
                                             End If
                                             CallByName(.Cells(outRow, 1), CStr(GetExcelItem(38136)), CallType.Let, book.Name)
@@ -552,7 +553,7 @@ Partial Public Class ExcelToolForm2
                                                 resultSheet.Hyperlinks.Add(.Cells(outRow, 4), CStr(IIf(sameFolder, book.Name, book.FullName)), CStr(GetExcelItem(19512)) & sheet.Name & CStr(GetExcelItem(402430)) & cell.Address(False, False), , cell.Address(False, False))
                                             Catch ex As Exception
                                             End Try
-                                            CallByName(.Cells(outRow, 5), CStr(GetExcelItem(38136)), CallType.Let, FormatCellValue(cellValue))
+                                            CallByName(.Cells(outRow, 5), CStr(GetExcelItem(38136)), CallType.Let, ExcelToolbox.ToolboxModule.GetObjectValue(cellValue))
                                             text = CStr(cell.Formula)
                                             If Strings.Left(text, 1) = CStr(GetExcelItem(5196)) Then
                                                 CallByName(.Cells(outRow, 6), ResourceLoader.StringResources.GetString(38136), CallType.Let, ResourceLoader.StringResources.GetString(19512) & text)
@@ -572,7 +573,7 @@ Partial Public Class ExcelToolForm2
                                                 If lookIn = Excel.XlFindLookIn.xlFormulas AndAlso text.StartsWith(ResourceLoader.StringResources.GetString(5196)) Then
                                                     replaceArea.Replace(FindText, ReplaceText, lookAt)
                                                 ElseIf lookAt = Excel.XlLookAt.xlWhole Then
-                                                    cell.Value = FormatCellValue(ReplaceText)
+                                                    cell.Value = ExcelToolbox.ToolboxModule.GetObjectValue(ReplaceText)
                                                 Else
                                                     ' Partial replace on a plain value: the value is
                                                     ' prefixed with the resource 19512 string before
@@ -593,7 +594,7 @@ Partial Public Class ExcelToolForm2
                                                 If ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) Then
                                                     cellValue = ResourceLoader.StringResources.GetString(466502)
                                                 End If
-                                                cellValue = FormatCellValue(cellValue)
+                                                cellValue = ExcelToolbox.ToolboxModule.GetObjectValue(cellValue)
                                                 ' The cell is rewritten only on the prefix path. In
                                                 ' the other two branches Replace or the direct write
                                                 ' already holds the final value.
