@@ -108,13 +108,13 @@ Partial Public Class BatchOptionsForm
             ElseIf Not TypeOf item Is GroupBox Then
                 item.Size = New Size(170, 24)
             End If
-            If x + item.Width > 570 Then x = 10 : y += rowHeight + 6 : rowHeight = 0
+            If x + item.Width > 760 Then x = 10 : y += rowHeight + 6 : rowHeight = 0
             item.Location = New Point(x, y)
             x += item.Width + 6
             rowHeight = Math.Max(rowHeight, item.Height)
             container.Controls.Add(item)
         Next
-        If TypeOf container Is GroupBox Then container.Size = New Size(570, y + rowHeight + 10)
-        If TypeOf container Is Form Then CType(container, Form).ClientSize = New Size(590, y + rowHeight + 10)
+        If TypeOf container Is GroupBox Then container.Size = New Size(760, y + rowHeight + 10)
+        If TypeOf container Is Form Then CType(container, Form).ClientSize = New Size(780, y + rowHeight + 10)
     End Sub
 End Class

@@ -130,9 +130,9 @@ Partial Public Class ExcelToolForm2
         DUO_PictureBox1.Size = New Size(24, 24)
         Place(TabPage2, GroupBox3, DataGridView1, DUO_DZB, DUO_PictureBox1, DUO_PP, DUO_RadioButton1, DUO_RadioButton2, GroupBox4, GroupBox5, DuoStatusLabel1, DuoStatusLabel2, DUO_ProgressBar1, DUO_CZbutton, DUO_THbutton, DUO_Help, DUO_Exit)
         TabControl1.TabPages.AddRange(New TabPage() {TabPage1, TabPage2})
-        TabControl1.SetBounds(6, 6, 600, 560)
+        TabControl1.SetBounds(6, 6, 600, 700)
         Controls.Add(TabControl1)
-        ClientSize = New Size(612, 572)
+        ClientSize = New Size(612, 712)
         FormBorderStyle = FormBorderStyle.FixedDialog
         MaximizeBox = False
         StartPosition = FormStartPosition.CenterScreen

@@ -66,4 +66,50 @@ Public Class Part10Tests
             Assert.Equal("south", form.valueBox1.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub MultiWorkbookFindStopsAtTheRegistrationFormWhileUnregistered()
+        ' The licence gate stays in force: with no registration the find closes the window, shows
+        ' the registration form (closed here as it opens) and writes no report sheet.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheets = book.Worksheets.Count
+        Dim shown As Integer = 0
+        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each form In System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+                        shown += 1
+                        form.Close()
+                    Next
+                End Sub
+            closer.Start()
+            Dim tool As New ExcelToolForm2()
+            tool.Show()
+            tool.TabControl1.SelectedTab = tool.TabPage2
+            tool.DuoFilePath.Text = IO.Path.GetTempPath()
+            tool.DUO_CZbutton.PerformClick()
+            Assert.True(tool.IsDisposed)
+        End Using
+        Assert.Equal(1, shown)
+        Assert.Equal(sheets, book.Worksheets.Count)
+    End Sub
+
+    <Fact>
+    Public Sub FindReplaceListIsKeptAndReadBackOnTheNextOpening()
+        ' 导出 keeps the complete find|replace pairs; the next window reads them back when it loads.
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part10-grid")
+        IO.Directory.CreateDirectory(folder)
+        Environment.SetEnvironmentVariable("APPDATA", folder)
+        Using form As New ExcelToolForm2()
+            form.DataGridView1.Rows.Add("north", "south")
+            form.DataGridView1.Rows.Add("only-find", Nothing)
+            form.DataGridView1.Rows.Add("east", "west")
+            form.导出ToolStripMenuItem.PerformClick()
+        End Using
+        Using form As New ExcelToolForm2()
+            form.Show()
+            Dim pairs = form.DataGridView1.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & "|" & r.Cells(1).Value).ToArray()
+            Assert.Equal({"north|south", "east|west"}, pairs)
+        End Using
+    End Sub
 End Class
