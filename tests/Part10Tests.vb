@@ -99,6 +99,7 @@ Public Class Part10Tests
         ' 导出 keeps the complete find|replace pairs; the next window reads them back when it loads.
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part10-grid")
         IO.Directory.CreateDirectory(folder)
+        Dim appData = Environment.GetEnvironmentVariable("APPDATA")
         Environment.SetEnvironmentVariable("APPDATA", folder)
         Using form As New ExcelToolForm2()
             form.DataGridView1.Rows.Add("north", "south")
@@ -111,5 +112,6 @@ Public Class Part10Tests
             Dim pairs = form.DataGridView1.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & "|" & r.Cells(1).Value).ToArray()
             Assert.Equal({"north|south", "east|west"}, pairs)
         End Using
+        Environment.SetEnvironmentVariable("APPDATA", appData)
     End Sub
 End Class
