@@ -180,22 +180,6 @@ Partial Public Class ExcelToolboxRibbon
             aa.Show()
         End If
     End Sub
-    Private Sub OpenAboutOrHelp(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SplitButton.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim xx As AboutForm
-            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
-                xx = New AboutForm()
-                xx.Tag = sender.Tag
-                xx.Show()
-            Else
-                MsgBox("未打开任何工作表!", MsgBoxStyle.Critical, Msgex)
-            End If
-        Else
-            Dim aa As New MessageDialog()
-            aa.Tag = sender.Tag
-            aa.Show()
-        End If
-    End Sub
 #End Region
 
 End Class

@@ -6,15 +6,15 @@ Partial Public Class MergeToolForm
     ''' <summary>
     ''' Shows the informational message on load, but only while _isLoaded is False.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         If Not _isLoaded Then
             ' The message text is looked up in the string table by numeric key, and the second
             ' argument is derived from this form's tab control.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(537158), SelfHolder082.Invoke(SelfHolder066.Invoke(GetTabControl1(Me), SelfHolder066.Slot03), SelfHolder082.ValueSlot))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(537158), SelfHolder082.Invoke(SelfHolder066.Invoke(TabControl1, SelfHolder066.Slot03), SelfHolder082.ValueSlot))
         End If
     End Sub
 
-    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles Command2.Click, Button2.Click
         SelfTypedHolder26.Invoke(Me, SelfTypedHolder26.Slot09)
     End Sub
 

@@ -32,8 +32,8 @@ Partial Public Class MergeToolForm
             ExcelHelper.IsSheetBlank(firstSheet, True)
 
             Dim options As New ReportOptions()
-            options.SourceSheetBox.Checked = SourceSheetBox.Checked
-            options.CzmlCheck.Checked = CzmlCheck.Checked
+            options.cWJJ.Checked = CwjjCheck.Checked
+            options.Czml.Checked = CzmlCheck.Checked
             options.Option1_Checked = False
             options.Option2_Checked = True
             options.ShowDialog()

@@ -10,7 +10,7 @@ Partial Public Class MergeToolForm
     ''' sheet, Option2 the sheet at the position typed in GetText1, and Option3 sheets whose names
     ''' match GetText2. Option5 places each copy after the last sheet and Option6 before the first.
     ''' </summary>
-    Private Sub OnConsolidateClicked(sender As Object, e As EventArgs)
+    Private Sub OnConsolidateClicked(sender As Object, e As EventArgs) Handles Command1.Click
 
         Dim i As Integer
         Dim 数组(), 当前工作薄 As Excel.Worksheet
@@ -38,7 +38,7 @@ Partial Public Class MergeToolForm
         End If
 
         ' Option4 is handled entirely by MergeSheets.
-        If GetOption4(Me).Checked Then
+        If Option4.Checked Then
             MergeSheets()
             Exit Sub
         End If
@@ -166,8 +166,8 @@ Partial Public Class MergeToolForm
                             源文件名 = NormalizeText(源工作薄.Name)
 
                             For 表序号 = 1 To 源工作薄.Sheets.Count
-                                ReadProgressFirst(进度表).Text = 源工作薄.Name
-                                ReadProgressSecond(进度表).Text = CStr(CallByName(源工作薄.Sheets(表序号), CStr(GetResourceText(11956)), CallType.Get))
+                                进度表.Label2.Text = 源工作薄.Name
+                                进度表.JD2.Text = CStr(CallByName(源工作薄.Sheets(表序号), CStr(GetResourceText(11956)), CallType.Get))
                                 Application.DoEvents()
                                 当前工作薄 = 源工作薄.Worksheets(表序号)
 
@@ -217,10 +217,10 @@ Partial Public Class MergeToolForm
                         If 源工作薄 IsNot Nothing OrElse ExcelHelper.ValidateWorkbookPath(源工作薄, 目标工作薄.FullName, CStr(ExcelHelper.State(序号))) Then
                             进度表.TopMost = False
                             源文件名 = NormalizeText(源工作薄.Name)
-                            ReadProgressSecond(进度表).Text = 源工作薄.Name
+                            进度表.JD2.Text = 源工作薄.Name
                             Application.DoEvents()
                             目标表名称 = Strings.Left(源工作薄.Name, InStr(Trim(源工作薄.Name), CStr(GetResourceText(133528))) - 1)
-                            表序号 = Val(GetText1(Me).Text)
+                            表序号 = Val(Text1.Text)
 
                             ' Val returns 0 for non-numeric input, which fails this range test, so
                             ' that workbook contributes no sheet.
@@ -269,7 +269,7 @@ Partial Public Class MergeToolForm
 
             是否匹配 = False
             If Option3.Checked = True Then
-                表名关键字 = Trim(GetText2(Me).Text)
+                表名关键字 = Trim(Text2.Text)
                 For 序号 = 1 To UBound(ExcelHelper.State)
                     If ExcelHelper.State(序号) <> 目标工作薄.FullName Then
                         源工作薄 = ExcelHelper.ExcelApp.Workbooks.Open(CStr(ExcelHelper.State(序号)), False)
@@ -304,7 +304,7 @@ Partial Public Class MergeToolForm
                                         ' The source sheet is renamed before it is copied so the
                                         ' copy carries the name. The source is closed without
                                         ' saving, so the file on disk keeps its old name.
-                                        If GetOptionCheckBox(Me).CheckState = CheckState.Checked Then
+                                        If Check2.CheckState = CheckState.Checked Then
                                             当前工作薄.Name = 目标表名称
                                         End If
 

@@ -5,7 +5,7 @@ Partial Public Class MergeToolForm
 
     Private Sub MergeSheetContent(ByRef sourceSheet As Excel.Worksheet, ByRef targetSheet As Excel.Worksheet, ByVal namePrefix As String)
         Try
-            If KeepFormatCheck.Checked Then
+            If OptionCheckBox.Checked Then
                 ' Copy errors are swallowed here so the rename below still runs.
                 Try
                     targetSheet.UsedRange.Value = sourceSheet.UsedRange.Value
@@ -28,8 +28,8 @@ Partial Public Class MergeToolForm
                 End If
             End If
         Catch ex As Exception
-            ' Any other failure runs RunRefreshStep instead of reaching the caller.
-            RunRefreshStep()
+            ' Any other failure goes to the error reporter instead of reaching the caller.
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
@@ -37,7 +37,7 @@ Partial Public Class MergeToolForm
 #Region "其他函数集合"
 
     '分工作表
-    Private Sub RefreshControlStates(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshControlStates(sender As System.Object, e As System.EventArgs) Handles FormulaOneOption.CheckedChanged
         ' This is the mirror of UpdateOptionStates. Keep both handlers switching the same four
         ' controls.
         If FormulaOneOption.Checked Then
@@ -53,7 +53,7 @@ Partial Public Class MergeToolForm
         End If
     End Sub
 
-    Private Sub UpdateOptionStates(sender As System.Object, e As System.EventArgs)
+    Private Sub UpdateOptionStates(sender As System.Object, e As System.EventArgs) Handles FormulaTwoOption.CheckedChanged
         If FormulaTwoOption.Checked Then
             FormulaTwoSheets.Enabled = True
             PH_FW2combo.Enabled = True  '可用
@@ -67,32 +67,28 @@ Partial Public Class MergeToolForm
         End If
     End Sub
 
-    Private Sub OnHelpClicked(sender As System.Object, e As System.EventArgs)
+    Private Sub OnHelpClicked(sender As System.Object, e As System.EventArgs) Handles Button1.Click, Button3.Click
         ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
-    Private Sub OnActionClicked(sender As System.Object, e As System.EventArgs)
-        ProcessSheet(Me)
-    End Sub
-
     '不更改表头格式
-    Private Sub HandleNoFormatClick(sender As System.Object, e As System.EventArgs)
+    Private Sub HandleNoFormatClick(sender As System.Object, e As System.EventArgs) Handles PH_AllStyle.Click
         PH_Noformat.Checked = False
     End Sub
 
-    Private Sub HandleAllStyleClick(sender As System.Object, e As System.EventArgs)
+    Private Sub HandleAllStyleClick(sender As System.Object, e As System.EventArgs) Handles PH_Noformat.Click
         PH_AllStyle.Checked = False
     End Sub
 
-    Private Sub HandleCzmlCheck(sender As System.Object, e As System.EventArgs)
-        If SourceSheetBox.Checked Then
+    Private Sub HandleCzmlCheck(sender As System.Object, e As System.EventArgs) Handles CwjjCheck.CheckedChanged
+        If CwjjCheck.Checked Then
             CzmlCheck.Enabled = True
         Else
             CzmlCheck.Enabled = False
         End If
     End Sub
 
-    Private Sub ShowFirstLinkHelp(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub ShowFirstLinkHelp(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         MsgBox(GetResourceText(160004))
     End Sub
 
@@ -100,28 +96,28 @@ Partial Public Class MergeToolForm
     End Sub
 
     '追加功能
-    Private Sub UpdateCzmlOptionState(sender As System.Object, e As System.EventArgs)
-        If SourceSheetOption.Checked Then
+    Private Sub UpdateCzmlOptionState(sender As System.Object, e As System.EventArgs) Handles TitleCheckBox.CheckedChanged
+        If TitleCheckBox.Checked Then
             CzmlOption.Enabled = True
         Else
             CzmlOption.Enabled = False
         End If
     End Sub
 
-    Private Sub ShowSecondLinkHelp(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub ShowSecondLinkHelp(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PH_LinkLabel.LinkClicked
         MsgBox(GetResourceText(160004))
     End Sub
 
-    Private Sub ShowLinkInformation(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub ShowLinkInformation(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PH_LinkLabel2.LinkClicked
         MsgBox(GetResourceText(537798), MsgBoxStyle.Information, GetResourceText(3290))
     End Sub
 
-    Private Sub UpdateNoFormatState(sender As System.Object, e As System.EventArgs)
+    Private Sub UpdateNoFormatState(sender As System.Object, e As System.EventArgs) Handles ApplyCheckBox.CheckedChanged
         ' Nothing is changed while _isLoaded is True.
         If _isLoaded Then Exit Sub
 
-        ' This only ever sets the two boxes. Unchecking QzfzButton leaves them as they are.
-        If QzfzButton.Checked Then
+        ' This only ever sets the two boxes. Unchecking ApplyCheckBox leaves them as they are.
+        If ApplyCheckBox.Checked Then
             PH_Noformat.Checked = True
             PH_NoFormula.Checked = True
         End If

@@ -61,4 +61,19 @@ Public Class Part11Tests
         Assert.Equal(folder, form.PathTextBox.Text)
         form.Close()
     End Sub
+    <Fact>
+    Public Sub MergeToolStopsAtTheRegistrationFormWhenUnregistered()
+        ' 文件合并 (SplitButton) opens MergeToolForm; its merge stops behind the registration check.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheets = book.Sheets.Count
+        Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
+        ribbon.SplitButton.PerformClick()
+        Dim form = Application.OpenForms.OfType(Of MergeToolForm)().Last()
+        form.Command1.PerformClick()
+        Assert.True(form.IsDisposed)
+        Dim prompt = Application.OpenForms.OfType(Of RegistrationForm)().Last()
+        prompt.Close()
+        Assert.Equal(sheets, book.Sheets.Count)
+        book.Close(False)
+    End Sub
 End Class

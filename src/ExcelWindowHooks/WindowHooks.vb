@@ -12,7 +12,6 @@ Partial Module WindowHooks
     Public CurrentTabForm As MultiTabForm
     Public ListenersByHandle As New Dictionary(Of Integer, NativeWindowListener)
     Public CurrentListener As NativeWindowListener
-    Public RefreshPending As Boolean = False
     Public ExcludedNames As New List(Of String)
     Public IncludedNames As New List(Of String)
     ''' <summary>

@@ -1,0 +1,15 @@
+''' <summary>
+''' The version notice the merge tool shows before it copies (declared in no file; written from
+''' its one caller, `New VersionWarningForm().Show()`). It shows the notice the ribbon gives for
+''' the same thing.
+''' </summary>
+Public Class VersionWarningForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Controls.Add(New Label With {.Location = New Point(12, 12), .AutoSize = True, .Text = "注意：2010及以上版本"})
+        FormBorderStyle = FormBorderStyle.FixedToolWindow
+        StartPosition = FormStartPosition.CenterScreen
+        ClientSize = New Size(260, 40)
+    End Sub
+End Class
