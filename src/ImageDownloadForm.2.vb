@@ -1,3 +1,5 @@
+Imports ExcelTools
+
 Partial Public Class ImageDownloadForm
     Inherits System.Windows.Forms.Form
 

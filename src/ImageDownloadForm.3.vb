@@ -8,7 +8,7 @@ Partial Public Class ImageDownloadForm
     Public WithEvents InfoLabel As System.Windows.Forms.Label
     Public WithEvents Label1 As System.Windows.Forms.Label
 
-    Private Overloads Sub OnFormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Overloads Sub OnFormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _isClosing = True
     End Sub
 

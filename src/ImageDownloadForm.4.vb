@@ -7,32 +7,32 @@ Partial Public Class ImageDownloadForm
     ''' </summary>
     Private Sub SetControlsEnabled(Optional ByVal dir As Boolean = False)
         Grp1.Enabled = Not dir
-        GetGrp2(Me).Enabled = Not dir
+        Grp2.Enabled = Not dir
         Grp3.Enabled = Not dir
         ProgressBar1.Visible = dir
         Button3.Enabled = Not dir
     End Sub
 
-    Private Sub LoadSavedFolder(sender As Object, e As EventArgs)
+    Private Sub LoadSavedFolder(sender As Object, e As EventArgs) Handles Me.Load
         Dim s As String
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Must use the same key as BrowseFolder_Click writes (126366), or the remembered
         ' folder is never restored.
-        s = CStr(ReadStorageValue(ResourceLoader.StringResources.GetString(126366)))
+        s = CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(126366)))
         If s <> "" Then
             UrlTextBox.Text = s
         End If
     End Sub
 
-    Private Sub ResetForm(sender As Object, e As EventArgs)
+    Private Sub ResetForm(sender As Object, e As EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
 
-    Private Sub SaveFormState(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.SaveFormSettings(Me)
+    Private Sub SaveFormState(sender As Object, e As EventArgs) Handles Button2.Click
+        ExcelTools.ExcelHelper.SaveSettings(Me)
     End Sub
 
-    Private Sub BrowseFolder_Click(sender As Object, e As EventArgs)
+    Private Sub BrowseFolder_Click(sender As Object, e As EventArgs) Handles ActionButton.Click
         Try
             Dim s As String = ""
             Dim bf1 As New FolderBrowserDialog
@@ -46,7 +46,7 @@ Partial Public Class ImageDownloadForm
             End If
             ' Runs even when the dialog is cancelled, storing an empty string; LoadSavedFolder
             ' skips empty values, so the text box keeps its default on the next load.
-            WriteStorageValue(ResourceLoader.StringResources.GetString(126366), s)
+            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(126366), s)
         Catch ex As Exception
             If Err.Number <> 0 Then
                 ExcelTools.ExcelHelper.MsgErr()

@@ -6,7 +6,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class ImageDownloadForm
     Inherits Form
 
-    Private Sub DownloadButton_Click(sender As Object, e As EventArgs)
+    Private Sub DownloadButton_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim url As String
         Dim fileName As String
         Dim folder As String
@@ -74,10 +74,10 @@ Partial Public Class ImageDownloadForm
                     IO.Directory.CreateDirectory(folder)
                 End If
             Else
-                folder = Trim(ValueLabel.Text)
+                folder = Trim(UrlTextBox.Text)
                 If Not IO.Directory.Exists(folder) Then
                     MsgBox(GetResourceString(126406), MsgBoxStyle.Information, GetResourceString(3290))
-                    ValueLabel.Focus()
+                    UrlTextBox.Focus()
                     Exit Sub
                 End If
                 ' The folder must end with the separator because later paths are built as
@@ -135,7 +135,7 @@ Partial Public Class ImageDownloadForm
             nonImageUrls = ""
             invalidCount = 0
             referer = tReferer.Text
-            cookie = CookieBox.Text
+            cookie = tCookie.Text
             headerName = tCustomHeaderName.Text
             headerText = tCustomHeaderText.Text
             extension = ""
@@ -267,7 +267,7 @@ Partial Public Class ImageDownloadForm
 
                     If isFullPath Then
                         download.File = fileName
-                        If My.Computer.FileSystem.DirectoryExists(CStr(ReadStorageFile(fileName))) = False Then
+                        If My.Computer.FileSystem.DirectoryExists(ExcelHelper.GetDirectoryPath(fileName)) = False Then
                             My.Computer.FileSystem.CreateDirectory(ExcelHelper.GetDirectoryPath(fileName))
                         End If
                     Else
@@ -412,9 +412,9 @@ Partial Public Class ImageDownloadForm
             downloads.Clear()
             downloads = Nothing
         Catch ex As Exception
-            ' Any exception in the whole handler ends here with FlushStorage and no message to
-            ' the user.
-            FlushStorage()
+            ' Any exception in the whole handler ends here with RestoreExcelState and no message
+            ' to the user.
+            ExcelHelper.RestoreExcelState()
         End Try
     End Sub
 

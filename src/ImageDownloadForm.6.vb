@@ -4,7 +4,7 @@ Imports ExcelTools
 Partial Public Class ImageDownloadForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' Exceptions go to ExcelHelper.MsgErr and are not rethrown, so a failure here does not
         ' leave the handler.
         Try
@@ -14,15 +14,15 @@ Partial Public Class ImageDownloadForm
         End Try
     End Sub
 
-    Private Sub OnWebsiteLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnWebsiteLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         Try
-            Call wscript_shell("http://weibo.com/u/5315599581")
+            Call openbrowser("http://weibo.com/u/5315599581")
         Catch ex As Exception
             ExcelHelper.MsgErr()
         End Try
     End Sub
 
-    Private Sub RadioButton1_Click(sender As Object, e As EventArgs)
+    Private Sub RadioButton1_Click(sender As Object, e As EventArgs) Handles RadioButton1.Click, RadioButton2.Click
         Try
             ' ActionButton, ChkOnlyPic and UrlTextBox get the opposite flag of the two option
             ' panels, so the two groups are never enabled at the same time.
@@ -39,7 +39,7 @@ Partial Public Class ImageDownloadForm
         End Try
     End Sub
 
-    Private Sub OnAboutLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub OnAboutLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Try
             MsgBox(My.Resources.小众软件官网一些图片的说明)
         Catch ex As Exception

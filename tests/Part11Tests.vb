@@ -76,4 +76,19 @@ Public Class Part11Tests
         Assert.Equal(sheets, book.Sheets.Count)
         book.Close(False)
     End Sub
+    <Fact>
+    Public Sub ImageDownloadStopsAtTheRegistrationFormWhenUnregistered()
+        ' The download (Button3) stops behind the registration check before any address is read.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+        sheet.Range("A1").Value = "file:///nonexistent/a.png"
+        sheet.Range("A1").Select()
+        Dim form As New ImageDownloadForm()
+        form.Show()
+        form.Button3.PerformClick()
+        Assert.True(form.IsDisposed)
+        Application.OpenForms.OfType(Of RegistrationForm)().Last().Close()
+        Assert.Equal(0, sheet.Shapes.Count)
+        book.Close(False)
+    End Sub
 End Class

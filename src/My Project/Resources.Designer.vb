@@ -134,5 +134,19 @@ Namespace My.Resources
                 Return Placeholder()
             End Get
         End Property
+        ' The picture downloader's two notes (ImageDownloadForm.6.vb); their texts are not in this
+        ' repository, so they are empty.
+        Friend ReadOnly Property 小众软件官网图片() As String
+            Get
+                Return ""
+            End Get
+        End Property
+
+        Friend ReadOnly Property 小众软件官网一些图片的说明() As String
+            Get
+                Return ""
+            End Get
+        End Property
+
     End Module
 End Namespace
