@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim tipDialog As New ZCTIP()
             tipDialog.Show()
         Else
-            Dim taggedDialog As New TaggedForm() With {.Tag = sender.Tag}
+            Dim taggedDialog As New ToolboxForm33() With {.Tag = sender.Tag}
             taggedDialog.Show()
             taggedDialog.Show()
         End If

@@ -21,6 +21,11 @@ Partial Module ToolboxModule
     End Function
 
     ''' <summary>Hidden text by number, as GetStringResource.</summary>
+    Friend Function GetText(ByVal id As Integer) As Object
+        Return HiddenText.Token.Of_(id)
+    End Function
+
+    ''' <summary>Hidden text by number, as GetStringResource.</summary>
     Friend Function ToVariant(ByVal id As Integer) As Object
         Return HiddenText.Token.Of_(id)
     End Function

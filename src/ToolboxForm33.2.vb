@@ -28,7 +28,7 @@ Partial Public Class ToolboxForm33
     ''' Any exception is swallowed, so a failing spreadsheet call never stops the window from
     ''' closing.
     ''' </summary>
-    Private Overloads Sub OnFormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Overloads Sub OnFormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' The flag is set first, so it holds even if the spreadsheet calls below throw.
             _isClosing = True
@@ -39,12 +39,9 @@ Partial Public Class ToolboxForm33
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub OnFormLoad(sender As System.Object, e As System.EventArgs)
+    Private Sub OnFormLoad(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         _isInitialized = False
-    End Sub
-    Private Sub HandleRunClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Call AutoPlayer_Main(Me)
     End Sub
     Private Sub HandleCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ExcelTools.ExcelHelper.CloseForm(Me)

@@ -1,7 +1,7 @@
 Partial Public Class ToolboxForm33
     Inherits System.Windows.Forms.Form
 
-    Private Sub RunCleanupClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RunCleanupClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim XLAPP As Microsoft.Office.Interop.Excel.Application
         Dim XLBOOK As Microsoft.Office.Interop.Excel.Workbook
         Dim XLSHEET As Microsoft.Office.Interop.Excel.Worksheet
@@ -42,7 +42,7 @@ Partial Public Class ToolboxForm33
             finished = False
             shapesProcessed = False
             delInvisible = Me.ZC_BKJ.Checked
-            delAllPic = Me.ZC_ZhDelAllPic.Checked
+            delAllPic = Me.ZH_DelAllPic.Checked
             stepInfo = ""
             Try
                 XLAPP = ExcelTools.ExcelHelper.ExcelApp
@@ -304,9 +304,9 @@ Partial Public Class ToolboxForm33
 
                     '删除空白列
                     stepInfo = ResourceLoader.StringResources.GetString(93246) & XLSHEET.Name & ResourceLoader.StringResources.GetString(93450)
-                    lastCol = GetWorksheetIndex(XLSHEET)
+                    lastCol = ExcelTools.ExcelHelper.GetLastColumn(XLSHEET)
                     ' The same upward scan as for rows, starting at the column given by
-                    ' GetWorksheetIndex.
+                    ' GetLastColumn.
                     For i = lastCol To 1 Step -1
                         If ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.CountA(XLSHEET.Columns(i)) > 0 Then
                             lastCol = i
@@ -360,7 +360,7 @@ Partial Public Class ToolboxForm33
         If Me.TabControl1.SelectedIndex = 1 Then
             Try
                 fileName = ""
-                lastFolder = CStr(ResolveFilePath(ResourceLoader.StringResources.GetString(19518)))
+                lastFolder = CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(19518)))
                 picker = ExcelTools.ExcelHelper.ExcelApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
                 ' The remembered folder is used only if it still exists. Otherwise the dialog
                 ' opens at its default location.
@@ -377,10 +377,10 @@ Partial Public Class ToolboxForm33
                     Return
                 End If
                 fileName = picker.SelectedItems.Item(1)
-                ExcelTools.ExcelHelper.ShowMessage(CStr(GetText(19518)), CStr(ResolveFileItem(picker.SelectedItems.Item(1))))
+                ExcelTools.ExcelHelper.ShowMessage(CStr(GetText(19518)), CStr(ExcelTools.ExcelHelper.GetDirectoryPath(picker.SelectedItems.Item(1))))
                 picker = Nothing
 
-                If MsgBox(CStr(GetText(94150)) & CStr(ResolveFolderItem(fileName)) & ResourceLoader.StringResources.GetString(94164), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(3290)) <> MsgBoxResult.Yes Then
+                If MsgBox(CStr(GetText(94150)) & CStr(ExcelTools.ExcelHelper.GetLastPathSegment(fileName)) & ResourceLoader.StringResources.GetString(94164), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(3290)) <> MsgBoxResult.Yes Then
                     Return
                 End If
 

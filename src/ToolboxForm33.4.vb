@@ -12,7 +12,7 @@ Imports Microsoft.VisualBasic
 Partial Public Class ToolboxForm33
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnDeleteAllPicsClick(sender As System.Object, e As EventArgs)
+    Private Sub OnDeleteAllPicsClick(sender As System.Object, e As EventArgs) Handles ZH_DelAllPic.Click
         Select Case ZH_DelAllPic.Checked
             Case True
                 ' Clear before disabling, so both options are never ticked while one is greyed
@@ -28,7 +28,7 @@ Partial Public Class ToolboxForm33
     ''' <summary>
     ''' Mirrors the handler above with the roles swapped.
     ''' </summary>
-    Private Sub OnBackupOptionClick(sender As System.Object, e As EventArgs)
+    Private Sub OnBackupOptionClick(sender As System.Object, e As EventArgs) Handles ZC_BKJ.Click
         Select Case ZC_BKJ.Checked
             Case True
                 ZH_DelAllPic.Checked = False
@@ -39,7 +39,7 @@ Partial Public Class ToolboxForm33
         End Select
     End Sub
 
-    Private Sub OnLogOptionClick(sender As System.Object, e As EventArgs)
+    Private Sub OnLogOptionClick(sender As System.Object, e As EventArgs) Handles RadioFold.CheckedChanged
         Select Case GetRadioFold(Me).Checked
             Case True
                 Czml.Enabled = True

@@ -81,4 +81,44 @@ Public Class Part14Tests
         Assert.Equal("k7", CStr(sheet.Range("D2").Value))
         Assert.True(_fixture.App.ScreenUpdating)
     End Sub
+    <Fact>
+    Public Sub BatchSlimmingCutsEachFileToItsFilledRowsAndColumnsAndSavesIt()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part14-slim-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim files As New List(Of String)
+        For Each name In {"a.xlsx", "b.xlsx"}
+            Dim book = _fixture.App.Workbooks.Add()
+            Dim sheet = CType(book.ActiveSheet, Excel.Worksheet)
+            sheet.Range("A1:B3").Value = New Object(,) {{"k", "v"}, {"a", 1}, {"b", 2}}
+            sheet.Range("F20").Font.Bold = True
+            files.Add(IO.Path.Combine(folder, name))
+            book.SaveAs(files.Last())
+            book.Close(False)
+        Next
+        Using form As New ToolboxForm33()
+            Run(form, "SlimFiles", New Object() {files.ToArray()})
+        End Using
+        For Each file In files
+            Dim book = _fixture.App.Workbooks.Open(file)
+            Assert.Equal("$A$1:$B$3", CType(book.ActiveSheet, Excel.Worksheet).UsedRange.Address)
+            book.Close(False)
+        Next
+        Assert.True(_fixture.App.ScreenUpdating)
+    End Sub
+
+    <Fact>
+    Public Sub SlimmingDropsCustomStylesAndObjectsButKeepsCellComments()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 1
+        sheet.Range("A1").AddComment("note")
+        sheet.Shapes.AddShape(Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
+        book.Styles.Add("mine")
+        Using form As New ToolboxForm33()
+            Run(form, "SlimWorkbook", book)
+        End Using
+        Assert.False(book.Styles.Cast(Of Excel.Style)().Any(Function(s) s.Name = "mine"))
+        Assert.True(sheet.Shapes.Cast(Of Excel.Shape)().All(Function(s) s.Type = Microsoft.Office.Core.MsoShapeType.msoComment))
+        Assert.NotNull(sheet.Range("A1").Comment)
+    End Sub
 End Class
