@@ -58,4 +58,15 @@ Public Class RibbonTests
         Assert.Same(DirectCast(button, RibbonButton).Image, icons.Last().Tag)
         icons.Last().Close()
     End Sub
+    <Fact>
+    Public Sub ChineseUppercaseToLowercaseButtonOpensTheAmountWindow()
+        ' 中文大写转小写 (csDX; the dispatcher names its handler Csdx_Click) opens ToolboxForm29; Ctrl is up.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim before = Application.OpenForms.OfType(Of ToolboxForm29)().Count()
+        FindControl("csDX").PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of ToolboxForm29)().ToList()
+        Assert.Equal(before + 1, opened.Count)
+        opened.Last().Close()
+        book.Close(False)
+    End Sub
 End Class
