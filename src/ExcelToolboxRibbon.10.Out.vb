@@ -53,17 +53,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim dx As New OptionsForm
-            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
-            dx.Show()
-        Else
-            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
-            dx.Show()
-        End If
-    End Sub
-
     Private Sub ShowReportOrMessage(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 隔行列求和.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim dx As New ReportForm With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}

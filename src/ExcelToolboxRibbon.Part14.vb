@@ -16,4 +16,17 @@ Partial Public Class ExcelToolboxRibbon
             frm.Show()
         End If
     End Sub
+
+    ' 表格比较: moved here from ExcelToolboxRibbon.10.Out.vb; it opened OptionsForm, declared nowhere,
+    ' which is ToolboxForm34, the window that compares two tables and marks where they differ.
+    Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim dx As New ToolboxForm34
+            dx.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)
+            dx.Show()
+        Else
+            Dim dx As New MessageDialog With {.Tag = CallByName(sender, StringLookup.GetString(65958), CallType.Get)}
+            dx.Show()
+        End If
+    End Sub
 End Class
