@@ -1,3 +1,5 @@
+Imports ExcelTools
+
 Partial Public Class PLDY
     Inherits System.Windows.Forms.Form
 

@@ -15,32 +15,32 @@ Partial Public Class PLDY
 
   End Function
 
-  Private Sub OnDisableText2(sender As Object, e As EventArgs)
+  Private Sub OnDisableText2(sender As Object, e As EventArgs) Handles MyBase.Load
     Text2.Enabled = False
   End Sub
 
-  Private Sub OnOption1Toggled(sender As Object, e As EventArgs)
+  Private Sub OnOption1Toggled(sender As Object, e As EventArgs) Handles Option1.CheckedChanged
     If Option1.Checked Then
       Text2.Enabled = False
       ShowHeaderCheckBox.Enabled = False
     End If
   End Sub
 
-  Private Sub OnOption2Toggled(sender As Object, e As EventArgs)
+  Private Sub OnOption2Toggled(sender As Object, e As EventArgs) Handles Option2.CheckedChanged
     If Option2.Checked Then
       Text2.Enabled = False
       ShowHeaderCheckBox.Enabled = False
     End If
   End Sub
 
-  Private Sub OnOption3Toggled(sender As Object, e As EventArgs)
+  Private Sub OnOption3Toggled(sender As Object, e As EventArgs) Handles Option3.CheckedChanged
     If Option3.Checked Then
       Text2.Enabled = True
       ShowHeaderCheckBox.Enabled = True
     End If
   End Sub
 
-  Private Sub OnOption4Toggled(sender As Object, e As EventArgs)
+  Private Sub OnOption4Toggled(sender As Object, e As EventArgs) Handles ShowHeaderCheckBox.CheckedChanged
     ' Together these two checks cover both states, so Option3's caption always follows the header
     ' checkbox.
     If ShowHeaderCheckBox.Checked Then
@@ -51,44 +51,40 @@ Partial Public Class PLDY
     End If
   End Sub
 
-  Private Sub OnOpenSettings(sender As Object, e As EventArgs)
-    ExcelTools.ExcelHelper.PLDY_M2(Me)
-  End Sub
-
-  Private Sub OnPrintAllChecked(sender As Object, e As EventArgs)
+  Private Sub OnPrintAllChecked(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
     ' Only acts while _isReady is False; once ready, the user's choice stands.
     If Not _isReady Then
       Option2.Checked = True
     End If
   End Sub
 
-  Private Sub OnPrintSomeChecked(sender As Object, e As EventArgs)
+  Private Sub OnPrintSomeChecked(sender As Object, e As EventArgs) Handles Text2.TextChanged
     If Not _isReady Then
       Option3.Checked = True
     End If
   End Sub
 
-  Private Sub OnTextBox1Changed(sender As Object, e As EventArgs)
+  Private Sub OnTextBox1Changed(sender As Object, e As EventArgs) Handles Option4.CheckedChanged
     ' Only ever enables TextBox1; clearing Option4 does not disable it.
     If Option4.Checked Then
       TextBox1.Enabled = True
     End If
   End Sub
 
-  Private Sub OnPrintRangeShown(sender As Object, e As EventArgs)
+  Private Sub OnPrintRangeShown(sender As Object, e As EventArgs) Handles StartPage.ValueChanged
     If Not _isReady Then
       PrintSomePage.Checked = True
     End If
   End Sub
 
-  Private Sub OnPrintRangeChanged(sender As Object, e As EventArgs)
+  Private Sub OnPrintRangeChanged(sender As Object, e As EventArgs) Handles EndPage.ValueChanged
     If _isReady Then
     Else
       PrintSomePage.Checked = True
     End If
   End Sub
 
-  Private Sub OnOption4Enabled(sender As Object, e As EventArgs)
+  Private Sub OnOption4Enabled(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
     If Not _isReady Then
       Option4.Checked = True
     End If

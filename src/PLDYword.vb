@@ -11,21 +11,6 @@ Partial Public Class PLDYword
 
     Public Sub New()
         InitializeComponent()
-        AddHandler LinkLabel1.LinkClicked, AddressOf LinkLabel1_LinkClicked
-        AddHandler DG.CellMouseDoubleClick, AddressOf DG_CellMouseDoubleClick
-        AddHandler DG.DragEnter, AddressOf DG_DragEnter
-        AddHandler DG.DragDrop, AddressOf DG_DragDrop
-        AddHandler 上移.Click, AddressOf 上移_Click
-        AddHandler 下移.Click, AddressOf 下移_Click
-        AddHandler Command3.Click, AddressOf Command3_Click
-        AddHandler FileMask_Box.TextChanged, AddressOf FileMask_Box_TextChanged
-        AddHandler 全部清除.Click, AddressOf 全部清除_Click
-        AddHandler 清除.Click, AddressOf 清除_Click
-        AddHandler Button3.Click, AddressOf Button3_Click
-        ' Button2 shares Button3's click handler, so both buttons run the same action.
-        AddHandler Button2.Click, AddressOf Button3_Click
-        AddHandler cPrint.SelectedIndexChanged, AddressOf cPrint_SelectedIndexChanged
-        AddHandler LinkLabel2.LinkClicked, AddressOf LinkLabel2_LinkClicked
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -68,10 +53,6 @@ Partial Public Class PLDYword
         Catch ex As Exception
         End Try
     End Function
-
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ExcelHelper.NotifyUser(Me)
-    End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         ' While bcall is set, text changes made by code leave the format choice alone; only other

@@ -10,11 +10,6 @@ Partial Public Class PLTZTP
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Me.Load, AddressOf PLTZTP_Load
-        AddHandler Button1.Click, AddressOf OnButton1Click
-        ' Button2 is the form's CancelButton, so pressing Escape also runs this handler. Its
-        ' DialogResult is Cancel, so a form shown with ShowDialog closes after the click.
-        AddHandler Button2.Click, AddressOf OnButton2Click
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
