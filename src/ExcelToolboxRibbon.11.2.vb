@@ -7,28 +7,6 @@ Imports Microsoft.Office.Tools.Ribbon
 Public Class ExcelToolboxRibbon
     Inherits RibbonBase
 
-    Private Sub ShowInfoOrReport(sender As Object, e As RibbonControlEventArgs)
-        ' A level of zero or above counts as enabled, and any negative value routes to
-        ' ItemForm. Every handler uses level 17 with the same threshold, so changing one alone
-        ' would make buttons disagree about the same feature.
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            ' CallByName reads the member named by message 63412 late-bound, so the sender's
-            ' type is never checked at compile time. If the sender lacks that member, a
-            ' MissingMemberException is raised on the click before any window opens. Every
-            ' handler repeats this same lookup, so a change to that resource entry affects all
-            ' buttons at once.
-            Dim reportForm As New PLDY With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
-            ' Show is modeless, so the handler returns at once and no reference to the form is
-            ' kept here. Each click opens a further instance rather than reusing an open one.
-            reportForm.Show()
-        Else
-            ' The fallback window receives the same Tag value the tool window would have
-            ' received, so both branches hand over identical data.
-            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
-            infoForm.Show()
-        End If
-    End Sub
-
     Private Sub ShowSummary(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim summary As New SummaryForm With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
@@ -51,17 +29,6 @@ Public Class ExcelToolboxRibbon
             Threading.Thread.Sleep(200)
             Dim detail As New DetailForm3 With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             detail.Show()
-        Else
-            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
-            infoForm.Show()
-        End If
-    End Sub
-
-    Private Sub ShowListItem(sender As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim wordForm As New PLDYword()
-            wordForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
-            wordForm.Show()
         Else
             Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
             infoForm.Show()

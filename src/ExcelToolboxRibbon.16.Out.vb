@@ -187,15 +187,4 @@ Public Class ExcelToolboxRibbon
             form.Show()
         End If
     End Sub
-    Private Sub OpenTableFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim form As New PLDY
-            form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
-            form.Show()
-        Else
-            Dim form As New MessageDialog
-            form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
-            form.Show()
-        End If
-    End Sub
 End Class

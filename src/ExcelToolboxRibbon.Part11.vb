@@ -50,4 +50,41 @@ Partial Public Class ExcelToolboxRibbon
             aa.Show()
         End If
     End Sub
+    ' bPLDY (批量打印): moved here from ExcelToolboxRibbon.11.2.vb, whose other handlers open forms no file
+    ' declares; the 功能对照表 dispatcher (.4.2) sends bPLDY's clicks here. It opens PLDY.
+    Private Sub ShowInfoOrReport(sender As Object, e As RibbonControlEventArgs) Handles bPLDY.Click
+        ' A level of zero or above counts as enabled, and any negative value routes to
+        ' ItemForm. Every handler uses level 17 with the same threshold, so changing one alone
+        ' would make buttons disagree about the same feature.
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            ' CallByName reads the member named by message 63412 late-bound, so the sender's
+            ' type is never checked at compile time. If the sender lacks that member, a
+            ' MissingMemberException is raised on the click before any window opens. Every
+            ' handler repeats this same lookup, so a change to that resource entry affects all
+            ' buttons at once.
+            Dim reportForm As New PLDY With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            ' Show is modeless, so the handler returns at once and no reference to the form is
+            ' kept here. Each click opens a further instance rather than reusing an open one.
+            reportForm.Show()
+        Else
+            ' The fallback window receives the same Tag value the tool window would have
+            ' received, so both branches hand over identical data.
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            infoForm.Show()
+        End If
+    End Sub
+
+    ' bPLDYword: moved here from ExcelToolboxRibbon.11.2.vb; the .4.2 dispatcher sends GetListItemButton(Me)
+    ' here, the entry that the .8 and .8.3 dispatchers give to bPLDYword. It opens PLDYword.
+    Private Sub ShowListItem(sender As Object, e As RibbonControlEventArgs) Handles bPLDYword.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim wordForm As New PLDYword()
+            wordForm.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)
+            wordForm.Show()
+        Else
+            Dim infoForm As New MessageDialog With {.Tag = CallByName(sender, ResourceStrings.Messages.GetString(63412), CallType.Get)}
+            infoForm.Show()
+        End If
+    End Sub
+
 End Class
