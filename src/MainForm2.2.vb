@@ -2,15 +2,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class MainForm2
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents PerPageRowsSpin As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ColumnCountSpin As System.Windows.Forms.NumericUpDown
-    Friend WithEvents GroupTwo As System.Windows.Forms.GroupBox
-    Friend WithEvents FirstSpin As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ReplaceCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents SecondSpin As System.Windows.Forms.NumericUpDown
-    Friend WithEvents GroupThree As System.Windows.Forms.GroupBox
-
-    Private Sub ApplyToSelection(ByVal a As System.Object, ByVal b As System.EventArgs)
+    Private Sub ApplyToSelection(ByVal a As System.Object, ByVal b As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         Try
             If _initialized = False Then
                 ExcelTools.ExcelHelper.ShowMessage("请选择线条所在的单元格", CStr(TabControl1.SelectedIndex))
@@ -23,7 +15,7 @@ Partial Public Class MainForm2
                                 _selectedRange = CType(ExcelTools.ExcelHelper.ExcelApp.Selection.CurrentRegion(1), Excel.Range)
                                 ' Address(False, False, xlA1) drops the $ signs, so a cell shows
                                 ' as C5 rather than $C$5.
-                                RangeTextBox2.Text = _selectedRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
+                                RangeTextBox.Text = _selectedRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
                             End If
                         End If
                     End If

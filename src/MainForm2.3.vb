@@ -8,7 +8,7 @@ Partial Public Class MainForm2
     ''' Lays the rows from startRow to lastRow out as sectionCount column sections side by side,
     ''' rowsPerPage rows per page, on the active sheet or on a copy of it.
     ''' </summary>
-    Private Sub ApplyFormatting(sender As System.Object, e As System.EventArgs)
+    Private Sub ApplyFormatting(sender As System.Object, e As System.EventArgs) Handles FlButton.Click
         Dim rowsPerPage, startRow, lastRow, j, pageCount, headerRows, blockStart, blockEnd, targetRow, targetCol As Integer
         Dim sheetName, rangeAddress As String
         Dim breakRow, i As Integer
@@ -27,7 +27,7 @@ Partial Public Class MainForm2
             sectionCount = CInt(SectionCountSpin.Value)
             colsPerSection = CInt(ColumnCountSpin.Value)
             rowsPerPage = CInt(PerPageRowsSpin.Value)
-            startRow = CInt(StartRowSpin.Value)
+            startRow = CInt(YL_StartH.Value)
             lastRow = CInt(YL_LastH.Value)
 
             ' All sections together must fit within the sheet's column count.

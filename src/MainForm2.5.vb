@@ -97,26 +97,26 @@ Partial Public Class MainForm2
             Me.Close()
             MsgBox(ResourceLoader.StringResources.GetString(419708), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
-            ReportError()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 
     Private Sub DoNothing(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub UpdateGroupStatus(sender As Object, e As EventArgs)
+    Private Sub UpdateGroupStatus(sender As Object, e As EventArgs) Handles ReplaceCheck.CheckedChanged
         If _initialized Then Exit Sub
         GroupTwo.Enabled = ReplaceCheck.Checked
     End Sub
 
-    Private Sub RefreshDisplayIfChanged(sender As Object, e As EventArgs)
+    Private Sub RefreshDisplayIfChanged(sender As Object, e As EventArgs) Handles FirstSpin.ValueChanged
         ' Acts only while _initialized is False. It pulls SecondSpin up to FirstSpin.
         If Not _initialized AndAlso FirstSpin.Value > SecondSpin.Value Then
             SecondSpin.Value = FirstSpin.Value
         End If
     End Sub
 
-    Private Sub CheckRangeBounds(sender As Object, e As EventArgs)
+    Private Sub CheckRangeBounds(sender As Object, e As EventArgs) Handles SecondSpin.ValueChanged
         If _initialized Then Exit Sub
         ' Mirror of the FirstSpin handler. It pulls FirstSpin down to SecondSpin.
         If SecondSpin.Value < FirstSpin.Value Then

@@ -7,7 +7,7 @@ Partial Public Class MainForm2
     ''' Event handler that builds a formatted template on a new workbook. It needs no sender or
     ''' event data, so any control can call it.
     ''' </summary>
-    Private Sub ApplySheetFormatting(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub ApplySheetFormatting(ByVal a As Object, ByVal b As System.EventArgs) Handles YL_TYBT.Click
         ' Any exception ends the method silently. The steps after the failing one do not run, and
         ' that includes turning screen updating back on.
         Try
@@ -111,7 +111,7 @@ Partial Public Class MainForm2
             CallByName(WS.Rows(ResourceLoader.StringResources.GetString(420578)), CStr(GetText(9834)), CallType.Let, Excel.Constants.xlLeft)
             CallByName(CallByName(WS.Rows(ResourceLoader.StringResources.GetString(420578)), ResourceLoader.StringResources.GetString(7732), CallType.Get), ResourceLoader.StringResources.GetString(7744), CallType.Let, 11)
             WS.Range(ResourceLoader.StringResources.GetString(420592)).Font.Bold = True
-            SetWindowOption(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
+            SetDisplayGridlines(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
             ' ColorIndex picks entries 24, 20 and 19 from the workbook palette, not RGB values, so
             ' the shades follow that palette.
             WS.Range(ResourceLoader.StringResources.GetString(420606)).Interior.ColorIndex = 24

@@ -13,9 +13,9 @@ Partial Class MainForm2
         Me.Frame1 = New System.Windows.Forms.GroupBox()
         Me.YL_LastH = New System.Windows.Forms.NumericUpDown()
         Me.YL_StartH = New System.Windows.Forms.NumericUpDown()
-        Me.YL_MYHS = New System.Windows.Forms.NumericUpDown()
-        Me.YL_MLLS = New System.Windows.Forms.NumericUpDown()
-        Me.YL_MYLS = New System.Windows.Forms.NumericUpDown()
+        Me.PerPageRowsSpin = New System.Windows.Forms.NumericUpDown()
+        Me.ColumnCountSpin = New System.Windows.Forms.NumericUpDown()
+        Me.SectionCountSpin = New System.Windows.Forms.NumericUpDown()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -25,10 +25,11 @@ Partial Class MainForm2
         Me.Frame2 = New System.Windows.Forms.GroupBox()
         Me.PrintTitleCheck = New System.Windows.Forms.CheckBox()
         Me.YL_分页符 = New System.Windows.Forms.CheckBox()
-        Me.YL_缩放 = New System.Windows.Forms.CheckBox()
+        Me.FitToWidthCheck = New System.Windows.Forms.CheckBox()
         Me.YL_每页独立表头 = New System.Windows.Forms.CheckBox()
         Me.YL_清除公式 = New System.Windows.Forms.CheckBox()
         Me.YL_链接方式 = New System.Windows.Forms.CheckBox()
+        Me.CutModeCheck = New System.Windows.Forms.CheckBox()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me._components)
         Me.YL_Help = New System.Windows.Forms.Button()
         Me.DL_Help = New System.Windows.Forms.Button()
@@ -37,16 +38,16 @@ Partial Class MainForm2
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
-        Me.DL_grp3 = New System.Windows.Forms.GroupBox()
+        Me.GroupThree = New System.Windows.Forms.GroupBox()
         Me.RowLimitUpDown = New System.Windows.Forms.NumericUpDown()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.DL_cheBT = New System.Windows.Forms.CheckBox()
-        Me.DL_grp2 = New System.Windows.Forms.GroupBox()
+        Me.ReplaceCheck = New System.Windows.Forms.CheckBox()
+        Me.GroupTwo = New System.Windows.Forms.GroupBox()
         Me.Label15 = New System.Windows.Forms.Label()
-        Me.DL_BT2 = New System.Windows.Forms.NumericUpDown()
+        Me.SecondSpin = New System.Windows.Forms.NumericUpDown()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.Label13 = New System.Windows.Forms.Label()
-        Me.DL_BT1 = New System.Windows.Forms.NumericUpDown()
+        Me.FirstSpin = New System.Windows.Forms.NumericUpDown()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.RangeGroup = New System.Windows.Forms.GroupBox()
         Me.Label12 = New System.Windows.Forms.Label()
@@ -59,18 +60,18 @@ Partial Class MainForm2
         Me.Frame1.SuspendLayout()
         CType(Me.YL_LastH, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.YL_StartH, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.YL_MYHS, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.YL_MLLS, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.YL_MYLS, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PerPageRowsSpin, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ColumnCountSpin, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SectionCountSpin, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Frame2.SuspendLayout()
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.TabPage2.SuspendLayout()
-        Me.DL_grp3.SuspendLayout()
+        Me.GroupThree.SuspendLayout()
         CType(Me.RowLimitUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.DL_grp2.SuspendLayout()
-        CType(Me.DL_BT2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.DL_BT1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupTwo.SuspendLayout()
+        CType(Me.SecondSpin, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.FirstSpin, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.RangeGroup.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -122,9 +123,9 @@ Partial Class MainForm2
         Me.Frame1.BackColor = System.Drawing.SystemColors.Control
         Me.Frame1.Controls.Add(Me.YL_LastH)
         Me.Frame1.Controls.Add(Me.YL_StartH)
-        Me.Frame1.Controls.Add(Me.YL_MYHS)
-        Me.Frame1.Controls.Add(Me.YL_MLLS)
-        Me.Frame1.Controls.Add(Me.YL_MYLS)
+        Me.Frame1.Controls.Add(Me.PerPageRowsSpin)
+        Me.Frame1.Controls.Add(Me.ColumnCountSpin)
+        Me.Frame1.Controls.Add(Me.SectionCountSpin)
         Me.Frame1.Controls.Add(Me.Label5)
         Me.Frame1.Controls.Add(Me.Label4)
         Me.Frame1.Controls.Add(Me.Label3)
@@ -163,38 +164,38 @@ Partial Class MainForm2
         Me.YL_StartH.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.YL_StartH.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
-        'YL_MYHS
+        'PerPageRowsSpin
         '
-        Me.YL_MYHS.Location = New System.Drawing.Point(101, 75)
-        Me.YL_MYHS.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
-        Me.YL_MYHS.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.YL_MYHS.Name = "YL_MYHS"
-        Me.YL_MYHS.Size = New System.Drawing.Size(62, 21)
-        Me.YL_MYHS.TabIndex = 21
-        Me.YL_MYHS.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.YL_MYHS.Value = New Decimal(New Integer() {30, 0, 0, 0})
+        Me.PerPageRowsSpin.Location = New System.Drawing.Point(101, 75)
+        Me.PerPageRowsSpin.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.PerPageRowsSpin.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.PerPageRowsSpin.Name = "PerPageRowsSpin"
+        Me.PerPageRowsSpin.Size = New System.Drawing.Size(62, 21)
+        Me.PerPageRowsSpin.TabIndex = 21
+        Me.PerPageRowsSpin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.PerPageRowsSpin.Value = New Decimal(New Integer() {30, 0, 0, 0})
         '
-        'YL_MLLS
+        'ColumnCountSpin
         '
-        Me.YL_MLLS.Location = New System.Drawing.Point(101, 45)
-        Me.YL_MLLS.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
-        Me.YL_MLLS.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.YL_MLLS.Name = "YL_MLLS"
-        Me.YL_MLLS.Size = New System.Drawing.Size(62, 21)
-        Me.YL_MLLS.TabIndex = 20
-        Me.YL_MLLS.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.YL_MLLS.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.ColumnCountSpin.Location = New System.Drawing.Point(101, 45)
+        Me.ColumnCountSpin.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.ColumnCountSpin.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.ColumnCountSpin.Name = "ColumnCountSpin"
+        Me.ColumnCountSpin.Size = New System.Drawing.Size(62, 21)
+        Me.ColumnCountSpin.TabIndex = 20
+        Me.ColumnCountSpin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.ColumnCountSpin.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
-        'YL_MYLS
+        'SectionCountSpin
         '
-        Me.YL_MYLS.Location = New System.Drawing.Point(101, 17)
-        Me.YL_MYLS.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
-        Me.YL_MYLS.Minimum = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.YL_MYLS.Name = "YL_MYLS"
-        Me.YL_MYLS.Size = New System.Drawing.Size(62, 21)
-        Me.YL_MYLS.TabIndex = 19
-        Me.YL_MYLS.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.YL_MYLS.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.SectionCountSpin.Location = New System.Drawing.Point(101, 17)
+        Me.SectionCountSpin.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.SectionCountSpin.Minimum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.SectionCountSpin.Name = "SectionCountSpin"
+        Me.SectionCountSpin.Size = New System.Drawing.Size(62, 21)
+        Me.SectionCountSpin.TabIndex = 19
+        Me.SectionCountSpin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.SectionCountSpin.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'Label5
         '
@@ -288,11 +289,12 @@ Partial Class MainForm2
         Me.Frame2.BackColor = System.Drawing.SystemColors.Control
         Me.Frame2.Controls.Add(Me.PrintTitleCheck)
         Me.Frame2.Controls.Add(Me.YL_分页符)
-        Me.Frame2.Controls.Add(Me.YL_缩放)
+        Me.Frame2.Controls.Add(Me.FitToWidthCheck)
         Me.Frame2.Controls.Add(Me.YL_每页独立表头)
         Me.Frame2.Controls.Add(Me.YL_清除公式)
         Me.Frame2.Controls.Add(Me.YL_链接方式)
         Me.Frame2.Controls.Add(Me.YL_新增工作表)
+        Me.Frame2.Controls.Add(Me.CutModeCheck)
         Me.Frame2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Frame2.Location = New System.Drawing.Point(196, 6)
         Me.Frame2.Margin = New System.Windows.Forms.Padding(2)
@@ -338,22 +340,22 @@ Partial Class MainForm2
         Me.YL_分页符.Text = "底部分页"
         Me.YL_分页符.UseVisualStyleBackColor = False
         '
-        'YL_缩放
+        'FitToWidthCheck
         '
-        Me.YL_缩放.AutoSize = True
-        Me.YL_缩放.BackColor = System.Drawing.SystemColors.Control
-        Me.YL_缩放.Checked = True
-        Me.YL_缩放.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.YL_缩放.Cursor = System.Windows.Forms.Cursors.Default
-        Me.YL_缩放.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.YL_缩放.Location = New System.Drawing.Point(12, 86)
-        Me.YL_缩放.Margin = New System.Windows.Forms.Padding(2)
-        Me.YL_缩放.Name = "YL_缩放"
-        Me.YL_缩放.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.YL_缩放.Size = New System.Drawing.Size(114, 16)
-        Me.YL_缩放.TabIndex = 24
-        Me.YL_缩放.Text = "自动缩小页"
-        Me.YL_缩放.UseVisualStyleBackColor = False
+        Me.FitToWidthCheck.AutoSize = True
+        Me.FitToWidthCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.FitToWidthCheck.Checked = True
+        Me.FitToWidthCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.FitToWidthCheck.Cursor = System.Windows.Forms.Cursors.Default
+        Me.FitToWidthCheck.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.FitToWidthCheck.Location = New System.Drawing.Point(12, 86)
+        Me.FitToWidthCheck.Margin = New System.Windows.Forms.Padding(2)
+        Me.FitToWidthCheck.Name = "FitToWidthCheck"
+        Me.FitToWidthCheck.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.FitToWidthCheck.Size = New System.Drawing.Size(114, 16)
+        Me.FitToWidthCheck.TabIndex = 24
+        Me.FitToWidthCheck.Text = "自动缩小页"
+        Me.FitToWidthCheck.UseVisualStyleBackColor = False
         '
         'YL_每页独立表头
         '
@@ -403,6 +405,16 @@ Partial Class MainForm2
         Me.YL_链接方式.TabIndex = 21
         Me.YL_链接方式.Text = "与原文件链接"
         Me.YL_链接方式.UseVisualStyleBackColor = False
+        '
+        'CutModeCheck: used by the split (ApplyFormatting) and created by no layout; the files give
+        'it no text, so it shows its name.
+        '
+        Me.CutModeCheck.AutoSize = True
+        Me.CutModeCheck.Location = New System.Drawing.Point(99, 63)
+        Me.CutModeCheck.Name = "CutModeCheck"
+        Me.CutModeCheck.Size = New System.Drawing.Size(96, 16)
+        Me.CutModeCheck.TabIndex = 27
+        Me.CutModeCheck.Text = "CutModeCheck"
         '
         'YL_Help
         '
@@ -488,9 +500,9 @@ Partial Class MainForm2
         'TabPage2
         '
         Me.TabPage2.BackColor = System.Drawing.SystemColors.Window
-        Me.TabPage2.Controls.Add(Me.DL_grp3)
-        Me.TabPage2.Controls.Add(Me.DL_cheBT)
-        Me.TabPage2.Controls.Add(Me.DL_grp2)
+        Me.TabPage2.Controls.Add(Me.GroupThree)
+        Me.TabPage2.Controls.Add(Me.ReplaceCheck)
+        Me.TabPage2.Controls.Add(Me.GroupTwo)
         Me.TabPage2.Controls.Add(Me.Label10)
         Me.TabPage2.Controls.Add(Me.RangeGroup)
         Me.TabPage2.Controls.Add(Me.DlRunButton)
@@ -504,15 +516,15 @@ Partial Class MainForm2
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = "打印粘贴"
         '
-        'DL_grp3
+        'GroupThree
         '
-        Me.DL_grp3.Controls.Add(Me.RowLimitUpDown)
-        Me.DL_grp3.Controls.Add(Me.Label6)
-        Me.DL_grp3.Location = New System.Drawing.Point(6, 64)
-        Me.DL_grp3.Name = "DL_grp3"
-        Me.DL_grp3.Size = New System.Drawing.Size(406, 50)
-        Me.DL_grp3.TabIndex = 38
-        Me.DL_grp3.TabStop = False
+        Me.GroupThree.Controls.Add(Me.RowLimitUpDown)
+        Me.GroupThree.Controls.Add(Me.Label6)
+        Me.GroupThree.Location = New System.Drawing.Point(6, 64)
+        Me.GroupThree.Name = "GroupThree"
+        Me.GroupThree.Size = New System.Drawing.Size(406, 50)
+        Me.GroupThree.TabIndex = 38
+        Me.GroupThree.TabStop = False
         '
         'RowLimitUpDown
         '
@@ -538,29 +550,29 @@ Partial Class MainForm2
         Me.Label6.TabIndex = 32
         Me.Label6.Text = "每页打印列数"
         '
-        'DL_cheBT
+        'ReplaceCheck
         '
-        Me.DL_cheBT.AutoSize = True
-        Me.DL_cheBT.Location = New System.Drawing.Point(16, 124)
-        Me.DL_cheBT.Name = "DL_cheBT"
-        Me.DL_cheBT.Size = New System.Drawing.Size(96, 16)
-        Me.DL_cheBT.TabIndex = 0
-        Me.DL_cheBT.Text = "与原文件链接"
-        Me.DL_cheBT.UseVisualStyleBackColor = True
+        Me.ReplaceCheck.AutoSize = True
+        Me.ReplaceCheck.Location = New System.Drawing.Point(16, 124)
+        Me.ReplaceCheck.Name = "ReplaceCheck"
+        Me.ReplaceCheck.Size = New System.Drawing.Size(96, 16)
+        Me.ReplaceCheck.TabIndex = 0
+        Me.ReplaceCheck.Text = "与原文件链接"
+        Me.ReplaceCheck.UseVisualStyleBackColor = True
         '
-        'DL_grp2
+        'GroupTwo
         '
-        Me.DL_grp2.Controls.Add(Me.Label15)
-        Me.DL_grp2.Controls.Add(Me.DL_BT2)
-        Me.DL_grp2.Controls.Add(Me.Label14)
-        Me.DL_grp2.Controls.Add(Me.Label13)
-        Me.DL_grp2.Controls.Add(Me.DL_BT1)
-        Me.DL_grp2.Enabled = False
-        Me.DL_grp2.Location = New System.Drawing.Point(5, 137)
-        Me.DL_grp2.Name = "DL_grp2"
-        Me.DL_grp2.Size = New System.Drawing.Size(407, 48)
-        Me.DL_grp2.TabIndex = 37
-        Me.DL_grp2.TabStop = False
+        Me.GroupTwo.Controls.Add(Me.Label15)
+        Me.GroupTwo.Controls.Add(Me.SecondSpin)
+        Me.GroupTwo.Controls.Add(Me.Label14)
+        Me.GroupTwo.Controls.Add(Me.Label13)
+        Me.GroupTwo.Controls.Add(Me.FirstSpin)
+        Me.GroupTwo.Enabled = False
+        Me.GroupTwo.Location = New System.Drawing.Point(5, 137)
+        Me.GroupTwo.Name = "GroupTwo"
+        Me.GroupTwo.Size = New System.Drawing.Size(407, 48)
+        Me.GroupTwo.TabIndex = 37
+        Me.GroupTwo.TabStop = False
         '
         'Label15
         '
@@ -576,16 +588,16 @@ Partial Class MainForm2
         Me.Label15.TabIndex = 39
         Me.Label15.Text = "每页数据行"
         '
-        'DL_BT2
+        'SecondSpin
         '
-        Me.DL_BT2.Location = New System.Drawing.Point(208, 20)
-        Me.DL_BT2.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
-        Me.DL_BT2.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.DL_BT2.Name = "DL_BT2"
-        Me.DL_BT2.Size = New System.Drawing.Size(61, 21)
-        Me.DL_BT2.TabIndex = 38
-        Me.DL_BT2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.DL_BT2.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.SecondSpin.Location = New System.Drawing.Point(208, 20)
+        Me.SecondSpin.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.SecondSpin.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.SecondSpin.Name = "SecondSpin"
+        Me.SecondSpin.Size = New System.Drawing.Size(61, 21)
+        Me.SecondSpin.TabIndex = 38
+        Me.SecondSpin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.SecondSpin.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label14
         '
@@ -615,16 +627,16 @@ Partial Class MainForm2
         Me.Label13.TabIndex = 36
         Me.Label13.Text = "每页数据所隔行数"
         '
-        'DL_BT1
+        'FirstSpin
         '
-        Me.DL_BT1.Location = New System.Drawing.Point(87, 20)
-        Me.DL_BT1.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
-        Me.DL_BT1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.DL_BT1.Name = "DL_BT1"
-        Me.DL_BT1.Size = New System.Drawing.Size(52, 21)
-        Me.DL_BT1.TabIndex = 35
-        Me.DL_BT1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        Me.DL_BT1.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.FirstSpin.Location = New System.Drawing.Point(87, 20)
+        Me.FirstSpin.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
+        Me.FirstSpin.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.FirstSpin.Name = "FirstSpin"
+        Me.FirstSpin.Size = New System.Drawing.Size(52, 21)
+        Me.FirstSpin.TabIndex = 35
+        Me.FirstSpin.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.FirstSpin.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label10
         '
@@ -752,9 +764,9 @@ Partial Class MainForm2
         Me.Frame1.PerformLayout()
         CType(Me.YL_LastH, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.YL_StartH, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.YL_MYHS, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.YL_MLLS, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.YL_MYLS, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PerPageRowsSpin, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ColumnCountSpin, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SectionCountSpin, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Frame2.ResumeLayout(False)
         Me.Frame2.PerformLayout()
         Me.TabControl1.ResumeLayout(False)
@@ -762,13 +774,13 @@ Partial Class MainForm2
         Me.TabPage1.PerformLayout()
         Me.TabPage2.ResumeLayout(False)
         Me.TabPage2.PerformLayout()
-        Me.DL_grp3.ResumeLayout(False)
-        Me.DL_grp3.PerformLayout()
+        Me.GroupThree.ResumeLayout(False)
+        Me.GroupThree.PerformLayout()
         CType(Me.RowLimitUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.DL_grp2.ResumeLayout(False)
-        Me.DL_grp2.PerformLayout()
-        CType(Me.DL_BT2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.DL_BT1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupTwo.ResumeLayout(False)
+        Me.GroupTwo.PerformLayout()
+        CType(Me.SecondSpin, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.FirstSpin, System.ComponentModel.ISupportInitialize).EndInit()
         Me.RangeGroup.ResumeLayout(False)
         Me.RangeGroup.PerformLayout()
         Me.ResumeLayout(False)
@@ -781,9 +793,9 @@ Partial Class MainForm2
     Public WithEvents Frame1 As System.Windows.Forms.GroupBox
     Public WithEvents YL_LastH As System.Windows.Forms.NumericUpDown
     Public WithEvents YL_StartH As System.Windows.Forms.NumericUpDown
-    Public WithEvents YL_MYHS As System.Windows.Forms.NumericUpDown
-    Public WithEvents YL_MLLS As System.Windows.Forms.NumericUpDown
-    Public WithEvents YL_MYLS As System.Windows.Forms.NumericUpDown
+    Public WithEvents PerPageRowsSpin As System.Windows.Forms.NumericUpDown
+    Public WithEvents ColumnCountSpin As System.Windows.Forms.NumericUpDown
+    Public WithEvents SectionCountSpin As System.Windows.Forms.NumericUpDown
     Public WithEvents Label5 As System.Windows.Forms.Label
     Public WithEvents Label4 As System.Windows.Forms.Label
     Public WithEvents Label3 As System.Windows.Forms.Label
@@ -793,10 +805,11 @@ Partial Class MainForm2
     Public WithEvents Frame2 As System.Windows.Forms.GroupBox
     Public WithEvents PrintTitleCheck As System.Windows.Forms.CheckBox
     Public WithEvents YL_分页符 As System.Windows.Forms.CheckBox
-    Public WithEvents YL_缩放 As System.Windows.Forms.CheckBox
+    Public WithEvents FitToWidthCheck As System.Windows.Forms.CheckBox
     Public WithEvents YL_每页独立表头 As System.Windows.Forms.CheckBox
     Public WithEvents YL_清除公式 As System.Windows.Forms.CheckBox
     Public WithEvents YL_链接方式 As System.Windows.Forms.CheckBox
+    Public WithEvents CutModeCheck As System.Windows.Forms.CheckBox
     Private WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents YL_Help As System.Windows.Forms.Button
     Public WithEvents DL_Help As System.Windows.Forms.Button
@@ -805,16 +818,16 @@ Partial Class MainForm2
     Public WithEvents Label9 As System.Windows.Forms.Label
     Public WithEvents Label8 As System.Windows.Forms.Label
     Public WithEvents TabPage2 As System.Windows.Forms.TabPage
-    Public WithEvents DL_grp3 As System.Windows.Forms.GroupBox
+    Public WithEvents GroupThree As System.Windows.Forms.GroupBox
     Public WithEvents RowLimitUpDown As System.Windows.Forms.NumericUpDown
     Public WithEvents Label6 As System.Windows.Forms.Label
-    Public WithEvents DL_cheBT As System.Windows.Forms.CheckBox
-    Public WithEvents DL_grp2 As System.Windows.Forms.GroupBox
+    Public WithEvents ReplaceCheck As System.Windows.Forms.CheckBox
+    Public WithEvents GroupTwo As System.Windows.Forms.GroupBox
     Public WithEvents Label15 As System.Windows.Forms.Label
-    Public WithEvents DL_BT2 As System.Windows.Forms.NumericUpDown
+    Public WithEvents SecondSpin As System.Windows.Forms.NumericUpDown
     Public WithEvents Label14 As System.Windows.Forms.Label
     Public WithEvents Label13 As System.Windows.Forms.Label
-    Public WithEvents DL_BT1 As System.Windows.Forms.NumericUpDown
+    Public WithEvents FirstSpin As System.Windows.Forms.NumericUpDown
     Public WithEvents Label10 As System.Windows.Forms.Label
     Public WithEvents RangeGroup As System.Windows.Forms.GroupBox
     Public WithEvents Label12 As System.Windows.Forms.Label
