@@ -91,4 +91,40 @@ Public Class Part11Tests
         Assert.Equal(0, sheet.Shapes.Count)
         book.Close(False)
     End Sub
+    <Fact>
+    Public Sub MainForm2SplitsTheRowsIntoSectionsSideBySide()
+        ' 分栏换行's 执行 (FlButton): rows 2 to 21, five rows a page, two sections of three columns,
+        ' on a copy of the sheet, cut, with the header repeated on each page.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+        sheet.Range("A1:C1").Value = New Object(,) {{"编号", "名称", "数量"}}
+        For i = 1 To 20
+            sheet.Cells(i + 1, 1).Value = i
+            sheet.Cells(i + 1, 2).Value = "项目" & i
+            sheet.Cells(i + 1, 3).Value = i * 10
+        Next
+        Dim form As New MainForm2()
+        form.Show()
+        form.SectionCountSpin.Value = 2
+        form.ColumnCountSpin.Value = 3
+        form.PerPageRowsSpin.Value = 5
+        form.YL_StartH.Value = 2
+        form.YL_LastH.Value = 21
+        form.PrintTitleCheck.Checked = False
+        ' Unchecked: pasting the whole sheet as values walks every cell of the stand-in.
+        form.YL_清除公式.Checked = False
+        form.FlButton.PerformClick()
+        Assert.True(form.IsDisposed)
+        Assert.Equal(2, book.Sheets.Count)
+        Dim copy = CType(book.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+        Assert.Equal("数量", copy.Range("F1").Value)
+        Assert.Equal(1.0, copy.Range("A2").Value)
+        Assert.Equal(6.0, copy.Range("D2").Value)
+        Assert.Equal("项目10", copy.Range("E6").Value)
+        Assert.Equal("编号", copy.Range("A7").Value)
+        Assert.Equal(11.0, copy.Range("A8").Value)
+        Assert.Equal(200.0, copy.Range("F12").Value)
+        Assert.Equal(20.0, sheet.Range("A21").Value)
+        book.Close(False)
+    End Sub
 End Class

@@ -671,6 +671,16 @@ Namespace Microsoft.Office.Interop.Excel
             Else
                 down = a.Cols >= a.Rows
             End If
+            ' With cells copied (not cut), Insert inserts the copied cells: as many rows (or columns)
+            ' as were copied, filled with them.
+            Dim copied = Application.Clipboard
+            If copied IsNot Nothing AndAlso Application.CutCopyMode = XlCutCopyMode.xlCopy Then
+                Dim c = copied.First
+                a = New Area(a.R1, a.C1, If(down AndAlso a.C2 = MaxCols, a.R1 + c.Rows - 1, a.R2), If(Not down AndAlso a.R2 = MaxRows, a.C1 + c.Cols - 1, a.C2))
+                Sheet.ShiftCells(a, down, True)
+                copied.CopyTo(New Range(Sheet, {a}), XlPasteType.xlPasteAll, False, False)
+                Return True
+            End If
             Sheet.ShiftCells(a, down, True)
             Return True
         End Function
