@@ -94,7 +94,7 @@ Public Class Part11Tests
     <Fact>
     Public Sub MainForm2SplitsTheRowsIntoSectionsSideBySide()
         ' 分栏换行's 执行 (FlButton): rows 2 to 21, five rows a page, two sections of three columns,
-        ' on a copy of the sheet, cut, with the header repeated on each page.
+        ' on a copy of the sheet turned to values, with the header repeated on each page.
         Dim book = _fixture.App.Workbooks.Add()
         Dim sheet = CType(book.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
         sheet.Range("A1:C1").Value = New Object(,) {{"编号", "名称", "数量"}}
@@ -111,8 +111,6 @@ Public Class Part11Tests
         form.YL_StartH.Value = 2
         form.YL_LastH.Value = 21
         form.PrintTitleCheck.Checked = False
-        ' Unchecked: pasting the whole sheet as values walks every cell of the stand-in.
-        form.YL_清除公式.Checked = False
         form.FlButton.PerformClick()
         Assert.True(form.IsDisposed)
         Assert.Equal(2, book.Sheets.Count)

@@ -754,6 +754,19 @@ Namespace Microsoft.Office.Interop.Excel
         ''' dest is a multiple of the source's size.</summary>
         Friend Sub CopyTo(dest As Range, paste As XlPasteType, skipBlanks As Boolean, transpose As Boolean)
             Dim a = First
+            If CLng(a.Rows) * a.Cols > 1000000 AndAlso Not transpose Then
+                ' A copy of whole rows, columns or the sheet visits only the block where the source or the
+                ' destination holds cells: everything outside it is empty on both sides.
+                Dim d0 = dest.First
+                Dim spots = Sheet.Store.Keys.Select(Function(k) (R:=KeyRow(k), C:=KeyCol(k))).
+                    Concat(dest.Sheet.Store.Keys.Select(Function(k) (R:=KeyRow(k) - d0.R1 + a.R1, C:=KeyCol(k) - d0.C1 + a.C1))).
+                    Where(Function(p) a.Contains(p.R, p.C)).ToList()
+                If spots.Count = 0 Then Exit Sub
+                Dim used As New Area(spots.Min(Function(p) p.R), spots.Min(Function(p) p.C), spots.Max(Function(p) p.R), spots.Max(Function(p) p.C))
+                Dim target As New Range(dest.Sheet, d0.R1 + used.R1 - a.R1, d0.C1 + used.C1 - a.C1, d0.R1 + used.R2 - a.R1, d0.C1 + used.C2 - a.C1)
+                Call New Range(Sheet, {used}).CopyTo(target, paste, skipBlanks, transpose)
+                Exit Sub
+            End If
             Dim snapshot As New Dictionary(Of Long, CellData)
             Dim comments As New Dictionary(Of Long, String)
             For r = a.R1 To a.R2
