@@ -6,22 +6,6 @@ Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
 
-    Private Sub ShowInsertRowForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-
-        ' When the check is negative, ItemForm is shown instead of the feature form. The same rule
-        ' applies in every handler here.
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim form As New InsertRowForm
-            SetFormIcon(form, sender.Image)
-            ' Modal: the ribbon waits until the form closes.
-            form.ShowDialog()
-        Else
-            Dim aa As New MessageDialog
-            aa.Tag = sender.Image
-            aa.ShowDialog()
-        End If
-    End Sub
-
     Private Sub ShowPrimaryForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then

@@ -16,4 +16,28 @@ Partial Public Class ExcelToolboxRibbon
             bg1.Show()
         End If
     End Sub
+
+    ' 插入行 (InputButton): moved here from ExcelToolboxRibbon.12.2.vb (out of the build); it opened
+    ' InsertRowForm, declared nowhere, which is ToolboxForm2, the window that inserts blank rows, blank
+    ' columns and title rows.
+    Private Sub ShowInsertRowForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles InputButton.Click
+
+        ' When the check is negative, ItemForm is shown instead of the feature form. The same rule
+        ' applies in every handler here.
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim form As New ToolboxForm2
+            SetFormIcon(form, sender.Image)
+            ' Modal: the ribbon waits until the form closes.
+            form.ShowDialog()
+        Else
+            Dim aa As New MessageDialog
+            aa.Tag = sender.Image
+            aa.ShowDialog()
+        End If
+    End Sub
+
+    ' The window takes the clicked button's picture as its icon.
+    Private Shared Sub SetFormIcon(ByVal form As Form, ByVal image As Object)
+        If TypeOf image Is Bitmap Then form.Icon = Icon.FromHandle(CType(image, Bitmap).GetHicon())
+    End Sub
 End Class

@@ -62,12 +62,8 @@ Partial Public Class ToolboxForm2
             ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
             ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch ex As Exception
-            ClearSettings()
+            ExcelHelper.MsgErr()
         End Try
-    End Sub
-
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs)
-        ProcessValue(Me)
     End Sub
 
     Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -94,10 +90,6 @@ Partial Public Class ToolboxForm2
         MsgBox(ResourceStrings.StringTable.GetString(430028), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
     End Sub
 
-    Private Sub OnAddToolbarClick(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHelper.HandleForm(Me)
-    End Sub
-
     Private Sub OnCloseMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         Me.Close()
     End Sub
@@ -110,10 +102,6 @@ Partial Public Class ToolboxForm2
         Me.Close()
     End Sub
 
-    Private Sub OnShowToolbarClick(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHelper.HandleForm(Me)
-    End Sub
-
     Private Sub OnContactClick(ByVal sender As Object, ByVal e As EventArgs)
         MsgBox(ResourceStrings.StringTable.GetString(430718), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
     End Sub
@@ -122,16 +110,8 @@ Partial Public Class ToolboxForm2
         Me.Close()
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs)
-        ProcessValue(Me)
-    End Sub
-
     Private Sub OnMinimizeClick(ByVal sender As Object, ByVal e As EventArgs)
         Me.Close()
-    End Sub
-
-    Private Sub OnRemoveToolbarClick(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHelper.HandleForm(Me)
     End Sub
 
     Private Sub OnVersionClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -150,7 +130,4 @@ Partial Public Class ToolboxForm2
         Me.Close()
     End Sub
 
-    Private Sub OnSelectColorClick(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelHelper.HandleForm(Me)
-    End Sub
 End Class

@@ -27,11 +27,11 @@ Partial Public Class ToolboxForm2
                 Exit Sub
             End If
 
-            titleStart = CInt(GetBthTitleStart(Me).Text)
+            titleStart = CInt(BTH_TitleStart.Text)
             titleEnd = CInt(BTH_TitleEND.Text)
-            startRow = CInt(GetBthKs(Me).Text)
+            startRow = CInt(BTH_KS.Text)
             endRow = CInt(BTH_JS.Text)
-            interval = CInt(GetBthJg(Me).Text)
+            interval = CInt(BTH_JG.Text)
             titleCount = titleEnd - titleStart + 1
 
             ' If the data starts right under the titles, the first copy is skipped so no title
@@ -103,7 +103,7 @@ Partial Public Class ToolboxForm2
             ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = False
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(1), ResourceLoader.StringResources.GetString(10800), CallType.Method)
-            ExcelTools.ExcelHelper.DebugLogSink.Record(ResourceLoader.StringResources.GetString(431430))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(431430))
         Catch ex As Exception
             ' Any failure restores the saved application state.
             ExcelTools.ExcelHelper.MsgErr()

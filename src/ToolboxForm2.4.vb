@@ -88,7 +88,7 @@ Partial Public Class ToolboxForm2
             sht.Rows("11:15").HorizontalAlignment = Excel.Constants.xlLeft
             sht.Range("A2:G3").Interior.ColorIndex = 19
             sht.Range("A9:G9").Interior.ColorIndex = 20
-            SetGridlinesVisible(ExcelTools.ExcelHelper.ExcelApp.ActiveWindow, False)
+            ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
             sht = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         Catch er As Exception

@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm2
     Friend WithEvents _jghLabel4 As System.Windows.Forms.Label
     Friend WithEvents _jghLabel2 As System.Windows.Forms.Label
     Friend WithEvents _jghLabel1 As System.Windows.Forms.Label
-    Friend WithEvents _mainTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents _insertBlankRowTab As System.Windows.Forms.TabPage
     Friend WithEvents _categoryRowTab As System.Windows.Forms.TabPage
     Friend WithEvents _categoryFillTab As System.Windows.Forms.TabPage
@@ -44,80 +44,11 @@ Partial Public Class ToolboxForm2
     Friend WithEvents _jghSampleButton As System.Windows.Forms.Button
     Friend WithEvents _insertBlankColumnTab As System.Windows.Forms.TabPage
     Friend WithEvents _klSampleButton As System.Windows.Forms.Button
-    Friend WithEvents _klExitButton As System.Windows.Forms.Button
-    Friend WithEvents _klConfirmButton As System.Windows.Forms.Button
-    Friend WithEvents _klLabel17 As System.Windows.Forms.Label
-    Friend WithEvents _klLabel18 As System.Windows.Forms.Label
-    Friend WithEvents _klLabel19 As System.Windows.Forms.Label
-    Friend WithEvents _klLabel20 As System.Windows.Forms.Label
-    Friend WithEvents _klLabel21 As System.Windows.Forms.Label
-    Friend WithEvents _klStartComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _klEndComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _flHelpButton As System.Windows.Forms.Button
-    Friend WithEvents _jghHelpButton As System.Windows.Forms.Button
-    Friend WithEvents _bcHelpButton As System.Windows.Forms.Button
-    Friend WithEvents _klHelpButton As System.Windows.Forms.Button
     ''' <summary>
     ''' NumericUpDown.Value is a Decimal kept within Minimum..Maximum. It must be converted before
     ''' use as a row or column number, and a fractional value only occurs if DecimalPlaces is above
     ''' 0.
     ''' </summary>
-    Friend WithEvents _jghPeriodUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _jghStartNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _jghEndNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _flIgnoreBlankCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _jghHeaderCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _insertTabPage As System.Windows.Forms.TabPage
-    Friend WithEvents _zdKeyColumnComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _label23 As System.Windows.Forms.Label
-    Friend WithEvents _label24 As System.Windows.Forms.Label
-    Friend WithEvents _zdHelpButton As System.Windows.Forms.Button
-    Friend WithEvents _zdSampleButton As System.Windows.Forms.Button
-    Friend WithEvents _zdExitButton As System.Windows.Forms.Button
-    Friend WithEvents _zdConfirmButton As System.Windows.Forms.Button
-    Friend WithEvents _zdHeaderCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _zdStartNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _zdEndNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _label25 As System.Windows.Forms.Label
-    Friend WithEvents _label26 As System.Windows.Forms.Label
-    Friend WithEvents _flRowCountUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _flStartNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _flEndNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _bcEndNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _bcStartNumericUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _bcRowCountUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _klRowCountUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _klPeriodUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _checkZdEnable As System.Windows.Forms.CheckBox
-    Friend WithEvents _groupZd As System.Windows.Forms.GroupBox
-    Friend WithEvents _radioZdDj As System.Windows.Forms.RadioButton
-    Friend WithEvents _radioZdDz As System.Windows.Forms.RadioButton
-    Friend WithEvents _radioZdEqual As System.Windows.Forms.RadioButton
-    Friend WithEvents _tabPageMain As System.Windows.Forms.TabPage
-    Friend WithEvents _numBatchJg As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _numBatchJs As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _numBatchKs As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _buttonBatchHelp As System.Windows.Forms.Button
-    Friend WithEvents _buttonBatchSl As System.Windows.Forms.Button
-    Friend WithEvents _buttonBatchExit As System.Windows.Forms.Button
-    Friend WithEvents _labelTitle22 As System.Windows.Forms.Label
-    Friend WithEvents _buttonBatchQd As System.Windows.Forms.Button
-    Friend WithEvents _label27 As System.Windows.Forms.Label
-    Friend WithEvents _label28 As System.Windows.Forms.Label
-    Friend WithEvents _label29 As System.Windows.Forms.Label
-    Friend WithEvents _checkJghEnable As System.Windows.Forms.CheckBox
-    Friend WithEvents _groupJgh As System.Windows.Forms.GroupBox
-    Friend WithEvents _jghGreaterRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents _jghLessRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents _jghEqualRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents _jghStepUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _jghLabel5 As System.Windows.Forms.Label
-    Friend WithEvents _label32 As System.Windows.Forms.Label
-    Friend WithEvents _numBatchTitleEnd As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _label31 As System.Windows.Forms.Label
-    Friend WithEvents _numBatchTitleStart As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _headerLabel As System.Windows.Forms.Label
-    Friend WithEvents _footerLabel As System.Windows.Forms.Label
 
     ''' <summary>
     ''' This defaults to 0 until something assigns it.

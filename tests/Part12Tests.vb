@@ -182,4 +182,35 @@ Public Class Part12Tests
             Assert.Equal(before, _fixture.App.Workbooks.Count)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub InsertRowsFormSampleBuildsTheTitledTableWithItsFormulas()
+        Using form As New ToolboxForm2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage1
+            form.BTH_SL.PerformClick()
+        End Using
+        Dim sheet = CType(_fixture.App.ActiveSheet, Excel.Worksheet)
+        Assert.Equal("图号", CStr(sheet.Range("A2").Value))
+        Assert.Equal("=B4*C4", CStr(sheet.Range("F4").Formula))
+        Assert.Equal(120.0, CDbl(sheet.Range("B4").Value))
+        Assert.Equal("=SUM(B4:B8)", CStr(sheet.Range("B9").Formula))
+        Assert.Equal(28.0, CDbl(sheet.Rows(1).RowHeight))
+        Assert.False(_fixture.App.ActiveWindow.DisplayGridlines)
+    End Sub
+
+    <Fact>
+    Public Sub InsertTitleRowsOnAProtectedSheetSaysSoAndInsertsNothing()
+        Dim sheet = NewSheet()
+        sheet.Range("A1").Value = "title"
+        sheet.Range("A2").Value = 1
+        sheet.Protect()
+        Using form As New ToolboxForm2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage1
+            Assert.Equal({CStr(ResourceLoader.StringResources.GetString(431312))}, DismissingMessages(AddressOf form.BTH_QD.PerformClick))
+        End Using
+        Assert.Equal(1.0, CDbl(sheet.Range("A2").Value))
+        Assert.Null(sheet.Range("A3").Value)
+    End Sub
 End Class

@@ -45,5 +45,25 @@ Partial Module ExcelHelper
         End Try
     End Function
 
+
+    ''' <summary>
+    ''' The record of an insertion (ToolboxForm2's title rows): the workbook and sheet it was made
+    ''' in, and per sheet (1-based, slot 0 unused) its name and the addresses of the rows put in.
+    ''' </summary>
+    Partial Public Class DebugLogSink
+        Public Enum SheetVisibility
+            Value2 = 2
+        End Enum
+
+        Public Structure SheetInfo
+            Public Visibility As SheetVisibility
+            Public Name As String
+            Public Addresses As String()
+        End Structure
+
+        Public Shared CurrentWorkbook As Excel.Workbook
+        Public Shared CurrentSheet As Excel.Worksheet
+        Public Shared SheetInfos As SheetInfo()
+    End Class
 End Module
 End Namespace
