@@ -60,16 +60,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub ShowDataForm(sender As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim optionsDialog As New OptionsForm3() With {.Tag = sender.Tag}
-            optionsDialog.Show()
-        Else
-            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
-            itemDialog.Show()
-        End If
-    End Sub
-
     Private Sub ShowSettingsForm(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim summaryDialog As New SummaryForm2() With {.Tag = sender.Tag}

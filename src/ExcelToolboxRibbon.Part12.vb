@@ -40,4 +40,16 @@ Partial Public Class ExcelToolboxRibbon
     Private Shared Sub SetFormIcon(ByVal form As Form, ByVal image As Object)
         If TypeOf image Is Bitmap Then form.Icon = Icon.FromHandle(CType(image, Bitmap).GetHicon())
     End Sub
+
+    ' PrimaryButton: moved here from ExcelToolboxRibbon.8.2.Out.vb; the 功能对照表 dispatcher (.4.2)
+    ' sends this button to it. It opens OptionsForm3, the picture list window.
+    Private Sub ShowDataForm(sender As Object, e As RibbonControlEventArgs) Handles PrimaryButton.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim optionsDialog As New OptionsForm3() With {.Tag = sender.Tag}
+            optionsDialog.Show()
+        Else
+            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
+            itemDialog.Show()
+        End If
+    End Sub
 End Class

@@ -7,17 +7,6 @@ Imports System.Security.Cryptography
 Partial Public Class OptionsForm3
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Passes the form itself rather than the sender, so the shared command acts on this dialog
-    ''' whichever control raised the click.
-    ''' </summary>
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        LJMC(Me)
-    End Sub
-
-    Private Sub OnRefreshRequested(sender As Object, e As EventArgs)
-        刷新(False)
-    End Sub
 
     ''' <summary>
     ''' Maps a tool number to its caption. Only 1 to 24 are handled; any other index, including 0 or

@@ -29,25 +29,6 @@ Partial Public Class OptionsForm3
         End Select
         Return n
     End Function
-    Private Sub SelectAllItems(ByVal sender As Object, ByVal e As EventArgs)
-        Dim i As Integer
-        If PicListBox.Items.Count <> 0 Then
-            ' The loop casts every control in GroupLB to CheckBox, so GroupLB must hold only
-            ' CheckBoxes.
-            For Each obj As CheckBox In Me.GroupLB.Controls
-                obj.Checked = False
-            Next
-            For i = 0 To PicListBox.Items.Count - 1
-                PicListBox.SetItemChecked(i, True)
-            Next
-            Dim total As Integer = GetPictureCount()
-            ' The second number is the unchecked count. With a total of 20 and 15 checked, it
-            ' shows 20 and 5.
-            StatusLabel.Text = total & "" & (total - PicListBox.CheckedItems.Count) & ""
-        Else
-            StatusLabel.Text = ""
-        End If
-    End Sub
     Private Sub ClearAllSelections(ByVal sender As Object, ByVal e As EventArgs)
         Dim i As Integer
         ' With an empty list, the status label is left as it is.
@@ -63,28 +44,7 @@ Partial Public Class OptionsForm3
         Next
         StatusLabel.Text = ""
     End Sub
-    Private Sub SyncPictureSelections(ByVal sender As Object, ByVal e As EventArgs)
-        Dim i As Integer
-        ' With an empty list, nothing changes, including the status label.
-        If PicListBox.Items.Count <> 0 Then
-            For Each obj As CheckBox In Me.GroupLB.Controls
-                obj.Checked = False
-            Next
-            For i = 0 To PicListBox.Items.Count - 1
-                Dim isChecked As Boolean = PicListBox.GetItemChecked(i)
-                PicListBox.SetItemChecked(i, Not isChecked)
-            Next
-            Dim total As Integer = GetPictureCount()
-            StatusLabel.Text = total & "" & (total - PicListBox.CheckedItems.Count) & ""
-        End If
-    End Sub
-    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs)
-        刷新(False)
-    End Sub
     Private Sub OnEmptyClick(ByVal sender As Object, ByVal e As EventArgs)
-    End Sub
-    Private Sub OnActionClicked(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelTools.ExcelHelper.IE(Me)
     End Sub
     Private Sub UpdateControlStates(ByVal sender As Object, ByVal e As EventArgs)
         ' Secondary is forced on first, so the check below clears chkZHB whenever Primary is also

@@ -55,7 +55,7 @@ Partial Public Class OptionsForm3
     ''' <summary>
     ''' Starts as an empty list and is never Nothing, so callers can add to it without a null check.
     ''' </summary>
-    Private _items As New List(Of Margins)
+    Private _items As New List(Of System.Drawing.Printing.Margins)
 
     ''' <summary>
     ''' InitializeComponent has to run first. Until it does, every control field below is Nothing,

@@ -213,4 +213,13 @@ Public Class Part12Tests
         Assert.Equal(1.0, CDbl(sheet.Range("A2").Value))
         Assert.Null(sheet.Range("A3").Value)
     End Sub
+
+    <Fact>
+    Public Sub PrimaryButtonOpensThePictureListWindow()
+        Dim ribbon = CType(_fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon"), ExcelToolboxRibbon)
+        ribbon.PrimaryButton.PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of OptionsForm3)().ToList()
+        Assert.Single(opened)
+        opened(0).Close()
+    End Sub
 End Class
