@@ -33,8 +33,8 @@ Partial Public Class About
         RadioButton1 = New RadioButton With {.Location = New Point(20, 220), .AutoSize = True}
         RadioButton2 = New RadioButton With {.Location = New Point(200, 220), .AutoSize = True}
         ZCHE = New Button With {.Location = New Point(20, 255), .Size = New Size(120, 28)}
-        OK_Button = New Button With {.Location = New Point(300, 255), .Size = New Size(100, 28), .Text = "OK"}
-        Label44 = New Label With {.Location = New Point(400, 4), .AutoSize = True, .Text = "×"}
+        OK_Button = New Button With {.Location = New Point(300, 255), .Size = New Size(100, 28), .Text = "OK_Button"}
+        Label44 = New Label With {.Location = New Point(400, 4), .AutoSize = True, .Text = "Label44"}
         Controls.AddRange(New Control() {InfoLabel, Label4, Label15, Label16, Label6, LinkLabel2, LinkLabel5, LinkLabel10,
                                          LinkLabel11, RadioButton1, RadioButton2, ZCHE, OK_Button, Label44})
         ClientSize = New Size(420, 300)

@@ -16,18 +16,18 @@ Partial Public Class ExcelToolboxForm15
         components = New System.ComponentModel.Container()
         ToolTip1 = New ToolTip(components)
         Frame1 = New GroupBox With {.Location = New Point(10, 8), .Size = New Size(300, 150)}
-        Option1 = New RadioButton With {.Location = New Point(10, 20), .AutoSize = True, .Text = "单元格", .Checked = True}
+        Option1 = New RadioButton With {.Location = New Point(10, 20), .AutoSize = True, .Text = "Option1", .Checked = True}
         Text1 = New TextBox With {.Location = New Point(120, 18), .Size = New Size(170, 21), .Text = "A1"}
-        Option2 = New RadioButton With {.Location = New Point(10, 50), .AutoSize = True, .Text = "工作表名"}
-        Option3 = New RadioButton With {.Location = New Point(10, 80), .AutoSize = True, .Text = "序列"}
+        Option2 = New RadioButton With {.Location = New Point(10, 50), .AutoSize = True, .Text = "Option2"}
+        Option3 = New RadioButton With {.Location = New Point(10, 80), .AutoSize = True, .Text = "Option3"}
         ExcelComboBox = New ComboBox With {.Location = New Point(120, 78), .Size = New Size(170, 21)}
-        option4 = New RadioButton With {.Location = New Point(10, 110), .AutoSize = True, .Text = "区域"}
+        option4 = New RadioButton With {.Location = New Point(10, 110), .AutoSize = True, .Text = "option4"}
         SourceTextBox = New TextBox With {.Location = New Point(120, 108), .Size = New Size(170, 21)}
         Frame1.Controls.AddRange(New Control() {Option1, Text1, Option2, Option3, ExcelComboBox, option4, SourceTextBox})
         Frame2 = New GroupBox With {.Location = New Point(320, 8), .Size = New Size(220, 250)}
         List1 = New ListBox With {.Location = New Point(10, 20), .Size = New Size(200, 184)}
-        ButtonMoveWest = New Button With {.Location = New Point(10, 212), .Size = New Size(95, 28), .Text = "↑"}
-        ButtonSouthWest = New Button With {.Location = New Point(115, 212), .Size = New Size(95, 28), .Text = "↓"}
+        ButtonMoveWest = New Button With {.Location = New Point(10, 212), .Size = New Size(95, 28), .Text = "ButtonMoveWest"}
+        ButtonSouthWest = New Button With {.Location = New Point(115, 212), .Size = New Size(95, 28), .Text = "ButtonSouthWest"}
         Frame2.Controls.AddRange(New Control() {List1, ButtonMoveWest, ButtonSouthWest})
         GroupBox1 = New GroupBox With {.Location = New Point(10, 162), .Size = New Size(300, 96)}
         Label1 = New Label With {.Location = New Point(10, 20), .AutoSize = True}
@@ -36,10 +36,10 @@ Partial Public Class ExcelToolboxForm15
         Label3 = New Label With {.Location = New Point(120, 46), .AutoSize = True}
         CheckBox1 = New CheckBox With {.Location = New Point(10, 68), .AutoSize = True}
         GroupBox1.Controls.AddRange(New Control() {Label1, Text2, Label2, Label3, CheckBox1})
-        Command1 = New Button With {.Location = New Point(10, 268), .Size = New Size(80, 28), .Text = "升序"}
-        Command4 = New Button With {.Location = New Point(96, 268), .Size = New Size(80, 28), .Text = "降序"}
-        Button1 = New Button With {.Location = New Point(182, 268), .Size = New Size(40, 28), .Text = "?"}
-        Command5 = New Button With {.Location = New Point(460, 268), .Size = New Size(80, 28), .Text = "关闭"}
+        Command1 = New Button With {.Location = New Point(10, 268), .Size = New Size(80, 28), .Text = "Command1"}
+        Command4 = New Button With {.Location = New Point(96, 268), .Size = New Size(80, 28), .Text = "Command4"}
+        Button1 = New Button With {.Location = New Point(182, 268), .Size = New Size(40, 28), .Text = "Button1"}
+        Command5 = New Button With {.Location = New Point(460, 268), .Size = New Size(80, 28), .Text = "Command5"}
         Button2 = New Button With {.Visible = False}
         Button3 = New Button With {.Visible = False}
         ButtonCoordinateX = New Button With {.Visible = False}

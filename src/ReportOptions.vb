@@ -8,8 +8,8 @@
 Public Class ReportOptions
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents cWJJ As New CheckBox With {.Location = New Point(12, 8), .AutoSize = True, .Text = "文件夹"}
-    Public WithEvents Czml As New CheckBox With {.Location = New Point(100, 8), .AutoSize = True, .Text = "子文件夹"}
+    Public WithEvents cWJJ As New CheckBox With {.Location = New Point(12, 8), .AutoSize = True, .Text = "cWJJ"}
+    Public WithEvents Czml As New CheckBox With {.Location = New Point(100, 8), .AutoSize = True, .Text = "Czml"}
     Public WithEvents SheetList As New CheckedListBox With {.Location = New Point(12, 32), .Size = New Size(400, 260), .CheckOnClick = True}
     Public WithEvents OkButton As New Button With {.Location = New Point(252, 300), .Text = "确定"}
     Public WithEvents CancelButton2 As New Button With {.Location = New Point(336, 300), .Text = "取消"}

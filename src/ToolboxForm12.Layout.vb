@@ -22,9 +22,9 @@ Partial Public Class ToolboxForm12
 
         ' The rate (in percent) and the number of years, the two values CalculateClick checks.
         GroupBox1.SetBounds(8, 4, 376, 52)
-        Label1.SetBounds(10, 22, 60, 20) : Label1.Text = "利率(%)"
+        Label1.SetBounds(10, 22, 60, 20) : Label1.Text = "Label1"
         LinkBox.SetBounds(72, 19, 100, 21)
-        Label2.SetBounds(190, 22, 40, 20) : Label2.Text = "年数"
+        Label2.SetBounds(190, 22, 40, 20) : Label2.Text = "Label2"
         AmountBox.SetBounds(232, 19, 100, 21)
         GroupBox1.Controls.AddRange(New Control() {Label1, LinkBox, Label2, AmountBox})
 
@@ -38,8 +38,8 @@ Partial Public Class ToolboxForm12
         Next
         Controls.AddRange(names) : Controls.AddRange(values)
 
-        Command1.SetBounds(216, 240, 80, 25) : Command1.Text = "计算"
-        Button1.SetBounds(304, 240, 80, 25) : Button1.Text = "关闭"
+        Command1.SetBounds(216, 240, 80, 25) : Command1.Text = "Command1"
+        Button1.SetBounds(304, 240, 80, 25) : Button1.Text = "Button1"
         ' ResetButton has no handler in any file; it is created but not placed.
         Controls.AddRange(New Control() {GroupBox1, Command1, Button1})
         AcceptButton = Command1 : CancelButton = Button1

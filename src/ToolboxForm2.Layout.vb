@@ -1,7 +1,7 @@
 ''' <summary>What the row-insertion window (插入行) lacked in every file: the code that creates the
 ''' controls its files declare (a plain layout, one tab per job) and their wiring. Its files declared
 ''' each control twice; the unused twins were dropped and the names the code uses kept. The files give
-''' few captions, so the labels say what each control takes.</summary>
+''' no captions, so each control shows its name.</summary>
 Partial Public Class ToolboxForm2
 
     Private Sub InitializeComponent()
@@ -45,61 +45,61 @@ Partial Public Class ToolboxForm2
         Label30.SetBounds(8, 4, 440, 18)
         TabControl1.SetBounds(8, 24, 440, 250)
         Label33.SetBounds(8, 280, 440, 18)
-        Row(_insertBlankRowTab, 0, _jghLabel1, "开始行", JGH_nKS) : Row(_insertBlankRowTab, 1, _jghLabel2, "结束行", JGH_nJS)
-        Row(_insertBlankRowTab, 2, _jghLabel4, "间隔行数", JGH_Nper)
-        JGH_cHLYC.SetBounds(8, 98, 200, 22) : JGH_cHLYC.Text = "含标题行"
-        JGH_cTC.SetBounds(220, 8, 200, 22) : JGH_cTC.Text = "按条件"
+        Row(_insertBlankRowTab, 0, _jghLabel1, "_jghLabel1", JGH_nKS) : Row(_insertBlankRowTab, 1, _jghLabel2, "_jghLabel2", JGH_nJS)
+        Row(_insertBlankRowTab, 2, _jghLabel4, "_jghLabel4", JGH_Nper)
+        JGH_cHLYC.SetBounds(8, 98, 200, 22) : JGH_cHLYC.Text = "JGH_cHLYC"
+        JGH_cTC.SetBounds(220, 8, 200, 22) : JGH_cTC.Text = "JGH_cTC"
         JGH_Grp1.SetBounds(220, 32, 200, 100)
-        JGH_DJ.SetBounds(8, 16, 60, 22) : JGH_DJ.Text = "大于" : JGH_DZ.SetBounds(70, 16, 60, 22) : JGH_DZ.Text = "小于"
-        JGH_Equal.SetBounds(132, 16, 60, 22) : JGH_Equal.Text = "等于"
-        Label5.SetBounds(8, 48, 90, 20) : Label5.Text = "插入行数" : JGH_nSL.SetBounds(100, 46, 80, 21)
+        JGH_DJ.SetBounds(8, 16, 60, 22) : JGH_DJ.Text = "JGH_DJ" : JGH_DZ.SetBounds(70, 16, 60, 22) : JGH_DZ.Text = "JGH_DZ"
+        JGH_Equal.SetBounds(132, 16, 60, 22) : JGH_Equal.Text = "JGH_Equal"
+        Label5.SetBounds(8, 48, 90, 20) : Label5.Text = "Label5" : JGH_nSL.SetBounds(100, 46, 80, 21)
         JGH_Grp1.Controls.AddRange(New Control() {JGH_DJ, JGH_DZ, JGH_Equal, Label5, JGH_nSL})
         _insertBlankRowTab.Controls.AddRange(New Control() {JGH_cHLYC, JGH_cTC, JGH_Grp1})
-        Buttons(_insertBlankRowTab, JGH_HELP, _jghSampleButton, _confirmButton, _exitButton)
-        _insertBlankRowTab.Text = "间隔插入空行"
+        Buttons(_insertBlankRowTab, JGH_HELP, _jghSampleButton, _confirmButton, _exitButton, "JGH_HELP", "_jghSampleButton", "_confirmButton", "_exitButton")
+        _insertBlankRowTab.Text = "_insertBlankRowTab"
 
-        Row(_categoryRowTab, 0, _flLabel6, "分类列", _flCategoryCombo) : Row(_categoryRowTab, 1, _flLabel7, "开始行", FL_nKS)
-        Row(_categoryRowTab, 2, _flLabel8, "结束行", FL_nJS) : Row(_categoryRowTab, 3, _flLabel9, "插入行数", FL_nSL)
-        FL_cHLKH.SetBounds(8, 128, 200, 22) : FL_cHLKH.Text = "忽略空白"
+        Row(_categoryRowTab, 0, _flLabel6, "_flLabel6", _flCategoryCombo) : Row(_categoryRowTab, 1, _flLabel7, "_flLabel7", FL_nKS)
+        Row(_categoryRowTab, 2, _flLabel8, "_flLabel8", FL_nJS) : Row(_categoryRowTab, 3, _flLabel9, "_flLabel9", FL_nSL)
+        FL_cHLKH.SetBounds(8, 128, 200, 22) : FL_cHLKH.Text = "FL_cHLKH"
         _label3.SetBounds(220, 8, 200, 120)
         _categoryRowTab.Controls.AddRange(New Control() {FL_cHLKH, _label3})
-        Buttons(_categoryRowTab, FL_HELP, _flSampleButton, _flConfirmButton, _flExitButton)
-        _categoryRowTab.Text = "分类插入空行"
+        Buttons(_categoryRowTab, FL_HELP, _flSampleButton, _flConfirmButton, _flExitButton, "FL_HELP", "_flSampleButton", "_flConfirmButton", "_flExitButton")
+        _categoryRowTab.Text = "_categoryRowTab"
 
-        Row(_categoryFillTab, 0, _bcLabel10, "分类列", _bcCategoryCombo) : Row(_categoryFillTab, 1, _bcLabel11, "开始行", BC_nKS)
-        Row(_categoryFillTab, 2, _bcLabel12, "结束行", BC_nJS) : Row(_categoryFillTab, 3, _bcLabel13, "行数", BC_nSL)
+        Row(_categoryFillTab, 0, _bcLabel10, "_bcLabel10", _bcCategoryCombo) : Row(_categoryFillTab, 1, _bcLabel11, "_bcLabel11", BC_nKS)
+        Row(_categoryFillTab, 2, _bcLabel12, "_bcLabel12", BC_nJS) : Row(_categoryFillTab, 3, _bcLabel13, "_bcLabel13", BC_nSL)
         _bcLabel14.SetBounds(220, 8, 200, 40) : _bcLabel15.SetBounds(220, 52, 200, 40) : _bcLabel16.SetBounds(220, 96, 200, 40)
         _categoryFillTab.Controls.AddRange(New Control() {_bcLabel14, _bcLabel15, _bcLabel16})
-        Buttons(_categoryFillTab, BC_Help, _bcSampleButton, _bcConfirmButton, _bcExitButton)
-        _categoryFillTab.Text = "分类填充"
+        Buttons(_categoryFillTab, BC_Help, _bcSampleButton, _bcConfirmButton, _bcExitButton, "BC_Help", "_bcSampleButton", "_bcConfirmButton", "_bcExitButton")
+        _categoryFillTab.Text = "_categoryFillTab"
 
-        Row(_insertBlankColumnTab, 0, Label17, "开始列", KL_comKS) : Row(_insertBlankColumnTab, 1, Label18, "结束列", KL_comJS)
-        Row(_insertBlankColumnTab, 2, Label19, "间隔列数", KL_Nper) : Row(_insertBlankColumnTab, 3, Label20, "插入列数", KL_nSL)
+        Row(_insertBlankColumnTab, 0, Label17, "Label17", KL_comKS) : Row(_insertBlankColumnTab, 1, Label18, "Label18", KL_comJS)
+        Row(_insertBlankColumnTab, 2, Label19, "Label19", KL_Nper) : Row(_insertBlankColumnTab, 3, Label20, "Label20", KL_nSL)
         Label21.SetBounds(220, 8, 200, 120)
         _insertBlankColumnTab.Controls.Add(Label21)
-        Buttons(_insertBlankColumnTab, KL_HELP, _klSampleButton, KL_QD, KL_Exit)
-        _insertBlankColumnTab.Text = "间隔插入空列"
+        Buttons(_insertBlankColumnTab, KL_HELP, _klSampleButton, KL_QD, KL_Exit, "KL_HELP", "_klSampleButton", "KL_QD", "KL_Exit")
+        _insertBlankColumnTab.Text = "_insertBlankColumnTab"
 
-        Row(按指定值插入空行, 0, Label23, "依据列", ZD_BZL) : Row(按指定值插入空行, 1, Label24, "开始行", ZD_nKS)
-        Row(按指定值插入空行, 2, Label25, "结束行", ZD_nJS)
+        Row(按指定值插入空行, 0, Label23, "Label23", ZD_BZL) : Row(按指定值插入空行, 1, Label24, "Label24", ZD_nKS)
+        Row(按指定值插入空行, 2, Label25, "Label25", ZD_nJS)
         Label26.SetBounds(8, 98, 200, 20)
-        ZD_cSYH.SetBounds(8, 122, 200, 22) : ZD_cSYH.Text = "含标题行"
-        ZD_cTC.SetBounds(220, 8, 200, 22) : ZD_cTC.Text = "按条件"
+        ZD_cSYH.SetBounds(8, 122, 200, 22) : ZD_cSYH.Text = "ZD_cSYH"
+        ZD_cTC.SetBounds(220, 8, 200, 22) : ZD_cTC.Text = "ZD_cTC"
         ZD_Grp1.SetBounds(220, 32, 200, 50)
-        ZD_DJ.SetBounds(8, 16, 60, 22) : ZD_DJ.Text = "大于" : ZD_DZ.SetBounds(70, 16, 60, 22) : ZD_DZ.Text = "小于"
-        ZD_Equal.SetBounds(132, 16, 60, 22) : ZD_Equal.Text = "等于"
+        ZD_DJ.SetBounds(8, 16, 60, 22) : ZD_DJ.Text = "ZD_DJ" : ZD_DZ.SetBounds(70, 16, 60, 22) : ZD_DZ.Text = "ZD_DZ"
+        ZD_Equal.SetBounds(132, 16, 60, 22) : ZD_Equal.Text = "ZD_Equal"
         ZD_Grp1.Controls.AddRange(New Control() {ZD_DJ, ZD_DZ, ZD_Equal})
         按指定值插入空行.Controls.AddRange(New Control() {Label26, ZD_cSYH, ZD_cTC, ZD_Grp1})
-        Buttons(按指定值插入空行, ZD_HELP, ZD_SM, ZD_QD, ZD_Exit)
+        Buttons(按指定值插入空行, ZD_HELP, ZD_SM, ZD_QD, ZD_Exit, "ZD_HELP", "ZD_SM", "ZD_QD", "ZD_Exit")
         按指定值插入空行.Text = "按指定值插入空行"
 
-        Row(TabPage1, 0, Label31, "标题开始行", BTH_TitleStart) : Row(TabPage1, 1, Label32, "标题结束行", BTH_TitleEND)
-        Row(TabPage1, 2, Label27, "开始行", BTH_KS) : Row(TabPage1, 3, Label28, "结束行", BTH_JS)
-        Row(TabPage1, 4, Label29, "间隔行数", BTH_JG)
+        Row(TabPage1, 0, Label31, "Label31", BTH_TitleStart) : Row(TabPage1, 1, Label32, "Label32", BTH_TitleEND)
+        Row(TabPage1, 2, Label27, "Label27", BTH_KS) : Row(TabPage1, 3, Label28, "Label28", BTH_JS)
+        Row(TabPage1, 4, Label29, "Label29", BTH_JG)
         Label22.SetBounds(220, 8, 200, 120)
         TabPage1.Controls.Add(Label22)
-        Buttons(TabPage1, BTH_HELP, BTH_SL, BTH_QD, BTH_EXIT)
-        TabPage1.Text = "插入标题行"
+        Buttons(TabPage1, BTH_HELP, BTH_SL, BTH_QD, BTH_EXIT, "BTH_HELP", "BTH_SL", "BTH_QD", "BTH_EXIT")
+        TabPage1.Text = "TabPage1"
 
         TabControl1.TabPages.AddRange(New TabPage() {_insertBlankRowTab, _categoryRowTab, _categoryFillTab, _insertBlankColumnTab, 按指定值插入空行, TabPage1})
         ClientSize = New Size(456, 302)
@@ -131,7 +131,7 @@ Partial Public Class ToolboxForm2
         ResumeLayout(False)
     End Sub
 
-    ' One label and its field on a tab's left side; a row number is a whole number of 1 or more.
+    ' One label (showing its name) and its field on a tab's left side; a row number is a whole number of 1 or more.
     Private Shared Sub Row(ByVal page As TabPage, ByVal index As Integer, ByVal caption As Label, ByVal text As String, ByVal field As Control)
         caption.SetBounds(8, 10 + index * 30, 90, 20) : caption.Text = text
         field.SetBounds(100, 8 + index * 30, 100, 21)
@@ -141,12 +141,13 @@ Partial Public Class ToolboxForm2
         page.Controls.AddRange(New Control() {caption, field})
     End Sub
 
-    ' The four buttons each tab carries along its foot.
-    Private Shared Sub Buttons(ByVal page As TabPage, ByVal help As Button, ByVal sample As Button, ByVal confirm As Button, ByVal quit As Button)
-        help.SetBounds(8, 190, 70, 25) : help.Text = "帮助"
-        sample.SetBounds(84, 190, 70, 25) : sample.Text = "示例"
-        confirm.SetBounds(270, 190, 70, 25) : confirm.Text = "确定"
-        quit.SetBounds(350, 190, 70, 25) : quit.Text = "退出"
+    ' The four buttons each tab carries along its foot, each showing its name.
+    Private Shared Sub Buttons(ByVal page As TabPage, ByVal help As Button, ByVal sample As Button, ByVal confirm As Button, ByVal quit As Button,
+                               ByVal helpName As String, ByVal sampleName As String, ByVal confirmName As String, ByVal quitName As String)
+        help.SetBounds(8, 190, 70, 25) : help.Text = helpName
+        sample.SetBounds(84, 190, 70, 25) : sample.Text = sampleName
+        confirm.SetBounds(270, 190, 70, 25) : confirm.Text = confirmName
+        quit.SetBounds(350, 190, 70, 25) : quit.Text = quitName
         page.Controls.AddRange(New Control() {help, sample, confirm, quit})
     End Sub
 

@@ -1,6 +1,6 @@
 ''' <summary>What the translation window lacked in every file: InitializeLayout, the code that
 ''' creates the controls ToolboxForm7.vb declares (a plain layout), and the wiring of its handlers.
-''' The files give few captions, so the labels say what each control takes.</summary>
+''' The files give no captions, so each control shows its name.</summary>
 Partial Public Class ToolboxForm7
 
     Private Sub InitializeLayout()
@@ -16,36 +16,36 @@ Partial Public Class ToolboxForm7
         SuspendLayout()
 
         ' The translation engine.
-        GroupBox1.SetBounds(8, 4, 400, 48) : GroupBox1.Text = "翻译引擎"
-        RadioGoogle.SetBounds(12, 18, 100, 22) : RadioGoogle.Text = "Google"
-        RadioYouDao.SetBounds(130, 18, 100, 22) : RadioYouDao.Text = "YouDao"
-        LinkLabel4.SetBounds(240, 22, 70, 18) : LinkLabel4.Text = "YouDao"
-        LinkLabel5.SetBounds(316, 22, 70, 18) : LinkLabel5.Text = "Google"
+        GroupBox1.SetBounds(8, 4, 400, 48) : GroupBox1.Text = "GroupBox1"
+        RadioGoogle.SetBounds(12, 18, 100, 22) : RadioGoogle.Text = "RadioGoogle"
+        RadioYouDao.SetBounds(130, 18, 100, 22) : RadioYouDao.Text = "RadioYouDao"
+        LinkLabel4.SetBounds(240, 22, 70, 18) : LinkLabel4.Text = "LinkLabel4"
+        LinkLabel5.SetBounds(316, 22, 70, 18) : LinkLabel5.Text = "LinkLabel5"
         GroupBox1.Controls.AddRange(New Control() {RadioGoogle, RadioYouDao, LinkLabel4, LinkLabel5})
 
         ' The source and target languages; the link between them swaps the two.
-        GroupBox3.SetBounds(8, 56, 400, 80) : GroupBox3.Text = "语言"
-        Label1.SetBounds(12, 22, 60, 20) : Label1.Text = "源语言"
+        GroupBox3.SetBounds(8, 56, 400, 80) : GroupBox3.Text = "GroupBox3"
+        Label1.SetBounds(12, 22, 60, 20) : Label1.Text = "Label1"
         ComboBox1.SetBounds(76, 19, 120, 21)
-        LinkLabel1.SetBounds(204, 22, 30, 18) : LinkLabel1.Text = "⇄"
-        Label2.SetBounds(240, 22, 60, 20) : Label2.Text = "目标语言"
+        LinkLabel1.SetBounds(204, 22, 30, 18) : LinkLabel1.Text = "LinkLabel1"
+        Label2.SetBounds(240, 22, 60, 20) : Label2.Text = "Label2"
         ComboBox2.SetBounds(304, 19, 88, 21)
         Label3.SetBounds(12, 52, 380, 20)
         GroupBox3.Controls.AddRange(New Control() {Label1, ComboBox1, LinkLabel1, Label2, ComboBox2, Label3})
 
         ' Where the translation goes: over the text, or into the cell to its right.
-        GroupBox2.SetBounds(8, 140, 400, 48) : GroupBox2.Text = "输出"
-        PrimaryRadioButton.SetBounds(12, 18, 150, 22) : PrimaryRadioButton.Text = "替换原内容"
-        RadioOutputRight.SetBounds(180, 18, 180, 22) : RadioOutputRight.Text = "写入右侧单元格"
+        GroupBox2.SetBounds(8, 140, 400, 48) : GroupBox2.Text = "GroupBox2"
+        PrimaryRadioButton.SetBounds(12, 18, 150, 22) : PrimaryRadioButton.Text = "PrimaryRadioButton"
+        RadioOutputRight.SetBounds(180, 18, 180, 22) : RadioOutputRight.Text = "RadioOutputRight"
         GroupBox2.Controls.AddRange(New Control() {PrimaryRadioButton, RadioOutputRight})
 
         ProgressBar1.SetBounds(8, 196, 400, 16) : ProgressBar1.Visible = False
         Label4.SetBounds(8, 218, 400, 18) : Label5.SetBounds(8, 236, 400, 18) : Label6.SetBounds(8, 254, 400, 18)
-        LinkLabel2.SetBounds(8, 282, 60, 18) : LinkLabel2.Text = "说明"
-        LinkLabel3.SetBounds(72, 282, 60, 18) : LinkLabel3.Text = "帮助"
-        LinkLabel6.SetBounds(136, 282, 60, 18) : LinkLabel6.Text = "关于"
-        Button1.SetBounds(236, 278, 80, 25) : Button1.Text = "翻译"
-        Button2.SetBounds(328, 278, 80, 25) : Button2.Text = "关闭"
+        LinkLabel2.SetBounds(8, 282, 60, 18) : LinkLabel2.Text = "LinkLabel2"
+        LinkLabel3.SetBounds(72, 282, 60, 18) : LinkLabel3.Text = "LinkLabel3"
+        LinkLabel6.SetBounds(136, 282, 60, 18) : LinkLabel6.Text = "LinkLabel6"
+        Button1.SetBounds(236, 278, 80, 25) : Button1.Text = "Button1"
+        Button2.SetBounds(328, 278, 80, 25) : Button2.Text = "Button2"
         ' Button3 has no handler in any file; it is created but not placed.
         Controls.AddRange(New Control() {GroupBox1, GroupBox3, GroupBox2, ProgressBar1, Label4, Label5, Label6,
                                          LinkLabel2, LinkLabel3, LinkLabel6, Button1, Button2})
