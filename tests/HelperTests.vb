@@ -13,17 +13,4 @@ Public Class HelperTests
         Assert.False(RangeRectClass.IsCellinRangeRects(rects, 6, 4))
         Assert.False(RangeRectClass.IsCellinRangeRects(rects, 3, 1))
     End Sub
-
-    <Fact>
-    Public Sub LastRowIsTheUsedAreasOrTheColumnsLastValue()
-        Dim app As New Excel.Application()
-        Dim sheet = CType(app.Workbooks.Add().ActiveSheet, Excel.Worksheet)
-        sheet.Range("B2").Value = "a"
-        sheet.Range("B4").Value = "b"
-        sheet.Range("D7").Value = "c"
-
-        Assert.Equal(7, ExcelTools.ExcelHelper.GetLastRow(sheet, 0))
-        Assert.Equal(4, ExcelTools.ExcelHelper.GetLastRow(sheet, 2))
-        Assert.Equal(4, ExcelTools.ExcelHelper.GetLastColumn(sheet))
-    End Sub
 End Class

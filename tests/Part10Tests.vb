@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports EXCEL必备工具箱
 
 ' Part 6 (issue 10): each form's job, run through the form's own handlers on a workbook made here.
@@ -8,10 +7,6 @@ Public Class Part10Tests
 
     Public Sub New(fixture As AddInFixture)
         _fixture = fixture
-    End Sub
-
-    Private Shared Sub Run(target As Object, name As String, ParamArray args() As Object)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Sub
 
     <Fact>
@@ -73,24 +68,12 @@ Public Class Part10Tests
         ' the registration form (closed here as it opens) and writes no report sheet.
         Dim book = _fixture.App.Workbooks.Add()
         Dim sheets = book.Worksheets.Count
-        Dim shown As Integer = 0
-        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler closer.Tick,
-                Sub()
-                    For Each form In System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
-                        shown += 1
-                        form.Close()
-                    Next
-                End Sub
-            closer.Start()
-            Dim tool As New ExcelToolForm2()
-            tool.Show()
-            tool.TabControl1.SelectedTab = tool.TabPage2
-            tool.DuoFilePath.Text = IO.Path.GetTempPath()
-            tool.DUO_CZbutton.PerformClick()
-            Assert.True(tool.IsDisposed)
-        End Using
-        Assert.Equal(1, shown)
+        Dim tool As New ExcelToolForm2()
+        tool.Show()
+        tool.TabControl1.SelectedTab = tool.TabPage2
+        tool.DuoFilePath.Text = IO.Path.GetTempPath()
+        Assert.True(ShowsRegistrationForm(AddressOf tool.DUO_CZbutton.PerformClick))
+        Assert.True(tool.IsDisposed)
         Assert.Equal(sheets, book.Worksheets.Count)
     End Sub
 

@@ -15,26 +15,6 @@ Public Class Part12Tests
         Return CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
     End Function
 
-    ''' <summary>
-    ''' Runs a job that ends in a message box, closing each box as it opens; returns the boxes'
-    ''' messages so the test never waits on a modal dialog.
-    ''' </summary>
-    Private Shared Function DismissingMessages(job As Action) As List(Of String)
-        Dim captions As New List(Of String)
-        Using closer As New Timer With {.Interval = 50}
-            AddHandler closer.Tick,
-                Sub()
-                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
-                        captions.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                        box.Close()
-                    Next
-                End Sub
-            closer.Start()
-            job()
-        End Using
-        Return captions
-    End Function
-
     <Fact>
     Public Sub PageBreakFormBreaksWhereTheChosenColumnChanges()
         Dim sheet = NewSheet()

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports EXCEL必备工具箱
 
 ' Part 9 (issue 13): each form's job through the form's own handlers, on a workbook made in the test.
@@ -8,10 +7,6 @@ Public Class Part13Tests
 
     Public Sub New(fixture As AddInFixture)
         _fixture = fixture
-    End Sub
-
-    Private Shared Sub Run(target As Object, name As String, ParamArray args() As Object)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Sub
 
     <Fact>
@@ -99,23 +94,6 @@ Public Class Part13Tests
         Assert.Equal("7", form.ResultLabelOne.Text)
         form.Close()
     End Sub
-
-    ' Runs a job whose licence gate shows the registration form modally: the form is closed as soon
-    ' as it shows, and whether it showed is returned.
-    Private Shared Function ShowsRegistrationForm(job As Action) As Boolean
-        Dim shown = False
-        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler closer.Tick, Sub()
-                                        For Each gate In System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
-                                            shown = True
-                                            gate.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            job()
-        End Using
-        Return shown
-    End Function
 
     ' The name-range print (ProcessWorksheets, on the print button) begins with the licence gate:
     ' unregistered, it closes, shows the registration form and fills nothing.

@@ -10,10 +10,6 @@ Public Class Part14Tests
         _fixture = fixture
     End Sub
 
-    Private Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
-        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
-    End Function
-
     Private Shared Sub SetField(target As Object, name As String, value As Object)
         target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
     End Sub

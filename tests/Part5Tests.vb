@@ -29,22 +29,6 @@ Public Class Part5Tests
         End Using
     End Sub
 
-    ''' <summary>Runs the action while a timer closes each message box it shows, as a user pressing OK would.</summary>
-    Private Shared Function WithMessageBoxesClosed(action As Action) As List(Of String)
-        Dim seen As New List(Of String)
-        Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                           seen.Add(box.Text)
-                                           box.Close()
-                                       Next
-                                   End Sub
-            timer.Start()
-            action()
-        End Using
-        Return seen
-    End Function
-
     <Fact>
     Public Sub BlankRowsFormDeletesTheEmptyRowsOfTheSelection()
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
@@ -57,7 +41,7 @@ Public Class Part5Tests
         form.Show()
         form.FW1.Checked = True
         form.Option1.Checked = True
-        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Command1.PerformClick())
         Assert.Single(seen)
 
         Assert.Equal({"a", "b", Nothing}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value), CStr(sheet.Range("A3").Value)})
@@ -93,7 +77,7 @@ Public Class Part5Tests
         form.FW2.Checked = True
         form.oDJF.Checked = True
         form.tDJF.Text = ""
-        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Command1.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal("ab-cd", CStr(sheet.Range("A1").Value))
@@ -112,7 +96,7 @@ Public Class Part5Tests
         Dim form As New EXCEL必备工具箱.HyperlinkBuilderForm
         form.Show()
         form.RadioButton1.Checked = True
-        Dim seen = WithMessageBoxesClosed(Sub() form.Button3.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Button3.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal("http://www.example.com", sheet.Range("A1").Hyperlinks(1).Address)
@@ -147,7 +131,7 @@ Public Class Part5Tests
         form.FwOption2.Checked = True
         form.Spin32.Value = 2
         form.Spin31.Value = 4
-        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Command1.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal("123456", CStr(sheet.Range("A1").Value))
@@ -164,7 +148,7 @@ Public Class Part5Tests
         form.Show()
         form.FW2.Checked = True
         form.FS1.Checked = True
-        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Command1.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal({"=$A$1+$B$2", "=SUM($A$1:$A$3)", "5"}, {CStr(sheet.Range("C1").Formula), CStr(sheet.Range("C2").Formula), CStr(sheet.Range("C3").Formula)})
@@ -186,7 +170,7 @@ Public Class Part5Tests
         form.Text1.Text = "X-"
         form.FirstNumeric.Value = 1
         Assert.True(form.QmCheck.Checked)
-        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Command1.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal({"X-ab", "X-cd"}, {CStr(first.Range("A1").Value), CStr(second.Range("B2").Value)})
@@ -203,7 +187,7 @@ Public Class Part5Tests
         form.FillModeThree.Checked = True
         form.QmCheck.Checked = True
         form.Text1.Text = ""
-        Dim seen = WithMessageBoxesClosed(Sub() form.Command1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Command1.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal("ab", CStr(sheet.Range("A1").Value))

@@ -1,0 +1,51 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' Helpers the part tests share.
+Module TestHelpers
+
+    ''' <summary>Calls a form's private handler or method by name.</summary>
+    Function Run(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    ''' <summary>
+    ''' Runs a job that ends in a message box, closing each box as it opens; returns the boxes'
+    ''' messages so the test never waits on a modal dialog.
+    ''' </summary>
+    Function DismissingMessages(job As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
+                        captions.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                        box.Close()
+                    Next
+                End Sub
+            closer.Start()
+            job()
+        End Using
+        Return captions
+    End Function
+
+    ''' <summary>
+    ''' Runs a job whose licence gate shows the registration form modally: the form is closed as soon
+    ''' as it shows, and whether it showed is returned.
+    ''' </summary>
+    Function ShowsRegistrationForm(job As Action) As Boolean
+        Dim shown = False
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each gate In Application.OpenForms.OfType(Of EXCEL必备工具箱.RegistrationForm)().ToList()
+                        shown = True
+                        gate.Close()
+                    Next
+                End Sub
+            closer.Start()
+            job()
+        End Using
+        Return shown
+    End Function
+End Module
