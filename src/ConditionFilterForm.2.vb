@@ -27,7 +27,7 @@ Partial Public Class ConditionFilterForm
             ' Names are split on commas, so a column name cannot itself contain a comma. Split
             ' always returns at least one item, so SelectedIndex = 0 below has an entry to
             ' select.
-            Dim columnNames() As String = ExcelHelper.GetColumnLetters(True).Split(","c)
+            Dim columnNames() As String = ExcelHelper.GetColumnNames(True).Split(","c)
 
             cCOL1.Items.AddRange(columnNames)
             cCOL1.SelectedIndex = 0

@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm5
 
     Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles CG_EXIT.Click
         ' Cancel and the close button release the form the same way.
-        ExcelTools.ExcelHelper.ReleaseForm(Me)
+        ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
     Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm5
     End Sub
 
     Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles Z_EXIT.Click
-        ExcelTools.ExcelHelper.ReleaseForm(Me)
+        ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
 End Class

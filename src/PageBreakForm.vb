@@ -21,7 +21,7 @@ Public Class PageBreakForm
             ' row.
             RowCount = CInt(mWS.UsedRange.Rows.Count + mWS.UsedRange.Rows(1).Row - 1)
             Me.IntervalNumeric.Value = RowCount
-            ColumnNames = ExcelHelper.GetColumnLetters(True).Split(","c)
+            ColumnNames = ExcelHelper.GetColumnNames(True).Split(","c)
             Me.cCOL.Items.AddRange(ColumnNames)
             Me.cCOL.SelectedIndex = 0
             Me.cCOL.IntegralHeight = False

@@ -33,7 +33,7 @@ Partial Public Class ToolboxForm10
     End Sub
 
     Private Sub RunUpdate(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.ReleaseForm(Me)
+        ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
     Private Sub LoadDocumentProperties(sender As Object, e As EventArgs)

@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm36
     End Sub
 
     Private Sub OnFormClosed(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.ReleaseForm(Me)
+        ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
     Private Sub OnFormClosing(sender As Object, e As EventArgs)

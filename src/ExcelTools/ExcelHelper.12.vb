@@ -161,7 +161,7 @@ Partial Module ExcelHelper
                 Dim workbookNames As List(Of String) = GetWorkbookNames()
                 '先判断工作簿是否已被程序打开
                 If workbookNames.Contains(GetLastPathSegment(xlsPath)) Then
-                    wbk = ExcelApp.Workbooks(GetWorkbookKey(xlsPath))
+                    wbk = ExcelApp.Workbooks(ExtractFileName(xlsPath))
                 Else
                     Dim activeSht As Excel.Worksheet = CType(ExcelApp.ActiveSheet, Excel.Worksheet)
                     IsSheetBlank(activeSht, True)

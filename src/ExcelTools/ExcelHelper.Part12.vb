@@ -2,20 +2,6 @@ Namespace Global.ExcelTools
 Partial Module ExcelHelper
 
     ''' <summary>
-    ''' The column letters of the active sheet joined by commas ("A,B,C"), for a form's column
-    ''' list: through the last used column when usedColumnsOnly, else through the sheet's last one.
-    ''' </summary>
-    Public Function GetColumnLetters(ByVal usedColumnsOnly As Boolean) As String
-        Dim sheet As Excel.Worksheet = CType(ExcelApp.ActiveSheet, Excel.Worksheet)
-        Dim last As Integer = If(usedColumnsOnly, GetLastColumn(sheet), sheet.Columns.Count)
-        Dim letters As New List(Of String)
-        For i As Integer = 1 To Math.Max(last, 1)
-            letters.Add(ColumnNumberToLetters(i))
-        Next
-        Return String.Join(",", letters)
-    End Function
-
-    ''' <summary>
     ''' Sends one message through the SMTP server kept by the mail settings (MailSetup: server,
     ''' port, SSL, sender, login, HTML). Returns the text the payslip mailer (ToolboxForm10) reads: the
     ''' "not set up" marker (text 11658) when no server or sender is kept, the "sent" marker (text

@@ -7,10 +7,5 @@ Partial Module ExcelHelper
         If pages IsNot Nothing AndAlso pages.SelectedIndex > 0 Then pages.SelectedIndex -= 1
     End Sub
 
-    ''' <summary>Closes a tool form: its cancel and close buttons.</summary>
-    Public Sub ReleaseForm(ByVal form As Form)
-        form.Close()
-    End Sub
-
 End Module
 End Namespace

@@ -66,11 +66,6 @@ Partial Module ExcelHelper
         Return IO.Path.GetFileName(path)
     End Function
 
-    ''' <summary>The key Workbooks() finds an open workbook by: its file name.</summary>
-    Public Function GetWorkbookKey(ByVal path As String) As String
-        Return IO.Path.GetFileName(path)
-    End Function
-
     ''' <summary>The folder a folder dialog starts in when nothing is saved.</summary>
     Public Function GetDefaultPath() As Object
         Return My.Computer.FileSystem.SpecialDirectories.MyDocuments
