@@ -15,7 +15,7 @@ Partial Public Class ExcelToolboxForm6
         ' _startupFlag is an Object, so this comparison is late-bound; an unset flag (Nothing)
         ' counts as equal to False, and the tab is still recorded.
         If _startupFlag = False Then
-            WriteSetting(ResourceLoader.StringResources.GetString(495028), GetTabControl1(Me).SelectedIndex)
+            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(495028), TabControl1.SelectedIndex)
         End If
     End Sub
 
@@ -31,17 +31,17 @@ Partial Public Class ExcelToolboxForm6
     ''' </summary>
     Private Sub SetMainControlsEnabled(Optional ByVal busy As Boolean = False)
         Frame1.Enabled = Not busy
-        GetFrame2(Me).Enabled = Not busy
-        GetFrame3(Me).Enabled = Not busy
+        Frame2.Enabled = Not busy
+        Frame3.Enabled = Not busy
         Frame4.Enabled = Not busy
-        GetFrame6(Me).Enabled = Not busy
+        Frame6.Enabled = Not busy
         GroupBox1.Enabled = Not busy
-        GetGroupBox2(Me).Enabled = Not busy
+        GroupBox2.Enabled = Not busy
 
         ' The progress bar is shown exactly while the frames are locked, so the two states
         ' never disagree.
         ProgressBar1.Visible = busy
-        GetCommand1(Me).Enabled = Not busy
+        Command1.Enabled = Not busy
     End Sub
 
     ''' <summary>
@@ -49,13 +49,13 @@ Partial Public Class ExcelToolboxForm6
     ''' progress bar.
     ''' </summary>
     Private Sub SetOptionControlsEnabled(Optional ByVal busy As Boolean = False)
-        GetKsGroupBox1(Me).Enabled = Not busy
-        GetOptionsGroupBox(Me).Enabled = Not busy
-        GetKsGroupBox3(Me).Enabled = Not busy
+        KS_GroupBox1.Enabled = Not busy
+        KS_GroupBox2.Enabled = Not busy
+        KS_GroupBox3.Enabled = Not busy
         KS_GroupBox4.Enabled = Not busy
-        GetKsGroupBox5(Me).Enabled = Not busy
+        KS_GroupBox5.Enabled = Not busy
         KS_ProgressBar1.Visible = busy
-        GetKsFg(Me).Enabled = Not busy
+        QuickSplitButton.Enabled = Not busy
     End Sub
 
 End Class

@@ -76,7 +76,7 @@ Partial Public Class ExcelToolboxForm6
             suffix = 0
             newFormat = RadioButton1.Checked
             appendFlag = chkADD.Checked
-            customName = GetRadioZdy(Me).Checked
+            customName = radioZDY.Checked
             workbookName = Trim(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Name)
             If customName Then
                 If ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(17394)) = "" Then
@@ -92,16 +92,16 @@ Partial Public Class ExcelToolboxForm6
                 titleTo = 0
             End If
             rowLimit = CInt(HeaderRowsUpDown.Value)
-            dataStartRow = CInt(GetNsjqsh(Me).Value)
+            dataStartRow = CInt(SplitCountUpDown.Value)
             If Option3.Checked Then
-                rowsPerPart = CInt(GetNumericUpDown1(Me).Value)
+                rowsPerPart = CInt(NumericUpDown1.Value)
             End If
-            If GetObzRadio(Me).Checked Then
-                keyColumn = ExcelTools.ExcelHelper.ParseColumnIndex(GetCcol(Me).Text)
+            If XlsFormatRadio.Checked Then
+                keyColumn = ExcelTools.ExcelHelper.ParseColumnIndex(cCOL.Text)
                 ' ParseColumnIndex returning 0 is treated as an invalid key column.
                 If keyColumn = 0 Then
                     MsgBox(ResourceLoader.StringResources.GetString(495362), vbInformation, GetLocalizedText(3290))
-                    GetCcol(Me).Focus()
+                    cCOL.Focus()
                     Exit Sub
                 End If
             End If
@@ -216,7 +216,7 @@ Partial Public Class ExcelToolboxForm6
                     ' stay in the current run.
                     For i = dataStartRow To lastRow
                         cellValue = CallByName(app.Cells(i, keyColumn), ResourceLoader.StringResources.GetString(10206), CallType.Get)
-                        If Not IsValidTarget(cellValue) And TypeName(cellValue) <> GetLocalizedText(21124) Then
+                        If Not IsErrorValue(cellValue) And TypeName(cellValue) <> GetLocalizedText(21124) Then
                             If CStr(cellValue) <> "" Then
                                 ' Values of different types always open a new group. The value
                                 ' comparison runs only when the types match, because AndAlso
@@ -253,7 +253,7 @@ Partial Public Class ExcelToolboxForm6
                 End If
                 app.ScreenUpdating = False
                 app.DisplayAlerts = False
-                If GetOption3(Me).Checked Then
+                If Option3.Checked Then
                     partCount = partsNeeded
                 End If
                 If XlsFormatRadio.Checked Then
@@ -298,7 +298,7 @@ Partial Public Class ExcelToolboxForm6
                         partEnd = groupEnds(i)
                     End If
                     includePart = True
-                    If GetObzRadio(Me).Checked Then
+                    If XlsFormatRadio.Checked Then
                         ' Each comma-separated item must equal the group value's text exactly.
                         ' Items are not trimmed, so " B" does not match "B".
                         If InputText <> "" Then
@@ -319,12 +319,12 @@ Partial Public Class ExcelToolboxForm6
                         sheet.Cells.Copy()
                         ' With GetCheck3 checked, parts after the first are added as sheets in the
                         ' workbook created for part 1. Otherwise each part gets its own workbook.
-                        If i <> 1 And GetCheck3(Me).Checked Then
+                        If i <> 1 And Check3.Checked Then
                             app.Sheets.Add(After:=app.Sheets(app.Sheets.Count))
                         Else
                             app.Workbooks.Add()
                         End If
-                        If GetChkYxx(Me).Checked Then
+                        If ValidationCheck.Checked Then
                             CallByName(app.ActiveSheet, GetLocalizedText(158554), CallType.Method)
                             If Not cBLGS.Checked Then
                                 Try
@@ -386,7 +386,7 @@ Partial Public Class ExcelToolboxForm6
                         End If
                         ' Runs a late-bound method on the key column unless GetCheck2 is checked.
                         ' It runs before the row deletion, and errors are ignored.
-                        If XlsFormatRadio.Checked And Not GetCheck2(Me).Checked Then
+                        If XlsFormatRadio.Checked And Not Check2.Checked Then
                             Try
                                 CallByName(app.Columns(keyColumn), ResourceLoader.StringResources.GetString(53062), CallType.Method)
                             Catch exColumn As Exception
@@ -399,7 +399,7 @@ Partial Public Class ExcelToolboxForm6
                         End If
                         CallByName(app.Cells(1, 1), GetLocalizedText(10800), CallType.Method)
                         CopyPageSetup(sheet, app.ActiveSheet)
-                        If Not GetCheck3(Me).Checked Then
+                        If Not Check3.Checked Then
                             ' Without GetCheck3, the new sheet takes the source sheet's name. The
                             ' naming below may override it.
                             CallByName(app.ActiveSheet, GetLocalizedText(11956), CallType.Let, activeSheetName)
@@ -424,7 +424,7 @@ Partial Public Class ExcelToolboxForm6
                                 Me.TopMost = False
                             End If
                         End If
-                        If GetObzRadio(Me).Checked Then
+                        If XlsFormatRadio.Checked Then
                             ' Characters given by the resource strings are removed, then
                             ' WorksheetFunction.Clean strips non-printable characters. cleanName
                             ' keeps this result before any prefix is added.
@@ -467,7 +467,7 @@ Partial Public Class ExcelToolboxForm6
                                 sheetNames(partName) = ""
                                 CallByName(app.ActiveSheet, GetLocalizedText(11956), CallType.Let, partName)
                             Else
-                                If Not GetCheckBox2(Me).Checked Then
+                                If Not CheckBox2.Checked Then
                                     partName = sheetName & GetLocalizedText(5242) & partName
                                 End If
                                 ' A duplicate file name gets the part index appended once. The
@@ -545,7 +545,7 @@ Partial Public Class ExcelToolboxForm6
                 ProgressBar1.Maximum = partCount
                 For i = 1 To partCount
                     sheet.Cells.Copy()
-                    If i <> 1 And GetCheck3(Me).CheckState = CheckState.Checked Then
+                    If i <> 1 And Check3.CheckState = CheckState.Checked Then
                         ' Without After, Sheets.Add inserts the new sheet before the active one.
                         app.Sheets.Add()
                     Else
@@ -560,11 +560,11 @@ Partial Public Class ExcelToolboxForm6
                     ' over the same clipboard copy.
                     app.Cells.PasteSpecial(Excel.XlPasteType.xlPasteFormats)
                     app.Cells.PasteSpecial(Excel.XlPasteType.xlPasteComments)
-                    If GetChkYxx(Me).Checked Then
+                    If ValidationCheck.Checked Then
                         app.Cells.PasteSpecial(Excel.XlPasteType.xlPasteValidation)
                     End If
                     app.ActiveWindow.DisplayGridlines = showGridlines
-                    If GetOption3(Me).Checked Then
+                    If Option3.Checked Then
                         partStart = (i - 1) * rowsPerPart + dataStartRow
                     End If
                     If Option3.Checked Then
@@ -575,21 +575,21 @@ Partial Public Class ExcelToolboxForm6
                     ' deleteRange is never empty here.
                     If titleFrom = 0 And titleTo = 0 Then
                         If partStart > 1 Then
-                            deleteRange = ResourceLoader.StringResources.GetString(430664) & strL(partStart - 1) & GetLocalizedText(12516) & strL(partEnd + 1) & ResourceLoader.StringResources.GetString(12522) & strL(app.Cells.Columns.Count)
+                            deleteRange = ResourceLoader.StringResources.GetString(430664) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partStart - 1) & GetLocalizedText(12516) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partEnd + 1) & ResourceLoader.StringResources.GetString(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(app.Cells.Columns.Count)
                         Else
-                            deleteRange = strL(partEnd + 1) & GetLocalizedText(12522) & strL(app.Cells.Columns.Count)
+                            deleteRange = ExcelTools.ExcelHelper.ColumnNumberToLetters(partEnd + 1) & GetLocalizedText(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(app.Cells.Columns.Count)
                         End If
                     ElseIf titleFrom > 1 Then
                         If partStart = titleTo + 1 Then
-                            deleteRange = ResourceLoader.StringResources.GetString(430664) & strL(titleFrom - 1) & ResourceLoader.StringResources.GetString(12516) & strL(partEnd + 1) & ResourceLoader.StringResources.GetString(12522) & strL(app.Cells.Columns.Count)
+                            deleteRange = ResourceLoader.StringResources.GetString(430664) & ExcelTools.ExcelHelper.ColumnNumberToLetters(titleFrom - 1) & ResourceLoader.StringResources.GetString(12516) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partEnd + 1) & ResourceLoader.StringResources.GetString(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(app.Cells.Columns.Count)
                         Else
-                            deleteRange = ResourceLoader.StringResources.GetString(430664) & strL(titleFrom - 1) & ResourceLoader.StringResources.GetString(12516) & strL(titleTo + 1) & ResourceLoader.StringResources.GetString(12522) & strL(partStart - 1) & ResourceLoader.StringResources.GetString(12516) & strL(partEnd + 1) & ResourceLoader.StringResources.GetString(12522) & strL(app.Cells.Columns.Count)
+                            deleteRange = ResourceLoader.StringResources.GetString(430664) & ExcelTools.ExcelHelper.ColumnNumberToLetters(titleFrom - 1) & ResourceLoader.StringResources.GetString(12516) & ExcelTools.ExcelHelper.ColumnNumberToLetters(titleTo + 1) & ResourceLoader.StringResources.GetString(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partStart - 1) & ResourceLoader.StringResources.GetString(12516) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partEnd + 1) & ResourceLoader.StringResources.GetString(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(app.Cells.Columns.Count)
                         End If
                     Else
                         If partStart = titleTo + 1 Then
-                            deleteRange = strL(partEnd + 1) & GetLocalizedText(12522) & strL(app.Cells.Columns.Count)
+                            deleteRange = ExcelTools.ExcelHelper.ColumnNumberToLetters(partEnd + 1) & GetLocalizedText(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(app.Cells.Columns.Count)
                         Else
-                            deleteRange = strL(titleTo + 1) & ResourceLoader.StringResources.GetString(12522) & strL(partStart - 1) & ResourceLoader.StringResources.GetString(12516) & strL(partEnd + 1) & GetLocalizedText(12522) & strL(app.Cells.Columns.Count)
+                            deleteRange = ExcelTools.ExcelHelper.ColumnNumberToLetters(titleTo + 1) & ResourceLoader.StringResources.GetString(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partStart - 1) & ResourceLoader.StringResources.GetString(12516) & ExcelTools.ExcelHelper.ColumnNumberToLetters(partEnd + 1) & GetLocalizedText(12522) & ExcelTools.ExcelHelper.ColumnNumberToLetters(app.Cells.Columns.Count)
                         End If
                     End If
                     app.Range(deleteRange).Delete()
@@ -598,7 +598,7 @@ Partial Public Class ExcelToolboxForm6
                     If Not Check3.Checked Then
                         CallByName(app.ActiveSheet, GetLocalizedText(11956), CallType.Let, activeSheetName)
                     End If
-                    If GetOption3(Me).Checked Then
+                    If Option3.Checked Then
                         If Check3.Checked Then
                             CallByName(app.ActiveSheet, ResourceLoader.StringResources.GetString(11956), CallType.Let, sheetName & GetLocalizedText(5242) & i)
                         Else
@@ -634,7 +634,7 @@ Partial Public Class ExcelToolboxForm6
             ' In the combined mode, all parts sit in one workbook. It is cleaned of the sheets
             ' matched below, saved once under the source sheet's name, and closed without a second
             ' save.
-            If partCount > 0 And GetCheck3(Me).Checked Then
+            If partCount > 0 And Check3.Checked Then
                 workbook = app.ActiveWorkbook
                 If workbook.Sheets.Count > 1 Then
                     ' Sheets are visited from last to first, so a deletion never shifts the index
@@ -646,7 +646,7 @@ Partial Public Class ExcelToolboxForm6
                             End If
                         End If
                         If i = 1 Then
-                            If (XlsFormatRadio.Checked And GetObzRadio(Me).Enabled) And (workbook.Sheets.Count > 1 And CallByName(workbook.Sheets(i), GetLocalizedText(14736), CallType.Get) = GetLocalizedText(495954)) Then
+                            If (XlsFormatRadio.Checked And XlsFormatRadio.Enabled) And (workbook.Sheets.Count > 1 And CallByName(workbook.Sheets(i), GetLocalizedText(14736), CallType.Get) = GetLocalizedText(495954)) Then
                                 CallByName(workbook.Sheets(i), ResourceLoader.StringResources.GetString(44190), CallType.Method)
                             End If
                         End If

@@ -81,14 +81,14 @@ Partial Public Class ExcelToolboxForm6
             activeBook = ExcelHelper.ExcelApp.ActiveWorkbook
             sourceSheet = ExcelHelper.ExcelApp.ActiveSheet
             bookName = Trim(activeBook.Name)
-            useCustomName = GetKsRadioZdy(Me).Checked
+            useCustomName = KS_radioZDY.Checked
             If useCustomName Then
-                If CStr(LookupValue(GetLocalizedText(17394))) = "" Then
+                If CStr(ExcelHelper.GetLocalizedText(GetLocalizedText(17394))) = "" Then
                     MsgBox(GetLocalizedText(495302), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(53016))
                     Exit Sub
                 End If
             End If
-            includeKeyColumn = GetFooterCheckBox(Me).Checked
+            includeKeyColumn = FgbzCheckBox.Checked
             JdLabel.Text = CStr(GetLocalizedText(496510))
             Application.DoEvents()
             ' If _initialized became True while DoEvents pumped messages, the run stops here.
@@ -111,7 +111,7 @@ Partial Public Class ExcelToolboxForm6
                 Exit Sub
             End If
 
-            headerStart = CInt(GetKsDdbth1(Me).Text)
+            headerStart = CInt(QuickFirstUpDown.Text)
             headerEnd = CInt(QuickSecondUpDown.Text)
             ' Zero for both header bounds means no title rows; later steps test headerStart > 0
             ' for this.
@@ -119,16 +119,16 @@ Partial Public Class ExcelToolboxForm6
                 headerStart = 0
                 headerEnd = 0
             End If
-            footerStart = CInt(GetKsNd21(Me).Text)
+            footerStart = CInt(QuickColumnsUpDown.Text)
             ' CInt of a Boolean gives -1 for True and 0 for False, so this is only ever tested
             ' against zero.
-            hasFooter = CInt(GetKsBotBt(Me).Checked)
+            hasFooter = CInt(BottomEnabledBox.Checked)
             saveAsXlsx = XlsxRadio2.Checked
-            appendToExisting = GetKsChkAdd(Me).Checked
-            keepColumnWidths = GetMhgsControl(Me).Checked
+            appendToExisting = KS_chkADD.Checked
+            keepColumnWidths = MhgsCheckBox.Checked
             skipTitlesOnAppend = KS_chkDotAddBT.Checked
-            keepFormats = GetKsGs(Me).Checked
-            keepPageSetup = GetJcymControl(Me).Checked
+            keepFormats = GsCheckBox.Checked
+            keepPageSetup = JcymCheckBox.Checked
             dataStartRow = CInt(CountUpDown.Text)
 
             ' Data must start below the last title row. For example, with titles in rows 1 to 2,
@@ -156,7 +156,7 @@ Partial Public Class ExcelToolboxForm6
             End If
 
             ' A result of zero means the key column text was not understood.
-            keyColumn = ComputeStringValue(KS_cCOL.Text)
+            keyColumn = ExcelHelper.ParseColumnIndex(KS_cCOL.Text)
             If keyColumn = 0 Then
                 JdLabel.Text = ""
                 MsgBox(GetLocalizedText(495362), MsgBoxStyle.Information, GetLocalizedText(3290))

@@ -14,10 +14,6 @@ Partial Public Class ExcelToolboxForm6
 
     End Sub
 
-    Private Sub OnLinkMmfsClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim NewMMFS As New FileNameForm
-        NewMMFS.ShowDialog()
-    End Sub
     ''' <summary>
     ''' Returns FN unchanged if the pattern is empty or any step fails.
     ''' </summary>

@@ -16,4 +16,15 @@ Partial Public Class ExcelToolboxRibbon
             infoForm.Show()
         End If
     End Sub
+
+    ''' <summary>表格拆分 2代: the designer wires PasteButton to OnTableSplitClick, which no file held; it
+    ''' opens the table-split window, ExcelToolboxForm6 (常规分割 and 快速分割). Ctrl+click shows the
+    ''' help window, as the other buttons do.</summary>
+    Private Sub OnTableSplitClick(sender As Object, e As RibbonControlEventArgs) Handles PasteButton.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Call New ExcelToolboxForm6().Show()
+        Else
+            Call New MessageDialog() With {.Tag = PasteButton.Label}.Show()
+        End If
+    End Sub
 End Class
