@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxForm6
     ''' (KS_GroupBox3), what each book keeps (KS_GroupBox2), format and append (KS_GroupBox4), the
     ''' naming (KS_GroupBox5), the progress bar, the status label and the buttons. The Designer
     ''' file's twins of these (ModeTabs, StartButton, ColumnComboBox …), which no code uses, are not
-    ''' created; the files give no captions.</summary>
+    ''' created; the files give no captions but the tabs' names.</summary>
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
@@ -42,6 +42,7 @@ Partial Public Class ExcelToolboxForm6
 
         Place(Me.TabControl1, Me, 6, 6, 468, 418)
         Me.TabControl1.TabPages.AddRange({Me.常规分割, Me.快速分割})
+        Me.常规分割.Text = "常规分割" : Me.快速分割.Text = "快速分割"
         Dim page As Control = Me.常规分割
         Place(Me.Frame1, page, 6, 6, 446, 46)
         Place(Me.Option1, Me.Frame1, 10, 16, 200, 22) : Place(Me.Option2, Me.Frame1, 220, 16, 200, 22)

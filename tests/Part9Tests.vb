@@ -132,4 +132,56 @@ Public Class Part9Tests
         Assert.True(form.Command1.Visible)
         form.Close()
     End Sub
+
+    ''' <summary>Runs the click while a timer closes the registration form it shows modally.</summary>
+    Private Shared Function ClosingTheRegistration(click As Action) As Integer
+        Dim shown = 0
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each prompt In Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+                                            shown += 1
+                                            prompt.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            click()
+        End Using
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub TableSplitButtonOpensTheSplitWindowWhoseTwoJobsStopAtTheRegistration()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "PasteButton")
+        Dim sheet = NewSheet()
+        sheet.Range("A1:B1").Value = {"name", "dept"}
+        sheet.Range("A2:B4").Value = New Object(,) {{"a", "x"}, {"b", "y"}, {"c", "x"}}
+        Dim books = _fixture.App.Workbooks.Count
+        ExcelTools.ExcelHelper.SourceFolder = ""
+        For Each run As Func(Of ExcelToolboxForm6, Button) In {Function(f As ExcelToolboxForm6) f.Command1, Function(f As ExcelToolboxForm6)
+                                                                                         f.TabControl1.SelectedIndex = 1
+                                                                                         Return f.QuickSplitButton
+                                                                                     End Function}
+            button.PerformClick()
+            Dim form = Application.OpenForms.OfType(Of ExcelToolboxForm6)().Last()
+            Assert.Equal(1, ClosingTheRegistration(Sub() run(form).PerformClick()))
+            Assert.True(form.IsDisposed)
+            Assert.Equal(books, _fixture.App.Workbooks.Count)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SplitWindowKeepsTheDataStartBelowTheTitlesAndTheEndRowBelowTheStart()
+        Using form As New ExcelToolboxForm6()
+            form.Show()
+            form.DDbth2.Value = 3
+            Assert.Equal({4D, 5D}, {form.SplitCountUpDown.Value, form.HeaderRowsUpDown.Value})
+            form.DDbth1.Value = 6
+            Assert.Equal(6D, form.DDbth2.Value)
+            form.QuickSecondUpDown.Value = 4
+            Assert.True(form.KS_TopBT.Checked)
+            form.QuickSecondUpDown.Value = 5
+            Assert.Equal({6D, 7D}, {form.CountUpDown.Value, form.QuickColumnsUpDown.Value})
+        End Using
+    End Sub
 End Class
