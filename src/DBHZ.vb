@@ -6,11 +6,8 @@ Public Class DBHZ
 
     Public Sub New()
         InitializeComponent()
-        AddHandler CommandButton2.Click, AddressOf CommandButton2_Click
-        AddHandler CommandButton1.Click, AddressOf CommandButton1_Click
-        AddHandler OptionButton3.Click, AddressOf OptionButton3_Click
-        AddHandler OptionButton2.Click, AddressOf OptionButton2_Click
-        AddHandler OptionButton1.Click, AddressOf OptionButton1_Click
+        ' The wiring of CommandButton1/2 and OptionButton1-3 to handlers that stand in no file is
+        ' kept out of the build in DBHZ.Out.vb.
     End Sub
 
     ''' <summary>
@@ -95,7 +92,7 @@ Public Class DBHZ
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = KK.Areas.Count
-            ExcelTools.ExcelHelper.DebugLogSink.MarkRange(KK, 0)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(KK, 0)
             For areaIndex As Integer = 1 To KK.Areas.Count
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 Application.DoEvents()
@@ -117,7 +114,7 @@ Public Class DBHZ
                     formulas = CType(aera.Formula, Object(,))
                     For rowIndex As Integer = 1 To aera.Rows.Count
                         For colIndex As Integer = 1 To aera.Columns.Count
-                            SetArrayItem(formulas, rowIndex, colIndex, formula.Replace(ResourceLoader.StringResources.GetString(509824), CStr(CallByName(aera(rowIndex, colIndex), ResourceLoader.StringResources.GetString(45394), CallType.Get, False, False))))
+                            formulas(rowIndex, colIndex) = formula.Replace(ResourceLoader.StringResources.GetString(509824), CStr(CallByName(aera(rowIndex, colIndex), ResourceLoader.StringResources.GetString(45394), CallType.Get, False, False)))
                         Next
                     Next
                     aera.Formula = formulas
@@ -126,7 +123,7 @@ Public Class DBHZ
             ExcelTools.ExcelHelper.Entries = Nothing
             ExcelTools.ExcelHelper.Keywords = Nothing
             SetControlEnabled(False)
-            ExcelTools.ExcelHelper.DebugLogSink.ShowStatusText(ResourceLoader.StringResources.GetString(510508))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(510508))
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
             MsgBox(ResourceLoader.StringResources.GetString(510536), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))

@@ -3,14 +3,8 @@ Public Class DDBT_1
 
     Public Sub New()
         InitializeComponent()
-        ' These handlers are wired here rather than by Handles; adding a Handles clause to any of
-        ' them too would run it twice per event.
-        AddHandler Me.Load, AddressOf DDBT_1_Load
-        AddHandler Command1.Click, AddressOf Command1_Click
-        AddHandler B1.TextChanged, AddressOf B1_TextChanged
-        AddHandler T2.TextChanged, AddressOf T2_TextChanged
-        AddHandler T1.TextChanged, AddressOf T1_TextChanged
-        AddHandler Command3.Click, AddressOf Command3_Click
+        ' The wiring of Load, Command1/3 and T1/T2/B1 to handlers that stand in no file is kept out
+        ' of the build in DDBT_1.Out.vb.
     End Sub
 
     Private Sub Check1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Check1.CheckStateChanged

@@ -3,9 +3,8 @@ Public Class ExcelToolForm4
 
     Public Sub New()
         InitializeComponent()
-        AddHandler MyBase.Load, AddressOf ExcelToolForm4_Load
-        AddHandler Button1.Click, AddressOf Button1_Click
-        AddHandler Button4.Click, AddressOf Button4_Click
+        ' The wiring of Load, Button1 (转换) and Button4 (帮助) to handlers that stand in no file is
+        ' kept out of the build in ExcelToolForm4.Out.vb.
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
