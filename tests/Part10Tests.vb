@@ -114,4 +114,18 @@ Public Class Part10Tests
         End Using
         Environment.SetEnvironmentVariable("APPDATA", appData)
     End Sub
+    <Fact>
+    Public Sub RowsToColumnsSamplePicksTheFirstCellsValueAndKeepsItOnCancel()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("C4").Value = "标题"
+        sheet.Range("D4").Value = "日期"
+        Using form As New ExcelToolForm4()
+            _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("C4:D5"))
+            Run(form, "Button5_Click", form.Button5, EventArgs.Empty)
+            Assert.Equal("标题", form.SheetValueBox.Text)
+            ' Cancel (InputBox answers False) keeps the earlier pick.
+            Run(form, "Button5_Click", form.Button5, EventArgs.Empty)
+            Assert.Equal("标题", form.SheetValueBox.Text)
+        End Using
+    End Sub
 End Class
