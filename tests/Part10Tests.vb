@@ -128,4 +128,22 @@ Public Class Part10Tests
             Assert.Equal("标题", form.SheetValueBox.Text)
         End Using
     End Sub
+    <Fact>
+    Public Sub SummaryAndHeaderFixOptionsSwitchWhatTheirRunsOffer()
+        Using form As New DBHZ()
+            Assert.False(form.Czml.Enabled)
+            form.Option2.Checked = True
+            Assert.True(form.GroupBox6.Enabled)
+            form.cWJJ.Checked = True
+            Assert.True(form.Czml.Enabled)
+            form.Option1.Checked = True
+            Assert.False(form.GroupBox6.Enabled)
+        End Using
+        Using form As New DDBT_1()
+            form.Check1.CheckState = Windows.Forms.CheckState.Checked
+            Assert.Equal("請指出同步點擊範圍", form.Command1.Text)
+            form.Check1.CheckState = Windows.Forms.CheckState.Unchecked
+            Assert.Equal("更正表頭欄寬", form.Command1.Text)
+        End Using
+    End Sub
 End Class
