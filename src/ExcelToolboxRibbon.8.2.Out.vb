@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim tipDialog As New ZCTIP()
             tipDialog.Show()
         Else
-            Dim taggedDialog As New TaggedForm() With {.Tag = sender.Tag}
+            Dim taggedDialog As New ToolboxForm33() With {.Tag = sender.Tag}
             taggedDialog.Show()
             taggedDialog.Show()
         End If
@@ -54,16 +54,6 @@ Partial Public Class ExcelToolboxRibbon
             ' Focus is requested only after Show, because Windows Forms cannot give focus to a
             ' control on a form that is not yet visible.
             CType(GetFocusTarget(panel), System.Windows.Forms.Control).Focus()
-        Else
-            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
-            itemDialog.Show()
-        End If
-    End Sub
-
-    Private Sub ShowDataForm(sender As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim optionsDialog As New OptionsForm3() With {.Tag = sender.Tag}
-            optionsDialog.Show()
         Else
             Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
             itemDialog.Show()

@@ -61,4 +61,34 @@ Public Class Part11Tests
         Assert.Equal(folder, form.PathTextBox.Text)
         form.Close()
     End Sub
+    <Fact>
+    Public Sub MergeToolStopsAtTheRegistrationFormWhenUnregistered()
+        ' 文件合并 (SplitButton) opens MergeToolForm; its merge stops behind the registration check.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheets = book.Sheets.Count
+        Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
+        ribbon.SplitButton.PerformClick()
+        Dim form = Application.OpenForms.OfType(Of MergeToolForm)().Last()
+        form.Command1.PerformClick()
+        Assert.True(form.IsDisposed)
+        Dim prompt = Application.OpenForms.OfType(Of RegistrationForm)().Last()
+        prompt.Close()
+        Assert.Equal(sheets, book.Sheets.Count)
+        book.Close(False)
+    End Sub
+    <Fact>
+    Public Sub ImageDownloadStopsAtTheRegistrationFormWhenUnregistered()
+        ' The download (Button3) stops behind the registration check before any address is read.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
+        sheet.Range("A1").Value = "file:///nonexistent/a.png"
+        sheet.Range("A1").Select()
+        Dim form As New ImageDownloadForm()
+        form.Show()
+        form.Button3.PerformClick()
+        Assert.True(form.IsDisposed)
+        Application.OpenForms.OfType(Of RegistrationForm)().Last().Close()
+        Assert.Equal(0, sheet.Shapes.Count)
+        book.Close(False)
+    End Sub
 End Class

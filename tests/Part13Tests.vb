@@ -99,4 +99,75 @@ Public Class Part13Tests
         Assert.Equal("7", form.ResultLabelOne.Text)
         form.Close()
     End Sub
+
+    ' Runs a job whose licence gate shows the registration form modally: the form is closed as soon
+    ' as it shows, and whether it showed is returned.
+    Private Shared Function ShowsRegistrationForm(job As Action) As Boolean
+        Dim shown = False
+        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each gate In System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+                                            shown = True
+                                            gate.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            job()
+        End Using
+        Return shown
+    End Function
+
+    ' The name-range print (ProcessWorksheets, on the print button) begins with the licence gate:
+    ' unregistered, it closes, shows the registration form and fills nothing.
+    <Fact>
+    Public Sub NameRangePrintStopsAtTheRegistrationForm()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        Dim form As New ToolboxForm18()
+        form.Show()
+        form.ListBox1.Items.Add("A1")
+        Assert.True(ShowsRegistrationForm(Sub() form.bDY.PerformClick()))
+        Assert.True(form.IsDisposed)
+        Assert.Null(sheet.Range("A1").Value)
+    End Sub
+
+    ' The links job (UpdateWorkbookFormulas, on Command1) begins with the licence gate:
+    ' unregistered, it closes and shows the registration form, and the marked cell keeps its value.
+    <Fact>
+    Public Sub MarkedCellLinksStopAtTheRegistrationForm()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 5
+        sheet.Range("A1").Interior.Color = 255
+        Dim form As New ToolboxForm27()
+        form.Show()
+        form.Command1.PerformClick()
+        Dim gates = System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+        gates.ForEach(Sub(g) g.Close())
+        Assert.True(form.IsDisposed)
+        Assert.NotEmpty(gates)
+        Assert.Equal(5.0, CDbl(sheet.Range("A1").Value))
+    End Sub
+
+    ' A filter box's TextChanged ticks its check box through a member named by a hidden string, so
+    ' here typing raises MissingMemberException after the text is set; the text stays.
+    Private Shared Sub TypeInto(box As System.Windows.Forms.TextBox, text As String)
+        Try
+            box.Text = text
+        Catch ex As MissingMemberException
+        End Try
+    End Sub
+
+    ' The rename form's name filters (DYJKZM): the first keeps the names holding its text, the
+    ' second then drops those holding its own; folders in the path do not count.
+    <Fact>
+    Public Sub RenameFormNameFiltersKeepAndDropByTheShortName()
+        Using form As New ToolboxForm21()
+            form.PrimaryCheckBox.Checked = True
+            TypeInto(form.PrimaryTextBox, "xls")
+            form.SecondaryCheckBox.Checked = True
+            TypeInto(form.SecondaryTextBox, "old")
+            Dim names As New List(Of String) From {"C:\old\new.xls", "C:\a\old.xls", "C:\xls\b.doc"}
+            Run(form, "DYJKZM", names)
+            Assert.Equal({"C:\old\new.xls"}, names)
+        End Using
+    End Sub
 End Class
