@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm10
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
 
     Private Sub OnHelpLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        MsgBox(WrapIndex(160004), MsgBoxStyle.OkOnly)
+        MsgBox(BoxInt(160004), MsgBoxStyle.OkOnly)
     End Sub
 
     Private Sub OnWorkbookStateChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)

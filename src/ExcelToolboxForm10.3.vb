@@ -61,7 +61,7 @@ Partial Public Class ExcelToolboxForm10
                         End If
                     Next
                     If hasNewFormat Then
-                        MsgBox(ResourceLoader.StringResources.GetString(158152), MsgBoxStyle.Critical, WrapIndex(3290))
+                        MsgBox(ResourceLoader.StringResources.GetString(158152), MsgBoxStyle.Critical, BoxInt(3290))
                         Exit Sub
                     End If
                 End If
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxForm10
 
             ' Adding the summary sheet would fail on a workbook with protected structure.
             If od.ActiveWorkbook.ProtectStructure Then
-                MsgBox(ResourceLoader.StringResources.GetString(158304), MsgBoxStyle.Critical, WrapIndex(3290))
+                MsgBox(ResourceLoader.StringResources.GetString(158304), MsgBoxStyle.Critical, BoxInt(3290))
                 Exit Sub
             End If
 
@@ -121,8 +121,8 @@ Partial Public Class ExcelToolboxForm10
                     ' If the font cannot be read, it stays Nothing and that setting is skipped
                     ' later.
                     Try
-                        fontName = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(7732), CallType.Get), CStr(WrapIndex(11956)), CallType.Get)
-                        fontSize = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), CStr(WrapIndex(7732)), CallType.Get), ResourceLoader.StringResources.GetString(7744), CallType.Get)
+                        fontName = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(7732), CallType.Get), CStr(BoxInt(11956)), CallType.Get)
+                        fontSize = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), CStr(BoxInt(7732)), CallType.Get), ResourceLoader.StringResources.GetString(7744), CallType.Get)
                     Catch ex As Exception
                     End Try
                 End If
@@ -146,7 +146,7 @@ Partial Public Class ExcelToolboxForm10
 
                 ' Pastes the same clipboard content again over the block, with
                 ' xlPasteValuesAndNumberFormats.
-                CallByName(_sourceSheet.Rows((_rowIndex + 1) & ResourceLoader.StringResources.GetString(12522) & (_rowIndex + rowCount)), CStr(WrapIndex(158526)), CallType.Method, EXCEL.XlPasteType.xlPasteValuesAndNumberFormats)
+                CallByName(_sourceSheet.Rows((_rowIndex + 1) & ResourceLoader.StringResources.GetString(12522) & (_rowIndex + rowCount)), CStr(BoxInt(158526)), CallType.Method, EXCEL.XlPasteType.xlPasteValuesAndNumberFormats)
 
                 If Check1.Checked Then
                     ' Any existing comment on the block's first cell is removed before the source
@@ -154,20 +154,20 @@ Partial Public Class ExcelToolboxForm10
                     If CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158568), CallType.Get) IsNot Nothing Then
                         CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158568), CallType.Get), ResourceLoader.StringResources.GetString(53062), CallType.Method)
                     End If
-                    CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), CStr(WrapIndex(158586)), CallType.Method, WrapIndex(158610) & CallByName(_targetSheet.Parent, CStr(WrapIndex(11956)), CallType.Get) & vbLf & WrapIndex(158626) & CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(158642), CallType.Get) & vbLf & ResourceLoader.StringResources.GetString(158654) & _targetSheet.Name)
+                    CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), CStr(BoxInt(158586)), CallType.Method, BoxInt(158610) & CallByName(_targetSheet.Parent, CStr(BoxInt(11956)), CallType.Get) & vbLf & BoxInt(158626) & CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(158642), CallType.Get) & vbLf & ResourceLoader.StringResources.GetString(158654) & _targetSheet.Name)
                     CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158568), CallType.Get), ResourceLoader.StringResources.GetString(158672), CallType.Get), ResourceLoader.StringResources.GetString(158686), CallType.Method, 2.5, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoScaleFrom.msoScaleFromTopLeft)
-                    CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), CStr(WrapIndex(158568)), CallType.Get), ResourceLoader.StringResources.GetString(158672), CallType.Get), CStr(WrapIndex(158710)), CallType.Method, 0.7, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoScaleFrom.msoScaleFromTopLeft)
+                    CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), CStr(BoxInt(158568)), CallType.Get), ResourceLoader.StringResources.GetString(158672), CallType.Get), CStr(BoxInt(158710)), CallType.Method, 0.7, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoScaleFrom.msoScaleFromTopLeft)
                 End If
 
                 ' Each sheet's name goes in the row just above its block. The first block has no
                 ' free row, so a row is inserted at _selectedIndex. After that, each block leaves
                 ' one empty row below it, which holds the next label.
-                If GetCheck4(Me).Checked Then
+                If Check4.Checked Then
                     If _rowIndex > _selectedIndex Then
-                        CallByName(_sourceSheet.Cells(_rowIndex, 1), CStr(WrapIndex(38136)), CallType.Let, _targetSheet.Name & CStr(WrapIndex(12522)))
+                        CallByName(_sourceSheet.Cells(_rowIndex, 1), CStr(BoxInt(38136)), CallType.Let, _targetSheet.Name & CStr(BoxInt(12522)))
                     Else
                         CallByName(_sourceSheet.Rows(_selectedIndex), ResourceLoader.StringResources.GetString(49118), CallType.Method)
-                        CallByName(_sourceSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, _targetSheet.Name & CStr(WrapIndex(12522)))
+                        CallByName(_sourceSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, _targetSheet.Name & CStr(BoxInt(12522)))
                         _rowIndex = _rowIndex + 1
                         If addLinks Then
                             ' Each added row also gets an empty link entry. This keeps the list
@@ -187,8 +187,8 @@ Partial Public Class ExcelToolboxForm10
 
             jindu.Close()
             _sourceSheet.Rows.Hidden = False
-            lastColumn = MeasureSheet(_sourceSheet)
-            CallByName(CallByName(_sourceSheet.Parent, CStr(WrapIndex(266400)), CallType.Get, 1), ResourceLoader.StringResources.GetString(266418), CallType.Let, False)
+            lastColumn = ExcelHelper.GetLastColumn(_sourceSheet)
+            CallByName(CallByName(_sourceSheet.Parent, CStr(BoxInt(266400)), CallType.Get, 1), ResourceLoader.StringResources.GetString(266418), CallType.Let, False)
 
             If Check4.Checked Then
                 ' Drops the trailing empty row that was left for a label that never comes.
@@ -201,8 +201,8 @@ Partial Public Class ExcelToolboxForm10
 
                 If addLinks Then
                     CallByName(_sourceSheet.Columns(1), ResourceLoader.StringResources.GetString(44174), CallType.Method)
-                    CallByName(_sourceSheet.Columns(1), CStr(WrapIndex(9766)), CallType.Let, 30)
-                    values = CType(ToStringArray(linkList), Object())
+                    CallByName(_sourceSheet.Columns(1), CStr(BoxInt(9766)), CallType.Let, 30)
+                    values = CType(linkList.ToArray(), Object())
                     ' Writes the link list as one column. It needs one entry per row in that span.
                     _sourceSheet.Range(_sourceSheet.Cells(_selectedIndex, 1), _sourceSheet.Cells(_rowIndex, 1)).Value = ExcelHelper.ToTwoDimensionalArray(values)
                     linkText = ""
@@ -214,13 +214,13 @@ Partial Public Class ExcelToolboxForm10
                             ' A label is the workbook value, the separator, then the sheet name.
                             ' The first part becomes the link address and the second becomes the
                             ' sub-address.
-                            linkAddress = CStr(CType(CombineNames(linkText, ResourceLoader.StringResources.GetString(23786)), Object())(0))
+                            linkAddress = CStr(CType(ExcelHelper.SplitText(linkText, ResourceLoader.StringResources.GetString(23786)), Object())(0))
                             subAddress = ExcelHelper.SplitText(linkText, ResourceLoader.StringResources.GetString(23786))(1)
                             _sourceSheet.Hyperlinks.Add(_sourceSheet.Cells(row, 1), linkAddress, ResourceLoader.StringResources.GetString(19512) & subAddress & ResourceLoader.StringResources.GetString(266454), , linkText)
                         End If
                     Next
                     If _selectedIndex > 1 Then
-                        CallByName(_sourceSheet.Cells(_selectedIndex - 1, 1), CStr(WrapIndex(10206)), CallType.Let, WrapIndex(266466))
+                        CallByName(_sourceSheet.Cells(_selectedIndex - 1, 1), CStr(BoxInt(10206)), CallType.Let, BoxInt(266466))
                     End If
                 End If
 
@@ -256,7 +256,7 @@ Partial Public Class ExcelToolboxForm10
             If jindu IsNot Nothing Then
                 jindu.Close()
             End If
-            RunStartup()
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class ExcelToolboxForm10
     Inherits Form
 
     Sub 按关键字提取行()
-        Dim Timecount As Boolean = GetOption1(Me).Checked
+        Dim Timecount As Boolean = Option1.Checked
         Dim oFontSize As Object = Nothing
         Dim m As Object = Nothing
         Dim lCountFilterCondition As Integer = 0
@@ -45,19 +45,19 @@ Partial Public Class ExcelToolboxForm10
                     ' Entries and Keywords are paired by index starting at 1, and index 0 is never
                     ' read.
                     For lCountFilterCondition = 1 To lFileCount
-                        If LCase(Strings.Right(ExcelHelper.Entries(lCountFilterCondition), 5)) = DirectCast(WrapIndex(58700), String) Or LCase(Strings.Right(ExcelHelper.Entries(lCountFilterCondition), 5)) = ResourceLoader.StringResources.GetString(58714) Then
+                        If LCase(Strings.Right(ExcelHelper.Entries(lCountFilterCondition), 5)) = DirectCast(BoxInt(58700), String) Or LCase(Strings.Right(ExcelHelper.Entries(lCountFilterCondition), 5)) = ResourceLoader.StringResources.GetString(58714) Then
                             bHasNewFormat = True
                             Exit For
                         End If
                     Next
                     If bHasNewFormat Then
-                        MsgBox(WrapIndex(158152), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
+                        MsgBox(BoxInt(158152), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                         Exit Sub
                     End If
                 End If
             End If
-            If IsStructureProtected(xlApp.ActiveWorkbook) Then
-                MsgBox(ResourceLoader.StringResources.GetString(158304), MsgBoxStyle.Critical, WrapIndex(3290))
+            If xlApp.ActiveWorkbook.ProtectStructure Then
+                MsgBox(ResourceLoader.StringResources.GetString(158304), MsgBoxStyle.Critical, BoxInt(3290))
                 Exit Sub
             End If
 
@@ -107,22 +107,22 @@ Partial Public Class ExcelToolboxForm10
                 If lCountFilterCondition = 1 Then
                     If _selectedIndex > 1 Then
                         CallByName(_targetSheet.Rows(ResourceLoader.StringResources.GetString(158378) & (_selectedIndex - 1)), ResourceLoader.StringResources.GetString(49144), CallType.Method)
-                        _sourceSheet.Paste(_sourceSheet.Rows(DirectCast(WrapIndex(158378), String) & (_selectedIndex - 1)))
+                        _sourceSheet.Paste(_sourceSheet.Rows(DirectCast(BoxInt(158378), String) & (_selectedIndex - 1)))
                     End If
                     Try
-                        m = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), DirectCast(WrapIndex(7732), String), CallType.Get), ResourceLoader.StringResources.GetString(11956), CallType.Get)
+                        m = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), DirectCast(BoxInt(7732), String), CallType.Get), ResourceLoader.StringResources.GetString(11956), CallType.Get)
                         oFontSize = CallByName(CallByName(_targetSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(7732), CallType.Get), ResourceLoader.StringResources.GetString(7744), CallType.Get)
                     Catch ex As Exception
                     End Try
                 End If
 
                 ' Only rows down to the last filled cell of the key column are scanned.
-                lTarEndRow = 指定列最下行(_targetSheet, 起始列)
+                lTarEndRow = ExcelHelper.GetLastRow(_targetSheet, ExcelHelper.ParseColumnIndex(起始列))
                 oRngPart = Nothing
                 If _selectedIndex <= lTarEndRow Then
                     For lCurrentRow = _selectedIndex To lTarEndRow
                         oRng = _targetSheet.Range(起始列 & lCurrentRow)
-                        sTmp0 = ToStr(oRng.Value)
+                        sTmp0 = ToStringValue(oRng.Value)
                         If sTmp0 IsNot Nothing Then
                             有结果 = False
                             ' Exact matching compares case-sensitively, while contains matching
@@ -165,27 +165,27 @@ Partial Public Class ExcelToolboxForm10
                     If oRngPart IsNot Nothing Then
                         oRngPart.Copy()
                         lKeepRowSpan = ZHS(oRngPart)
-                        sTmp1 = CStr(CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(266380), CallType.Get) & WrapIndex(23786) & _targetSheet.Name)
+                        sTmp1 = CStr(CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(266380), CallType.Get) & BoxInt(23786) & _targetSheet.Name)
                         _sourceSheet.Paste(_sourceSheet.Rows((_rowIndex + 1) & ResourceLoader.StringResources.GetString(12522) & (_rowIndex + lKeepRowSpan)))
                         If 添加链接列 Then
                             For i = _rowIndex + 1 To _rowIndex + lKeepRowSpan
                                 mList.Add(sTmp1)
                             Next
                         End If
-                        CallByName(_sourceSheet.Rows((_rowIndex + 1) & DirectCast(WrapIndex(12522), String) & (_rowIndex + lKeepRowSpan)), ResourceLoader.StringResources.GetString(158526), CallType.Method, Excel.XlPasteType.xlPasteValuesAndNumberFormats)
+                        CallByName(_sourceSheet.Rows((_rowIndex + 1) & DirectCast(BoxInt(12522), String) & (_rowIndex + lKeepRowSpan)), ResourceLoader.StringResources.GetString(158526), CallType.Method, Excel.XlPasteType.xlPasteValuesAndNumberFormats)
                         If Check1.Checked Then
-                            If CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), DirectCast(WrapIndex(158568), String), CallType.Get) IsNot Nothing Then
-                                CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), DirectCast(WrapIndex(158568), String), CallType.Get), ResourceLoader.StringResources.GetString(53062), CallType.Method)
+                            If CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), DirectCast(BoxInt(158568), String), CallType.Get) IsNot Nothing Then
+                                CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), DirectCast(BoxInt(158568), String), CallType.Get), ResourceLoader.StringResources.GetString(53062), CallType.Method)
                             End If
-                            CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158586), CallType.Method, WrapIndex(158610) & CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(11956), CallType.Get) & ControlChars.Lf & WrapIndex(158626) & CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(158642), CallType.Get) & ControlChars.Lf & ResourceLoader.StringResources.GetString(158654) & _targetSheet.Name)
+                            CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158586), CallType.Method, BoxInt(158610) & CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(11956), CallType.Get) & ControlChars.Lf & BoxInt(158626) & CallByName(_targetSheet.Parent, ResourceLoader.StringResources.GetString(158642), CallType.Get) & ControlChars.Lf & ResourceLoader.StringResources.GetString(158654) & _targetSheet.Name)
                             ' Scales the annotation's shape to 2.5 times its width and 0.7 times
                             ' its height, anchored at the top left.
-                            CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), DirectCast(WrapIndex(158568), String), CallType.Get), DirectCast(WrapIndex(158672), String), CallType.Get), ResourceLoader.StringResources.GetString(158686), CallType.Method, 2.5, MsoTriState.msoFalse, MsoScaleFrom.msoScaleFromTopLeft)
-                            CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158568), CallType.Get), DirectCast(WrapIndex(158672), String), CallType.Get), ResourceLoader.StringResources.GetString(158710), CallType.Method, 0.7, MsoTriState.msoFalse, MsoScaleFrom.msoScaleFromTopLeft)
+                            CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), DirectCast(BoxInt(158568), String), CallType.Get), DirectCast(BoxInt(158672), String), CallType.Get), ResourceLoader.StringResources.GetString(158686), CallType.Method, 2.5, MsoTriState.msoFalse, MsoScaleFrom.msoScaleFromTopLeft)
+                            CallByName(CallByName(CallByName(_sourceSheet.Cells(_rowIndex + 1, 1), ResourceLoader.StringResources.GetString(158568), CallType.Get), DirectCast(BoxInt(158672), String), CallType.Get), ResourceLoader.StringResources.GetString(158710), CallType.Method, 0.7, MsoTriState.msoFalse, MsoScaleFrom.msoScaleFromTopLeft)
                         End If
                         If Check4.Checked Then
                             If _rowIndex > _selectedIndex Then
-                                CallByName(_sourceSheet.Cells(_rowIndex, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, _targetSheet.Name & DirectCast(WrapIndex(12522), String))
+                                CallByName(_sourceSheet.Cells(_rowIndex, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, _targetSheet.Name & DirectCast(BoxInt(12522), String))
                             Else
                                 CallByName(_sourceSheet.Rows(_selectedIndex), ResourceLoader.StringResources.GetString(49118), CallType.Method)
                                 CallByName(_sourceSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, _targetSheet.Name & ResourceLoader.StringResources.GetString(12522))
@@ -206,17 +206,17 @@ Partial Public Class ExcelToolboxForm10
 
             frm进度.Close()
             _sourceSheet.Rows.Hidden = False
-            lMaxCol = MeasureSheet(_sourceSheet)
-            CallByName(CallByName(_sourceSheet.Parent, DirectCast(WrapIndex(266400), String), CallType.Get, 1), ResourceLoader.StringResources.GetString(266418), CallType.Let, False)
+            lMaxCol = ExcelHelper.GetLastColumn(_sourceSheet)
+            CallByName(CallByName(_sourceSheet.Parent, DirectCast(BoxInt(266400), String), CallType.Get, 1), ResourceLoader.StringResources.GetString(266418), CallType.Let, False)
             If Check4.Checked Then
                 _rowIndex = _rowIndex - 1
             End If
             If _rowIndex > 0 Then
                 oRngPart = _sourceSheet.Range(_sourceSheet.Cells(_selectedIndex, 1), _sourceSheet.Cells(_rowIndex, lMaxCol))
                 If 添加链接列 Then
-                    CallByName(_sourceSheet.Columns(1), DirectCast(WrapIndex(44174), String), CallType.Method)
-                    CallByName(_sourceSheet.Columns(1), DirectCast(WrapIndex(9766), String), CallType.Let, 30)
-                    tmpArr = DirectCast(ToStringArray(mList), Object())
+                    CallByName(_sourceSheet.Columns(1), DirectCast(BoxInt(44174), String), CallType.Method)
+                    CallByName(_sourceSheet.Columns(1), DirectCast(BoxInt(9766), String), CallType.Let, 30)
+                    tmpArr = DirectCast(mList.ToArray(), Object())
                     _sourceSheet.Range(_sourceSheet.Cells(_selectedIndex, 1), _sourceSheet.Cells(_rowIndex, 1)).Value = ExcelHelper.ToTwoDimensionalArray(tmpArr)
                     sLink = ""
                     sAddress = ""
@@ -226,18 +226,18 @@ Partial Public Class ExcelToolboxForm10
                         ' Label rows hold empty entries and get no hyperlink. Other entries split
                         ' at the separator into an address part and a sheet name.
                         If sLink <> "" Then
-                            sAddress = DirectCast(DirectCast(CombineNames(sLink, ResourceLoader.StringResources.GetString(23786)), Object())(0), String)
+                            sAddress = DirectCast(DirectCast(ExcelHelper.SplitText(sLink, ResourceLoader.StringResources.GetString(23786)), Object())(0), String)
                             sSheet = ExcelHelper.SplitText(sLink, ResourceLoader.StringResources.GetString(23786))(1)
                             _sourceSheet.Hyperlinks.Add(_sourceSheet.Cells(lTarCurrentRow, 1), sAddress, ResourceLoader.StringResources.GetString(19512) & sSheet & ResourceLoader.StringResources.GetString(266454), , sLink)
                         End If
                     Next
                     If _selectedIndex > 1 Then
-                        CallByName(_sourceSheet.Cells(_selectedIndex - 1, 1), DirectCast(WrapIndex(10206), String), CallType.Let, WrapIndex(266466))
+                        CallByName(_sourceSheet.Cells(_selectedIndex - 1, 1), DirectCast(BoxInt(10206), String), CallType.Let, BoxInt(266466))
                     End If
                 End If
                 ' Formats are cleared and rebuilt from the first sheet's font, so the block's look
                 ' does not depend on which workbook each row came from.
-                If GetCheck3(Me).Checked Then
+                If Check3.Checked Then
                     oRngPart.ClearFormats()
                     If m IsNot Nothing Then
                         oRngPart.Font.Name = m
@@ -255,7 +255,7 @@ Partial Public Class ExcelToolboxForm10
             ExcelHelper.Entries = Nothing
             ExcelHelper.Keywords = Nothing
             ActivateSheet(_sourceSheet)
-            MsgBox(WrapIndex(266478), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
+            MsgBox(BoxInt(266478), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             xlApp = Nothing
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch ex As Exception
