@@ -163,7 +163,7 @@ Partial Class MultiTabForm
         '
         'TabMenuItem
         '
-        Me.TabMenuItem.Image = Global.Resources2.ResourceAccessor.Image
+        Me.TabMenuItem.Image = Global.EXCEL必备工具箱.My.Resources.刷新
         Me.TabMenuItem.Name = "SX"
         Me.TabMenuItem.Size = New System.Drawing.Size(184, 22)
         Me.TabMenuItem.Text = "刷新"

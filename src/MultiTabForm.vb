@@ -58,18 +58,6 @@ Public Class MultiTabForm
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        ' These handlers are attached even if setup above failed.
-        AddHandler Me.Resize, AddressOf MultiTabForm_Resize
-        AddHandler Me.ParentChanged, AddressOf MultiTabForm_ParentChanged
-        AddHandler Me.Load, AddressOf MultiTabForm_Load
-        AddHandler PictureBox1.Click, AddressOf PictureBox1_Click
-        AddHandler PictureBox2.Click, AddressOf PictureBox2_Click
-        AddHandler PicPrint.Click, AddressOf PicPrint_Click
-        AddHandler 改名ToolStripMenuItem.Click, AddressOf 改名ToolStripMenuItem_Click
-        AddHandler 关闭其他工作簿ToolStripMenuItem.Click, AddressOf 关闭其他工作簿ToolStripMenuItem_Click
-        AddHandler 关闭所有工作簿ToolStripMenuItem.Click, AddressOf 关闭所有工作簿ToolStripMenuItem_Click
-        AddHandler 打开文档所在文件夹ToolStripMenuItem.Click, AddressOf 打开文档所在文件夹ToolStripMenuItem_Click
-        AddHandler TabMenuItem.Click, AddressOf TabMenuItem_Click
     End Sub
 
     Public Property ParentHandle() As Integer
@@ -269,14 +257,5 @@ Public Class MultiTabForm
     Private Sub 设置_Click(sender As Object, e As EventArgs) Handles 设置.Click
         Dim BtdsetF As TabSetup : BtdsetF = New TabSetup
         BtdsetF.Show()
-    End Sub
-
-    ''' <summary>
-    ''' Wheel movement in either direction acts like the left-arrow box.
-    ''' </summary>
-    Private Sub MultiTabForm_MouseWheel(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
-
-        PictureBox1_Click(Me, e)
-
     End Sub
 End Class

@@ -3,7 +3,6 @@ Public Class NativeWindowListener
 
     Friend Shared Instance As NativeWindowListener
     Public Sub New()
-        Initialize()
     End Sub
     ''' <summary>
     ''' Runs once, before any shared member or first New, so the string table and resource
@@ -11,10 +10,7 @@ Public Class NativeWindowListener
     ''' </summary>
     Shared Sub New()
         Global.ResourceStrings.StringTable.Initialize()
-        Global.EmbeddedResources.ResourceLoader.EnsureInitialized()
-    End Sub
-    Friend Shared Sub Initialize()
-        Global.Startup.Initializer.Execute()
+        EmbeddedResources.ResourceLoader.EnsureInitialized()
     End Sub
     Friend Shared Function HasNoInstance() As Boolean
         Return Instance Is Nothing
