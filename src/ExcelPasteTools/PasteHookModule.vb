@@ -112,12 +112,12 @@ Module PasteHookModule
             ' a press rather than a release.
             If lParam > 0 Then
                 '我们激活的是否是我们想要处理的弹出窗体
-                If ToolboxActions.ActiveMultiTabForm IsNot Nothing AndAlso
-                    New IntPtr(GetActiveWindow()) = ToolboxActions.ActiveMultiTabForm.Handle AndAlso
-                    IsWindow(ToolboxActions.ActiveMultiTabForm.ParentHandle) <> 0 Then
+                If ExcelWindowHooks.WindowHooks.CurrentTabForm IsNot Nothing AndAlso
+                    New IntPtr(GetActiveWindow()) = ExcelWindowHooks.WindowHooks.CurrentTabForm.Handle AndAlso
+                    IsWindow(ExcelWindowHooks.WindowHooks.CurrentTabForm.ParentHandle) <> 0 Then
                     ' On any key-down while the multi-tab form is active and its parent window
                     ' still exists, focus goes back to that parent.
-                    SetActiveWindow(ToolboxActions.ActiveMultiTabForm.ParentHandle)
+                    SetActiveWindow(ExcelWindowHooks.WindowHooks.CurrentTabForm.ParentHandle)
                 End If
             End If
 
@@ -145,9 +145,9 @@ Module PasteHookModule
                             ' Stretches the range to the sheet's last row and column, e.g. a start
                             ' at row 3 of a 100-row sheet gives 98 rows.
                             rng = rng.Resize(sheet.Rows.Count - rng.Row + 1, sheet.Columns.Count - rng.Column + 1)
-                            TextHelper.ProcessRange(rng)
+                            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
                             NewLateBinding.LateCall(app.Selection, Nothing, StringResources.StringLookup.GetString(68164), New Object() {Excel.XlPasteType.xlPasteValues}, New String() {StringResources.StringLookup.GetString(68192)}, Nothing, Nothing, True)
-                            TextHelper.ShowMessage(StringResources.StringLookup.GetString(215648))
+                            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringResources.StringLookup.GetString(215648))
                         End If
                         app = Nothing
                     End If
