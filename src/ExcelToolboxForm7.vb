@@ -10,9 +10,8 @@ Public Class ExcelToolboxForm7
 
     Public Sub New()
         InitializeComponent()
-        AddHandler FirstButton.Click, AddressOf FirstButton_Click
-        AddHandler SecondButton.Click, AddressOf SecondButton_Click
-        AddHandler Button3.Click, AddressOf Button3_Click
+        ' The wiring of FirstButton, SecondButton and Button3 stands in ExcelToolboxForm7.Out.vb:
+        ' their handlers stand in no file.
     End Sub
 
     Private Sub ExcelToolboxForm7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -26,10 +25,6 @@ Public Class ExcelToolboxForm7
     End Sub
 
     Private Sub UnusedHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ExcelHelper.OutputAll(Me)
     End Sub
 
 End Class

@@ -54,33 +54,6 @@ Partial Public Class ExcelToolboxForm9
         Me.Close()
     End Sub
 
-    Private Sub OnOption1Clicked(sender As Object, e As EventArgs)
-        ApplyOption(1)
-    End Sub
-
-    Private Sub OnOption2Clicked(sender As Object, e As EventArgs)
-        ApplyOption(2)
-    End Sub
-
-    Private Sub OnOption3Clicked(sender As Object, e As EventArgs)
-        ApplyOption(3)
-    End Sub
-
-    ''' <summary>
-    ''' Forwards with Me as sender, so the target handler never sees the original control.
-    ''' </summary>
-    Private Sub OnOption1Repeated(sender As Object, e As EventArgs)
-        OnOption1Clicked(Me, e)
-    End Sub
-
-    Private Sub OnOption2Repeated(sender As Object, e As EventArgs)
-        OnOption2Clicked(Me, e)
-    End Sub
-
-    Private Sub OnOptionCloseRequested(sender As Object, e As EventArgs)
-        OnCancelClicked(Me, e)
-    End Sub
-
     Private Sub OnPersonalTaxLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         Dim formula As String = ""
         ' Reads the property named by resource 36224 on the clicked control. A value matching no
@@ -99,11 +72,11 @@ Partial Public Class ExcelToolboxForm9
                 Exit Sub
             End If
             Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
-            ' The cell is cleared before the formula is written. The usage log runs only after the
-            ' write has succeeded.
-            ExcelTools.ExcelHelper.DebugLogSink.清除宏格式(cell)
+            ' The cell is kept for undo before the formula is written. The undo record is named
+            ' only after the write has succeeded.
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(cell, 0)
             cell.Formula = formula
-            ExcelTools.ExcelHelper.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(283384))
         End If
         Me.Close()
     End Sub
@@ -126,62 +99,10 @@ Partial Public Class ExcelToolboxForm9
                 Exit Sub
             End If
             Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
-            ExcelTools.ExcelHelper.DebugLogSink.清除宏格式(cell)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(cell, 0)
             cell.Formula = formula
-            ExcelTools.ExcelHelper.DebugLogSink.LogUsage(ResourceLoader.StringResources.GetString(283384))
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(283384))
         End If
         Me.Close()
-    End Sub
-
-    Private Sub OnMenuLink1Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink2Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink3Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink4Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink5Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink6Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink7Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink8Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink9Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink10Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink11Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink12Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
-    End Sub
-
-    Private Sub OnMenuLink13Clicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        菜单处理(CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)))
     End Sub
 End Class

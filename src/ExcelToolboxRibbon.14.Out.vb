@@ -114,18 +114,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs) Handles 公式助手.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim detail As New DetailForm2 With {.Tag = sender.Tag}
-            detail.Show()
-        Else
-            ' Here the Tag is read through CallByName using a property name from the string table.
-            ' If sender has no member of that name, the call throws at run time.
-            Dim bg1 As New MessageDialog With {.Tag = CallByName(sender, StringResources.StringLookup.T6heubNnbQ4(8434), CallType.Get)}
-            bg1.Show()
-        End If
-    End Sub
-
     Private Sub OnGenerateClick(sender As Object, e As RibbonControlEventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim job As New ExportJob()

@@ -27,4 +27,20 @@ Partial Public Class ExcelToolboxRibbon
             Call New MessageDialog() With {.Tag = PasteButton.Label}.Show()
         End If
     End Sub
+
+    ''' <summary>公式助手: opens the formula helper, ExcelToolboxForm9 (its links write formulas into the
+    ''' active cell), named DetailForm2 here. Moved from ExcelToolboxRibbon.14.Out.vb, whose other
+    ''' targets are declared nowhere; the dispatcher in ExcelToolboxRibbon.8.vb sends this button's
+    ''' clicks here.</summary>
+    Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs) Handles 公式助手.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim detail As New ExcelToolboxForm9 With {.Tag = sender.Tag}
+            detail.Show()
+        Else
+            ' Here the Tag is read through CallByName using a property name from the string table.
+            ' If sender has no member of that name, the call throws at run time.
+            Dim bg1 As New MessageDialog With {.Tag = CallByName(sender, StringResources.StringLookup.T6heubNnbQ4(8434), CallType.Get)}
+            bg1.Show()
+        End If
+    End Sub
 End Class
