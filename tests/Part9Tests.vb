@@ -184,4 +184,15 @@ Public Class Part9Tests
             Assert.Equal({6D, 7D}, {form.CountUpDown.Value, form.QuickColumnsUpDown.Value})
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FormulaHelperButtonOpensTheFormulaHelperWhichItsCancelButtonCloses()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "公式助手")
+        button.PerformClick()
+        Dim form = Application.OpenForms.OfType(Of ExcelToolboxForm9)().Last()
+        Assert.True(form.TabControl1.TabPages.Contains(form.其他))
+        form.CommitButton.PerformClick()
+        Assert.True(form.IsDisposed)
+    End Sub
 End Class
