@@ -143,17 +143,6 @@ Public Class ExcelToolboxRibbon
             form.Show()
         End If
     End Sub
-    Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 另存为DBF文件.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim form As New ToolboxForm17
-            form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
-            form.Show()
-        Else
-            Dim form As New MessageDialog
-            form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
-            form.Show()
-        End If
-    End Sub
     Private Sub OpenAboutFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button26.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim form As New AboutForm

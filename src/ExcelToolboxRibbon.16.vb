@@ -23,4 +23,18 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
+    ' 另存为DBF文件: moved from ExcelToolboxRibbon.16.Out.vb now that ToolboxForm17 (the DBF export wizard its
+    ' PreviewForm was joined to) is in the build.
+    Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 另存为DBF文件.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim form As New ToolboxForm17
+            form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
+            form.Show()
+        Else
+            Dim form As New MessageDialog
+            form.Tag = CallByName(a, StringResources.StringLookup.T6heubNnbQ4(65958), CallType.Get)
+            form.Show()
+        End If
+    End Sub
+
 End Class

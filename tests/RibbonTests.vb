@@ -69,4 +69,15 @@ Public Class RibbonTests
         opened.Last().Close()
         book.Close(False)
     End Sub
+    <Fact>
+    Public Sub TemplatePrintItemOpensTheTemplatePrintWindow()
+        ' 表格套打, an item of the 统一录入 split button (the 8.3 dispatcher names its handler 表格套打_Click),
+        ' opens ToolboxForm18, handing it the item's Tag; Ctrl is up.
+        Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
+        Dim before = Application.OpenForms.OfType(Of ToolboxForm18)().Count()
+        ribbon.SplitButtonTwo.Items.OfType(Of RibbonButton)().Single(Function(c) c.Name = "表格套打").PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of ToolboxForm18)().ToList()
+        Assert.Equal(before + 1, opened.Count)
+        opened.Last().Close()
+    End Sub
 End Class
