@@ -15,4 +15,17 @@ Partial Public Class ExcelToolboxRibbon
             itemFrm.Show()
         End If
     End Sub
+
+    ''' <summary>跨表提取行 (extract rows across sheets): the .8 dispatcher sends it, through GetExtractRowsAcrossTables,
+    ''' to ExtractRowsAcrossTables_Click, which no file wrote; it opens ExcelToolboxForm10 (rows holding a
+    ''' keyword, or the same rows, gathered from listed sheets), and its help window on a Ctrl-click.</summary>
+    Private Sub ExtractRowsAcrossTables_Click(sender As Object, e As RibbonControlEventArgs) Handles 跨表提取行.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim toolFrm As New ExcelToolboxForm10 With {.Tag = sender.Tag}
+            toolFrm.Show()
+        Else
+            Dim itemFrm As New MessageDialog With {.Tag = sender.Tag}
+            itemFrm.Show()
+        End If
+    End Sub
 End Class

@@ -80,4 +80,14 @@ Public Class RibbonTests
         Assert.Equal(before + 1, opened.Count)
         opened.Last().Close()
     End Sub
+    <Fact>
+    Public Sub ExtractRowsAcrossSheetsButtonOpensTheRowsWindow()
+        ' 跨表提取行 (the .8 dispatcher names its handler ExtractRowsAcrossTables_Click) opens
+        ' ExcelToolboxForm10; Ctrl is up.
+        Dim before = Application.OpenForms.OfType(Of ExcelToolboxForm10)().Count()
+        FindControl("跨表提取行").PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of ExcelToolboxForm10)().ToList()
+        Assert.Equal(before + 1, opened.Count)
+        opened.Last().Close()
+    End Sub
 End Class
