@@ -8,4 +8,16 @@ Partial Public Class ExcelToolboxRibbon
         Dim form As New ExcelToolboxForm13 With {.Tag = sender.Tag}
         form.Show()
     End Sub
+
+    ''' <summary>The WsjtButton: its dispatchers (ExcelToolboxRibbon.4.2.vb, and .8.vb through GetWsjt) send it to
+    ''' WsjtButton_Click, which stood in no file. It opens MainForm6, the window whose name is WSJT (截屏).</summary>
+    Private Sub WsjtButton_Click(sender As Object, e As RibbonControlEventArgs) Handles WsjtButton.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim frm As New MainForm6 With {.Tag = sender.Tag}
+            frm.Show()
+        Else
+            Dim frm As New MessageDialog With {.Tag = sender.Tag}
+            frm.Show()
+        End If
+    End Sub
 End Class

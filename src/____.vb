@@ -7,9 +7,9 @@ Imports System.Runtime.InteropServices
 Public Class 截图窗体
     Inherits Form
 
-    ' QrBarcodeForm and MainForm6 stay out of the build (see README), so these two hold them as forms.
+    ' QrBarcodeForm stays out of the build (see README), so this holds it as a form.
     Private _frmPL As Form
-    Private _frmPW As Form
+    Private _frmPW As MainForm6
     Private _frmSJ As ExcelToolboxForm17
     Private newPoint As Point
     Private objForm As Object

@@ -117,4 +117,12 @@ Public Class Part6Tests
             Assert.Equal(CStr(Drawing.Color.Blue.ToArgb()), ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(336714)))
         End Using
     End Sub
+    <Fact>
+    Public Sub TheWsjtButtonOpensTheCaptureWindowWhoseCloseButtonClosesIt()
+        Click("WsjtButton")
+        Dim capture = Application.OpenForms.OfType(Of MainForm6)().Last()
+        Assert.Equal("WSJT", capture.Name)
+        capture.Button2.PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of MainForm6)())
+    End Sub
 End Class
