@@ -20,4 +20,16 @@ Partial Public Class ExcelToolboxRibbon
             frm.Show()
         End If
     End Sub
+
+    ''' <summary>The QrCodeButton: its dispatcher (ExcelToolboxRibbon.8.3.vb) sends it to QrCodeButton_Click,
+    ''' which stood in no file. It opens QrBarcodeForm, the QR code and barcode window (QRTXM).</summary>
+    Private Sub QrCodeButton_Click(sender As Object, e As RibbonControlEventArgs) Handles QrCodeButton.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
+            Dim frm As New QrBarcodeForm With {.Tag = sender.Tag}
+            frm.Show()
+        Else
+            Dim frm As New MessageDialog With {.Tag = sender.Tag}
+            frm.Show()
+        End If
+    End Sub
 End Class

@@ -63,7 +63,7 @@ Partial Class QrBarcodeForm
     End Function
 
     Private Sub RefreshLayout(ByVal sender As Object, ByVal e As EventArgs)
-        ProcessHelperInput(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs)
@@ -84,7 +84,7 @@ Partial Class QrBarcodeForm
     ''' The index is stored as text and is -1 when no tab is selected.
     ''' </summary>
     Private Sub SaveSelectedTabIndex(ByVal sender As Object, ByVal e As EventArgs)
-        WriteHelperPair("", CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.ShowMessage("", CStr(TabControl1.SelectedIndex))
     End Sub
 
     Private Sub SaveNumericSetting(ByVal sender As Object, ByVal e As EventArgs)
@@ -93,7 +93,7 @@ Partial Class QrBarcodeForm
             ' Blank text writes a pair, numeric text shows a message, and any other text is
             ' ignored.
             If Trim(TextBox2.Text) = "" Then
-                WriteHelperPair("", "")
+                ExcelTools.ExcelHelper.ShowMessage("", "")
             ElseIf IsNumeric(TextBox2.Text) Then
                 ExcelTools.ExcelHelper.ShowMessage("", TextBox2.Text)
             End If
@@ -110,7 +110,7 @@ Partial Class QrBarcodeForm
 
     Private Sub ValidateCheckBox(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox2.Checked Then
-            WriteHelperPair("", "")
+            ExcelTools.ExcelHelper.ShowMessage("", "")
         Else
             ExcelTools.ExcelHelper.ShowMessage("", "")
         End If
@@ -130,9 +130,9 @@ Partial Class QrBarcodeForm
 
     Private Sub ApplyPictureBoxMode(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox1.Checked Then
-            WriteHelperPair("", "")
+            ExcelTools.ExcelHelper.ShowMessage("", "")
         Else
-            WriteHelperPair("", "")
+            ExcelTools.ExcelHelper.ShowMessage("", "")
         End If
         ' StretchImage fills the box and can distort the code. CenterImage keeps the original size
         ' and crops an image larger than the box.
@@ -166,7 +166,7 @@ Partial Class QrBarcodeForm
         If Not _isInitialized Then
             ' Changing this combo also selects txmRadioButton2 before the pair is written.
             txmRadioButton2.Checked = True
-            WriteHelperPair("", Trim(txmComboBox1.Text))
+            ExcelTools.ExcelHelper.ShowMessage("", Trim(txmComboBox1.Text))
         End If
     End Sub
 
@@ -187,7 +187,7 @@ Partial Class QrBarcodeForm
     End Sub
 
     Private Sub RefreshLayoutOnClick(ByVal sender As Object, ByVal e As EventArgs)
-        ProcessHelperInput(Me)
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub CloseFormFromButton(ByVal sender As Object, ByVal e As EventArgs)

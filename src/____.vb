@@ -7,8 +7,7 @@ Imports System.Runtime.InteropServices
 Public Class 截图窗体
     Inherits Form
 
-    ' QrBarcodeForm stays out of the build (see README), so this holds it as a form.
-    Private _frmPL As Form
+    Private _frmPL As QrBarcodeForm
     Private _frmPW As MainForm6
     Private _frmSJ As ExcelToolboxForm17
     Private newPoint As Point

@@ -125,4 +125,16 @@ Public Class Part6Tests
         capture.Button2.PerformClick()
         Assert.Empty(Application.OpenForms.OfType(Of MainForm6)())
     End Sub
+    <Fact>
+    Public Sub TheQrCodeButtonOpensTheCodeWindowWhoseClearButtonEmptiesThePreviewAndTheSearch()
+        Click("QrCodeButton")
+        Dim codes = Application.OpenForms.OfType(Of QrBarcodeForm)().Last()
+        codes.PreviewPictureBox.Image = New Drawing.Bitmap(4, 4)
+        codes.SearchTextBox.Text = "12345"
+        codes.Button10.PerformClick()
+        Assert.Null(codes.PreviewPictureBox.Image)
+        Assert.Equal("", codes.SearchTextBox.Text)
+        codes.Button14.PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of QrBarcodeForm)())
+    End Sub
 End Class
