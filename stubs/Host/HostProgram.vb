@@ -5,6 +5,10 @@ Public Module HostProgram
     <STAThread>
     Public Sub Main(args As String())
         Application.EnableVisualStyles()
+        ' An error in one of the add-in's windows is shown, as the host shows an add-in's error,
+        ' instead of ending the program.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        AddHandler Application.ThreadException, Sub(sender, e) MessageBox.Show(e.Exception.ToString(), "Excel (stand-in)")
         Dim app As New Excel.Application()
         If args.Length > 0 Then
             app.Workbooks.Open(IO.Path.GetFullPath(args(0)))
