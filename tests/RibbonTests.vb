@@ -69,4 +69,25 @@ Public Class RibbonTests
         opened.Last().Close()
         book.Close(False)
     End Sub
+    <Fact>
+    Public Sub TemplatePrintItemOpensTheTemplatePrintWindow()
+        ' 表格套打, an item of the 统一录入 split button (the 8.3 dispatcher names its handler 表格套打_Click),
+        ' opens ToolboxForm18, handing it the item's Tag; Ctrl is up.
+        Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
+        Dim before = Application.OpenForms.OfType(Of ToolboxForm18)().Count()
+        ribbon.SplitButtonTwo.Items.OfType(Of RibbonButton)().Single(Function(c) c.Name = "表格套打").PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of ToolboxForm18)().ToList()
+        Assert.Equal(before + 1, opened.Count)
+        opened.Last().Close()
+    End Sub
+    <Fact>
+    Public Sub ExtractRowsAcrossSheetsButtonOpensTheRowsWindow()
+        ' 跨表提取行 (the .8 dispatcher names its handler ExtractRowsAcrossTables_Click) opens
+        ' ExcelToolboxForm10; Ctrl is up.
+        Dim before = Application.OpenForms.OfType(Of ExcelToolboxForm10)().Count()
+        FindControl("跨表提取行").PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of ExcelToolboxForm10)().ToList()
+        Assert.Equal(before + 1, opened.Count)
+        opened.Last().Close()
+    End Sub
 End Class
