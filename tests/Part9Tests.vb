@@ -133,22 +133,6 @@ Public Class Part9Tests
         form.Close()
     End Sub
 
-    ''' <summary>Runs the click while a timer closes the registration form it shows modally.</summary>
-    Private Shared Function ClosingTheRegistration(click As Action) As Integer
-        Dim shown = 0
-        Using closer As New Timer With {.Interval = 50}
-            AddHandler closer.Tick, Sub()
-                                        For Each prompt In Application.OpenForms.OfType(Of RegistrationForm)().ToList()
-                                            shown += 1
-                                            prompt.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            click()
-        End Using
-        Return shown
-    End Function
-
     <Fact>
     Public Sub TableSplitButtonOpensTheSplitWindowWhoseTwoJobsStopAtTheRegistration()
         Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
@@ -164,7 +148,7 @@ Public Class Part9Tests
                                                                                      End Function}
             button.PerformClick()
             Dim form = Application.OpenForms.OfType(Of ExcelToolboxForm6)().Last()
-            Assert.Equal(1, ClosingTheRegistration(Sub() run(form).PerformClick()))
+            Assert.True(ShowsRegistrationForm(Sub() run(form).PerformClick()))
             Assert.True(form.IsDisposed)
             Assert.Equal(books, _fixture.App.Workbooks.Count)
         Next
