@@ -72,7 +72,7 @@ Partial Public Class ExcelToolboxForm11
         RPL.Shape.Visible = 原形状
     End Sub
 
-    Private Sub OpenOptionsDialogHandler(sender As Object, e As EventArgs)
+    Private Sub OpenOptionsDialogHandler(sender As Object, e As EventArgs) Handles Command111.Click
         ' A negative key state means key 17 is held down. In that case a help dialog opens instead
         ' of the options form.
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then

@@ -4,7 +4,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub ExportHyperlinks(sender As Object, e As EventArgs)
+    Private Sub ExportHyperlinks(sender As Object, e As EventArgs) Handles 读取超链接内容.Click
         Dim i As Integer
         Dim rg As Excel.Range
         Dim T As Boolean

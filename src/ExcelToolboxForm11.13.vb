@@ -127,7 +127,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub OpenSettingsForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSettingsForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command84.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog()
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)

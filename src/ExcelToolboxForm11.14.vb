@@ -2,7 +2,7 @@ Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
     '定位含超链接的单元格（支持选区、活工作表和整个工作簿）
-    Private Sub ButtonLocateHyperlinks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonLocateHyperlinks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim xlApp_f As Microsoft.Office.Interop.Excel.Application
         Dim rng_f As Microsoft.Office.Interop.Excel.Range
         Dim Sht_F As Microsoft.Office.Interop.Excel.Worksheet

@@ -3,7 +3,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub OpenOptionsDialog(sender As Object, e As EventArgs)
+    Private Sub OpenOptionsDialog(sender As Object, e As EventArgs) Handles Button4.Click
         ' GetKeyState returns a negative value while Ctrl (virtual key 17) is held, so
         ' Ctrl+click shows help for the clicked control instead of opening the options dialog.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then

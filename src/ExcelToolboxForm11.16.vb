@@ -61,7 +61,7 @@ Partial Public Class ExcelToolboxForm11
         End If
     End Sub
 
-    Private Sub HandleSingleOptionDialogClick(sender As System.Object, e As System.EventArgs)
+    Private Sub HandleSingleOptionDialogClick(sender As System.Object, e As System.EventArgs) Handles Button16.Click
         ' Virtual key 17 is Ctrl; a negative state means it is held, which shows the information
         ' dialog instead.
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then

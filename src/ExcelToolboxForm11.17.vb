@@ -3,7 +3,7 @@ Imports excel = Microsoft.Office.Interop.Excel
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub RunCellCount(sender As Object, e As System.EventArgs)
+    Private Sub RunCellCount(sender As Object, e As System.EventArgs) Handles Command47.Click
         Dim myrange As Excel.Range
         Dim ActSheet As Excel.Worksheet
         Dim Result As Long

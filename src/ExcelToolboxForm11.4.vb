@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnConvertClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnConvertClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command43.Click
         Dim cell, rng As Excel.Range
         ' GetKeyState sets the high bit for a held key, so a negative value means Ctrl is down and
         ' the click opens help without converting anything.

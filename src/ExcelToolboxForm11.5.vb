@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command103.Click
         ' Key code 17 is Ctrl; a negative state means it is held, so the click shows help for the
         ' clicked button and does nothing else.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
@@ -88,7 +88,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command46.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)

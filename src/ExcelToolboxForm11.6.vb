@@ -1,7 +1,7 @@
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub OpenOptionTwoDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenOptionTwoDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' Ctrl (virtual key 17) held: a Ctrl+click shows help and opens no window.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim help As New MessageDialog

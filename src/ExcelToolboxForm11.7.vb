@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class ExcelToolboxForm11
     Inherits Form
 
-    Private Sub RunButtonClick(sender As Object, e As EventArgs)
+    Private Sub RunButtonClick(sender As Object, e As EventArgs) Handles Command101.Click
         Dim fillMode As String
         Dim shts As Worksheet
         Dim cell As Range

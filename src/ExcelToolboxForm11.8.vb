@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub RemoveBlankRowsAndColumns(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RemoveBlankRowsAndColumns(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command81.Click
         Dim lastRow As Integer
         Dim i As Integer
         Dim j As Integer

@@ -4,7 +4,7 @@ Imports ExcelTools
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnSelectionDialogClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectionDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command83.Click
         ' Ctrl-click (key code 17) shows this button's help instead of running the action.
         If ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpF As New MessageDialog
@@ -29,7 +29,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub OnCountClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCountClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command48.Click
         If ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpF As New MessageDialog
             helpF.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)

@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub LoadOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpDialog As New MessageDialog
             helpDialog.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
@@ -66,7 +66,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub CloseOnExit(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseOnExit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Me.Close()
     End Sub
 
