@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
-    Private Sub ReplaceButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReplaceButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 替换批注内容.Click
         Dim rng As Excel.Range, cell As Excel.Range, comm As String, sht As Excel.Worksheet, app As Excel.Application
 
         ' A negative GetKeyState value means the key is held. Ctrl-click (virtual key 17)
@@ -160,7 +160,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub HelpLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub HelpLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         SaveSetting("帮助", "批量修改批注")
         ' This form closes before the help form opens.
         Me.Close()

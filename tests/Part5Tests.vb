@@ -208,4 +208,87 @@ Public Class Part5Tests
         Assert.Single(seen)
         Assert.Equal("ab", CStr(sheet.Range("A1").Value))
     End Sub
+
+    ''' <summary>ExcelToolboxForm11 made as its opener makes it, with the given scope and keep-open ticked.</summary>
+    Private Shared Function Form11(scope As String) As EXCEL必备工具箱.ExcelToolboxForm11
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm11
+        form.Show()
+        form.chk_PLnotClosing.Checked = True
+        Select Case scope
+            Case "selection" : form.SelectionRadio.Checked = True
+            Case "sheet" : form.ActiveSheetRadio.Checked = True
+            Case Else : form.WorkbookRadio.Checked = True
+        End Select
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub Form11DeletesTheHiddenRowsAndColumnsOfTheSelection()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "a"
+        sheet.Range("A2").Value = "hidden"
+        sheet.Range("A3").Value = "b"
+        sheet.Range("C1").Value = "c"
+        sheet.Rows(2).Hidden = True
+        sheet.Columns(2).Hidden = True
+        sheet.Range("A1:C3").Select()
+
+        Dim form = Form11("selection")
+        form.TabControl1.SelectedTab = form.删除
+        WithMessageBoxesClosed(Sub() form.Command81.PerformClick())
+
+        Assert.Equal({"a", "b"}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value)})
+        Assert.Equal("c", CStr(sheet.Range("B1").Value))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form11FillsEachBlankOfTheSheetFromTheCellBelow()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "x"
+        sheet.Range("A4").Value = "y"
+        sheet.Range("B1").Value = "z"
+
+        Dim form = Form11("sheet")
+        form.TabControl1.SelectedTab = form.其他
+        ' The first question is left unanswered, which picks the second way: from below.
+        WithMessageBoxesClosed(Sub() form.Command101.PerformClick())
+
+        Assert.Equal({"x", "y", "y", "y"}, {1, 2, 3, 4}.Select(Function(r) CStr(sheet.Cells(r, 1).Value)).ToArray())
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form11RemovesTheHyperlinksOfEverySheet()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "site"
+        sheet.Hyperlinks.Add(sheet.Range("A1"), "http://localhost/a")
+        sheet.Hyperlinks.Add(sheet.Range("A2"), "http://localhost/b")
+
+        Dim form = Form11("book")
+        form.TabControl1.SelectedTab = form.超链接
+        WithMessageBoxesClosed(Sub() form.Command103.PerformClick())
+
+        Assert.Equal(0, sheet.Hyperlinks.Count)
+        Assert.Equal("site", CStr(sheet.Range("A1").Value))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Form11SelectsTheCellsThatHoldHyperlinks()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("B2").Value = "a"
+        sheet.Range("C4").Value = "b"
+        sheet.Hyperlinks.Add(sheet.Range("B2"), "http://localhost/a")
+        sheet.Hyperlinks.Add(sheet.Range("C4"), "http://localhost/b")
+
+        Dim form = Form11("sheet")
+        form.TabControl1.SelectedTab = form.超链接
+        Dim seen = WithMessageBoxesClosed(Sub() form.Button1.PerformClick())
+
+        Assert.Single(seen)
+        Assert.Equal("$B$2,$C$4", CType(_fixture.App.Selection, Excel.Range).Address)
+        form.Close()
+    End Sub
 End Class

@@ -676,8 +676,10 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         Public Function Delete(Optional Shift As Object = Nothing) As Object
-            ' Each area of a union goes, the lowest and rightmost first, so the others keep their place.
-            For Each a In AreaList.OrderByDescending(Function(x) x.R1).ThenByDescending(Function(x) x.C1).ToList()
+            ' Each area of a union goes once (a union of the same row twice deletes one row), the lowest
+            ' and rightmost first, so the others keep their place.
+            Dim distinctAreas = AreaList.GroupBy(Function(x) (x.R1, x.C1, x.R2, x.C2)).Select(Function(g) g.First())
+            For Each a In distinctAreas.OrderByDescending(Function(x) x.R1).ThenByDescending(Function(x) x.C1).ToList()
                 Dim up As Boolean
                 If a.C1 = 1 AndAlso a.C2 = MaxCols Then
                     up = True
