@@ -9,7 +9,7 @@ Partial Public Class ExcelToolboxForm6
     ''' Writes one new workbook per distinct value in the key column of the active sheet. Title rows
     ''' are copied to the top of each book, then that value's data rows, then the footer rows, each
     ''' taking the source formats if chosen. Every early exit clears JdLabel. Any exception is
-    ''' caught below and ends in ExcelHelper.RestoreExcel.
+    ''' caught below and ends in ExcelHelper.MsgErr.
     ''' </summary>
     Private Sub ProcessWorkbookSheets(sender As Object, e As EventArgs)
         Dim activeBook As Excel.Workbook
@@ -68,7 +68,7 @@ Partial Public Class ExcelToolboxForm6
 
         Try
             If ExcelHelper.SourceFolder = "" Then
-                RunStartupAction()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelHelper.SourceFolder = "" Then
                     Me.Close()
                     Call New ZCTIP().ShowDialog()
@@ -81,14 +81,14 @@ Partial Public Class ExcelToolboxForm6
             activeBook = ExcelHelper.ExcelApp.ActiveWorkbook
             sourceSheet = ExcelHelper.ExcelApp.ActiveSheet
             bookName = Trim(activeBook.Name)
-            useCustomName = GetKsRadioZdy(Me).Checked
+            useCustomName = KS_radioZDY.Checked
             If useCustomName Then
-                If CStr(LookupValue(GetLocalizedText(17394))) = "" Then
+                If CStr(ExcelHelper.GetLocalizedText(GetLocalizedText(17394))) = "" Then
                     MsgBox(GetLocalizedText(495302), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(53016))
                     Exit Sub
                 End If
             End If
-            includeKeyColumn = GetFooterCheckBox(Me).Checked
+            includeKeyColumn = FgbzCheckBox.Checked
             JdLabel.Text = CStr(GetLocalizedText(496510))
             Application.DoEvents()
             ' If _initialized became True while DoEvents pumped messages, the run stops here.
@@ -111,7 +111,7 @@ Partial Public Class ExcelToolboxForm6
                 Exit Sub
             End If
 
-            headerStart = CInt(GetKsDdbth1(Me).Text)
+            headerStart = CInt(QuickFirstUpDown.Text)
             headerEnd = CInt(QuickSecondUpDown.Text)
             ' Zero for both header bounds means no title rows; later steps test headerStart > 0
             ' for this.
@@ -119,16 +119,16 @@ Partial Public Class ExcelToolboxForm6
                 headerStart = 0
                 headerEnd = 0
             End If
-            footerStart = CInt(GetKsNd21(Me).Text)
+            footerStart = CInt(QuickColumnsUpDown.Text)
             ' CInt of a Boolean gives -1 for True and 0 for False, so this is only ever tested
             ' against zero.
-            hasFooter = CInt(GetKsBotBt(Me).Checked)
+            hasFooter = CInt(BottomEnabledBox.Checked)
             saveAsXlsx = XlsxRadio2.Checked
-            appendToExisting = GetKsChkAdd(Me).Checked
-            keepColumnWidths = GetMhgsControl(Me).Checked
+            appendToExisting = KS_chkADD.Checked
+            keepColumnWidths = MhgsCheckBox.Checked
             skipTitlesOnAppend = KS_chkDotAddBT.Checked
-            keepFormats = GetKsGs(Me).Checked
-            keepPageSetup = GetJcymControl(Me).Checked
+            keepFormats = GsCheckBox.Checked
+            keepPageSetup = JcymCheckBox.Checked
             dataStartRow = CInt(CountUpDown.Text)
 
             ' Data must start below the last title row. For example, with titles in rows 1 to 2,
@@ -156,7 +156,7 @@ Partial Public Class ExcelToolboxForm6
             End If
 
             ' A result of zero means the key column text was not understood.
-            keyColumn = ComputeStringValue(KS_cCOL.Text)
+            keyColumn = ExcelHelper.ParseColumnIndex(KS_cCOL.Text)
             If keyColumn = 0 Then
                 JdLabel.Text = ""
                 MsgBox(GetLocalizedText(495362), MsgBoxStyle.Information, GetLocalizedText(3290))
@@ -327,7 +327,7 @@ Partial Public Class ExcelToolboxForm6
                 End If
                 keyCell = dataValues(rowIndex, keyColumn)
                 If keyCell IsNot Nothing Then
-                    keyText = CStr(ExcelHelper.ToCellText(keyCell, True))
+                    keyText = CStr(ExcelHelper.ConvertCellValue(keyCell, True))
                 Else
                     keyText = ""
                 End If
@@ -365,7 +365,7 @@ Partial Public Class ExcelToolboxForm6
 
             For Each groupKey In groups.Keys
                 bookCount += 1
-                JdLabel.Text = String.Format(CStr(GetLocalizedText(497190)), bookCount, ExcelHelper.FormatElapsed(Now.Subtract(startTime)))
+                JdLabel.Text = String.Format(CStr(GetLocalizedText(497190)), bookCount, ExcelHelper.FormatTimeSpan(Now.Subtract(startTime)))
                 newBook = ExcelHelper.ExcelApp.Workbooks.Add()
                 newSheet = newBook.Sheets(1)
                 KS_ProgressBar1.Value = bookCount
@@ -450,9 +450,9 @@ Partial Public Class ExcelToolboxForm6
                         ' If the key column is excluded, its cells stay Nothing. The column then
                         ' remains in place but empty.
                         If includeKeyColumn Then
-                            groupValues(groupIndex, columnIndex) = ExcelHelper.ToCellText(dataValues(sourceRow, columnIndex + 1), True)
+                            groupValues(groupIndex, columnIndex) = ExcelHelper.ConvertCellValue(dataValues(sourceRow, columnIndex + 1), True)
                         ElseIf columnIndex + 1 <> keyColumn Then
-                            groupValues(groupIndex, columnIndex) = ExcelHelper.ToCellText(dataValues(sourceRow, columnIndex + 1), True)
+                            groupValues(groupIndex, columnIndex) = ExcelHelper.ConvertCellValue(dataValues(sourceRow, columnIndex + 1), True)
                         End If
                     Next
                 Next
@@ -526,7 +526,7 @@ Partial Public Class ExcelToolboxForm6
             SetOptionControlsEnabled(False)
             CType(activeBook, Excel._Workbook).Activate()
             JdLabel.Text = ResourceStrings.StringTable.GetString(497346)
-            MsgBox(String.Format(ResourceStrings.StringTable.GetString(497362), bookCount, ExcelHelper.FormatElapsed(Now.Subtract(startTime))), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
+            MsgBox(String.Format(ResourceStrings.StringTable.GetString(497362), bookCount, ExcelHelper.FormatTimeSpan(Now.Subtract(startTime))), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
         Catch ex As Exception
             JdLabel.Text = ""
             ExcelHelper.MsgErr()

@@ -33,18 +33,6 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    Private Sub OnOpenFormClick(sender As Object, e As RibbonControlEventArgs) Handles rbFFYJ.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim bg As New SettingsForm()
-            bg.Tag = sender.Tag
-            bg.Show()
-        Else
-            Dim bg1 As New MessageDialog()
-            bg1.Tag = sender.Tag
-            bg1.Show()
-        End If
-    End Sub
-
     Private Sub HideGroupOnMismatch(sender As Object, e As RibbonControlEventArgs)
         ' Only the value "False" hides the group, and any other value leaves it as it is. Nothing
         ' here sets Visible back to True, so a hidden group stays hidden.
@@ -122,18 +110,6 @@ Partial Public Class ExcelToolboxRibbon
             input.Show()
         Else
             Dim bg1 As New MessageDialog With {.Tag = sender.Tag}
-            bg1.Show()
-        End If
-    End Sub
-
-    Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs) Handles 公式助手.Click
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim detail As New DetailForm2 With {.Tag = sender.Tag}
-            detail.Show()
-        Else
-            ' Here the Tag is read through CallByName using a property name from the string table.
-            ' If sender has no member of that name, the call throws at run time.
-            Dim bg1 As New MessageDialog With {.Tag = CallByName(sender, StringResources.StringLookup.T6heubNnbQ4(8434), CallType.Get)}
             bg1.Show()
         End If
     End Sub

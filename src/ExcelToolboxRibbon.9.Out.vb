@@ -1,4 +1,4 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.9.vb whose targets stand in no file under any name yet
+﻿' Out of the build: the handlers of ExcelToolboxRibbon.9.vb whose targets stand in no file under any name yet
 ' (README names each with what it waits for). They come back into ExcelToolboxRibbon.9.vb once they compile.
 Imports System.Windows.Forms
 Imports Microsoft.Office.Interop
@@ -33,20 +33,6 @@ Partial Public Class ExcelToolboxRibbon
         Dim fm As New ResultForm
         fm.Tag = sender.tag
         fm.Show()
-    End Sub
-
-    Private Sub OnToolButtonClick(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 超级合并单元格.Click
-
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim fm22 As New MessageDialog
-            fm22.Tag = sender.tag
-            fm22.ShowDialog()
-            Exit Sub
-        End If
-        Dim fm As New ToolForm
-        fm.Tag = sender.tag
-        fm.Show()
-
     End Sub
 
     Private Sub FormatSheetLayout(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)

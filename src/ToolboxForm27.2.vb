@@ -4,7 +4,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class ToolboxForm27
     Inherits Form
 
-    Private Sub UpdateWorkbookFormulas()
+    Private Sub UpdateWorkbookFormulas() Handles Command1.Click
         Dim cellCount As Integer
         Dim warned As Boolean
         Dim workbook As Excel.Workbook
@@ -28,10 +28,10 @@ Partial Public Class ToolboxForm27
         Dim colIndex As Integer
 
         Try
-            ' ReleaseResources may set SourceFolder. The form closes only if it is still empty
+            ' LoadSourceFolder may set SourceFolder. The form closes only if it is still empty
             ' afterwards.
             If ExcelTools.ExcelHelper.SourceFolder = "" Then
-                ReleaseResources()
+                ExcelTools.ExcelHelper.LoadSourceFolder()
                 If ExcelTools.ExcelHelper.SourceFolder = "" Then
                     Close()
                     Call New ZCTIP().Show()
@@ -70,7 +70,7 @@ Partial Public Class ToolboxForm27
             sheet = Nothing
             ' After this call State is read as an array of file paths from index 1 to its
             ' upper bound.
-            ExcelTools.ExcelHelper.ScanFolderFiles(RadioFold.Checked, ExportCzmlCheck.Checked, True, currentPath, "", "")
+            ExcelTools.ExcelHelper.CollectFiles(RadioFold.Checked, ExportCzmlCheck.Checked, True, currentPath, "", "")
 
             If TypeName(ExcelTools.ExcelHelper.State) = "" Then
                 If ExcelTools.ExcelHelper.State = False Then
@@ -146,7 +146,7 @@ Partial Public Class ToolboxForm27
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
-            ExcelTools.ExcelHelper.DebugLogSink.ProcessWorkbook(workbook, 1)
+            ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(workbook, 1)
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State, 1)
 
@@ -288,7 +288,7 @@ Partial Public Class ToolboxForm27
 
             ' Excel settings are restored before the form closes and the final message is
             ' shown.
-            ShowMessage("")
+            ExcelTools.ExcelHelper.ShowMessage("")
             SetControlsEnabled(False)
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True

@@ -136,4 +136,90 @@ Public Class Part12Tests
         End Using
         Assert.Contains(messages, Function(t) t.StartsWith("格式复制共有对象1个") AndAlso t.Contains("自选图形1个"))
     End Sub
+    <Fact>
+    Public Sub CompoundInterestFormFillsTheSixFactorsAndAsksForAMissingRate()
+        Using form As New ToolboxForm12()
+            form.Show()
+            form.AmountBox.Text = "10"
+            Assert.Equal({"请输入利率"}, DismissingMessages(AddressOf form.Command1.PerformClick))
+            Assert.Equal("", form.Text2.Text)
+            form.LinkBox.Text = "5"
+            form.Command1.PerformClick()
+            Assert.Equal({1.6289, 0.6139, 12.5779, 7.7217, 0.1295, 0.0795},
+                         {form.Text2, form.Text4, form.Text6, form.Text8, form.Text10, form.Text12}.Select(Function(t) Math.Round(CDbl(t.Text), 4)).ToArray())
+        End Using
+    End Sub
+    <Fact>
+    Public Sub TranslationFormRefusesTheSameSourceAndTargetLanguage()
+        Dim sheet = NewSheet()
+        sheet.Cells(1, 1).Value = "你好"
+        sheet.Range("A1").Select()
+        Using form As New ToolboxForm7()
+            ' Its Load stops at a setting whose name was taken out of the file (GetSetting refuses "").
+            DismissingMessages(AddressOf form.Show)
+            form.ComboBox1.Text = "英语"
+            form.ComboBox2.Text = "英语"
+            Assert.Equal({"源语言与目标语言一样，无需翻译！"}, DismissingMessages(AddressOf form.Button1.PerformClick))
+        End Using
+        Assert.Equal("你好", CStr(sheet.Cells(1, 1).Value))
+    End Sub
+    <Fact>
+    Public Sub PayslipMailFormKeepsTheHeaderRowsInTheWorkbookAndAsksForThePeriodCell()
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.ActiveSheet, Excel.Worksheet).Cells(1, 1).Value = "x"
+        ' The ribbon's 发送邮件 button opens the window (Ctrl is up).
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "rbFFYJ").PerformClick()
+        Using form = Application.OpenForms.OfType(Of ToolboxForm10)().Single()
+            form.FirstNumericUpDown2.Value = 3
+            form.SecondNumericUpDown2.Value = 7
+            Assert.Equal(4D, form.SecondNumericUpDown2.Value)
+            Dim kept = CType(book.CustomDocumentProperties, IEnumerable).Cast(Of Microsoft.Office.Core.DocumentProperty)().ToDictionary(Function(p) p.Name, Function(p) CStr(p.Value))
+            Assert.Equal("3", kept("冻结行"))
+            Assert.Equal("4", kept("冻结列"))
+            Dim before = _fixture.App.Workbooks.Count
+            Assert.Equal({CStr(ResourceLoader.StringResources.GetString(10092))}, DismissingMessages(AddressOf form.Button1.PerformClick))
+            Assert.Equal(before, _fixture.App.Workbooks.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InsertRowsFormSampleBuildsTheTitledTableWithItsFormulas()
+        Using form As New ToolboxForm2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage1
+            form.BTH_SL.PerformClick()
+        End Using
+        Dim sheet = CType(_fixture.App.ActiveSheet, Excel.Worksheet)
+        Assert.Equal("图号", CStr(sheet.Range("A2").Value))
+        Assert.Equal("=B4*C4", CStr(sheet.Range("F4").Formula))
+        Assert.Equal(120.0, CDbl(sheet.Range("B4").Value))
+        Assert.Equal("=SUM(B4:B8)", CStr(sheet.Range("B9").Formula))
+        Assert.Equal(28.0, CDbl(sheet.Rows(1).RowHeight))
+        Assert.False(_fixture.App.ActiveWindow.DisplayGridlines)
+    End Sub
+
+    <Fact>
+    Public Sub InsertTitleRowsOnAProtectedSheetSaysSoAndInsertsNothing()
+        Dim sheet = NewSheet()
+        sheet.Range("A1").Value = "title"
+        sheet.Range("A2").Value = 1
+        sheet.Protect()
+        Using form As New ToolboxForm2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage1
+            Assert.Equal({CStr(ResourceLoader.StringResources.GetString(431312))}, DismissingMessages(AddressOf form.BTH_QD.PerformClick))
+        End Using
+        Assert.Equal(1.0, CDbl(sheet.Range("A2").Value))
+        Assert.Null(sheet.Range("A3").Value)
+    End Sub
+
+    <Fact>
+    Public Sub PrimaryButtonOpensThePictureListWindow()
+        Dim ribbon = CType(_fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon"), ExcelToolboxRibbon)
+        ribbon.PrimaryButton.PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of OptionsForm3)().ToList()
+        Assert.Single(opened)
+        opened(0).Close()
+    End Sub
 End Class

@@ -11,9 +11,13 @@ Public Class Part6Tests
         _fixture = fixture
     End Sub
 
-    Private Function ClickDrtp() As ExcelToolboxForm13
+    Private Sub Click(name As String)
         Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
-        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = "DRTP").PerformClick()
+        ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of RibbonClickable)().Single(Function(c) c.Name = name).PerformClick()
+    End Sub
+
+    Private Function ClickDrtp() As ExcelToolboxForm13
+        Click("DRTP")
         Return Application.OpenForms.OfType(Of ExcelToolboxForm13)().Last()
     End Function
 
@@ -48,13 +52,89 @@ Public Class Part6Tests
     End Sub
 
     <Fact>
-    Public Sub AboutShowsTheRegisterCaptionAndTheFirstOptionWithNoFolderKept()
+    Public Sub TheAboutButtonShowsTheRegisterCaptionAndTheFirstOptionWithNoFolderKept()
         ExcelTools.ExcelHelper.SourceFolder = ""
-        Dim about As New About()
-        about.Show()
+        Click("GeneralButton")
+        Dim about = Application.OpenForms.OfType(Of About)().Last()
         Assert.Equal(CStr(ExcelTools.ExcelHelper.GetResourceString(502150)), about.ZCHE.Text)
         Assert.True(about.RadioButton1.Checked)
         Assert.False(about.Label6.Visible)
         about.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheExportPicturesWindowReopensOnTheLastTabAndOffersSubfoldersOnlyForAFolder()
+        Click("Button47")
+        Dim export = Application.OpenForms.OfType(Of ToolboxForm5)().Last()
+        export.TabControl1.SelectedIndex = 2
+        export.RadioFold.Checked = True
+        Assert.True(export.Czml.Enabled)
+        export.Radiofiles.Checked = True
+        export.RadioFold.Checked = False
+        Assert.False(export.Czml.Enabled)
+        export.Close()
+        Click("Button47")
+        Dim again = Application.OpenForms.OfType(Of ToolboxForm5)().Last()
+        Assert.NotSame(export, again)
+        Assert.Equal(2, again.TabControl1.SelectedIndex)
+        again.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CharacterToolRemovesNoKindTheHiddenPatternsNameAndKeepsTheTextToTheRight()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.Worksheets(1), Excel.Worksheet)
+        sheet.Range("A1").Value = "ab12"
+        sheet.Range("A2").Value = "c3d4"
+        sheet.Range("A1:A2").Select()
+        Using form As New ExcelToolboxForm17()
+            form.Show()
+            form.TabControl1.SelectedIndex = 0
+            ' 去除 into the next column: the kind's pattern is hidden here, so no character is removed.
+            form.RadioButton7.Checked = True
+            form.RadioOption2.Checked = True
+            form.Button1.PerformClick()
+            Assert.Equal("ab12", CStr(sheet.Range("B1").Value))
+            Assert.Equal("c3d4", CStr(sheet.Range("B2").Value))
+            ' 取出 in place keeps only matched characters: none.
+            form.RadioButton6.Checked = True
+            form.RadioOption1.Checked = True
+            form.Button1.PerformClick()
+            Assert.Null(sheet.Range("A1").Value)
+            form.Close()
+        End Using
+        book.Close(False)
+    End Sub
+
+    <Fact>
+    Public Sub AClickOnTheScreenshotGivesTheCharacterToolItsColourAndKeepsIt()
+        Using form As New ExcelToolboxForm17(), capture As New 截图窗体(), shot As New Drawing.Bitmap(20, 20)
+            shot.SetPixel(5, 6, Drawing.Color.Blue)
+            capture.Instance(form)
+            capture.SetImage(shot)
+            GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(capture, {New MouseEventArgs(MouseButtons.Left, 1, 5, 6, 0)})
+            Assert.Equal(Drawing.Color.Blue.ToArgb(), form.PictureBox1.BackColor.ToArgb())
+            Assert.Equal(CStr(Drawing.Color.Blue.ToArgb()), ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(336714)))
+        End Using
+    End Sub
+    <Fact>
+    Public Sub TheWsjtButtonOpensTheCaptureWindowWhoseCloseButtonClosesIt()
+        Click("WsjtButton")
+        Dim capture = Application.OpenForms.OfType(Of MainForm6)().Last()
+        Assert.Equal("WSJT", capture.Name)
+        capture.Button2.PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of MainForm6)())
+    End Sub
+    <Fact>
+    Public Sub TheQrCodeButtonOpensTheCodeWindowWhoseClearButtonEmptiesThePreviewAndTheSearch()
+        Click("QrCodeButton")
+        Dim codes = Application.OpenForms.OfType(Of QrBarcodeForm)().Last()
+        codes.PreviewPictureBox.Image = New Drawing.Bitmap(4, 4)
+        codes.SearchTextBox.Text = "12345"
+        codes.Button10.PerformClick()
+        Assert.Null(codes.PreviewPictureBox.Image)
+        Assert.Equal("", codes.SearchTextBox.Text)
+        codes.Button14.PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of QrBarcodeForm)())
     End Sub
 End Class

@@ -77,4 +77,122 @@ Public Class Part9Tests
         Assert.Equal({"S1", "S2", "S10"}, form.List1.Items.Cast(Of String)().ToArray())
         form.Close()
     End Sub
+    Private Function BookWithSheets(ParamArray names As String()) As Excel.Workbook
+        Dim book = _fixture.App.Workbooks.Add()
+        CType(book.Worksheets(1), Excel.Worksheet).Name = names(0)
+        For Each name In names.Skip(1)
+            CType(book.Worksheets.Add(After:=book.Worksheets(book.Worksheets.Count)), Excel.Worksheet).Name = name
+        Next
+        Return book
+    End Function
+
+    Private Shared Function SheetNames(book As Excel.Workbook) As String()
+        Return book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(s) s.Name).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SheetRenameFormPutsThePrefixBeforeEverySheetName()
+        Dim book = BookWithSheets("A", "B", "C")
+        Dim form As New ExcelToolboxForm12()
+        form.Show()
+        form.SSTab1.SelectedIndex = 2
+        form.Czf.Text = "X_"
+        form.Button1.PerformClick()
+        form.Close()
+        Assert.Equal({"X_A", "X_B", "X_C"}, SheetNames(book))
+    End Sub
+
+    <Fact>
+    Public Sub SheetRenameFormReportsNamesCutToNothingAndRenamesOnlyTheSheetNumbered()
+        Dim book = BookWithSheets("Ab", "Cdef", "Gh")
+        Dim form As New ExcelToolboxForm12()
+        form.Show()
+        form.SSTab1.SelectedIndex = 3
+        form.ColumnsUpDown.Value = 3
+        Assert.NotEqual("", form.RenameSheets())
+        Assert.Equal({"Ab", "f", "Gh"}, SheetNames(book))
+        form.StartRowUpDown.Value = 3
+        Assert.True(form.Option4.Checked)
+        form.ColumnsUpDown.Value = 1
+        Assert.Equal("", form.RenameSheets())
+        form.Close()
+        Assert.Equal({"Ab", "f", "h"}, SheetNames(book))
+    End Sub
+    <Fact>
+    Public Sub SubsetSumFormOpensInTheFifthModeAndStopsOnAnEmptyTarget()
+        Dim book = BookWithSheets("Data")
+        Dim form As New ExcelToolboxForm23()
+        form.Show()
+        Assert.True(form.RadioButton5.Checked)
+        Assert.False(form.KsTextBox.Enabled)
+        form.RadioButton6.Checked = True
+        Assert.True(form.JsTextBox.Enabled)
+        form.Command1.PerformClick()
+        Assert.Equal(1, book.Worksheets.Count)
+        Assert.True(form.Command1.Visible)
+        form.Close()
+    End Sub
+
+    ''' <summary>Runs the click while a timer closes the registration form it shows modally.</summary>
+    Private Shared Function ClosingTheRegistration(click As Action) As Integer
+        Dim shown = 0
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each prompt In Application.OpenForms.OfType(Of RegistrationForm)().ToList()
+                                            shown += 1
+                                            prompt.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            click()
+        End Using
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub TableSplitButtonOpensTheSplitWindowWhoseTwoJobsStopAtTheRegistration()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "PasteButton")
+        Dim sheet = NewSheet()
+        sheet.Range("A1:B1").Value = {"name", "dept"}
+        sheet.Range("A2:B4").Value = New Object(,) {{"a", "x"}, {"b", "y"}, {"c", "x"}}
+        Dim books = _fixture.App.Workbooks.Count
+        ExcelTools.ExcelHelper.SourceFolder = ""
+        For Each run As Func(Of ExcelToolboxForm6, Button) In {Function(f As ExcelToolboxForm6) f.Command1, Function(f As ExcelToolboxForm6)
+                                                                                         f.TabControl1.SelectedIndex = 1
+                                                                                         Return f.QuickSplitButton
+                                                                                     End Function}
+            button.PerformClick()
+            Dim form = Application.OpenForms.OfType(Of ExcelToolboxForm6)().Last()
+            Assert.Equal(1, ClosingTheRegistration(Sub() run(form).PerformClick()))
+            Assert.True(form.IsDisposed)
+            Assert.Equal(books, _fixture.App.Workbooks.Count)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SplitWindowKeepsTheDataStartBelowTheTitlesAndTheEndRowBelowTheStart()
+        Using form As New ExcelToolboxForm6()
+            form.Show()
+            form.DDbth2.Value = 3
+            Assert.Equal({4D, 5D}, {form.SplitCountUpDown.Value, form.HeaderRowsUpDown.Value})
+            form.DDbth1.Value = 6
+            Assert.Equal(6D, form.DDbth2.Value)
+            form.QuickSecondUpDown.Value = 4
+            Assert.True(form.KS_TopBT.Checked)
+            form.QuickSecondUpDown.Value = 5
+            Assert.Equal({6D, 7D}, {form.CountUpDown.Value, form.QuickColumnsUpDown.Value})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FormulaHelperButtonOpensTheFormulaHelperWhichItsCancelButtonCloses()
+        Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
+        Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "公式助手")
+        button.PerformClick()
+        Dim form = Application.OpenForms.OfType(Of ExcelToolboxForm9)().Last()
+        Assert.True(form.TabControl1.TabPages.Contains(form.其他))
+        form.CommitButton.PerformClick()
+        Assert.True(form.IsDisposed)
+    End Sub
 End Class

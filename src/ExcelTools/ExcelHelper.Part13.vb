@@ -9,5 +9,16 @@ Namespace Global.ExcelTools
             If rng Is Nothing Then Return Nothing
             Return rng.Application.Intersect(rng, rng.Worksheet.UsedRange)
         End Function
+
+        ''' <summary>Gives Excel's window the focus again once a tool form is closed.</summary>
+        Public Sub ActivateExcel(ByVal form As Form)
+            Dim owner As Form = GetOwnerForm(form)
+            If owner IsNot Nothing Then owner.Activate()
+        End Sub
+
+        ''' <summary>Tells in Excel's status bar what a job did; an empty text gives the bar back to Excel.</summary>
+        Public Sub ShowMessage(ByVal text As String)
+            ExcelApp.StatusBar = If(text = "", CObj(False), text)
+        End Sub
     End Module
 End Namespace

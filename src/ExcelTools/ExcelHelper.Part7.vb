@@ -1,4 +1,4 @@
-Namespace Global.ExcelTools
+﻿Namespace Global.ExcelTools
 Partial Module ExcelHelper
 
     ''' <summary>The window a tool form is shown over: Excel's main window when it is a form of
@@ -17,5 +17,44 @@ Partial Module ExcelHelper
             MsgBox(page, MsgBoxStyle.Information, msgTitle)
         End If
     End Sub
+    ''' <summary>Whether the file a tool needs stands at the path.</summary>
+    Public Function CheckFile(ByVal path As String) As Boolean
+        Return IO.File.Exists(path)
+    End Function
+
+    ''' <summary>Whether an Excel application is at hand.</summary>
+    Public Function CheckExcelApp() As Boolean
+        Return ExcelApp IsNot Nothing
+    End Function
+
+    ''' <summary>Starts an Excel application when none is at hand, shown or not.</summary>
+    Public Sub StartExcelApp(ByVal visible As Boolean)
+        If ExcelApp Is Nothing Then ExcelApp = CreateObject("Excel.Application")
+        ExcelApp.Visible = visible
+    End Sub
+
+    ''' <summary>Shows or hides the Excel application to the user.</summary>
+    Public Sub SetUiEnabled(ByVal enabled As Boolean)
+        ExcelApp.Visible = enabled
+    End Sub
+    ''' <summary>Shows the add-in's About window over a tool form.</summary>
+    Public Sub ShowAbout(ByVal form As Form)
+        Using about As New Global.EXCEL必备工具箱.About()
+            about.ShowDialog(form)
+        End Using
+    End Sub
+    ''' <summary>The letters of the active sheet's used columns, comma-separated ("A,B,C"); "A" when
+    ''' no sheet is open. With letters False, the columns' numbers instead.</summary>
+    Public Function GetColumnNames(ByVal letters As Boolean) As String
+        Dim names As New List(Of String)
+        If ExcelApp.Workbooks.Count > 0 Then
+            Dim used As Excel.Range = CType(ExcelApp.ActiveSheet, Excel.Worksheet).UsedRange
+            For Each col As Excel.Range In used.Columns
+                names.Add(If(letters, Split(col.Address(False, False), ":")(0).TrimEnd("0123456789".ToCharArray()), CStr(col.Column)))
+            Next
+        End If
+        If names.Count = 0 Then names.Add(If(letters, "A", "1"))
+        Return String.Join(",", names)
+    End Function
 End Module
 End Namespace
