@@ -219,7 +219,7 @@ Public Class Part5Tests
 
         Dim form = Form11("selection")
         form.TabControl1.SelectedTab = form.删除
-        WithMessageBoxesClosed(Sub() form.Command81.PerformClick())
+        DismissingMessages(Sub() form.Command81.PerformClick())
 
         Assert.Equal({"a", "b"}, {CStr(sheet.Range("A1").Value), CStr(sheet.Range("A2").Value)})
         Assert.Equal("c", CStr(sheet.Range("B1").Value))
@@ -236,7 +236,7 @@ Public Class Part5Tests
         Dim form = Form11("sheet")
         form.TabControl1.SelectedTab = form.其他
         ' The first question is left unanswered, which picks the second way: from below.
-        WithMessageBoxesClosed(Sub() form.Command101.PerformClick())
+        DismissingMessages(Sub() form.Command101.PerformClick())
 
         Assert.Equal({"x", "y", "y", "y"}, {1, 2, 3, 4}.Select(Function(r) CStr(sheet.Cells(r, 1).Value)).ToArray())
         form.Close()
@@ -252,7 +252,7 @@ Public Class Part5Tests
 
         Dim form = Form11("book")
         form.TabControl1.SelectedTab = form.超链接
-        WithMessageBoxesClosed(Sub() form.Command103.PerformClick())
+        DismissingMessages(Sub() form.Command103.PerformClick())
 
         Assert.Equal(0, sheet.Hyperlinks.Count)
         Assert.Equal("site", CStr(sheet.Range("A1").Value))
@@ -269,7 +269,7 @@ Public Class Part5Tests
 
         Dim form = Form11("sheet")
         form.TabControl1.SelectedTab = form.超链接
-        Dim seen = WithMessageBoxesClosed(Sub() form.Button1.PerformClick())
+        Dim seen = DismissingMessages(Sub() form.Button1.PerformClick())
 
         Assert.Single(seen)
         Assert.Equal("$B$2,$C$4", CType(_fixture.App.Selection, Excel.Range).Address)
