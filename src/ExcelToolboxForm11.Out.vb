@@ -72,40 +72,7 @@ Partial Public Class ExcelToolboxForm11
         optionsDialog.Show()
     End Sub
 
-    ' from ExcelToolboxForm11_print_.vb: ExcelToolboxForm8 (its 查找替换 job, Button3/Button4 handlers and
-    ' RegExTest stand in no file) and ToolboxForm36 (its 选择分离 job stands in no file)
-    ''' <summary>
-    ''' Holding key 17 (negative state means it is down) shows help titled from the sender instead
-    ''' of opening the dialog.
-    ''' </summary>
-    Private Sub ApplyOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            Dim settingsForm As New ExcelToolboxForm8
-
-            ' Each checked radio overwrites the index, so the last one checked wins; with none
-            ' checked, FW keeps its default index.
-            If SelectionRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 0
-            End If
-            If ActiveSheetRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 1
-            End If
-            If WorkbookRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 2
-            End If
-
-            settingsForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-            settingsForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-            Me.Hide()
-            settingsForm.Instance(Me)
-            settingsForm.Show()
-        Catch ex As Exception
-            ' Any failure while building or showing the form only restores the Excel window;
-            ' nothing is reported.
-            ExcelTools.ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
+    ' from ExcelToolboxForm11_print_.vb: ToolboxForm36 (its 选择分离 job stands in no file)
     Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpDialog As New MessageDialog

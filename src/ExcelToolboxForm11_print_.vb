@@ -3,6 +3,34 @@ Imports Microsoft.Office.Interop
 Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
+    Private Sub ApplyOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command49.Click
+        Try
+            Dim settingsForm As New ExcelToolboxForm8
+
+            ' Each checked radio overwrites the index, so the last one checked wins; with none
+            ' checked, FW keeps its default index.
+            If SelectionRadio.Checked Then
+                settingsForm.FW.SelectedIndex = 0
+            End If
+            If ActiveSheetRadio.Checked Then
+                settingsForm.FW.SelectedIndex = 1
+            End If
+            If WorkbookRadio.Checked Then
+                settingsForm.FW.SelectedIndex = 2
+            End If
+
+            settingsForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+            settingsForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            settingsForm.Instance(Me)
+            settingsForm.Show()
+        Catch ex As Exception
+            ' Any failure while building or showing the form only restores the Excel window;
+            ' nothing is reported.
+            ExcelTools.ExcelHelper.MsgErr()
+        End Try
+    End Sub
+
     Private Sub LoadOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
             Dim helpDialog As New MessageDialog

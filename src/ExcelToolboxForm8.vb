@@ -1,4 +1,4 @@
-Imports Microsoft.Office.Interop
+﻿Imports Microsoft.Office.Interop
 Imports System.Text.RegularExpressions
 Imports ExcelTools
 
@@ -9,10 +9,6 @@ Public Class ExcelToolboxForm8
 
     Public Sub New()
         InitializeComponent()
-        ' These are wired here rather than with Handles. Adding Handles as well would run them
-        ' twice.
-        AddHandler Button3.Click, AddressOf Button3_Click
-        AddHandler Button4.Click, AddressOf Button4_Click
     End Sub
 
     Public Function Instance(ByRef Frm As ExcelToolboxForm11) As Object
@@ -85,10 +81,6 @@ Public Class ExcelToolboxForm8
         Else
             Frm.Close()
         End If
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ExcelHelper.RunFormAction(Me)
     End Sub
 
     ''' <summary>
@@ -168,10 +160,6 @@ Public Class ExcelToolboxForm8
                 End If
             End If
         Next
-    End Sub
-
-    Private Sub ZZ_TestTool_LinkClicked(ByVal sender As System.Object, ByVal E As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ZZ_TestTool.LinkClicked
-        Call New RegExTest().Show()
     End Sub
 
     Private Sub FW_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FW.SelectedIndexChanged
