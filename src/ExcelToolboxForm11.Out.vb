@@ -72,29 +72,6 @@ Partial Public Class ExcelToolboxForm11
         optionsDialog.Show()
     End Sub
 
-    ' from ExcelToolboxForm11_print_.vb: ToolboxForm36 (its 选择分离 job stands in no file)
-    Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New MessageDialog
-            helpDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
-            helpDialog.Show()
-        Else
-            Try
-                Dim actionForm As New ToolboxForm36
-                actionForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-                actionForm.FwOption1.Checked = SelectionRadio.Checked
-                actionForm.FwOption2.Checked = ActiveSheetRadio.Checked
-                actionForm.FwOption3.Checked = WorkbookRadio.Checked
-                actionForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Me.Hide()
-                actionForm.Instance(Me)
-                actionForm.Show()
-            Catch ex As Exception
-                ExcelTools.ExcelHelper.MsgErr()
-            End Try
-        End If
-    End Sub
-
     ' from ExcelToolboxForm11.5.vb: PLpicComment's job starts behind the registration form ZCTIP, which
     ' no file declares
     Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)

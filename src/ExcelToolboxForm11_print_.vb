@@ -53,6 +53,28 @@ Partial Public Class ExcelToolboxForm11
         End If
     End Sub
 
+    Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
+            Dim helpDialog As New MessageDialog
+            helpDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
+            helpDialog.Show()
+        Else
+            Try
+                Dim actionForm As New ToolboxForm36
+                actionForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
+                actionForm.FwOption1.Checked = SelectionRadio.Checked
+                actionForm.FwOption2.Checked = ActiveSheetRadio.Checked
+                actionForm.FwOption3.Checked = WorkbookRadio.Checked
+                actionForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+                Me.Hide()
+                actionForm.Instance(Me)
+                actionForm.Show()
+            Catch ex As Exception
+                ExcelTools.ExcelHelper.MsgErr()
+            End Try
+        End If
+    End Sub
+
     Private Sub ReplaceTextInRange(ByRef targetRange As Excel.Range)
         Try
             ' xlPart matches the text anywhere inside a cell, not only whole-cell values. Only the

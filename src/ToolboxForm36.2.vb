@@ -9,18 +9,18 @@ Partial Public Class ToolboxForm36
         _launcherForm = Frm
     End Function
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim frm As Form = Me
         ' An owned form stays above its owner and minimizes with it, so this window stays with the
         ' window returned for it.
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(frm)
     End Sub
 
-    Private Sub OnFormClosed(sender As Object, e As EventArgs)
+    Private Sub OnFormClosed(sender As Object, e As EventArgs) Handles MyBase.FormClosed
         ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
-    Private Sub OnFormClosing(sender As Object, e As EventArgs)
+    Private Sub OnFormClosing(sender As Object, e As EventArgs) Handles MyBase.FormClosing
         ' Hides this form first so it is gone before the launcher is shown again or closed.
         Me.Hide()
         '判断PL窗体是否保持打开
@@ -31,19 +31,19 @@ Partial Public Class ToolboxForm36
         End If
     End Sub
 
-    Private Sub OnR2Changed(sender As Object, e As EventArgs)
+    Private Sub OnR2Changed(sender As Object, e As EventArgs) Handles ModeTwoFirstSpin.ValueChanged, ModeTwoSecondSpin.ValueChanged
         ModeTwoRadio.Checked = True
     End Sub
 
-    Private Sub OnR4Changed(sender As Object, e As EventArgs)
+    Private Sub OnR4Changed(sender As Object, e As EventArgs) Handles ModeFourFirstSpin.ValueChanged, ModeFourSecondSpin.ValueChanged
         ModeFourRadio.Checked = True
     End Sub
 
-    Private Sub OnR5Changed(sender As Object, e As EventArgs)
+    Private Sub OnR5Changed(sender As Object, e As EventArgs) Handles ModeFiveSpin.ValueChanged, ModeFiveTextBox.TextChanged
         ModeFiveRadio.Checked = True
     End Sub
 
-    Private Sub OnR6Changed(sender As Object, e As EventArgs)
+    Private Sub OnR6Changed(sender As Object, e As EventArgs) Handles ModeSixSpin.ValueChanged, ModeSixTextBox.TextChanged
         ModeSixRadio.Checked = True
     End Sub
 

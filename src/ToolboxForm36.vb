@@ -15,10 +15,6 @@ Partial Public Class ToolboxForm36
     Public Sub New()
         MyBase.New()
 
-        ' Runs before InitializeComponent, while every control field declared below is still
-        ' Nothing, so nothing done here may read or write a control.
-        LoadSettings()
-
         'Windows 窗体设计器支持所必需的
         InitializeComponent()
 
