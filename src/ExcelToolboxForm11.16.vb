@@ -91,4 +91,22 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
+    Private Sub HandleFullOptionsDialogClick(sender As System.Object, e As System.EventArgs) Handles Button15.Click
+        ' The test is reversed here: Ctrl not held opens the form.
+        If ExcelTools.ExcelHelper.GetKeyState(17) >= 0 Then
+            Dim linksForm As New ExternalLinksForm()
+            linksForm.Tag = CallByName(sender, GetLocalizedString(36224), CallType.Get)
+            linksForm.OptionOne.Checked = SelectionRadio.Checked
+            linksForm.OptionTwo.Checked = ActiveSheetRadio.Checked
+            linksForm.OptionThree.Checked = WorkbookRadio.Checked
+            linksForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            Me.Hide()
+            linksForm.Instance(Me)
+            linksForm.ShowDialog()
+        Else
+            Dim helpDialog As New MessageDialog()
+            helpDialog.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
+            helpDialog.ShowDialog()
+        End If
+    End Sub
 End Class

@@ -100,26 +100,6 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    ' from ExcelToolboxForm11.16.vb: ExternalLinksForm's job (OnRunClick, its Button1) stands in no file
-    Private Sub HandleFullOptionsDialogClick(sender As System.Object, e As System.EventArgs)
-        ' The test is reversed here: Ctrl not held opens the form.
-        If ExcelTools.ExcelHelper.GetKeyState(17) >= 0 Then
-            Dim linksForm As New ExternalLinksForm()
-            linksForm.Tag = CallByName(sender, GetLocalizedString(36224), CallType.Get)
-            linksForm.OptionOne.Checked = SelectionRadio.Checked
-            linksForm.OptionTwo.Checked = ActiveSheetRadio.Checked
-            linksForm.OptionThree.Checked = WorkbookRadio.Checked
-            linksForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-            Me.Hide()
-            linksForm.Instance(Me)
-            linksForm.ShowDialog()
-        Else
-            Dim helpDialog As New MessageDialog()
-            helpDialog.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
-            helpDialog.ShowDialog()
-        End If
-    End Sub
-
     ' from ExcelToolboxForm11.6.vb: MainForm7's jobs (Button3_Click, Button4_Click, OptionCheckBox_Click) stand in no file
     Private Sub OpenOptionOneDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore

@@ -5,7 +5,6 @@ Partial Public Class ExternalLinksForm
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Button1.Click, AddressOf OnRunClick
     End Sub
 
     Public Function Instance(ByRef Frm As ExcelToolboxForm11) As Object
@@ -104,7 +103,7 @@ Partial Public Class ExternalLinksForm
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ExcelTools.ExcelHelper.ExitApp(Me)
+        ExcelTools.ExcelHelper.CloseForm(Me)
     End Sub
 
 End Class
