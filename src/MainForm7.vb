@@ -6,12 +6,6 @@ Partial Public Class MainForm7
 
     Public Sub New()
         InitializeComponent()
-        ' Button3 and Button4 are wired here rather than by Handles, so adding Handles to their
-        ' methods would run them twice.
-        AddHandler cTJGS.Click, AddressOf OptionCheckBox_Click
-        AddHandler Button3.Click, AddressOf Button3_Click
-        AddHandler CheckBox3.Click, AddressOf OptionCheckBox_Click
-        AddHandler Button4.Click, AddressOf Button4_Click
     End Sub
 
     ''' <summary>
@@ -22,7 +16,7 @@ Partial Public Class MainForm7
         POF = Frm
     End Function
 
-    Private Sub MainForm7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MainForm7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
 
         If POF.chk_PLnotClosing.Checked = True Then
@@ -35,10 +29,6 @@ Partial Public Class MainForm7
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Close()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ExcelTools.ExcelHelper.ProcessForm(Me)
     End Sub
 
 End Class
