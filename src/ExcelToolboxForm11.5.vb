@@ -110,4 +110,30 @@ Partial Public Class ExcelToolboxForm11
             Call ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
+
+    Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command102.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim helpForm As New MessageDialog
+            helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+            Call helpForm.Show()
+            Exit Sub
+        End If
+        Try
+            Dim formPicComment As New PLpicComment
+            With formPicComment
+                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+                ' The scope choice carries over, so the picture comment tool starts with the same
+                ' range option.
+                .FW1.Checked = SelectionRadio.Checked
+                .FW2.Checked = ActiveSheetRadio.Checked
+                .FW3.Checked = WorkbookRadio.Checked
+                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+                Call Me.Hide()
+                Call .Instance(Me)
+                Call .Show()
+            End With
+        Catch ex As Exception
+            Call ExcelTools.ExcelHelper.MsgErr()
+        End Try
+    End Sub
 End Class

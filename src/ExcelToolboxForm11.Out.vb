@@ -1,6 +1,5 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
-' SheetToolForm, OptionsForm), or forms still out of the build (ExcelToolboxForm8, ToolboxForm36,
-' PLpicComment, ExternalLinksForm, MainForm7). They stay out of the build (README names them).
+' SheetToolForm, OptionsForm). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -70,33 +69,5 @@ Partial Public Class ExcelToolboxForm11
         Me.Hide()
         optionsDialog.Instance(Me)
         optionsDialog.Show()
-    End Sub
-
-    ' from ExcelToolboxForm11.5.vb: PLpicComment's job starts behind the registration form ZCTIP, which
-    ' no file declares
-    Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim helpForm As New MessageDialog
-            helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-            Call helpForm.Show()
-            Exit Sub
-        End If
-        Try
-            Dim formPicComment As New PLpicComment
-            With formPicComment
-                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-                ' The scope choice carries over, so the picture comment tool starts with the same
-                ' range option.
-                .FW1.Checked = SelectionRadio.Checked
-                .FW2.Checked = ActiveSheetRadio.Checked
-                .FW3.Checked = WorkbookRadio.Checked
-                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Call Me.Hide()
-                Call .Instance(Me)
-                Call .Show()
-            End With
-        Catch ex As Exception
-            Call ExcelTools.ExcelHelper.MsgErr()
-        End Try
     End Sub
 End Class
