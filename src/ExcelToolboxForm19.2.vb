@@ -38,15 +38,6 @@ Partial Public Class ExcelToolboxForm19
         If TabControl1.SelectedIndex = 0 Then
             Call 按条件定位()
         End If
-        If TabControl1.SelectedIndex = 1 Then
-            Call 按颜色定位()
-        End If
-        If TabControl1.SelectedIndex = 2 Then
-            Call 按正则表达式定位()
-        End If
-        If TabControl1.SelectedIndex = 3 Then
-            Call 快速跳转()
-        End If
         If TabControl1.SelectedIndex = 4 Then
             Call 多条件定位行()
         End If

@@ -11,7 +11,7 @@ Partial Public Class ExcelToolboxForm19
     End Sub
 
     Private Sub ShowNotice(sender As Object, e As EventArgs)
-        MsgBox(ResourceStrings.StringTable.GetString(423564), MsgBoxStyle.Information, BoxInteger(3290))
+        MsgBox(ResourceStrings.StringTable.GetString(423564), MsgBoxStyle.Information, BoxInt(3290))
     End Sub
 
     Private Sub ProcessTabSelection(sender As Object, e As EventArgs)
@@ -19,13 +19,13 @@ Partial Public Class ExcelToolboxForm19
         ' SetStringPair, while tabs 1 and 2 show a message.
         Select Case TabControl1.SelectedIndex
             Case 0
-                SetStringPair(BoxInteger(423004), "")
+                ExcelTools.ExcelHelper.ShowMessage(BoxInt(423004), "")
             Case 1
                 ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422192))
             Case 2
                 ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422438))
             Case 3
-                SetStringPair(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422458))
+                ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422458))
         End Select
     End Sub
 
@@ -48,17 +48,11 @@ Partial Public Class ExcelToolboxForm19
     End Sub
 
     Private Sub InitializeForm(sender As Object, e As EventArgs)
-        ExcelTools.ExcelHelper.PrepareForm(Me)
+        ExcelTools.ExcelHelper.SetupForm(Me)
     End Sub
 
     Private Sub HandleEmptyClick(sender As Object, e As EventArgs)
 
-    End Sub
-
-    Private Sub OpenRegexTester(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        ' Show is modeless, so each click opens another tester window without blocking this
-        ' form.
-        Call New RegExTest().Show()
     End Sub
 
     Private Sub SelectDefaultRadio(sender As Object, e As EventArgs)
@@ -70,7 +64,7 @@ Partial Public Class ExcelToolboxForm19
 
     Private Sub ResetRadioSelection(sender As Object, e As EventArgs)
         If Not _isSheetReady Then
-            GetRadioButton3(Me).Checked = True
+            RadioButton3.Checked = True
         End If
     End Sub
 

@@ -14,13 +14,13 @@ Partial Public Class ExcelToolboxForm19
     Private Sub 多条件定位行()
         Try
             If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
-                MsgBox(BoxInteger(423870), MsgBoxStyle.Information, BoxInteger(3290))
+                MsgBox(BoxInt(423870), MsgBoxStyle.Information, BoxInt(3290))
                 Exit Sub
             End If
 
             Dim allstr As String = Trim(DTJ_cxTXT.Text)
             If allstr = "" Then '判断是否为空
-                MsgBox(BoxInteger(423902), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
+                MsgBox(BoxInt(423902), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
             Dim arr555() As String = allstr.Split(" "c)
@@ -61,7 +61,7 @@ Partial Public Class ExcelToolboxForm19
                     If Not Find_Range_OK Is Nothing Then
                         first_Address2 = Find_Range_OK.Address
                         Do
-                            firstRow = GetRangeRow(Find_Range_OK)
+                            firstRow = Find_Range_OK.Row
                             If Not Find_aims.Contains(firstRow) Then Find_aims.Add(firstRow)
                             Find_Range_OK = aim_range.FindNext(Find_Range_OK)
                         Loop While Not Find_Range_OK Is Nothing AndAlso Find_Range_OK.Address <> first_Address2
@@ -100,7 +100,7 @@ Partial Public Class ExcelToolboxForm19
                 ' Rows cannot be hidden on a protected sheet, so it stops before changing
                 ' anything.
                 If sh.ProtectContents Then
-                    MsgBox(ResourceLoader.StringResources.GetString(423974), MsgBoxStyle.Information, BoxInteger(3290))
+                    MsgBox(ResourceLoader.StringResources.GetString(423974), MsgBoxStyle.Information, BoxInt(3290))
                     Exit Sub
                 End If
                 Dim row1 As Integer = CInt(DTJ_N1.Value)
@@ -110,7 +110,7 @@ Partial Public Class ExcelToolboxForm19
                 If sh.FilterMode Then sh.ShowAllData()
                 ' Every row is hidden first, and then only the matching rows are shown again.
                 sh.Rows.Hidden = True
-                CallByName(sh.Rows(row1 & ResourceLoader.StringResources.GetString(12522) & row2), CStr(BoxInteger(10732)), CallType.Let, False)
+                CallByName(sh.Rows(row1 & ResourceLoader.StringResources.GetString(12522) & row2), CStr(BoxInt(10732)), CallType.Let, False)
                 aim_range.EntireRow.Hidden = False
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 CallByName(sh.Cells(1), ResourceLoader.StringResources.GetString(10800), CallType.Method)

@@ -48,7 +48,7 @@ Partial Public Class ExcelToolboxForm19
             ' Gridlines are a window setting, applied to the window showing the new sheet.
             ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.DisplayGridlines = False
         Catch ex As Exception
-            InitializeHelper()
+            ExcelTools.ExcelHelper.MsgErr()
             Exit Sub
         End Try
 

@@ -92,7 +92,7 @@ Partial Class ExcelToolboxForm19
 		Me.Button3.Size = New System.Drawing.Size(85, 33)
 		Me.Button3.TabIndex = 14
 		Me.Button3.Text = ResourceStrings.StringTable.GetString(2804)
-		Me.ToolTip1.SetToolTip(Me.Button3, BoxInteger(52472))
+		Me.ToolTip1.SetToolTip(Me.Button3, BoxInt(52472))
 		Me.Button3.UseVisualStyleBackColor = False
 		'
 		'Command3
@@ -107,7 +107,7 @@ Partial Class ExcelToolboxForm19
 		Me.Command3.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Command3.Size = New System.Drawing.Size(89, 33)
 		Me.Command3.TabIndex = 12
-		Me.Command3.Text = BoxInteger(2838)
+		Me.Command3.Text = BoxInt(2838)
 		Me.Command3.UseVisualStyleBackColor = False
 		'
 		'Command1
@@ -117,7 +117,7 @@ Partial Class ExcelToolboxForm19
 		Me.Command1.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
 		Me.Command1.Location = New System.Drawing.Point(121, 204)
 		Me.Command1.Margin = New System.Windows.Forms.Padding(2)
-		Me.Command1.Name = BoxInteger(17876)
+		Me.Command1.Name = BoxInt(17876)
 		Me.Command1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Command1.Size = New System.Drawing.Size(82, 33)
 		Me.Command1.TabIndex = 10
@@ -135,7 +135,7 @@ Partial Class ExcelToolboxForm19
 		Me.TabControl1.ItemSize = New System.Drawing.Size(72, 25)
 		Me.TabControl1.Location = New System.Drawing.Point(2, 2)
 		Me.TabControl1.Margin = New System.Windows.Forms.Padding(2)
-		Me.TabControl1.Name = BoxInteger(7320)
+		Me.TabControl1.Name = BoxInt(7320)
 		Me.TabControl1.SelectedIndex = 0
 		Me.TabControl1.Size = New System.Drawing.Size(429, 198)
 		Me.TabControl1.TabIndex = 13
@@ -178,7 +178,7 @@ Partial Class ExcelToolboxForm19
 		Me.CriteriaCombo.Cursor = JointHolder.GetValue(JointHolder.First)
 		Me.CriteriaCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.CriteriaCombo.ForeColor = ItemHolder.GetValue(ItemHolder.Tenth)
-		Me.CriteriaCombo.Items.AddRange(New Object() {BoxInteger(21734), BoxInteger(16586), ResourceStrings.StringTable.GetString(5196), ResourceStrings.StringTable.GetString(283348), BoxInteger(283356), BoxInteger(422146), ResourceStrings.StringTable.GetString(42396)})
+		Me.CriteriaCombo.Items.AddRange(New Object() {BoxInt(21734), BoxInt(16586), ResourceStrings.StringTable.GetString(5196), ResourceStrings.StringTable.GetString(283348), BoxInt(283356), BoxInt(422146), ResourceStrings.StringTable.GetString(42396)})
 		Me.CriteriaCombo.Location = New System.Drawing.Point(88, 37)
 		Me.CriteriaCombo.Margin = New System.Windows.Forms.Padding(2)
 		Me.CriteriaCombo.Name = ResourceStrings.StringTable.GetString(422154)
@@ -198,7 +198,7 @@ Partial Class ExcelToolboxForm19
 		Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label2.Size = New System.Drawing.Size(65, 12)
 		Me.Label2.TabIndex = 4
-		Me.Label2.Text = BoxInteger(271638)
+		Me.Label2.Text = BoxInt(271638)
 		'
 		'Command2
 		'
@@ -211,7 +211,7 @@ Partial Class ExcelToolboxForm19
 		Me.Command2.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Command2.Size = New System.Drawing.Size(77, 28)
 		Me.Command2.TabIndex = 11
-		Me.Command2.Text = BoxInteger(422162)
+		Me.Command2.Text = BoxInt(422162)
 		Me.Command2.UseVisualStyleBackColor = False
 		'
 		'Label1
@@ -222,7 +222,7 @@ Partial Class ExcelToolboxForm19
 		Me.Label1.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
 		Me.Label1.Location = New System.Drawing.Point(23, 41)
 		Me.Label1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.Label1.Name = BoxInteger(2524)
+		Me.Label1.Name = BoxInt(2524)
 		Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label1.Size = New System.Drawing.Size(65, 12)
 		Me.Label1.TabIndex = 2
@@ -257,7 +257,7 @@ Partial Class ExcelToolboxForm19
 		Me.TabPage2.Controls.Add(Me.Label3)
 		Me.TabPage2.Location = New System.Drawing.Point(4, 29)
 		Me.TabPage2.Margin = New System.Windows.Forms.Padding(2)
-		Me.TabPage2.Name = BoxInteger(7446)
+		Me.TabPage2.Name = BoxInt(7446)
 		Me.TabPage2.Padding = New System.Windows.Forms.Padding(2)
 		Me.TabPage2.Size = New System.Drawing.Size(421, 165)
 		Me.TabPage2.TabIndex = 1
@@ -266,10 +266,10 @@ Partial Class ExcelToolboxForm19
 		'Label9
 		'
 		Me.Label9.AutoSize = True
-		Me.Label9.Font = New System.Drawing.Font(BoxInteger(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+		Me.Label9.Font = New System.Drawing.Font(CStr(BoxInt(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
 		Me.Label9.ForeColor = ItemHolder.GetValue(ItemHolder.Third)
 		Me.Label9.Location = New System.Drawing.Point(11, 137)
-		Me.Label9.Name = BoxInteger(6802)
+		Me.Label9.Name = BoxInt(6802)
 		Me.Label9.Size = New System.Drawing.Size(293, 12)
 		Me.Label9.TabIndex = 18
 		Me.Label9.Text = ResourceStrings.StringTable.GetString(422206)
@@ -283,17 +283,17 @@ Partial Class ExcelToolboxForm19
 		Me.Label8.Name = ResourceStrings.StringTable.GetString(6898)
 		Me.Label8.Size = New System.Drawing.Size(329, 12)
 		Me.Label8.TabIndex = 17
-		Me.Label8.Text = BoxInteger(422258)
+		Me.Label8.Text = BoxInt(422258)
 		'
 		'OptionCheckBox
 		'
 		Me.OptionCheckBox.AutoSize = True
 		Me.OptionCheckBox.Location = New System.Drawing.Point(17, 44)
 		Me.OptionCheckBox.Margin = New System.Windows.Forms.Padding(2)
-		Me.OptionCheckBox.Name = BoxInteger(422316)
+		Me.OptionCheckBox.Name = BoxInt(422316)
 		Me.OptionCheckBox.Size = New System.Drawing.Size(204, 16)
 		Me.OptionCheckBox.TabIndex = 16
-		Me.OptionCheckBox.Text = BoxInteger(271678)
+		Me.OptionCheckBox.Text = BoxInt(271678)
 		Me.OptionCheckBox.UseVisualStyleBackColor = True
 		'
 		'PlainCalcRadio
@@ -330,11 +330,11 @@ Partial Class ExcelToolboxForm19
 		Me.Label4.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
 		Me.Label4.Location = New System.Drawing.Point(14, 16)
 		Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.Label4.Name = BoxInteger(2698)
+		Me.Label4.Name = BoxInt(2698)
 		Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label4.Size = New System.Drawing.Size(65, 12)
 		Me.Label4.TabIndex = 13
-		Me.Label4.Text = BoxInteger(422396)
+		Me.Label4.Text = BoxInt(422396)
 		'
 		'ShowButton
 		'
@@ -372,7 +372,7 @@ Partial Class ExcelToolboxForm19
 		Me.Label3.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
 		Me.Label3.Location = New System.Drawing.Point(14, 79)
 		Me.Label3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.Label3.Name = BoxInteger(2462)
+		Me.Label3.Name = BoxInt(2462)
 		Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label3.Size = New System.Drawing.Size(65, 12)
 		Me.Label3.TabIndex = 6
@@ -388,10 +388,10 @@ Partial Class ExcelToolboxForm19
 		Me.TabPage3.Controls.Add(Me.Label5)
 		Me.TabPage3.Location = New System.Drawing.Point(4, 29)
 		Me.TabPage3.Margin = New System.Windows.Forms.Padding(2)
-		Me.TabPage3.Name = BoxInteger(19002)
+		Me.TabPage3.Name = BoxInt(19002)
 		Me.TabPage3.Size = New System.Drawing.Size(421, 165)
 		Me.TabPage3.TabIndex = 2
-		Me.TabPage3.Text = BoxInteger(422438)
+		Me.TabPage3.Text = BoxInt(422438)
 		'
 		'ZZ_TestTool
 		'
@@ -419,7 +419,7 @@ Partial Class ExcelToolboxForm19
 		Me.ComboBox2.Cursor = JointHolder.GetValue(JointHolder.First)
 		Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.ComboBox2.ForeColor = ItemHolder.GetValue(ItemHolder.Tenth)
-		Me.ComboBox2.Items.AddRange(New Object() {BoxInteger(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
+		Me.ComboBox2.Items.AddRange(New Object() {BoxInt(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
 		Me.ComboBox2.Location = New System.Drawing.Point(81, 123)
 		Me.ComboBox2.Margin = New System.Windows.Forms.Padding(2)
 		Me.ComboBox2.Name = ResourceStrings.StringTable.GetString(2340)
@@ -435,11 +435,11 @@ Partial Class ExcelToolboxForm19
 		Me.Label6.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
 		Me.Label6.Location = New System.Drawing.Point(12, 127)
 		Me.Label6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.Label6.Name = BoxInteger(2570)
+		Me.Label6.Name = BoxInt(2570)
 		Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label6.Size = New System.Drawing.Size(65, 12)
 		Me.Label6.TabIndex = 6
-		Me.Label6.Text = BoxInteger(271638)
+		Me.Label6.Text = BoxInt(271638)
 		'
 		'Label5
 		'
@@ -450,7 +450,7 @@ Partial Class ExcelToolboxForm19
 		Me.Label5.Name = ResourceStrings.StringTable.GetString(3026)
 		Me.Label5.Size = New System.Drawing.Size(83, 12)
 		Me.Label5.TabIndex = 0
-		Me.Label5.Text = BoxInteger(70412)
+		Me.Label5.Text = BoxInt(70412)
 		Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 		'
 		'TabPage4
@@ -466,10 +466,10 @@ Partial Class ExcelToolboxForm19
 		Me.TabPage4.Controls.Add(Me.Label7)
 		Me.TabPage4.Location = New System.Drawing.Point(4, 29)
 		Me.TabPage4.Margin = New System.Windows.Forms.Padding(2)
-		Me.TabPage4.Name = BoxInteger(70706)
+		Me.TabPage4.Name = BoxInt(70706)
 		Me.TabPage4.Size = New System.Drawing.Size(421, 165)
 		Me.TabPage4.TabIndex = 3
-		Me.TabPage4.Text = BoxInteger(422458)
+		Me.TabPage4.Text = BoxInt(422458)
 		'
 		'LinkLabel1
 		'
@@ -481,14 +481,14 @@ Partial Class ExcelToolboxForm19
 		Me.LinkLabel1.Size = New System.Drawing.Size(29, 12)
 		Me.LinkLabel1.TabIndex = 25
 		Me.LinkLabel1.TabStop = True
-		Me.LinkLabel1.Text = BoxInteger(3080)
+		Me.LinkLabel1.Text = BoxInt(3080)
 		'
 		'CheckBox1
 		'
 		Me.CheckBox1.AutoSize = True
 		Me.CheckBox1.Location = New System.Drawing.Point(270, 74)
 		Me.CheckBox1.Margin = New System.Windows.Forms.Padding(2)
-		Me.CheckBox1.Name = BoxInteger(12528)
+		Me.CheckBox1.Name = BoxInt(12528)
 		Me.CheckBox1.Size = New System.Drawing.Size(72, 16)
 		Me.CheckBox1.TabIndex = 24
 		Me.CheckBox1.Text = ResourceStrings.StringTable.GetString(422470)
@@ -499,11 +499,11 @@ Partial Class ExcelToolboxForm19
 		Me.RadioButton5.AutoSize = True
 		Me.RadioButton5.Location = New System.Drawing.Point(17, 74)
 		Me.RadioButton5.Margin = New System.Windows.Forms.Padding(2)
-		Me.RadioButton5.Name = BoxInteger(61852)
+		Me.RadioButton5.Name = BoxInt(61852)
 		Me.RadioButton5.Size = New System.Drawing.Size(191, 16)
 		Me.RadioButton5.TabIndex = 23
 		Me.RadioButton5.TabStop = True
-		Me.RadioButton5.Text = BoxInteger(422482)
+		Me.RadioButton5.Text = BoxInt(422482)
 		Me.RadioButton5.UseVisualStyleBackColor = True
 		'
 		'Combo1
@@ -523,7 +523,7 @@ Partial Class ExcelToolboxForm19
 		Me.RadioButton4.AutoSize = True
 		Me.RadioButton4.Location = New System.Drawing.Point(171, 28)
 		Me.RadioButton4.Margin = New System.Windows.Forms.Padding(2)
-		Me.RadioButton4.Name = BoxInteger(27678)
+		Me.RadioButton4.Name = BoxInt(27678)
 		Me.RadioButton4.Size = New System.Drawing.Size(83, 16)
 		Me.RadioButton4.TabIndex = 3
 		Me.RadioButton4.TabStop = True
@@ -537,7 +537,7 @@ Partial Class ExcelToolboxForm19
 		Me.TextBox2.Name = ResourceStrings.StringTable.GetString(16876)
 		Me.TextBox2.Size = New System.Drawing.Size(61, 21)
 		Me.TextBox2.TabIndex = 2
-		Me.TextBox2.Text = BoxInteger(11056)
+		Me.TextBox2.Text = BoxInt(11056)
 		Me.TextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
 		'
 		'RadioButton3
@@ -546,7 +546,7 @@ Partial Class ExcelToolboxForm19
 		Me.RadioButton3.Checked = True
 		Me.RadioButton3.Location = New System.Drawing.Point(16, 28)
 		Me.RadioButton3.Margin = New System.Windows.Forms.Padding(2)
-		Me.RadioButton3.Name = BoxInteger(27454)
+		Me.RadioButton3.Name = BoxInt(27454)
 		Me.RadioButton3.Size = New System.Drawing.Size(83, 16)
 		Me.RadioButton3.TabIndex = 1
 		Me.RadioButton3.TabStop = True
@@ -608,10 +608,10 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label14.AutoSize = True
 		Me.Label14.Location = New System.Drawing.Point(165, 140)
-		Me.Label14.Name = BoxInteger(30744)
+		Me.Label14.Name = BoxInt(30744)
 		Me.Label14.Size = New System.Drawing.Size(41, 12)
 		Me.Label14.TabIndex = 8
-		Me.Label14.Text = BoxInteger(109348)
+		Me.Label14.Text = BoxInt(109348)
 		'
 		'DTJ_N1
 		'
@@ -628,10 +628,10 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.DTJ_YC.AutoSize = True
 		Me.DTJ_YC.Location = New System.Drawing.Point(14, 138)
-		Me.DTJ_YC.Name = BoxInteger(422670)
+		Me.DTJ_YC.Name = BoxInt(422670)
 		Me.DTJ_YC.Size = New System.Drawing.Size(102, 16)
 		Me.DTJ_YC.TabIndex = 6
-		Me.DTJ_YC.Text = BoxInteger(422686)
+		Me.DTJ_YC.Text = BoxInt(422686)
 		Me.DTJ_YC.UseVisualStyleBackColor = True
 		'
 		'DTJ_SL
@@ -647,7 +647,7 @@ Partial Class ExcelToolboxForm19
 		'Label13
 		'
 		Me.Label13.AutoSize = True
-		Me.Label13.Font = New System.Drawing.Font(BoxInteger(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+		Me.Label13.Font = New System.Drawing.Font(CStr(BoxInt(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
 		Me.Label13.Location = New System.Drawing.Point(12, 114)
 		Me.Label13.Name = ResourceStrings.StringTable.GetString(30800)
 		Me.Label13.Size = New System.Drawing.Size(395, 12)
@@ -657,9 +657,9 @@ Partial Class ExcelToolboxForm19
 		'Label12
 		'
 		Me.Label12.AutoSize = True
-		Me.Label12.Font = New System.Drawing.Font(BoxInteger(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+		Me.Label12.Font = New System.Drawing.Font(CStr(BoxInt(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
 		Me.Label12.Location = New System.Drawing.Point(48, 90)
-		Me.Label12.Name = BoxInteger(30844)
+		Me.Label12.Name = BoxInt(30844)
 		Me.Label12.Size = New System.Drawing.Size(213, 12)
 		Me.Label12.TabIndex = 3
 		Me.Label12.Text = ResourceStrings.StringTable.GetString(422796)
@@ -668,10 +668,10 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label11.AutoSize = True
 		Me.Label11.Location = New System.Drawing.Point(12, 67)
-		Me.Label11.Name = BoxInteger(29812)
+		Me.Label11.Name = BoxInt(29812)
 		Me.Label11.Size = New System.Drawing.Size(347, 12)
 		Me.Label11.TabIndex = 2
-		Me.Label11.Text = BoxInteger(422832)
+		Me.Label11.Text = BoxInt(422832)
 		'
 		'DTJ_cxTXT
 		'
@@ -686,7 +686,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label10.AutoSize = True
 		Me.Label10.Location = New System.Drawing.Point(12, 8)
-		Me.Label10.Name = BoxInteger(30396)
+		Me.Label10.Name = BoxInt(30396)
 		Me.Label10.Size = New System.Drawing.Size(257, 12)
 		Me.Label10.TabIndex = 0
 		Me.Label10.Text = ResourceStrings.StringTable.GetString(422920)
@@ -704,9 +704,9 @@ Partial Class ExcelToolboxForm19
 		Me.Cursor = JointHolder.GetValue(JointHolder.First)
 		Me.MaximizeBox = False
 		Me.MinimizeBox = False
-		Me.Name = BoxInteger(422966)
+		Me.Name = BoxInt(422966)
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-		Me.Text = BoxInteger(362434)
+		Me.Text = BoxInt(362434)
 		Me.TopMost = True
 		Me.TabControl1.ResumeLayout(False)
 		Me.TabPage1.ResumeLayout(False)
