@@ -275,4 +275,66 @@ Public Class Part5Tests
         Assert.Equal("$B$2,$C$4", CType(_fixture.App.Selection, Excel.Range).Address)
         form.Close()
     End Sub
+    <Fact>
+    Public Sub LocateFormSelectsTheRowsHoldingEveryTerm()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = "apple" : sheet.Range("B1").Value = "red"
+        sheet.Range("A2").Value = "apple" : sheet.Range("B2").Value = "green"
+        sheet.Range("A3").Value = "pear" : sheet.Range("C3").Value = "red apple"
+
+        Using form As New EXCEL必备工具箱.ExcelToolboxForm19
+            form.Show()
+            form.TabControl1.SelectedIndex = 4
+            form.DTJ_cxTXT.Text = "apple red"
+            form.Command1.PerformClick()
+            ' Rows 3 and 1 (Find starts after the first cell, so row 1's hit comes last).
+            Assert.Equal("$3:$3,$1:$1", CType(_fixture.App.Selection, Excel.Range).Address)
+
+            ' No terms: a message, and the selection stays.
+            form.DTJ_cxTXT.Text = "  "
+            Assert.Single(DismissingMessages(Sub() form.Command1.PerformClick()))
+            Assert.Equal("$3:$3,$1:$1", CType(_fixture.App.Selection, Excel.Range).Address)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CommentsTabLinkOpensTheLocateForm()
+        Dim form As New EXCEL必备工具箱.ExcelToolboxForm11
+        form.Show()
+        Run(form, "HelpLinkClicked", form.LinkLabel1, New System.Windows.Forms.LinkLabelLinkClickedEventArgs(Nothing))
+        Dim opened = System.Windows.Forms.Application.OpenForms.OfType(Of EXCEL必备工具箱.ExcelToolboxForm19)().ToList()
+        Assert.Single(opened)
+        Assert.True(form.IsDisposed)
+        opened(0).Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExternalLinksFormTurnsFormulasOnOtherWorkbooksIntoValues()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Formula = "='[Other.xlsx]Sheet1'!A1"
+        sheet.Range("A2").Formula = "=A1"
+
+        Dim form As New EXCEL必备工具箱.ExternalLinksForm
+        form.Show()
+        Dim seen = DismissingMessages(Sub() form.Button4.PerformClick())
+        Assert.Equal("", CStr(sheet.Range("A1").Formula))
+        Assert.Equal("=A1", CStr(sheet.Range("A2").Formula))
+        Assert.Equal("转换完毕！", seen.Last())
+
+        ' No link left: it says so and changes nothing.
+        form = New EXCEL必备工具箱.ExternalLinksForm
+        form.Show()
+        Assert.Equal({"未检测到外部链接！"}, DismissingMessages(Sub() form.Button4.PerformClick()).ToArray())
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PictureCommentsStopAtTheRegistrationForm()
+        _fixture.App.Workbooks.Add()
+        Using form As New EXCEL必备工具箱.PLpicComment
+            form.Show()
+            Assert.True(ShowsRegistrationForm(Sub() form.Command1.PerformClick()))
+        End Using
+    End Sub
 End Class
