@@ -1,3 +1,5 @@
+' Out of the build: Cellshow, the labour-pay calculation this handler reruns after copying the
+' active cell, is declared in no file under any name (see README).
 Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
 Imports Excel = Microsoft.Office.Interop.Excel
