@@ -153,6 +153,23 @@ Public Class Part7Tests
     End Sub
 
     <Fact>
+    Public Sub TaxCalculatorTakesTheActiveCellAndSkipsAnEmptyOne()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 8500
+        Using form As New EXCEL必备工具箱.ToolboxForm13()
+            form.Show()
+            form.NewOption1.Checked = True
+            form.NewJS.Text = "3500"
+            sheet.Range("A1").Select()
+            form.NewButton2.PerformClick()
+            Assert.Equal({"8500", "445"}, {form.NewText1.Text, form.NewText2.Text})
+            sheet.Range("A2").Select()
+            form.NewButton2.PerformClick()
+            Assert.Equal("8500", form.NewText1.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TaxCalculatorsBehindTheRegistrationShowItAndStop()
         Dim form As New EXCEL必备工具箱.ToolboxForm13()
         form.Show()
