@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm11
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RemoveHyperlinksClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command103.Click
         ' Key code 17 is Ctrl; a negative state means it is held, so the click shows help for the
         ' clicked button and does nothing else.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
@@ -88,7 +88,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenOptionsDialog2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command46.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
             helpForm.Tag = CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get)
@@ -102,6 +102,32 @@ Partial Public Class ExcelToolboxForm11
                 .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
                 ' The current form is hidden before the next tool is shown and is passed to it
                 ' through Instance.
+                Call Me.Hide()
+                Call .Instance(Me)
+                Call .Show()
+            End With
+        Catch ex As Exception
+            Call ExcelTools.ExcelHelper.MsgErr()
+        End Try
+    End Sub
+
+    Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command102.Click
+        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
+            Dim helpForm As New MessageDialog
+            helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+            Call helpForm.Show()
+            Exit Sub
+        End If
+        Try
+            Dim formPicComment As New PLpicComment
+            With formPicComment
+                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
+                ' The scope choice carries over, so the picture comment tool starts with the same
+                ' range option.
+                .FW1.Checked = SelectionRadio.Checked
+                .FW2.Checked = ActiveSheetRadio.Checked
+                .FW3.Checked = WorkbookRadio.Checked
+                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
                 Call Me.Hide()
                 Call .Instance(Me)
                 Call .Show()

@@ -1,6 +1,5 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
-' SheetToolForm, OptionsForm), or forms still out of the build (ExcelToolboxForm8, ToolboxForm36,
-' PLpicComment, ExternalLinksForm, MainForm7). They stay out of the build (README names them).
+' SheetToolForm, OptionsForm, ValueEntryForm). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
     ' from ExcelToolboxForm11.5.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -72,137 +71,160 @@ Partial Public Class ExcelToolboxForm11
         optionsDialog.Show()
     End Sub
 
-    ' from ExcelToolboxForm11_print_.vb: ExcelToolboxForm8 (its 查找替换 job, Button3/Button4 handlers and
-    ' RegExTest stand in no file) and ToolboxForm36 (its 选择分离 job stands in no file)
-    ''' <summary>
-    ''' Holding key 17 (negative state means it is down) shows help titled from the sender instead
-    ''' of opening the dialog.
-    ''' </summary>
-    Private Sub ApplyOptions(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            Dim settingsForm As New ExcelToolboxForm8
+    ' from ExcelToolboxForm11.12.vb: 替换批注内容 asks for the two texts in ValueEntryForm, declared in no file
+    Private Sub ReplaceButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 替换批注内容.Click
+        Dim rng As Excel.Range, cell As Excel.Range, comm As String, sht As Excel.Worksheet, app As Excel.Application
 
-            ' Each checked radio overwrites the index, so the last one checked wins; with none
-            ' checked, FW keeps its default index.
-            If SelectionRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 0
-            End If
-            If ActiveSheetRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 1
-            End If
-            If WorkbookRadio.Checked Then
-                settingsForm.FW.SelectedIndex = 2
-            End If
-
-            settingsForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-            settingsForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-            Me.Hide()
-            settingsForm.Instance(Me)
-            settingsForm.Show()
-        Catch ex As Exception
-            ' Any failure while building or showing the form only restores the Excel window;
-            ' nothing is reported.
-            ExcelTools.ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
-    Private Sub RunRangeAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' A negative GetKeyState value means the key is held. Ctrl-click (virtual key 17)
+        ' opens the StatusReporter with the button text instead of running the replace.
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
-            Dim helpDialog As New MessageDialog
-            helpDialog.Text = CStr(CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get))
-            helpDialog.Show()
-        Else
-            Try
-                Dim actionForm As New ToolboxForm36
-                actionForm.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-                actionForm.FwOption1.Checked = SelectionRadio.Checked
-                actionForm.FwOption2.Checked = ActiveSheetRadio.Checked
-                actionForm.FwOption3.Checked = WorkbookRadio.Checked
-                actionForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Me.Hide()
-                actionForm.Instance(Me)
-                actionForm.Show()
-            Catch ex As Exception
-                ExcelTools.ExcelHelper.MsgErr()
-            End Try
-        End If
-    End Sub
-
-    ' from ExcelToolboxForm11.5.vb: PLpicComment's job starts behind the registration form ZCTIP, which
-    ' no file declares
-    Private Sub OpenPicCommentDialog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
-            helpForm.Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-            Call helpForm.Show()
-            Exit Sub
-        End If
-        Try
-            Dim formPicComment As New PLpicComment
-            With formPicComment
-                .Tag = CallByName(sender, CStr(GetLocalizedString(36224)), CallType.Get)
-                ' The scope choice carries over, so the picture comment tool starts with the same
-                ' range option.
-                .FW1.Checked = SelectionRadio.Checked
-                .FW2.Checked = ActiveSheetRadio.Checked
-                .FW3.Checked = WorkbookRadio.Checked
-                .chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-                Call Me.Hide()
-                Call .Instance(Me)
-                Call .Show()
-            End With
-        Catch ex As Exception
-            Call ExcelTools.ExcelHelper.MsgErr()
-        End Try
-    End Sub
-
-    ' from ExcelToolboxForm11.16.vb: ExternalLinksForm's job (OnRunClick, its Button1) stands in no file
-    Private Sub HandleFullOptionsDialogClick(sender As System.Object, e As System.EventArgs)
-        ' The test is reversed here: Ctrl not held opens the form.
-        If ExcelTools.ExcelHelper.GetKeyState(17) >= 0 Then
-            Dim linksForm As New ExternalLinksForm()
-            linksForm.Tag = CallByName(sender, GetLocalizedString(36224), CallType.Get)
-            linksForm.OptionOne.Checked = SelectionRadio.Checked
-            linksForm.OptionTwo.Checked = ActiveSheetRadio.Checked
-            linksForm.OptionThree.Checked = WorkbookRadio.Checked
-            linksForm.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
-            Me.Hide()
-            linksForm.Instance(Me)
-            linksForm.ShowDialog()
-        Else
-            Dim helpDialog As New MessageDialog()
-            helpDialog.Tag = CallByName(sender, ResourceStrings.StringTable.GetString(36224), CallType.Get)
-            helpDialog.ShowDialog()
-        End If
-    End Sub
-
-    ' from ExcelToolboxForm11.6.vb: MainForm7's jobs (Button3_Click, Button4_Click, OptionCheckBox_Click) stand in no file
-    Private Sub OpenOptionOneDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Virtual key 17 is Ctrl, and a negative state means it is held. A Ctrl+click therefore
-        ' shows help and opens no window.
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
-            Dim help As New MessageDialog
-            ' The help title is read from the clicked button, using the property named by resource
-            ' 36224. The new window's title uses the same property.
-            help.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-            help.Show()
+            helpForm.Tag = sender.Text
+            helpForm.Show()
             Exit Sub
         End If
 
         Try
-            Dim fkf As New MainForm7
-            ' Scope and keep-open choices are copied before this dialog hides, so the new window
-            ' starts with them.
-            fkf.FW1.Checked = SelectionRadio.Checked
-            fkf.FW2.Checked = ActiveSheetRadio.Checked
-            fkf.FW3.Checked = WorkbookRadio.Checked
-            fkf.Text = CStr(CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get))
-            fkf.chk_PLnotClosing.Checked = chk_PLnotClosing.Checked
+            If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then
+                Exit Sub
+            End If
+            sht = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
+
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
+                ExcelTools.ExcelHelper.LoadSourceFolder()
+                If ExcelTools.ExcelHelper.SourceFolder = "" Then
+                    Dim registerForm As New ZCTIP
+                    registerForm.ShowDialog()
+                    Exit Sub
+                End If
+            End If
+            If ExcelTools.ExcelHelper.SourceFolder = "" Then
+                Exit Sub
+            End If
+
+            ' Both fields are cleared first. If the entry dialog leaves them empty, the run
+            ' stops below and this form reappears.
+            THpzSource = ""
+            THpzObject = ""
+            ' The form is hidden while the modal entry dialog runs and shown again on every
+            ' early exit that keeps it open.
             Me.Hide()
-            fkf.Instance(Me)
-            fkf.Show()
+            Dim entryForm As New ValueEntryForm
+            entryForm.Owner = Me
+            entryForm.Tag = sender.Text
+            entryForm.ShowDialog()
+            If THpzSource = "" And THpzObject = "" Then
+                Me.Show()
+                Exit Sub
+            End If
+
+            app = ExcelTools.ExcelHelper.ExcelApp
+
+            ' Each scope is checked with its own If, so the radio buttons and FW3 together
+            ' decide which blocks run.
+            If SelectionRadio.Checked Then
+                ' Any non-range selection, such as a shape, ends the run without a message.
+                If TypeName(app.Selection) <> "Range" Then
+                    If chk_PLnotClosing.Checked Then
+                        Me.Show()
+                    Else
+                        Me.Close()
+                    End If
+                    Exit Sub
+                End If
+                If sht.ProtectContents Then
+                    MsgBox("当前工作表已被保护，请先解除保护后在使用此功能修改！", MsgBoxStyle.Information, "友情提示")
+                    If chk_PLnotClosing.Checked Then
+                        Me.Show()
+                    Else
+                        Me.Close()
+                    End If
+                    Exit Sub
+                End If
+                rng = app.Selection
+                ' HasComment narrows the range, and Nothing means no commented cells remain.
+                rng = HasComment(rng)
+                If rng Is Nothing Then
+                    If chk_PLnotClosing.Checked Then
+                        Me.Show()
+                    Else
+                        Me.Close()
+                    End If
+                    Exit Sub
+                End If
+                ' The backup is taken before any comment text is changed.
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                For Each cell In rng
+                    comm = ExcelTools.ExcelHelper.GetComments(cell)
+                    ' Cells whose comment text comes back empty are skipped.
+                    If comm <> "" Then
+                        ' VB Replace compares case-sensitively by default. An empty search
+                        ' text returns the comment unchanged.
+                        cell.Comment.Text(Replace(comm, THpzSource, THpzObject))
+                    End If
+                Next
+            End If
+
+            If ActiveSheetRadio.Checked Then
+                If sht.ProtectContents Then
+                    MsgBox("当前工作表已被保护，请先解除保护后在使用此功能修改！", MsgBoxStyle.Information, "友情提示")
+                    If chk_PLnotClosing.Checked Then
+                        Me.Show()
+                    Else
+                        Me.Close()
+                    End If
+                    Exit Sub
+                End If
+                rng = HasComment(sht.UsedRange)
+                If rng Is Nothing Then
+                    If chk_PLnotClosing.Checked Then
+                        Me.Show()
+                    Else
+                        Me.Close()
+                    End If
+                    Exit Sub
+                End If
+                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                For Each cell In rng
+                    comm = ExcelTools.ExcelHelper.GetComments(cell)
+                    If comm <> "" Then
+                        cell.Comment.Text(Replace(comm, THpzSource, THpzObject))
+                    End If
+                Next
+            End If
+
+            If WorkbookRadio.Checked Then
+                ' The whole workbook is backed up once before the sheet loop starts.
+                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                For Each sht In app.ActiveWorkbook.Sheets
+                    If sht.ProtectContents Then
+                        MsgBox(vbCrLf & "工作表：" & sht.Name & "已被保护，请先解除保护后在使用此功能修改！", MsgBoxStyle.Information, "友情提示")
+                        ' This stops at the first protected sheet. Sheets earlier in the loop
+                        ' keep their replaced text.
+                        Exit Sub
+                    End If
+                    rng = HasComment(sht.UsedRange)
+                    If rng IsNot Nothing Then
+                        For Each cell In rng
+                            comm = ExcelTools.ExcelHelper.GetComments(cell)
+                            If comm <> "" Then
+                                cell.Comment.Text(Replace(comm, THpzSource, THpzObject))
+                            End If
+                        Next
+                    End If
+                Next
+            End If
+
+            app = Nothing
+            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("批量修改批注")
+            MsgBox("批量修改批注特定内容任务完成。", MsgBoxStyle.Information, "友情提示")
+            If chk_PLnotClosing.Checked Then
+                Me.Show()
+            Else
+                Me.Close()
+            End If
         Catch ex As Exception
-            ' If the failure comes after Hide, this dialog stays hidden.
+            ' Any exception ends the run here with no message to the user.
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports EXCEL必备工具箱
 
 ' Part 6 (issue 10): each form's job, run through the form's own handlers on a workbook made here.
@@ -8,10 +7,6 @@ Public Class Part10Tests
 
     Public Sub New(fixture As AddInFixture)
         _fixture = fixture
-    End Sub
-
-    Private Shared Sub Run(target As Object, name As String, ParamArray args() As Object)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Sub
 
     <Fact>
@@ -73,24 +68,12 @@ Public Class Part10Tests
         ' the registration form (closed here as it opens) and writes no report sheet.
         Dim book = _fixture.App.Workbooks.Add()
         Dim sheets = book.Worksheets.Count
-        Dim shown As Integer = 0
-        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler closer.Tick,
-                Sub()
-                    For Each form In System.Windows.Forms.Application.OpenForms.OfType(Of RegistrationForm)().ToList()
-                        shown += 1
-                        form.Close()
-                    Next
-                End Sub
-            closer.Start()
-            Dim tool As New ExcelToolForm2()
-            tool.Show()
-            tool.TabControl1.SelectedTab = tool.TabPage2
-            tool.DuoFilePath.Text = IO.Path.GetTempPath()
-            tool.DUO_CZbutton.PerformClick()
-            Assert.True(tool.IsDisposed)
-        End Using
-        Assert.Equal(1, shown)
+        Dim tool As New ExcelToolForm2()
+        tool.Show()
+        tool.TabControl1.SelectedTab = tool.TabPage2
+        tool.DuoFilePath.Text = IO.Path.GetTempPath()
+        Assert.True(ShowsRegistrationForm(AddressOf tool.DUO_CZbutton.PerformClick))
+        Assert.True(tool.IsDisposed)
         Assert.Equal(sheets, book.Worksheets.Count)
     End Sub
 
@@ -113,5 +96,37 @@ Public Class Part10Tests
             Assert.Equal({"north|south", "east|west"}, pairs)
         End Using
         Environment.SetEnvironmentVariable("APPDATA", appData)
+    End Sub
+    <Fact>
+    Public Sub RowsToColumnsSamplePicksTheFirstCellsValueAndKeepsItOnCancel()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("C4").Value = "标题"
+        sheet.Range("D4").Value = "日期"
+        Using form As New ExcelToolForm4()
+            _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("C4:D5"))
+            Run(form, "Button5_Click", form.Button5, EventArgs.Empty)
+            Assert.Equal("标题", form.SheetValueBox.Text)
+            ' Cancel (InputBox answers False) keeps the earlier pick.
+            Run(form, "Button5_Click", form.Button5, EventArgs.Empty)
+            Assert.Equal("标题", form.SheetValueBox.Text)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub SummaryAndHeaderFixOptionsSwitchWhatTheirRunsOffer()
+        Using form As New DBHZ()
+            Assert.False(form.Czml.Enabled)
+            form.Option2.Checked = True
+            Assert.True(form.GroupBox6.Enabled)
+            form.cWJJ.Checked = True
+            Assert.True(form.Czml.Enabled)
+            form.Option1.Checked = True
+            Assert.False(form.GroupBox6.Enabled)
+        End Using
+        Using form As New DDBT_1()
+            form.Check1.CheckState = Windows.Forms.CheckState.Checked
+            Assert.Equal("請指出同步點擊範圍", form.Command1.Text)
+            form.Check1.CheckState = Windows.Forms.CheckState.Unchecked
+            Assert.Equal("更正表頭欄寬", form.Command1.Text)
+        End Using
     End Sub
 End Class

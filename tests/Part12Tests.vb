@@ -15,26 +15,6 @@ Public Class Part12Tests
         Return CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
     End Function
 
-    ''' <summary>
-    ''' Runs a job that ends in a message box, closing each box as it opens; returns the boxes'
-    ''' messages so the test never waits on a modal dialog.
-    ''' </summary>
-    Private Shared Function DismissingMessages(job As Action) As List(Of String)
-        Dim captions As New List(Of String)
-        Using closer As New Timer With {.Interval = 50}
-            AddHandler closer.Tick,
-                Sub()
-                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
-                        captions.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                        box.Close()
-                    Next
-                End Sub
-            closer.Start()
-            job()
-        End Using
-        Return captions
-    End Function
-
     <Fact>
     Public Sub PageBreakFormBreaksWhereTheChosenColumnChanges()
         Dim sheet = NewSheet()
@@ -181,5 +161,45 @@ Public Class Part12Tests
             Assert.Equal({CStr(ResourceLoader.StringResources.GetString(10092))}, DismissingMessages(AddressOf form.Button1.PerformClick))
             Assert.Equal(before, _fixture.App.Workbooks.Count)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub InsertRowsFormSampleBuildsTheTitledTableWithItsFormulas()
+        Using form As New ToolboxForm2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage1
+            form.BTH_SL.PerformClick()
+        End Using
+        Dim sheet = CType(_fixture.App.ActiveSheet, Excel.Worksheet)
+        Assert.Equal("图号", CStr(sheet.Range("A2").Value))
+        Assert.Equal("=B4*C4", CStr(sheet.Range("F4").Formula))
+        Assert.Equal(120.0, CDbl(sheet.Range("B4").Value))
+        Assert.Equal("=SUM(B4:B8)", CStr(sheet.Range("B9").Formula))
+        Assert.Equal(28.0, CDbl(sheet.Rows(1).RowHeight))
+        Assert.False(_fixture.App.ActiveWindow.DisplayGridlines)
+    End Sub
+
+    <Fact>
+    Public Sub InsertTitleRowsOnAProtectedSheetSaysSoAndInsertsNothing()
+        Dim sheet = NewSheet()
+        sheet.Range("A1").Value = "title"
+        sheet.Range("A2").Value = 1
+        sheet.Protect()
+        Using form As New ToolboxForm2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.TabPage1
+            Assert.Equal({CStr(ResourceLoader.StringResources.GetString(431312))}, DismissingMessages(AddressOf form.BTH_QD.PerformClick))
+        End Using
+        Assert.Equal(1.0, CDbl(sheet.Range("A2").Value))
+        Assert.Null(sheet.Range("A3").Value)
+    End Sub
+
+    <Fact>
+    Public Sub PrimaryButtonOpensThePictureListWindow()
+        Dim ribbon = CType(_fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon"), ExcelToolboxRibbon)
+        ribbon.PrimaryButton.PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of OptionsForm3)().ToList()
+        Assert.Single(opened)
+        opened(0).Close()
     End Sub
 End Class
