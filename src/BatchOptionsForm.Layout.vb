@@ -85,36 +85,17 @@ Partial Public Class BatchOptionsForm
         Button3 = New Button With {.Name = "Button3", .Text = "Button3"}
         Button4 = New Button With {.Name = "Button4", .Text = "Button4"}
         Button5 = New Button With {.Name = "Button5", .Text = "Button5"}
-        Place(FolderGroup, FolderLabel, ResultTextBox, Button1, RadioFold, FilesRadio, Czml, FileCountLabel, FileTypeLabel)
-        Place(FilterGroup, FilterLabel, RadioFold2, FilesRadio2, Czml2)
-        Place(GroupBox1, OptionOneRadio, SecondOptionRadio, OptionThreeRadio, CountLabel, CountUpDown, CountUnitLabel)
-        Place(GroupBox2, Label5, MainTextBox, Label6, ConfirmTextBox, Label7, NewValueTextBox, Label8, CheckBox1, CheckBox2, HeaderCheck)
-        Place(GroupBox3, GZBoption1, GZBoption2, GZB_SH_NameText, GZBoption3, TextBox1, Button2, SheetNameTextBox, Label15, Label16)
-        Place(GroupBox6, Label17, Label18, Label19, Label20)
-        Place(Me, TitleLabel, Label1, Label2, FolderGroup, FilterGroup, GroupBox1, GroupBox2, GroupBox3, GroupBox6, Label3, Label4, Label9, Label10, Label11, Label12, Label13, Label14, Button3, Button4, Button5)
+        PlaceInRows(FolderGroup, 760, FolderLabel, ResultTextBox, Button1, RadioFold, FilesRadio, Czml, FileCountLabel, FileTypeLabel)
+        PlaceInRows(FilterGroup, 760, FilterLabel, RadioFold2, FilesRadio2, Czml2)
+        PlaceInRows(GroupBox1, 760, OptionOneRadio, SecondOptionRadio, OptionThreeRadio, CountLabel, CountUpDown, CountUnitLabel)
+        PlaceInRows(GroupBox2, 760, Label5, MainTextBox, Label6, ConfirmTextBox, Label7, NewValueTextBox, Label8, CheckBox1, CheckBox2, HeaderCheck)
+        PlaceInRows(GroupBox3, 760, GZBoption1, GZBoption2, GZB_SH_NameText, GZBoption3, TextBox1, Button2, SheetNameTextBox, Label15, Label16)
+        PlaceInRows(GroupBox6, 760, Label17, Label18, Label19, Label20)
+        PlaceInRows(Me, 760, TitleLabel, Label1, Label2, FolderGroup, FilterGroup, GroupBox1, GroupBox2, GroupBox3, GroupBox6, Label3, Label4, Label9, Label10, Label11, Label12, Label13, Label14, Button3, Button4, Button5)
         FormBorderStyle = FormBorderStyle.FixedDialog
         MaximizeBox = False
         StartPosition = FormStartPosition.CenterScreen
         Text = ExcelTools.ExcelHelper.msgTitle
     End Sub
 
-    ''' <summary>Puts the controls in the container row by row; a group box, or the form, is sized
-    ''' around what it holds.</summary>
-    Private Shared Sub Place(ByVal container As Control, ByVal ParamArray items As Control())
-        Dim x As Integer = 10, y As Integer = 20, rowHeight As Integer = 0
-        For Each item As Control In items
-            If TypeOf item Is Button Then
-                item.Size = New Size(100, 26)
-            ElseIf Not TypeOf item Is GroupBox Then
-                item.Size = New Size(170, 24)
-            End If
-            If x + item.Width > 760 Then x = 10 : y += rowHeight + 6 : rowHeight = 0
-            item.Location = New Point(x, y)
-            x += item.Width + 6
-            rowHeight = Math.Max(rowHeight, item.Height)
-            container.Controls.Add(item)
-        Next
-        If TypeOf container Is GroupBox Then container.Size = New Size(760, y + rowHeight + 10)
-        If TypeOf container Is Form Then CType(container, Form).ClientSize = New Size(780, y + rowHeight + 10)
-    End Sub
 End Class

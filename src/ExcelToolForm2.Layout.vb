@@ -118,17 +118,17 @@ Partial Public Class ExcelToolForm2
         清除ToolStripMenuItem = New ToolStripMenuItem("清除")
         ContextMenuStrip1 = New ContextMenuStrip()
         ContextMenuStrip1.Items.AddRange(New ToolStripItem() {保存ToolStripMenuItem, 导入ToolStripMenuItem, 导出ToolStripMenuItem, ToolStripSeparator1, 增加行ToolStripMenuItem, 删除当前行ToolStripMenuItem, 清除ToolStripMenuItem})
-        Place(Frame1, Label5, WjjText, YI_Browser, YI_ChildDir)
-        Place(Frame2, Label2, YI_Text2, Label3, YI_Text3, PpCheckBox, YI_CheckBox4, YI_RadioButton1, YI_RadioButton2)
-        Place(GroupBox1, YI_sheetR1, YI_sheetR2, N1NumericUpDown, YI_sheetR3, YI_TextBox1, MhCheckBox, Label6)
-        Place(GroupBox2, YI_RangeR1, YI_RangeR2, YI_TextBox2, YI_Button3, Label4)
-        Place(TabPage1, Frame1, Frame2, GroupBox1, GroupBox2, Ts1Label, Ts2Label, YI_ProgressBar1, YI_CZbutton, YI_THbutton, YI_Help, YI_Exit)
-        Place(GroupBox3, Label1, DuoFilePath, DUO_Browser, DUO_ChildDir)
-        Place(GroupBox4, DUO_sheetR1, DUO_sheetR2, DUO_N1, DUO_sheetR3, DUO_TextBox1, DUO_MH, Label7)
-        Place(GroupBox5, DUO_RangeR1, DUO_RangeR2, DUO_TextBox2, DUO_Button3, Label8, Label9)
+        PlaceInRows(Frame1, 570, Label5, WjjText, YI_Browser, YI_ChildDir)
+        PlaceInRows(Frame2, 570, Label2, YI_Text2, Label3, YI_Text3, PpCheckBox, YI_CheckBox4, YI_RadioButton1, YI_RadioButton2)
+        PlaceInRows(GroupBox1, 570, YI_sheetR1, YI_sheetR2, N1NumericUpDown, YI_sheetR3, YI_TextBox1, MhCheckBox, Label6)
+        PlaceInRows(GroupBox2, 570, YI_RangeR1, YI_RangeR2, YI_TextBox2, YI_Button3, Label4)
+        PlaceInRows(TabPage1, 570, Frame1, Frame2, GroupBox1, GroupBox2, Ts1Label, Ts2Label, YI_ProgressBar1, YI_CZbutton, YI_THbutton, YI_Help, YI_Exit)
+        PlaceInRows(GroupBox3, 570, Label1, DuoFilePath, DUO_Browser, DUO_ChildDir)
+        PlaceInRows(GroupBox4, 570, DUO_sheetR1, DUO_sheetR2, DUO_N1, DUO_sheetR3, DUO_TextBox1, DUO_MH, Label7)
+        PlaceInRows(GroupBox5, 570, DUO_RangeR1, DUO_RangeR2, DUO_TextBox2, DUO_Button3, Label8, Label9)
         DataGridView1.Size = New Size(460, 120)
         DUO_PictureBox1.Size = New Size(24, 24)
-        Place(TabPage2, GroupBox3, DataGridView1, DUO_DZB, DUO_PictureBox1, DUO_PP, DUO_RadioButton1, DUO_RadioButton2, GroupBox4, GroupBox5, DuoStatusLabel1, DuoStatusLabel2, DUO_ProgressBar1, DUO_CZbutton, DUO_THbutton, DUO_Help, DUO_Exit)
+        PlaceInRows(TabPage2, 570, GroupBox3, DataGridView1, DUO_DZB, DUO_PictureBox1, DUO_PP, DUO_RadioButton1, DUO_RadioButton2, GroupBox4, GroupBox5, DuoStatusLabel1, DuoStatusLabel2, DUO_ProgressBar1, DUO_CZbutton, DUO_THbutton, DUO_Help, DUO_Exit)
         TabControl1.TabPages.AddRange(New TabPage() {TabPage1, TabPage2})
         TabControl1.SetBounds(6, 6, 600, 700)
         Controls.Add(TabControl1)
@@ -137,27 +137,6 @@ Partial Public Class ExcelToolForm2
         MaximizeBox = False
         StartPosition = FormStartPosition.CenterScreen
         Text = ExcelTools.ExcelHelper.msgTitle
-    End Sub
-
-    ''' <summary>Puts the controls in the container row by row (a grid or picture keeps its size), and a
-    ''' group box around what it holds.</summary>
-    Private Shared Sub Place(ByVal container As Control, ByVal ParamArray items As Control())
-        Dim x As Integer = 10, y As Integer = 20, rowHeight As Integer = 0
-        For Each item As Control In items
-            If TypeOf item Is ProgressBar Then
-                item.Size = New Size(560, 16)
-            ElseIf TypeOf item Is Button Then
-                item.Size = New Size(100, 26)
-            ElseIf Not (TypeOf item Is GroupBox OrElse TypeOf item Is DataGridView OrElse TypeOf item Is PictureBox) Then
-                item.Size = New Size(170, 24)
-            End If
-            If x + item.Width > 570 Then x = 10 : y += rowHeight + 6 : rowHeight = 0
-            item.Location = New Point(x, y)
-            x += item.Width + 6
-            rowHeight = Math.Max(rowHeight, item.Height)
-            container.Controls.Add(item)
-        Next
-        If TypeOf container Is GroupBox Then container.Size = New Size(570, y + rowHeight + 10)
     End Sub
 
     ''' <summary>Hidden text by number (see HiddenStrings.vb): an opaque token, nothing decoded.</summary>

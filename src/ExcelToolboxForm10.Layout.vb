@@ -61,13 +61,6 @@ Partial Public Class ExcelToolboxForm10
         Me.ResumeLayout(False)
     End Sub
 
-    ''' <summary>Puts a control in its container at the given place and size.</summary>
-    Private Shared Sub Place(ByVal c As Control, ByVal parent As Control, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
-        c.Location = New System.Drawing.Point(x, y)
-        c.Size = New System.Drawing.Size(w, h)
-        parent.Controls.Add(c)
-    End Sub
-
     Private Shared Sub ActivateSheet(ByVal sheet As Excel.Worksheet)
         DirectCast(sheet, Excel._Worksheet).Activate()
     End Sub

@@ -126,18 +126,18 @@ Partial Public Class ToolboxForm5
         GJ_R2 = New RadioButton With {.Name = "GJ_R2", .Text = "GJ_R2"}
         LinkLabel3 = New LinkLabel With {.Name = "LinkLabel3", .Text = "LinkLabel3"}
         RPTTP = New RadioButton With {.Name = "RPTTP", .Text = "RPTTP"}
-        Place(Frame2, FormatOption1, FormatOption2, FormatOption3)
-        Place(GroupBox1, ModeOption0, ModeOption1, ModeOption2, ModeOption3, ModeOption4, ModeOption5, Label1, ColumnCountInput)
-        Place(GroupBox2, PrimaryRadio, SecondaryRadio, RPTTP)
-        Place(GroupBox6, RadioFold, Radiofiles, Czml, Label17)
-        Place(GroupBox3, PositionOption0, PositionOption1, PositionOption2, PositionOption3, PositionOption4, PositionOption5)
-        Place(GroupBox4, HasFNname, HasSheetName)
-        Place(GJ_GroupBox1, GJ_R1, GJ_R2, GJ_R3, GJ_R4, GJ_R5, ExtraR1Option, ExtraR2Option, ExtraR3Option, GJ_R6, GJ_R7, GJ_ZML)
-        Place(GJ_GroupBox2, GJ_MC1, OptionRadio, Label9, GJ_ComboBox1)
-        Place(GJ_GroupBox3, GJ_HasFNname, GJ_HasSheetName, GJ_Cover)
-        Place(TabPage1, Frame2, GroupBox1, GroupBox2, CheckBox1, Label2, Label3, Label4, Label5, Label6, Label7, PLfdbl, LinkLabel1, ProgressBar1, Button1, Button2, Button3)
-        Place(TabPage2, GroupBox6, GroupBox3, GroupBox4, Label8, Label15, Label16, Label18, Label19, Label20, EighthLabel, FifteenthLabel, SixteenthLabel, EighteenthLabel, NineteenthLabel, TwentiethLabel, LinkLabel2, ProgressBar2, Button4, Button5, Button6)
-        Place(TabPage3, GJ_GroupBox1, GJ_GroupBox2, GJ_GroupBox3, Label10, Label11, Label12, Label13, Label14, GJ_LinkLabel1, LinkLabel3, ThirdLinkLabel, GJ_ProgressBar1, GJ_Button1, GJ_Button2, GJ_Button3)
+        PlaceInRows(Frame2, 570, FormatOption1, FormatOption2, FormatOption3)
+        PlaceInRows(GroupBox1, 570, ModeOption0, ModeOption1, ModeOption2, ModeOption3, ModeOption4, ModeOption5, Label1, ColumnCountInput)
+        PlaceInRows(GroupBox2, 570, PrimaryRadio, SecondaryRadio, RPTTP)
+        PlaceInRows(GroupBox6, 570, RadioFold, Radiofiles, Czml, Label17)
+        PlaceInRows(GroupBox3, 570, PositionOption0, PositionOption1, PositionOption2, PositionOption3, PositionOption4, PositionOption5)
+        PlaceInRows(GroupBox4, 570, HasFNname, HasSheetName)
+        PlaceInRows(GJ_GroupBox1, 570, GJ_R1, GJ_R2, GJ_R3, GJ_R4, GJ_R5, ExtraR1Option, ExtraR2Option, ExtraR3Option, GJ_R6, GJ_R7, GJ_ZML)
+        PlaceInRows(GJ_GroupBox2, 570, GJ_MC1, OptionRadio, Label9, GJ_ComboBox1)
+        PlaceInRows(GJ_GroupBox3, 570, GJ_HasFNname, GJ_HasSheetName, GJ_Cover)
+        PlaceInRows(TabPage1, 570, Frame2, GroupBox1, GroupBox2, CheckBox1, Label2, Label3, Label4, Label5, Label6, Label7, PLfdbl, LinkLabel1, ProgressBar1, Button1, Button2, Button3)
+        PlaceInRows(TabPage2, 570, GroupBox6, GroupBox3, GroupBox4, Label8, Label15, Label16, Label18, Label19, Label20, EighthLabel, FifteenthLabel, SixteenthLabel, EighteenthLabel, NineteenthLabel, TwentiethLabel, LinkLabel2, ProgressBar2, Button4, Button5, Button6)
+        PlaceInRows(TabPage3, 570, GJ_GroupBox1, GJ_GroupBox2, GJ_GroupBox3, Label10, Label11, Label12, Label13, Label14, GJ_LinkLabel1, LinkLabel3, ThirdLinkLabel, GJ_ProgressBar1, GJ_Button1, GJ_Button2, GJ_Button3)
         ' The name offsets the 导出图片 tab tells apart by index, under the hidden texts it uses for them.
         GJ_ComboBox1.Items.AddRange(New Object() {GetIndexedItem(57390), GetIndexedItem(57400), GetIndexedItem(57412), GetIndexedItem(57426), GetIndexedItem(57434)})
         TabControl1.TabPages.AddRange(New TabPage() {TabPage1, TabPage2, TabPage3})
@@ -148,26 +148,6 @@ Partial Public Class ToolboxForm5
         MaximizeBox = False
         StartPosition = FormStartPosition.CenterScreen
         Text = ExcelTools.ExcelHelper.msgTitle
-    End Sub
-
-    ''' <summary>Puts the controls in the container row by row, and a group box around what it holds.</summary>
-    Private Shared Sub Place(ByVal container As Control, ByVal ParamArray items As Control())
-        Dim x As Integer = 10, y As Integer = 20, rowHeight As Integer = 0
-        For Each item As Control In items
-            If TypeOf item Is ProgressBar Then
-                item.Size = New Size(560, 16)
-            ElseIf TypeOf item Is Button Then
-                item.Size = New Size(100, 26)
-            ElseIf Not TypeOf item Is GroupBox Then
-                item.Size = New Size(170, 24)
-            End If
-            If x + item.Width > 570 Then x = 10 : y += rowHeight + 6 : rowHeight = 0
-            item.Location = New Point(x, y)
-            x += item.Width + 6
-            rowHeight = Math.Max(rowHeight, item.Height)
-            container.Controls.Add(item)
-        Next
-        If TypeOf container Is GroupBox Then container.Size = New Size(570, y + rowHeight + 10)
     End Sub
 
     ''' <summary>Only pictures are exported.</summary>
