@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxRibbon
                     Exit Sub
                 End If
                 rs = InputBox("以下生成是以单元格为单位计算的，如果小数位超过1位时会四舍五入，" + vbCrLf + _
-                              "如要求以数值计算时，应取消金额前面的等号“=”", "四舍五入", CStr(2))
+                              "如要求以数值计算时，应取消金额前面的等号““=””", "四舍五入", CStr(2))
                 ' An empty string comes back on Cancel or a cleared box.
                 If rs = "" Then Exit Sub
                 ' Val reads only the leading number, so "abc" gives 0, and assigning to Integer

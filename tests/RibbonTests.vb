@@ -90,4 +90,31 @@ Public Class RibbonTests
         Assert.Equal(before + 1, opened.Count)
         opened.Last().Close()
     End Sub
+
+    <Fact>
+    Public Sub RoundButtonShowsItsInstructionsAndRoundsTheSelection()
+        ' 四舍五入 (SrButton) asks for the places in an input box whose prompt is its two lines of
+        ' instructions (VB reads each doubled curly quote as one "); the box is answered 1 here.
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1").Value = 1.2345
+        sheet.Range("A1").Select()
+        Dim prompt As String = Nothing
+        Using answerer As New Timer With {.Interval = 50}
+            AddHandler answerer.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Text = "四舍五入").ToList()
+                        prompt = box.Controls.OfType(Of Label)().Single().Text
+                        box.Controls.OfType(Of TextBox)().Single().Text = "1"
+                        box.DialogResult = DialogResult.OK
+                    Next
+                End Sub
+            answerer.Start()
+            Assert.Equal({"转化成功！"}, DismissingMessages(Sub() FindControl("SrButton").PerformClick()))
+        End Using
+        Assert.Equal("以下生成是以单元格为单位计算的，如果小数位超过1位时会四舍五入，" & vbCrLf &
+                     "如要求以数值计算时，应取消金额前面的等号““=””", prompt)
+        Assert.Equal(1.2, CDbl(sheet.Range("A1").Value))
+        book.Close(False)
+    End Sub
 End Class
