@@ -1,5 +1,5 @@
 ' Out of the build: these links open SheetCleanupForm, which no file declares, and ToolboxForm5,
-' which is not in the build yet; README names them.
+' which is built but has no link label on this form to open it; README names them.
 Partial Public Class ExcelToolboxForm13
 
     Private Sub OpenSettingsLink(ByVal sender As System.Object, _

@@ -134,14 +134,4 @@ Partial Public Class ExcelToolboxRibbon
             itemDialog.Show()
         End If
     End Sub
-
-    Private Sub ShowMailSetupAndSummary(sender As Object, e As RibbonControlEventArgs)
-        If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
-            Dim mailDialog As New MailSetup() With {.Tag = sender.Tag}
-            mailDialog.Show()
-        Else
-            Dim itemDialog As New MessageDialog() With {.Tag = sender.Tag}
-            itemDialog.Show()
-        End If
-    End Sub
 End Class

@@ -92,6 +92,16 @@ Public Class RibbonTests
     End Sub
 
     <Fact>
+    Public Sub ButtonTenOpensTheMailSettingsWindow()
+        ' ButtonTen (汇总版; the .4.2 dispatcher sends it to ShowMailSetupAndSummary) opens MailSetup; Ctrl is up.
+        Dim before = Application.OpenForms.OfType(Of MailSetup)().Count()
+        FindControl("ButtonTen").PerformClick()
+        Dim opened = Application.OpenForms.OfType(Of MailSetup)().ToList()
+        Assert.Equal(before + 1, opened.Count)
+        opened.Last().Close()
+    End Sub
+
+    <Fact>
     Public Sub RoundButtonShowsItsInstructionsAndRoundsTheSelection()
         ' 四舍五入 (SrButton) asks for the places in an input box whose prompt is its two lines of
         ' instructions (VB reads each doubled curly quote as one "); the box is answered 1 here.
