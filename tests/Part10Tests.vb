@@ -107,6 +107,7 @@ Public Class Part10Tests
             Run(form, "Button5_Click", form.Button5, EventArgs.Empty)
             Assert.Equal("标题", form.SheetValueBox.Text)
             ' Cancel (InputBox answers False) keeps the earlier pick.
+            _fixture.App.InputBoxAnswers.Enqueue(False)
             Run(form, "Button5_Click", form.Button5, EventArgs.Empty)
             Assert.Equal("标题", form.SheetValueBox.Text)
         End Using

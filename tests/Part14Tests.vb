@@ -52,6 +52,7 @@ Public Class Part14Tests
             Run(form, "ExecuteFirstLookup", form.btnR2, EventArgs.Empty)
             Assert.Equal("C1:C4", form.txtR2.Text)
             ' Cancel (InputBox answers False) keeps the earlier pick.
+            _fixture.App.InputBoxAnswers.Enqueue(False)
             Run(form, "ExecuteFirstLookup", form.btnR2, EventArgs.Empty)
             Assert.Equal("C1:C4", form.txtR2.Text)
         End Using

@@ -1,6 +1,7 @@
 ' Host stand-in, written for this project: the one window of the Excel stand-in. It shows the
 ' ribbons the add-in returned, the active sheet as an editable grid (its selection is the
-' Application's Selection) and a tab per worksheet. This is the host's part and no more.
+' Application's Selection; it is redrawn shortly after cells are written) and a tab per worksheet.
+' This is the host's part and no more.
 Imports Microsoft.Office.Tools.Ribbon
 
 Public Class HostForm
@@ -12,6 +13,9 @@ Public Class HostForm
     Private ReadOnly _grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False}
     Private ReadOnly _sheetTabs As New TabControl With {.Dock = DockStyle.Bottom, .Height = 24, .Alignment = TabAlignment.Bottom}
     Private _showing As Boolean
+    ''' <summary>Cells were written since the grid was drawn; the timer redraws it then, once for many writes.</summary>
+    Private _changed As Boolean
+    Private ReadOnly _redraw As New Timer With {.Interval = 300}
 
     Public Sub New(app As Excel.Application, loaded As LoadedAddIn)
         _app = app
@@ -30,6 +34,9 @@ Public Class HostForm
         AddHandler _grid.CellEndEdit, AddressOf GridCellEndEdit
         AddHandler _grid.SelectionChanged, AddressOf GridSelectionChanged
         AddHandler _sheetTabs.SelectedIndexChanged, AddressOf SheetTabChanged
+        AddHandler _app.CellsChanged, Sub() _changed = True
+        AddHandler _redraw.Tick, Sub() If _changed Then ShowActiveSheet()
+        _redraw.Start()
         ShowActiveSheet()
     End Sub
 
@@ -99,24 +106,32 @@ Public Class HostForm
     ''' <summary>Shows the active sheet in the grid and a tab per worksheet.</summary>
     Public Sub ShowActiveSheet()
         _showing = True
+        _changed = False
         Try
             _sheetTabs.TabPages.Clear()
-            _grid.Columns.Clear()
             Dim book = _app.ActiveWorkbook
-            If book Is Nothing Then Return
+            If book Is Nothing Then
+                _grid.Columns.Clear()
+                Return
+            End If
             Text = book.Name & " - Excel (stand-in)"
             Dim sheet = CType(_app.ActiveSheet, Excel.Worksheet)
             For Each ws As Excel.Worksheet In book.Worksheets
                 _sheetTabs.TabPages.Add(New TabPage(ws.Name) With {.Tag = ws})
                 If ws Is sheet Then _sheetTabs.SelectedIndex = _sheetTabs.TabPages.Count - 1
             Next
-            Dim used = sheet.UsedRange
+            ' As far as the cells that hold values, so that formats over whole rows or columns don't
+            ' make the grid that large; kept as it is (scroll, selection) when its size stays.
+            Dim used = sheet.ContentRange
             Dim rows = Math.Max(30, used.Row + used.Rows.Count + 5)
             Dim cols = Math.Max(12, used.Column + used.Columns.Count + 2)
-            For c = 1 To cols
-                _grid.Columns.Add("C" & c, ColumnLetter(c))
-            Next
-            _grid.Rows.Add(rows)
+            If _grid.ColumnCount <> cols OrElse _grid.RowCount <> rows Then
+                _grid.Columns.Clear()
+                For c = 1 To cols
+                    _grid.Columns.Add("C" & c, ColumnLetter(c))
+                Next
+                _grid.Rows.Add(rows)
+            End If
             For r = 1 To rows
                 _grid.Rows(r - 1).HeaderCell.Value = CStr(r)
                 For c = 1 To cols
@@ -170,6 +185,7 @@ Public Class HostForm
     End Sub
 
     Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+        _redraw.Dispose()
         _loaded.Unload()
         For i = _app.Workbooks.Count To 1 Step -1
             _app.Workbooks(i).Close(False)

@@ -1,5 +1,7 @@
 ' Stand-in for Office's shared library (Microsoft.Office.Core), written for this project (the host program can't be had):
-' the file dialog shows nothing; Show answers -1 (a choice made) when SelectedItems holds files put there before, else 0.
+' the file dialog shows the Windows Forms dialog of its kind (open, save as, file or folder picker).
+Imports Forms = System.Windows.Forms
+
 Namespace Microsoft.Office.Core
 
     Partial Public Class FileDialog
@@ -16,8 +18,41 @@ Namespace Microsoft.Office.Core
         Public ReadOnly Property Filters As New FileDialogFilters
         Public ReadOnly Property SelectedItems As New FileDialogSelectedItems
 
+        ''' <summary>Shows the dialog with its title, start name, filters and multiple choice; on OK SelectedItems
+        ''' holds what was chosen and Show answers -1, on Cancel 0.</summary>
         Public Function Show() As Integer
-            Return If(SelectedItems.Count > 0, -1, 0)
+            Dim chosen As String()
+            If DialogType = MsoFileDialogType.msoFileDialogFolderPicker Then
+                Using dialog As New Forms.FolderBrowserDialog With {.Description = Title, .SelectedPath = InitialFileName}
+                    If dialog.ShowDialog() <> Forms.DialogResult.OK Then Return 0
+                    chosen = {dialog.SelectedPath}
+                End Using
+            Else
+                Dim dialog As Forms.FileDialog
+                If DialogType = MsoFileDialogType.msoFileDialogSaveAs Then
+                    dialog = New Forms.SaveFileDialog()
+                Else
+                    dialog = New Forms.OpenFileDialog With {.Multiselect = AllowMultiSelect}
+                End If
+                Using dialog
+                    dialog.Title = Title
+                    dialog.Filter = String.Join("|", Filters.Cast(Of FileDialogFilter)().Select(Function(f) f.Description & "|" & f.Extensions.Replace(",", ";").Replace(" ", "")))
+                    dialog.FilterIndex = FilterIndex
+                    If Global.System.IO.Directory.Exists(InitialFileName) Then
+                        dialog.InitialDirectory = InitialFileName
+                    ElseIf InitialFileName <> "" Then
+                        dialog.InitialDirectory = Global.System.IO.Path.GetDirectoryName(InitialFileName)
+                        dialog.FileName = Global.System.IO.Path.GetFileName(InitialFileName)
+                    End If
+                    If dialog.ShowDialog() <> Forms.DialogResult.OK Then Return 0
+                    chosen = dialog.FileNames
+                End Using
+            End If
+            SelectedItems.Clear()
+            For Each path In chosen
+                SelectedItems.Add(path)
+            Next
+            Return -1
         End Function
     End Class
 
@@ -64,9 +99,13 @@ Namespace Microsoft.Office.Core
 
         Private ReadOnly items As New List(Of String)
 
-        ''' <summary>Puts a chosen file in the list, as the person picking files would.</summary>
+        ''' <summary>Puts a chosen file in the list.</summary>
         Public Sub Add(path As String)
             items.Add(path)
+        End Sub
+
+        Friend Sub Clear()
+            items.Clear()
         End Sub
 
         Public ReadOnly Property Count As Integer

@@ -1,8 +1,10 @@
 ' Stand-in for Excel's interop library, written for this project (the host program can't be had):
-' the application object, its settings and events; nothing is drawn, calculated or shown.
+' the application object, its settings and events; nothing is drawn or calculated, and the only
+' window it shows is InputBox's small box.
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 Imports Microsoft.Office.Core
+Imports Forms = System.Windows.Forms
 
 Namespace Microsoft.Office.Interop.Excel
 
@@ -56,9 +58,13 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Cursor As XlMousePointer = XlMousePointer.xlDefault
         Public Property StatusBar As Object = False
 
-        ''' <summary>Answers that InputBox gives in turn, put here by whoever drives the stand-in; when none
-        ''' is left InputBox answers False, as Cancel does.</summary>
+        ''' <summary>Answers that InputBox gives in turn, put here by whoever drives the stand-in (a test); when
+        ''' none is left InputBox shows its box.</summary>
         Public ReadOnly Property InputBoxAnswers As New Queue(Of Object)
+
+        ''' <summary>The stand-in's own notice (Excel has no such event): a sheet's cells were written, by
+        ''' anyone and whatever EnableEvents says. The host redraws its grid on it.</summary>
+        Public Event CellsChanged(Sh As Worksheet)
 
         Private copyMode As XlCutCopyMode
 
@@ -157,7 +163,7 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>The same dialog object for each type, so SelectedItems filled beforehand are what Show finds.</summary>
+        ''' <summary>The same dialog object for each type, which keeps its settings and last choice, as Excel's does.</summary>
         Public ReadOnly Property FileDialog(fileDialogType As MsoFileDialogType) As FileDialog
             Get
                 If Not fileDialogs.ContainsKey(fileDialogType) Then fileDialogs(fileDialogType) = New FileDialog(fileDialogType)
@@ -187,7 +193,22 @@ Namespace Microsoft.Office.Interop.Excel
         Public Function InputBox(Prompt As String, Optional Title As Object = Nothing, Optional [Default] As Object = Nothing, Optional Left As Object = Nothing,
                                  Optional Top As Object = Nothing, Optional HelpFile As Object = Nothing, Optional HelpContextID As Object = Nothing,
                                  Optional Type As Object = Nothing) As Object
-            Return If(InputBoxAnswers.Count > 0, InputBoxAnswers.Dequeue(), False)
+            If InputBoxAnswers.Count > 0 Then Return InputBoxAnswers.Dequeue()
+            Dim kind = If(IsMissing(Type), 2, CInt(Type))
+            Dim text = If(IsMissing([Default]), "", CStr([Default]))
+            Do
+                text = InputBoxWindow.Ask(Prompt, If(IsMissing(Title), "Input", CStr(Title)), text)
+                If text Is Nothing Then Return False
+                ' Type 8 answers the range the typed address names (B2, $B$2:$C$5, Sheet1!B2:C5), Type 1 a
+                ' number, any other the text; what doesn't read as that asks again, as Excel does.
+                Try
+                    If (kind And 8) <> 0 Then Return Range(text.Trim().TrimStart("="c))
+                    If (kind And 1) <> 0 Then Return CDbl(text)
+                    Return text
+                Catch ex As Exception
+                    Forms.MessageBox.Show(If((kind And 8) <> 0, "The reference isn't valid.", "The number isn't valid."), Name)
+                End Try
+            Loop
         End Function
 
         Public Function InchesToPoints(Inches As Double) As Double
@@ -264,7 +285,30 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub OnSheetSelectionChange(sh As Object, target As Range)
             If EnableEvents Then RaiseEvent SheetSelectionChange(sh, target)
         End Sub
+
+        Friend Sub OnCellsChanged(sh As Worksheet)
+            RaiseEvent CellsChanged(sh)
+        End Sub
     End Class
+
+    ''' <summary>InputBox's box: the prompt, a text box holding the default, OK and Cancel.</summary>
+    Friend Module InputBoxWindow
+        ''' <summary>What was typed, or Nothing when the box was cancelled.</summary>
+        Public Function Ask(prompt As String, title As String, text As String) As String
+            Using box As New Forms.Form With {.Text = title, .FormBorderStyle = Forms.FormBorderStyle.FixedDialog, .MinimizeBox = False,
+                                              .MaximizeBox = False, .ShowInTaskbar = False, .StartPosition = Forms.FormStartPosition.CenterScreen,
+                                              .ClientSize = New Drawing.Size(360, 130)}
+                Dim ok As New Forms.Button With {.Text = "OK", .DialogResult = Forms.DialogResult.OK, .Bounds = New Drawing.Rectangle(190, 95, 75, 25)}
+                Dim cancel As New Forms.Button With {.Text = "Cancel", .DialogResult = Forms.DialogResult.Cancel, .Bounds = New Drawing.Rectangle(275, 95, 75, 25)}
+                Dim entry As New Forms.TextBox With {.Text = text, .Bounds = New Drawing.Rectangle(10, 62, 340, 22)}
+                box.Controls.AddRange({New Forms.Label With {.Text = prompt, .Bounds = New Drawing.Rectangle(10, 10, 340, 48)}, entry, ok, cancel})
+                box.AcceptButton = ok
+                box.CancelButton = cancel
+                box.ActiveControl = entry
+                Return If(box.ShowDialog() = Forms.DialogResult.OK, entry.Text, Nothing)
+            End Using
+        End Function
+    End Module
 
     ''' <summary>The last Find's settings, which FindNext repeats (Excel keeps them application-wide).</summary>
     Friend Class FindState

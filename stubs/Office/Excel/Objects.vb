@@ -713,6 +713,7 @@ Namespace Microsoft.Office.Interop.Excel
                     If cell Is Nothing Then sheet.Store.Remove(k) Else sheet.Store(k) = cell
                 Next
             Next
+            sheet.Changed()
         End Sub
 
         ''' <summary>Numbers, then text, then logical values; empty cells last in either order.</summary>

@@ -128,23 +128,33 @@ Namespace Microsoft.Office.Interop.Excel
             Return New Range(Me, text.Split(","c).Select(Function(p) ParseArea(p)))
         End Function
 
-        ''' <summary>The bounding box of the cells that hold a value, formula or format (A1 when none).</summary>
-        Friend Function UsedArea() As Area
-            If Store.Count = 0 Then Return New Area(1, 1, 1, 1)
+        ''' <summary>The bounding box of the cells that hold a value, formula or format (A1 when none); of
+        ''' those that hold a value or formula when contentOnly.</summary>
+        Friend Function UsedArea(Optional contentOnly As Boolean = False) As Area
             Dim r1 = Integer.MaxValue, c1 = Integer.MaxValue, r2 = 0, c2 = 0
-            For Each k In Store.Keys
-                Dim r = KeyRow(k), c = KeyCol(k)
+            For Each pair In Store
+                If contentOnly AndAlso Not pair.Value.HasContent Then Continue For
+                Dim r = KeyRow(pair.Key), c = KeyCol(pair.Key)
                 If r < r1 Then r1 = r
                 If r > r2 Then r2 = r
                 If c < c1 Then c1 = c
                 If c > c2 Then c2 = c
             Next
+            If r2 = 0 Then Return New Area(1, 1, 1, 1)
             Return New Area(r1, c1, r2, c2)
         End Function
 
         Public ReadOnly Property UsedRange As Range
             Get
                 Return New Range(Me, {UsedArea()})
+            End Get
+        End Property
+
+        ''' <summary>The stand-in's own (Excel has none): the cells that hold a value or formula, from the
+        ''' first to the last (A1 when none). The host's grid shows as far as this.</summary>
+        Public ReadOnly Property ContentRange As Range
+            Get
+                Return New Range(Me, {UsedArea(True)})
             End Get
         End Property
 
@@ -157,6 +167,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         Friend Function GetOrAddCell(r As Integer, c As Integer) As CellData
+            Changed()
             Dim k = Key(r, c)
             Dim cell As CellData = Nothing
             If Not Store.TryGetValue(k, cell) Then
@@ -167,8 +178,14 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         Friend Sub Tidy(r As Integer, c As Integer)
+            Changed()
             Dim cell = GetCell(r, c)
             If cell IsNot Nothing AndAlso cell.IsBlank Then Store.Remove(Key(r, c))
+        End Sub
+
+        ''' <summary>Tells the application that cells of this sheet were written (its CellsChanged).</summary>
+        Friend Sub Changed()
+            Book.Application.OnCellsChanged(Me)
         End Sub
 
         Friend Function HasContent(r As Integer, c As Integer) As Boolean
@@ -281,6 +298,7 @@ Namespace Microsoft.Office.Interop.Excel
                     Merged(i) = New Area(KeyRow(k), KeyCol(k), KeyRow(k) + m.Rows - 1, KeyCol(k) + m.Cols - 1)
                 End If
             Next
+            Changed()
         End Sub
 
         Private Shared Sub ShiftMap(Of T)(map As Dictionary(Of Long, T), onGone As Action(Of T), moves As Func(Of Integer, Integer, Boolean),
