@@ -30,6 +30,28 @@ Module TestHelpers
     End Function
 
     ''' <summary>
+    ''' Runs a job that asks for files in Windows Forms file dialogs: as each dialog opens, the next path
+    ''' is typed in its file name box and the dialog is confirmed, as the person picking would.
+    ''' </summary>
+    Sub AnsweringFileDialogs(job As Action, ParamArray paths() As String)
+        Dim answers As New Queue(Of String)(paths)
+        Dim answered As New HashSet(Of Form)
+        Using picker As New Timer With {.Interval = 50}
+            AddHandler picker.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "DialogForm" AndAlso answered.Add(f)).ToList()
+                        Dim dialog = box.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+                        Dim part = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                        CType(part("fileNameComboBox"), ComboBox).Text = answers.Dequeue()
+                        CType(part("openSaveButton"), Button).PerformClick()
+                    Next
+                End Sub
+            picker.Start()
+            job()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Runs a job whose licence gate shows the registration form modally: the form is closed as soon
     ''' as it shows, and whether it showed is returned.
     ''' </summary>
