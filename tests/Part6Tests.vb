@@ -42,8 +42,7 @@ Public Class Part6Tests
 
     ' The insert window's job: "..." picks the target cell (Excel's InputBox), 选择工作表图片 and 开始 ask
     ' for the picture and the workbooks in file dialogs, and 开始 puts the picture at that cell of each
-    ' workbook's first sheet. The picture's size reads Windows' DPI setting, which is set here as
-    ' Windows has it when this machine has none.
+    ' workbook's first sheet.
     <Fact>
     Public Sub InsertWindowPutsThePictureAtThePickedCellOfTheChosenWorkbook()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "drtp-" & Guid.NewGuid().ToString("N"))
@@ -55,22 +54,15 @@ Public Class Part6Tests
         Dim book = _fixture.App.Workbooks.Add()
         book.SaveAs(IO.Path.Combine(folder, "target.xlsx"))
         Dim sheet = CType(book.Worksheets(1), Excel.Worksheet)
-        Const metricsKey = "Control Panel\Desktop\WindowMetrics"
-        Dim hadMetrics = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(metricsKey) IsNot Nothing
-        If Not hadMetrics Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey(metricsKey).SetValue("AppliedDPI", 96)
-        Try
-            Using insert As New ImageInsertForm()
-                insert.Show()
-                _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("B2"))
-                insert.Button4.PerformClick()
-                Assert.Equal("B2", insert.SheetNameTextBox.Text)
-                AnsweringFileDialogs(Sub() insert.Button5.PerformClick(), picture)
-                Dim messages = DismissingMessages(Sub() AnsweringFileDialogs(Sub() insert.Button1.PerformClick(), book.FullName))
-                Assert.Equal({"共插入了1张图片。"}, messages)
-            End Using
-        Finally
-            If Not hadMetrics Then Microsoft.Win32.Registry.CurrentUser.DeleteSubKey(metricsKey)
-        End Try
+        Using insert As New ImageInsertForm()
+            insert.Show()
+            _fixture.App.InputBoxAnswers.Enqueue(sheet.Range("B2"))
+            insert.Button4.PerformClick()
+            Assert.Equal("B2", insert.SheetNameTextBox.Text)
+            AnsweringFileDialogs(Sub() insert.Button5.PerformClick(), picture)
+            Dim messages = DismissingMessages(Sub() AnsweringFileDialogs(Sub() insert.Button1.PerformClick(), book.FullName))
+            Assert.Equal({"共插入了1张图片。"}, messages)
+        End Using
         Dim inserted = sheet.Shapes.Item(1)
         Assert.Equal({CDbl(sheet.Range("B2").Left), CDbl(sheet.Range("B2").Top)}, {CDbl(inserted.Left), CDbl(inserted.Top)})
         book.Close(False)

@@ -37,6 +37,8 @@ Public Module AddInLoader
     ''' runs Initialize and FinishInitialization (so Startup runs) and asks it for its ribbons.
     ''' </summary>
     Public Function Load(app As Excel.Application, addInAssembly As Assembly) As LoadedAddIn
+        ' Windows always has its display metrics key, which 导入图片 reads; Mono's registry starts without it.
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Control Panel\Desktop\WindowMetrics").Close()
         Dim entry = addInAssembly.GetTypes().First(Function(t) t.GetCustomAttributes(GetType(Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute), False).Length > 0)
         Dim addIn = CType(Activator.CreateInstance(entry, New Object() {New Microsoft.Office.Tools.Excel.ApplicationFactory(), New HostServices(app)}), Microsoft.Office.Tools.AddInBase)
         addIn.HostInitialize()
