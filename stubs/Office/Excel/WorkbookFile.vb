@@ -233,6 +233,17 @@ Namespace Microsoft.Office.Interop.Excel
                 h.Address = If(isDoc, link.SubAddress, link.Address)
                 GetCell(dest, link.Range.Row, link.Range.Column).Hyperlink = h
             Next
+            ' A picture is kept from its top-left to its bottom-right cell, as PNG.
+            For Each picture In sheet.ShapeList.Where(Function(s) s.PictureFile IsNot Nothing)
+                If drawing Is Nothing Then drawing = dest.CreateDrawingPatriarch()
+                Dim first = picture.TopLeftCell, last = picture.BottomRightCell
+                Dim anchor = factory.CreateClientAnchor()
+                anchor.Col1 = first.Column - 1 : anchor.Row1 = first.Row - 1 : anchor.Col2 = last.Column : anchor.Row2 = last.Row
+                Using image = Global.System.Drawing.Image.FromFile(picture.PictureFile), png As New MemoryStream()
+                    image.Save(png, Global.System.Drawing.Imaging.ImageFormat.Png)
+                    drawing.CreatePicture(anchor, wb.AddPicture(png.ToArray(), PictureType.PNG))
+                End Using
+            Next
             For Each m In sheet.Merged
                 dest.AddMergedRegion(New CellRangeAddress(m.R1 - 1, m.R2 - 1, m.C1 - 1, m.C2 - 1))
             Next
