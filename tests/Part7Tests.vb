@@ -118,6 +118,20 @@ Public Class Part7Tests
         End Using
     End Sub
     <Fact>
+    Public Sub MergeToolJoinsTheSelectedValuesIntoOneMergedCell()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A2:A5").Value = New Object(,) {{"a"}, {"b"}, {"c"}, {"d"}}
+        sheet.Range("A2:A5").Select()
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Show()
+            merge.TabControl1.SelectedIndex = 0
+            merge.Option1.Checked = True
+            Assert.Equal({"[完成提示]"}, DismissingMessages(AddressOf merge.Command1.PerformClick))
+        End Using
+        Assert.Equal("$A$2:$A$5", sheet.Range("A3").MergeArea.Address)
+        Assert.Equal("a" & vbLf & "b" & vbLf & "c" & vbLf & "d", CStr(sheet.Range("A2").Value))
+    End Sub
+    <Fact>
     Public Sub MergeToolOpensOnTheTabItSavedLast()
         Using first As New EXCEL必备工具箱.ToolboxForm15()
             first.Show()

@@ -31,9 +31,12 @@ Module TestHelpers
 
     ''' <summary>
     ''' Runs a job that asks for files in Windows Forms file dialogs: as each dialog opens, the next path
-    ''' is typed in its file name box and the dialog is confirmed, as the person picking would.
+    ''' is typed in its file name box and the dialog is confirmed, as the person picking would. Mono's
+    ''' dialog opens in the folder it remembers from an earlier run (~/.mono/mwf_config) and stops at an
+    ''' error box when that folder is gone, so it is first made to forget it, as on a fresh machine.
     ''' </summary>
     Sub AnsweringFileDialogs(job As Action, ParamArray paths() As String)
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("RemoveClassValue").Invoke(Nothing, {"FileDialog", "LastFolder"})
         Dim answers As New Queue(Of String)(paths)
         Dim answered As New HashSet(Of Form)
         Using picker As New Timer With {.Interval = 50}
