@@ -89,6 +89,7 @@ Partial Public Class About
             End If
             ' Runs after any failure in the Ctrl+M, Ctrl+T or Ctrl+F branches.
             RestoreExcelState()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示：")
         End Try
     End Sub
 
