@@ -50,10 +50,11 @@ Partial Public Class BankStatementForm
                     End If
                 Next
             Loop
-            FileClose(1)
-            FileClose(2)
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            FileClose(1)
+            FileClose(2)
         End Try
     End Sub
 #End Region
