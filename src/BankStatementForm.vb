@@ -44,10 +44,10 @@ Partial Public Class BankStatementForm
         ElseIf savedType = "<OptionValue1>" Then
             FirstOptionButton.Checked = True
         End If
-        ' Current year minus 28; a scroll bar throws if this falls outside its Minimum and
-        ' Maximum.
-        UpDown1.Value = CInt(Now.Year - 28.0)
-        UpDown2.Value = CInt(Now.Year - 28.0)
+        ' UpDown1 gets the current year and UpDown2 the current month; a scroll bar throws if
+        ' this falls outside its Minimum and Maximum.
+        UpDown1.Value = Now.Year
+        UpDown2.Value = Now.Month
     End Sub
 #End Region
 End Class
