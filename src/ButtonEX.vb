@@ -179,10 +179,7 @@ Public Class ButtonEX
             MyBase.OnPaint(Pevent)
             MyBase.OnPaintBackground(Pevent)
             Dim g As Graphics = Pevent.Graphics
-            If Not m_CanShowCloseTips AndAlso Not m_IsMouse Then
-                Me.Focus()
-            End If
-            DrawThis(Pevent.Graphics, Pevent.ClipRectangle)
+            DrawThis(Pevent.Graphics, Me.ClientRectangle)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -248,6 +245,7 @@ Public Class ButtonEX
             ' Text is centred vertically. A height of 24 with text 15 high gives 4.5, which CInt
             ' rounds to 4.
             TextRenderer.DrawText(g, ShowText, textFont, New Point(6, CInt((Me.Height - textHeight) / 2)), textColor, Color.Transparent)
+            textFont.Dispose()
 
             '当鼠标处于按下状态时，绘制关闭的文字
             If ShowClose Then
@@ -263,6 +261,7 @@ Public Class ButtonEX
                 Dim loc2 As Point = New Point(rectReal.X + 3, rectReal.Y + (rectReal.Height - 3))
                 Dim positionRectf2 As Point = New Point(rectReal.X + (rectReal.Width - 3), rectReal.Y + 3)
                 g.DrawLine(pen, loc2, positionRectf2)
+                pen.Dispose()
             End If
 
         Catch ex As Exception
@@ -304,19 +303,25 @@ Public Class ButtonEX
             linear.InterpolationColors = colorBlend
             ' 填充其中一个区域
             g.FillPath(linear, path)
+            linear.Dispose()
             ' Shrinking by one pixel traces a white highlight just inside the outer border.
             rectReal.Inflate(-1, -1)
             innerPath = GetPath(rectReal)
             pen = New Pen(Color.FromArgb(255, 255, 255))
             g.DrawLines(pen, innerPath.PathPoints)
+            pen.Dispose()
+            innerPath.Dispose()
             pen = New Pen(lineColor)
             g.DrawLines(pen, path.PathPoints)
+            path.Dispose()
             ' A selected tab gets no bottom line, so only unselected tabs are closed off
             ' underneath.
             If Selected Then
+                pen.Dispose()
                 Exit Sub
             End If
             g.DrawLine(pen, rectReal.X, rectReal.Bottom, rectReal.Right, rectReal.Bottom)
+            pen.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
