@@ -87,6 +87,7 @@ Module ClipboardPaster
                 End If
             End If
         Catch ex As Exception
+            busy = False
             ' Errors 0 and 5 fall through and pass the key on; any other error releases the host
             ' and swallows the key.
             If Not (Err.Number = 0 Or Err.Number = 5) Then
