@@ -69,6 +69,7 @@ Partial Public Class ConditionFilterForm
             ws = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
             If ws.ProtectContents Then
                 MsgBox(ResourceLoader.StringResources.GetString(43932), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
+                Exit Sub
             End If
 
             col1 = ExcelTools.ExcelHelper.ParseColumnIndex(cCOL1.Text)
