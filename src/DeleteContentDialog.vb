@@ -65,10 +65,10 @@ Public Class DeleteContentDialog
                 ' each sheet.
                 ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 Dim iSHTCount As Integer
-                iSHTCount = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Sheets.Count
+                iSHTCount = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
                 Dim iSHC As Integer
                 For iSHC = 1 To iSHTCount
-                    删除内容(isQM, WZ, SL, CType(ExcelTools.ExcelHelper.ExcelApp.Sheets(iSHC), Excel.Worksheet), Sdjf)
+                    删除内容(isQM, WZ, SL, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets(iSHC), Excel.Worksheet), Sdjf)
                 Next iSHC
             End If
 
