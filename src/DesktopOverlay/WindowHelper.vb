@@ -48,7 +48,7 @@ Module WindowHelper
         Try
             Dim rg As Object = Nothing
             rg = ExcelTools.ExcelHelper.ExcelApp.ActiveWindow.RangeFromPoint(a, b)
-            If TypeName(rg) <> "Nothing" Then
+            If TypeName(rg) = "Nothing" Then
                 Return Nothing
             Else
                 Return CType(rg, Excel.Range)
