@@ -161,6 +161,7 @@ Module PasteHookModule
         Catch ex As Exception
             ' Error numbers 0 and 5 fall through and pass the key on; any other resets the host
             ' state and swallows the key.
+            _enableEvent = False
             If Not (Err.Number = 0 Or Err.Number = 5) Then
                 ExcelTools.ExcelHelper.MsgErr()
                 _enableEvent = False
