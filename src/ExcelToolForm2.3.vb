@@ -14,10 +14,10 @@ Partial Public Class ExcelToolForm2
     Private Sub OnPicturePaint(sender As Object, e As EventArgs)
         Try
             Dim g As Graphics = Me.CreateGraphics
-            Dim rc As Rectangle = DUO_PictureBox1.ClientRectangle
-            ' Inflate(2, 2) grows the rectangle by 2 px on every side. A 100x50 client area
-            ' becomes 104x54, starting at (-2, -2). This must match OnPictureMouseDown, or the
-            ' erase misses part of the red border.
+            Dim rc As Rectangle = Me.RectangleToClient(DUO_PictureBox1.RectangleToScreen(DUO_PictureBox1.ClientRectangle))
+            ' The picture box's area in form coordinates; Inflate(2, 2) grows it by 2 px on every
+            ' side, so a 100x50 box becomes 104x54 around it. This must match OnPictureMouseDown,
+            ' or the erase misses part of the red border.
             rc.Inflate(2, 2)
             ' Drawing in the form's own back color erases the highlight border.
             Dim p1 As Pen = New Pen(Me.BackColor)
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolForm2
     Private Sub OnPictureMouseDown(sender As Object, e As MouseEventArgs)
         Try
             Dim g As Graphics = Me.CreateGraphics
-            Dim rc As Rectangle = DUO_PictureBox1.ClientRectangle
+            Dim rc As Rectangle = Me.RectangleToClient(DUO_PictureBox1.RectangleToScreen(DUO_PictureBox1.ClientRectangle))
             rc.Inflate(2, 2)
             ' Pens.Red is a shared stock pen, so it is not disposed here, unlike p1.
             g.DrawRectangle(Pens.Red, rc)
