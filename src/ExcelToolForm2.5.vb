@@ -159,7 +159,7 @@ Partial Public Class ExcelToolForm2
                 logSheet = targetWorkbook.ActiveSheet
             Else
                 With targetWorkbook.ActiveSheet
-                    If .Name = GetExcelItem(283482) And (TypeName(.Cells(1, 1)) = GetExcelItem(11418) AndAlso .Cells(1, 1).Value = GetExcelItem(17194)) And (TypeName(.Cells(1, 2)) = GetExcelItem(11418) AndAlso .Cells(1, 2).Value = GetExcelItem(17182)) And (TypeName(.Cells(1, 3)) = GetExcelItem(11418) AndAlso .Cells(1, 3).Value = GetExcelItem(328994)) Then
+                    If .Name = GetExcelItem(283482) And (TypeName(.Cells(1, 1)) = GetExcelItem(11418) AndAlso .Cells(1, 1).Value = GetExcelItem(17194)) And (TypeName(.Cells(1, 3)) = GetExcelItem(11418) AndAlso .Cells(1, 3).Value = GetExcelItem(17182)) And (TypeName(.Cells(1, 4)) = GetExcelItem(11418) AndAlso .Cells(1, 4).Value = GetExcelItem(328994)) Then
                         logSheet = targetWorkbook.ActiveSheet
                     Else
                         logSheet = targetWorkbook.Sheets.Add(targetWorkbook.Sheets(1))
