@@ -298,7 +298,7 @@ Partial Module ToolboxModule
     Function IsInternetConnected(Optional first As String = "", Optional second As String = "") As Boolean
         Dim flags As Int32, connectionName As String
         flags = 0
-        connectionName = ""
+        connectionName = Space(512)
         IsInternetConnected = InternetGetConnectedStateEx(flags, connectionName, 512, 0)
     End Function
 
@@ -352,8 +352,10 @@ Partial Module ToolboxModule
             lastColumn As Integer, rowCount As Integer, columnCount As Integer
         Dim app As Excel.Application
         ' The two parents are compared by a late-bound property, so ranges on different sheets
-        ' give Nothing. A target with the same address as source also gives Nothing. target and
-        ' source are both dereferenced here, before any Nothing check.
+        ' give Nothing. A target with the same address as source also gives Nothing. A missing
+        ' source gives target, and a missing target gives Nothing.
+        If source Is Nothing Then Return target
+        If target Is Nothing Then Return result
         If CallByName(target.Parent, StringResolver.GetString(2654), CallType.Get) <> CallByName(source.Parent, StringResolver.GetString(2654), CallType.Get) Then Return result
         If target.Address = source.Address Then Return result
         sheet = source.Parent
