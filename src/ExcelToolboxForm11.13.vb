@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxForm11
 
                 If WorkbookRadio.Checked Then
                     ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(.ActiveWorkbook, 1)
-                    For Each pla In .ActiveWorkbook.Sheets
+                    For Each pla In .ActiveWorkbook.Worksheets
                         rng = pla.UsedRange
                         ' Each sheet's used range is checked before its cells are visited.
                         If rng IsNot Nothing Then
