@@ -60,7 +60,7 @@ Partial Public Class ExcelToolboxForm11
                     Next
                 End If
                 If Me.WorkbookRadio.Checked Then
-                    For Each TempW In .ActiveWorkbook.Sheets
+                    For Each TempW In .ActiveWorkbook.Worksheets
                         For Each TempR In TempW.UsedRange
                             字符统计(TempR, Ch, ChineseChar, Alphabetic, Number)
                         Next
