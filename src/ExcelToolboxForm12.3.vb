@@ -212,7 +212,7 @@ Partial Public Class ExcelToolboxForm12
                             If isIncluded(i) Then
                                 newName = ""
                                 rest = oldNames(i)
-                                j = InStr(Trim(rest), Trim(findText))
+                                j = If(findText = "", 0, InStr(rest, findText))
                                 If j = 0 Then
                                     newName = rest
                                 Else
@@ -222,7 +222,7 @@ Partial Public Class ExcelToolboxForm12
                                         headPart = Strings.Left(rest, j - 1)
                                         rest = Strings.Right(rest, Len(rest) - j - Len(findText) + 1)
                                         newName = newName & headPart & replaceText
-                                        j = InStr(Trim(rest), Trim(findText))
+                                        j = InStr(rest, findText)
                                     Loop
                                     newName = newName & rest
                                 End If
@@ -281,11 +281,16 @@ Partial Public Class ExcelToolboxForm12
                             errInfo = errInfo & LookupString(10836) & i & LookupString(484274) & oldNames(i) & LookupString(484122) & newNames(i) & LookupString(484246)
                             isIncluded(i) = False
                         Else
-                            ' A duplicate excludes the other sheet j, not sheet i, and only
-                            ' the first clash found is reported per sheet.
+                            ' A duplicate among new names excludes the other sheet j; a clash
+                            ' with a name that stays excludes sheet i. Only the first clash
+                            ' found is reported per sheet.
                             For j = 1 To sheetCount
                                 If j <> i Then
-                                    If newNames(j) = newName Then
+                                    If (Not isIncluded(j) OrElse newNames(j) = oldNames(j)) AndAlso StrComp(oldNames(j), newName, CompareMethod.Text) = 0 Then
+                                        errInfo = errInfo & LookupString(10836) & i & LookupString(484344) & oldNames(i) & LookupString(484372) & newNames(i) & LookupString(484390) & j & LookupString(484400) & oldNames(j) & LookupString(484428)
+                                        isIncluded(i) = False
+                                        Exit For
+                                    ElseIf StrComp(newNames(j), newName, CompareMethod.Text) = 0 Then
                                         errInfo = errInfo & LookupString(10836) & j & LookupString(484344) & oldNames(j) & LookupString(484372) & newNames(j) & LookupString(484390) & i & LookupString(484400) & newNames(i) & LookupString(484428)
                                         isIncluded(j) = False
                                         Exit For
