@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm15
 
                     ' Sorts the keys, then maps each sorted value back to every sheet that holds
                     ' it.
-                    aa = d.Values.ToArray()
+                    aa = d.Values.Distinct().ToArray()
                     支持带数字的文本数组排序(aa, True, False)
 
                     ls = New List(Of String)
