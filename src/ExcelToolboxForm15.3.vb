@@ -55,7 +55,7 @@ Partial Public Class ExcelToolboxForm15
                         n2 = Mid(t2, 1, 1)
                         If n1 = "" Then Exit Do
                         If n2 = "" Then Exit Do
-                        If IsDigitChar(n1) And IsNonEmptyString(n2) Then
+                        If IsDigitChar(n1) And IsDigitChar(n2) Then
                             CompareNumericSegments(t, t2)
                         ElseIf n1 <> n2 Then
                             Exit Do
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolboxForm15
             X = Me.List1.SelectedIndex
             n = CStr(Me.List1.Items(X))
             ' List index X maps to sheet X+1 because Excel's Sheets collection is 1-based.
-            ExcelTools.ExcelHelper.ExcelApp.Sheets(X + 1).Move(after:=ExcelTools.ExcelHelper.ExcelApp.Sheets(1))
+            ExcelTools.ExcelHelper.ExcelApp.Sheets(X + 1).Move(before:=ExcelTools.ExcelHelper.ExcelApp.Sheets(1))
             Me.List1.Items.RemoveAt(X)
             GetListMain(Me).Items.Insert(0, n)
             GetListMain(Me).SelectedIndex = 0
