@@ -59,7 +59,7 @@ Partial Public Class ExcelToolboxForm17
 
         ' An empty cell or one whose text equals this table string returns an empty result
         ' without scanning.
-        If ExcelHelper.IsEmptyValue(R.Value) Or R.Value.ToString = DirectCast(BoxInt(21124), String) Then
+        If ExcelHelper.IsEmptyValue(R.Value) OrElse R.Value.ToString = DirectCast(BoxInt(21124), String) Then
             Return 临时
         End If
         TXT = CStr(R.Value)
