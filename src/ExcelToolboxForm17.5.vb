@@ -141,15 +141,21 @@ Partial Public Class ExcelToolboxForm17
                 End If
 
                 If OptionThreeRadio.Checked Then
-                    startPos = ExcelTools.ExcelHelper.FindNthOccurrence(S, DJF, CInt(OptionThreeCount.Value))
-                    If startPos = textLength Then
-                        result = S
-                    Else
-                        result = Strings.Left(S, startPos - 1)
+                    r3Count = CInt(OptionThreeCount.Value)
+                    If R3Combo.Text = ResourceStrings.StringTable.GetString(156528) Then
+                        r3Count = getDJFcount(S, DJF) - r3Count + 1
                     End If
-                    If startPos < textLength Then
-                        If startPos > 1 Then
-                            If Not DC_R3_check.Checked Then result = result & DJF
+                    If r3Count > 0 Then
+                        startPos = ExcelTools.ExcelHelper.FindNthOccurrence(S, DJF, r3Count)
+                        If startPos = textLength Then
+                            result = S
+                        Else
+                            result = Strings.Left(S, startPos - 1)
+                        End If
+                        If startPos < textLength Then
+                            If startPos > 1 Then
+                                If Not DC_R3_check.Checked Then result = result & DJF
+                            End If
                         End If
                     End If
                 End If
