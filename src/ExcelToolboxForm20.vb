@@ -39,6 +39,7 @@ Public Class ExcelToolboxForm20
             If FirstSelectionRadio.Checked = True Then
                 If ShapesCount = 0 Then
                     MsgBox("未选择工作表中包含内容的单元格", MsgBoxStyle.Information, "中止程序")
+                    Exit Sub
                 End If
             End If
             rng = Nothing
