@@ -171,14 +171,14 @@ Partial Public Class ExcelToolboxForm23
                         End If
                     End If
                     bits = bits \ 2
-                    ' The scan stops once no higher bits remain, or once the running total reaches
-                    ' or passes the target, because adding more values cannot bring it back down.
-                    If bits = 0 Or total >= target Then Exit For
+                    ' The scan stops once no higher bits remain, so every selected value is
+                    ' counted, including negative ones that lower the total.
+                    If bits = 0 Then Exit For
                 Next
 
                 ' The For loop only runs to its end when the mask still has bits beyond the last
-                ' value and the total stayed under the target, so the masks have outgrown the
-                ' collected values. With no values collected it ends at once.
+                ' value, so the masks have outgrown the collected values. With no values
+                ' collected it ends at once.
                 If idx > UBound(values) Then Exit Do
 
                 If total = target Then
