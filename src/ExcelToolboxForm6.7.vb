@@ -65,6 +65,7 @@ Partial Public Class ExcelToolboxForm6
         Dim groupValues As Object(,)
         Dim bookName As String
         Dim keyColumn As Integer
+        Dim sheetsInNewBook As Integer
 
         Try
             If ExcelHelper.SourceFolder = "" Then
@@ -356,6 +357,7 @@ Partial Public Class ExcelToolboxForm6
             KS_ProgressBar1.Maximum = groups.Keys.Count
             ExcelHelper.ExcelApp.ScreenUpdating = False
             ExcelHelper.ExcelApp.DisplayAlerts = False
+            sheetsInNewBook = ExcelHelper.ExcelApp.SheetsInNewWorkbook
             ' Each new workbook then has exactly one sheet, which is the one taken as newSheet.
             ExcelHelper.ExcelApp.SheetsInNewWorkbook = 1
             JdLabel.Text = ResourceStrings.StringTable.GetString(497168)
@@ -379,6 +381,7 @@ Partial Public Class ExcelToolboxForm6
                     ' exported are left as they are.
                     newBook.Close(False)
                     CType(activeBook, Excel._Workbook).Activate()
+                    ExcelHelper.ExcelApp.SheetsInNewWorkbook = sheetsInNewBook
                     JdLabel.Text = ""
                     ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelHelper.ExcelApp.DisplayAlerts = True
@@ -408,6 +411,10 @@ Partial Public Class ExcelToolboxForm6
                     fileName = targetFolder & fileName & CStr(GetLocalizedText(17740))
                 Else
                     fileName = targetFolder & fileName & CStr(GetLocalizedText(17728))
+                End If
+                ' The custom name replaces the default one here, before the existence checks below.
+                If useCustomName Then
+                    fileName = SetFileName(fileName, sourceSheet.Name, bookName, bookCount, groupKey, "")
                 End If
 
                 targetSheet = newSheet
@@ -501,6 +508,9 @@ Partial Public Class ExcelToolboxForm6
                         If File.Exists(fileName) Then
                             overwriteAsked = True
                             If MsgBox(ResourceStrings.StringTable.GetString(497248) & fileName & CStr(GetLocalizedText(497258)), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceStrings.StringTable.GetString(3290)) <> MsgBoxResult.Yes Then
+                                newBook.Close(False)
+                                CType(activeBook, Excel._Workbook).Activate()
+                                ExcelHelper.ExcelApp.SheetsInNewWorkbook = sheetsInNewBook
                                 ExcelHelper.ExcelApp.CutCopyMode = False
                                 ExcelHelper.ExcelApp.ScreenUpdating = True
                                 ExcelHelper.ExcelApp.DisplayAlerts = True
@@ -512,23 +522,20 @@ Partial Public Class ExcelToolboxForm6
                     End If
                 End If
 
-                ' The custom name replaces the default one only here, after the existence checks
-                ' above have tested the default name.
-                If useCustomName Then
-                    fileName = SetFileName(fileName, sourceSheet.Name, bookName, bookCount, groupKey, "")
-                End If
                 ExportWorkbook(newBook, saveAsXlsx, fileName, appendToExisting)
             Next
 
             ExcelHelper.ExcelApp.CutCopyMode = False
             ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelHelper.ExcelApp.DisplayAlerts = True
+            ExcelHelper.ExcelApp.SheetsInNewWorkbook = sheetsInNewBook
             SetOptionControlsEnabled(False)
             CType(activeBook, Excel._Workbook).Activate()
             JdLabel.Text = ResourceStrings.StringTable.GetString(497346)
             MsgBox(String.Format(ResourceStrings.StringTable.GetString(497362), bookCount, ExcelHelper.FormatTimeSpan(Now.Subtract(startTime))), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
         Catch ex As Exception
             JdLabel.Text = ""
+            If sheetsInNewBook > 0 Then ExcelHelper.ExcelApp.SheetsInNewWorkbook = sheetsInNewBook
             ExcelHelper.MsgErr()
         End Try
     End Sub
