@@ -81,6 +81,7 @@ Partial Public Class ExcelToolboxRibbon
             ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("将选取区域数值四舍五入")
             MsgBox("转化成功！", MsgBoxStyle.Information, "【CYVORIA】提示")
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "【CYVORIA】提示")
         End Try
     End Sub
