@@ -54,6 +54,7 @@ Public Class ExcelToolboxRibbon
                 Dim i1 As Integer = 0
                 Dim i2 As Integer = 0
                 Dim i3 As Integer = 0
+                Dim i4 As Integer = 0
                 Dim alldrs As New List(Of String)
                 For Each d As DriveInfo In DriveInfo.GetDrives
                     alldrs.Add(d.Name)
@@ -105,16 +106,20 @@ Public Class ExcelToolboxRibbon
                         ' already exists still counts in i1.
                         If Not My.Computer.FileSystem.FileExists(fj) Then
                             Try
-                                ' Failures are swallowed and not counted, so one bad path does not
-                                ' stop the remaining cells.
+                                ' Failures are counted in i4 and reported after the loop, so one bad
+                                ' path does not stop the remaining cells.
                                 My.Computer.FileSystem.CreateDirectory(fj)
                                 i1 = i1 + 1
                             Catch ex As Exception
+                                i4 = i4 + 1
                             End Try
                         End If
                     End If
                 Next
                 alldrs = Nothing
+                If i4 > 0 Then
+                    MsgBoxShow("有 " & i4 & " 个文件夹无法创建，请检查路径名称和写入权限。", MsgBoxStyle.Exclamation, PubTitle)
+                End If
                 If i1 > 0 Then
                     MsgBoxShow("已发布附件。", MsgBoxStyle.Information, PubTitle)
                 End If
