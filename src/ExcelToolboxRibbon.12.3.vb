@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxRibbon
                                 V = Trim(V)
                                 If IsNumeric(V) Then
                                     V = Replace(V, "'", "")
-                                    cell.Value = Val(V)
+                                    cell.Value = CDbl(V)
                                 End If
                             Case Else
                                 ' Writing the value back through Formula makes Excel re-parse
@@ -71,6 +71,7 @@ Partial Public Class ExcelToolboxRibbon
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("文字型数字已转换。")
             Catch ex As Exception
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
             End Try
         Else
