@@ -78,6 +78,7 @@ Partial Public Class ExcelToolboxRibbon
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(316430))
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
         End Try
     End Sub
