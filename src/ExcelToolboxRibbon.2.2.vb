@@ -42,6 +42,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub ColumnsButton_Click(sender As Object, e As RibbonControlEventArgs) Handles ColumnsButton.Click
+        If Globals.ThisAddIn.Application.ActiveWindow Is Nothing Then Exit Sub
         ' This is the Excel Application, not a workbook window, so the next line restores the main
         ' Excel frame.
         Dim winSize = Globals.ThisAddIn.Application.ActiveWindow.Application
@@ -51,10 +52,14 @@ Partial Public Class ExcelToolboxRibbon
         ' The Double result is rounded to Integer. With 4 windows the step is -250, giving Left
         ' values -1000, -1250, -1500, -1750. With 3 windows it is -333.
         Dim derta As Integer = I / Globals.ThisAddIn.Application.ActiveWindow.Application.Windows.Count
-        For K As Integer = 1 To Globals.ThisAddIn.Application.ActiveWindow.Application.Windows.Count
+        Dim wins(winSize.Windows.Count - 1) As Excel.Window
+        For K As Integer = 1 To wins.Length
+            wins(K - 1) = winSize.Windows(K)
+        Next
+        For K As Integer = 1 To wins.Length
             ' Each window is activated in turn, so the last window ends up active.
-            winSize.Windows(K).Activate()
-            winSize.Windows(K).Left = I
+            wins(K - 1).Activate()
+            wins(K - 1).Left = I
 
 
             I += derta
