@@ -90,6 +90,7 @@ Partial Public Class ExcelToolboxRibbon
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 ShowStatusMessage(ResourceStrings.Messages.GetString(311774))
             Catch ex As Exception
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, ResourceStrings.Messages.GetString(572))
             End Try
         Else
