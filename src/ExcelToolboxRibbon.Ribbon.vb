@@ -93,7 +93,6 @@ Partial Public Class ExcelToolboxRibbon
                         ' The prefix keeps the cell's original casing and only the rest is
                         ' normalised.
                         fp = Mid(sn, 1, 3) & strMain
-                        fto = fto + 1
                     Else
                         ' Full-width and bar separators become "/" so one cell can name nested
                         ' folders. CreateDirectory also makes any missing parent folders.
@@ -114,6 +113,7 @@ Partial Public Class ExcelToolboxRibbon
                         Try
                             My.Computer.FileSystem.CreateDirectory(fp)
                             i = i + 1
+                            If dtfp.Contains(UCase(Mid(sn, 1, 3))) Then fto = fto + 1
                         Catch ex As Exception
                         End Try
                     End If
@@ -122,8 +122,8 @@ Partial Public Class ExcelToolboxRibbon
             dtfp = Nothing
 
             If i > 0 Then MsgBox("未创建文件夹已顺利创建。", vbInformation, "提示")
-            ' Opens the base folder only when creations exceed drive-path cells. Example: 3
-            ' created with 2 drive-path cells gives 1, so it opens.
+            ' Opens the base folder only when creations exceed drive-path folders created. Example: 3
+            ' created with 2 of them drive-path folders gives 1, so it opens.
             If i - fto > 0 Then Process.Start(f)
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
