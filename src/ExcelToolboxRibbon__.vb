@@ -227,6 +227,7 @@ Partial Public Class ExcelToolboxRibbon
                 ExcelHelpers.SheetTools.j5UtFEy8cA(CStr(BoxRibbonPosition(311590)))
                 MsgBox(BoxRibbonPosition(311610), MsgBoxStyle.Information, BoxRibbonPosition(572))
             Catch ex As Exception
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, BoxRibbonPosition(572))
             End Try
         Else
