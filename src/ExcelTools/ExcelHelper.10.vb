@@ -181,6 +181,8 @@ Partial Module ExcelHelper
                 ' Compares only the file names, not the folders.
                 OpenState = CBool(IIf(Path.GetFileName(fullName) = Path.GetFileName(tmpName), True, False))
                 MsgBox(ResourceStrings.StringTable.GetString(583356) & IIf(OpenState, ResourceStrings.StringTable.GetString(583374), "") & GetResourceString(10494) & ResourceStrings.StringTable.GetString(10494) & ResourceStrings.StringTable.GetString(583448) & fullName, MsgBoxStyle.Information, GetResourceString(3290))
+            Else
+                flag = True
             End If
         Catch ex As Exception
             MsgErr()
