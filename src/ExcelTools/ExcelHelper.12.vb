@@ -102,10 +102,14 @@ Partial Module ExcelHelper
                 If LCase(xlsPath).EndsWith(ResourceStrings.StringTable.GetString(58700)) OrElse LCase(xlsPath).EndsWith(ResourceStrings.StringTable.GetString(58714)) Then
                     Dim zipFile31 As ZipFile
                     zipFile31 = New ZipFile(xlsPath, Encoding.Default)
-                    Dim xmlReader As New EXCEL必备工具箱.xmlClass(zipFile31)
-                    sheetName_strArray = xmlReader.GetSheetNameDic(True).Keys.ToArray()
-                    zipFile31.Dispose()
-                    xmlReader.Dispose()
+                    Dim xmlReader As EXCEL必备工具箱.xmlClass = Nothing
+                    Try
+                        xmlReader = New EXCEL必备工具箱.xmlClass(zipFile31)
+                        sheetName_strArray = xmlReader.GetSheetNameDic(True).Keys.ToArray()
+                    Finally
+                        zipFile31.Dispose()
+                        If xmlReader IsNot Nothing Then xmlReader.Dispose()
+                    End Try
                 End If
             Catch ex As Exception
             End Try
