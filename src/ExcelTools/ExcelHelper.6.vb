@@ -22,6 +22,17 @@ Partial Module ExcelHelper
         Dim 行号 As Integer
 
         结果 = Nothing
+        If 排除区域 Is Nothing Then
+            If 源区域 Is Nothing Then
+                结果 = Nothing
+            Else
+                结果 = 源区域
+            End If
+            Return 结果
+        End If
+        If 源区域 Is Nothing Then
+            Return 结果
+        End If
         ' Sheets are matched by a property read by name. A mismatch returns Nothing before any
         ' range work.
         If CallByName(源区域.Parent, CStr(GetResourceString(14736)), CallType.Get) <> CallByName(排除区域.Parent, CStr(GetResourceString(14736)), CallType.Get) Then
@@ -34,14 +45,6 @@ Partial Module ExcelHelper
         工作表 = CType(排除区域.Parent, Excel.Worksheet)
         区域外 = Nothing
         应用 = ExcelApp
-        If 排除区域 Is Nothing Then
-            If 源区域 Is Nothing Then
-                结果 = Nothing
-            Else
-                结果 = 源区域
-            End If
-            Return 结果
-        End If
 
         总行数 = 工作表.Cells.Rows.Count
         总列数 = 工作表.Cells.Columns.Count
