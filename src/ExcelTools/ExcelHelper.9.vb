@@ -25,8 +25,9 @@ Namespace Global.ExcelTools
         End Function
 
         Public Function ReplaceSheetPlaceholders(ByRef sht As Excel.Worksheet) As Boolean
+            Dim gd As Boolean = False
             Try
-                Dim gd As Boolean = 取消屏幕更新(ExcelApp)
+                gd = 取消屏幕更新(ExcelApp)
                 Dim sht_ As Excel.Worksheet = sht
                 ' A protected sheet leaves before screen updating is touched, and the function
                 ' returns False.
@@ -53,16 +54,19 @@ Namespace Global.ExcelTools
                     If rng IsNot Nothing Then
                         does = rng.Address
                         Do
+                            If does = "" Then does = rng.Address
                             If CStr(rng.Value) = i Then
                                 rng.Value = _D(i)
+                                If rng.Address = does Then does = ""
                             End If
                             rng = sht_.Cells.FindNext(rng)
-                        Loop While rng IsNot Nothing AndAlso rng.Address <> does
+                        Loop While rng IsNot Nothing AndAlso (does = "" OrElse rng.Address <> does)
                     End If
                 Next
                 ExcelApp.ScreenUpdating = gd
                 sht_ = Nothing
             Catch ex As Exception
+                If gd Then ExcelApp.ScreenUpdating = True
                 MsgErr()
             End Try
             ' True is returned for any unprotected sheet, even after an error was reported.
@@ -94,11 +98,16 @@ Namespace Global.ExcelTools
             Dim data As String = ""
             Try
                 Dim client As New System.Net.WebClient
-                client.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
-                Dim MyData As Stream = client.OpenRead(url)
-                data = New StreamReader(MyData, System.Text.Encoding.UTF8).ReadToEnd()
-                MyData = Nothing
-                client.Dispose()
+                Try
+                    client.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
+                    Dim MyData As Stream = client.OpenRead(url)
+                    Using reader As New StreamReader(MyData, System.Text.Encoding.UTF8)
+                        data = reader.ReadToEnd()
+                    End Using
+                    MyData = Nothing
+                Finally
+                    client.Dispose()
+                End Try
             Catch ex As Exception
                 MsgErr()
             End Try
