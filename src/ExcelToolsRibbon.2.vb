@@ -111,6 +111,7 @@ Partial Public Class ExcelToolsRibbon
             ShowStatus(StringLookup.GetString(18388))
             excelApp = Nothing
         Catch ex As Exception
+            If excelApp IsNot Nothing Then excelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(18102))
         End Try
     End Sub
