@@ -121,7 +121,7 @@ Partial Public Class ExcelToolsRibbon
                     MsgBoxStyle.YesNo + MsgBoxStyle.Question, StringLookup.GetString(18102))
                 If res <> MsgBoxResult.Yes Then Exit Sub
 
-                rng = App.Range(rng.Cells(1, CallByName(rng.Cells(brj), StringLookup.GetString(18610), CallType.Get)), rng.Cells(TrueFj, t))
+                rng = App.Range(rng.Cells(1, CallByName(rng.Cells(brj), StringLookup.GetString(18610), CallType.Get) - rng.Column + 1), rng.Cells(TrueFj, t))
                 If rng Is Nothing Then Exit Sub
                 ReDim k(0)
                 TrueFj = rng.Rows.Count
@@ -154,6 +154,7 @@ Partial Public Class ExcelToolsRibbon
                     Else
                         h = TrueFj
                     End If
+                    If h <= k(i) Then Continue For
                     ' The formula always goes into the second column of the range.
                     CallByName(rng.Cells(k(i), 2), StringLookup.GetString(18162), CallType.Let, _
                         StringLookup.GetString(18326) & App.Range(rng.Cells(k(i) + 1, 2), rng.Cells(h, 2)).Address(False, False) & StringLookup.GetString(18198))
@@ -163,6 +164,7 @@ Partial Public Class ExcelToolsRibbon
                     Else
                         h = k(i - 1) + 1
                     End If
+                    If h >= k(i) Then Continue For
                     CallByName(rng.Cells(k(i), 2), StringLookup.GetString(18162), CallType.Let, _
                         StringLookup.GetString(18326) & App.Range(rng.Cells(h, 2), rng.Cells(k(i) - 1, 2)).Address(False, False) & StringLookup.GetString(18198))
                 End If
