@@ -110,6 +110,7 @@ Partial Public Class ExcelToolsRibbon
             RangeHelper.SetStatus(StringLookup.GetString(19418))
             MsgBox(StringLookup.GetString(19438), MsgBoxStyle.Information, StringLookup.GetString(18102))
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(18102))
         End Try
     End Sub
@@ -162,9 +163,9 @@ Partial Public Class ExcelToolsRibbon
                     cellValue = cell.Value
                     If answer = MsgBoxResult.Yes Then
                         If TypeName(cellValue) = StringLookup.GetString(19556) AndAlso IsNumeric(cellValue) Then
-                            ' Val always reads "." as the decimal point, so "1.5" gives 1.5
-                            ' whatever the locale.
-                            cell.Value = Val(cellValue)
+                            ' CDbl reads the text with the current locale, as IsNumeric
+                            ' does, so separators are handled the same way.
+                            cell.Value = CDbl(cellValue)
                         End If
                     ElseIf IsNumeric(cellValue) Then
                         ' The prefixed string replaces the number, so the cell now holds a
