@@ -35,7 +35,7 @@ Partial Module WindowHooks
     Private Declare Function MoveWindow% Lib "user32" (ByVal hWnd%, ByVal X%, ByVal Y%, ByVal nWidth%, ByVal nHeight%, ByVal bRepaint%)
     Private Declare Function SetParent% Lib "user32" (ByVal hWndChild%, ByVal hWndNewParent%)
     Private Declare Function GetWindowRect% Lib "user32.dll " (ByVal hWnd As Integer, ByRef lpRect As WindowBounds)
-    Private Declare Function GetClientRect% Lib "user32" (ByVal hWnd%, ByVal lpRect As WindowBounds)
+    Private Declare Function GetClientRect% Lib "user32" (ByVal hWnd%, ByRef lpRect As WindowBounds)
     Private Declare Function ScreenToClient Lib "user32" (ByVal hWnd As Integer, ByRef lppoint As Point) As Boolean
     Public Declare Function IsWindow% Lib "user32" (ByVal hWnd As Integer)
     Private Declare Function SendMessage% Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
