@@ -72,6 +72,7 @@ Partial Public Class GNQ
                 ShowStatusText(StringTable.StringTable.GetText(16960))
                 app = Nothing
             Catch ex As Exception
+                If app IsNot Nothing Then app.ScreenUpdating = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "提示")
             End Try
         Else
