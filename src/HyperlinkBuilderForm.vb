@@ -109,7 +109,7 @@ Public Class HyperlinkBuilderForm
                         flagx = True
                     ElseIf Strings.Left(LCase(aa), 8) = "https://" Then
                         flagx = True
-                    ElseIf Dir(aa, vbNormal) = aa Or Dir(filens & aa, vbNormal) = aa Then
+                    ElseIf aa.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) < 0 AndAlso (Dir(aa, vbNormal) = aa Or Dir(filens & aa, vbNormal) = aa) Then
                         flagx = True
                     End If
 
