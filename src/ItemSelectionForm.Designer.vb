@@ -81,7 +81,7 @@ Inherits System.Windows.Forms.Form
         Me.ConfirmButton.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ConfirmButton.Size = New System.Drawing.Size(73, 32)
         Me.ConfirmButton.TabIndex = 9
-        Me.ConfirmButton.Text = "取消全选"
+        Me.ConfirmButton.Text = "确定"
         Me.ConfirmButton.UseVisualStyleBackColor = False
         '
         'ClearAllButton
