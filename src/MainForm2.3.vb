@@ -49,9 +49,9 @@ Partial Public Class MainForm2
                 Exit Sub
             End If
 
-            ' Integer division plus one. For example, rows 2 to 201 (200 rows) at 50 rows and 3
-            ' sections give 200 \ 150 + 1 = 2 pages.
-            pageCount = (lastRow - startRow + 1) \ (rowsPerPage * sectionCount) + 1
+            ' Row count less one, integer division, plus one. For example, rows 2 to 201 (200 rows)
+            ' at 50 rows and 3 sections give 199 \ 150 + 1 = 2 pages.
+            pageCount = (lastRow - startRow) \ (rowsPerPage * sectionCount) + 1
             xlapp = ExcelTools.ExcelHelper.ExcelApp
 
             ' Two conditions on A1 with an empty first formula are the marker written at the end
@@ -194,6 +194,9 @@ Partial Public Class MainForm2
             xlapp = Nothing
         Catch ex As Exception
             Beep()
+            If xlapp IsNot Nothing Then xlapp.ScreenUpdating = True
+            Me.Show()
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "")
         End Try
     End Sub
 #End Region
