@@ -169,7 +169,6 @@ Public Class MainForm4
                         cellText = Replace(cellText, "|", "")
                         cellText = Replace(cellText, ":", "")
                         fullPath = Paths & cellText
-                        relativeCount += 1
                     End If
                     ' Folders that already exist are not counted. Any single failure is swallowed
                     ' so the remaining cells are still processed.
@@ -177,6 +176,9 @@ Public Class MainForm4
                         Try
                             My.Computer.FileSystem.CreateDirectory(fullPath)
                             createdCount += 1
+                            If Not aList.Contains(Mid(cellText, 1, 3).ToUpper) Then
+                                relativeCount += 1
+                            End If
                         Catch ex As Exception
                         End Try
                     End If
@@ -189,7 +191,7 @@ Public Class MainForm4
             If createdCount > 0 Then
                 MsgBox("文件夹已生成完毕！", MsgBoxStyle.Information, "提示")
             End If
-            If createdCount - driveCount > 0 Then
+            If relativeCount > 0 Then
                 Process.Start(Paths)
             End If
         Catch ex As Exception
