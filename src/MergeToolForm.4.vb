@@ -87,6 +87,7 @@ Partial Public Class MergeToolForm
                 Next
                 If 有新格式 Then
                     MsgBox(GetResourceText(537272), MsgBoxStyle.Critical, GetResourceText(3290))
+                    Me.Show()
                     Exit Sub
                 End If
             End If
@@ -239,7 +240,7 @@ Partial Public Class MergeToolForm
                                         If Check1.CheckState = CheckState.Checked Then
                                             CallByName(目标工作薄.Sheets(目标工作薄.Sheets.Count), CStr(GetResourceText(11956)), CallType.Let, 目标表名称)
                                         End If
-                                        If ExcelHelper.RetryCount <> 0 Then
+                                        If ExcelHelper.RetryCount < 12 Then
                                             活动表 = 目标工作薄.ActiveSheet
                                             CopySheetValues(当前工作薄, 活动表)
                                         End If
