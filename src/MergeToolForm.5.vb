@@ -6,11 +6,12 @@ Partial Public Class MergeToolForm
     Private Sub MergeSheetContent(ByRef sourceSheet As Excel.Worksheet, ByRef targetSheet As Excel.Worksheet, ByVal namePrefix As String)
         Try
             If OptionCheckBox.Checked Then
-                ' Copy errors are swallowed here so the rename below still runs.
+                ' Copy errors are reported here and the rename below still runs.
                 Try
                     targetSheet.UsedRange.Value = sourceSheet.UsedRange.Value
                     ExcelTools.ExcelHelper.ReplaceSheetPlaceholders(targetSheet)
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
 
