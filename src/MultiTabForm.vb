@@ -207,6 +207,8 @@ Public Class MultiTabForm
         g.DrawLine(mypen, Tab起始位置 + 2, r.Height - 4, r.Width, r.Height - 4)
         g.DrawLine(mypen, Tab起始位置 + 2, r.Height - 1, r.Width, r.Height - 1)
         g.DrawLine(mypen, Tab起始位置 + 2, r.Height - 4, Tab起始位置 + 2, r.Height - 1)
+        g.Dispose()
+        mypen.Dispose()
     End Sub
 
     Private Sub HScrollBar1_Scroll(sender As Object, e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
