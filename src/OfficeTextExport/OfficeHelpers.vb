@@ -125,6 +125,8 @@ Partial Module OfficeHelpers
             Berror = False
             Bborder = False
             Bpicture = False
+            Wdht = 0
+            IRow = 1
             Rw = appword.Selection.Text
             ' Strips the enclosing characters. The prefixes below are read in order: box flag,
             ' picture flag, then width.
@@ -247,11 +249,11 @@ Partial Module OfficeHelpers
                     Rangestr = Rw
                     If Strinput <> "" Then
                         ' Placeholders numbered past ICount are blanked. Those for another IItem
-                        ' are left for the call that handles that item. Both step past the
-                        ' selection before searching on.
+                        ' are left for the call that handles that item and stepped past before
+                        ' searching on.
                         If IRow > ICount Then
                             appword.Selection.Text = ""
-                            appword.Selection.MoveRight()
+                            appword.Selection.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                             Continue Do
                         End If
                         If IRow <> IItem Then
