@@ -224,6 +224,7 @@ Namespace Global.OfficeTools
             fnd.MatchWildcards = True
             Do While fnd.Execute()
                 pictureAdded = False
+                pictureWidth = 0
                 hasError = False
                 boxed = False
                 isPicture = False
@@ -244,7 +245,7 @@ Namespace Global.OfficeTools
                         fieldText = Right(fieldText, Len(fieldText) - 2)
                     End If
                     If InStr(fieldText, GetResourceString(392666)) > 0 Then
-                        ' pictureWidth is not reset at the start of each field.
+                        ' pictureWidth is reset at the start of each field.
                         pictureWidth = CSng(Val(Left(fieldText, InStr(fieldText, GetResourceString(392666)) - 1)))
                         fieldText = Right(fieldText, Len(fieldText) - InStr(fieldText, GetResourceString(392666)) - 2)
                     End If
