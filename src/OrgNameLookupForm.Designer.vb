@@ -83,7 +83,7 @@ Partial Class OrgNameLookupForm
         'RadioButton2
         '
         Me.RadioButton2.AutoSize = True
-        Me.RadioButton2.Checked = True
+        Me.RadioButton2.Checked = False
         Me.RadioButton2.Location = New System.Drawing.Point(154, 28)
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(119, 16)
@@ -95,6 +95,7 @@ Partial Class OrgNameLookupForm
         'RadioButton1
         '
         Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
         Me.RadioButton1.Location = New System.Drawing.Point(19, 28)
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(95, 16)
