@@ -97,7 +97,9 @@ Public Class OrgNameLookupForm
                     ' is characters 150 to 188. If that marker is missing or sits before position
                     ' 51, the start is not positive and Mid throws; the inner Catch then leaves
                     ' the name empty.
-                    ORGname = Mid(Mid(网页, InStr(1, 网页, GetLocalizedText(25054)) - 50, 39), InStr(Mid(网页, InStr(1, 网页, GetLocalizedText(25054)) - 50, 39), GetLocalizedText(25072)) + 5, 99)
+                    If InStr(Mid(网页, InStr(1, 网页, GetLocalizedText(25054)) - 50, 39), GetLocalizedText(25072)) > 0 Then
+                        ORGname = Mid(Mid(网页, InStr(1, 网页, GetLocalizedText(25054)) - 50, 39), InStr(Mid(网页, InStr(1, 网页, GetLocalizedText(25054)) - 50, 39), GetLocalizedText(25072)) + 5, 99)
+                    End If
                     Dim 多余字符 As String = GetLocalizedText(25084)
                     If ORGname.Contains(多余字符) Then
                         ORGname = Replace(ORGname, 多余字符, "")
@@ -120,6 +122,7 @@ Public Class OrgNameLookupForm
 
     Public Function Get机构名称From信用中国(JGDM As String) As String
         Get机构名称From信用中国 = ""
+        Dim responseReader As HttpWebResponse = Nothing
         Try
             ' An empty code returns at once without sending a request.
             If Len(JGDM) < 1 Then Return ""
@@ -147,7 +150,7 @@ Public Class OrgNameLookupForm
             httpReq.Referer = GetLocalizedText(27178)
 
             '#0000 发送请求并得到返回值  
-            Dim responseReader As HttpWebResponse = CType(httpReq.GetResponse(), HttpWebResponse)
+            responseReader = CType(httpReq.GetResponse(), HttpWebResponse)
 
             html = ""
 
@@ -202,6 +205,7 @@ Public Class OrgNameLookupForm
             Get机构名称From信用中国 = New Regex(GetLocalizedText(27244)).Match(html).Groups(0).Value
 
         Catch ex As Exception
+            If responseReader IsNot Nothing Then responseReader.Close()
         End Try
         Return Get机构名称From信用中国
     End Function
@@ -344,6 +348,7 @@ Public Class OrgNameLookupForm
         Dim 代码 As String = JGDM
         Dim html As String = ""
         Dim cookie值 As String
+        Dim responseReader As HttpWebResponse = Nothing
         Try
             Dim httpReq As HttpWebRequest = CType(WebRequest.Create(GetLocalizedText(25374)), HttpWebRequest)
             httpReq.Headers.Add(GetLocalizedText(25416), GetLocalizedText(25438))
@@ -354,7 +359,7 @@ Public Class OrgNameLookupForm
             httpReq.UserAgent = GetLocalizedText(3906)
             httpReq.Accept = GetLocalizedText(25802)
 
-            Dim responseReader As HttpWebResponse = CType(httpReq.GetResponse(), HttpWebResponse)
+            responseReader = CType(httpReq.GetResponse(), HttpWebResponse)
             ' The first request exists only to obtain this cookie. If the header is absent,
             ' setCookie is Nothing, Regex.Match throws, and the function returns empty.
             Dim setCookie As String = responseReader.Headers(GetLocalizedText(26036))
@@ -426,6 +431,7 @@ Public Class OrgNameLookupForm
             Return html
 
         Catch ex As Exception
+            If responseReader IsNot Nothing Then responseReader.Close()
         End Try
         Return Get机构名称From企查查
     End Function
