@@ -398,7 +398,7 @@ Partial Class PLTZTP
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.Button2
+        Me.CancelButton = Me.Button3
         Me.ClientSize = New System.Drawing.Size(478, 316)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.Label6)

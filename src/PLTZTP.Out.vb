@@ -6,8 +6,7 @@ Partial Public Class PLTZTP
     Private Sub WireMissingHandlers()
         AddHandler Me.Load, AddressOf PLTZTP_Load
         AddHandler Button1.Click, AddressOf OnButton1Click
-        ' Button2 is the form's CancelButton, so pressing Escape also runs this handler. Its
-        ' DialogResult is Cancel, so a form shown with ShowDialog closes after the click.
+        ' Button2's DialogResult is Cancel, so a form shown with ShowDialog closes after the click.
         AddHandler Button2.Click, AddressOf OnButton2Click
     End Sub
 
