@@ -112,11 +112,13 @@ Partial Public Class QrBarcodeForm
         bgGraphic.Clear(Color.White)
 
         '白色圆角底框
-        Dim bgPen As Pen = New Pen(New SolidBrush(Color.White))
+        Dim bgPen As Pen = New Pen(Color.White)
         Dim bgRect As Rectangle = New Rectangle(0, 0, dWidth - 1, dWidth - 1)
         Dim bgPath As GraphicsPath = CreateRoundedRectanglePath(bgRect, 7)
         bgGraphic.DrawPath(bgPen, bgPath)
-        bgGraphic.FillPath(New SolidBrush(Color.White), bgPath)
+        bgGraphic.FillPath(Brushes.White, bgPath)
+        bgPen.Dispose()
+        bgPath.Dispose()
 
         '圆角头像
         Dim roundImage As Bitmap = New Bitmap(headImage.Width, headImage.Width)
@@ -124,7 +126,7 @@ Partial Public Class QrBarcodeForm
         headGraphic.InterpolationMode = InterpolationMode.HighQualityBicubic
         headGraphic.SmoothingMode = SmoothingMode.HighQuality
         headGraphic.Clear(Color.White)
-        Dim headPen As Pen = New Pen(New SolidBrush(Color.Gray))
+        Dim headPen As Pen = New Pen(Color.Gray)
         Dim headRect As Rectangle = New Rectangle(0, 0, headImage.Width - 1, headImage.Width - 1)
         Dim headPath As GraphicsPath = CreateRoundedRectanglePath(headRect, 7)
         headGraphic.DrawPath(headPen, headPath)
@@ -132,11 +134,16 @@ Partial Public Class QrBarcodeForm
         ' TextureBrush tiles from the origin, so the logo lines up with the path at 0,0.
         headGraphic.FillPath(headBrush, headPath)
         headGraphic.Dispose()
+        headBrush.Dispose()
+        headPen.Dispose()
+        headPath.Dispose()
 
         '头像放到底框中间
         Dim center As New PointF((dWidth - headImage.Width) / 2, (dWidth - headImage.Height) / 2)
         bgGraphic.DrawImage(roundImage, center.X, center.Y, headImage.Width, headImage.Height)
         bgGraphic.Dispose()
+        roundImage.Dispose()
+        headImage.Dispose()
 
         Dim newImage As Bitmap = New Bitmap(qrImg.Width, qrImg.Height)
         newImage.MakeTransparent()
@@ -154,6 +161,7 @@ Partial Public Class QrBarcodeForm
         qrGraphic.DrawImage(QrNewImg, startPoint)
 
         qrGraphic.Dispose()
+        QrNewImg.Dispose()
         Return newImage
     End Function
 
