@@ -8,7 +8,7 @@ Public Class ReSizeForm
         Dim Top As Integer
         Dim Width As Integer
         Dim Height As Integer
-        Dim FontSize As Integer
+        Dim FontSize As Single
         Dim ItemWidth As Integer
         Dim ItemHeight As Integer
     End Structure
@@ -61,9 +61,9 @@ Public Class ReSizeForm
                 RectAngle.Top = .Top
                 RectAngle.Width = .Width
                 RectAngle.Height = .Height
-                ' CInt rounds the point size to a whole number, so 8.25 is stored as 8 and
-                ' later scaled from 8.
-                RectAngle.FontSize = CInt(.Font.Size)
+                ' The point size is stored as it is, so 8.25 is stored as 8.25 and
+                ' later scaled from 8.25.
+                RectAngle.FontSize = .Font.Size
 
                 '如果是tabControl，由于他标签和长宽不一样，需要另外记录ItemSize
                 If TypeName(ControlX) = GetLocalizedString(41592) Then
@@ -106,7 +106,7 @@ Public Class ReSizeForm
                 End If
 
                 If ControlText = GetLocalizedString(41616) OrElse ControlText = GetLocalizedString(41572) Then
-                    ' Scales the recorded whole-number size, e.g. 9 at 1.2 gives 10.8 points.
+                    ' Scales the recorded size, e.g. 9 at 1.2 gives 10.8 points.
                     .Font = New Font(.Font.Name, RectAngle.FontSize * Scale)
                 End If
 
