@@ -66,11 +66,11 @@ Public Class ShapeCountForm
                     CountShape(shp, autoShapeCount, pictureCount, chartCount, textBoxCount, controlCount)
                 Next
             End If
-            ' SelectionRadio counts every shape on every sheet of the active workbook, reusing the
-            ' sheet variable.
+            ' SelectionRadio counts every shape on every sheet of the active workbook, chart sheets
+            ' included.
             If SelectionRadio.Checked Then
-                For Each sheet In app.ActiveWorkbook.Sheets
-                    For Each shp In sheet.Shapes
+                For Each sheetObj As Object In app.ActiveWorkbook.Sheets
+                    For Each shp In sheetObj.Shapes
                         total += 1
                         CountShape(shp, autoShapeCount, pictureCount, chartCount, textBoxCount, controlCount)
                     Next
@@ -83,6 +83,10 @@ Public Class ShapeCountForm
             "图表" & chartCount & "个" & vbCrLf & "文本框" & textBoxCount & "个" & vbCrLf & "控件" & controlCount & "个", _
             MsgBoxStyle.Information, "友情提示")
         Catch ex As Exception
+            If app IsNot Nothing Then
+                app.ScreenUpdating = True
+                Me.Close()
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Information, "友情提示")
         End Try
     End Sub
