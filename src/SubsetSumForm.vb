@@ -195,6 +195,7 @@ Public Class SubsetSumForm
 
             For Each cel In zq
                 If (InStr("DecimalStringDouble", TypeName(cel.Value)) > 0) Then
+                    If Not IsNumeric(cel.Value) Then Continue For
                     Ic = cel.Value
 
                     If Ck1 Then
@@ -387,6 +388,14 @@ Public Class SubsetSumForm
             End If
             MsgBox(Rr, MsgBoxStyle.Information, " 提 示 ")
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ProgressBar1.Visible = False
+            Command1.Visible = True
+            Command2.Visible = True
+            TargetTextBox.ReadOnly = False
+            ResultTextBox.ReadOnly = False
+            VScroll1.Enabled = True
+            RunButton.Visible = False
             MsgBox(ex.Message)
         End Try
 
