@@ -16,6 +16,7 @@ Partial Public Class ToolboxForm
     Private Sub ToolboxForm_Load(sender As System.Object, e As System.EventArgs)
         Me.Owner = ExcelHelper.GetOwnerForm(Me)
         ' Val yields 0 for empty or non-numeric text, so the first tab is the fallback.
+        PausedWaiting = True
         TabControl1.SelectedIndex = CInt(Val(ExcelHelper.GetLocalizedText("ToolboxForm_TabIndex")))
         ' Cleared only after the restore, so later user tab changes are recorded.
         PausedWaiting = False
@@ -157,7 +158,7 @@ Partial Public Class ToolboxForm
         For i As Integer = 0 To iMax
             sTmp = StrArr(i)
             If sTmp <> "" Then
-                If InStr(sTmp, "续行") <> 0 Then
+                If InStr(sTmp, ":") <> 0 Then
                     For Each cItem As Excel.Range In m中间表.Columns(sTmp)
                         ab = cItem.Column
                         If ab = 排除列 Then Continue For
@@ -168,7 +169,7 @@ Partial Public Class ToolboxForm
                         End If
                     Next
                 Else
-                    ' For a multi-column item such as "B:D", only the first column is taken.
+                    ' A single-column item such as "D" gives its one column number.
                     ab = CInt(m中间表.Columns(sTmp).Column)
                     If ab <> 排除列 Then
                         If addr <> "" Then
@@ -189,6 +190,7 @@ Partial Public Class ToolboxForm
                 Dim DG2 As New ExcelToolboxForm11
                 DG2.TabControl1.SelectedIndex = 5
                 DG2.ShowDialog()
+                DG2.Dispose()
             End If
         Catch ex As Exception
             ExcelHelper.MsgErr()
