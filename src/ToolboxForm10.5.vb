@@ -37,7 +37,7 @@ Partial Public Class ToolboxForm10
         '**********  如果Customo(MyPropertyName)不存在，则添加，否则进行修改  *************
         Try
             Dim CustomDcoP As Microsoft.Office.Core.DocumentProperty = Nothing
-            Dim ws As Excel.Worksheet = ExcelTools.ExcelHelper.ExcelApp.ActiveSheet
+            Dim ws As Excel.Worksheet = TryCast(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
             Dim cp As Microsoft.Office.Core.DocumentProperty
             ' The name must match exactly. Only the first matching property is changed.
             For Each cp In ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.CustomDocumentProperties
