@@ -18,7 +18,7 @@ Partial Public Class ToolboxForm13
 
             ' An empty cell gives Nothing, which VB treats as equal to "", so blank cells are
             ' skipped.
-            If ExcelHelper.ExcelApp.ActiveCell.Value <> "" Then
+            If CStr(ExcelHelper.ExcelApp.ActiveCell.Value) <> "" Then
                 tLWJE.Text = ExcelHelper.ExcelApp.ActiveCell.Value
                 Call Cellshow(sender, e)
             End If
