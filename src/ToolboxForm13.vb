@@ -30,9 +30,9 @@ Partial Public Class ToolboxForm13
             ' With no workbook open there is no active cell to read, so leave before touching
             ' ActiveCell.
             If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            ' The cell value is tested as a Boolean: an empty cell or zero skips the copy, and
-            ' text that cannot convert throws and is shown by the Catch.
-            If (ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value) Then
+            ' The cell value is copied only when it is numeric: an empty cell or text skips
+            ' the copy.
+            If IsNumeric(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value) Then
                 NewText1.Text = ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value
                 CalculateButtonClick(sender, e)
             End If
@@ -47,7 +47,7 @@ Partial Public Class ToolboxForm13
     Private Sub RefreshWorkbookState(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Try
             If ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub
-            If (ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value) Then
+            If IsNumeric(ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value) Then
                 Text1.Text = ExcelTools.ExcelHelper.ExcelApp.ActiveCell.Value
                 Calculate(sender, e)
             End If
