@@ -68,6 +68,9 @@ Partial Class ToolboxForm15
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             table = Nothing
         Catch ex As System.Exception
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            MsgBox(ex.Message)
         End Try
     End Sub
 
