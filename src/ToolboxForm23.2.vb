@@ -38,7 +38,7 @@ ByVal e As System.EventArgs) Handles BT_edit.Click
             sheet2.Cells(1, 1).Value = "批量工作薄属性汇总表"
             sheet2.Cells(1, 2).Value = "工作薄文件路径"
             sheet2.Cells(1, 3).Value = "文件大小(kb)"
-            sheet2.Cells(1, 4).Value = "工作簿数量"
+            sheet2.Cells(1, 4).Value = "创建日期"
             sheet2.Cells(1, 5).Value = "修改日期"
             sheet2.Columns(3, Type.Missing).WrapText = True
             sheet2.Columns(4, Type.Missing).WrapText = True
@@ -88,8 +88,8 @@ ByVal e As System.EventArgs) Handles BT_edit.Click
                 sheet2.Cells(index + 2, 1).Value = Path.GetFileName(str)
                 sheet2.Cells(index + 2, 2).Value = Path.GetDirectoryName(str)
                 MyFile = New FileInfo(str)
-                ' FileInfo.Length is in bytes.
-                sheet2.Cells(index + 2, 3).Value = MyFile.Length
+                ' FileInfo.Length is in bytes, so it is divided by 1024 for the kb column.
+                sheet2.Cells(index + 2, 3).Value = Math.Round(MyFile.Length / 1024, 2)
                 sheet2.Cells(index + 2, 4).Value = MyFile.CreationTime
                 sheet2.Cells(index + 2, 5).Value = MyFile.LastWriteTime
             Next
@@ -98,6 +98,8 @@ ByVal e As System.EventArgs) Handles BT_edit.Click
             SetControlsEnabled(False)
             sheet2 = Nothing
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            SetControlsEnabled(False)
             RunSharedInitializer()
         End Try
     End Sub
