@@ -102,7 +102,7 @@ Partial Public Class ToolboxForm24
                 Else
                     ' With no usable fixed surname, each name draws its surname from
                     ' _candidateItems.
-                    surname = _candidateItems(randomizer.Next(0, _candidateItems.Count() - 1))
+                    surname = _candidateItems(randomizer.Next(0, _candidateItems.Count()))
                 End If
 
                 If isMale AndAlso isFemale Then
@@ -132,7 +132,7 @@ Partial Public Class ToolboxForm24
                     middle = surname
                     ' Redraws until the drawn character differs from the surname.
                     Do While middle = surname
-                        middle = Mid(pool, randomizer.Next(1, poolLength), 1)
+                        middle = Mid(pool, randomizer.Next(1, poolLength + 1), 1)
                     Loop
                 Else
                     ' A one-character surname gets the resource 21086 text as its middle part; a
@@ -140,7 +140,7 @@ Partial Public Class ToolboxForm24
                     middle = CStr(IIf(Len(surname) = 1, GetResourceObject(21086), ""))
                 End If
 
-                last = Mid(pool, randomizer.Next(1, poolLength), 1)
+                last = Mid(pool, randomizer.Next(1, poolLength + 1), 1)
                 candidate = surname & middle & last
 
                 If randomizer.Next(1, 3) = 1 Then
@@ -163,7 +163,7 @@ Partial Public Class ToolboxForm24
                         If isFemale Then pool = femaleNames
                     End If
                     Dim parts() As String = pool.Split(","c)
-                    last = parts(randomizer.Next(1, parts.Length) - 1)
+                    last = parts(randomizer.Next(1, parts.Length + 1) - 1)
                     candidate = surname & last
                 End If
 
