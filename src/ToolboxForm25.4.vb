@@ -67,7 +67,9 @@ Partial Public Class ToolboxForm25
                         End If
                         rng = wks.UsedRange
                         rng = GetTargetCells(rng, bKeep, bHeader)
-                        rng.NumberFormatLocal = _lastPath
+                        If rng IsNot Nothing Then
+                            rng.NumberFormatLocal = _lastPath
+                        End If
                     Next
                 End If
             Else
