@@ -168,7 +168,11 @@ Partial Class ToolboxForm25
                         End If
                         If Rng IsNot Nothing Then
                             If teshu2 = True Then
-                                Rng = Rng.SpecialCells(XlCellType.xlCellTypeConstants)
+                                Try
+                                    Rng = Rng.SpecialCells(XlCellType.xlCellTypeConstants)
+                                Catch
+                                    Return Nothing
+                                End Try
                             End If
                         End If
                     End If
