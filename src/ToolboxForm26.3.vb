@@ -65,7 +65,7 @@ Partial Class ToolboxForm26
                     ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
-                    ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = CType(oldCalculation, Excel.XlCalculation)
                     Exit Sub
                 End If
                 ' Value and formula are read before any write, because the target may be this same
