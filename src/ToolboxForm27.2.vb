@@ -22,6 +22,7 @@ Partial Public Class ToolboxForm27
         Dim currentPath As String
         Dim markColor As Integer
         Dim formulaText As String
+        Dim originalFormula As Object
         Dim fileIndex As Integer
         Dim areaIndex As Integer
         Dim rowIndex As Integer
@@ -185,8 +186,10 @@ Partial Public Class ToolboxForm27
                             ' sheet only if the stored formula still names the sheet. A write
                             ' that throws is swallowed, so that file is left out for this
                             ' sheet.
+                            originalFormula = sheet.Range(address).Formula
                             sheet.Range(address).Formula = "" & Path.GetDirectoryName(fileName) & "" & Path.GetFileName(fileName) & "" & sheetName & "" & address
                             formulaText = CStr(sheet.Range(address).Formula)
+                            sheet.Range(address).Formula = originalFormula
                             If formulaText.Contains("" & sheetName & "") OrElse formulaText.Contains("" & sheetName & "") Then
                                 ' sheetsByFile maps each source file to the sheets that passed
                                 ' the probe.
@@ -249,8 +252,8 @@ Partial Public Class ToolboxForm27
                 Next
 
                 If targetRange IsNot Nothing Then
-                    ' Clearing the whole marked range first also removes the probe formulas
-                    ' written into each sheet's first marked cell.
+                    ' Clearing the whole marked range first removes the old contents of
+                    ' every marked cell.
                     targetRange.Value = Nothing
                     For areaIndex = 1 To targetRange.Areas.Count
                         Application.DoEvents()
