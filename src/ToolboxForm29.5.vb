@@ -68,7 +68,7 @@ Partial Public Class ToolboxForm29
 
             '千分位分隔符只能出现在两个数字之间
             text = text.Replace(ResourceLoader.StringResources.GetString(10872), DirectCast(GetStringResource(12516), String))
-            ' The text returns 0 when the first separator does not have a character from
+            ' The text returns 0 when any separator does not have a character from
             ' resource 29352 on both sides. The pos bounds keep a separator at either end from
             ' passing and keep Mid inside the string.
             If text.Contains(ResourceLoader.StringResources.GetString(12516)) Then
@@ -78,6 +78,7 @@ Partial Public Class ToolboxForm29
                         If pos > 1 AndAlso pos < Len(text) AndAlso ResourceLoader.StringResources.GetString(29352).Contains(Mid(text, pos - 1, 1)) AndAlso DirectCast(GetStringResource(29352), String).Contains(Mid(text, pos + 1, 1)) Then
                             hasSeparator = True
                         Else
+                            hasSeparator = False
                             Exit For
                         End If
                     End If
