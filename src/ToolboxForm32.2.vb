@@ -442,7 +442,7 @@ Partial Public Class ToolboxForm32
         'ZDY_N1
         '
         Me.ZDY_N1.Location = New System.Drawing.Point(84, 26)
-        Me.ZDY_N1.Maximum = New Decimal(New Integer() {1047586, 0, 0, 0})
+        Me.ZDY_N1.Maximum = New Decimal(New Integer() {1048576, 0, 0, 0})
         Me.ZDY_N1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.ZDY_N1.Name = "ZDY_N1"
         Me.ZDY_N1.Size = New System.Drawing.Size(72, 21)
@@ -583,7 +583,7 @@ Partial Public Class ToolboxForm32
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.Command1
+        Me.CancelButton = Me.Button1
         Me.ClientSize = New System.Drawing.Size(341, 382)
         Me.Controls.Add(Me.TabControl1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
