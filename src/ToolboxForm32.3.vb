@@ -64,15 +64,19 @@ Partial Public Class ToolboxForm32
                 ReDim Preserve ArrayX(UBound(ArrayX) + 1)
             End If
         Next
-        ' Alerts stay off through both deletes and the re-merge, and are turned back on after
+        ' Alerts stay off through the move and the re-merge, and are turned back on after
         ' them.
         ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
-        sheet.Columns(WZ).Delete()
-        ' This index is read after the first delete has already shifted later columns one place
-        ' left.
-        sheet.Columns(WZ + FX).Delete()
+        sheet.Columns(WZ).Cut()
+        ' Moving right inserts one column further on, since the cut column still occupies its
+        ' place until the insert.
+        If FX > 0 Then
+            sheet.Columns(WZ + FX + 1).Insert()
+        Else
+            sheet.Columns(WZ + FX).Insert()
+        End If
         If Check1.CheckState = CheckState.Checked Then
-            ' Merges are redone at the addresses recorded before the deletes. With no merges
+            ' Merges are redone at the addresses recorded before the move. With no merges
             ' found, UBound is 1 and this loop is skipped.
             For i = 1 To UBound(ArrayX) - 1
                 sheet.Range(ArrayX(i)).Merge()
