@@ -30,7 +30,7 @@ Partial Public Class ToolboxForm32
                 ZDY_Tseries.Text = ""
                 Exit Sub
             End If
-            _selectedRange = CType(XX, Range)
+            _selectedRange = F_Lx
             ZDY_Tseries.Text = _selectedRange.Address(False, False, XlReferenceStyle.xlA1)
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
