@@ -110,7 +110,7 @@ Partial Public Class ToolboxForm32
 
             For i = 0 To columnOrder.Count - 1
                 If titles.Contains(columnOrder(i)) Then
-                    If titles(i + 1) = columnOrder(i) Then
+                    If titles(firstCol) = columnOrder(i) Then
                         firstCol += 1
                     Else
                         For pass = 1 To lastCol - firstCol
@@ -121,7 +121,7 @@ Partial Public Class ToolboxForm32
                                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                                 ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                                 ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
-                                Exit Sub
+                                GoTo RemergeAreas
                             End If
                             For j = firstCol To lastCol
                                 If titles(j) = columnOrder(i) Then
@@ -148,11 +148,12 @@ Partial Public Class ToolboxForm32
                         ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                         ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                         ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
-                        Exit Sub
+                        GoTo RemergeAreas
                     End If
                 End If
             Next
 
+RemergeAreas:
             ' Alerts are off so merging cells that hold several values does not prompt.
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
             For Each address In mergedAreas
