@@ -87,10 +87,10 @@ Partial Class ToolboxForm33
         '
         Me.TabPage1.Controls.Add(Me.ZC_ProgressBar1)
         Me.TabPage1.Controls.Add(Me.ZC_BKJ)
-        Me.TabPage1.Controls.Add(Me.GroupBox1)
         Me.TabPage1.Controls.Add(Me.ZH_DelAllPic)
         Me.TabPage1.Controls.Add(Me.Label4)
         Me.TabPage1.Controls.Add(Me.ZC_tGZB)
+        Me.TabPage1.Controls.Add(Me.GroupBox1)
         Me.TabPage1.Location = New System.Drawing.Point(0, 21)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
@@ -236,11 +236,11 @@ Partial Class ToolboxForm33
         '
         Me.TabPage3.Controls.Add(Me.Radiofiles)
         Me.TabPage3.Controls.Add(Me.Label2)
-        Me.TabPage3.Controls.Add(Me.Button3)
-        Me.TabPage3.Controls.Add(Me.Button2)
-        Me.TabPage3.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Button1)
         Me.TabPage3.Controls.Add(Me.Czml)
-        Me.TabPage3.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label1)
         Me.TabPage3.Controls.Add(Me.Label3)
         Me.TabPage3.Location = New System.Drawing.Point(0, 21)
         Me.TabPage3.Name = "TabPage3"
