@@ -43,9 +43,10 @@ Partial Public Class ToolboxForm34
                 Exit Sub
             End If
 
-            ' A row's key joins its header-column texts with no separator, e.g. "A" and "1"
-            ' give "A1". A blank header cell or a repeated key stops the run, because a row
-            ' could not be matched to a single row in the other table.
+            ' A row's key joins its header-column texts, each preceded by its length and a
+            ' colon, e.g. "A" and "1" give "1:A1:1". A blank header cell or a repeated key
+            ' stops the run, because a row could not be matched to a single row in the other
+            ' table.
             For i = headerRows + 1 To _selectedRange.Rows.Count
                 key = ""
                 For j = 1 To headerCols
@@ -55,7 +56,7 @@ Partial Public Class ToolboxForm34
                         Me.Activate()
                         Exit Sub
                     End If
-                    key = key & cellText
+                    key = key & CStr(cellText.Length) & ":" & cellText
                     If j = headerCols Then
                         ' The first row seen with a key is kept. A later duplicate aborts
                         ' instead of overwriting it.
@@ -79,7 +80,7 @@ Partial Public Class ToolboxForm34
                         Me.Activate()
                         Exit Sub
                     End If
-                    key = key & cellText
+                    key = key & CStr(cellText.Length) & ":" & cellText
                     If i = headerRows Then
                         If sourceColumns.Keys.Contains(key) Then
                             MsgBox(GetResourceText(492618), MsgBoxStyle.Information, GetResourceText(3290))
@@ -108,7 +109,7 @@ Partial Public Class ToolboxForm34
                         Me.Activate()
                         Exit Sub
                     End If
-                    key = key & cellText
+                    key = key & CStr(cellText.Length) & ":" & cellText
                     If j = headerCols Then
                         If targetRows.Keys.Contains(key) Then
                             MsgBox(GetResourceText(492796), MsgBoxStyle.Information, GetResourceText(3290))
@@ -129,7 +130,7 @@ Partial Public Class ToolboxForm34
                         Me.Activate()
                         Exit Sub
                     End If
-                    key = key & cellText
+                    key = key & CStr(cellText.Length) & ":" & cellText
                     If i = headerRows Then
                         If targetColumns.Keys.Contains(key) Then
                             MsgBox(GetResourceText(492906), MsgBoxStyle.Information, GetResourceText(3290))
