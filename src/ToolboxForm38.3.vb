@@ -47,9 +47,10 @@ Partial Class ToolboxForm38
                 Return
             End If
         End If
-        Dim registration As New RegistrationForm()
-        ' Modal, so this form closes only after the registration dialog returns.
-        registration.ShowDialog()
+        Using registration As New RegistrationForm()
+            ' Modal, so this form closes only after the registration dialog returns.
+            registration.ShowDialog()
+        End Using
         Me.Close()
     End Sub
 
