@@ -19,7 +19,7 @@ Partial Public Class ToolboxForm7
             languagePair = languagePair.ToUpper()
             languagePair = languagePair.Replace(ResourceLoader.StringResources.GetString(5236), CStr(GetResourceString(5242)))
             '网址
-            Dim request As HttpWebRequest = DirectCast(WebRequest.Create(CStr(GetResourceString(5248)) & languagePair & CStr(GetResourceString(5358)) & text), HttpWebRequest)
+            Dim request As HttpWebRequest = DirectCast(WebRequest.Create(CStr(GetResourceString(5248)) & languagePair & CStr(GetResourceString(5358)) & Uri.EscapeDataString(text)), HttpWebRequest)
             request.Referer = CStr(GetResourceString(5368))
             request.UserAgent = ResourceLoader.StringResources.GetString(3684)
             request.Method = CStr(GetResourceString(3674))
@@ -66,7 +66,7 @@ Partial Public Class ToolboxForm7
         Try
             If text = "" Then Return "" '翻译内容为空则返回
             '网址
-            Dim request As HttpWebRequest = DirectCast(WebRequest.Create(ResourceLoader.StringResources.GetString(5484) & fromLanguage & ResourceLoader.StringResources.GetString(5554) & toLanguage & CStr(GetResourceString(5580)) & text), HttpWebRequest)
+            Dim request As HttpWebRequest = DirectCast(WebRequest.Create(ResourceLoader.StringResources.GetString(5484) & fromLanguage & ResourceLoader.StringResources.GetString(5554) & toLanguage & CStr(GetResourceString(5580)) & Uri.EscapeDataString(text)), HttpWebRequest)
             ' This uses the same resource as the page that OnServiceLinkClicked opens.
             request.Referer = CStr(GetResourceString(5624))
             request.UserAgent = ResourceLoader.StringResources.GetString(3684)
