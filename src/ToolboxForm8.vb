@@ -98,7 +98,7 @@ Public Class ToolboxForm8
                                 End If
                                 ' The name goes in the picture's top row, one column right of its
                                 ' bottom-right cell; a picture over B2:C4 gets its name in D2.
-                                celc = ws.Cells(celb.Row, celc.Offset(0, 1).Column)
+                                celc = ws.Cells(celb.Row, celc.Offset(0, celc.Columns.Count).Column)
                                 If celc.MergeCells Then
                                     ' A merged area holds its value in its first cell, so the name
                                     ' is written there.
