@@ -36,7 +36,7 @@ Partial Class ToolboxForm9
                     tail = Mid(text, secondPos + 1, Len(text) - secondPos - 1)
                     ' Overflows Int32 once the tail exceeds 214 in magnitude; a tail of 3 gives
                     ' 30,000,000.
-                    scaledValue = CInt(scale * CLng(tail))
+                    scaledValue = CInt(scale * CDbl(tail))
                 End If
             End If
         End If
