@@ -70,6 +70,7 @@ Public Class ToolboxRibbon
         Me.ToolButton = Me.Factory.CreateRibbonButton
         Me.FZKCH = Me.Factory.CreateRibbonSplitButton
         Me.rbQYYC = Me.Factory.CreateRibbonToggleButton
+        Me.OptionToggleButton = Me.Factory.CreateRibbonToggleButton
         Me.区域文本重排 = Me.Factory.CreateRibbonButton
         Me.Separator7 = Me.Factory.CreateRibbonSeparator
         Me.Separator8 = Me.Factory.CreateRibbonSeparator
@@ -144,8 +145,7 @@ Public Class ToolboxRibbon
         Me.grpQT.Items.Add(Me.Separator1)
         Me.grpQT.Items.Add(Me.CTCX)
         Me.grpQT.Items.Add(Me.Gallery1)
-        Me.grpQT.Items.Add(Me.rbQYYC)
-        Me.grpQT.Items.Add(Me.区域文本重排)
+        Me.grpQT.Items.Add(Me.FZKCH)
         Me.grpQT.Items.Add(Me.Separator7)
         Me.grpQT.Items.Add(Me.Separator8)
         Me.grpQT.Items.Add(Me.FirstGroupButton)
