@@ -115,6 +115,7 @@ Partial Public Class ToolboxRibbon
             KK = Nothing
             MsgBox("数据已全部转换完成", vbInformation, "提示")
         Catch ex As Exception
+            If WorkbookHelpers.AddInHelpers._excelApp IsNot Nothing Then WorkbookHelpers.AddInHelpers._excelApp.ScreenUpdating = True
             MsgBox(ex.Message, vbInformation, "提示")
         End Try
 
