@@ -148,6 +148,7 @@ Partial Public Class ToolboxRibbon
             SheetHelpers.Default.WriteStatus("已生成格式化工作表")
             app = Nothing
         Catch ex As Exception
+            If app IsNot Nothing Then app.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "提示...")
         End Try
     End Sub
