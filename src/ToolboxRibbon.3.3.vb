@@ -85,9 +85,8 @@ Public Class ToolboxRibbon
                 Range("A:AH").Interior.ColorIndex = 39
             Else
                 zz = CStr(ActiveSheet.UsedRange.Address)
-                ' The column letter is the single character after the first "$", and the row is
-                ' the position of ":" plus 5; "$A$1:$F$20" gives "A:A10".
-                yy = "A:" & UCase(Mid(zz, InStr(zz, "$") + 1, 1)) & InStr(zz, ":") + 5
+                ' The range is the used area's own address, e.g. "$A$1:$F$20".
+                yy = zz
                 Range(yy).Interior.ColorIndex = 39
             End If
         End If
@@ -117,7 +116,7 @@ ERR:
                 zz = CStr(ActiveSheet.UsedRange.Address)
                 ' Same range derivation as the colouring handler; keep both in step so clearing
                 ' covers what was coloured.
-                yy = "A:" & UCase(Mid(zz, InStr(zz, "$") + 1, 1)) & InStr(zz, ":") + 5
+                yy = zz
 
                 Range(yy).Interior.ColorIndex = 0
 
