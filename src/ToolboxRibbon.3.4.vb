@@ -56,6 +56,7 @@ Public Class ToolboxRibbon
 
                 If UBound(arr) = 1 Then
                     MsgBox("请选择带有合并单元格列再执行此功能,谢谢!", vbInformation, "EXCEL必备工具箱")
+                    Call SheetHelpers.Instance.ReProtectSheet()
                     Exit Sub
                 End If
 
@@ -133,13 +134,13 @@ Public Class ToolboxRibbon
                             Exit For
                         End If
                     Next
-                    If k = 0 Then MsgBox("没有发现列标""实效""标题的列,或者此单元格格式是:日期格式的列。", vbInformation, "EXCEL必备工具箱") : Exit Sub
+                    If k = 0 Then MsgBox("没有发现列标""实效""标题的列,或者此单元格格式是:日期格式的列。", vbInformation, "EXCEL必备工具箱") : Call SheetHelpers.Instance.ReProtectSheet() : Exit Sub
 
                     l = MsgBox("请确认:" & ("标题位于单元格 " + rng.Cells(k).Address(False, False) + "," & "是否按此列执行" & "?"), vbYesNo Or vbQuestion, "EXCEL必备工具箱")
-                    If l <> MsgBoxResult.Yes Then Exit Sub
+                    If l <> MsgBoxResult.Yes Then Call SheetHelpers.Instance.ReProtectSheet() : Exit Sub
 
                     rng = .Range(rng.Cells(1, rng.Cells(k).Column - rng.Column + 1), rng.Cells(rowCount, h))
-                    If rng Is Nothing Then Exit Sub
+                    If rng Is Nothing Then Call SheetHelpers.Instance.ReProtectSheet() : Exit Sub
 
                     ReDim a(0)
                     rowCount = rng.Rows.Count
@@ -154,7 +155,7 @@ Public Class ToolboxRibbon
                     Next
                 End If
 
-                If a(1) = 1 And UBound(a) = rowCount Then MsgBox("发现所有同类数据,无需执行此功能。", vbCritical, "EXCEL必备工具箱") : Exit Sub
+                If a(1) = 1 And UBound(a) = rowCount Then MsgBox("发现所有同类数据,无需执行此功能。", vbCritical, "EXCEL必备工具箱") : Call SheetHelpers.Instance.ReProtectSheet() : Exit Sub
 
                 For b = 1 To UBound(a)
                     ' If row 1 is marked, marks head their groups and sum the rows below up to the
@@ -166,14 +167,22 @@ Public Class ToolboxRibbon
                         Else
                             c = rowCount
                         End If
-                        rng.Cells(a(b), 2).Formula = "=sum(" & .Range(rng.Cells(a(b) + 1, 2), rng.Cells(c, 2)).Address(False, False) & ")"
+                        If c > a(b) Then
+                            rng.Cells(a(b), 2).Formula = "=sum(" & .Range(rng.Cells(a(b) + 1, 2), rng.Cells(c, 2)).Address(False, False) & ")"
+                        Else
+                            rng.Cells(a(b), 2).Formula = "=0"
+                        End If
                     Else
                         If b = 1 Then
                             c = 1
                         Else
                             c = a(b - 1) + 1
                         End If
-                        rng.Cells(a(b), 2).Formula = "=sum(" & .Range(rng.Cells(c, 2), rng.Cells(a(b) - 1, 2)).Address(False, False) & ")"
+                        If c < a(b) Then
+                            rng.Cells(a(b), 2).Formula = "=sum(" & .Range(rng.Cells(c, 2), rng.Cells(a(b) - 1, 2)).Address(False, False) & ")"
+                        Else
+                            rng.Cells(a(b), 2).Formula = "=0"
+                        End If
                     End If
                     ' The relative formula in column 2 is copied across to column h, so each
                     ' column sums its own cells.
