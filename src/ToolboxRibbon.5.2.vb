@@ -150,7 +150,7 @@ Partial Public Class ToolboxRibbon
                 ' Rebuilt from the range's first row, at the column given by that property of
                 ' the found cell, to the original bottom-right corner, then rescanned for
                 ' markers.
-                rng = app.Range(rng.Cells(1, CallByName(rng.Cells(foundIndex), StringTable.StringTable.GetString(17182), CallType.Get)), rng.Cells(rowCount, colCount))
+                rng = app.Range(rng.Cells(1, CInt(CallByName(rng.Cells(foundIndex), StringTable.StringTable.GetString(17182), CallType.Get)) - rng.Column + 1), rng.Cells(rowCount, colCount))
                 If rng Is Nothing Then
                     Return
                 End If
@@ -182,7 +182,9 @@ Partial Public Class ToolboxRibbon
                     End If
                     ' The formula goes into column 2 of the marker row and covers column 2 of
                     ' the group's rows.
-                    CallByName(rng.Cells(markRows(i), 2), StringTable.StringTable.GetString(16734), CallType.Let, StringTable.StringTable.GetString(16898) & app.Range(rng.Cells(markRows(i) + 1, 2), rng.Cells(lastRow, 2)).Address(False, False, XL.XlReferenceStyle.xlA1) & StringTable.StringTable.GetString(16770))
+                    If lastRow > markRows(i) Then
+                        CallByName(rng.Cells(markRows(i), 2), StringTable.StringTable.GetString(16734), CallType.Let, StringTable.StringTable.GetString(16898) & app.Range(rng.Cells(markRows(i) + 1, 2), rng.Cells(lastRow, 2)).Address(False, False, XL.XlReferenceStyle.xlA1) & StringTable.StringTable.GetString(16770))
+                    End If
                     ' A method is called with the marker row's span from column 2 to the last
                     ' column, only when there are columns beyond 2.
                     If colCount > 2 Then
