@@ -50,7 +50,7 @@ Partial Public Class ToolboxRibbon
 
                     Dim myCell As Range, num As Double
                     For Each myCell In rng
-                        If InStr("123456789", TypeName(myCell.Value)) > 0 Then '仅对数值型数据处理
+                        If InStr("Double Decimal", TypeName(myCell.Value)) > 0 Then '仅对数值型数据处理
                             If Left(myCell.Formula, 1) = "=" Then '对于公式用formula
                                 n = myCell.Formula
                                 n = Right(n, Len(n) - 1) '去除等号
@@ -67,9 +67,9 @@ Partial Public Class ToolboxRibbon
                                 myCell.NumberFormatLocal = "General" '不保留小数
                             Else
                                 Dim s As String
-                                ' For d = 3, s is "000", so the format becomes "General000".
+                                ' For d = 3, s is "000", so the format becomes "0.000".
                                 s = New String("0"c, d)
-                                myCell.NumberFormatLocal = "General" & s '设置通用数字格式保留的小数位数
+                                myCell.NumberFormat = "0." & s '设置通用数字格式保留的小数位数
                             End If
                         End If
                     Next myCell
@@ -78,6 +78,7 @@ Partial Public Class ToolboxRibbon
                 SheetHelpers.SheetTools.StartOrCloseDV("开启")
                 MsgBox("所选区域（单元格）已经全部转换为通用数字格式。", MsgBoxStyle.Information, "乾颐堂提示您！")
             Catch ex As Exception
+                ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "乾颐堂提示您！")
             End Try
         Else
@@ -124,7 +125,7 @@ Partial Public Class ToolboxRibbon
                     Call SheetHelpers.SheetTools.ArrayFormulasFix(rng, 0)
                     If se = 6 Then
                         For Each myCell In rng
-                            If InStr("123456789", TypeName(myCell.Value)) > 0 Then
+                            If InStr("Double Decimal", TypeName(myCell.Value)) > 0 Then
                                 myCell.Value = myCell.Value
                             End If
                         Next
@@ -132,7 +133,7 @@ Partial Public Class ToolboxRibbon
 
                     If se = 7 Then
                         For Each myCell In rng
-                            If InStr("123456789", TypeName(myCell.Value)) > 0 Then
+                            If InStr("Double Decimal", TypeName(myCell.Value)) > 0 Then
                                 myCell.Value = Resources.Strings2.GetString(19666) & myCell.Value
                             End If
                         Next
