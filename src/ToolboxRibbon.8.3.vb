@@ -125,6 +125,10 @@ Partial Public Class ToolboxRibbon
                 Select1 = Strings2.GetString(25314)
             End If
             If Select1 = "" Then Return
+            If ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is Nothing Then
+                MsgBox("请打开一个工作簿", MsgBoxStyle.Critical, "EXCEL必备工具箱")
+                Return
+            End If
             ' InStr returns 0 when the marker is missing from the workbook's full name. That case
             ' is treated as not yet saved.
             If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
@@ -157,6 +161,10 @@ Partial Public Class ToolboxRibbon
                 Select1 = Strings2.GetString(25468)
             End If
             If Select1 = "" Then Return
+            If ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is Nothing Then
+                MsgBox("请打开一个工作簿", MsgBoxStyle.Critical, "EXCEL必备工具箱")
+                Return
+            End If
             If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, Strings2.GetString(22894), CompareMethod.Binary) = 0 Then
                 MsgBox("工作簿保存后才能查看已保存的公式", MsgBoxStyle.Information, "EXCEL必备工具箱")
                 Return
