@@ -141,6 +141,7 @@ L:
             ShowStatus("")
             App = Nothing
         Catch ex As Exception
+            If App IsNot Nothing Then App.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "")
         End Try
     End Sub
