@@ -64,8 +64,8 @@ Partial Public Class VlookupDialog
                 range2getColumnCount = CType(CallByName(temp32RangeIsC, ResourceLoader.StringResources.GetString(31066), CallType.Get, 1), Excel.Range)
                 Dim parentSheet As Excel.Worksheet = CType(range2getColumnCount.Parent, Excel.Worksheet)
 
-                ' The check runs on the range as picked, before trimming, and needs at least
-                ' two rows and two columns.
+                ' The range as picked, and again once trimmed below, needs at least two rows
+                ' and two columns.
                 If range2getColumnCount.Rows.Count < 2 OrElse range2getColumnCount.Columns.Count < 2 Then
                     MsgBox(ResourceLoader.StringResources.GetString(31080), MsgBoxStyle.Information, GetResourceByIndex(3290))
                     Me.Show()
@@ -79,6 +79,12 @@ Partial Public Class VlookupDialog
 
                 If range2getColumnCount Is Nothing Then
                     MsgBox(ResourceLoader.StringResources.GetString(31124), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
+                    Me.Show()
+                    Return
+                End If
+
+                If range2getColumnCount.Rows.Count < 2 OrElse range2getColumnCount.Columns.Count < 2 Then
+                    MsgBox(ResourceLoader.StringResources.GetString(31080), MsgBoxStyle.Information, GetResourceByIndex(3290))
                     Me.Show()
                     Return
                 End If
