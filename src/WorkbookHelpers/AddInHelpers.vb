@@ -111,7 +111,7 @@ Namespace Global.WorkbookHelpers
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Office\" & _excelApp.Version & "\", key, val)
         End Sub
         Public Function IsInternetConnected(Optional host As String = "", Optional port As String = "") As Boolean
-            Dim flags As Integer, connectionName As String = ""
+            Dim flags As Integer, connectionName As String = Space(512)
             ' A nonzero API result converts to True.
             IsInternetConnected = InternetGetConnectedStateExA(flags, connectionName, 512, 0)
         End Function
@@ -390,6 +390,10 @@ Namespace Global.WorkbookHelpers
             CombineRanges = Nothing
             ' Subtracts excluded from source. Returns Nothing when the two ranges sit on different
             ' sheets or have the same address.
+            If excluded Is Nothing OrElse source Is Nothing Then
+                CombineRanges = source
+                Exit Function
+            End If
             If CallByName(source.Parent, ResourceStrings.GetString(4930), CallType.Get) <> CallByName(excluded.Parent, ResourceStrings.GetString(4930), CallType.Get) Then Exit Function
             If source.Address = excluded.Address Then Exit Function
             sheet = CType(excluded.Parent, Excel.Worksheet)
