@@ -131,8 +131,9 @@ Module PasteValuesModule
                 End If
             End If
         Catch ex As Exception
-            ' For error numbers 0 and 5 the key goes on to the next hook; other errors clear
-            ' isPasting and swallow the key.
+            ' For error numbers 0 and 5 the key goes on to the next hook; other errors swallow
+            ' the key.
+            isPasting = False
             If Not (Err.Number = 0 Or Err.Number = 5) Then
                 Toolbox.ExcelAppProvider.ybHA5Rf8ZAg()
                 isPasting = False
