@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxForm11
             End If
             If WorkbookRadio.Checked Then
                 ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
-                For Each sht In app.ActiveWorkbook.Sheets
+                For Each sht In app.ActiveWorkbook.Worksheets
                     For Each cell In sht.UsedRange
                         If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
                             cell.Value = ToSimplifiedChinese(cell.Value)
