@@ -58,7 +58,7 @@ Partial Public Class ExcelToolboxForm11
             If WorkbookRadio.Checked Then
                 ' The whole workbook is backed up once, before any sheet is checked or changed.
                 ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
-                For Each sheet In app.ActiveWorkbook.Sheets
+                For Each sheet In app.ActiveWorkbook.Worksheets
                     ' A protected sheet stops the loop at that sheet; sheets already processed
                     ' keep their removals.
                     If IsSheetProtected(sheet) Then
