@@ -67,7 +67,7 @@ Partial Public Class ExcelToolboxForm11
                     ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ABook.ActiveWorkbook, 1)
                     ' This loop reuses shts, so afterwards it no longer refers to the active
                     ' sheet.
-                    For Each shts In ABook.ActiveWorkbook.Sheets
+                    For Each shts In ABook.ActiveWorkbook.Worksheets
                         For Each cell In shts.UsedRange
                             If cell.Row > 1 Then
                                 If cell.Formula = "" And cell.Offset(-1, 0).Formula <> "" Then
@@ -95,7 +95,7 @@ Partial Public Class ExcelToolboxForm11
 
                 If WorkbookRadio.Checked Then
                     ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ABook.ActiveWorkbook, 1)
-                    For Each shts In ABook.ActiveWorkbook.Sheets
+                    For Each shts In ABook.ActiveWorkbook.Worksheets
                         向上填充(shts.UsedRange)
                     Next
                 End If
