@@ -145,8 +145,8 @@ Partial Public Class ExcelToolboxForm11
 
             If WorkbookRadio.Checked Then
                 ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 5)
-                For i = 1 To app.Sheets.Count
-                    sheet = app.Sheets(i)
+                For i = 1 To app.Worksheets.Count
+                    sheet = app.Worksheets(i)
                     If CBool(CallByName(sheet, ResourceLoader.StringResources.GetString(45514), CallType.Get)) Then
                         MsgBox(CallByName(sheet, ResourceLoader.StringResources.GetString(11956), CallType.Get) & GetLocalizedString(543854), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     Else
