@@ -100,7 +100,7 @@ Partial Public Class ExcelToolboxForm11
                     ' The workbook path saves state for the whole workbook and has no
                     ' zero-link exit, so the commit and closing steps always follow it.
                     ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(_Application.ActiveWorkbook, 1)
-                    For Each ws In _Application.ActiveWorkbook.Sheets
+                    For Each ws In _Application.ActiveWorkbook.Worksheets
                         wc = ws.Hyperlinks.Count
                         For i = 1 To wc
                             If ws.Hyperlinks.Item(i).Type = 0 Then
