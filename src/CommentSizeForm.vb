@@ -144,8 +144,8 @@ Public Class CommentSizeForm
             If ThirdRadio.Checked Then
                 ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(MyApp.ActiveWorkbook, 1)
 
-                For X As Integer = 1 To MyApp.ActiveWorkbook.Sheets.Count
-                    MySH = MyApp.ActiveWorkbook.Sheets(X)
+                For X As Integer = 1 To MyApp.ActiveWorkbook.Worksheets.Count
+                    MySH = MyApp.ActiveWorkbook.Worksheets(X)
 
                     ' A protected sheet is skipped with a message, and the loop continues with the
                     ' next sheet.
