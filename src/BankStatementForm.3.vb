@@ -44,11 +44,12 @@ Partial Public Class BankStatementForm
                 ' Set after any record is written. These methods never reset it.
                 _recordWritten = True
             Loop
-            FileClose(1)
-            FileClose(2)
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub
+        Finally
+            FileClose(1)
+            FileClose(2)
         End Try
     End Sub
     Sub 工行对账单()
@@ -112,11 +113,12 @@ Partial Public Class BankStatementForm
                 PrintLine(2, outputText)
                 _recordWritten = True
             Loop
-            FileClose(1)
-            FileClose(2)
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub
+        Finally
+            FileClose(1)
+            FileClose(2)
         End Try
     End Sub
 
