@@ -50,9 +50,10 @@ Partial Public Class BankStatementForm
             st = Nothing
             wk.Close(False)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            FileClose(2)
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            FileClose(2)
         End Try
     End Sub
 
