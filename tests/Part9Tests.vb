@@ -119,6 +119,18 @@ Public Class Part9Tests
         Assert.Equal({"Ab", "f", "h"}, SheetNames(book))
     End Sub
     <Fact>
+    Public Sub SheetRenameFormReplacesTheFindTextAsTypedSpacesIncluded()
+        Dim book = BookWithSheets("a xb", "c")
+        Dim form As New ExcelToolboxForm12()
+        form.Show()
+        form.SSTab1.SelectedIndex = 4
+        form.FilterPatternBox.Text = " x"
+        form.FilterTextBox.Text = "y"
+        Assert.Equal("", form.RenameSheets())
+        form.Close()
+        Assert.Equal({"ayb", "c"}, SheetNames(book))
+    End Sub
+    <Fact>
     Public Sub SubsetSumFormOpensInTheFifthModeAndStopsOnAnEmptyTarget()
         Dim book = BookWithSheets("Data")
         Dim form As New ExcelToolboxForm23()
