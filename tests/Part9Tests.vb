@@ -77,6 +77,23 @@ Public Class Part9Tests
         Assert.Equal({"S1", "S2", "S10"}, form.List1.Items.Cast(Of String)().ToArray())
         form.Close()
     End Sub
+    <Fact>
+    Public Sub SheetSortFormMovesEachSheetOnceWhenTwoSheetsHoldTheSameValue()
+        Dim book = BookWithSheets("S1", "S2", "S3")
+        Dim keys = {"b", "a", "b"}
+        For i = 1 To 3
+            CType(book.Worksheets(i), Excel.Worksheet).Range("C3").Value = keys(i - 1)
+        Next
+
+        Dim form As New ExcelToolboxForm15()
+        form.Show()
+        form.Option1.Checked = True
+        form.Text1.Text = "C3"
+        Assert.Empty(DismissingMessages(Sub() form.Command1.PerformClick()))
+
+        Assert.Equal({"S2", "S1", "S3"}, form.List1.Items.Cast(Of String)().ToArray())
+        form.Close()
+    End Sub
     Private Function BookWithSheets(ParamArray names As String()) As Excel.Workbook
         Dim book = _fixture.App.Workbooks.Add()
         CType(book.Worksheets(1), Excel.Worksheet).Name = names(0)
