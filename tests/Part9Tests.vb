@@ -94,6 +94,20 @@ Public Class Part9Tests
         Assert.Equal({"S2", "S1", "S3"}, form.List1.Items.Cast(Of String)().ToArray())
         form.Close()
     End Sub
+    <Fact>
+    Public Sub SheetSortFormMovesTheChosenSheetToTheFront()
+        Dim book = BookWithSheets("S1", "S2", "S3")
+        Dim form As New ExcelToolboxForm15()
+        form.Show()
+        form.Option2.Checked = True
+        form.Command1.PerformClick()
+        form.List1.SelectedIndex = 2
+        form.ButtonMoveWest.PerformClick()
+
+        Assert.Equal({"S3", "S1", "S2"}, book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(s) s.Name).ToArray())
+        Assert.Equal({"S3", "S1", "S2"}, form.List1.Items.Cast(Of String)().ToArray())
+        form.Close()
+    End Sub
     Private Function BookWithSheets(ParamArray names As String()) As Excel.Workbook
         Dim book = _fixture.App.Workbooks.Add()
         CType(book.Worksheets(1), Excel.Worksheet).Name = names(0)
