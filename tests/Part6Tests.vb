@@ -135,6 +135,25 @@ Public Class Part6Tests
     End Sub
 
     <Fact>
+    Public Sub CharacterToolGoesOnPastABlankCellOfTheSelection()
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim sheet = CType(book.Worksheets(1), Excel.Worksheet)
+        sheet.Range("A1").Value = "ab12"
+        sheet.Range("A3").Value = "c3d4"
+        sheet.Range("A1:A3").Select()
+        Using form As New ExcelToolboxForm17()
+            form.Show()
+            form.TabControl1.SelectedIndex = 0
+            form.RadioButton7.Checked = True
+            form.RadioOption2.Checked = True
+            Assert.Empty(DismissingMessages(Sub() form.Button1.PerformClick()))
+            Assert.Equal("c3d4", CStr(sheet.Range("B3").Value))
+            form.Close()
+        End Using
+        book.Close(False)
+    End Sub
+
+    <Fact>
     Public Sub AClickOnTheScreenshotGivesTheCharacterToolItsColourAndKeepsIt()
         Using form As New ExcelToolboxForm17(), capture As New 截图窗体(), shot As New Drawing.Bitmap(20, 20)
             shot.SetPixel(5, 6, Drawing.Color.Blue)
