@@ -31,9 +31,9 @@ Partial Public Class ToolboxForm32
             Next
         End If
         If Combo1.SelectedIndex = 2 Then
-            count = xlApp.Sheets.Count
+            count = xlApp.Worksheets.Count
             For n = 1 To count
-                ws = xlApp.Sheets(n)
+                ws = xlApp.Worksheets(n)
                 CMove(ws, I + 1, WY)
             Next
         End If
