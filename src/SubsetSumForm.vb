@@ -274,8 +274,8 @@ Public Class SubsetSumForm
                 End If
 
                 ' Each bit of V picks one cell: V = 5 (binary 101) sums cells 1 and 3. The loop
-                ' stops once the remaining bits are zero or the sum reaches R, so higher bits are
-                ' not read.
+                ' stops once the remaining bits are zero, so every picked cell is summed,
+                ' negative ones too.
                 For W = 1 To UBound(ktDk)
                     If (D Mod 2 = 1) Then            '如果不为偶数
                         p = p + 1
@@ -288,12 +288,12 @@ Public Class SubsetSumForm
                         End If
                     End If
                     D = Int(D / 2)
-                    If (D = 0 Or Sr >= R) Then Exit For
+                    If (D = 0) Then Exit For
                 Next W
 
-                ' The For loop runs to its end only when D is still nonzero after the last cell
-                ' with the sum below R. With 3 cells that first happens at V = 8 (binary 1000),
-                ' where no low bit adds a value, so this ends the enumeration after every subset.
+                ' The For loop runs to its end only when D is still nonzero after the last cell.
+                ' With 3 cells that first happens at V = 8 (binary 1000), where no low bit adds a
+                ' value, so this ends the enumeration after every subset.
                 If (W > UBound(ktDk)) Then Exit Do
 
                 If (Sr = R) Then
