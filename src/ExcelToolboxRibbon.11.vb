@@ -138,6 +138,7 @@ Partial Public Class ExcelToolboxRibbon
             ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(316246))
             MsgBox(StringLookup.GetString(316266), MsgBoxStyle.Information, StringLookup.GetString(1158))
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
         End Try
     End Sub
