@@ -60,6 +60,7 @@ Partial Public Class ToolboxRibbon
             ShowStatusMessage("已完成处理")
             MsgBox("已完成精确单元格", MsgBoxStyle.Information, "注意")
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
         End Try
     End Sub
@@ -127,6 +128,7 @@ Partial Public Class ToolboxRibbon
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ShowStatusMessage("已完成")
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "注意")
         End Try
     End Sub
