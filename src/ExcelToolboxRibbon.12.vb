@@ -49,10 +49,10 @@ Partial Public Class ExcelToolboxRibbon
                         text = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(CStr(cellValue))
                         text = Trim(text)
                         If IsNumeric(text) Then
-                            ' Val stops at the first character it cannot read as part of a number,
-                            ' so this looked-up text is removed before converting.
+                            ' The looked-up text is removed, and CDbl reads the rest the way
+                            ' IsNumeric accepted it.
                             text = Replace(text, StringLookup.GetString(13170), "", 1, -1, CompareMethod.Binary)
-                            cell.Value = Val(text)
+                            cell.Value = CDbl(text)
                         Else
                             ' Re-entering the value as a formula makes Excel parse the cell again
                             ' as if typed.
