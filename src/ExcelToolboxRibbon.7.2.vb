@@ -68,10 +68,10 @@ Partial Public Class ExcelToolboxRibbon
                             g = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(CStr(g))
                             g = TrimText(ToText(g))
                             If IsNumeric(g) Then
-                                ' Val always reads "." as the decimal point and stops at the first
-                                ' character it cannot parse, so "12.5" becomes 12.5.
+                                ' The looked-up text is removed, and CDbl reads the rest the way
+                                ' IsNumeric accepted it.
                                 g = Replace(CStr(ToText(g)), ResourceStrings.Messages.GetString(10790), "")
-                                s.Value = Val(g)
+                                s.Value = CDbl(g)
                             End If
                         Else
                             ' Writing the value as the formula replaces a formula with its current
