@@ -111,10 +111,10 @@ Partial Public Class ToolboxRibbon
                         d = ExcelTools.ExcelHelper.ExcelApp.WorksheetFunction.Clean(d)
                         d = Trim(d)
                         If Not IsNumeric(d) Then Continue For
-                        ' Commas are removed only after IsNumeric accepts the text, because Val
-                        ' stops at a comma: Val("1,234") gives 1.
+                        ' Commas are removed only after IsNumeric accepts the text, and CDbl reads
+                        ' the rest, so "1,234.5" becomes 1234.5.
                         d = Replace(d, ",", "", 1, -1)
-                        c.Value = Val(d)
+                        c.Value = CDbl(d)
                     Else
                         If IsNumeric(d) Then
                             ' Prefixing "" makes the value a String, so the cell stores text.
