@@ -61,6 +61,7 @@ Public Class MainForm4
         Dim createdCount As Integer = 0
         Dim driveCount As Integer = 0
         Dim relativeCount As Integer = 0
+        Dim failedCount As Integer = 0
         Dim aList As List(Of String) = Nothing
         Dim di As DriveInfo = Nothing
         Dim Paths As String = Nothing
@@ -170,8 +171,8 @@ Public Class MainForm4
                         cellText = Replace(cellText, ":", "")
                         fullPath = Paths & cellText
                     End If
-                    ' Folders that already exist are not counted. Any single failure is swallowed
-                    ' so the remaining cells are still processed.
+                    ' Folders that already exist are not counted. A failure is counted and reported
+                    ' after the loop, so the remaining cells are still processed.
                     If Not My.Computer.FileSystem.DirectoryExists(fullPath) Then
                         Try
                             My.Computer.FileSystem.CreateDirectory(fullPath)
@@ -180,6 +181,7 @@ Public Class MainForm4
                                 relativeCount += 1
                             End If
                         Catch ex As Exception
+                            failedCount += 1
                         End Try
                     End If
                 End If
@@ -188,6 +190,9 @@ Public Class MainForm4
             aList = Nothing
             Me.Close()
 
+            If failedCount > 0 Then
+                MsgBox("有 " & failedCount & " 个文件夹无法创建，请检查路径名称和写入权限。", MsgBoxStyle.Exclamation, "提示")
+            End If
             If createdCount > 0 Then
                 MsgBox("文件夹已生成完毕！", MsgBoxStyle.Information, "提示")
             End If
