@@ -61,6 +61,7 @@ Partial Public Class ExcelToolboxRibbon
             Dim i As Integer = 0
             Dim fto As Integer = 0
             Dim ff As Integer = 0
+            Dim failed As Integer = 0
             Dim dtfp As New List(Of String)
             Dim di() As System.IO.DriveInfo = System.IO.DriveInfo.GetDrives()
             For Each tdi As IO.DriveInfo In di
@@ -107,20 +108,22 @@ Partial Public Class ExcelToolboxRibbon
                         fp = f & sn
                         ff = ff + 1
                     End If
-                    ' Existing folders are skipped and not counted. A failing name is ignored so
-                    ' the remaining cells are still processed.
+                    ' Existing folders are skipped and not counted. A failing name is counted and
+                    ' reported after the loop, so the remaining cells are still processed.
                     If Not My.Computer.FileSystem.DirectoryExists(fp) Then
                         Try
                             My.Computer.FileSystem.CreateDirectory(fp)
                             i = i + 1
                             If dtfp.Contains(UCase(Mid(sn, 1, 3))) Then fto = fto + 1
                         Catch ex As Exception
+                            failed = failed + 1
                         End Try
                     End If
                 End If
             Next
             dtfp = Nothing
 
+            If failed > 0 Then MsgBox("有 " & failed & " 个文件夹无法创建，请检查路径名称和写入权限。", vbExclamation, "提示")
             If i > 0 Then MsgBox("未创建文件夹已顺利创建。", vbInformation, "提示")
             ' Opens the base folder only when creations exceed drive-path folders created. Example: 3
             ' created with 2 of them drive-path folders gives 1, so it opens.
