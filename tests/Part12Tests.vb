@@ -55,6 +55,22 @@ Public Class Part12Tests
     End Sub
 
     <Fact>
+    Public Sub SubsetSumFormAddsNegativeValuesAndListsEachGroupOnce()
+        Dim sheet = NewSheet()
+        sheet.Range("A1:A3").Value = New Object(,) {{5}, {-2}, {2}}
+        sheet.Range("A1:A3").Select()
+        Using form As New SubsetSumForm()
+            form.Show()
+            form.TargetTextBox.Text = "5"
+            form.ResultTextBox.Text = "10"
+            DismissingMessages(AddressOf form.Command1.PerformClick)
+        End Using
+        Dim results = CType(sheet.Parent.Worksheets(1), Excel.Worksheet)
+        Assert.NotSame(sheet, results)
+        Assert.Equal({"5", Nothing, "5", "-2", "2", Nothing}, {results.Cells(3, 1), results.Cells(4, 1), results.Cells(3, 2), results.Cells(4, 2), results.Cells(5, 2), results.Cells(3, 3)}.Select(Function(c) CStr(c.Value)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub SubsetSumFormWithNoTargetLeavesTheSheetAlone()
         Dim sheet = NewSheet()
         sheet.Cells(1, 1).Value = 5
