@@ -32,6 +32,20 @@ Public Class Part9Tests
     End Sub
 
     <Fact>
+    Public Sub ShapeCellsFormOnASheetWithoutShapesStopsOnTheFirstOptionAndSelectsAllCellsOnTheSecond()
+        Dim sheet = NewSheet()
+        Dim form As New ExcelToolboxForm20()
+        form.Show()
+        Assert.Equal({"未选择工作表中包含内容的单元格"}, DismissingMessages(AddressOf form.Button1.PerformClick))
+        Assert.False(form.IsDisposed)
+
+        form.SecondSelectionRadio.Checked = True
+        Assert.Empty(DismissingMessages(AddressOf form.Button1.PerformClick))
+        Assert.True(form.IsDisposed)
+        Assert.Equal(sheet.Cells.Address, CType(_fixture.App.Selection, Excel.Range).Address)
+    End Sub
+
+    <Fact>
     Public Sub PageSetupFormSetsMarginAndHeaderOnTheSheetsWhoseNamesContainTheText()
         Dim book = _fixture.App.Workbooks.Add()
         CType(book.Worksheets(1), Excel.Worksheet).Name = "A"
