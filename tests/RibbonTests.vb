@@ -47,6 +47,15 @@ Public Class RibbonTests
     End Sub
 
     <Fact>
+    Public Sub LeftmostWindowsButtonWithNoWorkbookOpenDoesNothing()
+        For Each book In _fixture.App.Workbooks.Cast(Of Excel.Workbook)().ToList()
+            book.Close(False)
+        Next
+        FindControl("ZZTDKJQY").PerformClick()
+        Assert.Equal(0, _fixture.App.Workbooks.Count)
+    End Sub
+
+    <Fact>
     Public Sub IconButtonOpensTheIconWindow()
         ' Button17 (both 功能对照表 dispatchers send it to the icon window) opens RibbonIco, handing it
         ' the button's image; Ctrl is up.
