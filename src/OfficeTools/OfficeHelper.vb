@@ -357,7 +357,6 @@ Namespace Global.OfficeTools
                             ' recordIndex.
                             If fieldIndex > recordCount Then
                                 wordApp.Selection.Text = ""
-                                wordApp.Selection.MoveRight()
                                 Continue Do
                             ElseIf fieldIndex <> recordIndex Then
                                 wordApp.Selection.MoveRight()
