@@ -114,6 +114,7 @@ Partial Public Class ExcelToolboxRibbon
 
             ExcelApp = Nothing
         Catch ex As Exception
+            If ExcelApp IsNot Nothing Then ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))
         End Try
     End Sub
