@@ -96,6 +96,7 @@ Partial Public Class ExcelToolboxRibbon
             app = Nothing
         Catch ex As Exception
             ' Steps that finished before an exception are not undone.
+            If app IsNot Nothing Then app.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, Messages.GetString(572))
         End Try
     End Sub
