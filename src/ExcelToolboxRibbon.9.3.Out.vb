@@ -105,7 +105,10 @@ Partial Public Class ExcelToolboxRibbon
                 RangeHelper.SheetTools.ShowTip(StringLookup.GetString(281594))
             End With
             myapp = Nothing
-        Catch ex As Exception : MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(652)) : End Try
+        Catch ex As Exception
+            If myapp IsNot Nothing Then myapp.ScreenUpdating = True
+            MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(652))
+        End Try
 
     End Sub
 
