@@ -122,6 +122,8 @@ Public Class Part11Tests
         Assert.Equal("编号", copy.Range("A7").Value)
         Assert.Equal(11.0, copy.Range("A8").Value)
         Assert.Equal(200.0, copy.Range("F12").Value)
+        ' 20 rows fill exactly two pages, so no third page gets a header copy.
+        Assert.Null(copy.Range("A13").Value)
         Assert.Equal(20.0, sheet.Range("A21").Value)
         book.Close(False)
     End Sub
