@@ -71,7 +71,7 @@ Partial Public Class ToolboxForm26
                     ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
-                    ExcelTools.ExcelHelper.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationAutomatic
+                    ExcelTools.ExcelHelper.ExcelApp.Calculation = CType(calcMode, Microsoft.Office.Interop.Excel.XlCalculation)
                     Exit Sub
                 End If
                 cellValue = cell.Value
