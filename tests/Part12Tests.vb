@@ -84,6 +84,26 @@ Public Class Part12Tests
         Assert.Equal(1, CInt(sheet.Parent.Worksheets.Count))
     End Sub
 
+    ' A text header in the selection is passed over rather than read as a number.
+    <Fact>
+    Public Sub SubsetSumFormSkipsATextHeaderInTheSelection()
+        Dim sheet = NewSheet()
+        sheet.Cells(1, 1).Value = "金额"
+        For r = 2 To 5
+            sheet.Cells(r, 1).Value = r - 1
+        Next
+        sheet.Range("A1:A5").Select()
+        Dim messages As List(Of String)
+        Using form As New SubsetSumForm()
+            form.Show()
+            form.TargetTextBox.Text = "5"
+            form.ResultTextBox.Text = "2"
+            messages = DismissingMessages(AddressOf form.Command1.PerformClick)
+        End Using
+        Assert.Equal({"【完成】"}, messages)
+        Assert.Equal("组2", CStr(CType(sheet.Parent.Worksheets(1), Excel.Worksheet).Cells(2, 2).Value))
+    End Sub
+
     <Fact>
     Public Sub PictureNamingWritesEachPictureNameInItsTopLeftCell()
         Dim sheet = NewSheet()
