@@ -43,6 +43,26 @@ Public Class Part14Tests
         Assert.True(_fixture.App.ScreenUpdating)
     End Sub
 
+    ' With two header columns, "a" + "1b" and "a1" + "b" are two rows, not one repeated key.
+    <Fact>
+    Public Sub CompareKeepsRowsApartWhoseHeaderTextsRunTogetherAlike()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        For Each address In {"A1:C3", "E1:G3"}
+            sheet.Range(address).Value = New Object(,) {{"k", "j", "x"}, {"a", "1b", 1}, {"a1", "b", 2}}
+        Next
+        sheet.Range("C2:C3").Interior.Color = 255
+        Dim messages As List(Of String)
+        Using form As New ToolboxForm34()
+            form.Show()
+            form.Numeric2.Value = 2
+            SetField(form, "_selectedRange", sheet.Range("A1:C3"))
+            SetField(form, "_targetRange", sheet.Range("E1:G3"))
+            messages = DismissingMessages(Sub() Run(form, "HighlightDifferences", form.XtxButton, EventArgs.Empty))
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal(Excel.XlColorIndex.xlColorIndexNone, CType(sheet.Range("C3").Interior.ColorIndex, Excel.XlColorIndex))
+    End Sub
+
     <Fact>
     Public Sub PickingOneCellAsTheLookupColumnTakesItsColumnWithinTheUsedRange()
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
