@@ -198,7 +198,9 @@ Partial Public Class ToolboxRibbon
                     Else
                         lastRow = markRows(i - 1) + 1
                     End If
-                    CallByName(rng.Cells(markRows(i), 2), StringTable.StringTable.GetString(16734), CallType.Let, StringTable.StringTable.GetString(16898) & app.Range(rng.Cells(lastRow, 2), rng.Cells(markRows(i) - 1, 2)).Address(False, False, XL.XlReferenceStyle.xlA1) & StringTable.StringTable.GetString(16770))
+                    If lastRow < markRows(i) Then
+                        CallByName(rng.Cells(markRows(i), 2), StringTable.StringTable.GetString(16734), CallType.Let, StringTable.StringTable.GetString(16898) & app.Range(rng.Cells(lastRow, 2), rng.Cells(markRows(i) - 1, 2)).Address(False, False, XL.XlReferenceStyle.xlA1) & StringTable.StringTable.GetString(16770))
+                    End If
                     If colCount > 2 Then
                         CallByName(rng.Cells(markRows(i), 2), StringTable.StringTable.GetString(16912), CallType.Method, app.Range(rng.Cells(markRows(i), 2), rng.Cells(markRows(i), colCount)))
                     End If
