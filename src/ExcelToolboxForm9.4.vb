@@ -67,7 +67,7 @@ Partial Public Class ExcelToolboxForm9
         If formula <> "" Then
             ' A FullName without the resource 17706 text means the workbook is unsaved. The early
             ' exit skips Me.Close, so the dialog stays open after the message.
-            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is Nothing OrElse InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
                 MsgBox(ResourceLoader.StringResources.GetString(284690), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
@@ -94,7 +94,7 @@ Partial Public Class ExcelToolboxForm9
                 formula = CStr(ResourceLoader.StringResources.GetString(284708))
         End Select
         If formula <> "" Then
-            If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
+            If ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is Nothing OrElse InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, CStr(ResourceLoader.StringResources.GetString(17706)), CompareMethod.Binary) = 0 Then
                 MsgBox(ResourceLoader.StringResources.GetString(284690), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
