@@ -107,7 +107,7 @@ Partial Public Class ExcelToolsRibbon
             If o <> "" Then
                 ' InStr returns 0 when the text is absent. The match is case-sensitive because of
                 ' the binary compare.
-                If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is Nothing OrElse InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
                     MsgBox(StringLookup.S0spXgFNZGA(25292), MsgBoxStyle.Information, StringLookup.S0spXgFNZGA(18102))
                     Exit Sub
                 End If
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolsRibbon
                 o = StringLookup.S0spXgFNZGA(25332)
             End If
             If o <> "" Then
-                If InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
+                If ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook Is Nothing OrElse InStr(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.FullName, StringLookup.S0spXgFNZGA(22758), CompareMethod.Binary) = 0 Then
                     MsgBox(StringLookup.S0spXgFNZGA(25292), MsgBoxStyle.Information, StringLookup.S0spXgFNZGA(18102))
                     Exit Sub
                 End If
