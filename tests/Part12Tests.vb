@@ -124,6 +124,21 @@ Public Class Part12Tests
     End Sub
 
     <Fact>
+    Public Sub PictureNamingPutsTheNameRightOfAMergedBottomRightCell()
+        Dim sheet = NewSheet()
+        sheet.Range("C2:D2").Merge()
+        Dim cell = sheet.Range("B2")
+        Dim name = sheet.Shapes.AddShape(Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle, CSng(cell.Left) + 1, CSng(cell.Top) + 1, CSng(cell.Width), 5).Name
+        sheet.Range("A1").Select()
+        Using form As New ToolboxForm8()
+            form.Show()
+            form.RadioButton1.Checked = True
+            DismissingMessages(AddressOf form.Button1.PerformClick)
+        End Using
+        Assert.Equal(name, CStr(sheet.Range("E2").Value))
+    End Sub
+
+    <Fact>
     Public Sub PasswordFormKeepsThePasswordOnlyWhenItMatchesTheFirstEntry()
         Dim form As New PasswordForm With {.FistMM = "abc"}
         form.Show()
