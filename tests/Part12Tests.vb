@@ -55,6 +55,22 @@ Public Class Part12Tests
     End Sub
 
     <Fact>
+    Public Sub SubsetSumFormAddsNegativeValuesAndListsEachGroupOnce()
+        Dim sheet = NewSheet()
+        sheet.Range("A1:A3").Value = New Object(,) {{5}, {-2}, {2}}
+        sheet.Range("A1:A3").Select()
+        Using form As New SubsetSumForm()
+            form.Show()
+            form.TargetTextBox.Text = "5"
+            form.ResultTextBox.Text = "10"
+            DismissingMessages(AddressOf form.Command1.PerformClick)
+        End Using
+        Dim results = CType(sheet.Parent.Worksheets(1), Excel.Worksheet)
+        Assert.NotSame(sheet, results)
+        Assert.Equal({"5", Nothing, "5", "-2", "2", Nothing}, {results.Cells(3, 1), results.Cells(4, 1), results.Cells(3, 2), results.Cells(4, 2), results.Cells(5, 2), results.Cells(3, 3)}.Select(Function(c) CStr(c.Value)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub SubsetSumFormWithNoTargetLeavesTheSheetAlone()
         Dim sheet = NewSheet()
         sheet.Cells(1, 1).Value = 5
@@ -66,6 +82,26 @@ Public Class Part12Tests
             Assert.False(form.IsDisposed)
         End Using
         Assert.Equal(1, CInt(sheet.Parent.Worksheets.Count))
+    End Sub
+
+    ' A text header in the selection is passed over rather than read as a number.
+    <Fact>
+    Public Sub SubsetSumFormSkipsATextHeaderInTheSelection()
+        Dim sheet = NewSheet()
+        sheet.Cells(1, 1).Value = "金额"
+        For r = 2 To 5
+            sheet.Cells(r, 1).Value = r - 1
+        Next
+        sheet.Range("A1:A5").Select()
+        Dim messages As List(Of String)
+        Using form As New SubsetSumForm()
+            form.Show()
+            form.TargetTextBox.Text = "5"
+            form.ResultTextBox.Text = "2"
+            messages = DismissingMessages(AddressOf form.Command1.PerformClick)
+        End Using
+        Assert.Equal({"【完成】"}, messages)
+        Assert.Equal("组2", CStr(CType(sheet.Parent.Worksheets(1), Excel.Worksheet).Cells(2, 2).Value))
     End Sub
 
     <Fact>
@@ -85,6 +121,21 @@ Public Class Part12Tests
         End Using
         Assert.Equal({"图片命名完成！"}, captions.ToArray())
         Assert.Equal(names.ToArray(), {CStr(sheet.Range("B2").Value), CStr(sheet.Range("D5").Value)})
+    End Sub
+
+    <Fact>
+    Public Sub PictureNamingPutsTheNameRightOfAMergedBottomRightCell()
+        Dim sheet = NewSheet()
+        sheet.Range("C2:D2").Merge()
+        Dim cell = sheet.Range("B2")
+        Dim name = sheet.Shapes.AddShape(Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle, CSng(cell.Left) + 1, CSng(cell.Top) + 1, CSng(cell.Width), 5).Name
+        sheet.Range("A1").Select()
+        Using form As New ToolboxForm8()
+            form.Show()
+            form.RadioButton1.Checked = True
+            DismissingMessages(AddressOf form.Button1.PerformClick)
+        End Using
+        Assert.Equal(name, CStr(sheet.Range("E2").Value))
     End Sub
 
     <Fact>

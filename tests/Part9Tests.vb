@@ -32,6 +32,20 @@ Public Class Part9Tests
     End Sub
 
     <Fact>
+    Public Sub ShapeCellsFormOnASheetWithoutShapesStopsOnTheFirstOptionAndSelectsAllCellsOnTheSecond()
+        Dim sheet = NewSheet()
+        Dim form As New ExcelToolboxForm20()
+        form.Show()
+        Assert.Equal({"未选择工作表中包含内容的单元格"}, DismissingMessages(AddressOf form.Button1.PerformClick))
+        Assert.False(form.IsDisposed)
+
+        form.SecondSelectionRadio.Checked = True
+        Assert.Empty(DismissingMessages(AddressOf form.Button1.PerformClick))
+        Assert.True(form.IsDisposed)
+        Assert.Equal(sheet.Cells.Address, CType(_fixture.App.Selection, Excel.Range).Address)
+    End Sub
+
+    <Fact>
     Public Sub PageSetupFormSetsMarginAndHeaderOnTheSheetsWhoseNamesContainTheText()
         Dim book = _fixture.App.Workbooks.Add()
         CType(book.Worksheets(1), Excel.Worksheet).Name = "A"
@@ -77,6 +91,37 @@ Public Class Part9Tests
         Assert.Equal({"S1", "S2", "S10"}, form.List1.Items.Cast(Of String)().ToArray())
         form.Close()
     End Sub
+    <Fact>
+    Public Sub SheetSortFormMovesEachSheetOnceWhenTwoSheetsHoldTheSameValue()
+        Dim book = BookWithSheets("S1", "S2", "S3")
+        Dim keys = {"b", "a", "b"}
+        For i = 1 To 3
+            CType(book.Worksheets(i), Excel.Worksheet).Range("C3").Value = keys(i - 1)
+        Next
+
+        Dim form As New ExcelToolboxForm15()
+        form.Show()
+        form.Option1.Checked = True
+        form.Text1.Text = "C3"
+        Assert.Empty(DismissingMessages(Sub() form.Command1.PerformClick()))
+
+        Assert.Equal({"S2", "S1", "S3"}, form.List1.Items.Cast(Of String)().ToArray())
+        form.Close()
+    End Sub
+    <Fact>
+    Public Sub SheetSortFormMovesTheChosenSheetToTheFront()
+        Dim book = BookWithSheets("S1", "S2", "S3")
+        Dim form As New ExcelToolboxForm15()
+        form.Show()
+        form.Option2.Checked = True
+        form.Command1.PerformClick()
+        form.List1.SelectedIndex = 2
+        form.ButtonMoveWest.PerformClick()
+
+        Assert.Equal({"S3", "S1", "S2"}, book.Worksheets.Cast(Of Excel.Worksheet)().Select(Function(s) s.Name).ToArray())
+        Assert.Equal({"S3", "S1", "S2"}, form.List1.Items.Cast(Of String)().ToArray())
+        form.Close()
+    End Sub
     Private Function BookWithSheets(ParamArray names As String()) As Excel.Workbook
         Dim book = _fixture.App.Workbooks.Add()
         CType(book.Worksheets(1), Excel.Worksheet).Name = names(0)
@@ -117,6 +162,18 @@ Public Class Part9Tests
         Assert.Equal("", form.RenameSheets())
         form.Close()
         Assert.Equal({"Ab", "f", "h"}, SheetNames(book))
+    End Sub
+    <Fact>
+    Public Sub SheetRenameFormReplacesTheFindTextAsTypedSpacesIncluded()
+        Dim book = BookWithSheets("a xb", "c")
+        Dim form As New ExcelToolboxForm12()
+        form.Show()
+        form.SSTab1.SelectedIndex = 4
+        form.FilterPatternBox.Text = " x"
+        form.FilterTextBox.Text = "y"
+        Assert.Equal("", form.RenameSheets())
+        form.Close()
+        Assert.Equal({"ayb", "c"}, SheetNames(book))
     End Sub
     <Fact>
     Public Sub SubsetSumFormOpensInTheFifthModeAndStopsOnAnEmptyTarget()
