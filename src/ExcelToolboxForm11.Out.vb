@@ -1,7 +1,7 @@
 ' Handlers of ExcelToolboxForm11 that open forms declared in no file under any name (CellCommentForm,
 ' SheetToolForm, OptionsForm, ValueEntryForm). They stay out of the build (README names them).
 Partial Public Class ExcelToolboxForm11
-    ' from ExcelToolboxForm11.5.vb
+    ' from ExcelToolboxForm11.HyperlinkAndCommentDialogs.vb
     Private Sub OpenPageDialog(ByVal sender As Object, ByVal e As System.EventArgs)
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
@@ -23,7 +23,7 @@ Partial Public Class ExcelToolboxForm11
         End Try
     End Sub
 
-    ' from ExcelToolboxForm11.10.vb
+    ' from ExcelToolboxForm11.CommentShapeAndHyperlinks.vb
     Private Sub ResetOptionsDialogHandler(sender As Object, e As EventArgs)
         If ExcelTools.ExcelHelper.GetKeyState(17) < 0 Then
             Dim x As New MessageDialog
@@ -71,7 +71,7 @@ Partial Public Class ExcelToolboxForm11
         optionsDialog.Show()
     End Sub
 
-    ' from ExcelToolboxForm11.12.vb: 替换批注内容 asks for the two texts in ValueEntryForm, declared in no file
+    ' from ExcelToolboxForm11.HelpLink.vb: 替换批注内容 asks for the two texts in ValueEntryForm, declared in no file
     Private Sub ReplaceButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 替换批注内容.Click
         Dim rng As Excel.Range, cell As Excel.Range, comm As String, sht As Excel.Worksheet, app As Excel.Application
 
