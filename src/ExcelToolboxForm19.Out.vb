@@ -1,8 +1,8 @@
 ' Out of the build (README names it): the pieces of ExcelToolboxForm19 whose targets stand in no
-' file under any name. Moved unchanged from ExcelToolboxForm19.2.vb and ExcelToolboxForm19.4.vb.
+' file under any name. Moved unchanged from ExcelToolboxForm19.LocateByTab.vb and ExcelToolboxForm19.Handlers.vb.
 Partial Public Class ExcelToolboxForm19
 
-    ' From LocateByActiveTab (ExcelToolboxForm19.2.vb): the colour, regular-expression and quick-jump
+    ' From LocateByActiveTab (ExcelToolboxForm19.LocateByTab.vb): the colour, regular-expression and quick-jump
     ' tabs' jobs, 按颜色定位, 按正则表达式定位 and 快速跳转, stand in no file.
     Private Sub LocateByMissingTabs()
         If TabControl1.SelectedIndex = 1 Then
@@ -16,7 +16,7 @@ Partial Public Class ExcelToolboxForm19
         End If
     End Sub
 
-    ' ExcelToolboxForm19.4.vb: RegExTest stands in no file (its link ZZ_TestTool stays unwired).
+    ' ExcelToolboxForm19.Handlers.vb: RegExTest stands in no file (its link ZZ_TestTool stays unwired).
     Private Sub OpenRegexTester(sender As Object, e As LinkLabelLinkClickedEventArgs)
         ' Show is modeless, so each click opens another tester window without blocking this
         ' form.
