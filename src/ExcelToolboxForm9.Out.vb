@@ -1,5 +1,5 @@
 ' Out of the build (README names it): the handlers of ExcelToolboxForm9 whose targets stand in no
-' file under any name (ApplyOption, OnCancelClicked, 菜单处理). Moved from ExcelToolboxForm9.4.vb
+' file under any name (ApplyOption, OnCancelClicked, 菜单处理). Moved from ExcelToolboxForm9.ReadRangeAndLinks.vb
 ' unchanged; no file wires them.
 Partial Public Class ExcelToolboxForm9
     Inherits System.Windows.Forms.Form
