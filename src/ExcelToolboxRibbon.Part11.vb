@@ -2,10 +2,10 @@ Imports Microsoft.Office.Tools.Ribbon
 
 Partial Public Class ExcelToolboxRibbon
 
-    ' The message boxes' caption that ExcelToolboxRibbon.6.2.vb's handlers name (declared in no file).
+    ' The message boxes' caption that ExcelToolboxRibbon.UnmergeAndFill.vb's handlers name (declared in no file).
     Friend Const Msgex As String = "提示"
 
-    ' 邮件设置 (YJSZ): moved here from ExcelToolboxRibbon.13.vb, whose other handlers open forms no file
+    ' 邮件设置 (YJSZ): moved here from ExcelToolboxRibbon.TextSettingForms.vb, whose other handlers open forms no file
     ' declares yet, so that the button reaches MailSetup.
     Private Sub ShowMailSetup(sender As Object, e As RibbonControlEventArgs) Handles YJSZ.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
@@ -19,7 +19,7 @@ Partial Public Class ExcelToolboxRibbon
         GNQ.Show()
     End Sub
 
-    ' 导入并分编号生成文件夹 (FormatButton2): moved here from ExcelToolboxRibbon.5.2.vb; it opened ReportForm3,
+    ' 导入并分编号生成文件夹 (FormatButton2): moved here from ExcelToolboxRibbon.HelpAndAbout.vb; it opened ReportForm3,
     ' declared nowhere, which is MainForm4 (folders made from the selected cells' names).
     Private Sub OnShowSecondaryFormClick(sender As Object, e As RibbonControlEventArgs) Handles FormatButton2.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ' 文件合并 (SplitButton): moved here from ExcelToolboxRibbon.6.2.vb; it opened AboutForm, declared
+    ' 文件合并 (SplitButton): moved here from ExcelToolboxRibbon.UnmergeAndFill.vb; it opened AboutForm, declared
     ' nowhere, which is MergeToolForm (the chosen workbooks' sheets gathered into the active one).
     Private Sub OpenAboutOrHelp(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SplitButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
@@ -50,8 +50,8 @@ Partial Public Class ExcelToolboxRibbon
             aa.Show()
         End If
     End Sub
-    ' bPLDY (批量打印): moved here from ExcelToolboxRibbon.11.2.vb, whose other handlers open forms no file
-    ' declares; the 功能对照表 dispatcher (.4.2) sends bPLDY's clicks here. It opens PLDY.
+    ' bPLDY (批量打印): moved here from ExcelToolboxRibbon.ToolWindows.vb, whose other handlers open forms no file
+    ' declares; the 功能对照表 dispatcher (FeatureTableByMessages) sends bPLDY's clicks here. It opens PLDY.
     Private Sub ShowInfoOrReport(sender As Object, e As RibbonControlEventArgs) Handles bPLDY.Click
         ' A level of zero or above counts as enabled, and any negative value routes to
         ' ItemForm. Every handler uses level 17 with the same threshold, so changing one alone
@@ -74,8 +74,8 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ' bPLDYword: moved here from ExcelToolboxRibbon.11.2.vb; the .4.2 dispatcher sends GetListItemButton(Me)
-    ' here, the entry that the .8 and .8.3 dispatchers give to bPLDYword. It opens PLDYword.
+    ' bPLDYword: moved here from ExcelToolboxRibbon.ToolWindows.vb; the FeatureTableByMessages dispatcher sends GetListItemButton(Me)
+    ' here, the entry that the FeatureTableByName and FeatureTableByLookup dispatchers give to bPLDYword. It opens PLDYword.
     Private Sub ShowListItem(sender As Object, e As RibbonControlEventArgs) Handles bPLDYword.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim wordForm As New PLDYword()

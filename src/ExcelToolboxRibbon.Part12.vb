@@ -2,7 +2,7 @@ Imports Microsoft.Office.Tools.Ribbon
 
 Partial Public Class ExcelToolboxRibbon
 
-    ' 发送邮件 (rbFFYJ): moved here from ExcelToolboxRibbon.14.vb (its .Out part); it opened SettingsForm,
+    ' 发送邮件 (rbFFYJ): moved here from ExcelToolboxRibbon.AboutTableAndGroupHiding.vb (its .Out part); it opened SettingsForm,
     ' declared nowhere, which is ToolboxForm10, the window that mails one message per row of the sheet
     ' (its mail settings link opens MailSetup).
     Private Sub OnOpenFormClick(sender As Object, e As RibbonControlEventArgs) Handles rbFFYJ.Click
@@ -17,7 +17,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ' 插入行 (InputButton): moved here from ExcelToolboxRibbon.12.2.vb (out of the build); it opened
+    ' 插入行 (InputButton): moved here from ExcelToolboxRibbon.ExportSheetsToFolder.vb (out of the build); it opened
     ' InsertRowForm, declared nowhere, which is ToolboxForm2, the window that inserts blank rows, blank
     ' columns and title rows.
     Private Sub ShowInsertRowForm(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles InputButton.Click
@@ -41,7 +41,7 @@ Partial Public Class ExcelToolboxRibbon
         If TypeOf image Is Bitmap Then form.Icon = Icon.FromHandle(CType(image, Bitmap).GetHicon())
     End Sub
 
-    ' PrimaryButton: moved here from ExcelToolboxRibbon.8.2.Out.vb; the 功能对照表 dispatcher (.4.2)
+    ' PrimaryButton: moved here from ExcelToolboxRibbon.ProgressAndLogForms.Out.vb; the 功能对照表 dispatcher (FeatureTableByMessages)
     ' sends this button to it. It opens OptionsForm3, the picture list window.
     Private Sub ShowDataForm(sender As Object, e As RibbonControlEventArgs) Handles PrimaryButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then

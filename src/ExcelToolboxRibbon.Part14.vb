@@ -3,7 +3,7 @@ Imports Microsoft.Office.Tools.Ribbon
 Partial Public Class ExcelToolboxRibbon
 
     ' 中文大写转小写 (ThirdActionButton, control name csDX): the 功能对照表 dispatcher
-    ' (ExcelToolboxRibbon.8.vb) sends it to Csdx_Click, which stood in no file; it opens ToolboxForm29,
+    ' (ExcelToolboxRibbon.FeatureTableByName.vb) sends it to Csdx_Click, which stood in no file; it opens ToolboxForm29,
     ' the window that reads amounts written in Chinese numerals back into numbers.
     Private Sub Csdx_Click(sender As Object, e As RibbonControlEventArgs) Handles ThirdActionButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
@@ -17,7 +17,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ' 表格比较: moved here from ExcelToolboxRibbon.10.Out.vb; it opened OptionsForm, declared nowhere,
+    ' 表格比较: moved here from ExcelToolboxRibbon.TwoTableForms.Out.vb; it opened OptionsForm, declared nowhere,
     ' which is ToolboxForm34, the window that compares two tables and marks where they differ.
     Private Sub OpenDialogForm(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格比较.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then

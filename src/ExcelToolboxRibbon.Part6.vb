@@ -9,7 +9,7 @@ Partial Public Class ExcelToolboxRibbon
         form.Show()
     End Sub
 
-    ''' <summary>The WsjtButton: its dispatchers (ExcelToolboxRibbon.4.2.vb, and .8.vb through GetWsjt) send it to
+    ''' <summary>The WsjtButton: its dispatchers (ExcelToolboxRibbon.FeatureTableByMessages.vb, and ExcelToolboxRibbon.FeatureTableByName.vb through GetWsjt) send it to
     ''' WsjtButton_Click, which stood in no file. It opens MainForm6, the window whose name is WSJT (截屏).</summary>
     Private Sub WsjtButton_Click(sender As Object, e As RibbonControlEventArgs) Handles WsjtButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
@@ -21,7 +21,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ''' <summary>The QrCodeButton: its dispatcher (ExcelToolboxRibbon.8.3.vb) sends it to QrCodeButton_Click,
+    ''' <summary>The QrCodeButton: its dispatcher (ExcelToolboxRibbon.FeatureTableByLookup.vb) sends it to QrCodeButton_Click,
     ''' which stood in no file. It opens QrBarcodeForm, the QR code and barcode window (QRTXM).</summary>
     Private Sub QrCodeButton_Click(sender As Object, e As RibbonControlEventArgs) Handles QrCodeButton.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then

@@ -3,8 +3,8 @@ Imports Microsoft.Office.Tools.Ribbon
 Partial Public Class ExcelToolboxRibbon
 
     ''' <summary>重组工作簿: opens the 工作表排序 window (ExcelToolboxForm15), named SortForm here. Moved from
-    ''' ExcelToolboxRibbon.11.2.vb, whose other targets are declared nowhere; the dispatcher in
-    ''' ExcelToolboxRibbon.4.2.vb sends this button's clicks here.</summary>
+    ''' ExcelToolboxRibbon.ToolWindows.vb, whose other targets are declared nowhere; the dispatcher in
+    ''' ExcelToolboxRibbon.FeatureTableByMessages.vb sends this button's clicks here.</summary>
     Private Sub ShowSortOptions(sender As Object, e As RibbonControlEventArgs) Handles 重组工作簿.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim sort As New ExcelToolboxForm15()
@@ -29,8 +29,8 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     ''' <summary>公式助手: opens the formula helper, ExcelToolboxForm9 (its links write formulas into the
-    ''' active cell), named DetailForm2 here. Moved from ExcelToolboxRibbon.14.Out.vb, whose other
-    ''' targets are declared nowhere; the dispatcher in ExcelToolboxRibbon.8.vb sends this button's
+    ''' active cell), named DetailForm2 here. Moved from ExcelToolboxRibbon.MailAndGroupHiding.Out.vb, whose other
+    ''' targets are declared nowhere; the dispatcher in ExcelToolboxRibbon.FeatureTableByName.vb sends this button's
     ''' clicks here.</summary>
     Private Sub OnShowPanelClick(sender As Object, e As RibbonControlEventArgs) Handles 公式助手.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then

@@ -91,7 +91,7 @@ Public Class RibbonTests
     End Sub
     <Fact>
     Public Sub ExtractRowsAcrossSheetsButtonOpensTheRowsWindow()
-        ' 跨表提取行 (the .8 dispatcher names its handler ExtractRowsAcrossTables_Click) opens
+        ' 跨表提取行 (the FeatureTableByName dispatcher names its handler ExtractRowsAcrossTables_Click) opens
         ' ExcelToolboxForm10; Ctrl is up.
         Dim before = Application.OpenForms.OfType(Of ExcelToolboxForm10)().Count()
         FindControl("跨表提取行").PerformClick()
@@ -102,7 +102,7 @@ Public Class RibbonTests
 
     <Fact>
     Public Sub ButtonTenOpensTheMailSettingsWindow()
-        ' ButtonTen (汇总版; the .4.2 dispatcher sends it to ShowMailSetupAndSummary) opens MailSetup; Ctrl is up.
+        ' ButtonTen (汇总版; the FeatureTableByMessages dispatcher sends it to ShowMailSetupAndSummary) opens MailSetup; Ctrl is up.
         Dim before = Application.OpenForms.OfType(Of MailSetup)().Count()
         FindControl("ButtonTen").PerformClick()
         Dim opened = Application.OpenForms.OfType(Of MailSetup)().ToList()

@@ -1,5 +1,5 @@
 ' Part of the Excel stand-in (see stubs/Office/Excel/Application.vb): the display switches that the
-' ribbon's view toggle (ExcelToolboxRibbon.7.3.vb) flips. Nothing is rendered; they are only held.
+' ribbon's view toggle (ExcelToolboxRibbon.DisplayToggles.vb) flips. Nothing is rendered; they are only held.
 Namespace Microsoft.Office.Interop.Excel
     Partial Public Class Application
         Public Property DisplayFormulaBar As Boolean = True

@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.10.3.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.10.3.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.FillMergedCellValues.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.FillMergedCellValues.vb once they compile.
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Tools.Ribbon
 

@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.12.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.12.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.CleanSelectedText.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.CleanSelectedText.vb once they compile.
 Imports Microsoft.Office.Tools.Ribbon
 Imports StringResources
 Imports Excel = Microsoft.Office.Interop.Excel

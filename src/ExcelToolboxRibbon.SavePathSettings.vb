@@ -55,7 +55,7 @@ Partial Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ''' <summary>ButtonTen (汇总版): the 功能对照表 dispatcher (.4.2) sends it here; it opens the mail settings window.</summary>
+    ''' <summary>ButtonTen (汇总版): the 功能对照表 dispatcher (FeatureTableByMessages) sends it here; it opens the mail settings window.</summary>
     Private Sub ShowMailSetupAndSummary(sender As Object, e As RibbonControlEventArgs) Handles ButtonTen.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim mailDialog As New MailSetup() With {.Tag = sender.Tag}

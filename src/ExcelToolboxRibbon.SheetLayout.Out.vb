@@ -1,5 +1,5 @@
-﻿' Out of the build: the handlers of ExcelToolboxRibbon.9.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.9.vb once they compile.
+﻿' Out of the build: the handlers of ExcelToolboxRibbon.AboutHelpAndSuperMerge.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.AboutHelpAndSuperMerge.vb once they compile.
 Imports System.Windows.Forms
 Imports Microsoft.Office.Interop
 Imports StringResources

@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.10.2.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.10.2.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.LookupAndIcons.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.LookupAndIcons.vb once they compile.
 Imports AppHost
 
 ''' <summary>

@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.12.3.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.12.3.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.TextNumberConversion.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.TextNumberConversion.vb once they compile.
 Imports AppContext
 Imports RangeHelper
 Imports Microsoft.Office.Tools.Ribbon

@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.11.3.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.11.3.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.RoundSelection.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.RoundSelection.vb once they compile.
 Imports AppContext
 Imports RangeHelper
 Imports Microsoft.Office.Tools.Ribbon

@@ -1,6 +1,6 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.16.vb whose targets stand in no file under any name yet, or in
+' Out of the build: the handlers of ExcelToolboxRibbon.SortAndDbfForms.vb whose targets stand in no file under any name yet, or in
 ' a form still out of the build (README names each with what it waits for). They come back into
-' ExcelToolboxRibbon.16.vb once they compile.
+' ExcelToolboxRibbon.SortAndDbfForms.vb once they compile.
 Imports Microsoft.Office.Tools.Ribbon
 
 

@@ -9,7 +9,7 @@ Public Class ExcelToolboxRibbon
 
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
-    ' Button34: the 功能对照表 dispatcher (ExcelToolboxRibbon.8.vb) sends GetButton34(Me), that is Button34, here.
+    ' Button34: the 功能对照表 dispatcher (ExcelToolboxRibbon.FeatureTableByName.vb) sends GetButton34(Me), that is Button34, here.
     ' SortForm is the 工作表排序 window, ExcelToolboxForm15.
     Private Sub OpenSortFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button34.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
@@ -23,7 +23,7 @@ Public Class ExcelToolboxRibbon
         End If
     End Sub
 
-    ' 另存为DBF文件: moved from ExcelToolboxRibbon.16.Out.vb now that ToolboxForm17 (the DBF export wizard its
+    ' 另存为DBF文件: moved from ExcelToolboxRibbon.SenderForms.Out.vb now that ToolboxForm17 (the DBF export wizard its
     ' PreviewForm was joined to) is in the build.
     Private Sub OpenPreviewFormFromSender(ByVal a As Object, ByVal b As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 另存为DBF文件.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then

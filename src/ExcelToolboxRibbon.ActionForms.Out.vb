@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.9.2.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.9.2.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.GroupHiding.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.GroupHiding.vb once they compile.
 Imports Microsoft.Office.Tools.Ribbon
 
 Partial Public Class ExcelToolboxRibbon

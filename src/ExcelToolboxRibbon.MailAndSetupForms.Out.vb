@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.13.2.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.13.2.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.SavePathRefresh.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.SavePathRefresh.vb once they compile.
 Imports Microsoft.Office.Interop
 Imports Office = Microsoft.Office.Core
 Imports Microsoft.Office.Tools.Ribbon

@@ -1,5 +1,5 @@
-' Out of the build: the handlers of ExcelToolboxRibbon.15.vb whose targets stand in no file under any name yet
-' (README names each with what it waits for). They come back into ExcelToolboxRibbon.15.vb once they compile.
+' Out of the build: the handlers of ExcelToolboxRibbon.RibbonIcons.vb whose targets stand in no file under any name yet
+' (README names each with what it waits for). They come back into ExcelToolboxRibbon.RibbonIcons.vb once they compile.
 Imports Microsoft.Office.Tools.Ribbon
 
 Partial Public Class ExcelToolboxRibbon
