@@ -2,7 +2,7 @@ Imports EXCEL必备工具箱
 
 ' Part 4 (issue 8): the forms' jobs, run through the forms on workbooks the Excel stand-in holds.
 <Collection("AddIn")>
-Public Class Part8Tests
+Public Class SettingsAndSheetSaveTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 ' Part 5 (issue 9): each form's job through the form's own handlers, on a workbook made in the test.
 <Collection("AddIn")>
-Public Class Part9Tests
+Public Class SheetToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

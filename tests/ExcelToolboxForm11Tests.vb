@@ -1,6 +1,6 @@
 ' ExcelToolboxForm11 and the forms it opens, on a workbook made in the test.
 <Collection("AddIn")>
-Public Class Part5Tests
+Public Class ExcelToolboxForm11Tests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

@@ -1,6 +1,6 @@
 ﻿' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
 <Collection("AddIn")>
-Public Class Part7Tests
+Public Class MergeAndTaxToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

@@ -2,7 +2,7 @@ Imports EXCEL必备工具箱
 
 ' Part 9 (issue 13): each form's job through the form's own handlers, on a workbook made in the test.
 <Collection("AddIn")>
-Public Class Part13Tests
+Public Class NumberAndNameToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

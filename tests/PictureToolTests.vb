@@ -4,7 +4,7 @@ Imports EXCEL必备工具箱
 
 ' Part 2 (issue 6): the 导入图片 options window, the picture-insert window it opens, and About.
 <Collection("AddIn")>
-Public Class Part6Tests
+Public Class PictureToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 ' Part 7 (issue 11): each form's job through the form's own handlers.
 <Collection("AddIn")>
-Public Class Part11Tests
+Public Class FileAndMailToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

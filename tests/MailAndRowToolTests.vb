@@ -4,7 +4,7 @@ Imports EXCEL必备工具箱
 
 ' Part 8 (issue 12): each form's job, run through the form's own handlers on a workbook made here.
 <Collection("AddIn")>
-Public Class Part12Tests
+Public Class MailAndRowToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)

@@ -3,7 +3,7 @@ Imports EXCEL必备工具箱
 
 ' Part 10 (issue 14): the forms' jobs through their own methods and handlers, on workbooks made here.
 <Collection("AddIn")>
-Public Class Part14Tests
+Public Class NumeralAndCompareToolTests
     Private ReadOnly _fixture As AddInFixture
 
     Public Sub New(fixture As AddInFixture)
