@@ -1,6 +1,6 @@
 Imports EXCEL必备工具箱
 
-' Part 6 (issue 10): each form's job, run through the form's own handlers on a workbook made here.
+' The data tools: each form's job, run through the form's own handlers on a workbook made here.
 <Collection("AddIn")>
 Public Class DataToolTests
     Private ReadOnly _fixture As AddInFixture

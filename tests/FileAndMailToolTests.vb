@@ -1,7 +1,7 @@
 Imports EXCEL必备工具箱
 Imports System.Windows.Forms
 
-' Part 7 (issue 11): each form's job through the form's own handlers.
+' The file, mail and print tools: each form's job through the form's own handlers.
 <Collection("AddIn")>
 Public Class FileAndMailToolTests
     Private ReadOnly _fixture As AddInFixture

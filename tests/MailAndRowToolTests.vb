@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports EXCEL必备工具箱
 
-' Part 8 (issue 12): each form's job, run through the form's own handlers on a workbook made here.
+' The mail, row, picture and page-break tools: each form's job, run through the form's own handlers on a workbook made here.
 <Collection("AddIn")>
 Public Class MailAndRowToolTests
     Private ReadOnly _fixture As AddInFixture

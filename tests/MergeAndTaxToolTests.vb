@@ -1,4 +1,4 @@
-﻿' Part 3 (issue 7): the forms' jobs, driven through their own handlers on a workbook made here.
+﻿' The cell-merging, comparison and tax tools: the forms' jobs, driven through their own handlers on a workbook made here.
 <Collection("AddIn")>
 Public Class MergeAndTaxToolTests
     Private ReadOnly _fixture As AddInFixture

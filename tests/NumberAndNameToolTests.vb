@@ -1,6 +1,6 @@
 Imports EXCEL必备工具箱
 
-' Part 9 (issue 13): each form's job through the form's own handlers, on a workbook made in the test.
+' The number, date, name and table-print tools: each form's job through the form's own handlers, on a workbook made in the test.
 <Collection("AddIn")>
 Public Class NumberAndNameToolTests
     Private ReadOnly _fixture As AddInFixture

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports EXCEL必备工具箱
 
-' Part 10 (issue 14): the forms' jobs through their own methods and handlers, on workbooks made here.
+' The Chinese-numeral, table-compare, lookup and slimming tools: the forms' jobs through their own methods and handlers, on workbooks made here.
 <Collection("AddIn")>
 Public Class NumeralAndCompareToolTests
     Private ReadOnly _fixture As AddInFixture

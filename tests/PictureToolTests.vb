@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Microsoft.Office.Tools.Ribbon
 Imports EXCEL必备工具箱
 
-' Part 2 (issue 6): the 导入图片 options window, the picture-insert window it opens, and About.
+' The picture tools: the 导入图片 options window, the picture-insert window it opens, and About.
 <Collection("AddIn")>
 Public Class PictureToolTests
     Private ReadOnly _fixture As AddInFixture

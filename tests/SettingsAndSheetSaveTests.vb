@@ -1,6 +1,6 @@
 Imports EXCEL必备工具箱
 
-' Part 4 (issue 8): the forms' jobs, run through the forms on workbooks the Excel stand-in holds.
+' The settings, wide-table and sheet-saving tools: the forms' jobs, run through the forms on workbooks the Excel stand-in holds.
 <Collection("AddIn")>
 Public Class SettingsAndSheetSaveTests
     Private ReadOnly _fixture As AddInFixture

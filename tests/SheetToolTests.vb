@@ -1,7 +1,7 @@
 Imports EXCEL必备工具箱
 Imports System.Windows.Forms
 
-' Part 5 (issue 9): each form's job through the form's own handlers, on a workbook made in the test.
+' The sheet tools: each form's job through the form's own handlers, on a workbook made in the test.
 <Collection("AddIn")>
 Public Class SheetToolTests
     Private ReadOnly _fixture As AddInFixture

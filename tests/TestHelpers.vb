@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Helpers the part tests share.
+' Helpers the tool tests share.
 Module TestHelpers
 
     ''' <summary>Calls a form's private handler or method by name.</summary>

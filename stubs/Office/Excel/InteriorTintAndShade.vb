@@ -1,5 +1,5 @@
 ' Part of the stand-in for Excel's interop library (the host program can't be had): the member
-' that part 8's forms (issue 12) call.
+' that the payslip mailer (ToolboxForm10) sets.
 Namespace Microsoft.Office.Interop.Excel
     Partial Public Class Interior
         ''' <summary>How much a theme colour is lightened (positive) or darkened (negative), -1 to 1.</summary>
