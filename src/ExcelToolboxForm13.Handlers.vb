@@ -10,7 +10,7 @@ Partial Public Class ExcelToolboxForm13
         Dim value As String
         ' A negative number is replaced by an empty string before it is shown, so no negative size
         ' passes on; a non-negative entry passes as typed.
-        value = StringTrimmer.Invoke(SelfTypedHolder08.Invoke(GetLeftRightBlank(Me), SelfTypedHolder08.Slot05), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetLeftRightBlank(Me), ControlTextReader.Slot05), StringTrimmer.Operation)
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ""
         ' The entry is read and checked first, but nothing is shown while _isBusy is True.
         If _isBusy = True Then Exit Sub
@@ -18,7 +18,7 @@ Partial Public Class ExcelToolboxForm13
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        HeronHolder.Invoke(ExcelTools.ExcelHelper.GetResourceString(474984), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290), HeronHolder.Primary)
+        MsgBoxRunner.Invoke(ExcelTools.ExcelHelper.GetResourceString(474984), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290), MsgBoxRunner.Primary)
         Exit Sub
     End Sub
 
@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm13
         ' Like every handler here, this exits while _isBusy is True, so option changes made by
         ' code in that state are not saved or shown.
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(GetDRTPXSKZM(Me), SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(GetDRTPXSKZM(Me), CheckedReader.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(477618), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(477618), "")
@@ -39,7 +39,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnOptionChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(FeatureCheckBox, SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(FeatureCheckBox, CheckedReader.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(477542), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(477542), "")
@@ -50,19 +50,19 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Exits unless the member named by resource 321604, read late-bound from sender, returns
         ' True, so the control changes below only run for that sender.
-        If Not SelfTypedHolder74.Invoke(SelfHolder085.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, SelfHolder085.Slot01), SelfTypedHolder74.Slot01) Then Exit Sub
+        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.Slot01) Then Exit Sub
         ' This branch enables the first group of five controls and disables the second;
         ' OnModeSwitched does the reverse for its own set.
-        GroveHolder.SetControlState(GetDRTPXSKZM(Me), True, GroveHolder.Omicron)
-        GroveHolder.SetControlState(FeatureCheckBox, False, GroveHolder.Omicron)
-        GroveHolder.SetControlState(GetDRTPDBDR(Me), False, GroveHolder.Omicron)
-        GroveHolder.SetControlState(DRTP_ZBDR, False, GroveHolder.Omicron)
-        GroveHolder.SetControlState(DRTP_chkCM, False, GroveHolder.Omicron)
-        GroveHolder.SetControlState(ApplyButton, False, GroveHolder.Sigma)
-        GroveHolder.SetControlState(GetTML(Me), False, GroveHolder.Sigma)
-        GroveHolder.SetControlState(HintLabel, False, GroveHolder.Sigma)
-        GroveHolder.SetControlState(GetBClearML(Me), False, GroveHolder.Sigma)
-        GroveHolder.SetControlState(GetDRTPCZML(Me), False, GroveHolder.Sigma)
+        ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), True, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(FeatureCheckBox, False, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), False, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(DRTP_ZBDR, False, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(DRTP_chkCM, False, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(ApplyButton, False, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(GetTML(Me), False, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(HintLabel, False, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(GetBClearML(Me), False, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(GetDRTPCZML(Me), False, ControlFlagSlots.Sigma)
         ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(478888), "")
     End Sub
 
@@ -70,17 +70,17 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Same late-bound guard as UpdateControlStates; a False result leaves every control as it
         ' was.
-        If Not SelfTypedHolder74.Invoke(SelfHolder085.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, SelfHolder085.Slot01), SelfTypedHolder74.Slot01) Then Exit Sub
-        GroveHolder.SetControlState(GetDRTPXSKZM(Me), False, GroveHolder.Omicron)
-        GroveHolder.SetControlState(GetDRTPMHPP(Me), True, GroveHolder.Omicron)
-        GroveHolder.SetControlState(GetDRTPDBDR(Me), True, GroveHolder.Omicron)
-        GroveHolder.SetControlState(GetDRTPZBDR(Me), True, GroveHolder.Omicron)
-        GroveHolder.SetControlState(GetDRTPChkCM(Me), True, GroveHolder.Omicron)
-        GroveHolder.SetControlState(GetXZML(Me), True, GroveHolder.Sigma)
-        GroveHolder.SetControlState(ModeComboBox, True, GroveHolder.Sigma)
-        GroveHolder.SetControlState(GetLML(Me), True, GroveHolder.Sigma)
-        GroveHolder.SetControlState(bClearML, True, GroveHolder.Sigma)
-        GroveHolder.SetControlState(TertiaryCheckBox, True, GroveHolder.Sigma)
+        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.Slot01) Then Exit Sub
+        ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), False, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(GetDRTPMHPP(Me), True, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), True, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(GetDRTPZBDR(Me), True, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(GetDRTPChkCM(Me), True, ControlFlagSlots.Omicron)
+        ControlFlagSlots.SetControlState(GetXZML(Me), True, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(ModeComboBox, True, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(GetLML(Me), True, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(bClearML, True, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(TertiaryCheckBox, True, ControlFlagSlots.Sigma)
         ' This value is saved after the controls are updated, so it is written only when the guard
         ' above passed.
         ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(478888), ExcelTools.ExcelHelper.GetResourceString(3142))
@@ -88,7 +88,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnValidateInput(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(GetDRTPOption1(Me), SelfTypedHolder15.Slot01) Then
+        If CheckedReader.Invoke(GetDRTPOption1(Me), CheckedReader.Slot01) Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(45018), ResourceStrings.StringTable.GetString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(45018), "")
@@ -97,7 +97,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnOptionTwoClicked(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(DRTP_Option2, SelfTypedHolder15.Slot01) Then
+        If CheckedReader.Invoke(DRTP_Option2, CheckedReader.Slot01) Then
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(44962), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(44962), ExcelTools.ExcelHelper.GetResourceString(3142))
@@ -106,7 +106,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnOptionDxChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(DRTP_OptionDX, SelfTypedHolder15.Slot01) Then
+        If CheckedReader.Invoke(DRTP_OptionDX, CheckedReader.Slot01) Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475114), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475114), ResourceStrings.StringTable.GetString(3142))
@@ -116,21 +116,21 @@ Partial Public Class ExcelToolboxForm13
     Private Sub UpdateInputFields(sender As Object, e As EventArgs)
         ' The height box is enabled only under option 3. The width box is enabled only when option
         ' 3 is on and DrtpSdzhbCheck is off. Otherwise both are disabled.
-        If SelfTypedHolder15.Invoke(GetDRTPOption3(Me), SelfTypedHolder15.Slot01) Then
-            GroveHolder.SetControlState(DrtpGdTextBox, True, GroveHolder.Omicron)
-            If SelfTypedHolder15.Invoke(DrtpSdzhbCheck, SelfTypedHolder15.Slot03) Then
-                GroveHolder.SetControlState(DrtpKdTextBox, False, GroveHolder.Omicron)
+        If CheckedReader.Invoke(GetDRTPOption3(Me), CheckedReader.Slot01) Then
+            ControlFlagSlots.SetControlState(DrtpGdTextBox, True, ControlFlagSlots.Omicron)
+            If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Slot03) Then
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Omicron)
             Else
-                GroveHolder.SetControlState(DrtpKdTextBox, True, GroveHolder.Omicron)
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Omicron)
             End If
         Else
-            GroveHolder.SetControlState(GetDRTPGD(Me), False, GroveHolder.Omicron)
-            GroveHolder.SetControlState(DrtpKdTextBox, False, GroveHolder.Omicron)
+            ControlFlagSlots.SetControlState(GetDRTPGD(Me), False, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Omicron)
         End If
         ' The enable and disable steps above run even while _isBusy is True, so the boxes keep
         ' matching the options; only the message below is skipped.
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(DRTP_Option3, SelfTypedHolder15.Slot01) Then
+        If CheckedReader.Invoke(DRTP_Option3, CheckedReader.Slot01) Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), "")
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnGdCheckedChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(GetDRTPYS(Me), SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(GetDRTPYS(Me), CheckedReader.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(125160), ResourceStrings.StringTable.GetString(7694))
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(125160), "")
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnReadInputValues(sender As Object, e As EventArgs)
         Dim value As String
-        value = StringTrimmer.Invoke(SelfTypedHolder08.Invoke(DrtpGdTextBox, SelfTypedHolder08.Slot05), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(DrtpGdTextBox, ControlTextReader.Slot05), StringTrimmer.Operation)
         ' A negative height falls back to resource string 5222 rather than an empty string.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ExcelTools.ExcelHelper.GetResourceString(5222)
         If _isBusy = True Then Exit Sub
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnSaveSettings(sender As Object, e As EventArgs)
         Dim value As String
-        value = StringTrimmer.Invoke(SelfTypedHolder08.Invoke(GetDRTPKD(Me), SelfTypedHolder08.Slot05), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetDRTPKD(Me), ControlTextReader.Slot05), StringTrimmer.Operation)
         ' A negative width falls back to resource string 5222 before it is saved.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ResourceStrings.StringTable.GetString(5222)
         If _isBusy = True Then Exit Sub
@@ -167,19 +167,19 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs)
         ' The width box stays disabled when DrtpSdzhbCheck is on, even with option 3 selected,
         ' matching UpdateInputFields.
-        If SelfTypedHolder15.Invoke(DRTP_Option3, SelfTypedHolder15.Slot01) Then
-            If SelfTypedHolder15.Invoke(GetDRTPSecondaryCheck(Me), SelfTypedHolder15.Slot03) Then
-                GroveHolder.SetControlState(DrtpKdTextBox, False, GroveHolder.Omicron)
+        If CheckedReader.Invoke(DRTP_Option3, CheckedReader.Slot01) Then
+            If CheckedReader.Invoke(GetDRTPSecondaryCheck(Me), CheckedReader.Slot03) Then
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Omicron)
             Else
-                GroveHolder.SetControlState(DrtpKdTextBox, True, GroveHolder.Omicron)
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Omicron)
             End If
         Else
-            GroveHolder.SetControlState(GetDRTPKD(Me), False, GroveHolder.Omicron)
+            ControlFlagSlots.SetControlState(GetDRTPKD(Me), False, ControlFlagSlots.Omicron)
         End If
         ' The width box state is set before this check, so it follows the options even while
         ' _isBusy is True.
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(DrtpSdzhbCheck, SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475568), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475568), ResourceStrings.StringTable.GetString(3142))
@@ -188,7 +188,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnValidateOption(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(GetDRTPDXBH(Me), SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(GetDRTPDXBH(Me), CheckedReader.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475388), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475388), ResourceStrings.StringTable.GetString(3142))
@@ -198,9 +198,9 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnSsxsToggled(sender As Object, e As EventArgs)
         ' The checkbox state is cached before the busy check, so _ssxsChecked stays current even
         ' when nothing is saved.
-        _ssxsChecked = SelfTypedHolder15.Invoke(DrtpSsxsCheck, SelfTypedHolder15.Slot03)
+        _ssxsChecked = CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Slot03)
         If _isBusy = True Then Exit Sub
-        If SelfTypedHolder15.Invoke(DrtpSsxsCheck, SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Slot03) Then
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(476370), "")
         Else
             ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(476370), ResourceStrings.StringTable.GetString(3142))

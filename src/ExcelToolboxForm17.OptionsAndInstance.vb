@@ -42,7 +42,7 @@ Partial Class ExcelToolboxForm17
     Private Sub OnRegisterButtonClick(ByVal sender As Object, ByVal e As EventArgs)
         ' The selection is compared as text, so a preset only matches when its text is exactly
         ' equal to one of the Case values below.
-        Dim selection As String = SelfTypedHolder08.Invoke(ZZ_CYcom, SelfTypedHolder08.Slot01)
+        Dim selection As String = ControlTextReader.Invoke(ZZ_CYcom, ControlTextReader.Slot01)
         Select Case selection
             Case ResourceLoader.StringResources.GetString(335402)
                 ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(338716), ControlTextSetter.Instance17)
@@ -82,7 +82,7 @@ Partial Class ExcelToolboxForm17
         Dim dialog As New FillOptionsForm()
         ' The member lookup runs against the sender as an Object. It fails at run time if the
         ' sender does not expose that member.
-        FormOwnerSetter.Invoke(dialog, ParentWindowResolver.Invoke(SelfHolder085.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, SelfHolder085.Slot01), ParentWindowResolver.Instance01), FormOwnerSetter.ValueOp)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.Instance01), TagWriter.ValueOp)
         ControlBinder.Invoke(dialog, ControlBinder.Slot13)
     End Sub
 
@@ -95,7 +95,7 @@ Partial Class ExcelToolboxForm17
         ' This lookup passes the member name as a number turned into text, where the help link
         ' passes a string resource. Both must name the same member for the two dialogs to get
         ' the same owner.
-        FormOwnerSetter.Invoke(dialog, ParentWindowResolver.Invoke(SelfHolder085.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, SelfHolder085.Slot01), ParentWindowResolver.Instance01), FormOwnerSetter.ValueOp)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.Instance01), TagWriter.ValueOp)
         ControlBinder.Invoke(dialog, ControlBinder.Slot13)
     End Sub
 

@@ -2,7 +2,7 @@
 Partial Public Class ExcelToolboxForm17
 
     Private Sub OpenRegexTest(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        SelfTypedHolder26.Invoke(New RegExTest, SelfTypedHolder26.Slot13)
+        FormMethodRunner.Invoke(New RegExTest, FormMethodRunner.Slot13)
     End Sub
 
     ' Wiring once RegExTest exists: AddHandler ZZ_TestTool.LinkClicked

@@ -91,7 +91,7 @@ Partial Class ExcelToolboxForm3
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(568, 225)
         Me.TabControl1.TabIndex = 0
-        Me.PageGeneral.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.PageGeneral.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.PageGeneral.Controls.Add(Me.Button7)
         Me.PageGeneral.Controls.Add(Me.Button6)
         Me.PageGeneral.Controls.Add(Me.Button4)
@@ -166,7 +166,7 @@ Partial Class ExcelToolboxForm3
         Me.Label4.TabIndex = 6
         Me.Label4.Text = ResourceLoader.StringResources.GetString(60622)
         Me.RadioButton4.AutoSize = True
-        Me.RadioButton4.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.RadioButton4.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.RadioButton4.Location = New System.Drawing.Point(239, 15)
         Me.RadioButton4.Name = ResourceLoader.StringResources.GetString(27678)
         Me.RadioButton4.Size = New System.Drawing.Size(191, 16)
@@ -175,7 +175,7 @@ Partial Class ExcelToolboxForm3
         Me.RadioButton4.UseVisualStyleBackColor = True
         Me.RadioButton3.AutoSize = True
         Me.RadioButton3.Checked = True
-        Me.RadioButton3.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.RadioButton3.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.RadioButton3.Location = New System.Drawing.Point(124, 15)
         Me.RadioButton3.Name = ResourceLoader.StringResources.GetString(27454)
         Me.RadioButton3.Size = New System.Drawing.Size(77, 16)
@@ -214,7 +214,7 @@ Partial Class ExcelToolboxForm3
         Me.Label1.Size = New System.Drawing.Size(485, 12)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ResourceLoader.StringResources.GetString(60794)
-        Me.PageOptions.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.PageOptions.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.PageOptions.Controls.Add(Me.GroupBox3)
         Me.PageOptions.Controls.Add(Me.Label7)
         Me.PageOptions.Controls.Add(Me.Label5)
@@ -248,7 +248,7 @@ Partial Class ExcelToolboxForm3
         Me.Label9.TabIndex = 36
         Me.Label9.Text = ResourceLoader.StringResources.GetString(60992)
         Me.Label7.AutoSize = True
-        Me.Label7.ForeColor = ItemHolder.GetValue(ItemHolder.Fourth)
+        Me.Label7.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
         Me.Label7.Location = New System.Drawing.Point(14, 49)
         Me.Label7.Name = ResourceLoader.StringResources.GetString(7160)
         Me.Label7.Size = New System.Drawing.Size(467, 24)
@@ -276,7 +276,7 @@ Partial Class ExcelToolboxForm3
         Me.Label8.Text = ResourceLoader.StringResources.GetString(61258)
         Me.RadioButton2.AutoSize = True
         Me.RadioButton2.Checked = True
-        Me.RadioButton2.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.RadioButton2.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.RadioButton2.Location = New System.Drawing.Point(333, 18)
         Me.RadioButton2.Name = ResourceLoader.StringResources.GetString(24246)
         Me.RadioButton2.Size = New System.Drawing.Size(143, 16)
@@ -285,7 +285,7 @@ Partial Class ExcelToolboxForm3
         Me.RadioButton2.Text = ResourceLoader.StringResources.GetString(61286)
         Me.RadioButton2.UseVisualStyleBackColor = True
         Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.RadioButton1.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.RadioButton1.Location = New System.Drawing.Point(161, 18)
         Me.RadioButton1.Name = ResourceLoader.StringResources.GetString(24294)
         Me.RadioButton1.Size = New System.Drawing.Size(143, 16)
@@ -298,7 +298,7 @@ Partial Class ExcelToolboxForm3
         Me.Label6.Size = New System.Drawing.Size(473, 12)
         Me.Label6.TabIndex = 31
         Me.Label6.Text = ResourceLoader.StringResources.GetString(61334)
-        Me.T4.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.T4.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.T4.Controls.Add(Me.Label16)
         Me.T4.Controls.Add(Me.GroupBox6)
         Me.T4.Controls.Add(Me.GroupBox5)
@@ -385,14 +385,14 @@ Partial Class ExcelToolboxForm3
         Me.SC_R1.TabStop = True
         Me.SC_R1.Text = ResourceLoader.StringResources.GetString(61614)
         Me.SC_R1.UseVisualStyleBackColor = True
-        Me.SC_text.BackColor = ItemHolder.GetValue(ItemHolder.Twelfth)
+        Me.SC_text.BackColor = ColorSlots.GetValue(ColorSlots.Twelfth)
         Me.SC_text.Location = New System.Drawing.Point(10, 41)
         Me.SC_text.Multiline = True
         Me.SC_text.Name = ResourceLoader.StringResources.GetString(61636)
         Me.SC_text.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.SC_text.Size = New System.Drawing.Size(529, 44)
         Me.SC_text.TabIndex = 37
-        Me.PageTools.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.PageTools.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.PageTools.Controls.Add(Me.LinkLabel1)
         Me.PageTools.Controls.Add(Me.Label11)
         Me.PageTools.Controls.Add(Me.GroupBox7)
@@ -406,7 +406,7 @@ Partial Class ExcelToolboxForm3
         Me.PageTools.TabIndex = 2
         Me.PageTools.Text = ResourceLoader.StringResources.GetString(61662)
         Me.Label13.AutoSize = True
-        Me.Label13.ForeColor = ItemHolder.GetValue(ItemHolder.Third)
+        Me.Label13.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
         Me.Label13.Location = New System.Drawing.Point(313, 17)
         Me.Label13.Name = ResourceLoader.StringResources.GetString(30800)
         Me.Label13.Size = New System.Drawing.Size(209, 12)
@@ -452,7 +452,7 @@ Partial Class ExcelToolboxForm3
         Me.Label12.TabIndex = 6
         Me.Label12.Text = ResourceLoader.StringResources.GetString(60622)
         Me.RadioButton6.AutoSize = True
-        Me.RadioButton6.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.RadioButton6.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.RadioButton6.Location = New System.Drawing.Point(315, 15)
         Me.RadioButton6.Name = ResourceLoader.StringResources.GetString(46568)
         Me.RadioButton6.Size = New System.Drawing.Size(191, 16)
@@ -461,7 +461,7 @@ Partial Class ExcelToolboxForm3
         Me.RadioButton6.UseVisualStyleBackColor = True
         Me.RadioButton5.AutoSize = True
         Me.RadioButton5.Checked = True
-        Me.RadioButton5.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.RadioButton5.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.RadioButton5.Location = New System.Drawing.Point(127, 15)
         Me.RadioButton5.Name = ResourceLoader.StringResources.GetString(61852)
         Me.RadioButton5.Size = New System.Drawing.Size(77, 16)
@@ -573,7 +573,7 @@ Partial Class ExcelToolboxForm3
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        Me.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.MaximizeBox = False
         Me.Name = ResourceLoader.StringResources.GetString(62276)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

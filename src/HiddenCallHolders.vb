@@ -4,7 +4,7 @@
 ''' GetValue and their twins run the slot they are handed. Which property a slot stands for is
 ''' read from its callers; nothing here decodes a hidden string.
 ''' </summary>
-Friend NotInheritable Class ItemHolder
+Friend NotInheritable Class ColorSlots
     Friend Shared ReadOnly First As Func(Of Color) = Function() Color.Red
     Friend Shared ReadOnly Second As Func(Of Color) = Function() SystemColors.Window
     Friend Shared ReadOnly Third As Func(Of Color) = Function() Color.Blue
@@ -32,8 +32,8 @@ Friend NotInheritable Class ItemHolder
     End Function
 End Class
 
-''' <summary>Colours and icons the forms read: a colour by its slot, as ItemHolder.</summary>
-Friend NotInheritable Class InstanceHolder82
+''' <summary>Colours and icons the forms read: a colour by its slot, as ColorSlots.</summary>
+Friend NotInheritable Class WindowColorSlots
     Friend Shared ReadOnly Instance02 As Func(Of Color) = Function() SystemColors.Control
     Friend Shared ReadOnly Instance08 As Func(Of Color) = Function() SystemColors.Window
 
@@ -51,7 +51,7 @@ Friend NotInheritable Class InstanceHolder82
 End Class
 
 ''' <summary>Cursors: the default arrow, the hand over link-like labels, the text beam.</summary>
-Friend NotInheritable Class JointHolder
+Friend NotInheritable Class CursorSlots
     Friend Shared ReadOnly First As Func(Of Cursor) = Function() Cursors.Default
     Friend Shared ReadOnly Second As Func(Of Cursor) = Function() Cursors.Hand
     Friend Shared ReadOnly Third As Func(Of Cursor) = Function() Cursors.IBeam
@@ -65,7 +65,7 @@ Friend NotInheritable Class JointHolder
     End Function
 End Class
 
-Friend NotInheritable Class ResourceStringReader
+Friend NotInheritable Class CursorObjectSlots
     Friend Shared ReadOnly First As Func(Of Object) = Function() Cursors.Default
     Friend Shared ReadOnly Second As Func(Of Object) = Function() Cursors.Hand
 
@@ -83,14 +83,14 @@ Friend NotInheritable Class ResourceStringReader
 End Class
 
 ''' <summary>Color.FromArgb(alpha, red, green, blue).</summary>
-Friend NotInheritable Class MarshHolder
+Friend NotInheritable Class ArgbColor
     Friend Shared Function Primary(ByVal alpha As Integer, ByVal red As Integer, ByVal green As Integer, ByVal blue As Integer) As Color
         Return Color.FromArgb(alpha, red, green, blue)
     End Function
 End Class
 
 ''' <summary>Writes a flag of a control: Enabled (Omicron), Visible (Sigma), Checked (Tau, Eta).</summary>
-Friend NotInheritable Class GroveHolder
+Friend NotInheritable Class ControlFlagSlots
     Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = Sub(target, value) target.Enabled = value
     Friend Shared ReadOnly Sigma As Action(Of Object, Boolean) = Sub(target, value) target.Visible = value
     Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = Sub(target, value) target.Checked = value
@@ -101,9 +101,9 @@ Friend NotInheritable Class GroveHolder
 End Class
 
 Friend NotInheritable Class ControlFlagWriter
-    Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = GroveHolder.Omicron
-    Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = GroveHolder.Tau
-    Friend Shared ReadOnly Eta As Action(Of Object, Boolean) = GroveHolder.Tau
+    Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = ControlFlagSlots.Omicron
+    Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = ControlFlagSlots.Tau
+    Friend Shared ReadOnly Eta As Action(Of Object, Boolean) = ControlFlagSlots.Tau
 
     Friend Shared Sub SetControlState(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
         slot(target, value)
@@ -115,8 +115,8 @@ Friend NotInheritable Class ControlFlagWriter
 End Class
 
 ''' <summary>Sets a ribbon control's Visible.</summary>
-Friend NotInheritable Class SelfHolder052
-    Friend Shared ReadOnly Slot11 As Action(Of Object, Boolean) = GroveHolder.Sigma
+Friend NotInheritable Class RibbonVisibleWriter
+    Friend Shared ReadOnly Slot11 As Action(Of Object, Boolean) = ControlFlagSlots.Sigma
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
         slot(target, value)
@@ -134,7 +134,7 @@ Friend NotInheritable Class ReadSlots
     Friend Shared ReadOnly Same As Func(Of Object, Object) = Function(target) target
 End Class
 
-Friend NotInheritable Class SelfTypedHolder15
+Friend NotInheritable Class CheckedReader
     Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Checked
     Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.Checked
 
@@ -161,7 +161,7 @@ Friend NotInheritable Class CheckedStateReader
     End Function
 End Class
 
-Friend NotInheritable Class InstanceHolder63
+Friend NotInheritable Class CheckStateReader
     Friend Shared ReadOnly Instance As Func(Of Object, Object) = ReadSlots.CheckState
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
@@ -170,7 +170,7 @@ Friend NotInheritable Class InstanceHolder63
 End Class
 
 ''' <summary>A NumericUpDown's Value.</summary>
-Friend NotInheritable Class SelfTypedHolder47
+Friend NotInheritable Class NumericValueReader
     Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Value
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Decimal
@@ -179,7 +179,7 @@ Friend NotInheritable Class SelfTypedHolder47
 End Class
 
 ''' <summary>A control's Text.</summary>
-Friend NotInheritable Class SelfTypedHolder08
+Friend NotInheritable Class ControlTextReader
     Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Text
     Friend Shared ReadOnly Slot05 As Func(Of Object, Object) = ReadSlots.Text
 
@@ -189,7 +189,7 @@ Friend NotInheritable Class SelfTypedHolder08
 End Class
 
 ''' <summary>A tab control's SelectedIndex; a form's Left and Top.</summary>
-Friend NotInheritable Class SelfHolder066
+Friend NotInheritable Class IndexAndPositionReader
     Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.SelectedIndex
     Friend Shared ReadOnly Slot04 As Func(Of Object, Object) = Function(target) target.Left
     Friend Shared ReadOnly Slot05 As Func(Of Object, Object) = Function(target) target.Top
@@ -200,7 +200,7 @@ Friend NotInheritable Class SelfHolder066
 End Class
 
 ''' <summary>The object itself, as the ribbon group it is.</summary>
-Friend NotInheritable Class RavenHolder
+Friend NotInheritable Class SameObjectReader
     Friend Shared ReadOnly Secondary As Func(Of Object, Object) = ReadSlots.Same
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
@@ -209,7 +209,7 @@ Friend NotInheritable Class RavenHolder
 End Class
 
 ''' <summary>A clicked control's Text.</summary>
-Friend NotInheritable Class InstanceHolder64
+Friend NotInheritable Class ClickedTextReader
     Friend Shared ReadOnly Instance01 As Func(Of Object, Object) = ReadSlots.Text
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
@@ -227,7 +227,7 @@ Friend NotInheritable Class ObjectAccessor
 End Class
 
 ''' <summary>Conversions: CStr, Trim, Val, Fix, CBool.</summary>
-Friend NotInheritable Class ParentWindowResolver
+Friend NotInheritable Class StringConversion
     Friend Shared ReadOnly Instance01 As Func(Of Object, Object) = Function(value) CStr(value)
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Object
@@ -235,9 +235,9 @@ Friend NotInheritable Class ParentWindowResolver
     End Function
 End Class
 
-Friend NotInheritable Class SelfHolder082
-    Friend Shared ReadOnly Handler As Func(Of Object, Object) = ParentWindowResolver.Instance01
-    Friend Shared ReadOnly ValueSlot As Func(Of Object, Object) = ParentWindowResolver.Instance01
+Friend NotInheritable Class TypedStringConversion
+    Friend Shared ReadOnly Handler As Func(Of Object, Object) = StringConversion.Instance01
+    Friend Shared ReadOnly ValueSlot As Func(Of Object, Object) = StringConversion.Instance01
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As String
         Return CStr(slot(value))
@@ -261,7 +261,7 @@ Friend NotInheritable Class NumberConverter
     End Function
 End Class
 
-Friend NotInheritable Class SelfHolder021
+Friend NotInheritable Class FixConversion
     Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = Function(value) Fix(value)
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Object
@@ -269,7 +269,7 @@ Friend NotInheritable Class SelfHolder021
     End Function
 End Class
 
-Friend NotInheritable Class SelfTypedHolder74
+Friend NotInheritable Class BooleanConversion
     Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = Function(value) CBool(value)
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Boolean
@@ -286,7 +286,7 @@ Friend NotInheritable Class DecimalComparer
     End Function
 End Class
 
-Friend NotInheritable Class ColorHolder
+Friend NotInheritable Class DecimalArithmetic
     Friend Shared ReadOnly Red As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Add
     Friend Shared ReadOnly Blue As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Subtract
 
@@ -304,7 +304,7 @@ Friend NotInheritable Class ControlTextSetter
     End Sub
 End Class
 
-Friend NotInheritable Class FormTitleWriter
+Friend NotInheritable Class CursorWriter
     Friend Shared ReadOnly Setter As Action(Of Object, Object) = Sub(target, value) target.Cursor = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
@@ -312,7 +312,7 @@ Friend NotInheritable Class FormTitleWriter
     End Sub
 End Class
 
-Friend NotInheritable Class FormOwnerSetter
+Friend NotInheritable Class TagWriter
     Friend Shared ReadOnly ValueOp As Action(Of Object, Object) = Sub(target, value) target.Tag = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
@@ -320,7 +320,7 @@ Friend NotInheritable Class FormOwnerSetter
     End Sub
 End Class
 
-Friend NotInheritable Class InstanceHolder77
+Friend NotInheritable Class ValueWriter
     Friend Shared ReadOnly Instance03 As Action(Of Object, Object) = Sub(target, value) target.Value = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
@@ -328,7 +328,7 @@ Friend NotInheritable Class InstanceHolder77
     End Sub
 End Class
 
-Friend NotInheritable Class EmberHolder
+Friend NotInheritable Class SelectedIndexWriter
     Friend Shared ReadOnly Epsilon As Action(Of Object, Object) = Sub(target, value) target.SelectedIndex = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
@@ -358,7 +358,7 @@ Friend NotInheritable Class WindowOwnerHelper
     End Sub
 End Class
 
-Friend NotInheritable Class PathHolder
+Friend NotInheritable Class OwnerWriter
     Friend Shared ReadOnly Instance As Action(Of Object, Object) = WindowOwnerHelper.Instance
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
@@ -383,7 +383,7 @@ Friend NotInheritable Class ControlBinder
     End Sub
 End Class
 
-Friend NotInheritable Class SelfTypedHolder26
+Friend NotInheritable Class FormMethodRunner
     Friend Shared ReadOnly Slot09 As Action(Of Object) = ControlBinder.Slot09
     Friend Shared ReadOnly Slot13 As Action(Of Object) = ControlBinder.Slot13
 
@@ -393,7 +393,7 @@ Friend NotInheritable Class SelfTypedHolder26
 End Class
 
 ''' <summary>NewLateBinding.LateGet with its own arguments.</summary>
-Friend NotInheritable Class SelfHolder085
+Friend NotInheritable Class LateGetRunner
     Friend Delegate Function LateGetter(ByVal target As Object, ByVal type As Type, ByVal name As String, ByVal args As Object(), ByVal names As String(), ByVal typeArgs As Type(), ByVal copyBack As Boolean()) As Object
     Friend Shared ReadOnly Slot01 As LateGetter = AddressOf Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet
 
@@ -403,7 +403,7 @@ Friend NotInheritable Class SelfHolder085
 End Class
 
 ''' <summary>MsgBox(prompt, style, title).</summary>
-Friend NotInheritable Class HeronHolder
+Friend NotInheritable Class MsgBoxRunner
     Friend Shared ReadOnly Primary As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult) = AddressOf Interaction.MsgBox
 
     Friend Shared Function Invoke(ByVal prompt As Object, ByVal style As MsgBoxStyle, ByVal title As Object, ByVal slot As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)) As MsgBoxResult

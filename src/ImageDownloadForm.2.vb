@@ -70,7 +70,7 @@ Partial Public Class ImageDownloadForm
         '
         'UrlTextBox
         '
-        Me.UrlTextBox.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.UrlTextBox.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.UrlTextBox.Font = New System.Drawing.Font(CStr(GetResourceString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.UrlTextBox.Location = New System.Drawing.Point(34, 44)
         Me.UrlTextBox.Name = CStr(GetResourceString(19076))
@@ -80,10 +80,10 @@ Partial Public Class ImageDownloadForm
         'InfoLabel
         '
         Me.InfoLabel.AutoSize = True
-        Me.InfoLabel.BackColor = ItemHolder.GetValue(ItemHolder.Fifth)
-        Me.InfoLabel.Cursor = JointHolder.GetValue(JointHolder.Second)
+        Me.InfoLabel.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.InfoLabel.Cursor = CursorSlots.GetValue(CursorSlots.Second)
         Me.InfoLabel.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.InfoLabel.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
+        Me.InfoLabel.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
         Me.InfoLabel.Location = New System.Drawing.Point(109, 21)
         Me.InfoLabel.Name = CStr(GetResourceString(19086))
         Me.InfoLabel.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -145,7 +145,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.ResumeOptionPanel.AutoSize = True
         Me.ResumeOptionPanel.Enabled = False
-        Me.ResumeOptionPanel.ForeColor = ItemHolder.GetValue(ItemHolder.Eighteenth)
+        Me.ResumeOptionPanel.ForeColor = ColorSlots.GetValue(ColorSlots.Eighteenth)
         Me.ResumeOptionPanel.Location = New System.Drawing.Point(385, 91)
         Me.ResumeOptionPanel.Margin = New System.Windows.Forms.Padding(2)
         Me.ResumeOptionPanel.Name = ResourceLoader.StringResources.GetString(125160)
@@ -200,7 +200,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label4.ForeColor = ItemHolder.GetValue(ItemHolder.Third)
+        Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
         Me.Label4.Location = New System.Drawing.Point(195, 34)
         Me.Label4.Name = ResourceLoader.StringResources.GetString(2698)
         Me.Label4.Size = New System.Drawing.Size(317, 12)
@@ -226,7 +226,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label10.ForeColor = ItemHolder.GetValue(ItemHolder.Third)
+        Me.Label10.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
         Me.Label10.Location = New System.Drawing.Point(11, 78)
         Me.Label10.Name = CStr(GetResourceString(30396))
         Me.Label10.Size = New System.Drawing.Size(473, 12)
@@ -246,10 +246,10 @@ Partial Public Class ImageDownloadForm
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.BackColor = ItemHolder.GetValue(ItemHolder.Fifth)
-        Me.Label1.Cursor = JointHolder.GetValue(JointHolder.Second)
+        Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
         Me.Label1.Font = New System.Drawing.Font(CStr(GetResourceString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label1.ForeColor = ItemHolder.GetValue(ItemHolder.Sixth)
+        Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
         Me.Label1.Location = New System.Drawing.Point(130, 56)
         Me.Label1.Name = ResourceLoader.StringResources.GetString(2524)
         Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -260,7 +260,7 @@ Partial Public Class ImageDownloadForm
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.ForeColor = ItemHolder.GetValue(ItemHolder.Fourth)
+        Me.Label6.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
         Me.Label6.Location = New System.Drawing.Point(35, 72)
         Me.Label6.Name = CStr(GetResourceString(2570))
         Me.Label6.Size = New System.Drawing.Size(269, 12)
@@ -297,7 +297,7 @@ Partial Public Class ImageDownloadForm
         '
         'tCookie
         '
-        Me.tCookie.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.tCookie.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.tCookie.Location = New System.Drawing.Point(63, 47)
         Me.tCookie.Multiline = True
         Me.tCookie.Name = ResourceLoader.StringResources.GetString(125968)
@@ -357,7 +357,7 @@ Partial Public Class ImageDownloadForm
         '
         'tReferer
         '
-        Me.tReferer.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.tReferer.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.tReferer.Location = New System.Drawing.Point(63, 19)
         Me.tReferer.Name = ResourceLoader.StringResources.GetString(126042)
         Me.tReferer.Size = New System.Drawing.Size(404, 21)
@@ -366,7 +366,7 @@ Partial Public Class ImageDownloadForm
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.ForeColor = ItemHolder.GetValue(ItemHolder.Fourth)
+        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
         Me.Label9.Location = New System.Drawing.Point(35, 112)
         Me.Label9.Name = CStr(GetResourceString(6802))
         Me.Label9.Size = New System.Drawing.Size(293, 12)
@@ -426,7 +426,7 @@ Partial Public Class ImageDownloadForm
         '
         'TCustomHeaderName
         '
-        Me.TCustomHeaderName.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.TCustomHeaderName.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.TCustomHeaderName.Location = New System.Drawing.Point(102, 91)
         Me.TCustomHeaderName.Name = ResourceLoader.StringResources.GetString(126234)
         Me.TCustomHeaderName.Size = New System.Drawing.Size(161, 21)
@@ -452,7 +452,7 @@ Partial Public Class ImageDownloadForm
         '
         'TCustomHeaderText
         '
-        Me.TCustomHeaderText.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.TCustomHeaderText.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.TCustomHeaderText.Location = New System.Drawing.Point(102, 116)
         Me.TCustomHeaderText.Name = ResourceLoader.StringResources.GetString(126292)
         Me.TCustomHeaderText.Size = New System.Drawing.Size(411, 21)
@@ -482,7 +482,7 @@ Partial Public Class ImageDownloadForm
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        Me.Cursor = JointHolder.GetValue(JointHolder.First)
+        Me.Cursor = CursorSlots.GetValue(CursorSlots.First)
         Me.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

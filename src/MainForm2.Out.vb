@@ -30,7 +30,7 @@ Partial Public Class MainForm2
         End If
         ' Only when both new sheet and link mode are checked are the clear-formulas option and its
         ' dependent control set False; any other combination sets them True.
-        If InstanceHolder63.Invoke(YL_新增工作表, InstanceHolder63.Instance) = CheckState.Checked And InstanceHolder63.Invoke(YL_链接方式, InstanceHolder63.Instance) = CheckState.Checked Then
+        If CheckStateReader.Invoke(YL_新增工作表, CheckStateReader.Instance) = CheckState.Checked And CheckStateReader.Invoke(YL_链接方式, CheckStateReader.Instance) = CheckState.Checked Then
             ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Omicron)
             ControlFlagWriter.SetControlState(GetDependentControl(Me), False, ControlFlagWriter.Tau)
         Else

@@ -10,12 +10,12 @@ Partial Public Class MergeToolForm
         If Not _isLoaded Then
             ' The message text is looked up in the string table by numeric key, and the second
             ' argument is derived from this form's tab control.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(537158), SelfHolder082.Invoke(SelfHolder066.Invoke(TabControl1, SelfHolder066.Slot03), SelfHolder082.ValueSlot))
+            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(537158), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.Slot03), TypedStringConversion.ValueSlot))
         End If
     End Sub
 
     Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles Command2.Click, Button2.Click
-        SelfTypedHolder26.Invoke(Me, SelfTypedHolder26.Slot09)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
     End Sub
 
 End Class

@@ -138,7 +138,7 @@ Partial Class OptionsForm3
         Me.chkHL.Text = ResourceLoader.StringResources.GetString(66078)
         Me.chkHL.UseVisualStyleBackColor = True
         'TextBox1
-        Me.TextBox1.BackColor = InstanceHolder82.GetValue(InstanceHolder82.Instance02)
+        Me.TextBox1.BackColor = WindowColorSlots.GetValue(WindowColorSlots.Instance02)
         Me.TextBox1.Location = New System.Drawing.Point(13, 45)
         Me.TextBox1.Name = DirectCast(GetMessageText(17340), String)
         Me.TextBox1.Size = New System.Drawing.Size(297, 21)
@@ -470,7 +470,7 @@ Partial Class OptionsForm3
         Me.chkZHB.AutoSize = True
         Me.chkZHB.Checked = True
         Me.chkZHB.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkZHB.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.chkZHB.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.chkZHB.Location = New System.Drawing.Point(28, 54)
         Me.chkZHB.Name = DirectCast(GetMessageText(129296), String)
         Me.chkZHB.Size = New System.Drawing.Size(84, 16)
@@ -527,7 +527,7 @@ Partial Class OptionsForm3
         Me.TabControl1.Size = New System.Drawing.Size(336, 107)
         Me.TabControl1.TabIndex = 14
         'TabPage1
-        Me.TabPage1.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.TabPage1.Controls.Add(Me.SecondaryTextBox)
         Me.TabPage1.Controls.Add(Me.Button13)
         Me.TabPage1.Controls.Add(Me.chkZHB)
@@ -542,7 +542,7 @@ Partial Class OptionsForm3
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = ResourceLoader.StringResources.GetString(129692)
         'TabPage2
-        Me.TabPage2.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.TabPage2.Controls.Add(Me.CountUpDown)
         Me.TabPage2.Controls.Add(Me.Label6)
         Me.TabPage2.Controls.Add(Me.Label4)
@@ -644,7 +644,7 @@ Partial Class OptionsForm3
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.PicListBox)
-        Me.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Font = New System.Drawing.Font(DirectCast(GetMessageText(2690), String), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

@@ -201,8 +201,8 @@ Partial Class ToolboxForm18
         '
         'cPrint
         '
-        Me.cPrint.BackColor = ItemHolder.Fifth()
-        Me.cPrint.Cursor = JointHolder.First()
+        Me.cPrint.BackColor = ColorSlots.Fifth()
+        Me.cPrint.Cursor = CursorSlots.First()
         Me.cPrint.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cPrint.FormattingEnabled = True
         Me.cPrint.Location = New System.Drawing.Point(114, 264)
@@ -283,7 +283,7 @@ Partial Class ToolboxForm18
         '
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font(CStr(LookupResource(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label6.ForeColor = ItemHolder.Fourth()
+        Me.Label6.ForeColor = ColorSlots.Fourth()
         Me.Label6.Location = New System.Drawing.Point(8, 18)
         Me.Label6.Name = ResourceLoader.StringResources.GetString(2570)
         Me.Label6.Size = New System.Drawing.Size(240, 12)
@@ -316,7 +316,7 @@ Partial Class ToolboxForm18
         '
         'TabPage1
         '
-        Me.TabPage1.BackColor = ItemHolder.Second()
+        Me.TabPage1.BackColor = ColorSlots.Second()
         Me.TabPage1.Controls.Add(Me.bPDF)
         Me.TabPage1.Controls.Add(Me.GroupBox3)
         Me.TabPage1.Controls.Add(Me.cPrint)
@@ -362,7 +362,7 @@ Partial Class ToolboxForm18
         '
         'PreviewPicture
         '
-        Me.PreviewPicture.BackColor = MarshHolder.Primary(0, 217, 217, 217)
+        Me.PreviewPicture.BackColor = ArgbColor.Primary(0, 217, 217, 217)
         Me.PreviewPicture.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.PreviewPicture.Location = New System.Drawing.Point(184, 14)
         Me.PreviewPicture.Name = CStr(LookupResource(102200))
@@ -410,7 +410,7 @@ Partial Class ToolboxForm18
         '
         'TabPage2
         '
-        Me.TabPage2.BackColor = ItemHolder.Second()
+        Me.TabPage2.BackColor = ColorSlots.Second()
         Me.TabPage2.Controls.Add(Me.Label7)
         Me.TabPage2.Controls.Add(Me.LinkLabel7)
         Me.TabPage2.Controls.Add(Me.LinkLabel6)
@@ -561,7 +561,7 @@ Partial Class ToolboxForm18
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(498, 380)
         Me.Controls.Add(Me.TabControl1)
-        Me.Cursor = JointHolder.First()
+        Me.Cursor = CursorSlots.First()
         Me.Font = New System.Drawing.Font(CStr(LookupResource(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

@@ -234,14 +234,14 @@ Partial Public Class ToolboxForm26
         Me.SecondUnitLabel.Size = New System.Drawing.Size(83, 12)
         Me.SecondUnitLabel.TabIndex = 4
         Me.SecondUnitLabel.Text = CStr(BoxInt(46180))
-        Me.TextBox2.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.TextBox2.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.TextBox2.Location = New System.Drawing.Point(50, 47)
         Me.TextBox2.Name = CStr(BoxInt(16876))
         Me.TextBox2.Size = New System.Drawing.Size(149, 21)
         Me.TextBox2.TabIndex = 8
         Me.TextBox2.Text = CStr(BoxInt(46210))
         Me.TextBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.TextBox1.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.TextBox1.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.TextBox1.Location = New System.Drawing.Point(50, 17)
         Me.TextBox1.Name = CStr(BoxInt(17340))
         Me.TextBox1.Size = New System.Drawing.Size(149, 21)
@@ -279,7 +279,7 @@ Partial Public Class ToolboxForm26
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ResourceLoader.StringResources.GetString(46354)
         Me.Label4.AutoSize = True
-        Me.Label4.ForeColor = ItemHolder.GetValue(ItemHolder.Fourth)
+        Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
         Me.Label4.Location = New System.Drawing.Point(13, 306)
         Me.Label4.Name = ResourceLoader.StringResources.GetString(2698)
         Me.Label4.Size = New System.Drawing.Size(269, 12)
@@ -301,7 +301,7 @@ Partial Public Class ToolboxForm26
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = ResourceLoader.StringResources.GetString(28332)
         Me.RadioButton7.AutoSize = True
-        Me.RadioButton7.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.RadioButton7.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.RadioButton7.Location = New System.Drawing.Point(235, 18)
         Me.RadioButton7.Margin = New System.Windows.Forms.Padding(2)
         Me.RadioButton7.Name = CStr(BoxInt(46540))
@@ -311,7 +311,7 @@ Partial Public Class ToolboxForm26
         Me.RadioButton7.UseVisualStyleBackColor = True
         Me.RadioButton6.AutoSize = True
         Me.RadioButton6.Checked = True
-        Me.RadioButton6.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.RadioButton6.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.RadioButton6.Location = New System.Drawing.Point(20, 18)
         Me.RadioButton6.Margin = New System.Windows.Forms.Padding(2)
         Me.RadioButton6.Name = CStr(BoxInt(46568))
@@ -328,7 +328,7 @@ Partial Public Class ToolboxForm26
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(443, 435)
         Me.TabControl1.TabIndex = 25
-        Me.TabPage1.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.TabPage1.Controls.Add(Me.Label4)
         Me.TabPage1.Controls.Add(Me.GroupBox4)
@@ -344,7 +344,7 @@ Partial Public Class ToolboxForm26
         Me.TabPage1.Size = New System.Drawing.Size(435, 402)
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = CStr(BoxInt(28226))
-        Me.TabPage2.BackColor = ItemHolder.GetValue(ItemHolder.Second)
+        Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Second)
         Me.TabPage2.Controls.Add(Me.GroupBox8)
         Me.TabPage2.Controls.Add(Me.Label9)
         Me.TabPage2.Controls.Add(Me.GroupBox5)
@@ -361,7 +361,7 @@ Partial Public Class ToolboxForm26
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = CStr(BoxInt(46596))
         Me.Label9.AutoSize = True
-        Me.Label9.ForeColor = ItemHolder.GetValue(ItemHolder.Fourth)
+        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
         Me.Label9.Location = New System.Drawing.Point(13, 316)
         Me.Label9.Name = CStr(BoxInt(6802))
         Me.Label9.Size = New System.Drawing.Size(269, 12)
@@ -378,7 +378,7 @@ Partial Public Class ToolboxForm26
         Me.GroupBox5.TabStop = False
         Me.GroupBox5.Text = CStr(BoxInt(28332))
         Me.SecondToolbarRadio.AutoSize = True
-        Me.SecondToolbarRadio.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.SecondToolbarRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.SecondToolbarRadio.Location = New System.Drawing.Point(235, 18)
         Me.SecondToolbarRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.SecondToolbarRadio.Name = CStr(BoxInt(46624))
@@ -388,7 +388,7 @@ Partial Public Class ToolboxForm26
         Me.SecondToolbarRadio.UseVisualStyleBackColor = True
         Me.FirstToolbarRadio.AutoSize = True
         Me.FirstToolbarRadio.Checked = True
-        Me.FirstToolbarRadio.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.FirstToolbarRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.FirstToolbarRadio.Location = New System.Drawing.Point(20, 18)
         Me.FirstToolbarRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.FirstToolbarRadio.Name = ResourceLoader.StringResources.GetString(46640)
@@ -436,14 +436,14 @@ Partial Public Class ToolboxForm26
         Me.ResultLabelTwo.Size = New System.Drawing.Size(83, 12)
         Me.ResultLabelTwo.TabIndex = 4
         Me.ResultLabelTwo.Text = CStr(BoxInt(46774))
-        Me.TS_text2.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.TS_text2.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.TS_text2.Location = New System.Drawing.Point(50, 47)
         Me.TS_text2.Name = ResourceLoader.StringResources.GetString(46804)
         Me.TS_text2.Size = New System.Drawing.Size(149, 21)
         Me.TS_text2.TabIndex = 8
         Me.TS_text2.Text = ResourceLoader.StringResources.GetString(46210)
         Me.TS_text2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.TS_text1.BackColor = ItemHolder.GetValue(ItemHolder.Eighth)
+        Me.TS_text1.BackColor = ColorSlots.GetValue(ColorSlots.Eighth)
         Me.TS_text1.Location = New System.Drawing.Point(50, 17)
         Me.TS_text1.Name = ResourceLoader.StringResources.GetString(46824)
         Me.TS_text1.Size = New System.Drawing.Size(149, 21)
@@ -532,7 +532,7 @@ Partial Public Class ToolboxForm26
         Me.Label10.Size = New System.Drawing.Size(89, 12)
         Me.Label10.TabIndex = 5
         Me.Label10.Text = ResourceLoader.StringResources.GetString(47052)
-        Me.TS_JS.BackColor = ItemHolder.GetValue(ItemHolder.Thirteenth)
+        Me.TS_JS.BackColor = ColorSlots.GetValue(ColorSlots.Thirteenth)
         Me.TS_JS.Location = New System.Drawing.Point(115, 20)
         Me.TS_JS.Name = CStr(BoxInt(47070))
         Me.TS_JS.Size = New System.Drawing.Size(172, 21)
@@ -555,7 +555,7 @@ Partial Public Class ToolboxForm26
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(448, 437)
         Me.Controls.Add(Me.TabControl1)
-        Me.Cursor = ResourceStringReader.GetValue(ResourceStringReader.First)
+        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

@@ -165,7 +165,7 @@ Partial Class ToolboxForm29
         '
         'Button4
         '
-        ButtonStyleWriter.Invoke(Me.Button4, ItemHolder.Invoke(ItemHolder.Getter), ButtonStyleWriter.Delta)
+        ButtonStyleWriter.Invoke(Me.Button4, ColorSlots.Invoke(ColorSlots.Getter), ButtonStyleWriter.Delta)
         Me.Button4.Location = New System.Drawing.Point(7, 210)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(86, 32)
@@ -198,7 +198,7 @@ Partial Class ToolboxForm29
         '
         Me.RangeOptionTwo.AutoSize = True
         Me.RangeOptionTwo.Checked = True
-        FormTitleWriter.Invoke(Me.RangeOptionTwo, ResourceStringReader.Invoke(ResourceStringReader.First), FormTitleWriter.Setter)
+        CursorWriter.Invoke(Me.RangeOptionTwo, CursorObjectSlots.Invoke(CursorObjectSlots.First), CursorWriter.Setter)
         Me.RangeOptionTwo.Location = New System.Drawing.Point(208, 21)
         Me.RangeOptionTwo.Margin = New System.Windows.Forms.Padding(2)
         Me.RangeOptionTwo.Name = "WZ2"
@@ -211,7 +211,7 @@ Partial Class ToolboxForm29
         'FirstRowRadio
         '
         Me.FirstRowRadio.AutoSize = True
-        FormTitleWriter.Invoke(Me.FirstRowRadio, ResourceStringReader.Invoke(ResourceStringReader.First), FormTitleWriter.Setter)
+        CursorWriter.Invoke(Me.FirstRowRadio, CursorObjectSlots.Invoke(CursorObjectSlots.First), CursorWriter.Setter)
         Me.FirstRowRadio.Location = New System.Drawing.Point(20, 21)
         Me.FirstRowRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.FirstRowRadio.Name = "WZ1"
@@ -244,7 +244,7 @@ Partial Class ToolboxForm29
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        FormTitleWriter.Invoke(Me, ResourceStringReader.Invoke(ResourceStringReader.First), FormTitleWriter.Setter)
+        CursorWriter.Invoke(Me, CursorObjectSlots.Invoke(CursorObjectSlots.First), CursorWriter.Setter)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "TYSZ"

@@ -2,9 +2,9 @@ Partial Public Class ToolboxForm38
     Inherits System.Windows.Forms.Form
 
     Private Sub OnRegisterClick(sender As Object, e As EventArgs)
-        ' Whatever SelfTypedHolder08 reads from ComboBox2 is stored under key 503866. Nothing here
+        ' Whatever ControlTextReader reads from ComboBox2 is stored under key 503866. Nothing here
         ' checks that a value is selected.
-        WriteConfigValue(ResourceStrings.StringTable.GetString(503866), SelfTypedHolder08.Invoke(GetComboBox2(Me), SelfTypedHolder08.Slot01))
+        WriteConfigValue(ResourceStrings.StringTable.GetString(503866), ControlTextReader.Invoke(GetComboBox2(Me), ControlTextReader.Slot01))
     End Sub
 
     Private Sub OnEmptyClick(sender As Object, e As EventArgs)
@@ -13,7 +13,7 @@ Partial Public Class ToolboxForm38
     Private Sub OnShortcutClick(sender As Object, e As EventArgs)
         ' _rb1 (Instance) has to be assigned before any shortcut button is clicked. If it is Nothing,
         ' reading Mbq throws NullReferenceException.
-        YCribbon(InstanceHolder64.Invoke(sender, InstanceHolder64.Instance01), _rb1.MainToggleButton)
+        YCribbon(ClickedTextReader.Invoke(sender, ClickedTextReader.Instance01), _rb1.MainToggleButton)
     End Sub
 
     Private Sub OnMouseDownTab(sender As Object, e As MouseEventArgs)

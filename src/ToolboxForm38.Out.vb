@@ -146,7 +146,7 @@ Partial Class ToolboxForm38
     Private Sub OnLsycCheckedChanged(sender As Object, e As EventArgs)
         ' The check state is read once for the message and again for the ribbon update rather than
         ' cached, so both steps follow the box as it is at that moment.
-        If SelfTypedHolder15.Invoke(GetLsycCheckBox(Me), SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Slot03) Then
             ' The same key goes out with resource string 7694 when checked and an empty string
             ' when unchecked, matching the pattern that OnCheckBox8CheckedChanged uses for
             ' WriteConfigValue.
@@ -154,29 +154,29 @@ Partial Class ToolboxForm38
         Else
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(458376), "")
         End If
-        If SelfTypedHolder15.Invoke(GetLsycCheckBox(Me), SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Slot03) Then
             ' Both branches switch the same six ribbon groups (CS, HZ, BG, PL, CLGJ, QT), only
             ' True here and False below, each reached by a different accessor path. A group added
             ' to one branch must also be added to the other, or it stays in its last state when
             ' the box is toggled back.
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetCsGroup(GetHpYuqTlgBab(Globals.Ribbons)), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.HZgroup, RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpBg(GetHpYuqTlgBab(GetHostInfo())), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(CType(GetHpYuqTlgBab(GetHostInfo()), ExcelToolboxRibbon).GrpPL, RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), RavenHolder.Secondary), True, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(GetHpYuqTlgBab(Globals.Ribbons)), RavenHolder.Secondary), True, SelfHolder052.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetCsGroup(GetHpYuqTlgBab(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.HZgroup, SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpBg(GetHpYuqTlgBab(GetHostInfo())), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(CType(GetHpYuqTlgBab(GetHostInfo()), ExcelToolboxRibbon).GrpPL, SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(GetHpYuqTlgBab(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
         Else
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.CSgroup, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.grpBG, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpPl(GetHpYuqTlgBab(GetHostInfo())), RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, RavenHolder.Secondary), False, SelfHolder052.Slot11)
-            SelfHolder052.Invoke(RavenHolder.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), RavenHolder.Secondary), False, SelfHolder052.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.CSgroup, SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpBG, SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpPl(GetHpYuqTlgBab(GetHostInfo())), SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
         End If
     End Sub
 
     Private Sub OnCheckBox8CheckedChanged(sender As Object, e As EventArgs)
-        If SelfTypedHolder15.Invoke(CheckBox8, SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(CheckBox8, CheckedReader.Slot03) Then
             ' Turning the box on writes resource string 7694 and calls ApplyFlag(True). Turning it
             ' off writes an empty string and calls ExcelHelper.SetState(False), so the two
             ' directions go through different calls.
@@ -192,8 +192,8 @@ Partial Class ToolboxForm38
         Dim splitForm As New SplitItemsForm()
         ' This form is handled before the new SplitItemsForm, and the new form is only acted on
         ' after that first call returns.
-        SelfTypedHolder26.Invoke(Me, SelfTypedHolder26.Slot09)
-        SelfTypedHolder26.Invoke(splitForm, SelfTypedHolder26.Slot13)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
+        FormMethodRunner.Invoke(splitForm, FormMethodRunner.Slot13)
     End Sub
 
     Private Sub OnApplyClick(sender As Object, e As EventArgs)
@@ -201,7 +201,7 @@ Partial Class ToolboxForm38
     End Sub
 
     Private Sub OnResetClick(sender As Object, e As EventArgs)
-        If SelfTypedHolder15.Invoke(CheckBox19, SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(CheckBox19, CheckedReader.Slot03) Then
             ' The message uses resource string 7694 when CheckBox19 is checked and 3142 otherwise,
             ' under the same key 503838.
             ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(7694)))
@@ -215,7 +215,7 @@ Partial Class ToolboxForm38
             ' Reset always comes before the run, so RunShortcutTask starts from the freshly reset
             ' task list. CheckBox19 is read again here and must still be checked for the run to
             ' happen.
-            If SelfTypedHolder15.Invoke(GetCheckBox19(Me), SelfTypedHolder15.Slot03) Then
+            If CheckedReader.Invoke(GetCheckBox19(Me), CheckedReader.Slot03) Then
                 RunShortcutTask()
             End If
         End If
@@ -226,12 +226,12 @@ Partial Class ToolboxForm38
         ' UpdateSettings is not called. OnSaveSettings uses the same flag, so setting boxes from
         ' code under that flag writes nothing back.
         If _isLoaded Then Exit Sub
-        If SelfTypedHolder15.Invoke(ChkZTBL, SelfTypedHolder15.Slot03) Then
+        If CheckedReader.Invoke(ChkZTBL, CheckedReader.Slot03) Then
             ' The checked branch passes the SF_group field and the unchecked branch passes
             ' GetSfGroup(Me). Both yield the same group box.
-            GroveHolder.SetControlState(SF_group, True, GroveHolder.Omicron)
+            ControlFlagSlots.SetControlState(SF_group, True, ControlFlagSlots.Omicron)
         Else
-            GroveHolder.SetControlState(GetSfGroup(Me), False, GroveHolder.Omicron)
+            ControlFlagSlots.SetControlState(GetSfGroup(Me), False, ControlFlagSlots.Omicron)
         End If
         UpdateSettings()
     End Sub

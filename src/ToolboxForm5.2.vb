@@ -14,7 +14,7 @@ Partial Public Class ToolboxForm5
 
     Private Sub OnFormLoad(sender As System.Object, e As System.EventArgs)
         Try
-            PathHolder.Instance(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me))
+            OwnerWriter.Instance(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me))
             ' Throws if the combo box has no items, which skips the tab restore.
             GJ_ComboBox1.SelectedIndex = 0
             ''获取上一次保存的配置文件
@@ -76,7 +76,7 @@ Partial Public Class ToolboxForm5
     End Sub
 
     Private Sub OnCenterFormClick(sender As System.Object, e As System.EventArgs)
-        SelfTypedHolder26.Slot09(Me)
+        FormMethodRunner.Slot09(Me)
     End Sub
 
     ''' <summary>
@@ -115,7 +115,7 @@ Partial Public Class ToolboxForm5
     End Sub
 
     Private Sub OnRecenterFormClick(sender As System.Object, e As System.EventArgs)
-        SelfTypedHolder26.Slot09(Me)
+        FormMethodRunner.Slot09(Me)
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As System.Object, e As System.EventArgs)

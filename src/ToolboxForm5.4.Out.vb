@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm5
         ' fallback runs instead without showing an error.
         Try
             Dim jeg As New ToolContext
-            FormOwnerSetter(jeg, jeg.dbzhwj)
+            TagWriter(jeg, jeg.dbzhwj)
             ControlBinder(jeg)
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
