@@ -13,7 +13,7 @@ Partial Public Class ConditionFilterForm
     ''' </summary>
     Private Sub ExportDocumentProperties(sender As Object, e As EventArgs)
         Try
-            WindowOwnerHelper.ix8VX2ZgA(Me, ExcelHelper.GetOwnerForm(Me), WindowOwnerHelper.LyeVjOITmR)
+            WindowOwnerHelper.RunSlot(Me, ExcelHelper.GetOwnerForm(Me), WindowOwnerHelper.SetOwner)
 
             ' ActiveSheet and ActiveCell below need an open workbook, so a blank one is added
             ' when none is open.

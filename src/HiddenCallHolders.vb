@@ -23,7 +23,7 @@ Friend NotInheritable Class ColorSlots
         Return slot()
     End Function
 
-    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Color)) As Color
+    Friend Shared Function RunSlot(ByVal slot As Func(Of Color)) As Color
         Return slot()
     End Function
 
@@ -41,7 +41,7 @@ Friend NotInheritable Class WindowColorSlots
         Return slot()
     End Function
 
-    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Color)) As Color
+    Friend Shared Function RunSlot(ByVal slot As Func(Of Color)) As Color
         Return slot()
     End Function
 
@@ -60,7 +60,7 @@ Friend NotInheritable Class CursorSlots
         Return slot()
     End Function
 
-    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Cursor)) As Cursor
+    Friend Shared Function RunSlot(ByVal slot As Func(Of Cursor)) As Cursor
         Return slot()
     End Function
 End Class
@@ -73,7 +73,7 @@ Friend NotInheritable Class CursorObjectSlots
         Return slot()
     End Function
 
-    Friend Shared Function ix8VX2ZgA(ByVal slot As Func(Of Object)) As Object
+    Friend Shared Function RunSlot(ByVal slot As Func(Of Object)) As Object
         Return slot()
     End Function
 
@@ -152,7 +152,7 @@ Friend NotInheritable Class CheckedStateReader
         Return CBool(slot(target))
     End Function
 
-    Friend Shared Function ix8VX2ZgA(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Boolean
+    Friend Shared Function RunSlot(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Boolean
         Return CBool(slot(target))
     End Function
 
@@ -277,7 +277,7 @@ Friend NotInheritable Class BooleanConversion
     End Function
 End Class
 
-''' <summary>Decimal.Compare; Decimal.Add (Red) and Decimal.Subtract (Blue).</summary>
+''' <summary>Decimal.Compare; Decimal.Add and Decimal.Subtract (DecimalArithmetic).</summary>
 Friend NotInheritable Class DecimalComparer
     Friend Shared ReadOnly Target As Func(Of Decimal, Decimal, Integer) = AddressOf Decimal.Compare
 
@@ -287,8 +287,8 @@ Friend NotInheritable Class DecimalComparer
 End Class
 
 Friend NotInheritable Class DecimalArithmetic
-    Friend Shared ReadOnly Red As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Add
-    Friend Shared ReadOnly Blue As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Subtract
+    Friend Shared ReadOnly Add As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Add
+    Friend Shared ReadOnly Subtract As Func(Of Decimal, Decimal, Decimal) = AddressOf Decimal.Subtract
 
     Friend Shared Function Invoke(ByVal first As Decimal, ByVal second As Decimal, ByVal slot As Func(Of Decimal, Decimal, Decimal)) As Decimal
         Return slot(first, second)
@@ -347,13 +347,13 @@ End Class
 ''' <summary>Sets a form's Owner to the window it is shown over (a Form; anything else leaves none).</summary>
 Friend NotInheritable Class WindowOwnerHelper
     Friend Shared ReadOnly Instance As Action(Of Object, Object) = Sub(target, owner) CType(target, Form).Owner = TryCast(owner, Form)
-    Friend Shared ReadOnly LyeVjOITmR As Action(Of Object, Object) = Instance
+    Friend Shared ReadOnly SetOwner As Action(Of Object, Object) = Instance
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
         slot(target, owner)
     End Sub
 
-    Friend Shared Sub ix8VX2ZgA(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
+    Friend Shared Sub RunSlot(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
         slot(target, owner)
     End Sub
 End Class
@@ -378,7 +378,7 @@ Friend NotInheritable Class ControlBinder
         slot(target)
     End Sub
 
-    Friend Shared Sub ix8VX2ZgA(ByVal target As Object, ByVal slot As Action(Of Object))
+    Friend Shared Sub RunSlot(ByVal target As Object, ByVal slot As Action(Of Object))
         slot(target)
     End Sub
 End Class
