@@ -49,16 +49,16 @@ Partial Public Class ExcelToolboxForm12
     End Sub
 
     ''' <summary>
-    ''' Mouse and key changes both go through wFVAU3v9hun.
+    ''' Mouse and key changes both go through UpdateFuzzyCheckEnabled.
     ''' </summary>
     Private Sub OnOptionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        wFVAU3v9hun()
+        UpdateFuzzyCheckEnabled()
     End Sub
 
     ''' <summary>
     ''' KeyDown fires for any key, not only for keys that change the option.
     ''' </summary>
     Private Sub OnOptionKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        wFVAU3v9hun()
+        UpdateFuzzyCheckEnabled()
     End Sub
 End Class

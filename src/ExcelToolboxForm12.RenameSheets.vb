@@ -39,7 +39,7 @@ Partial Public Class ExcelToolboxForm12
         RowsUpDown.Value = 1
         ColumnsUpDown.Value = 1
         RefreshGroupVisibility(Achk, EventArgs.Empty)
-        wFVAU3v9hun()
+        UpdateFuzzyCheckEnabled()
         SetControlsEnabled()
         Dim page As Integer
         If Integer.TryParse(ExcelTools.ExcelHelper.GetLocalizedText(LookupString(482960)), page) AndAlso page >= 0 AndAlso page < SSTab1.TabCount Then
@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxForm12
     End Sub
 
     ''' <summary>The fuzzy-name box (Check1) only counts for the name option (Option5).</summary>
-    Private Sub wFVAU3v9hun()
+    Private Sub UpdateFuzzyCheckEnabled()
         Check1.Enabled = Option5.Checked
     End Sub
 

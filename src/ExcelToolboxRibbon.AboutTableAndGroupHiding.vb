@@ -4,7 +4,7 @@ Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Private Sub OnAboutTableClick(sender As Object, e As RibbonControlEventArgs)
-        ' About skips the W2reNeoG2iL check and takes its Tag from the string table rather than
+        ' About skips the GetKeyState check and takes its Tag from the string table rather than
         ' from the button.
         Dim bg As New About With {.Tag = StringResources.StringLookup.T6heubNnbQ4(237840)}
         bg.Show()

@@ -5,7 +5,7 @@ Imports Microsoft.Office.Tools.Ribbon
 Partial Public Class ExcelToolboxRibbon
 
     Private Sub OnSendMailClick(sender As Object, e As RibbonControlEventArgs) Handles PTYJ.Click
-        ' A negative result from W2reNeoG2iL(17) sends every tool button to ContentForm instead of
+        ' A negative result from GetKeyState(17) sends every tool button to ContentForm instead of
         ' its tool. Each handler below repeats this test, so keep them in step.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim mail As New PTMail()
@@ -82,7 +82,7 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub OnWorkbookCheckClick(sender As Object, e As RibbonControlEventArgs)
-        ' The toggle is refreshed from HoBe3L2S5NB on every click, before the W2reNeoG2iL check,
+        ' The toggle is refreshed from ExcelHelper.ToggleState on every click, before the GetKeyState check,
         ' so it updates even when the tool does not open.
         If ExcelTools.ExcelHelper.ToggleState Then
             Me.ZBTS.Checked = True

@@ -4,7 +4,7 @@ Partial Public Class ExcelToolboxRibbon
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Private Sub CBT_Click(sender As Object, e As RibbonControlEventArgs)
-        ' Every handler starts with this guard. A negative W2reNeoG2iL(17) shows ContentForm in
+        ' Every handler starts with this guard. A negative GetKeyState(17) shows ContentForm in
         ' place of the tool and stops, so nothing below runs.
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim tipForm As New MessageDialog

@@ -267,7 +267,7 @@ Partial Class ToolboxForm38
         Return Globals.Ribbons
     End Function
 
-    Friend Shared Function GetHpYuqTlgBab(a As Object) As Object
+    Friend Shared Function GetMainRibbon(a As Object) As Object
         Return DirectCast(a, RibbonHost.ExcelRibbonCollection).MainRibbon
     End Function
 
