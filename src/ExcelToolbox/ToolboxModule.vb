@@ -104,8 +104,7 @@ Partial Module ToolboxModule
     ''' GetValue return Nothing, which VB string comparisons still treat as equal to "".
     ''' </summary>
     Function ReadRegistryValue(name As String) As String
-        Dim value As String = My.Computer.Registry.GetValue(StringResolver.GetString(317404), name, "")
-        Return value
+        Return My.Computer.Registry.GetValue(StringResolver.GetString(317404), name, "")
     End Function
 
     ''' <summary>

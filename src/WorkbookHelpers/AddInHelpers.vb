@@ -96,8 +96,7 @@ Namespace Global.WorkbookHelpers
         Public Function ReadRegistryValue(ByVal name As String) As String
             ' GetValue returns Nothing when the key itself is missing. CStr turns that into "", so
             ' callers always get a string.
-            Dim value As String = CStr(My.Computer.Registry.GetValue(ResourceStrings.GetString(374354), name, ""))
-            Return value
+            Return CStr(My.Computer.Registry.GetValue(ResourceStrings.GetString(374354), name, ""))
         End Function
 
         Public Sub WriteRegistryValue(ByVal name As String, ByVal value As String)
