@@ -187,7 +187,7 @@ Module SelectionHighlighter
                 End If
                 ' Row mode also covers an empty setting.
                 If obj = "" Or obj = StringTable.GetString(35410) Or obj = StringTable.GetString(35416) Then
-                    GroupVisibbleWindowRect.Left = 6
+                    GroupVisibbleWindowRect.Left = LeftInset
                     GroupVisibbleWindowRect.Right = GroupVisibbleWindowRect.Left + .ActiveWindow.UsableWidth * DPI_Y / 72
                     GroupVisibbleWindowRect.Top = EndRow - theSheet
                     GroupVisibbleWindowRect.Bottom = starRow - theSheet
