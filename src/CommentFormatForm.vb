@@ -78,7 +78,7 @@ Public Class CommentFormatForm
                     MsgBox(ResourceStrings.StringTable.GetString(44500), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(xws.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(xws.UsedRange, 0)
                 For Each xTe As Excel.Comment In xws.Comments
                     ' The comment's Parent is its cell. Intersect gives Nothing when that cell
                     ' lies outside the selection.
@@ -96,7 +96,7 @@ Public Class CommentFormatForm
                     MsgBox(ResourceStrings.StringTable.GetString(44500), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(xws.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(xws.UsedRange, 0)
                 For Each xTe As Excel.Comment In xws.Comments
                     dft = SetCommentFont(xTe, fontName, sz, cujcf, cxhx, autoFit)
                 Next
@@ -104,7 +104,7 @@ Public Class CommentFormatForm
 
             ' 整个工作簿
             If ThirdRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(xapp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(xapp.ActiveWorkbook, 1)
                 For i As Integer = 1 To xapp.ActiveWorkbook.Worksheets.Count
                     xws = xapp.ActiveWorkbook.Worksheets(i)
                     If xws.ProtectContents = True Then
@@ -119,7 +119,7 @@ Public Class CommentFormatForm
 
             xws = Nothing
             xapp = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceStrings.StringTable.GetString(44562))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceStrings.StringTable.GetString(44562))
             If dft = True Then
                 MsgBox(ResourceStrings.StringTable.GetString(44586), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
             End If

@@ -115,7 +115,7 @@ Public Class CommentSizeForm
                 End If
 
                 ' Back up the used range before any change, so Button1 can undo this run.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
 
                 For Each MyCT In MyApp.ActiveSheet.Comments
                     ' Intersect returns Nothing when the comment's cell lies outside the
@@ -133,7 +133,7 @@ Public Class CommentSizeForm
                     Exit Sub
                 End If
 
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(MyApp.ActiveSheet.UsedRange, 0)
 
                 For Each MyCT In MyApp.ActiveSheet.Comments
                     MyB = Comments_Size(MyCT, KD, MyGD)
@@ -142,7 +142,7 @@ Public Class CommentSizeForm
 
             '作用于所有表的批注
             If ThirdRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(MyApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(MyApp.ActiveWorkbook, 1)
 
                 For X As Integer = 1 To MyApp.ActiveWorkbook.Worksheets.Count
                     MySH = MyApp.ActiveWorkbook.Worksheets(X)
@@ -162,7 +162,7 @@ Public Class CommentSizeForm
             MyApp = Nothing
             MySH = Nothing
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("批量调整批注大小")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("批量调整批注大小")
 
             ' MyB stays False when no comment was processed, so the success message appears only
             ' if at least one comment was resized.

@@ -402,7 +402,7 @@ Partial Public Class ConditionFilterForm
             ' Any existing AutoFilter is removed first so that rows hidden by an earlier
             ' filter are not left hidden while rows are deleted, recoloured or sorted.
             ws.AutoFilterMode = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(ws.Cells(1), Excel.Range), 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(ws.Cells(1), Excel.Range), 0)
 
             If Style = ResourceLoader.StringResources.GetString(42740) Then
                 ' Column A over the data rows is the range passed along with the matched cells
@@ -493,7 +493,7 @@ Partial Public Class ConditionFilterForm
             End If
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(44206))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(44206))
             Me.Close()
             MsgBox(ResourceLoader.StringResources.GetString(44224) & Style & CStr(GetLocalizedText(44248)), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             sheet = Nothing

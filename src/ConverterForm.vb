@@ -107,7 +107,7 @@ Public Class ConverterForm
                 ' ConvertRange catches its own errors, so ScreenUpdating is always turned back on
                 ' after the call.
                 app.ScreenUpdating = False
-                ExcelBridge.DebugLogSink.BackupRange(target, 0)
+                ExcelBridge.UndoRecord.BackupRange(target, 0)
                 ConvertRange(target, toNumber, cellCount, visibleOnly, keepFormat)
                 app.ScreenUpdating = True
             End If
@@ -135,7 +135,7 @@ Public Class ConverterForm
                 End If
 
                 app.ScreenUpdating = False
-                ExcelBridge.DebugLogSink.BackupRange(target, 0)
+                ExcelBridge.UndoRecord.BackupRange(target, 0)
                 ConvertRange(target, toNumber, cellCount, visibleOnly, keepFormat)
                 app.ScreenUpdating = True
             End If
@@ -143,7 +143,7 @@ Public Class ConverterForm
             ' Every worksheet is processed. Protected sheets are skipped without a message, and
             ' there is no size prompt.
             If FW3.Checked Then
-                ExcelBridge.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelBridge.UndoRecord.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sheet In app.Worksheets
                     If sheet.ProtectContents Then Continue For
 
@@ -162,7 +162,7 @@ Public Class ConverterForm
 
             ' The form closes only on success. After an error it stays open.
             app = Nothing
-            ExcelBridge.DebugLogSink.RecordOperation(CStr(GetResourceString(40468)))
+            ExcelBridge.UndoRecord.RecordOperation(CStr(GetResourceString(40468)))
             Me.Close()
 
         Catch ex As Exception

@@ -92,7 +92,7 @@ Public Class DBHZ
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = KK.Areas.Count
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(KK, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(KK, 0)
             For areaIndex As Integer = 1 To KK.Areas.Count
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 Application.DoEvents()
@@ -123,7 +123,7 @@ Public Class DBHZ
             ExcelTools.ExcelHelper.Entries = Nothing
             ExcelTools.ExcelHelper.Keywords = Nothing
             SetControlEnabled(False)
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(510508))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(510508))
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
             MsgBox(ResourceLoader.StringResources.GetString(510536), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))

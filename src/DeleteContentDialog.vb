@@ -51,19 +51,19 @@ Public Class DeleteContentDialog
             SL = nSCcount.Value
 
             If FW1.Checked = True Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet.UsedRange, 0)
                 删除内容(isQM, WZ, SL, PreSHT, Sdjf)
             End If
 
             If FW2.Checked = True Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet.UsedRange, 0)
                 删除内容(isQM, WZ, SL, PreSHT, Sdjf)
             End If
 
             If FW3.Checked = True Then
                 ' All-sheets mode backs up the whole workbook once before the loop, rather than
                 ' each sheet.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 Dim iSHTCount As Integer
                 iSHTCount = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
                 Dim iSHC As Integer
@@ -72,7 +72,7 @@ Public Class DeleteContentDialog
                 Next iSHC
             End If
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("删除段落")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("删除段落")
 
             ' When the hidden checkbox is ticked the dialog stays open for another run.
             If chk_PLnotClosing.Checked = True Then
@@ -166,7 +166,7 @@ Public Class DeleteContentDialog
         End If
         If l_jhFw Is Nothing Then Exit Sub
 
-        If cKJ.Checked = True Then l_jhFw = ExcelTools.ExcelHelper.DebugLogSink.GetConstantCells(l_jhFw)
+        If cKJ.Checked = True Then l_jhFw = ExcelTools.ExcelHelper.UndoRecord.GetConstantCells(l_jhFw)
         ' Checked again because the filtering above may leave no cells.
         If l_jhFw Is Nothing Then Exit Sub
 

@@ -54,20 +54,20 @@ Partial Public Class ExcelToolboxForm11
                 End If
 
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(myrange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(myrange, 0)
                 Result = CountMatchingCells(myrange)
             End If
 
             If ActiveSheetRadio.Checked Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 myrange = ActSheet.UsedRange
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(myrange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(myrange, 0)
                 Result = CountMatchingCells(myrange)
             End If
 
             If WorkbookRadio.Checked Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(bk, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(bk, 1)
 
                 ' Protected sheets are skipped silently and add nothing to the count.
                 For Each ActSheet In bk.Worksheets
@@ -79,7 +79,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceStrings.StringTable.GetString(545694))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceStrings.StringTable.GetString(545694))
 
             If chk_PLnotClosing.Checked = False Then
                 Me.Close()

@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxForm11
                 rng = app.Intersect(CType(app.Selection, Excel.Range), sht.UsedRange)
                 If rng Is Nothing Then Exit Sub
                 ' Backup precedes the first write, so each cell the loop may change is saved.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                 For Each cell In rng
                     If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
                         cell.Value = ToSimplifiedChinese(cell.Value)
@@ -31,7 +31,7 @@ Partial Public Class ExcelToolboxForm11
                 rng = Nothing
             End If
             If ActiveSheetRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(sht.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(sht.UsedRange, 0)
                 For Each cell In sht.UsedRange
                     If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
                         cell.Value = ToSimplifiedChinese(cell.Value)
@@ -39,7 +39,7 @@ Partial Public Class ExcelToolboxForm11
                 Next
             End If
             If WorkbookRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sht In app.ActiveWorkbook.Worksheets
                     For Each cell In sht.UsedRange
                         If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxForm11
                 Next
             End If
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(GetLocalizedString(543356))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(GetLocalizedString(543356))
             MsgBox(GetLocalizedString(543374), MsgBoxStyle.Information, GetLocalizedString(3290))
             If Not Me.chk_PLnotClosing.Checked Then
                 Me.Close()

@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxForm11
                     End If
                     ' Undo state is saved only after the zero-link check, so an early exit
                     ' leaves nothing to commit.
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rg, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(rg, 0)
                     TOPi = rg.Hyperlinks.Count
                     For i = 1 To TOPi
                         If rg.Hyperlinks.Item(i).Type = 0 Then
@@ -74,7 +74,7 @@ Partial Public Class ExcelToolboxForm11
                     If ws.Hyperlinks.Count = 0 Then
                         Exit Sub
                     End If
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(ws.UsedRange, 0)
                     mr = ws.Hyperlinks.Count
                     For i = 1 To mr
                         If ws.Hyperlinks.Item(i).Type = 0 Then
@@ -99,7 +99,7 @@ Partial Public Class ExcelToolboxForm11
                 If WorkbookRadio.Checked Then
                     ' The workbook path saves state for the whole workbook and has no
                     ' zero-link exit, so the commit and closing steps always follow it.
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(_Application.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(_Application.ActiveWorkbook, 1)
                     For Each ws In _Application.ActiveWorkbook.Worksheets
                         wc = ws.Hyperlinks.Count
                         For i = 1 To wc
@@ -126,7 +126,7 @@ Partial Public Class ExcelToolboxForm11
                 _Application = Nothing
                 ' The commit runs even when no link was written; only the confirmation message
                 ' depends on T.
-                ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(544852))
+                ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(544852))
                 If T Then
                     MsgBox(GetLocalizedString(544878), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If

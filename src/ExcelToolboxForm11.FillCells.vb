@@ -33,7 +33,7 @@ Partial Public Class ExcelToolboxForm11
             If fillMode = "方式一" Then
                 If SelectionRadio.Checked Then
                     erg = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(erg, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(erg, 0)
                     ' Cells are visited top to bottom, so a value written here becomes the source
                     ' for the blank below it. A run of blanks therefore takes the same value.
                     For Each cell In erg
@@ -51,7 +51,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
 
                 If ActiveSheetRadio.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(shts.UsedRange, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(shts.UsedRange, 0)
                     For Each cell In shts.UsedRange
                         If cell.Row > 1 Then
                             If cell.Formula = "" And cell.Offset(-1, 0).Formula <> "" Then
@@ -64,7 +64,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
 
                 If WorkbookRadio.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ABook.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ABook.ActiveWorkbook, 1)
                     ' This loop reuses shts, so afterwards it no longer refers to the active
                     ' sheet.
                     For Each shts In ABook.ActiveWorkbook.Worksheets
@@ -84,17 +84,17 @@ Partial Public Class ExcelToolboxForm11
             If fillMode = "方式二" Then
                 If SelectionRadio.Checked Then
                     erg = ExcelTools.ExcelHelper.GetUsedCellsUnion(Nothing)
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(erg, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(erg, 0)
                     向上填充(erg)
                 End If
 
                 If ActiveSheetRadio.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(shts.UsedRange, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(shts.UsedRange, 0)
                     向上填充(shts.UsedRange)
                 End If
 
                 If WorkbookRadio.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ABook.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ABook.ActiveWorkbook, 1)
                     For Each shts In ABook.ActiveWorkbook.Worksheets
                         向上填充(shts.UsedRange)
                     Next
@@ -102,7 +102,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             ABook = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("關閉其它工作簿")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("關閉其它工作簿")
             ' With this option checked, the dialog stays open for another run.
             If chk_PLnotClosing.Checked Then
                 Me.Show()

@@ -35,7 +35,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
                 ' The backup is taken after the protection check and before any hyperlink is
                 ' removed.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(targetRange, 0)
                 ' Hyperlinks are removed one cell at a time, so a failure partway leaves the
                 ' earlier cells already cleared.
                 For Each cell As Excel.Range In targetRange
@@ -49,7 +49,7 @@ Partial Public Class ExcelToolboxForm11
                     MsgBox(GetLocalizedString(543438), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(sheet.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(sheet.UsedRange, 0)
                 For Each cell As Excel.Range In CallByName(app.ActiveSheet, CStr(GetLocalizedString(52516)), CallType.Get)
                     DeleteHyperlinks(cell.Hyperlinks)
                 Next
@@ -57,7 +57,7 @@ Partial Public Class ExcelToolboxForm11
 
             If WorkbookRadio.Checked Then
                 ' The whole workbook is backed up once, before any sheet is checked or changed.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sheet In app.ActiveWorkbook.Worksheets
                     ' A protected sheet stops the loop at that sheet; sheets already processed
                     ' keep their removals.
@@ -72,7 +72,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(543472))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(543472))
             MsgBox(GetLocalizedString(543490), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             ' With the option checked the form stays open for another run; otherwise it closes
             ' after success.

@@ -153,7 +153,7 @@ Partial Public Class ExcelToolboxForm11
                     Exit Sub
                 End If
                 ' The backup is taken before any comment text is changed.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                 For Each cell In rng
                     comm = ExcelTools.ExcelHelper.GetComments(cell)
                     ' Cells whose comment text comes back empty are skipped.
@@ -184,7 +184,7 @@ Partial Public Class ExcelToolboxForm11
                     End If
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                 For Each cell In rng
                     comm = ExcelTools.ExcelHelper.GetComments(cell)
                     If comm <> "" Then
@@ -195,7 +195,7 @@ Partial Public Class ExcelToolboxForm11
 
             If WorkbookRadio.Checked Then
                 ' The whole workbook is backed up once before the sheet loop starts.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sht In app.ActiveWorkbook.Sheets
                     If sht.ProtectContents Then
                         MsgBox(vbCrLf & "工作表：" & sht.Name & "已被保护，请先解除保护后在使用此功能修改！", MsgBoxStyle.Information, "友情提示")
@@ -216,7 +216,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("批量修改批注")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("批量修改批注")
             MsgBox("批量修改批注特定内容任务完成。", MsgBoxStyle.Information, "友情提示")
             If chk_PLnotClosing.Checked Then
                 Me.Show()

@@ -53,7 +53,7 @@ Partial Public Class ExcelToolboxForm11
                     End If
 
                     ' This runs before the loop, so the saved state holds the cells as they were.
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                     For Each cell As Range In rng
                         PadCellNumbers(cell, dgj, changed)
                     Next
@@ -61,14 +61,14 @@ Partial Public Class ExcelToolboxForm11
 
                 If ActiveSheetRadio.Checked Then
                     rng = pla.UsedRange
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                     For Each cell As Range In rng
                         PadCellNumbers(cell, dgj, changed)
                     Next
                 End If
 
                 If WorkbookRadio.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(.ActiveWorkbook, 1)
                     For Each pla In .ActiveWorkbook.Worksheets
                         rng = pla.UsedRange
                         ' Each sheet's used range is checked before its cells are visited.
@@ -83,7 +83,7 @@ Partial Public Class ExcelToolboxForm11
             End With
 
             ' This is logged after every scope, even when no cell changed.
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetLocalizedString(361916)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(GetLocalizedString(361916)))
 
             If changed Then
                 MsgBox(GetLocalizedString(545250), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))

@@ -80,7 +80,7 @@ Partial Public Class ExcelToolboxForm11
                     app.ScreenUpdating = True
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(target, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(target, 0)
                 For Each cell In target
                     ReplaceTextInRange(cell, replaceFlag)
                 Next
@@ -88,14 +88,14 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If ActiveSheetRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(ws.UsedRange, 0)
                 For Each cell In ws.UsedRange
                     ReplaceTextInRange(cell, replaceFlag)
                 Next
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' ws is reused as the loop variable, so after this loop it no longer holds the
                 ' active sheet.
                 For Each ws In app.ActiveWorkbook.Worksheets
@@ -109,7 +109,7 @@ Partial Public Class ExcelToolboxForm11
 
             app.ScreenUpdating = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetLocalizedString(361898)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(GetLocalizedString(361898)))
             ' When checked, the form stays open for another run.
             If chk_PLnotClosing.Checked Then
                 Me.Activate()

@@ -59,7 +59,7 @@ Partial Public Class ExcelToolboxForm11
                 End If
 
                 rowsToDelete = Nothing
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 4)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(targetRange, 4)
                 For Each cell In targetRange
                     If cell.EntireRow.Hidden Then
                         If rowsToDelete Is Nothing Then
@@ -82,11 +82,11 @@ Partial Public Class ExcelToolboxForm11
                 Next
 
                 If rowsToDelete IsNot Nothing Then
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(rowsToDelete, True)
+                    ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(rowsToDelete, True)
                     rowsToDelete.Delete()
                 End If
                 If columnsToDelete IsNot Nothing Then
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(columnsToDelete, False)
+                    ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(columnsToDelete, False)
                     columnsToDelete.Delete()
                 End If
 
@@ -103,7 +103,7 @@ Partial Public Class ExcelToolboxForm11
                     Exit Sub
                 End If
 
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workSheet.UsedRange, 4)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(workSheet.UsedRange, 4)
                 lastRow = CInt(CallByName(workSheet.UsedRange.Cells(workSheet.UsedRange.Cells.Count), ResourceLoader.StringResources.GetString(12928), CallType.Get))
                 lastColumn = CInt(CallByName(workSheet.UsedRange.Cells(workSheet.UsedRange.Cells.Count), CStr(GetLocalizedString(13948)), CallType.Get))
 
@@ -130,11 +130,11 @@ Partial Public Class ExcelToolboxForm11
                 Next
 
                 If rowsToDelete IsNot Nothing Then
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(rowsToDelete, True)
+                    ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(rowsToDelete, True)
                     rowsToDelete.Delete()
                 End If
                 If columnsToDelete IsNot Nothing Then
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(columnsToDelete, False)
+                    ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(columnsToDelete, False)
                     columnsToDelete.Delete()
                 End If
 
@@ -144,7 +144,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             If WorkbookRadio.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(app.ActiveWorkbook, 5)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(app.ActiveWorkbook, 5)
                 For i = 1 To app.Worksheets.Count
                     sheet = app.Worksheets(i)
                     If CBool(CallByName(sheet, ResourceLoader.StringResources.GetString(45514), CallType.Get)) Then
@@ -178,11 +178,11 @@ Partial Public Class ExcelToolboxForm11
                         Next
 
                         If rowsToDelete IsNot Nothing Then
-                            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(rowsToDelete, True)
+                            ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(rowsToDelete, True)
                             rowsToDelete.Delete()
                         End If
                         If columnsToDelete IsNot Nothing Then
-                            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(columnsToDelete, False)
+                            ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(columnsToDelete, False)
                             columnsToDelete.Delete()
                         End If
 
@@ -194,7 +194,7 @@ Partial Public Class ExcelToolboxForm11
             End If
 
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(543890))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(543890))
             MsgBox(scopeText & ResourceLoader.StringResources.GetString(543910), MsgBoxStyle.Information, GetLocalizedString(3290))
             If chk_PLnotClosing.Checked Then
                 ControlBinder.Invoke(Me, ControlBinder.Slot15)

@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm17
             dec = ""
             t = ""
             toSelf = RadioButton12.Checked
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(xSheet.UsedRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(xSheet.UsedRange, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim rng As Range
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxForm17
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ' The form closes only on success. After an error it stays open.
             Me.Close()
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(BoxInt(338288)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(BoxInt(338288)))
         Catch ex As Exception
             ' The error is not shown. Only RestoreApplication runs.
             ExcelTools.ExcelHelper.MsgErr()

@@ -56,7 +56,7 @@ Partial Public Class ExcelToolboxForm17
             sepStr = Replace(sepStr, "", "")
             sepStr = Replace(sepStr, "", "")
 
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(ws.UsedRange, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             Dim x, y As Integer
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxForm17
             Next
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("")
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

@@ -391,7 +391,7 @@ Partial Public Class ExcelToolboxForm17
             Dim kind As RadioButton = form.GroupBox2.Controls.OfType(Of RadioButton)().FirstOrDefault(Function(r) r.Checked)
             If kind Is Nothing Then Exit Sub
             Dim separator As String = If(form.CheckBox3.Checked, form.ComboBox1.Text, "")
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(cells.Worksheet.UsedRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(cells.Worksheet.UsedRange, 0)
             For Each cell As Excel.Range In cells
                 Dim result As String = form.字符处理(cell, kind.Text, form.RadioButton6.Checked, separator)
                 If form.RadioOption1.Checked Then
@@ -400,7 +400,7 @@ Partial Public Class ExcelToolboxForm17
                     cell.Offset(0, 1).Value = result
                 End If
             Next
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(form.TabPage1.Text)
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(form.TabPage1.Text)
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

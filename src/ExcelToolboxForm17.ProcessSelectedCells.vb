@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxForm17
                     doneRange = Nothing
                     targetCell = Nothing
 
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(ws.UsedRange, 0)
 
                     m = ""
                     r = ""
@@ -96,7 +96,7 @@ Partial Public Class ExcelToolboxForm17
                         End If
                     Next rngAddress
 
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceStrings.StringTable.GetString(338574))
+                    ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceStrings.StringTable.GetString(338574))
 
                 End If
 

@@ -42,7 +42,7 @@ Partial Public Class ExcelToolboxForm17
 
             Dim XY As Range = Nothing
             Dim KK As Range = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Sht.UsedRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(Sht.UsedRange, 0)
             Dim TX4 As String = ""
             Dim TX8 As String = ""
 
@@ -80,7 +80,7 @@ Partial Public Class ExcelToolboxForm17
                 End If
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(338482))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(338482))
         Catch ex As Exception
             ' Cells written before the error keep their new values; only the application state
             ' is reset.

@@ -112,17 +112,17 @@ Public Class ExcelToolboxForm21
                 End If
                 ' The backup is taken before any change so the undo registered below can restore
                 ' it.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                 SetAsterisks(rng, 模式, 起始, 结束)
             End If
 
             If FwOption2.Checked = True Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ws.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(ws.UsedRange, 0)
                 SetAsterisks(ws.UsedRange, 模式, 起始, 结束)
             End If
 
             If FwOption3.Checked = True Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 Dim jk As Integer
                 jk = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
                 For x As Integer = 1 To jk
@@ -133,7 +133,7 @@ Public Class ExcelToolboxForm21
                 Next
             End If
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("打印")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("打印")
             If Me.chk_PLnotClosing.Checked = False Then
                 Me.Close()
             Else

@@ -137,7 +137,7 @@ Partial Public Class ExcelToolboxForm5
                     Next
                 Next
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(target, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(target, 0)
             z.ScreenUpdating = False
             destRow = GetRangeRow(target)
             destCol = GetRangeColumn(target)

@@ -74,9 +74,9 @@ Partial Public Class ExcelToolboxForm9
             Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
             ' The cell is kept for undo before the formula is written. The undo record is named
             ' only after the write has succeeded.
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(cell, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(cell, 0)
             cell.Formula = formula
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(283384))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(283384))
         End If
         Me.Close()
     End Sub
@@ -99,9 +99,9 @@ Partial Public Class ExcelToolboxForm9
                 Exit Sub
             End If
             Dim cell As Excel.Range = ExcelTools.ExcelHelper.ExcelApp.ActiveCell
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(cell, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(cell, 0)
             cell.Formula = formula
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(283384))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(283384))
         End If
         Me.Close()
     End Sub

@@ -108,7 +108,7 @@ Partial Public Class ExcelToolboxRibbon
                 Exit Sub
             End If
             app.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(targetRange, 0)
             For Each cell In targetRange
                 If InStr(StringLookup.GetString(228264), TypeName(cell.Value)) > 0 Then
                     ' Formulas are wrapped rather than overwritten, so they stay live. The leading
@@ -135,7 +135,7 @@ Partial Public Class ExcelToolboxRibbon
             Next
             app.ScreenUpdating = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(316246))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(StringLookup.GetString(316246))
             MsgBox(StringLookup.GetString(316266), MsgBoxStyle.Information, StringLookup.GetString(1158))
         Catch ex As Exception
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True

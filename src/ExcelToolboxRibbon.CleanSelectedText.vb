@@ -35,7 +35,7 @@ Partial Public Class ExcelToolboxRibbon
             ' Cancel leaves the sheet untouched, and ScreenUpdating has not been switched off yet.
             If answer = 2 Then Exit Sub
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(targetRange, 0)
             For Each cell As Excel.Range In targetRange
                 ' The value is read once per cell, and every branch writes the cell back.
                 cellValue = cell.Value
@@ -76,7 +76,7 @@ Partial Public Class ExcelToolboxRibbon
             ' ExcelHost.Globals.
             app = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(316430))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(StringLookup.GetString(316430))
         Catch ex As Exception
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))

@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxRibbon
             If r Is Nothing Then
                 Exit Sub
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(r, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(r, 0)
             ' Index 0 is never used, and the last slot is always an empty spare, so found
             ' addresses sit at 1 to UBound-1. If UBound stays 1, none were found.
             ReDim dzq(1)
@@ -90,7 +90,7 @@ Partial Public Class ExcelToolboxRibbon
                 End If
             Next
             myxlapp = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("合并区域转换")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("合并区域转换")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(652))
         End Try

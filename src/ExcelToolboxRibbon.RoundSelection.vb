@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxRibbon
                 End If
                 .ScreenUpdating = False
                 ' This runs before any cell in the range is changed.
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(zongdan, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(zongdan, 0)
                 For Each c In zongdan
                     ' TypeName must be a substring of "Double", so only numeric cells are changed;
                     ' text, empty, error and boolean cells are skipped.
@@ -78,7 +78,7 @@ Partial Public Class ExcelToolboxRibbon
                 Next
                 .ScreenUpdating = True
             End With
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("将选取区域数值四舍五入")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("将选取区域数值四舍五入")
             MsgBox("转化成功！", MsgBoxStyle.Information, "【CYVORIA】提示")
         Catch ex As Exception
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True

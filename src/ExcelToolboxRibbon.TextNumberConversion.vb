@@ -32,7 +32,7 @@ Partial Public Class ExcelToolboxRibbon
                 If RA = 2 Then Exit Sub
                 ' Screen updates are turned off so each cell write does not redraw the sheet.
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Tr, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(Tr, 0)
                 Dim cell As Excel.Range, V
                 For Each cell In Tr
                     V = cell.Value
@@ -69,7 +69,7 @@ Partial Public Class ExcelToolboxRibbon
                 Next cell
                 xlapp = Nothing
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-                ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("文字型数字已转换。")
+                ExcelTools.ExcelHelper.UndoRecord.RecordOperation("文字型数字已转换。")
             Catch ex As Exception
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "注意")

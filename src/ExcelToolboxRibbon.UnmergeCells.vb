@@ -38,7 +38,7 @@ Partial Public Class ExcelToolboxRibbon
                 ' from visiting every empty cell. No overlap gives Nothing.
                 rng = xlApp.Intersect(CType(xlApp.Selection, Excel.Range), sht.UsedRange)
                 If rng Is Nothing Then Exit Sub
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                 ' Slot 0 is never used. The last slot is always the empty next-free slot, so
                 ' UBound(s) = 1 means no merged area was found.
                 Dim s(1) As String '合并单元格合并区域字符集合
@@ -89,7 +89,7 @@ Partial Public Class ExcelToolboxRibbon
                 xlApp = Nothing    '使用完毕释放
                 ' Usage is recorded only when every area has been processed. Early exits and
                 ' exceptions skip it.
-                ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringLookup.GetString(234320))
+                ExcelTools.ExcelHelper.UndoRecord.RecordOperation(StringLookup.GetString(234320))
             Catch ex As Exception
                 ' Areas processed before an error stay unmerged. Nothing is rolled back.
                 MsgBox(ex.Message, MsgBoxStyle.Information, StringLookup.GetString(1158))

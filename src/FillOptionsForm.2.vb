@@ -108,24 +108,24 @@ Partial Public Class FillOptionsForm
                             Exit Sub
                         End If
                     Next
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
                     ' False limits the fill to S_sheet's current selection. The calls below pass
                     ' True to work on the whole sheet.
                     Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, False, noVValue, Once, S_sheet)
                 End If
                 If Not cBlankCell.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, ResourceLoader.StringResources.GetString(53152), CallType.Get), Excel.Range), 0)
                     Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
                 End If
             End If
 
             If FillModeTwo.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedString(53152)), CallType.Get), Excel.Range), 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(CallByName(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, CStr(GetLocalizedString(53152)), CallType.Get), Excel.Range), 0)
                 Call 增加内容(a, B_startCount, startStr, s3, N_startCount, midStr, uufangang, True, noVValue, Once, CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet))
             End If
 
             If FillModeThree.Checked Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ' Every worksheet in the active workbook gets the same settings, one sheet at a
                 ' time.
                 For Each sht As Excel.Worksheet In ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets
@@ -133,7 +133,7 @@ Partial Public Class FillOptionsForm
                 Next
             End If
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(332664))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(332664))
             ' The failure wording is added only when failures occurred, but the count is always
             ' appended.
             MsgBox(GetLocalizedString(538778) & IIf(_errorCount > 0, ResourceLoader.StringResources.GetString(538806), "") & _errorCount, MsgBoxStyle.Information, GetLocalizedString(3290))

@@ -84,7 +84,7 @@ Partial Public Class FillOptionsForm
             End If
             If myRg Is Nothing Then Exit Sub
             If Me.KjCheck.Checked Then
-                myRg = ExcelTools.ExcelHelper.DebugLogSink.GetVisibleCells(myRg)
+                myRg = ExcelTools.ExcelHelper.UndoRecord.GetVisibleCells(myRg)
             End If
             ' Filtering to visible cells can leave nothing to process.
             If myRg Is Nothing Then Exit Sub

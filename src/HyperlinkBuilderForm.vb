@@ -80,7 +80,7 @@ Public Class HyperlinkBuilderForm
             If selstr Is Nothing Then
                 Exit Sub
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(selstr, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(selstr, 0)
 
             For Each r In selstr
 
@@ -126,7 +126,7 @@ Public Class HyperlinkBuilderForm
                 End If
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("提取超链接下的文字")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("提取超链接下的文字")
 
             If flag = True Then
                 MsgBox("收集完成", vbInformation, "金凯利VBA工作室")

@@ -70,19 +70,19 @@ Public Class OptionsDialog
                     MsgBox("", MsgBoxStyle.Information, "易用宝")
                     Exit Sub
                 End If
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Q, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(Q, 0)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 PeopleCount = XlCtrnF(Q, Countjs)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             If Me.FW2.Checked = True Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(XlShPL.UsedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(XlShPL.UsedRange, 0)
                 PeopleCount = XlCtrnF(XlShPL.UsedRange, Countjs)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
             If Me.FW3.Checked = True Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
                 For CountOG = 1 To ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets.Count
                     XlShPL = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Worksheets(CountOG)
@@ -94,7 +94,7 @@ Public Class OptionsDialog
                 Next
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("所选区域下一个单元格是空白，将结果放入空一位的单元格")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("所选区域下一个单元格是空白，将结果放入空一位的单元格")
             If chk_PLnotClosing.Checked = True Then
                 Me.Activate()
             Else

@@ -282,7 +282,7 @@ Public Class OrgNameLookupForm
             Me.ProgressBar1.Value = 0
             Me.ProgressBar1.Maximum = ActiveRange.Cells.Count
 
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ActiveRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(ActiveRange, 0)
 
             写入值 = ""
 
@@ -333,7 +333,7 @@ Public Class OrgNameLookupForm
             xlWMs.ScreenUpdating = True
             Start(False)
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("验证完毕！")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("验证完毕！")
 
             Me.Close()
             xlWMs = Nothing

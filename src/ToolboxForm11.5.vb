@@ -82,7 +82,7 @@ Partial Public Class ToolboxForm11
                 Exit Sub
             End If
             xy = CheckBox2.Checked
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
             For n = 1 To UBound(m)
                 ' A marker in row 1 means subtotal rows sit above their groups. Otherwise they sit
                 ' below them.

@@ -141,7 +141,7 @@ Partial Public Class ToolboxForm11
                 End Try
             Next i
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(wu, True)
+            ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(wu, True)
 
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
             ' EntireRow removes whole sheet rows, not just the first-column cells. Alerts are off

@@ -46,7 +46,7 @@ Partial Public Class ToolboxForm13
             Me.Close()
 
             ' The backup is committed only after the loop. An exception skips the commit.
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(xlApp.ActiveSheet, Excel.Worksheet).UsedRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(xlApp.ActiveSheet, Excel.Worksheet).UsedRange, 0)
 
             For Each myr In rng
                 ' Only cells whose value type name appears in this resource string are calculated.
@@ -157,7 +157,7 @@ Partial Public Class ToolboxForm13
             Next
 
             xlApp = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(560120))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(560120))
             MsgBox(ResourceLoader.StringResources.GetString(560140), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             Me.TopMost = False

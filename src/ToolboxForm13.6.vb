@@ -55,7 +55,7 @@ Partial Public Class ToolboxForm13
 
                     ' The sheet's used range is backed up before any result overwrites the column
                     ' to the right.
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(app.ActiveSheet, Worksheet).UsedRange, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(app.ActiveSheet, Worksheet).UsedRange, 0)
 
                     For Each cell In targetCells
                         ' Only cells whose value type name appears in this resource string are
@@ -173,7 +173,7 @@ Partial Public Class ToolboxForm13
                     Next
 
                     app = Nothing
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetIndexedObject(560120)))
+                    ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(GetIndexedObject(560120)))
                     MsgBox(ResourceLoader.StringResources.GetString(560140), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
             End If

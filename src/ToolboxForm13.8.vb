@@ -47,7 +47,7 @@ Partial Public Class ToolboxForm13
                     ' 7 is the No result of the Yes/No box.
                     If i = 7 Then Exit Sub
                     Me.Close()
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(CType(app.ActiveSheet, Excel.Worksheet).UsedRange, 0)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(CType(app.ActiveSheet, Excel.Worksheet).UsedRange, 0)
                     For Each cell In cells
                         ' Cells whose value type name is not in the listed string are skipped
                         ' without output.
@@ -129,7 +129,7 @@ Partial Public Class ToolboxForm13
                         End If
                     Next
                     app = Nothing
-                    ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(GetIndexedObject(560968))
+                    ExcelTools.ExcelHelper.UndoRecord.RecordOperation(GetIndexedObject(560968))
                     MsgBox(ResourceLoader.StringResources.GetString(560992), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                 End If
             End If

@@ -250,7 +250,7 @@ Partial Public Class ToolboxForm15
 
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(BoxInt(521996)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(BoxInt(521996)))
 
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             SetBusyState(False)

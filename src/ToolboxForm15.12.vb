@@ -64,7 +64,7 @@ Partial Public Class ToolboxForm15
                 i += 1
             Loop
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("[提示4]")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("[提示4]")
             MsgBox("[提示5]", vbInformation, "警告")
             myapp = Nothing
         Catch ex As Exception

@@ -63,7 +63,7 @@ Partial Public Class ToolboxForm15
                 End If
             Next
 
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(RNG, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(RNG, 0)
 
             If Option1.Checked Then
                 超级合并(RNG)
@@ -228,7 +228,7 @@ Partial Public Class ToolboxForm15
 
             app.DisplayAlerts = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("[功能名称]")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("[功能名称]")
             MsgBox("[完成提示]", MsgBoxStyle.Information, "[提示标题]")
 
         Catch ex As Exception

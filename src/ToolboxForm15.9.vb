@@ -174,7 +174,7 @@ Partial Public Class ToolboxForm15
             xw = Nothing
             qsh = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ActSheet.UsedRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(ActSheet.UsedRange, 0)
             下边线 = 0
             上边线 = 0
             左边线 = 0
@@ -250,7 +250,7 @@ Partial Public Class ToolboxForm15
                 If xw IsNot Nothing Then qsh.Value = xw
             Next
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("")
             ' The form closes before the count is shown, so the message appears over the
             ' workbook.
             Me.Close()

@@ -70,12 +70,12 @@ Partial Public Class ToolboxForm2
             ' values before they are copied.
             titleRows.PasteSpecial(Excel.XlPasteType.xlPasteValues, Excel.XlPasteSpecialOperation.xlPasteSpecialOperationNone)
 
-            ExcelTools.ExcelHelper.DebugLogSink.CurrentWorkbook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
-            ExcelTools.ExcelHelper.DebugLogSink.CurrentSheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
-            ExcelTools.ExcelHelper.DebugLogSink.SheetInfos = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.SheetInfos = New ExcelTools.ExcelHelper.DebugLogSink.SheetInfo(1) {}
-            ExcelTools.ExcelHelper.DebugLogSink.SheetInfos(1).Visibility = ExcelTools.ExcelHelper.DebugLogSink.SheetVisibility.Value2
-            ExcelTools.ExcelHelper.DebugLogSink.SheetInfos(1).Name = sheet.Name
+            ExcelTools.ExcelHelper.UndoRecord.CurrentWorkbook = ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook
+            ExcelTools.ExcelHelper.UndoRecord.CurrentSheet = CType(ExcelTools.ExcelHelper.ExcelApp.ActiveSheet, Excel.Worksheet)
+            ExcelTools.ExcelHelper.UndoRecord.SheetInfos = Nothing
+            ExcelTools.ExcelHelper.UndoRecord.SheetInfos = New ExcelTools.ExcelHelper.UndoRecord.SheetInfo(1) {}
+            ExcelTools.ExcelHelper.UndoRecord.SheetInfos(1).Visibility = ExcelTools.ExcelHelper.UndoRecord.SheetVisibility.Value2
+            ExcelTools.ExcelHelper.UndoRecord.SheetInfos(1).Name = sheet.Name
 
             ' This is the last block index, so there are lastIndex + 1 insertions. With
             ' startRow 5, endRow 14 and interval 3, it is Int(9 / 3) = 3, giving four blocks.
@@ -88,14 +88,14 @@ Partial Public Class ToolboxForm2
                 insertRow = startRow + index * (interval + titleCount)
                 targetRows = CType(sheet.Rows(insertRow & GetLocalizedText(12522) & (insertRow + titleCount - 1)), Excel.Range)
                 If index = 0 Then
-                    ExcelTools.ExcelHelper.DebugLogSink.SheetInfos(1).Addresses = New String(1) {}
+                    ExcelTools.ExcelHelper.UndoRecord.SheetInfos(1).Addresses = New String(1) {}
                 Else
-                    ReDim Preserve ExcelTools.ExcelHelper.DebugLogSink.SheetInfos(1).Addresses(index + 1)
+                    ReDim Preserve ExcelTools.ExcelHelper.UndoRecord.SheetInfos(1).Addresses(index + 1)
                 End If
                 ' The address is taken before Insert, while it still names the rows about to
                 ' hold the new titles, so the change can be undone. The list is 1-based and
                 ' slot 0 is unused.
-                ExcelTools.ExcelHelper.DebugLogSink.SheetInfos(1).Addresses(index + 1) = targetRows.Address(False)
+                ExcelTools.ExcelHelper.UndoRecord.SheetInfos(1).Addresses(index + 1) = targetRows.Address(False)
                 targetRows.Insert(Excel.XlDirection.xlDown)
                 titleRows.Copy(sheet.Rows(insertRow & ResourceLoader.StringResources.GetString(12522) & (insertRow + titleCount - 1)))
             Next
@@ -103,7 +103,7 @@ Partial Public Class ToolboxForm2
             ExcelTools.ExcelHelper.ExcelApp.CutCopyMode = False
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             CallByName(ExcelTools.ExcelHelper.ExcelApp.Cells(1), ResourceLoader.StringResources.GetString(10800), CallType.Method)
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(431430))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(431430))
         Catch ex As Exception
             ' Any failure restores the saved application state.
             ExcelTools.ExcelHelper.MsgErr()

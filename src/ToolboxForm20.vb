@@ -132,7 +132,7 @@ Public Class ToolboxForm20
                     If TypeName(Rg) <> "Range" Then .ScreenUpdating = True : Exit Sub
                     If Rg Is Nothing Then .ScreenUpdating = True : Exit Sub
                     ' The range is saved before any deletion so undo can restore it.
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Rg, 4)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(Rg, 4)
                     BeginRow = Rg.Cells(1).Row
                     ' The end is capped at the sheet's last row, e.g. a selection ending at row
                     ' 500 on a sheet whose data ends at row 120 stops at 120.
@@ -151,7 +151,7 @@ Public Class ToolboxForm20
                             End If
                             If Not HasSJ(Rg, QD) Then
                                 ' Each row is logged before deletion so undo can restore it.
-                                ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(Rg, True)
+                                ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(Rg, True)
                                 ' Empty rows are gathered into one union and removed by a single
                                 ' Delete after the loop.
                                 If DelRg Is Nothing Then
@@ -170,7 +170,7 @@ Public Class ToolboxForm20
                                 Rg = .Columns(I)
                             End If
                             If Not HasSJ(Rg, QD) Then
-                                ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(Rg, False)
+                                ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(Rg, False)
                                 If DelRg Is Nothing Then
                                     DelRg = Rg.EntireColumn
                                 Else
@@ -191,7 +191,7 @@ Public Class ToolboxForm20
                         .ScreenUpdating = True
                         Exit Sub
                     End If
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupRange(.ActiveSheet.UsedRange, 4)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupRange(.ActiveSheet.UsedRange, 4)
                     BeginRow = 1
                     EndRow = ExcelTools.ExcelHelper.GetLastRow(Sht, 0)
                     BeginCol = 1
@@ -201,7 +201,7 @@ Public Class ToolboxForm20
                             ' Whole rows from 1 to the sheet's last row are tested; the selection
                             ' is ignored in this mode.
                             If Not HasSJ(.Rows(I), QD) Then
-                                ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(.Rows(I), True)
+                                ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(.Rows(I), True)
                                 If DelRg Is Nothing Then
                                     DelRg = .Rows(I)
                                 Else
@@ -213,7 +213,7 @@ Public Class ToolboxForm20
                     If HL = 7 Then
                         For I = EndCol To BeginCol Step -1
                             If Not HasSJ(.Columns(I), QD) Then
-                                ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(.Columns(I), False)
+                                ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(.Columns(I), False)
                                 If DelRg Is Nothing Then
                                     DelRg = .Columns(I)
                                 Else
@@ -231,7 +231,7 @@ Public Class ToolboxForm20
                 If FW3.Checked Then
                     .ScreenUpdating = False
                     ' The whole workbook is saved for undo because several sheets may change.
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 5)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 5)
                     SetControlsState(True)
                     ProgressBar1.Value = 0
                     ' The bar advances once per worksheet, before that sheet is processed, so it
@@ -265,7 +265,7 @@ Public Class ToolboxForm20
                                 If HL = 6 Then
                                     For I = EndRow To BeginRow Step -1
                                         If Not HasSJ(.Rows(I), QD) Then
-                                            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(.Rows(I), True)
+                                            ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(.Rows(I), True)
                                             If DelRg Is Nothing Then
                                                 DelRg = .Rows(I)
                                             Else
@@ -277,7 +277,7 @@ Public Class ToolboxForm20
                                 If HL = 7 Then
                                     For I = EndCol To BeginCol Step -1
                                         If Not HasSJ(.Columns(I), QD) Then
-                                            ExcelTools.ExcelHelper.DebugLogSink.RecordDeletion(.Columns(I), False)
+                                            ExcelTools.ExcelHelper.UndoRecord.RecordDeletion(.Columns(I), False)
                                             If DelRg Is Nothing Then
                                                 DelRg = .Columns(I)
                                             Else
@@ -297,7 +297,7 @@ Public Class ToolboxForm20
                 .ScreenUpdating = True
             End With
             SetControlsState(False)
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("批量删除空行列")
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation("批量删除空行列")
             ' S names the chosen scope, and HL picks row or column for the message.
             If Done Then MsgBox(S & " 中的空" & IIf(HL = 6, "行", "列") & "已全部删除！", MsgBoxStyle.Information, "EXCEL必备工具箱")
             If Not Done Then MsgBox(S & " 中没有找到空" & IIf(HL = 6, "行", "列"), MsgBoxStyle.Information, "EXCEL必备工具箱")

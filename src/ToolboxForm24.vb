@@ -180,7 +180,7 @@ Partial Public Class ToolboxForm24
             Dim writeIndex As Integer = 0
             If results.Count > 0 Then
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(_selectedRange, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(_selectedRange, 0)
                 For Each cell As Range In _selectedRange
                     cell.Value = results(writeIndex)
                     writeIndex += 1

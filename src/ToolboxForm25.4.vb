@@ -40,7 +40,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.Intersect(xla.Selection, xla.ActiveSheet.UsedRange)
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                        ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                         rng.NumberFormatLocal = _lastPath
                     End If
                 End If
@@ -53,13 +53,13 @@ Partial Public Class ToolboxForm25
                     rng = xla.ActiveSheet.UsedRange
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                        ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                         rng.NumberFormatLocal = _lastPath
                     End If
                 End If
 
                 If RadioFormatThree.Checked Then
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                     For Each wks In xla.Worksheets
                         If wks.ProtectContents = True Then
                             MsgBox(CStr(GetStringResource(90580)) & wks.Name & CStr(GetStringResource(551326)), MsgBoxStyle.Information, GetStringResource(3290))
@@ -98,7 +98,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.Intersect(xla.Selection, xla.ActiveSheet.UsedRange)
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                        ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                         For Each cell In rng
                             ApplyRangeFormat(cell, bPercent, baseStr, "")
                         Next
@@ -113,7 +113,7 @@ Partial Public Class ToolboxForm25
                     rng = xla.ActiveSheet.UsedRange
                     rng = GetTargetCells(rng, bKeep, bHeader)
                     If rng IsNot Nothing Then
-                        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                        ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                         For Each cell In rng
                             ApplyRangeFormat(cell, bPercent, baseStr, "")
                         Next
@@ -122,7 +122,7 @@ Partial Public Class ToolboxForm25
 
                 If RadioFormatThree.Checked Then
                     sheetName = Nothing
-                    ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
+                    ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook, 1)
                     For Each wks In xla.Worksheets
                         If wks.ProtectContents = True Then
                             MsgBox(CStr(GetStringResource(90580)) & wks.Name & CStr(GetStringResource(551326)), MsgBoxStyle.Information, GetStringResource(3290))
@@ -142,7 +142,7 @@ Partial Public Class ToolboxForm25
 
             xla = Nothing
             Me.Close()
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(GetStringResource(551414)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(GetStringResource(551414)))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

@@ -51,7 +51,7 @@ Partial Class ToolboxForm26
             oldCalculation = CInt(ExcelTools.ExcelHelper.ExcelApp.Calculation)
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             app.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(targetRange, 0)
             usedAddresses = New List(Of String)
             targetCell = Nothing
             writeToRight = RadioButton7.Checked
@@ -142,7 +142,7 @@ Partial Class ToolboxForm26
             app.Calculation = CType(oldCalculation, Excel.XlCalculation)
             app.ScreenUpdating = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(47694))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(47694))
             MsgBox(ResourceLoader.StringResources.GetString(47714), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             ' Any error ends the run without the completion message; cells written so far are not

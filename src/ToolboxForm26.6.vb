@@ -57,7 +57,7 @@ Partial Public Class ToolboxForm26
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Microsoft.Office.Interop.Excel.XlCalculation.xlCalculationManual
             app.ScreenUpdating = False
             ' Runs before any cell is written.
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(workRange, 0)
             processed = New List(Of String)()
             target = Nothing
             writeBeside = SecondToolbarRadio.Checked
@@ -111,7 +111,7 @@ Partial Public Class ToolboxForm26
             app.Calculation = CType(calcMode, Microsoft.Office.Interop.Excel.XlCalculation)
             app.ScreenUpdating = True
             app = Nothing
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(BoxInt(47694)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(BoxInt(47694)))
             MsgBox(BoxInt(47714), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()

@@ -147,7 +147,7 @@ Partial Public Class ToolboxForm27
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationManual
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(workbook, 1)
+            ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(workbook, 1)
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State, 1)
 

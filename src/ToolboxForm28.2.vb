@@ -85,7 +85,7 @@ Partial Public Class ToolboxForm28
                 MsgBox("没有找到任何工作表，不能使用本功能！", MsgBoxStyle.Information, "友情提示")
                 Exit Sub
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             m_bln6 = False
             For Each rng1 In rng

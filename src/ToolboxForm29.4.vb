@@ -113,7 +113,7 @@ Partial Public Class ToolboxForm29
             cellValue = Nothing
             cellAddress = ""
             shouldFormat = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(targetRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(targetRange, 0)
 
             For blockIndex As Integer = 0 To blocks.Count - 1
                 block = blocks(blockIndex)
@@ -184,7 +184,7 @@ Partial Public Class ToolboxForm29
             blocks = Nothing
             app.ScreenUpdating = True
             SetControlsEnabled(False)
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(GetStringResource(29184))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(GetStringResource(29184))
             MsgBox(GetStringResource(29204), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
             app = Nothing
         Catch ex As Exception

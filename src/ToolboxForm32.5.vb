@@ -78,23 +78,23 @@ Partial Public Class ToolboxForm32
                 tmp = isSet.Address(False, False, XlReferenceStyle.xlA1)
             End If
             If ZDY_Combo1.SelectedIndex = 0 Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(Rng, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(Rng, 0)
                 MergeMatchingCells(D_Sheet, D_Row, t, tmp)
             End If
             ' Reuses D_Sheet as the loop variable, so the active sheet reference is overwritten.
             If ZDY_Combo1.SelectedIndex = 1 Then '多表
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(shs, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(shs, 1)
                 For Each D_Sheet In shs.Windows(1).SelectedSheets
                     MergeMatchingCells(D_Sheet, D_Row, t, tmp)
                 Next
             End If
             If ZDY_Combo1.SelectedIndex = 2 Then
-                ExcelTools.ExcelHelper.DebugLogSink.BackupWorkbook(shs, 1)
+                ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(shs, 1)
                 For Each D_Sheet In shs.Worksheets
                     MergeMatchingCells(D_Sheet, D_Row, t, tmp)
                 Next
             End If
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(CStr(ToVariant(425520)))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(CStr(ToVariant(425520)))
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ' The dialog closes before the completion message is shown.
             Me.Close()

@@ -103,7 +103,7 @@ Partial Public Class ToolboxForm35
             lastRow = CInt(NewLateBinding.LateGet(Nothing, GetType(Math), ResourceLoader.StringResources.GetString(12918), New Object() {lastRow, CallByName(workRange.Rows(GetRangeCount(workRange.Rows)), ResourceLoader.StringResources.GetString(12928), CallType.Get)}, Nothing, Nothing, Nothing))
             firstRow = CInt(CallByName(workRange.Rows(1), CStr(GetResourceString(12928)), CallType.Get))
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(workRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(workRange, 0)
             ' When the selection covers every sheet column, a new first column is inserted.
             ' Otherwise it is inserted at the first column of the work range, shifting the
             ' data right.
@@ -174,7 +174,7 @@ Partial Public Class ToolboxForm35
             _currentRange.Select()
             targetSheet = Nothing
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(101344))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(101344))
             Me.Close()
             MsgBox(GetResourceString(101362), MsgBoxStyle.Information, GetResourceString(3290))
         Catch ex As Exception

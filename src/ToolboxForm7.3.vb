@@ -68,7 +68,7 @@ Partial Public Class ToolboxForm7
             ProgressBar1.Maximum = CInt(iNum)
             ' A new container per run keeps cookies from an earlier run out of this one.
             _cookieContainer = New CookieContainer()
-            ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+            ExcelHelper.UndoRecord.BackupRange(rng, 0)
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
             For Each cell In rng
                 ProgressBar1.Value = ProgressBar1.Value + 1

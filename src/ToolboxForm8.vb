@@ -50,7 +50,7 @@ Public Class ToolboxForm8
                     addefault = sf.Address(, , XlReferenceStyle.xlA1)
                 End If
 
-                ExcelTools.ExcelHelper.DebugLogSink.BackupRange(ExcelTools.ExcelHelper.ExcelApp.ActiveCell, 0)
+                ExcelTools.ExcelHelper.UndoRecord.BackupRange(ExcelTools.ExcelHelper.ExcelApp.ActiveCell, 0)
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
                 For Each Aimg As Shape In .Shapes
@@ -128,7 +128,7 @@ Public Class ToolboxForm8
                 Next
 
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-                ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("复制完成")
+                ExcelTools.ExcelHelper.UndoRecord.RecordOperation("复制完成")
             End With
             Me.Close()
             ' If no shape qualified, the form closes with no message.

@@ -209,7 +209,7 @@ Partial Public Class VlookupDialog
 
             ' All results are written in one assignment, with screen updating off.
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
-            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(_headerRange, 0)
+            ExcelTools.ExcelHelper.UndoRecord.BackupRange(_headerRange, 0)
             ' A single cell takes a scalar, matching how it was read.
             If targetCount <> 1 Then
                 _headerRange.Value = data
@@ -218,7 +218,7 @@ Partial Public Class VlookupDialog
             End If
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             SetControlsEnabled(False)
-            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(ResourceLoader.StringResources.GetString(31718))
+            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(31718))
             MsgBox(GetResourceByIndex(31744), MsgBoxStyle.Information, GetResourceByIndex(3290))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()

@@ -12,10 +12,10 @@ Public Class ExcelToolboxForm11Tests
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
         sheet.Range("A1").Value = 12
         sheet.Range("A2").Formula = "=A1*2"
-        ExcelTools.ExcelHelper.DebugLogSink.BackupRange(sheet.Range("A1:A2"), 0)
+        ExcelTools.ExcelHelper.UndoRecord.BackupRange(sheet.Range("A1:A2"), 0)
         sheet.Range("A1").Value = "x"
         sheet.Range("A2").Value = ""
-        ExcelTools.ExcelHelper.DebugLogSink.RecordOperation("test")
+        ExcelTools.ExcelHelper.UndoRecord.RecordOperation("test")
 
         Using form As New EXCEL必备工具箱.CommentSizeForm
             form.Show()

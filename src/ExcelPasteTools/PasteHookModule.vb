@@ -145,9 +145,9 @@ Module PasteHookModule
                             ' Stretches the range to the sheet's last row and column, e.g. a start
                             ' at row 3 of a 100-row sheet gives 98 rows.
                             rng = rng.Resize(sheet.Rows.Count - rng.Row + 1, sheet.Columns.Count - rng.Column + 1)
-                            ExcelTools.ExcelHelper.DebugLogSink.BackupRange(rng, 0)
+                            ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                             NewLateBinding.LateCall(app.Selection, Nothing, StringResources.StringLookup.GetString(68164), New Object() {Excel.XlPasteType.xlPasteValues}, New String() {StringResources.StringLookup.GetString(68192)}, Nothing, Nothing, True)
-                            ExcelTools.ExcelHelper.DebugLogSink.RecordOperation(StringResources.StringLookup.GetString(215648))
+                            ExcelTools.ExcelHelper.UndoRecord.RecordOperation(StringResources.StringLookup.GetString(215648))
                         End If
                         app = Nothing
                     End If

@@ -36,7 +36,7 @@ Partial Module ExcelHelper
     ''' The record of an insertion (ToolboxForm2's title rows): the workbook and sheet it was made
     ''' in, and per sheet (1-based, slot 0 unused) its name and the addresses of the rows put in.
     ''' </summary>
-    Partial Public Class DebugLogSink
+    Partial Public Class UndoRecord
         Public Enum SheetVisibility
             Value2 = 2
         End Enum

@@ -5,7 +5,7 @@ Namespace Global.ExcelTools
         ''' sheet of a workbook are kept as they were before the change (their formulas, so
         ''' constants and formulas both come back), then the change is named when it is done.
         ''' </summary>
-        Public NotInheritable Class DebugLogSink
+        Public NotInheritable Class UndoRecord
             Public Class Entry
                 Public Name As String
                 Public ReadOnly Cells As New List(Of KeyValuePair(Of Excel.Range, Object))
@@ -91,7 +91,7 @@ Namespace Global.ExcelTools
 
         ''' <summary>The undo button of a tool window: brings back the cells of the last change the tools made.</summary>
         Public Sub UndoLastChange(ByVal form As Form)
-            DebugLogSink.UndoLast()
+            UndoRecord.UndoLast()
         End Sub
 
         ''' <summary>Where a tool window opens: the middle of the screen's working area.</summary>
