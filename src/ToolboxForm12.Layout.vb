@@ -1,5 +1,5 @@
 ''' <summary>What the compound-interest window lacked in every file: the code that creates the
-''' controls ToolboxForm12.vb and ToolboxForm12.2.vb declare (a plain layout), and the wiring of
+''' controls ToolboxForm12.vb and ToolboxForm12.Calculate.vb declare (a plain layout), and the wiring of
 ''' its two handlers. The files give no captions for the six factors, so each row is labelled with
 ''' the formula that CalculateClick's comments give for it.</summary>
 Partial Public Class ToolboxForm12
