@@ -134,7 +134,7 @@ Namespace My.Resources
                 Return Placeholder()
             End Get
         End Property
-        ' The picture downloader's two notes (ImageDownloadForm.6.vb); their texts are not in this
+        ' The picture downloader's two notes (ImageDownloadForm.Links.vb); their texts are not in this
         ' repository, so they are empty.
         Friend ReadOnly Property 小众软件官网图片() As String
             Get
