@@ -1,5 +1,5 @@
 ' ToolboxForm34's constructor and the controls its InitializeComponent (ToolboxForm34.vb) creates
-' that no other file declares; the rest stand in ToolboxForm34.2.vb.
+' that no other file declares; the rest stand in ToolboxForm34.FormButtons.vb.
 Partial Class ToolboxForm34
 
     Private components As System.ComponentModel.IContainer
