@@ -9,7 +9,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 
 Partial Class ToolboxForm38
 
-    ' from ToolboxForm38.2.vb
+    ' from ToolboxForm38.RibbonGroups.vb
     Private Sub OnQtGroupToggled(ByVal sender As System.Object, ByVal e As System.EventArgs)
         YCribbon(sender, _rb1.grpQT)
         ' Runs after YCribbon. While CheckBox10 is unchecked, grpQT is enabled; when it is
@@ -21,7 +21,7 @@ Partial Class ToolboxForm38
         End If
     End Sub
 
-    ' from ToolboxForm38.3.vb
+    ' from ToolboxForm38.Actions.vb
     Private Sub RunSecondAction(sender As Object, e As EventArgs)
         YCribbon(sender, _rb1.FZKCH)
     End Sub
@@ -142,7 +142,7 @@ Partial Class ToolboxForm38
         End If
     End Sub
 
-    ' from ToolboxForm38.4.vb
+    ' from ToolboxForm38.InstanceSetters.vb
     Private Sub OnLsycCheckedChanged(sender As Object, e As EventArgs)
         ' The check state is read once for the message and again for the ribbon update rather than
         ' cached, so both steps follow the box as it is at that moment.
@@ -255,7 +255,7 @@ Partial Class ToolboxForm38
         Startup.Initializer.Execute()
     End Sub
 
-    ' from ToolboxForm38.5.vb
+    ' from ToolboxForm38.InstanceGetters.vb
     Friend Shared Function GetHbd(a As Object) As Object
         Return DirectCast(a, ExcelToolboxRibbon).HBD
     End Function
