@@ -1,5 +1,5 @@
 ' Out of the build: ToolboxForm5's handlers whose targets stand in no file under any name (ToolContext,
-' skin; README names them). They come back into ToolboxForm5.4.vb once they compile.
+' skin; README names them). They come back into ToolboxForm5.OptionHandlers.vb once they compile.
 Partial Public Class ToolboxForm5
 
     Private Sub OnRunLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
