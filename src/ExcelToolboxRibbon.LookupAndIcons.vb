@@ -21,7 +21,7 @@ Public Class ExcelToolboxRibbon
             frm.Show()
         End If
     End Sub
-    ' Button17: both 功能对照表 dispatchers (ExcelToolboxRibbon.FeatureTableByMessages.vb, ToolboxRibbon.8.vb) send its clicks to the icon window.
+    ' Button17: both 功能对照表 dispatchers (ExcelToolboxRibbon.FeatureTableByMessages.vb, ToolboxRibbon.Dispatcher.vb) send its clicks to the icon window.
     Private Sub ShowIconForm(sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button17.Click
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) >= 0 Then
             Dim frm As New RibbonIco
