@@ -37,7 +37,7 @@ Partial Public Class About
         ' The value is read before ShowMessage and written back after the export window opens and
         ' this window closes.
         Dim saved As String = CStr(GetLocalizedText(""))
-        ExcelHelper.ShowMessage("", "")
+        ExcelHelper.WriteSetting("", "")
         Dim frmExport As New ExportForm
         frmExport.Show()
         Me.Close()
@@ -58,11 +58,11 @@ Partial Public Class About
 
             If valid Then
                 Dim saved As String = CStr(GetLocalizedText(""))
-                ExcelHelper.ShowMessage("", "")
+                ExcelHelper.WriteSetting("", "")
                 Dim frmExport As New ExportForm
                 frmExport.Show()
                 Me.Close()
-                ExcelHelper.ShowMessage("", saved)
+                ExcelHelper.WriteSetting("", saved)
             Else
                 MsgBox("", MsgBoxStyle.Information, "")
             End If

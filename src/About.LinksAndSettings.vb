@@ -14,7 +14,7 @@ Partial Public Class About
     End Sub
 
     Private Sub ApplyRadioSelection(sender As System.Object, e As System.EventArgs)
-        Dim folder As String = CStr(GetLocalizedText(""))
+        Dim folder As String = CStr(ReadSetting(""))
         Dim valid As Boolean = True
         Try
             ' Only the second option depends on the stored folder. The first option is always
@@ -28,12 +28,12 @@ Partial Public Class About
             End If
 
             If valid Then
-                ExcelHelper.ShowMessage("", "")
+                ExcelHelper.WriteSetting("", "")
             Else
                 ' If the check fails, the choice falls back to the first option and the stored
                 ' value is overwritten before the message shows.
                 RadioButton1.Checked = True
-                ShowMessage("", "")
+                WriteSetting("", "")
                 MsgBox("", MsgBoxStyle.Information, "")
             End If
         Catch ex As Exception
@@ -44,7 +44,7 @@ Partial Public Class About
     End Sub
 
     Private Sub SaveSettingsClick(sender As System.Object, e As System.EventArgs)
-        ShowMessage("", "")
+        WriteSetting("", "")
     End Sub
 
     Private Sub OpenHomepageLink(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

@@ -29,9 +29,9 @@ Partial Public Class About
             '----------------Ctrl+M-------------'
             If e.KeyCode = Keys.M And e.Control Then
                 If MsgBox("您是否想制作一个xlam加载宏?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示：") = MsgBoxResult.Yes Then
-                    ShowMessage(CStr(GetResourceString(458314)), CStr(GetResourceString(7694)))
+                    WriteSetting(CStr(GetResourceString(458314)), CStr(GetResourceString(7694)))
                 Else
-                    ShowMessage(CStr(GetResourceString(458314)), "")
+                    WriteSetting(CStr(GetResourceString(458314)), "")
                 End If
                 ' The dialog closes whichever answer was given.
                 Me.Close()
@@ -96,7 +96,7 @@ Partial Public Class About
 
     Private Sub InitializeForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Owner = GetOwnerForm(Me)
-        Dim ThisPath As String = CStr(GetLocalizedText(CStr(GetResourceString(400864))))
+        Dim ThisPath As String = CStr(ReadSetting(CStr(GetResourceString(400864))))
         ' When enabled, the register button is hidden and the label and link are shown instead.
         If IsEnabled Then
             ZCHE.Visible = False
@@ -115,12 +115,12 @@ Partial Public Class About
             ZCHE.Text = CStr(GetResourceString(502150))
         End If
 
-        ThisPath = CStr(GetLocalizedText(CStr(GetResourceString(319856))))
+        ThisPath = CStr(ReadSetting(CStr(GetResourceString(319856))))
         Dim HasXml As Boolean = True
 
         ' RadioButton2 is checked only when the setting matches and the file exists; if the file
         ' is missing, neither option is changed here.
-        If GetLocalizedText(CStr(GetResourceString(319876))) = CStr(GetResourceString(7694)) Then
+        If ReadSetting(CStr(GetResourceString(319876))) = CStr(GetResourceString(7694)) Then
             If ThisPath <> "" Then
                 If Dir(ThisPath & CStr(GetResourceString(548198)), FileAttribute.Normal) = "" Then
                     HasXml = False

@@ -16,7 +16,7 @@ Partial Public Class BankStatementForm
             ' The saved bank choice chooses the picker's title and filter here and the import
             ' routine further down. A choice that matches no branch gets a default title, an empty
             ' filter and no import.
-            value = ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(549794))
+            value = ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(549794))
             If value = ResourceStrings.StringTable.GetString(549318) Then
                 title = ResourceStrings.StringTable.GetString(549828)
                 filter = ResourceStrings.StringTable.GetString(549886)
@@ -52,7 +52,7 @@ Partial Public Class BankStatementForm
                 ' because InitialDirectory is taken from CurDir().
                 ChDir(ExcelTools.ExcelHelper.GetDirectoryPath(_filePath))
             End If
-            _outputPath = CStr(ExcelTools.ExcelHelper.GetLocalizedText(_filePath)) & CStr(ExcelTools.ExcelHelper.GetResourceString(550206))
+            _outputPath = CStr(ExcelTools.ExcelHelper.ReadSetting(_filePath)) & CStr(ExcelTools.ExcelHelper.GetResourceString(550206))
             ' This is reset before every import so the message below reports only this run.
             _recordWritten = False
 
@@ -125,14 +125,14 @@ Partial Public Class BankStatementForm
         If CBool(CallByName(sender, ResourceStrings.StringTable.GetString(321604), CallType.Get)) Then
             Frame2.Enabled = False
             ' This writes to the same setting key that the open handler reads to choose the bank.
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(549794), ExcelTools.ExcelHelper.GetResourceString(549318))
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(549794), ExcelTools.ExcelHelper.GetResourceString(549318))
         End If
     End Sub
 
     Private Sub OnDetailsShow(sender As Object, e As EventArgs) Handles FourthOptionButton.CheckedChanged
         If CBool(CallByName(sender, CStr(ExcelTools.ExcelHelper.GetResourceString(321604)), CallType.Get)) Then
             Frame2.Enabled = True
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), CStr(ExcelTools.ExcelHelper.GetResourceString(549342)))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(549794), CStr(ExcelTools.ExcelHelper.GetResourceString(549342)))
         End If
     End Sub
 
@@ -147,14 +147,14 @@ Partial Public Class BankStatementForm
     Private Sub OnDetailsHide(sender As Object, e As EventArgs) Handles RadioOption2.CheckedChanged
         If CBool(CallByName(sender, ResourceStrings.StringTable.GetString(321604), CallType.Get)) Then
             Frame2.Enabled = False
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), ExcelTools.ExcelHelper.GetResourceString(40158))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(549794), ExcelTools.ExcelHelper.GetResourceString(40158))
         End If
     End Sub
 
     Private Sub OnDetailsReset(sender As Object, e As EventArgs) Handles FirstOptionButton.CheckedChanged
         If CBool(CallByName(sender, CStr(ExcelTools.ExcelHelper.GetResourceString(321604)), CallType.Get)) Then
             Frame2.Enabled = False
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(549794), ResourceStrings.StringTable.GetString(549268))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(549794), ResourceStrings.StringTable.GetString(549268))
         End If
     End Sub
 End Class

@@ -28,7 +28,7 @@ Partial Public Class BankStatementForm
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Setting index 0 throws if the combo box holds no items.
         SelectionComboBox.SelectedIndex = 0
-        Dim savedType As String = ExcelTools.ExcelHelper.GetLocalizedText("<SettingKey>")
+        Dim savedType As String = ExcelTools.ExcelHelper.ReadSetting("<SettingKey>")
         ' An empty saved value matches none of the branches below, so the handler runs here with
         ' RadioOption2 as sender.
         If savedType = "" Then

@@ -50,7 +50,7 @@ Partial Public Class BatchOptionsForm
     Private Sub BrowseFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Dim FBD As New FolderBrowserDialog
-            Dim result As String = ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(19518))
+            Dim result As String = ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(19518))
             ' A saved folder that no longer exists is skipped, so the dialog opens at its default
             ' location.
             If My.Computer.FileSystem.DirectoryExists(result) Then
@@ -59,7 +59,7 @@ Partial Public Class BatchOptionsForm
             FBD.Description = ResourceLoader.StringResources.GetString(180306)
             If FBD.ShowDialog = Windows.Forms.DialogResult.OK Then
                 result = FBD.SelectedPath
-                ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(19518), result)
+                ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(19518), result)
                 ResultTextBox.Text = result
             End If
         Catch ex As Exception

@@ -11,7 +11,7 @@ Public Class ButtonEX
     Private m_IsMouse As Boolean
     Private m_CanShowCloseTips As Boolean
     Public TabHasStar As Boolean
-    Public Shared MBQ_CanDrag As Boolean = CBool(IIf(ExcelTools.ExcelHelper.GetLocalizedText("") = "", False, True))
+    Public Shared MBQ_CanDrag As Boolean = CBool(IIf(ExcelTools.ExcelHelper.ReadSetting("") = "", False, True))
     ''' <summary>
     ''' The base and border colours are Shared, so a change applies to every tab. Tabs already shown
     ''' pick it up only on their next repaint.
@@ -67,7 +67,7 @@ Public Class ButtonEX
             Else
                 folder = ""
             End If
-            If ExcelTools.ExcelHelper.GetLocalizedText("") <> "" Then
+            If ExcelTools.ExcelHelper.ReadSetting("") <> "" Then
                 ToolTipText = CStr(ExcelTools.ExcelHelper.GetLastPathSegment(shortName) & IIf(folder <> "", "" & folder, ""))
             End If
             If ShowText <> "" Then
@@ -155,7 +155,7 @@ Public Class ButtonEX
     End Sub
     Protected Overrides Sub OnDoubleClick(ByVal e As System.EventArgs)
         Try
-            If ExcelTools.ExcelHelper.GetLocalizedText("") = "" Then Exit Sub
+            If ExcelTools.ExcelHelper.ReadSetting("") = "" Then Exit Sub
             For Each w As xl.Workbook In ExcelTools.ExcelHelper.ExcelApp.Workbooks
                 If w.FullName = FullName Then
                     ' The count is taken before Close so the tab is disposed only if the workbook
@@ -192,14 +192,14 @@ Public Class ButtonEX
             Dim isMouseIn As Boolean = rectReal.Contains(mousePoint)
             Dim colorValue As String = ""
             Dim lineColor As Color = m_BorderColor
-            colorValue = ExcelTools.ExcelHelper.GetLocalizedText("")
+            colorValue = ExcelTools.ExcelHelper.ReadSetting("")
             ' A stored value of zero, or text that Val cannot read, counts as unset and keeps the
             ' default colour.
             If Val(colorValue) <> 0 Then lineColor = Color.FromArgb(CInt(Val(colorValue)))
             Dim tabColor As Color = m_BaseColor
-            Dim node As String = ExcelTools.ExcelHelper.GetLocalizedText("")
+            Dim node As String = ExcelTools.ExcelHelper.ReadSetting("")
             If node = "" Then
-                colorValue = ExcelTools.ExcelHelper.GetLocalizedText("")
+                colorValue = ExcelTools.ExcelHelper.ReadSetting("")
                 If Val(colorValue) <> 0 Then tabColor = Color.FromArgb(CInt(Val(colorValue)))
             End If
             Dim fillColor As Color = tabColor
@@ -211,11 +211,11 @@ Public Class ButtonEX
             ' With this setting present, each state colour is read on its own and the derived
             ' shades are only fallbacks.
             If node <> "" Then
-                colorValue = ExcelTools.ExcelHelper.GetLocalizedText("")
+                colorValue = ExcelTools.ExcelHelper.ReadSetting("")
                 If Val(colorValue) <> 0 Then selectedColor = Color.FromArgb(CInt(Val(colorValue)))
-                colorValue = ExcelTools.ExcelHelper.GetLocalizedText("")
+                colorValue = ExcelTools.ExcelHelper.ReadSetting("")
                 If Val(colorValue) <> 0 Then normalColor = Color.FromArgb(CInt(Val(colorValue)))
-                colorValue = ExcelTools.ExcelHelper.GetLocalizedText("")
+                colorValue = ExcelTools.ExcelHelper.ReadSetting("")
                 If Val(colorValue) <> 0 Then hoverColor = Color.FromArgb(CInt(Val(colorValue)))
             End If
             ' Selected wins over hover, and hover wins over normal.
@@ -230,12 +230,12 @@ Public Class ButtonEX
 
             Dim textSize As Size = TextRenderer.MeasureText(ShowText, Me.Font)
             Dim textHeight As Integer = textSize.Height
-            Dim fontName As String = ExcelTools.ExcelHelper.GetLocalizedText("")
+            Dim fontName As String = ExcelTools.ExcelHelper.ReadSetting("")
             If fontName = "" Then
                 fontName = Me.Font.Name
             End If
             Dim textFont As Font = New Font(fontName, Me.Font.Size)
-            colorValue = ExcelTools.ExcelHelper.GetLocalizedText("")
+            colorValue = ExcelTools.ExcelHelper.ReadSetting("")
             Dim textColor As Color
             If Val(colorValue) = 0 Then
                 textColor = Me.ForeColor

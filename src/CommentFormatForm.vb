@@ -29,15 +29,15 @@ Public Class CommentFormatForm
                 FontComboBox.Items.Add(ff.Name)
             Next
 
-            If ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(44448)) = "" Then
+            If ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(44448)) = "" Then
                 FontComboBox.Text = ResourceStrings.StringTable.GetString(2690)
             Else
-                FontComboBox.Text = ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(44448))
+                FontComboBox.Text = ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(44448))
             End If
-            If ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(44474)) <> "" Then
+            If ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(44474)) <> "" Then
                 ' A stored size outside the spin box range of 1 to 408, or one that is not
                 ' numeric, throws here and lands in the Catch.
-                SizeUpDown.Value = CDbl(ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(44474)))
+                SizeUpDown.Value = CDbl(ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(44474)))
             End If
             ' Cleared only after the saved font and size are restored, so the change handlers do
             ' not write them back. If loading throws, it stays True and later changes are not
@@ -160,12 +160,12 @@ ByVal autoFit As Boolean) As Boolean
     Private Sub FontComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles FontComboBox.SelectedIndexChanged
         ' Only changes made by the user are remembered.
         If isLoading = False Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(44448), FontComboBox.Text)
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(44448), FontComboBox.Text)
         End If
     End Sub
 
     Private Sub SizeUpDown_ValueChanged(sender As Object, e As EventArgs) Handles SizeUpDown.ValueChanged
         If isLoading Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(44474), CStr(SizeUpDown.Value))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(44474), CStr(SizeUpDown.Value))
     End Sub
 End Class

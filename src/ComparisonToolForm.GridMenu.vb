@@ -80,7 +80,7 @@ Partial Public Class ComparisonToolForm
             Dim outPath As String = ""
             Dim saveFileDialog As New SaveFileDialog
 
-            Dim lastDir As String = ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceText(19518)))
+            Dim lastDir As String = ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceText(19518)))
             If My.Computer.FileSystem.DirectoryExists(lastDir) Then
                 saveFileDialog.InitialDirectory = lastDir
             End If
@@ -98,7 +98,7 @@ Partial Public Class ComparisonToolForm
             outPath = saveFileDialog.FileName
             ' The chosen folder is remembered before the write, so it is kept even if writing
             ' fails.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(outPath))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(outPath))
             Me.Show()
 
             '将数据写入文本文件
@@ -115,7 +115,7 @@ Partial Public Class ComparisonToolForm
             Dim strxmlfile As String = ""
             Dim mypath As New OpenFileDialog
 
-            Dim lastDir As String = ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceText(19518)))
+            Dim lastDir As String = ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceText(19518)))
             If My.Computer.FileSystem.DirectoryExists(lastDir) Then
                 mypath.InitialDirectory = lastDir
             End If
@@ -129,7 +129,7 @@ Partial Public Class ComparisonToolForm
             End If
 
             strxmlfile = mypath.FileName
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceText(19518)), ExcelTools.ExcelHelper.GetDirectoryPath(strxmlfile))
+            ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceText(19518)), ExcelTools.ExcelHelper.GetDirectoryPath(strxmlfile))
             Me.Show()
 
             Dim content As String = IO.File.ReadAllText(strxmlfile, System.Text.Encoding.GetEncoding(ResourceLoader.StringResources.GetString(11902)))

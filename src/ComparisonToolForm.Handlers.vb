@@ -67,7 +67,7 @@ Partial Public Class ComparisonToolForm
                 End If
             End If
             ' Val gives 0 for empty or non-numeric text, so the first tab is then selected.
-            Me.TabControl1.SelectedIndex = CInt(Val(ExcelHelper.GetLocalizedText(DirectCast(GetResourceText(170820), String))))
+            Me.TabControl1.SelectedIndex = CInt(Val(ExcelHelper.ReadSetting(DirectCast(GetResourceText(170820), String))))
             _initialized = False
         Catch ex As Exception
             ExcelHelper.MsgErr()

@@ -13,7 +13,7 @@ Partial Public Class ComparisonToolForm
 
     Private Sub ProcessSheetItems(ByVal a As Object, ByVal b As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If Not _initialized Then
-            ExcelTools.ExcelHelper.ShowMessage("", CStr(TabControl1.SelectedIndex))
+            ExcelTools.ExcelHelper.WriteSetting("", CStr(TabControl1.SelectedIndex))
         End If
 
         If TabControl1.SelectedIndex = 0 Then

@@ -22,12 +22,12 @@ Public Class ConverterForm
 
     Private Sub ConverterForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
-        If ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceString(40188))) <> "" Then
+        If ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceString(40188))) <> "" Then
             CheckBox1.Checked = True
         Else
             CheckBox1.Checked = False
         End If
-        If ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceString(40206))) = "" Then
+        If ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceString(40206))) = "" Then
             chkBLMY.Checked = False
         Else
             chkBLMY.Checked = True
@@ -329,11 +329,11 @@ Public Class ConverterForm
         If isLoading Then Exit Sub
         ' The option is stored as a non-empty value when checked and as "" when unchecked. Load
         ' reads any non-empty value as checked.
-        ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceString(40188)), CStr(IIf(CheckBox1.Checked, GetResourceString(7694), "")))
+        ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceString(40188)), CStr(IIf(CheckBox1.Checked, GetResourceString(7694), "")))
     End Sub
 
     Private Sub chkBLMY_CheckedChanged(sender As Object, e As EventArgs) Handles chkBLMY.CheckedChanged
         If isLoading Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceString(40206)), CStr(IIf(chkBLMY.Checked, GetResourceString(7694), "")))
+        ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceString(40206)), CStr(IIf(chkBLMY.Checked, GetResourceString(7694), "")))
     End Sub
 End Class

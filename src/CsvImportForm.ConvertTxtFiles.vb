@@ -83,7 +83,7 @@ Partial Public Class CsvImportForm
                 If mergeToFile Then
                     '保存为文本文件
                     OFD = New System.Windows.Forms.SaveFileDialog
-                    lastDir = ExcelHelper.GetLocalizedText(StringTable.GetString(19518))
+                    lastDir = ExcelHelper.ReadSetting(StringTable.GetString(19518))
                     If My.Computer.FileSystem.DirectoryExists(lastDir) Then
                         OFD.InitialDirectory = lastDir
                     End If
@@ -95,7 +95,7 @@ Partial Public Class CsvImportForm
                         FOLDERPATH = OFD.FileName
                         ' Saves the chosen folder under the same key read above, so the next
                         ' dialog opens there.
-                        ExcelTools.ExcelHelper.ShowMessage(StringTable.GetString(19518), ExcelHelper.GetDirectoryPath(FOLDERPATH))
+                        ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(19518), ExcelHelper.GetDirectoryPath(FOLDERPATH))
                     End If
                     ' If the dialog is cancelled, FOLDERPATH stays empty, nothing is written and
                     ' no message is shown.

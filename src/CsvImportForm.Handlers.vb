@@ -26,7 +26,7 @@ Partial Public Class CsvImportForm
     Private Sub OnTabSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If _loadedMarker = False Then
             ' The tab index is saved as text; OnFormLoad reads it back with Val.
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceText(22912), CStr(TabControl1.SelectedIndex))
+            ExcelTools.ExcelHelper.WriteSetting(GetResourceText(22912), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 
@@ -35,13 +35,13 @@ Partial Public Class CsvImportForm
             Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
 
             ' With no saved separator, the first list entry is used as the default.
-            If ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(22942)) = "" Then
+            If ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(22942)) = "" Then
                 TXTcomFGF.SelectedIndex = 0
             Else
-                Me.TXTcomFGF.Text = CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetResourceText(22942)))
+                Me.TXTcomFGF.Text = CStr(ExcelTools.ExcelHelper.ReadSetting(GetResourceText(22942)))
             End If
             ' Val turns an empty or non-numeric saved value into 0, so the first tab is shown.
-            Me.TabControl1.SelectedIndex = CInt(Val(CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetResourceText(22912)))))
+            Me.TabControl1.SelectedIndex = CInt(Val(CStr(ExcelTools.ExcelHelper.ReadSetting(GetResourceText(22912)))))
             Me.TXTcom1.SelectedIndex = 0
             CSVcom1.SelectedIndex = 0
             ' This is cleared only after the saved choices are restored.
@@ -90,7 +90,7 @@ Partial Public Class CsvImportForm
         If _loadedMarker = False Then
             ' Choosing a separator also selects TXTr2 before the choice is saved.
             TXTr2.Checked = True
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(22942), TXTcomFGF.Text)
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(22942), TXTcomFGF.Text)
         End If
     End Sub
 End Class

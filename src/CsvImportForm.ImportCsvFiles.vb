@@ -59,7 +59,7 @@ Partial Public Class CsvImportForm
             SetCsvControlsEnabled(False)
 
             Dim fd As New System.Windows.Forms.SaveFileDialog
-            Dim lastPath As String = ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceText(19518)))
+            Dim lastPath As String = ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceText(19518)))
             ' The remembered folder is used only when it differs from the shared value.
             If CStr(GetSharedValue()) <> lastPath Then
                 fd.InitialDirectory = lastPath
@@ -71,7 +71,7 @@ Partial Public Class CsvImportForm
             Dim savePath As String = ""
             If fd.ShowDialog() = DialogResult.OK Then
                 savePath = fd.FileName
-                ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(savePath))
+                ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(savePath))
             End If
 
             If savePath <> "" Then

@@ -116,7 +116,7 @@ Partial Public Class ExcelToolForm2
             If 全部文本 <> "" Then
                 保存路径 = ""
                 保存对话框 = New SaveFileDialog
-                上次路径 = ExcelHelper.GetLocalizedText("SaveGridPath")
+                上次路径 = ExcelHelper.ReadSetting("SaveGridPath")
                 ' The previous path is offered only if that file still exists.
                 If My.Computer.FileSystem.FileExists(上次路径) Then
                     保存对话框.FileName = 上次路径
@@ -128,7 +128,7 @@ Partial Public Class ExcelToolForm2
                 Me.Hide()
                 If 保存对话框.ShowDialog() = DialogResult.OK Then
                     保存路径 = 保存对话框.FileName
-                    ExcelHelper.ShowMessage("SaveGridPath", 保存路径)
+                    ExcelHelper.WriteSetting("SaveGridPath", 保存路径)
                     Me.Show()
                     File.WriteAllText(保存路径, 全部文本, Encoding.GetEncoding("UTF-8"))
                 Else

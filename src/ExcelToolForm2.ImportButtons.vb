@@ -12,7 +12,7 @@ Partial Public Class ExcelToolForm2
 		Try
 			Dim path As String = ""
 			Dim OPF As New OpenFileDialog
-			Dim folder As String = CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetExcelItem(19518)))
+			Dim folder As String = CStr(ExcelTools.ExcelHelper.ReadSetting(GetExcelItem(19518)))
 			If My.Computer.FileSystem.DirectoryExists(folder) Then
 				OPF.InitialDirectory = folder
 			End If
@@ -28,7 +28,7 @@ Partial Public Class ExcelToolForm2
 			path = OPF.FileName()
 			' The folder is saved before the file is read, so it is kept even if the file is empty
 			' or fails to load.
-			ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(path))
+			ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(19518), ExcelTools.ExcelHelper.GetDirectoryPath(path))
 			Me.Show()
 			Dim str As String = File.ReadAllText(path, Encoding.GetEncoding(CStr(GetExcelItem(11902))))
 			If str = "" Then

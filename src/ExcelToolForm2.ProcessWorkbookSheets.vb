@@ -77,7 +77,7 @@ Partial Public Class ExcelToolForm2
                 MsgBox(GetExcelItem(465830), MsgBoxStyle.Critical, GetExcelItem(3290))
                 Exit Sub
             End If
-            ExcelHelper.ShowMessage(GetExcelItem(465564), folderPath)
+            ExcelHelper.WriteSetting(GetExcelItem(465564), folderPath)
             ' The folder path is normalised once, so the GetFiles call and the sameFolder
             ' comparison below use the same form.
             If Not folderPath.EndsWith(GetExcelItem(17706)) Then folderPath = folderPath & GetExcelItem(17706)

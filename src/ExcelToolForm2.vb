@@ -29,7 +29,7 @@ Partial Public Class ExcelToolForm2
         ' Help is skipped once a cancel has been requested. The selected tab's caption is passed
         ' with the message.
         If _cancelRequested Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage("使用说明", TabControl1.SelectedTab.Text)
+        ExcelTools.ExcelHelper.WriteSetting("使用说明", TabControl1.SelectedTab.Text)
     End Sub
 
     ''' <summary>

@@ -80,7 +80,7 @@ Partial Public Class ExcelToolForm2
                 MsgBox(GetExcelItem(465830), MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                 Exit Sub
             End If
-            ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(465564), text)
+            ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(465564), text)
             ' The separator from resource 17706 is appended when missing, so rootFolder always
             ' ends with it.
             If Strings.Right(text, 1) <> CStr(GetExcelItem(17706)) Then

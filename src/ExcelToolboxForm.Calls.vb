@@ -33,7 +33,7 @@ Partial Public Class ExcelToolboxForm
 
     ''' <summary>Saves a setting under its key (the 配置表 cells the form keeps its choices in).</summary>
     Private Shared Sub WriteSetting(ByVal key As String, ByVal value As String)
-        ExcelTools.ExcelHelper.ShowMessage(key, value)
+        ExcelTools.ExcelHelper.WriteSetting(key, value)
     End Sub
 
     Private Shared Sub ActivateWorksheet(ByVal sheet As Object)

@@ -311,11 +311,11 @@ Partial Public Class ExcelToolboxForm
             Dim List As String
             ' The stored text must parse as a number. Non-numeric text or an out-of-range tab
             ' index throws and goes to the Catch block.
-            TabControl1.SelectedIndex = CInt(CDbl(ExcelHelper.GetLocalizedText("配置表!D6")))
+            TabControl1.SelectedIndex = CInt(CDbl(ExcelHelper.ReadSetting("配置表!D6")))
             Call ExcelHelper.GetNameList(True).Split(","c)
             CG_Combo1.SelectedIndex = 0
             KZ_Combo1.SelectedIndex = 0
-            List = ExcelHelper.GetLocalizedText("配置表!D5")
+            List = ExcelHelper.ReadSetting("配置表!D5")
             ' Only a positive saved count is applied; zero or negative keeps the control's current
             ' value. A value outside NumberOne's Minimum/Maximum throws and goes to the Catch
             ' block.

@@ -88,14 +88,14 @@ Partial Public Class ExcelToolboxForm11
     Private Sub ShowKeepOpenNotice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_PLnotClosing.CheckedChanged
         If Not _isInitialized Then
             ' The second argument is empty when the keep-open box is unchecked.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(543266), CStr(IIf(chk_PLnotClosing.Checked, ResourceLoader.StringResources.GetString(7694), "")))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(543266), CStr(IIf(chk_PLnotClosing.Checked, ResourceLoader.StringResources.GetString(7694), "")))
         End If
     End Sub
 
     Private Sub WarnNoTabSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         If Not _isInitialized Then
             ' The tab index is stored as a string, and only while _isInitialized is False.
-            ExcelTools.ExcelHelper.ShowMessage(GetLocalizedString(543294), CStr(TabControl1.SelectedIndex))
+            ExcelTools.ExcelHelper.WriteSetting(GetLocalizedString(543294), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 

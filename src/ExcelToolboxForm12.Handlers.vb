@@ -20,7 +20,7 @@ Partial Class ExcelToolboxForm12
         If _skipInit Then
             Exit Sub
         End If
-        ExcelTools.ExcelHelper.ShowMessage(LookupString(482960), CStr(SSTab1.SelectedIndex))
+        ExcelTools.ExcelHelper.WriteSetting(LookupString(482960), CStr(SSTab1.SelectedIndex))
 
     End Sub
 

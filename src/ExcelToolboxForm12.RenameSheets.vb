@@ -42,7 +42,7 @@ Partial Public Class ExcelToolboxForm12
         UpdateFuzzyCheckEnabled()
         SetControlsEnabled()
         Dim page As Integer
-        If Integer.TryParse(ExcelTools.ExcelHelper.GetLocalizedText(LookupString(482960)), page) AndAlso page >= 0 AndAlso page < SSTab1.TabCount Then
+        If Integer.TryParse(ExcelTools.ExcelHelper.ReadSetting(LookupString(482960)), page) AndAlso page >= 0 AndAlso page < SSTab1.TabCount Then
             SSTab1.SelectedIndex = page
         End If
         _skipInit = False

@@ -16,10 +16,10 @@ Partial Public Class ExcelToolboxForm13
         ' This handler and CopyPathClick both pass the key "弹出位置", so whichever runs last decides
         ' the value sent.
         If DRTP_LEFT.Checked = True Then
-            Call ExcelTools.ExcelHelper.ShowMessage("弹出位置", "")
+            Call ExcelTools.ExcelHelper.WriteSetting("弹出位置", "")
             Exit Sub
         End If
-        Call ExcelTools.ExcelHelper.ShowMessage("弹出位置", gWITPTP)
+        Call ExcelTools.ExcelHelper.WriteSetting("弹出位置", gWITPTP)
     End Sub
 
     Private Sub CopyPathClick(ByVal sender As System.Object, _
@@ -29,10 +29,10 @@ Partial Public Class ExcelToolboxForm13
         ' Sends "1" when the option is selected and an empty string otherwise. The other check-box
         ' handlers below follow the same pattern under their own keys.
         If DRTP_MIDDLE.Checked = True Then
-            Call ExcelTools.ExcelHelper.ShowMessage("弹出位置", "1")
+            Call ExcelTools.ExcelHelper.WriteSetting("弹出位置", "1")
             Exit Sub
         End If
-        Call ExcelTools.ExcelHelper.ShowMessage("弹出位置", "")
+        Call ExcelTools.ExcelHelper.WriteSetting("弹出位置", "")
     End Sub
 
     Private Sub ResetOptionsClick(ByVal sender As System.Object, _
@@ -40,10 +40,10 @@ Partial Public Class ExcelToolboxForm13
 
         If _isBusy = True Then Exit Sub
         If TertiaryCheckBox.Checked = True Then
-            Call ExcelTools.ExcelHelper.ShowMessage("", "1")
+            Call ExcelTools.ExcelHelper.WriteSetting("", "1")
             Exit Sub
         End If
-        Call ExcelTools.ExcelHelper.ShowMessage("", "")
+        Call ExcelTools.ExcelHelper.WriteSetting("", "")
     End Sub
 
     Private Sub ToggleCheckBoxClick(ByVal sender As System.Object, _
@@ -51,10 +51,10 @@ Partial Public Class ExcelToolboxForm13
 
         If _isBusy = True Then Exit Sub
         If DRTP_chkCM.Checked = True Then
-            Call ExcelTools.ExcelHelper.ShowMessage("复选名称", "1")
+            Call ExcelTools.ExcelHelper.WriteSetting("复选名称", "1")
             Exit Sub
         End If
-        Call ExcelTools.ExcelHelper.ShowMessage("复选名称", "")
+        Call ExcelTools.ExcelHelper.WriteSetting("复选名称", "")
     End Sub
 
     Private Sub ShowHelpLink(ByVal sender As System.Object, _
@@ -75,10 +75,10 @@ Partial Public Class ExcelToolboxForm13
 
         If _isBusy = True Then Exit Sub
         If DRTP_DBDR.Checked = True Then
-            Call ExcelTools.ExcelHelper.ShowMessage("选中所有", "1")
+            Call ExcelTools.ExcelHelper.WriteSetting("选中所有", "1")
             Exit Sub
         End If
-        Call ExcelTools.ExcelHelper.ShowMessage("选中所有", "")
+        Call ExcelTools.ExcelHelper.WriteSetting("选中所有", "")
     End Sub
 
     Private Sub UpdateZoneOption(ByVal sender As System.Object, _
@@ -86,10 +86,10 @@ Partial Public Class ExcelToolboxForm13
 
         If _isBusy = True Then Exit Sub
         If DRTP_ZBDR.Checked = True Then
-            Call ExcelTools.ExcelHelper.ShowMessage("转置区域", "1")
+            Call ExcelTools.ExcelHelper.WriteSetting("转置区域", "1")
             Exit Sub
         End If
-        Call ExcelTools.ExcelHelper.ShowMessage("转置区域", "")
+        Call ExcelTools.ExcelHelper.WriteSetting("转置区域", "")
     End Sub
 
     Private Sub OpenSettingsClick(ByVal sender As System.Object, _

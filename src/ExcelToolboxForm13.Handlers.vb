@@ -14,7 +14,7 @@ Partial Public Class ExcelToolboxForm13
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ""
         ' The entry is read and checked first, but nothing is shown while _isBusy is True.
         If _isBusy = True Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(478974), value)
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(478974), value)
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
@@ -31,18 +31,18 @@ Partial Public Class ExcelToolboxForm13
         ' code in that state are not saved or shown.
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(GetDRTPXSKZM(Me), CheckedReader.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(477618), ExcelTools.ExcelHelper.GetResourceString(7694))
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(477618), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(477618), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(477618), "")
         End If
     End Sub
 
     Private Sub OnOptionChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(FeatureCheckBox, CheckedReader.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(477542), ExcelTools.ExcelHelper.GetResourceString(7694))
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(477542), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(477542), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(477542), "")
         End If
     End Sub
 
@@ -63,7 +63,7 @@ Partial Public Class ExcelToolboxForm13
         ControlFlagSlots.SetControlState(HintLabel, False, ControlFlagSlots.Sigma)
         ControlFlagSlots.SetControlState(GetBClearML(Me), False, ControlFlagSlots.Sigma)
         ControlFlagSlots.SetControlState(GetDRTPCZML(Me), False, ControlFlagSlots.Sigma)
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(478888), "")
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(478888), "")
     End Sub
 
     Private Sub OnModeSwitched(sender As Object, e As EventArgs)
@@ -83,33 +83,33 @@ Partial Public Class ExcelToolboxForm13
         ControlFlagSlots.SetControlState(TertiaryCheckBox, True, ControlFlagSlots.Sigma)
         ' This value is saved after the controls are updated, so it is written only when the guard
         ' above passed.
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(478888), ExcelTools.ExcelHelper.GetResourceString(3142))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(478888), ExcelTools.ExcelHelper.GetResourceString(3142))
     End Sub
 
     Private Sub OnValidateInput(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(GetDRTPOption1(Me), CheckedReader.Slot01) Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(45018), ResourceStrings.StringTable.GetString(7694))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(45018), ResourceStrings.StringTable.GetString(7694))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(45018), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(45018), "")
         End If
     End Sub
 
     Private Sub OnOptionTwoClicked(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(DRTP_Option2, CheckedReader.Slot01) Then
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(44962), "")
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(44962), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(44962), ExcelTools.ExcelHelper.GetResourceString(3142))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(44962), ExcelTools.ExcelHelper.GetResourceString(3142))
         End If
     End Sub
 
     Private Sub OnOptionDxChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(DRTP_OptionDX, CheckedReader.Slot01) Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475114), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475114), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475114), ResourceStrings.StringTable.GetString(3142))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475114), ResourceStrings.StringTable.GetString(3142))
         End If
     End Sub
 
@@ -131,18 +131,18 @@ Partial Public Class ExcelToolboxForm13
         ' matching the options; only the message below is skipped.
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(DRTP_Option3, CheckedReader.Slot01) Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), ExcelTools.ExcelHelper.GetResourceString(7694))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475678), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475678), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475678), "")
         End If
     End Sub
 
     Private Sub OnGdCheckedChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(GetDRTPYS(Me), CheckedReader.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(125160), ResourceStrings.StringTable.GetString(7694))
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(125160), ResourceStrings.StringTable.GetString(7694))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(125160), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(125160), "")
         End If
     End Sub
 
@@ -152,7 +152,7 @@ Partial Public Class ExcelToolboxForm13
         ' A negative height falls back to resource string 5222 rather than an empty string.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ExcelTools.ExcelHelper.GetResourceString(5222)
         If _isBusy = True Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475660), value)
+        ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475660), value)
     End Sub
 
     Private Sub OnSaveSettings(sender As Object, e As EventArgs)
@@ -161,7 +161,7 @@ Partial Public Class ExcelToolboxForm13
         ' A negative width falls back to resource string 5222 before it is saved.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ResourceStrings.StringTable.GetString(5222)
         If _isBusy = True Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475642), value)
+        ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475642), value)
     End Sub
 
     Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs)
@@ -180,18 +180,18 @@ Partial Public Class ExcelToolboxForm13
         ' _isBusy is True.
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475568), "")
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475568), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475568), ResourceStrings.StringTable.GetString(3142))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475568), ResourceStrings.StringTable.GetString(3142))
         End If
     End Sub
 
     Private Sub OnValidateOption(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(GetDRTPDXBH(Me), CheckedReader.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(475388), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475388), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(475388), ResourceStrings.StringTable.GetString(3142))
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475388), ResourceStrings.StringTable.GetString(3142))
         End If
     End Sub
 
@@ -201,9 +201,9 @@ Partial Public Class ExcelToolboxForm13
         _ssxsChecked = CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Slot03)
         If _isBusy = True Then Exit Sub
         If CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Slot03) Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(476370), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(476370), "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ExcelTools.ExcelHelper.GetResourceString(476370), ResourceStrings.StringTable.GetString(3142))
+            ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(476370), ResourceStrings.StringTable.GetString(3142))
         End If
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxForm14
     End Function
 
     Friend Shared Sub WriteSettingValue(a As Object, b As Object)
-        ExcelTools.ExcelHelper.ShowMessage(CStr(a), CStr(b))
+        ExcelTools.ExcelHelper.WriteSetting(CStr(a), CStr(b))
     End Sub
 
     ''' <summary>

@@ -408,7 +408,7 @@ Partial Public Class ExcelToolboxForm17
 
     ''' <summary>A kept setting read back as a number's text: "0" when none is kept.</summary>
     Private Shared Function ParseInputText(ByVal key As String) As Object
-        Dim kept As String = ExcelTools.ExcelHelper.GetLocalizedText(key)
+        Dim kept As String = ExcelTools.ExcelHelper.ReadSetting(key)
         Return If(IsNumeric(kept), kept, "0")
     End Function
 

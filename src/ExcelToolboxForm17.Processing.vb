@@ -11,7 +11,7 @@ Partial Public Class ExcelToolboxForm17
         Try
             ' The saved colour is stored as an ARGB integer string. An empty value keeps the
             ' designer colour, and a value CInt rejects lands in the Catch.
-            n = ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(336714))
+            n = ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(336714))
             If n <> "" Then
                 ReadColorButton(Me).BackColor = Color.FromArgb(CInt(n))
                 lblSL.ForeColor = ReadColorButton(Me).BackColor
@@ -40,7 +40,7 @@ Partial Public Class ExcelToolboxForm17
 
     Private Sub ShowTabMessage(ByVal sender As Object, ByVal e As EventArgs)
         If Not _isInitialized Then
-            ExcelHelper.ShowMessage(DirectCast(BoxInt(336750), String), CStr(TabControl1.SelectedIndex))
+            ExcelHelper.WriteSetting(DirectCast(BoxInt(336750), String), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 

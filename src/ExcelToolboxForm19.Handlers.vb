@@ -19,13 +19,13 @@ Partial Public Class ExcelToolboxForm19
         ' SetStringPair, while tabs 1 and 2 show a message.
         Select Case TabControl1.SelectedIndex
             Case 0
-                ExcelTools.ExcelHelper.ShowMessage(BoxInt(423004), "")
+                ExcelTools.ExcelHelper.WriteSetting(BoxInt(423004), "")
             Case 1
-                ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422192))
+                ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422192))
             Case 2
-                ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422438))
+                ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422438))
             Case 3
-                ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422458))
+                ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(423004), ResourceStrings.StringTable.GetString(422458))
         End Select
     End Sub
 

@@ -26,7 +26,7 @@ Partial Public Class ExcelToolboxForm19
         ' Shown only while _isSheetReady is False.
         If _isSheetReady Then Exit Sub
         ' The index goes out as text, e.g. the colour tab sends "1".
-        ExcelTools.ExcelHelper.ShowMessage("TJDW", CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.WriteSetting("TJDW", CStr(TabControl1.SelectedIndex))
     End Sub
     ''' <summary>
     ''' Tab order decides the routine: 0 condition, 1 colour, 2 regular expression, 3 quick jump, 4

@@ -250,7 +250,7 @@ Partial Public Class ExcelToolboxForm23
                 If msgText <> "" Then
                     ExcelToolboxForm14.WriteSettingValue(ResourceStrings.StringTable.GetString(329424), "")
                     rng.Select()
-                    ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(329424), msgText)
+                    ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(329424), msgText)
                 Else
                     rng.Select()
                 End If

@@ -51,7 +51,7 @@ Partial Public Class ExcelToolboxForm3
 
     Private Sub OnSheetCheckClick(ByVal sender As Object, ByVal e As EventArgs)
         If _formLoadedFlag = False Then
-            ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(62304), TabControl1.SelectedTab.Text)
+            ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(62304), TabControl1.SelectedTab.Text)
         End If
     End Sub
 

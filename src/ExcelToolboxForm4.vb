@@ -43,7 +43,7 @@ Public Class ExcelToolboxForm4
         If IsLoading = False Then
             ' The index is stored as text under the same key that Load reads back, so both keys
             ' must stay equal.
-            ExcelHelper.ShowMessage("ExcelToolboxForm4_SelectedTab", CStr(TabControl1.SelectedIndex))
+            ExcelHelper.WriteSetting("ExcelToolboxForm4_SelectedTab", CStr(TabControl1.SelectedIndex))
         End If
 
     End Sub
@@ -88,7 +88,7 @@ Public Class ExcelToolboxForm4
             ' Setting SelectedIndex here raises SelectedIndexChanged, which must not save the
             ' value while IsLoading is still True. Val turns an empty or non-numeric stored value
             ' into 0, which selects the first tab.
-            TabControl1.SelectedIndex = CInt(Val(ExcelHelper.GetLocalizedText("ExcelToolboxForm4_SelectedTab")))
+            TabControl1.SelectedIndex = CInt(Val(ExcelHelper.ReadSetting("ExcelToolboxForm4_SelectedTab")))
 
             IsLoading = False
 

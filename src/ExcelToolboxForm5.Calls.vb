@@ -8,7 +8,7 @@ Partial Public Class ExcelToolboxForm5
 
     ''' <summary>The setting saved under this key (the selected tab that OnApplyClick saves).</summary>
     Private Shared Function ResolveRange(ByVal key As String) As String
-        Return ExcelTools.ExcelHelper.GetLocalizedText(key)
+        Return ExcelTools.ExcelHelper.ReadSetting(key)
     End Function
 
     Private Shared Function GetCgHllzControl(ByVal form As ExcelToolboxForm5) As CheckBox

@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm5
     Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' While the flag is set, Apply reports nothing.
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(172364), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.Slot03), TypedStringConversion.Handler))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(172364), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.Slot03), TypedStringConversion.Handler))
         End If
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class ExcelToolboxForm6
         Dim Newname As String
         Newname = FN
         Try
-            Dim byGS As String = ExcelTools.ExcelHelper.GetLocalizedText("")
+            Dim byGS As String = ExcelTools.ExcelHelper.ReadSetting("")
             ' A non-empty TestString replaces the stored pattern, so a pattern can be tried out
             ' without saving it.
             If TestString <> "" Then

@@ -15,7 +15,7 @@ Partial Public Class ExcelToolboxForm6
         ' _startupFlag is an Object, so this comparison is late-bound; an unset flag (Nothing)
         ' counts as equal to False, and the tab is still recorded.
         If _startupFlag = False Then
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(495028), TabControl1.SelectedIndex)
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(495028), TabControl1.SelectedIndex)
         End If
     End Sub
 

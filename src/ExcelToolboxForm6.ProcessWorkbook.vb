@@ -79,7 +79,7 @@ Partial Public Class ExcelToolboxForm6
             customName = radioZDY.Checked
             workbookName = Trim(ExcelTools.ExcelHelper.ExcelApp.ActiveWorkbook.Name)
             If customName Then
-                If ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(17394)) = "" Then
+                If ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(17394)) = "" Then
                     MsgBox(ResourceLoader.StringResources.GetString(495302), vbInformation, ResourceLoader.StringResources.GetString(53016))
                     Exit Sub
                 End If

@@ -84,7 +84,7 @@ Partial Public Class ExcelToolboxForm6
             bookName = Trim(activeBook.Name)
             useCustomName = KS_radioZDY.Checked
             If useCustomName Then
-                If CStr(ExcelHelper.GetLocalizedText(GetLocalizedText(17394))) = "" Then
+                If CStr(ExcelHelper.ReadSetting(GetLocalizedText(17394))) = "" Then
                     MsgBox(GetLocalizedText(495302), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(53016))
                     Exit Sub
                 End If

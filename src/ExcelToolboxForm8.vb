@@ -24,7 +24,7 @@ Public Class ExcelToolboxForm8
             Dim sColor As Integer
             Dim bColor As Integer
 
-            sColor = CInt(Val(ExcelHelper.GetLocalizedText(CStr(GetResourceString(115590)))))
+            sColor = CInt(Val(ExcelHelper.ReadSetting(CStr(GetResourceString(115590)))))
             ' A value of 0 from Val is treated as "not stored", so a stored 0 also falls back to
             ' the default.
             If sColor = 0 Then
@@ -32,7 +32,7 @@ Public Class ExcelToolboxForm8
             End If
             LogoPictureBox.BackColor = ColorTranslator.FromOle(sColor)
 
-            bColor = CInt(Val(ExcelHelper.GetLocalizedText(CStr(GetResourceString(115612)))))
+            bColor = CInt(Val(ExcelHelper.ReadSetting(CStr(GetResourceString(115612)))))
             If bColor = 0 Then
                 ' OLE colours are BGR. RGB(192, 255, 192) = 192 + 255*256 + 192*65536 = 12648384,
                 ' the same as the designer default.
@@ -42,19 +42,19 @@ Public Class ExcelToolboxForm8
 
             ' chkColor is checked unless the stored text equals the off marker. The other two
             ' checkboxes start unchecked unless their stored text matches.
-            If ExcelHelper.GetLocalizedText(CStr(GetResourceString(115638))) = CStr(GetResourceString(3142)) Then
+            If ExcelHelper.ReadSetting(CStr(GetResourceString(115638))) = CStr(GetResourceString(3142)) Then
                 chkColor.Checked = False
             Else
                 chkColor.Checked = True
             End If
 
-            If ExcelHelper.GetLocalizedText(CStr(GetResourceString(115658))) <> CStr(GetResourceString(7694)) Then
+            If ExcelHelper.ReadSetting(CStr(GetResourceString(115658))) <> CStr(GetResourceString(7694)) Then
                 chkFontBold.Checked = False
             Else
                 chkFontBold.Checked = True
             End If
 
-            If ExcelHelper.GetLocalizedText(CStr(GetResourceString(115676))) = CStr(GetResourceString(7694)) Then
+            If ExcelHelper.ReadSetting(CStr(GetResourceString(115676))) = CStr(GetResourceString(7694)) Then
                 chkBJS.Checked = True
             Else
                 chkBJS.Checked = False
@@ -65,7 +65,7 @@ Public Class ExcelToolboxForm8
             End If
             ' A stored index outside 0..2 throws, which jumps to Catch and skips the line after
             ' it.
-            FW.SelectedIndex = CInt(Val(ExcelHelper.GetLocalizedText(CStr(GetResourceString(115696)))))
+            FW.SelectedIndex = CInt(Val(ExcelHelper.ReadSetting(CStr(GetResourceString(115696)))))
 
             IsLoading = False
         Catch ex As Exception
@@ -165,7 +165,7 @@ Public Class ExcelToolboxForm8
     Private Sub FW_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FW.SelectedIndexChanged
         ' This works as If Not IsLoading, because the body runs at most once.
         Do Until IsLoading
-            ExcelHelper.ShowMessage(CStr(GetResourceString(115696)), CStr(FW.SelectedIndex))
+            ExcelHelper.WriteSetting(CStr(GetResourceString(115696)), CStr(FW.SelectedIndex))
             Exit Sub
         Loop
     End Sub
@@ -194,7 +194,7 @@ Public Class ExcelToolboxForm8
             ' -4142 is xlColorIndexNone and -4105 is xlColorIndexAutomatic. If either is picked,
             ' the stored colour stays as it was.
             If i <> -4142 And i <> -4105 Then
-                ExcelHelper.ShowMessage(CStr(GetResourceString(115612)), CStr(oRange.Interior.Color))
+                ExcelHelper.WriteSetting(CStr(GetResourceString(115612)), CStr(oRange.Interior.Color))
                 StatusPictureBox.BackColor = ColorTranslator.FromOle(CInt(oRange.Interior.Color))
             End If
 
@@ -214,19 +214,19 @@ Public Class ExcelToolboxForm8
 
     Private Sub chkColor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkColor.CheckedChanged
         If CBool(IsLoading = False) Then
-            ExcelHelper.ShowMessage(CStr(GetResourceString(115638)), CStr(IIf(chkColor.Checked, "", GetResourceString(3142))))
+            ExcelHelper.WriteSetting(CStr(GetResourceString(115638)), CStr(IIf(chkColor.Checked, "", GetResourceString(3142))))
         End If
     End Sub
 
     Private Sub chkFontBold_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFontBold.CheckedChanged
         If CBool(IsLoading = False) Then
-            ExcelHelper.ShowMessage(CStr(GetResourceString(115658)), CStr(IIf(chkFontBold.Checked, GetResourceString(7694), "")))
+            ExcelHelper.WriteSetting(CStr(GetResourceString(115658)), CStr(IIf(chkFontBold.Checked, GetResourceString(7694), "")))
         End If
     End Sub
 
     Private Sub chkBJS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBJS.CheckedChanged
         Do Until IsLoading
-            ExcelHelper.ShowMessage(CStr(GetResourceString(115676)), CStr(IIf(chkBJS.Checked, GetResourceString(7694), "")))
+            ExcelHelper.WriteSetting(CStr(GetResourceString(115676)), CStr(IIf(chkBJS.Checked, GetResourceString(7694), "")))
             Exit Sub
         Loop
     End Sub

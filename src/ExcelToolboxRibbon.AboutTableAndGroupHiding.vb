@@ -11,13 +11,13 @@ Partial Public Class ExcelToolboxRibbon
     End Sub
 
     Private Sub HideBgGroupOnMatch(sender As Object, e As RibbonControlEventArgs) Handles MainGroup2.DialogLauncherClick
-        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.ReadSetting("启用辅助") = "False" Then
             MainGroup2.Visible = False
         End If
     End Sub
 
     Private Sub HideQueryGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.ReadSetting("启用辅助") = "False" Then
             ToolsGroup2.Visible = False
         End If
     End Sub

@@ -32,7 +32,7 @@ Public Class ExcelToolboxRibbon
                 ' attachment column.
                 If rng Is Nothing Then MsgBoxShow("请选择存储附件路径的范围，范围的起始位置应为““附件””列", MsgBoxStyle.Information, PubTitle) : Exit Sub
                 Dim dlg As New FolderBrowserDialog
-                Dim p As String = ExcelTools.ExcelHelper.GetLocalizedText(SettingsRelativePath)
+                Dim p As String = ExcelTools.ExcelHelper.ReadSetting(SettingsRelativePath)
                 ' The last base folder is preselected only if it still exists. It is saved after
                 ' OK, so the next run starts there.
                 If My.Computer.FileSystem.DirectoryExists(p) Then

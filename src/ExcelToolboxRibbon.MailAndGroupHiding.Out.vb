@@ -36,25 +36,25 @@ Partial Public Class ExcelToolboxRibbon
     Private Sub HideGroupOnMismatch(sender As Object, e As RibbonControlEventArgs)
         ' Only the value "False" hides the group, and any other value leaves it as it is. Nothing
         ' here sets Visible back to True, so a hidden group stays hidden.
-        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.ReadSetting("启用辅助") = "False" Then
             grpCS.Visible = False
         End If
     End Sub
 
     Private Sub HideSecondGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.ReadSetting("启用辅助") = "False" Then
             grpHZ.Visible = False
         End If
     End Sub
 
     Private Sub HideThirdGroupOnMatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.ReadSetting("启用辅助") = "False" Then
             grpPL.Visible = False
         End If
     End Sub
 
     Private Sub HideFourthGroupOnMismatch(sender As Object, e As RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText("启用辅助") = "False" Then
+        If ExcelTools.ExcelHelper.ReadSetting("启用辅助") = "False" Then
             grpCLGJ.Visible = False
         End If
     End Sub

@@ -120,18 +120,18 @@ Partial Public Class ExcelToolboxRibbon
         End If
         ' An empty save path is written back as a prompt text, so this handler never stores an
         ' empty save path.
-        f = ExcelTools.ExcelHelper.GetLocalizedText("eelbx附加保存路径")
+        f = ExcelTools.ExcelHelper.ReadSetting("eelbx附加保存路径")
         If f = "" Then
             f = "请设置eelbx附加路径"
         End If
-        ExcelTools.ExcelHelper.ShowMessage("eelbx附加保存路径", f)
+        ExcelTools.ExcelHelper.WriteSetting("eelbx附加保存路径", f)
         f = ""
         ' An empty folder path falls back to a relative folder path.
-        f = ExcelTools.ExcelHelper.GetLocalizedText("eelbx附加路径")
+        f = ExcelTools.ExcelHelper.ReadSetting("eelbx附加路径")
         If f = "" Then
             f = ".\附加文件夹"
         End If
-        ExcelTools.ExcelHelper.ShowMessage("eelbx附加路径", f)
+        ExcelTools.ExcelHelper.WriteSetting("eelbx附加路径", f)
 
         ' This runs only after both path settings have been written.
         BatchZip.ExcelAddComments()

@@ -47,7 +47,7 @@ Partial Public Class ExcelToolboxRibbon
             If fbd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 f = fbd.SelectedPath
                 ' Saved under the same key read above, so the next run starts in this folder.
-                ExcelTools.ExcelHelper.ShowMessage(StringResources.StringLookup.GetString(1056), f)
+                ExcelTools.ExcelHelper.WriteSetting(StringResources.StringLookup.GetString(1056), f)
             Else
                 Exit Sub
             End If

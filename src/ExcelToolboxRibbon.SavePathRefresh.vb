@@ -17,7 +17,7 @@ Partial Public Class ExcelToolboxRibbon
             MsgBox("没有要处理的表格，操作停止", MsgBoxStyle.Critical, "提示")
             Exit Sub
         End If
-        ExcelTools.ExcelHelper.ShowMessage("eelbx附加保存路径", "")
+        ExcelTools.ExcelHelper.WriteSetting("eelbx附加保存路径", "")
         ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         RefreshState()
     End Sub

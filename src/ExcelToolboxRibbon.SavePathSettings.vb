@@ -22,18 +22,18 @@ Partial Public Class ExcelToolboxRibbon
         End If
         ' If ReadStoredText gives Nothing, CStr keeps it as Nothing, and VB treats Nothing =
         ' "" as True, so the default still applies.
-        value = CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.Messages.GetString(223812)))
+        value = CStr(ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.Messages.GetString(223812)))
         If value = "" Then
             value = ResourceStrings.Messages.GetString(252032)
         End If
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.Messages.GetString(223812), value)
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.Messages.GetString(223812), value)
         value = ""
         ' A missing setting read as Nothing also counts as empty here and gets the default.
-        value = ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.Messages.GetString(251608))
+        value = ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.Messages.GetString(251608))
         If value = "" Then
             value = ResourceStrings.Messages.GetString(251630)
         End If
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.Messages.GetString(251608), value)
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.Messages.GetString(251608), value)
         ' RefreshState runs after both writes so it sees the new values.
         RefreshState()
     End Sub
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxRibbon
         ElseIf ExcelTools.ExcelHelper.ExcelApp.Workbooks.Count <> 0 Then
             ' Writing an empty string here means the next export run treats this setting as
             ' unset and restores its default.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.Messages.GetString(223812), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.Messages.GetString(223812), "")
             ' Screen updating is turned back on before RefreshState, so the refresh is drawn.
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             RefreshState()

@@ -132,19 +132,19 @@ Partial Public Class ExcelToolboxRibbon
             Exit Sub
         End If
         Dim f As String
-        f = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.StringLookup.T6heubNnbQ4(228344))
+        f = ExcelTools.ExcelHelper.ReadSetting(StringResources.StringLookup.T6heubNnbQ4(228344))
         If f = "" Then
             f = StringResources.StringLookup.T6heubNnbQ4(256674)
         End If
-        ExcelTools.ExcelHelper.ShowMessage(StringResources.StringLookup.T6heubNnbQ4(228344), f)
+        ExcelTools.ExcelHelper.WriteSetting(StringResources.StringLookup.T6heubNnbQ4(228344), f)
         f = ""
-        f = ExcelTools.ExcelHelper.GetLocalizedText("公式的字符")
+        f = ExcelTools.ExcelHelper.ReadSetting("公式的字符")
         If f = "" Then
             ' In VB this literal is the three characters ="" which is a formula that returns empty
             ' text.
             f = "="""""
         End If
-        ExcelTools.ExcelHelper.ShowMessage("公式的字符", f)
+        ExcelTools.ExcelHelper.WriteSetting("公式的字符", f)
         ' This runs only after both settings are stored, so it sees the new values.
         CbYWWb8w59CJiSh7vB.BtpSTmoK3QMHfF73v1.DAj3kCRuYH()
     End Sub
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolboxRibbon
             Exit Sub
         End If
         ' Storing an empty value means the next ApplyTextSetting falls back to the default again.
-        ExcelTools.ExcelHelper.ShowMessage(StringResources.StringLookup.T6heubNnbQ4(228344), "")
+        ExcelTools.ExcelHelper.WriteSetting(StringResources.StringLookup.T6heubNnbQ4(228344), "")
         ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         CbYWWb8w59CJiSh7vB.BtpSTmoK3QMHfF73v1.DAj3kCRuYH()
     End Sub

@@ -87,37 +87,37 @@ Partial Public Class ExcelToolsRibbon
     Private Sub ApplySheetGroupVisibility(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' Visibility is only ever switched off here. When the host text differs from the fixed
         ' text, the group keeps whatever visibility it already had.
-        If ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(17258)) = "Excel4" Then
+        If ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(17258)) = "Excel4" Then
             CSgroup.Visible = False
         End If
     End Sub
 
     Private Sub ApplyDataGroupVisibility(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(17258)) = "Excel4" Then
+        If ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(17258)) = "Excel4" Then
             HZgroup.Visible = False
         End If
     End Sub
 
     Private Sub ApplyToolsGroupVisibility(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(17258)) = "Excel4" Then
+        If ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(17258)) = "Excel4" Then
             grpQT.Visible = False
         End If
     End Sub
 
     Private Sub ApplyPlotGroupVisibility(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(17258)) = "Excel4" Then
+        If ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(17258)) = "Excel4" Then
             GrpPL.Visible = False
         End If
     End Sub
 
     Private Sub ApplyColumnGroupVisibility(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(17258)) = "Excel4" Then
+        If ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(17258)) = "Excel4" Then
             grpCLGJ.Visible = False
         End If
     End Sub
 
     Private Sub ApplyOtherGroupVisibility(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(17258)) = "Excel4" Then
+        If ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(17258)) = "Excel4" Then
             grpQT.Visible = False
         End If
     End Sub

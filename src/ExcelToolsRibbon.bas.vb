@@ -162,11 +162,11 @@ Partial Public Class ExcelToolsRibbon
         End If
         ' An empty stored value is replaced by the default from string 22712 and written back. A
         ' missing setting is therefore created on the first click.
-        o = ExcelTools.ExcelHelper.GetLocalizedText(StringLookup.GetString(21716))
+        o = ExcelTools.ExcelHelper.ReadSetting(StringLookup.GetString(21716))
         If o = "" Then
             o = StringLookup.GetString(22712)
         End If
-        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(21716), o)
+        ExcelTools.ExcelHelper.WriteSetting(StringLookup.GetString(21716), o)
         ' The variable is cleared so the second setting cannot inherit the first value if the read
         ' returns nothing.
         o = ""
@@ -176,7 +176,7 @@ Partial Public Class ExcelToolsRibbon
         If o = "" Then
             o = StringLookup.GetString(22748)
         End If
-        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(22726), o)
+        ExcelTools.ExcelHelper.WriteSetting(StringLookup.GetString(22726), o)
         ' RefreshState runs only after both values are saved, so it sees what was stored.
         RefreshState()
     End Sub
@@ -213,7 +213,7 @@ Partial Public Class ExcelToolsRibbon
 
         ' This clears the key that SaveSettingButton fills with a default, then switches Excel
         ' screen updating back on.
-        ExcelTools.ExcelHelper.ShowMessage(StringLookup.GetString(21716), "")
+        ExcelTools.ExcelHelper.WriteSetting(StringLookup.GetString(21716), "")
         ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
         RefreshState()
     End Sub

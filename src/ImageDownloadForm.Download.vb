@@ -85,7 +85,7 @@ Partial Public Class ImageDownloadForm
                 If Strings.Right(folder, 1) <> GetResourceString(17706) Then
                     folder = folder & GetResourceString(17706)
                 End If
-                ExcelHelper.ShowMessage(GetResourceString(126366), folder)
+                ExcelHelper.WriteSetting(GetResourceString(126366), folder)
             End If
 
             If ExcelHelper.ExcelApp.Workbooks.Count = 0 Then Exit Sub

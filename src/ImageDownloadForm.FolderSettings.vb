@@ -18,7 +18,7 @@ Partial Public Class ImageDownloadForm
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Must use the same key as BrowseFolder_Click writes (126366), or the remembered
         ' folder is never restored.
-        s = CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(126366)))
+        s = CStr(ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(126366)))
         If s <> "" Then
             UrlTextBox.Text = s
         End If
@@ -46,7 +46,7 @@ Partial Public Class ImageDownloadForm
             End If
             ' Runs even when the dialog is cancelled, storing an empty string; LoadSavedFolder
             ' skips empty values, so the text box keeps its default on the next load.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(126366), s)
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(126366), s)
         Catch ex As Exception
             If Err.Number <> 0 Then
                 ExcelTools.ExcelHelper.MsgErr()

@@ -18,7 +18,7 @@ Partial Public Class MailSetup
     ''' <summary>Shows the saved settings, read under the keys the OK button (Command1) saves them under, so
     ''' that opening the window and pressing OK keeps them.</summary>
     Private Sub MailSetup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim saved = Function(id As Integer) ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(id))
+        Dim saved = Function(id As Integer) ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(id))
         server.Text = saved(385826) : UserName.Text = saved(385850) : FJRmail.Text = saved(385896)
         FJRname.Text = saved(385922) : SenderOrganization.Text = saved(11734) : PORT.Text = saved(384410)
         If saved(385980) <> "" Then Password.Text = ExcelTools.ExcelHelper.DecryptText(saved(385980))

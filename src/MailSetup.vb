@@ -44,26 +44,26 @@ Partial Public Class MailSetup
 
         ' Text values are trimmed, so leading and trailing spaces entered by the user are not
         ' passed on.
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(385826), Trim(server.Text))
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(385850), Trim(UserName.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(385826), Trim(server.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(385850), Trim(UserName.Text))
         ' The password is the only text value not trimmed. It goes through EncryptText, so spaces
         ' at its ends stay part of it.
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(385980), ExcelTools.ExcelHelper.EncryptText(Password.Text))
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(385896), Trim(FJRmail.Text))
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(385922), Trim(FJRname.Text))
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(11734), Trim(SenderOrganization.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(385980), ExcelTools.ExcelHelper.EncryptText(Password.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(385896), Trim(FJRmail.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(385922), Trim(FJRname.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(11734), Trim(SenderOrganization.Text))
 
         ' The port is passed as trimmed text, and nothing here checks that it is numeric.
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(384410), Trim(PORT.Text))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(384410), Trim(PORT.Text))
         ' When SSL is checked, resource 7694 is passed, otherwise an empty string. The last option
         ' below follows the same pattern.
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(384536), CStr(IIf(SSL.Checked, ResourceLoader.StringResources.GetString(7694), "")))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(384536), CStr(IIf(SSL.Checked, ResourceLoader.StringResources.GetString(7694), "")))
         ' This check is inverted. When the box is checked an empty string is passed, and when it
         ' is unchecked resource 3142 is passed. Authentication on the next line works the same
         ' way.
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(10788), CStr(IIf(SendAsHtml.Checked, "", ResourceLoader.StringResources.GetString(3142))))
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(384882), CStr(IIf(RequireAuth.Checked, "", ResourceLoader.StringResources.GetString(3142))))
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(385948), CStr(IIf(OptionCheckBox.Checked, ResourceLoader.StringResources.GetString(7694), "")))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), CStr(IIf(SendAsHtml.Checked, "", ResourceLoader.StringResources.GetString(3142))))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(384882), CStr(IIf(RequireAuth.Checked, "", ResourceLoader.StringResources.GetString(3142))))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(385948), CStr(IIf(OptionCheckBox.Checked, ResourceLoader.StringResources.GetString(7694), "")))
 
             ' Close comes after every value has been handed over.
             Me.Close()

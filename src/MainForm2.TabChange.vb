@@ -5,7 +5,7 @@ Partial Public Class MainForm2
     Private Sub ApplyToSelection(ByVal a As System.Object, ByVal b As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         Try
             If _initialized = False Then
-                ExcelTools.ExcelHelper.ShowMessage("请选择线条所在的单元格", CStr(TabControl1.SelectedIndex))
+                ExcelTools.ExcelHelper.WriteSetting("请选择线条所在的单元格", CStr(TabControl1.SelectedIndex))
                 ' Index 1 is the second tab; on any other tab the text box keeps its old text.
                 If TabControl1.SelectedIndex = 1 Then
                     ' The selection is read only while at least one workbook is open.

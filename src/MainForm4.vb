@@ -8,8 +8,8 @@ Public Class MainForm4
             Me.Owner = ExcelHelper.GetOwnerForm(Me)
             ' The last used folder is restored only if it still exists; otherwise the desktop is
             ' used.
-            If My.Computer.FileSystem.DirectoryExists(ExcelHelper.GetLocalizedText("FolderCreatePath")) Then
-                PathTextBox.Text = ExcelHelper.GetLocalizedText("FolderCreatePath")
+            If My.Computer.FileSystem.DirectoryExists(ExcelHelper.ReadSetting("FolderCreatePath")) Then
+                PathTextBox.Text = ExcelHelper.ReadSetting("FolderCreatePath")
             End If
             If PathTextBox.Text = "" Then
                 PathTextBox.Text = My.Computer.FileSystem.SpecialDirectories.Desktop
@@ -41,14 +41,14 @@ Public Class MainForm4
             ' The stored folder is used as a fallback only when the text box holds no existing
             ' folder.
             If strPah = "" Then
-                If My.Computer.FileSystem.DirectoryExists(ExcelHelper.GetLocalizedText("FolderCreatePath")) Then
-                    openFD.SelectedPath = ExcelHelper.GetLocalizedText("FolderCreatePath")
+                If My.Computer.FileSystem.DirectoryExists(ExcelHelper.ReadSetting("FolderCreatePath")) Then
+                    openFD.SelectedPath = ExcelHelper.ReadSetting("FolderCreatePath")
                 End If
             End If
             If openFD.ShowDialog = Windows.Forms.DialogResult.OK Then
                 selectedPath = openFD.SelectedPath
                 PathTextBox.Text = selectedPath
-                ExcelHelper.ShowMessage("FolderCreatePath", selectedPath)
+                ExcelHelper.WriteSetting("FolderCreatePath", selectedPath)
             End If
         Catch ex As Exception
             ExcelHelper.MsgErr()

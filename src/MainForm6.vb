@@ -91,7 +91,7 @@ Partial Public Class MainForm6
             ' Val reads only a leading number, so "天一" gives 0 and is skipped, while "12厂" gives
             ' 12 and is sent.
             If Val(CX.Text) <> 0 Then
-                ExcelTools.ExcelHelper.ShowMessage("CX", CX.Text)
+                ExcelTools.ExcelHelper.WriteSetting("CX", CX.Text)
             End If
         End If
     End Sub
@@ -100,14 +100,14 @@ Partial Public Class MainForm6
     ''' </summary>
     Private Sub ZX_TextChanged(sender As Object, e As EventArgs) Handles ZT.SelectedIndexChanged
         If Flag = False Then
-            ExcelTools.ExcelHelper.ShowMessage("ZT", ZT.Text)
+            ExcelTools.ExcelHelper.WriteSetting("ZT", ZT.Text)
         End If
     End Sub
 
     Private Sub DX_TextChanged(sender As Object, e As EventArgs) Handles DX.SelectedIndexChanged, DX.TextChanged
         If Flag = False Then
             If Val(DX.Text) <> 0 Then
-                ExcelTools.ExcelHelper.ShowMessage("DX", DX.Text)
+                ExcelTools.ExcelHelper.WriteSetting("DX", DX.Text)
             End If
         End If
     End Sub
@@ -118,9 +118,9 @@ Partial Public Class MainForm6
         End If
         ' Checked is sent as an empty value and unchecked as "False".
         If WSJT_JTMS_MinExcel.Checked Then
-            ExcelTools.ExcelHelper.ShowMessage("WSJT_JTMS_MinExcel", "")
+            ExcelTools.ExcelHelper.WriteSetting("WSJT_JTMS_MinExcel", "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage("WSJT_JTMS_MinExcel", "False")
+            ExcelTools.ExcelHelper.WriteSetting("WSJT_JTMS_MinExcel", "False")
         End If
     End Sub
     ''' <summary>
@@ -131,9 +131,9 @@ Partial Public Class MainForm6
             Return
         End If
         If JTMS.Checked Then
-            ExcelTools.ExcelHelper.ShowMessage("WSJT_JTMS", "")
+            ExcelTools.ExcelHelper.WriteSetting("WSJT_JTMS", "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage("WSJT_JTMS", "False")
+            ExcelTools.ExcelHelper.WriteSetting("WSJT_JTMS", "False")
         End If
     End Sub
 

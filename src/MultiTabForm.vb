@@ -46,7 +46,7 @@ Public Class MultiTabForm
 
             ' For this lookup result the print box is hidden, so tabs start at 51, just past
             ' PictureBox2, which ends at 49.
-            If ExcelHelper.GetLocalizedText("SVNLRvNwpboxvXLCzYoK") = "DwmEnableBlurBehindWindow" Then
+            If ExcelHelper.ReadSetting("SVNLRvNwpboxvXLCzYoK") = "DwmEnableBlurBehindWindow" Then
                 Tab起始位置 = 50 + Tab间隔宽度
                 PicPrint.Visible = False
             End If
@@ -191,7 +191,7 @@ Public Class MultiTabForm
         Dim br As Color
 
         If Me.Width < Tab起始位置 Then Return
-        CrNf = ExcelHelper.GetLocalizedText("")
+        CrNf = ExcelHelper.ReadSetting("")
         br = ButtonEX.BorderColor
         ' Val gives 0 for non-numeric text, so ButtonEX.BorderColor is kept then; a nonzero value
         ' is read as ARGB.

@@ -32,7 +32,7 @@ Public Class NativeWindowListener
         Return Global.ResourceStrings.StringTable.GetString(cpt)
     End Function
     Friend Shared Function ResolveByName(ByVal a As Object) As Object
-        Return Global.ExcelTools.ExcelHelper.GetLocalizedText(CStr(a))
+        Return Global.ExcelTools.ExcelHelper.ReadSetting(CStr(a))
     End Function
     ''' <summary>
     ''' The argument must be an Excel Application object.

@@ -140,7 +140,7 @@ Partial Public Class PLSCword
             End If
             folder = ""
             folderDialog = New FolderBrowserDialog
-            cellText = ExcelTools.ExcelHelper.GetLocalizedText(GetLocalizedString(19518))
+            cellText = ExcelTools.ExcelHelper.ReadSetting(GetLocalizedString(19518))
             folderDialog.ShowNewFolderButton = True
             If My.Computer.FileSystem.DirectoryExists(cellText) Then
                 folderDialog.SelectedPath = cellText
@@ -149,7 +149,7 @@ Partial Public Class PLSCword
             Me.Activate()
             If folderDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             folder = folderDialog.SelectedPath
-            ExcelTools.ExcelHelper.ShowMessage(GetLocalizedString(19518), cellText)
+            ExcelTools.ExcelHelper.WriteSetting(GetLocalizedString(19518), cellText)
             If folder = "" Then
                 Me.Refresh()
                 Exit Sub

@@ -23,9 +23,9 @@ Partial Public Class PLTZTP
         ' as "False". R2, chkChangeFormat and chkHLXT store "True" when checked and an empty value
         ' otherwise.
         If R1.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_R1", "")
+            ExcelHelper.WriteSetting("PLTZTP_R1", "")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_R1", "False")
+            ExcelHelper.WriteSetting("PLTZTP_R1", "False")
         End If
     End Sub
 
@@ -33,9 +33,9 @@ Partial Public Class PLTZTP
         If updating Then Exit Sub
 
         If R2.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_R2", "True")
+            ExcelHelper.WriteSetting("PLTZTP_R2", "True")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_R2", "")
+            ExcelHelper.WriteSetting("PLTZTP_R2", "")
         End If
     End Sub
 
@@ -45,20 +45,20 @@ Partial Public Class PLTZTP
         ' well. Because both SelectedIndexChanged and TextChanged are handled, one pick can store
         ' the ratio twice.
         R1.Checked = True
-        ExcelHelper.ShowMessage("PLTZTP_SFBL", SFBL.Text)
+        ExcelHelper.WriteSetting("PLTZTP_SFBL", SFBL.Text)
     End Sub
 
     Private Sub txtWidth_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWidth.TextChanged
         If updating Then Exit Sub
         R2.Checked = True
         ' Stored on every keystroke as raw, unchecked text.
-        ExcelHelper.ShowMessage("PLTZTP_txtWidth", txtWidth.Text)
+        ExcelHelper.WriteSetting("PLTZTP_txtWidth", txtWidth.Text)
     End Sub
 
     Private Sub txtHeight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHeight.TextChanged
         If updating Then Exit Sub
         R2.Checked = True
-        ExcelHelper.ShowMessage("PLTZTP_txtHeight", txtHeight.Text)
+        ExcelHelper.WriteSetting("PLTZTP_txtHeight", txtHeight.Text)
     End Sub
 
     Private Sub chkBL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBL.CheckedChanged
@@ -66,13 +66,13 @@ Partial Public Class PLTZTP
         R2.Checked = True
 
         If chkBL.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_chkBL", "")
+            ExcelHelper.WriteSetting("PLTZTP_chkBL", "")
             ' Clearing the height raises txtHeight_TextChanged, which stores an empty height.
             txtHeight.Text = ""
             txtHeight.ReadOnly = True
             txtHeight.BackColor = System.Drawing.SystemColors.Control
         Else
-            ExcelHelper.ShowMessage("PLTZTP_chkBL", "False")
+            ExcelHelper.WriteSetting("PLTZTP_chkBL", "False")
             txtHeight.ReadOnly = False
             txtHeight.BackColor = System.Drawing.SystemColors.Window
         End If
@@ -82,9 +82,9 @@ Partial Public Class PLTZTP
         If updating Then Exit Sub
 
         If chkChangeFormat.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_chkChangeFormat", "True")
+            ExcelHelper.WriteSetting("PLTZTP_chkChangeFormat", "True")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_chkChangeFormat", "")
+            ExcelHelper.WriteSetting("PLTZTP_chkChangeFormat", "")
         End If
     End Sub
 
@@ -94,16 +94,16 @@ Partial Public Class PLTZTP
     ''' </summary>
     Private Sub cbFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFormat.SelectedIndexChanged, cbFormat.TextChanged
         If updating Then Exit Sub
-        ExcelHelper.ShowMessage("PLTZTP_cbFormat", cbFormat.Text)
+        ExcelHelper.WriteSetting("PLTZTP_cbFormat", cbFormat.Text)
     End Sub
 
     Private Sub chkHLFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHLFD.CheckedChanged
         If updating Then Exit Sub
 
         If chkHLFD.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_chkHLFD", "")
+            ExcelHelper.WriteSetting("PLTZTP_chkHLFD", "")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_chkHLFD", "False")
+            ExcelHelper.WriteSetting("PLTZTP_chkHLFD", "False")
         End If
     End Sub
 
@@ -111,25 +111,25 @@ Partial Public Class PLTZTP
         If updating Then Exit Sub
 
         If chkHLXT.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_chkHLXT", "True")
+            ExcelHelper.WriteSetting("PLTZTP_chkHLXT", "True")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_chkHLXT", "")
+            ExcelHelper.WriteSetting("PLTZTP_chkHLXT", "")
         End If
     End Sub
 
     Private Sub txtHLdX_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHLdX.TextChanged
         If updating Then Exit Sub
         ' Stored as typed, for example the default "1860*1050". Nothing here parses or checks it.
-        ExcelHelper.ShowMessage("PLTZTP_txtHLdX", txtHLdX.Text)
+        ExcelHelper.WriteSetting("PLTZTP_txtHLdX", txtHLdX.Text)
     End Sub
 
     Private Sub XQ1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XQ1.CheckedChanged
         If updating Then Exit Sub
 
         If XQ1.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_XQ1", "")
+            ExcelHelper.WriteSetting("PLTZTP_XQ1", "")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_XQ1", "False")
+            ExcelHelper.WriteSetting("PLTZTP_XQ1", "False")
         End If
     End Sub
 
@@ -137,9 +137,9 @@ Partial Public Class PLTZTP
         If updating Then Exit Sub
 
         If XQ2.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_XQ2", "True")
+            ExcelHelper.WriteSetting("PLTZTP_XQ2", "True")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_XQ2", "")
+            ExcelHelper.WriteSetting("PLTZTP_XQ2", "")
         End If
     End Sub
 
@@ -149,9 +149,9 @@ Partial Public Class PLTZTP
         XQ1.Checked = True
 
         If chkZML.Checked Then
-            ExcelHelper.ShowMessage("PLTZTP_chkZML", "True")
+            ExcelHelper.WriteSetting("PLTZTP_chkZML", "True")
         Else
-            ExcelHelper.ShowMessage("PLTZTP_chkZML", "")
+            ExcelHelper.WriteSetting("PLTZTP_chkZML", "")
         End If
     End Sub
 End Class

@@ -84,7 +84,7 @@ Partial Class QrBarcodeForm
     ''' The index is stored as text and is -1 when no tab is selected.
     ''' </summary>
     Private Sub SaveSelectedTabIndex(ByVal sender As Object, ByVal e As EventArgs)
-        ExcelTools.ExcelHelper.ShowMessage("", CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.WriteSetting("", CStr(TabControl1.SelectedIndex))
     End Sub
 
     Private Sub SaveNumericSetting(ByVal sender As Object, ByVal e As EventArgs)
@@ -93,9 +93,9 @@ Partial Class QrBarcodeForm
             ' Blank text writes a pair, numeric text shows a message, and any other text is
             ' ignored.
             If Trim(TextBox2.Text) = "" Then
-                ExcelTools.ExcelHelper.ShowMessage("", "")
+                ExcelTools.ExcelHelper.WriteSetting("", "")
             ElseIf IsNumeric(TextBox2.Text) Then
-                ExcelTools.ExcelHelper.ShowMessage("", TextBox2.Text)
+                ExcelTools.ExcelHelper.WriteSetting("", TextBox2.Text)
             End If
         End If
     End Sub
@@ -104,35 +104,35 @@ Partial Class QrBarcodeForm
         If Not _isInitialized Then
             ' Changing this combo also selects RadioButton2 before the message is shown.
             RadioButton2.Checked = True
-            ExcelTools.ExcelHelper.ShowMessage("", Trim(ComboBox1.Text))
+            ExcelTools.ExcelHelper.WriteSetting("", Trim(ComboBox1.Text))
         End If
     End Sub
 
     Private Sub ValidateCheckBox(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox2.Checked Then
-            ExcelTools.ExcelHelper.ShowMessage("", "")
+            ExcelTools.ExcelHelper.WriteSetting("", "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage("", "")
+            ExcelTools.ExcelHelper.WriteSetting("", "")
         End If
     End Sub
 
     Private Sub ShowComboMessage(ByVal sender As Object, ByVal e As EventArgs)
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.ShowMessage("", Trim(ComboBox3.Text))
+            ExcelTools.ExcelHelper.WriteSetting("", Trim(ComboBox3.Text))
         End If
     End Sub
 
     Private Sub ShowComboBox2Status(ByVal sender As Object, ByVal e As EventArgs)
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.ShowMessage("", Trim(ComboBox2.Text))
+            ExcelTools.ExcelHelper.WriteSetting("", Trim(ComboBox2.Text))
         End If
     End Sub
 
     Private Sub ApplyPictureBoxMode(ByVal sender As Object, ByVal e As EventArgs)
         If CheckBox1.Checked Then
-            ExcelTools.ExcelHelper.ShowMessage("", "")
+            ExcelTools.ExcelHelper.WriteSetting("", "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage("", "")
+            ExcelTools.ExcelHelper.WriteSetting("", "")
         End If
         ' StretchImage fills the box and can distort the code. CenterImage keeps the original size
         ' and crops an image larger than the box.
@@ -145,9 +145,9 @@ Partial Class QrBarcodeForm
 
     Private Sub ApplyTxmPictureMode(ByVal sender As Object, ByVal e As EventArgs)
         If txmCheckBox1.Checked Then
-            ExcelTools.ExcelHelper.ShowMessage("", "")
+            ExcelTools.ExcelHelper.WriteSetting("", "")
         Else
-            ExcelTools.ExcelHelper.ShowMessage("", "")
+            ExcelTools.ExcelHelper.WriteSetting("", "")
         End If
         If txmCheckBox1.Checked Then
             txmPictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
@@ -158,7 +158,7 @@ Partial Class QrBarcodeForm
 
     Private Sub ShowSctMessage(ByVal sender As Object, ByVal e As EventArgs)
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.ShowMessage("", Trim(txmComboBox2.Text))
+            ExcelTools.ExcelHelper.WriteSetting("", Trim(txmComboBox2.Text))
         End If
     End Sub
 
@@ -166,13 +166,13 @@ Partial Class QrBarcodeForm
         If Not _isInitialized Then
             ' Changing this combo also selects txmRadioButton2 before the pair is written.
             txmRadioButton2.Checked = True
-            ExcelTools.ExcelHelper.ShowMessage("", Trim(txmComboBox1.Text))
+            ExcelTools.ExcelHelper.WriteSetting("", Trim(txmComboBox1.Text))
         End If
     End Sub
 
     Private Sub ShowGUvMessage(ByVal sender As Object, ByVal e As EventArgs)
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.ShowMessage("", Trim(txmComboBox3.Text))
+            ExcelTools.ExcelHelper.WriteSetting("", Trim(txmComboBox3.Text))
         End If
     End Sub
 

@@ -22,7 +22,7 @@ Public Class ReSizeForm
         Dim RectAngle As ControlLayout
         ' An empty setting falls back to 41572, which scales both sizes and fonts; 41582
         ' scales only sizes and 41616 only fonts.
-        ControlText = ExcelTools.ExcelHelper.GetLocalizedText(GetLocalizedString(41538))
+        ControlText = ExcelTools.ExcelHelper.ReadSetting(GetLocalizedString(41538))
         If ControlText = "" Then ControlText = GetLocalizedString(41572)
         Try
             '首先记录窗体的四个坐标，并用窗体名做key

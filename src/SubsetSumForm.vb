@@ -366,11 +366,11 @@ Public Class SubsetSumForm
 
                 ' The SelectionSetting value is emptied while Select runs and then written back
                 ' unchanged.
-                Rr = ExcelTools.ExcelHelper.GetLocalizedText("SelectionSetting")
+                Rr = ExcelTools.ExcelHelper.ReadSetting("SelectionSetting")
                 If (Rr <> "") Then
-                    ExcelTools.ExcelHelper.ShowMessage("SelectionSetting", "")
+                    ExcelTools.ExcelHelper.WriteSetting("SelectionSetting", "")
                     zq.Select()
-                    ExcelTools.ExcelHelper.ShowMessage("SelectionSetting", Rr)
+                    ExcelTools.ExcelHelper.WriteSetting("SelectionSetting", Rr)
                 Else
                     zq.Select()
                 End If

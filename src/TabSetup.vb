@@ -18,7 +18,7 @@ Public Class TabSetup
         ' KeyAccessMode is an Object, so this comparison is late-bound. While it holds True,
         ' switching tabs shows no message.
         If KeyAccessMode = False Then
-            ExcelTools.ExcelHelper.ShowMessage("ObjShow", TabControl1.SelectedTab.Text)
+            ExcelTools.ExcelHelper.WriteSetting("ObjShow", TabControl1.SelectedTab.Text)
         End If
     End Sub
 

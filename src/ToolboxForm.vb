@@ -10,14 +10,14 @@ Partial Public Class ToolboxForm
         ' Stops tab changes made while restoring the saved tab from being written back.
         If PausedWaiting Then Exit Sub
         ' Passes the new index under the same key that the load handler reads back.
-        ExcelHelper.ShowMessage("ToolboxForm_TabIndex", CStr(TabControl1.SelectedIndex))
+        ExcelHelper.WriteSetting("ToolboxForm_TabIndex", CStr(TabControl1.SelectedIndex))
     End Sub
 
     Private Sub ToolboxForm_Load(sender As System.Object, e As System.EventArgs)
         Me.Owner = ExcelHelper.GetOwnerForm(Me)
         ' Val yields 0 for empty or non-numeric text, so the first tab is the fallback.
         PausedWaiting = True
-        TabControl1.SelectedIndex = CInt(Val(ExcelHelper.GetLocalizedText("ToolboxForm_TabIndex")))
+        TabControl1.SelectedIndex = CInt(Val(ExcelHelper.ReadSetting("ToolboxForm_TabIndex")))
         ' Cleared only after the restore, so later user tab changes are recorded.
         PausedWaiting = False
     End Sub

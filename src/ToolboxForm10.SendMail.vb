@@ -259,9 +259,9 @@ Partial Public Class ToolboxForm10
 
             ' A non-empty value is written back after the run. Leaving early through closing, a
             ' setup failure or an exception skips that write-back.
-            savedValue = CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetResourceString(10788)))
+            savedValue = CStr(ExcelTools.ExcelHelper.ReadSetting(GetResourceString(10788)))
             If savedValue <> "" Then
-                ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(10788), "")
+                ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), "")
             End If
 
             log = ""
@@ -366,7 +366,7 @@ Partial Public Class ToolboxForm10
 
                         ' Val returns 0 for non-numeric text, so an unset or unreadable setting
                         ' falls back to 3 seconds.
-                        waitSeconds = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceString(11734)))))
+                        waitSeconds = CInt(Val(ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceString(11734)))))
                         If waitSeconds <= 0 Then
                             waitSeconds = 3
                         End If
@@ -408,7 +408,7 @@ Partial Public Class ToolboxForm10
             End If
 
             If savedValue <> "" Then
-                ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(10788), savedValue)
+                ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), savedValue)
             End If
 
         Catch ex As Exception

@@ -22,7 +22,7 @@ Partial Public Class ToolboxForm15
         Try
             Me.Owner = xt.GetOwnerForm(Me)
             ' Val turns non-numeric text into 0, so an unreadable saved value opens the first tab.
-            TabControl1.SelectedIndex = CInt(Val(xt.GetLocalizedText(CStr(BoxInt(41506)))))
+            TabControl1.SelectedIndex = CInt(Val(xt.ReadSetting(CStr(BoxInt(41506)))))
             o = xt.GetColumnNames(True).Split(","c)
             PX_COL1.Items.AddRange(o)
             ' Split always returns at least one element, so index 0 always exists here.

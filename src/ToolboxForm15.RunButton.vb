@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm15
                 Label9.Visible = True
             End If
             If _cachedValue = False Then
-                ExcelHelper.ShowMessage(CStr(BoxInt(41506)), CStr(TabControl1.SelectedIndex))
+                ExcelHelper.WriteSetting(CStr(BoxInt(41506)), CStr(TabControl1.SelectedIndex))
                 If TabControl1.SelectedIndex = 3 Then
                     If ExcelHelper.ExcelApp.Workbooks.Count > 0 Then
                         If TypeName(ExcelHelper.ExcelApp.Selection) = ResourceStrings.StringTable.GetString(3388) Then

@@ -209,7 +209,7 @@ Partial Public Class ToolboxForm18
                 _closeRequested = False
                 ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
-                锁定色 = CInt(Val(CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(103008)))))
+                锁定色 = CInt(Val(CStr(ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(103008)))))
                 If 锁定色 = 0 Then
                     锁定色 = 14277081
                 End If

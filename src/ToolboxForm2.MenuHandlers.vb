@@ -11,7 +11,7 @@ Partial Public Class ToolboxForm2
         ' _stateValue is declared As Object, so this comparison is late-bound and compiles only
         ' with Option Strict Off.
         If _stateValue = False Then
-            ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(429248), TabControl1.SelectedTab.Text)
+            ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(429248), TabControl1.SelectedTab.Text)
         End If
     End Sub
 

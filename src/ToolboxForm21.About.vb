@@ -33,7 +33,7 @@ Partial Public Class ToolboxForm21
         If _cachedState = False Then
             ' Uses the same key, 473312, that the startup read from, so the tab chosen here is the
             ' one the dialog opens on next time.
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceText(473312)), CStr(Me.RenameTabControl.SelectedIndex))
+            ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceText(473312)), CStr(Me.RenameTabControl.SelectedIndex))
         End If
     End Sub
 End Class

@@ -7,7 +7,7 @@ Partial Public Class ToolboxForm21
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Val reads only a leading number and gives 0 for empty or non-numeric text, so a missing
         ' value opens the first tab; "2" opens the third.
-        Me.RenameTabControl.SelectedIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(473312))))
+        Me.RenameTabControl.SelectedIndex = CInt(Val(ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(473312))))
         inputText = CStr(ResolveStringValue(GetResourceText(19518)))
         If inputText <> "" Then
             ' Prefill happens only when the entered text equals the GetDefaultValue result;

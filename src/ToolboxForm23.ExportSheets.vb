@@ -14,14 +14,14 @@ ByVal e As System.EventArgs) Handles BT_edit.Click
         Dim str As String
         Try
             Dim FolderDialog As New FolderBrowserDialog
-            PathName = ExcelTools.ExcelHelper.GetLocalizedText("")
+            PathName = ExcelTools.ExcelHelper.ReadSetting("")
             If My.Computer.FileSystem.DirectoryExists(PathName) Then
                 FolderDialog.SelectedPath = PathName
             End If
             FolderDialog.Description = ""
             If FolderDialog.ShowDialog <> DialogResult.OK Then Exit Sub
             PathName = FolderDialog.SelectedPath
-            ExcelTools.ExcelHelper.ShowMessage("", PathName)
+            ExcelTools.ExcelHelper.WriteSetting("", PathName)
             ' SaveButton chooses the search depth: checked searches all subfolders, unchecked only
             ' the chosen folder.
             ListDir = My.Computer.FileSystem.GetFiles(PathName, CType(IIf(Not SaveButton.Checked, FileIO.SearchOption.SearchTopLevelOnly, FileIO.SearchOption.SearchAllSubDirectories), FileIO.SearchOption), "*.xls").ToArray

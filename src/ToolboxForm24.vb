@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm24
     Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' While _isCancelled is set, these handlers do nothing.
         If _isCancelled = True Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(342610), CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(342610), CStr(TabControl1.SelectedIndex))
     End Sub
 
     Private Sub CloseForm(sender As Object, e As EventArgs) Handles XM_exit.Click

@@ -12,7 +12,7 @@ Partial Public Class ToolboxForm26
     Private Sub RefreshTabTitle(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         If _isInitialized = False Then
             ' Saves the index as text, which load parses back with Val.
-            ShowMessage(ResourceStrings.StringTable.MNqA3mNKj59(47314), CStr(TabControl1.SelectedIndex))
+            WriteSetting(ResourceStrings.StringTable.MNqA3mNKj59(47314), CStr(TabControl1.SelectedIndex))
         End If
     End Sub
 
@@ -21,7 +21,7 @@ Partial Public Class ToolboxForm26
         Me.Owner = ExcelTools.ExcelHelper.GetOwnerForm(Me)
         ' Reads the index stored under the same key RefreshTabTitle writes; Val gives 0 for text
         ' without a leading number, so the first tab opens.
-        TabControl1.SelectedIndex = CInt(Val(GetLocalizedText(ResourceStrings.StringTable.MNqA3mNKj59(47314))))
+        TabControl1.SelectedIndex = CInt(Val(ReadSetting(ResourceStrings.StringTable.MNqA3mNKj59(47314))))
         _isInitialized = False
 
 

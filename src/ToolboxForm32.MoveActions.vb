@@ -113,7 +113,7 @@ Partial Public Class ToolboxForm32
     End Function
     Private Sub HandleStartupCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If _isLoaded Then Exit Sub
-        ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(425148), CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(425148), CStr(TabControl1.SelectedIndex))
     End Sub
 
 End Class

@@ -360,7 +360,7 @@ Partial Public Class ToolboxForm33
         If Me.TabControl1.SelectedIndex = 1 Then
             Try
                 fileName = ""
-                lastFolder = CStr(ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(19518)))
+                lastFolder = CStr(ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(19518)))
                 picker = ExcelTools.ExcelHelper.ExcelApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
                 ' The remembered folder is used only if it still exists. Otherwise the dialog
                 ' opens at its default location.
@@ -377,7 +377,7 @@ Partial Public Class ToolboxForm33
                     Return
                 End If
                 fileName = picker.SelectedItems.Item(1)
-                ExcelTools.ExcelHelper.ShowMessage(CStr(GetText(19518)), CStr(ExcelTools.ExcelHelper.GetDirectoryPath(picker.SelectedItems.Item(1))))
+                ExcelTools.ExcelHelper.WriteSetting(CStr(GetText(19518)), CStr(ExcelTools.ExcelHelper.GetDirectoryPath(picker.SelectedItems.Item(1))))
                 picker = Nothing
 
                 If MsgBox(CStr(GetText(94150)) & CStr(ExcelTools.ExcelHelper.GetLastPathSegment(fileName)) & ResourceLoader.StringResources.GetString(94164), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, ResourceLoader.StringResources.GetString(3290)) <> MsgBoxResult.Yes Then

@@ -38,7 +38,7 @@ Partial Class ToolboxForm34
         If _workbookState = False Then
             ' The setting key comes from a resource text, so changing that text makes earlier
             ' saved tab choices unreachable.
-            ExcelTools.ExcelHelper.ShowMessage(GetResourceText(490410), TabControl1.SelectedIndex)
+            ExcelTools.ExcelHelper.WriteSetting(GetResourceText(490410), TabControl1.SelectedIndex)
         End If
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class ToolboxForm35
         If _initialized Then Exit Sub
         ' The open tab's caption becomes the message title, so the help follows whichever tab is
         ' showing. SelectedTab is Nothing when the control has no tabs, which would throw here.
-        ExcelTools.ExcelHelper.ShowMessage(GetResourceString(100852), TabControl1.SelectedTab.Text)
+        ExcelTools.ExcelHelper.WriteSetting(GetResourceString(100852), TabControl1.SelectedTab.Text)
     End Sub
 
     Private Sub OnCloseClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CG_Button1.Click

@@ -24,14 +24,14 @@ Partial Class ToolboxForm38
     Private Sub UpdateWindowCaption(sender As Object, e As EventArgs)
         Dim app As Excel.Application = ExcelHelper.ExcelApp
         If ConfirmCheckBox.CheckState = CheckState.Checked Then
-            ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(503920), ResourceLoader.StringResources.GetString(7694))
+            ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(503920), ResourceLoader.StringResources.GetString(7694))
             ' Without an open workbook ActiveWindow and ActiveWorkbook have nothing to point
             ' at, so the caption is left alone.
             If app.Workbooks.Count > 0 Then
                 app.ActiveWindow.Caption = app.ActiveWorkbook.FullName
             End If
         Else
-            ExcelHelper.ShowMessage(CStr(GetResourceString(503920)), "")
+            ExcelHelper.WriteSetting(CStr(GetResourceString(503920)), "")
             If GetWorkbookCount(app.Workbooks) > 0 Then
                 app.ActiveWindow.Caption = app.ActiveWorkbook.Name
             End If
@@ -58,7 +58,7 @@ Partial Class ToolboxForm38
         If GetCheckBox16(Me).Checked Then
             WriteConfigValue(GetResourceString(503958), ResourceLoader.StringResources.GetString(7694))
         Else
-            ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(503958), ResourceLoader.StringResources.GetString(3142))
+            ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(503958), ResourceLoader.StringResources.GetString(3142))
         End If
     End Sub
 
@@ -67,7 +67,7 @@ Partial Class ToolboxForm38
             WriteConfigValue(ResourceLoader.StringResources.GetString(327310), GetResourceString(3142))
             Return
         End If
-        ExcelHelper.ShowMessage(CStr(GetResourceString(327310)), ResourceLoader.StringResources.GetString(7694))
+        ExcelHelper.WriteSetting(CStr(GetResourceString(327310)), ResourceLoader.StringResources.GetString(7694))
     End Sub
 
     Private Sub OnNoOpClick(sender As Object, e As EventArgs)
@@ -76,6 +76,6 @@ Partial Class ToolboxForm38
     Private Sub WriteComboBoxSelection(sender As Object, e As EventArgs)
         ' Stores the text, not the index, so typed text is kept and no selection stores an
         ' empty string.
-        ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(317022), ComboBox1.Text)
+        ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(317022), ComboBox1.Text)
     End Sub
 End Class

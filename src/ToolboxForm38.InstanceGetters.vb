@@ -172,7 +172,7 @@ Partial Class ToolboxForm38
     ''' argument may be Nothing, but a value that is not a String throws InvalidCastException.
     ''' </summary>
     Friend Shared Sub WriteConfigValue(a As Object, b As Object)
-        ExcelTools.ExcelHelper.ShowMessage(DirectCast(a, String), DirectCast(b, String))
+        ExcelTools.ExcelHelper.WriteSetting(DirectCast(a, String), DirectCast(b, String))
     End Sub
 
     ''' <summary>
@@ -183,7 +183,7 @@ Partial Class ToolboxForm38
     End Function
 
     Friend Shared Function LookupValue(a As Object) As Object
-        Return ExcelTools.ExcelHelper.GetLocalizedText(DirectCast(a, String))
+        Return ExcelTools.ExcelHelper.ReadSetting(DirectCast(a, String))
     End Function
 
     ''' <summary>

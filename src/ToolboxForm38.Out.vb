@@ -85,7 +85,7 @@ Partial Class ToolboxForm38
         Try
             ' Both values are read before the confirmation and the registry wipe, so they can
             ' be written back once the key tree is gone.
-            Dim savedText As String = ExcelHelper.GetLocalizedText(CStr(GetResourceString(400864)))
+            Dim savedText As String = ExcelHelper.ReadSetting(CStr(GetResourceString(400864)))
             Dim savedValue As String = CStr(LookupValue(GetResourceString(327812)))
             If MsgBox(ResourceLoader.StringResources.GetString(504862), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, GetResourceString(3290)) = MsgBoxResult.No Then
                 Return
@@ -94,7 +94,7 @@ Partial Class ToolboxForm38
             ' on to the files.
             My.Computer.Registry.CurrentUser.DeleteSubKeyTree(ResourceLoader.StringResources.GetString(458424), False)
             If savedText <> "" Then
-                ExcelHelper.ShowMessage(CStr(GetResourceString(400864)), savedText)
+                ExcelHelper.WriteSetting(CStr(GetResourceString(400864)), savedText)
             End If
             If savedValue <> "" Then
                 WriteConfigValue(ResourceLoader.StringResources.GetString(327812), savedValue)
@@ -125,9 +125,9 @@ Partial Class ToolboxForm38
 
     Private Sub UpdateConfiguration(sender As Object, e As EventArgs)
         If CheckBox18.Checked Then
-            ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(326328), CStr(GetResourceString(7694)))
+            ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(326328), CStr(GetResourceString(7694)))
         Else
-            ExcelHelper.ShowMessage(CStr(GetResourceString(326328)), CStr(GetResourceString(3142)))
+            ExcelHelper.WriteSetting(CStr(GetResourceString(326328)), CStr(GetResourceString(3142)))
         End If
         ' The option is stored first, so a dirty state keeps the saved choice but leaves
         ' shortcuts untouched.
@@ -150,9 +150,9 @@ Partial Class ToolboxForm38
             ' The same key goes out with resource string 7694 when checked and an empty string
             ' when unchecked, matching the pattern that OnCheckBox8CheckedChanged uses for
             ' WriteConfigValue.
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceString(458376)), ResourceStrings.StringTable.GetString(7694))
+            ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceString(458376)), ResourceStrings.StringTable.GetString(7694))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(458376), "")
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(458376), "")
         End If
         If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Slot03) Then
             ' Both branches switch the same six ribbon groups (CS, HZ, BG, PL, CLGJ, QT), only
@@ -204,9 +204,9 @@ Partial Class ToolboxForm38
         If CheckedReader.Invoke(CheckBox19, CheckedReader.Slot03) Then
             ' The message uses resource string 7694 when CheckBox19 is checked and 3142 otherwise,
             ' under the same key 503838.
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(7694)))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(7694)))
         Else
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(3142)))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(3142)))
         End If
         ' When IsDirty is True only the message above appears. Shortcut tasks are neither reset
         ' nor run.

@@ -31,7 +31,7 @@ Partial Public Class ToolboxForm38
             WriteConfigValue(CStr(GetResourceString(458476)) & CallByName(XM, CStr(GetResourceString(36224)), CallType.Get), CStr(GetResourceString(7694)))
         Else
             CallByName(RBitem, CStr(GetResourceString(54004)), CallType.Let, True)
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceString(458476)) & CallByName(XM, CStr(GetResourceString(36224)), CallType.Get), CStr(GetResourceString(3142)))
+            ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceString(458476)) & CallByName(XM, CStr(GetResourceString(36224)), CallType.Get), CStr(GetResourceString(3142)))
         End If
     End Sub
 

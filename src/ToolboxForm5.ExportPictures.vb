@@ -389,14 +389,14 @@ Partial Public Class ToolboxForm5
             folderDialog = New FolderBrowserDialog
             ' The last folder used is offered again if it still exists; a new choice is stored
             ' at OK.
-            If My.Computer.FileSystem.DirectoryExists(CStr(ExcelTools.ExcelHelper.GetLocalizedText(GetIndexedItem(19518)))) Then
-                folderDialog.SelectedPath = ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(19518))
+            If My.Computer.FileSystem.DirectoryExists(CStr(ExcelTools.ExcelHelper.ReadSetting(GetIndexedItem(19518)))) Then
+                folderDialog.SelectedPath = ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(19518))
             End If
             folderDialog.Description = ResourceStrings.StringTable.GetString(58306)
             folderDialog.ShowNewFolderButton = True
             If folderDialog.ShowDialog() = DialogResult.OK Then
                 targetFolder = folderDialog.SelectedPath
-                ExcelHelper.ShowMessage(CStr(GetIndexedItem(19518)), targetFolder)
+                ExcelHelper.WriteSetting(CStr(GetIndexedItem(19518)), targetFolder)
             End If
             If targetFolder = "" Then
                 Exit Sub

@@ -67,14 +67,14 @@ Partial Public Class ToolboxForm5
             exportedCount = 0
             folder = ""
             dialog = New FolderBrowserDialog
-            If CStr(GetMissingArgument()) <> CStr(ExcelTools.ExcelHelper.GetLocalizedText(StringResources.GetString(19518))) Then
-                dialog.SelectedPath = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.GetString(19518))
+            If CStr(GetMissingArgument()) <> CStr(ExcelTools.ExcelHelper.ReadSetting(StringResources.GetString(19518))) Then
+                dialog.SelectedPath = ExcelTools.ExcelHelper.ReadSetting(StringResources.GetString(19518))
             End If
             dialog.Description = StringResources.GetString(58306)
             dialog.ShowNewFolderButton = True
             If dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 folder = dialog.SelectedPath
-                ExcelTools.ExcelHelper.ShowMessage(StringResources.GetString(19518), folder)
+                ExcelTools.ExcelHelper.WriteSetting(StringResources.GetString(19518), folder)
             End If
             ' Cancelling the folder dialog returns here, before any Excel setting has been
             ' changed, so there is nothing to restore.

@@ -18,7 +18,7 @@ Partial Public Class ToolboxForm5
             ' Throws if the combo box has no items, which skips the tab restore.
             GJ_ComboBox1.SelectedIndex = 0
             ''获取上一次保存的配置文件
-            TabControl1.SelectedIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText("GJ_LastGJ")))
+            TabControl1.SelectedIndex = CInt(Val(ExcelTools.ExcelHelper.ReadSetting("GJ_LastGJ")))
             ' Reached only when every step above succeeded. The tab index comes from Val, so text
             ' that is not a number selects tab 0, and an index past the last tab throws and jumps
             ' to the Catch.
@@ -38,7 +38,7 @@ Partial Public Class ToolboxForm5
         If _isLocked Then Exit Sub
         ' Written under the same GJ_LastGJ key that OnFormLoad reads back. It is stored as text
         ' and parsed with Val.
-        ExcelTools.ExcelHelper.ShowMessage("GJ_LastGJ", CStr(TabControl1.SelectedIndex))
+        ExcelTools.ExcelHelper.WriteSetting("GJ_LastGJ", CStr(TabControl1.SelectedIndex))
     End Sub
 
     ''' <summary>

@@ -24,7 +24,7 @@ Partial Public Class ToolboxForm7
         Dim lang As String
         Try
             ExcelTools.ExcelHelper.SetupForm(Me)
-            lang = ExcelTools.ExcelHelper.GetLocalizedText("language")
+            lang = ExcelTools.ExcelHelper.ReadSetting("language")
             If lang = "简体中文" Then
                 RadioGoogle.Checked = False
                 RadioYouDao.Checked = True
@@ -41,7 +41,7 @@ Partial Public Class ToolboxForm7
                 _activeLanguages = _engineNames
             End If
 
-            lang = ExcelTools.ExcelHelper.GetLocalizedText("")
+            lang = ExcelTools.ExcelHelper.ReadSetting("")
             If lang = "简体中文" Then
                 RadioOutputRight.Checked = True
                 PrimaryRadioButton.Checked = False
@@ -59,7 +59,7 @@ Partial Public Class ToolboxForm7
             ComboBox2.Items.Add("")
             ComboBox2.SelectedIndex = 0
 
-            lang = ExcelTools.ExcelHelper.GetLocalizedText("language")
+            lang = ExcelTools.ExcelHelper.ReadSetting("language")
             If lang <> "" Then
                 ' A saved name is applied only when it is a key of the active engine's list. A
                 ' name from the other engine's list keeps the first entry selected.
@@ -68,7 +68,7 @@ Partial Public Class ToolboxForm7
                 End If
             End If
 
-            lang = ExcelTools.ExcelHelper.GetLocalizedText("")
+            lang = ExcelTools.ExcelHelper.ReadSetting("")
             If lang <> "" Then
                 If _activeLanguages.Keys.Contains(lang) Then
                     ComboBox2.Text = lang

@@ -157,7 +157,7 @@ Partial Public Class ToolboxForm7
                     End If
                 End If
             End If
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(3174), ComboBox1.Text)
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(3174), ComboBox1.Text)
         Catch ex As Exception
             ExcelTools.ExcelHelper.RestoreExcelState()
         End Try
@@ -176,7 +176,7 @@ Partial Public Class ToolboxForm7
                     End If
                 End If
             End If
-            ExcelTools.ExcelHelper.ShowMessage(ResourceLoader.StringResources.GetString(3212), ComboBox2.Text)
+            ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(3212), ComboBox2.Text)
         Catch ex As Exception
             ExcelTools.ExcelHelper.RestoreExcelState()
         End Try

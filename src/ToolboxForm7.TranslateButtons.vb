@@ -35,7 +35,7 @@ Partial Public Class ToolboxForm7
             Else
                 ComboBox2.SelectedIndex = 0
             End If
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(3120), CStr(IIf(RadioGoogle.Checked, "", ResourceStrings.StringTable.GetString(3142))))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(3120), CStr(IIf(RadioGoogle.Checked, "", ResourceStrings.StringTable.GetString(3142))))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try
@@ -62,7 +62,7 @@ Partial Public Class ToolboxForm7
     Private Sub OnConfirmClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             If CBool(_pendingFlag) Then Exit Sub
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(3148), CStr(IIf(PrimaryRadioButton.Checked, "", ResourceStrings.StringTable.GetString(3142))))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(3148), CStr(IIf(PrimaryRadioButton.Checked, "", ResourceStrings.StringTable.GetString(3142))))
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

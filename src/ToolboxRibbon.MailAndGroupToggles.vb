@@ -128,37 +128,37 @@ Partial Public Class ToolboxRibbon
     Private Sub ToggleCsGroupVisibility(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         ' This only ever hides the group, and nothing here shows it again. If the setting does
         ' not match, the group's visibility is left as it was.
-        If ExcelTools.ExcelHelper.GetLocalizedText(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
+        If ExcelTools.ExcelHelper.ReadSetting(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
             CSgroup.Visible = False
         End If
     End Sub
 
     Private Sub ToggleThisGroupVisibility(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
+        If ExcelTools.ExcelHelper.ReadSetting(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
             日期和时间组.Visible = False
         End If
     End Sub
 
     Private Sub HideBgGroup(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
+        If ExcelTools.ExcelHelper.ReadSetting(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
             grpBG.Visible = False
         End If
     End Sub
 
     Private Sub HideSenderGroup(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
+        If ExcelTools.ExcelHelper.ReadSetting(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
             邮件发送ToolGB.Visible = False
         End If
     End Sub
 
     Private Sub ToggleAanGroupVisibility(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
+        If ExcelTools.ExcelHelper.ReadSetting(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
             帮助ToolGB.Visible = False
         End If
     End Sub
 
     Private Sub HideQtGroup(ByVal e As System.Object, ByVal m As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
-        If ExcelTools.ExcelHelper.GetLocalizedText(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
+        If ExcelTools.ExcelHelper.ReadSetting(Resources.Strings2.GetString(17258)) = Resources.Strings2.GetString(17228) Then
             grpQT.Visible = False
         End If
     End Sub

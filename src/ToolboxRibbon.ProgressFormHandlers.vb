@@ -246,11 +246,11 @@ Partial Public Class ToolboxRibbon
         Frm1 = ""
         ' ReadSetting may also return Nothing or "". Either way the default name is saved, so the
         ' next read finds a value.
-        Frm1 = ExcelTools.ExcelHelper.GetLocalizedText("请输入工作薄名称！如:账务表")
+        Frm1 = ExcelTools.ExcelHelper.ReadSetting("请输入工作薄名称！如:账务表")
         If Frm1 = "" Then
             Frm1 = "未命名工作薄"
         End If
-        ExcelTools.ExcelHelper.ShowMessage("请输入工作薄名称！如:账务表", Frm1)
+        ExcelTools.ExcelHelper.WriteSetting("请输入工作薄名称！如:账务表", Frm1)
 
         ' Runs only after both values are stored, so the refresh sees the defaults as well.
         RefreshWorkbookName()

@@ -142,19 +142,19 @@ Partial Public Class ToolboxRibbon
             End If
             ' Read, default if empty, then write back. Afterwards the key always holds a value,
             ' and an existing non-empty value is kept unchanged.
-            Dim o As String = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.StringTable.GetString(20262))
+            Dim o As String = ExcelTools.ExcelHelper.ReadSetting(StringTable.StringTable.GetString(20262))
             If o = "" Then
                 o = StringTable.StringTable.GetString(21590)
             End If
-            ExcelTools.ExcelHelper.ShowMessage(StringTable.StringTable.GetString(20262), o)
+            ExcelTools.ExcelHelper.WriteSetting(StringTable.StringTable.GetString(20262), o)
             o = ""
             ' This key uses ReadSetting/WriteSetting rather than ReadValue/WriteValue. Keep each
             ' key with its own pair.
-            o = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.StringTable.GetString(21604))
+            o = ExcelTools.ExcelHelper.ReadSetting(StringTable.StringTable.GetString(21604))
             If o = "" Then
                 o = StringTable.StringTable.GetString(21626)
             End If
-            ExcelTools.ExcelHelper.ShowMessage(StringTable.StringTable.GetString(21604), o)
+            ExcelTools.ExcelHelper.WriteSetting(StringTable.StringTable.GetString(21604), o)
             ' Refresh runs after both writes so the ribbon shows the stored values.
             AddInState.RibbonState.Refresh()
         Else
@@ -187,7 +187,7 @@ Partial Public Class ToolboxRibbon
             End If
             ' This clears the key that RunSettingsAction fills with a default. Running that
             ' handler again restores the default.
-            ExcelTools.ExcelHelper.ShowMessage(StringTable.StringTable.GetString(20262), "")
+            ExcelTools.ExcelHelper.WriteSetting(StringTable.StringTable.GetString(20262), "")
             ' Turns screen redrawing back on in the host application.
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             AddInState.RibbonState.Refresh()

@@ -21,7 +21,7 @@ Partial Public Class VlookupDialog
 
     Private Sub ShowTabStatus(sender As Object, e As EventArgs)
         If Not 是否点击标识 Then
-            ExcelTools.ExcelHelper.ShowMessage(CStr(GetResourceByIndex(30990)), CStr(TabControl1.TabIndex))
+            ExcelTools.ExcelHelper.WriteSetting(CStr(GetResourceByIndex(30990)), CStr(TabControl1.TabIndex))
         End If
     End Sub
 
@@ -36,7 +36,7 @@ Partial Public Class VlookupDialog
                 TxtR1.Text = _headerRange.Address(False, False, Excel.XlReferenceStyle.xlA1)
             End If
             ' Val gives 0 for text that is not numeric.
-            TabControl1.TabIndex = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(CStr(GetResourceByIndex(30990)))))
+            TabControl1.TabIndex = CInt(Val(ExcelTools.ExcelHelper.ReadSetting(CStr(GetResourceByIndex(30990)))))
             是否点击标识 = False
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()

@@ -187,7 +187,7 @@ Public Class WorksheetToolForm
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim UrlFY As New ToolboxForm15
         UrlFY.Text = "EXCEL必备工具箱/标题与批注/查找表格标题行及查找图标注行.asp"
-        ExcelTools.ExcelHelper.ShowMessage("请在打开的窗口中查看详细说明。", "提示")
+        ExcelTools.ExcelHelper.WriteSetting("请在打开的窗口中查看详细说明。", "提示")
         UrlFY.Show()
     End Sub
 End Class

@@ -13,7 +13,7 @@ Partial Class 截图窗体
         If _frmSJ IsNot Nothing AndAlso bitBackGround IsNot Nothing AndAlso e.X < bitBackGround.Width AndAlso e.Y < bitBackGround.Height Then
             _frmSJ.PictureBox1.BackColor = bitBackGround.GetPixel(e.X, e.Y)
             _frmSJ.lblSL.ForeColor = _frmSJ.PictureBox1.BackColor
-            ExcelTools.ExcelHelper.ShowMessage(ResourceStrings.StringTable.GetString(336714), CStr(_frmSJ.PictureBox1.BackColor.ToArgb()))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(336714), CStr(_frmSJ.PictureBox1.BackColor.ToArgb()))
         End If
         Close()
     End Sub

@@ -35,7 +35,7 @@ Public Class FileAndMailToolTests
         ' Cancel keeps what was saved: nothing typed here reaches the settings.
         again.server.Text = "other"
         again.Command2.PerformClick()
-        Assert.Equal("127.0.0.1", ExcelTools.ExcelHelper.GetLocalizedText(ResourceLoader.StringResources.GetString(385826)))
+        Assert.Equal("127.0.0.1", ExcelTools.ExcelHelper.ReadSetting(ResourceLoader.StringResources.GetString(385826)))
     End Sub
 
     <Theory>
@@ -54,7 +54,7 @@ Public Class FileAndMailToolTests
     Public Sub FolderButtonOpensMainForm4OnTheSavedFolder()
         ' 导入并分编号生成文件夹 opens MainForm4, which shows the last folder used while it exists.
         Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "part11-folders")).FullName
-        ExcelTools.ExcelHelper.ShowMessage("FolderCreatePath", folder)
+        ExcelTools.ExcelHelper.WriteSetting("FolderCreatePath", folder)
         Dim ribbon = _fixture.Loaded.Ribbons.OfType(Of ExcelToolboxRibbon)().Single()
         ribbon.FormatButton2.PerformClick()
         Dim form = Application.OpenForms.OfType(Of MainForm4)().Last()

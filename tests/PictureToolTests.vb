@@ -26,16 +26,16 @@ Public Class PictureToolTests
         Dim options = ClickDrtp()
         options.DRTP_chkCM.Checked = True
         options.DRTP_ZBDR.Checked = True
-        Assert.Equal("1", ExcelTools.ExcelHelper.GetLocalizedText("复选名称"))
-        Assert.Equal("1", ExcelTools.ExcelHelper.GetLocalizedText("转置区域"))
+        Assert.Equal("1", ExcelTools.ExcelHelper.ReadSetting("复选名称"))
+        Assert.Equal("1", ExcelTools.ExcelHelper.ReadSetting("转置区域"))
         options.DRTP_chkCM.Checked = False
-        Assert.Equal("", ExcelTools.ExcelHelper.GetLocalizedText("复选名称"))
+        Assert.Equal("", ExcelTools.ExcelHelper.ReadSetting("复选名称"))
 
         options.Command1.PerformClick()
         Dim insert = Application.OpenForms.OfType(Of ImageInsertForm)().Last()
         Assert.False(options.Visible)
         insert.Button2.PerformClick()
-        Assert.Equal(insert.SheetNameTextBox.Text, ExcelTools.ExcelHelper.GetLocalizedText(insert.SheetNameTextBox.Parent.Name & ".SheetNameTextBox"))
+        Assert.Equal(insert.SheetNameTextBox.Text, ExcelTools.ExcelHelper.ReadSetting(insert.SheetNameTextBox.Parent.Name & ".SheetNameTextBox"))
         insert.Close()
         options.Close()
     End Sub
@@ -73,9 +73,9 @@ Public Class PictureToolTests
         Dim options = ClickDrtp()
         Dim key = CStr(ExcelTools.ExcelHelper.GetResourceString(478974))
         options.tLeftRightBlank.Text = "4"
-        Assert.Equal("4", ExcelTools.ExcelHelper.GetLocalizedText(key))
+        Assert.Equal("4", ExcelTools.ExcelHelper.ReadSetting(key))
         options.tLeftRightBlank.Text = "-3"
-        Assert.Equal("", ExcelTools.ExcelHelper.GetLocalizedText(key))
+        Assert.Equal("", ExcelTools.ExcelHelper.ReadSetting(key))
         options.Close()
     End Sub
 
@@ -161,7 +161,7 @@ Public Class PictureToolTests
             capture.SetImage(shot)
             GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(capture, {New MouseEventArgs(MouseButtons.Left, 1, 5, 6, 0)})
             Assert.Equal(Drawing.Color.Blue.ToArgb(), form.PictureBox1.BackColor.ToArgb())
-            Assert.Equal(CStr(Drawing.Color.Blue.ToArgb()), ExcelTools.ExcelHelper.GetLocalizedText(ResourceStrings.StringTable.GetString(336714)))
+            Assert.Equal(CStr(Drawing.Color.Blue.ToArgb()), ExcelTools.ExcelHelper.ReadSetting(ResourceStrings.StringTable.GetString(336714)))
         End Using
     End Sub
     <Fact>

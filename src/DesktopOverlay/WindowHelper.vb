@@ -62,7 +62,7 @@ Module WindowHelper
     End Function
 
     Friend Function ConvertStringValue(ByVal a As Object) As Object
-        Return ExcelTools.ExcelHelper.GetLocalizedText(CStr(a))
+        Return ExcelTools.ExcelHelper.ReadSetting(CStr(a))
     End Function
 
     ''' <summary>

@@ -106,7 +106,7 @@ Module PasteHookModule
                 Return c
             End If
 
-            strSelect = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.StringLookup.GetString(225364))
+            strSelect = ExcelTools.ExcelHelper.ReadSetting(StringResources.StringLookup.GetString(225364))
             Dim keyCode As Integer = 0
             ' For keyboard hooks, bit 31 of lParam is clear on key-down, so a positive value means
             ' a press rather than a release.
@@ -122,7 +122,7 @@ Module PasteHookModule
             End If
 
             If strSelect <> StringResources.StringLookup.GetString(4984) Then
-                strSelect = ExcelTools.ExcelHelper.GetLocalizedText(StringResources.StringLookup.GetString(215594))
+                strSelect = ExcelTools.ExcelHelper.ReadSetting(StringResources.StringLookup.GetString(215594))
                 If strSelect = "" Then
                     strSelect = StringResources.StringLookup.GetString(30058)
                 End If

@@ -72,7 +72,7 @@ Module SelectionHighlighter
             ' From here a failing call falls through to the next statement instead of raising, so
             ' unread settings or missing windows leave variables at zero.
             On Error Resume Next
-            PngBorderColor = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35216))
+            PngBorderColor = ExcelTools.ExcelHelper.ReadSetting(StringTable.GetString(35216))
             MyBorderColor = System.Drawing.Color.FromArgb(PngBorderColor)
             BordColor = System.Drawing.ColorTranslator.ToOle(MyBorderColor)
             ' A result of 0 (black, or no usable colour read) falls back to a fixed light blue.
@@ -109,7 +109,7 @@ Module SelectionHighlighter
                 End If
                 GetWindowRect(parentHwnd, ViewWindowRect)
                 On Error Resume Next
-                obj = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35284))
+                obj = ExcelTools.ExcelHelper.ReadSetting(StringTable.GetString(35284))
                 ' Exits before drawing when ClientToScreen reports failure, for example for a zero
                 ' handle.
                 If ClientToScreen(parentHwnd, theMyPoint) = 0 Then
@@ -244,7 +244,7 @@ Module SelectionHighlighter
         sc_bg2 = StringTable.GetString(35476)
         sc_bg3 = StringTable.GetString(35522)
 
-        bl_param = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35612))
+        bl_param = ExcelTools.ExcelHelper.ReadSetting(StringTable.GetString(35612))
         pn_param = ""
         ' Any other setting value leaves pn_param empty.
         If bl_param = StringTable.GetString(35634) Then
@@ -259,9 +259,9 @@ Module SelectionHighlighter
 
         ' Val gives 0 for a missing or non-numeric setting, which then falls back to a fixed
         ' colour value.
-        pn_percent = CInt(Val(ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35656))))
+        pn_percent = CInt(Val(ExcelTools.ExcelHelper.ReadSetting(StringTable.GetString(35656))))
         If pn_percent = 0 Then pn_percent = 15853276
-        s_borderColor = ExcelTools.ExcelHelper.GetLocalizedText(StringTable.GetString(35676))
+        s_borderColor = ExcelTools.ExcelHelper.ReadSetting(StringTable.GetString(35676))
         oApplication = ExcelTools.ExcelHelper.ExcelApp
         ' A non-empty border setting means add or update the rule; an empty one means remove it.
         If s_borderColor <> "" Then

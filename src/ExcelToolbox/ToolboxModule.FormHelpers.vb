@@ -17,7 +17,7 @@ Partial Module ToolboxModule
 
     ''' <summary>A saved setting read as a number (0 when unset).</summary>
     Friend Function ReadStoredNumber(ByVal key As String) As Double
-        Return Val(ExcelTools.ExcelHelper.GetLocalizedText(key))
+        Return Val(ExcelTools.ExcelHelper.ReadSetting(key))
     End Function
 
     ''' <summary>Hidden text by number (see HiddenStrings.vb): an opaque token, nothing decoded.</summary>

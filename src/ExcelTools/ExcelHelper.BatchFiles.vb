@@ -38,11 +38,11 @@ Partial Module ExcelHelper
         For Each c As Control In form.Controls
             Dim key As String = form.Name & "." & c.Name
             If TypeOf c Is CheckBox Then
-                ShowMessage(key, If(CType(c, CheckBox).Checked, "1", ""))
+                WriteSetting(key, If(CType(c, CheckBox).Checked, "1", ""))
             ElseIf TypeOf c Is RadioButton Then
-                ShowMessage(key, If(CType(c, RadioButton).Checked, "1", ""))
+                WriteSetting(key, If(CType(c, RadioButton).Checked, "1", ""))
             ElseIf TypeOf c Is TextBox OrElse TypeOf c Is ComboBox OrElse TypeOf c Is NumericUpDown Then
-                ShowMessage(key, c.Text)
+                WriteSetting(key, c.Text)
             ElseIf c.HasChildren Then
                 SaveSettings(c)
             End If

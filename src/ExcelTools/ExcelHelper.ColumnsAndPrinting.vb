@@ -4,10 +4,10 @@ Partial Friend Module ExcelHelper
 
     Public Sub InitializeCachedText()
 
-        ActivePath = GetLocalizedText(ResourceStrings.StringTable.GetString(329424))
+        ActivePath = ReadSetting(ResourceStrings.StringTable.GetString(329424))
 
         If ActivePath <> "" Then
-            ShowMessage(CStr(GetResourceString(329424)), "")
+            WriteSetting(CStr(GetResourceString(329424)), "")
         End If
 
     End Sub
@@ -16,7 +16,7 @@ Partial Friend Module ExcelHelper
         ' Nothing is shown until InitializeCachedText has stored a non-empty value.
         If ActivePath = "" Then Exit Sub
 
-        ShowMessage(ResourceStrings.StringTable.GetString(329424), ActivePath)
+        WriteSetting(ResourceStrings.StringTable.GetString(329424), ActivePath)
 
     End Sub
 

@@ -43,8 +43,8 @@ Partial Module ExcelHelper
         Dim extraText As String
         Try
 
-            reportMode = GetLocalizedText(GetResourceString(506250))
-            formatSetting = CStr(GetLocalizedText(GetResourceString(506568)))
+            reportMode = ReadSetting(GetResourceString(506250))
+            formatSetting = CStr(ReadSetting(GetResourceString(506568)))
             xlapp = ExcelApp
             ' With no workbook open, ActiveWorkbook and ActiveSheet below would be Nothing.
             If GetWorkbookCount(xlapp.Workbooks) = 0 Then
@@ -115,22 +115,22 @@ Partial Module ExcelHelper
             If reportMode <> "" Then
                 reportSheet.Range(ResourceStrings.StringTable.GetString(8260)).Value = ResourceStrings.StringTable.GetString(572060)
                 reportSheet.Range(ResourceStrings.StringTable.GetString(28484)).Value = GetResourceString(534358)
-                If CStr(GetLocalizedText(ResourceStrings.StringTable.GetString(506592))) = ResourceStrings.StringTable.GetString(7694) Then
+                If CStr(ReadSetting(ResourceStrings.StringTable.GetString(506592))) = ResourceStrings.StringTable.GetString(7694) Then
                     reportSheet.Range(GetResourceString(28540)).Value = ResourceStrings.StringTable.GetString(425780)
-                    If GetLocalizedText(ResourceStrings.StringTable.GetString(506636)) = "" Then
+                    If ReadSetting(ResourceStrings.StringTable.GetString(506636)) = "" Then
                         titleColumn = ResourceStrings.StringTable.GetString(63134)
                     Else
-                        titleColumn = Trim(GetLocalizedText(ResourceStrings.StringTable.GetString(506636)))
+                        titleColumn = Trim(ReadSetting(ResourceStrings.StringTable.GetString(506636)))
                     End If
                 End If
-                If GetLocalizedText(GetResourceString(506614)) = ResourceStrings.StringTable.GetString(7694) Then
+                If ReadSetting(GetResourceString(506614)) = ResourceStrings.StringTable.GetString(7694) Then
                     reportSheet.Range(GetResourceString(8174)).Value = GetResourceString(425768)
-                    If GetLocalizedText(GetResourceString(506654)) = "" Then
+                    If ReadSetting(GetResourceString(506654)) = "" Then
                         headerRow = 1
                     Else
                         ' CLng then CInt raises OverflowException for values outside the Integer
                         ' range, and the outer Catch reports it.
-                        headerRow = CInt(CLng(CStr(GetLocalizedText(ResourceStrings.StringTable.GetString(506654)))))
+                        headerRow = CInt(CLng(CStr(ReadSetting(ResourceStrings.StringTable.GetString(506654)))))
                     End If
                 End If
                 CallByName(reportSheet.Cells(rowIndex + 3, 1), ResourceStrings.StringTable.GetString(38136), CallType.Let, xlbk.Name)

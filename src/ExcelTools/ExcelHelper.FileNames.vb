@@ -43,7 +43,7 @@ Partial Module ExcelHelper
             dirType2 = Left(dirType2, dirType2.Length - 1)
             If a Then
                 Dim dialog As New FolderBrowserDialog()
-                Dim dirPath As String = GetLocalizedText(ResourceStrings.StringTable.GetString(19518))
+                Dim dirPath As String = ReadSetting(ResourceStrings.StringTable.GetString(19518))
                 If My.Computer.FileSystem.DirectoryExists(dirPath) Then
                     dialog.SelectedPath = dirPath
                 End If
@@ -51,7 +51,7 @@ Partial Module ExcelHelper
                 If dialog.ShowDialog() = DialogResult.OK Then
                     dirPath = dialog.SelectedPath
                     ' Saves the folder under the key read above, so the next picker opens there.
-                    ShowMessage(ResourceStrings.StringTable.GetString(19518), dirPath)
+                    WriteSetting(ResourceStrings.StringTable.GetString(19518), dirPath)
                 Else
                     ' Cancelling returns an empty list and leaves the stored folder unchanged.
                     Return list
@@ -59,7 +59,7 @@ Partial Module ExcelHelper
                 dir = GetFilesWithWildcards(dirPath, CType(IIf(b = False, FileIO.SearchOption.SearchTopLevelOnly, FileIO.SearchOption.SearchAllSubDirectories), FileIO.SearchOption), New String() {ResourceStrings.StringTable.GetString(37256)}).ToArray
             Else
                 Dim fileDialog As New OpenFileDialog
-                Dim dirPath As String = GetLocalizedText(ResourceStrings.StringTable.GetString(19518))
+                Dim dirPath As String = ReadSetting(ResourceStrings.StringTable.GetString(19518))
                 If My.Computer.FileSystem.DirectoryExists(dirPath) Then
                     fileDialog.InitialDirectory = dirPath
                 End If
@@ -73,7 +73,7 @@ Partial Module ExcelHelper
                     If dirPath.EndsWith(ResourceStrings.StringTable.GetString(17706)) Then
                         dirPath = Left(dirPath, dirPath.Length - 1)
                     End If
-                    ShowMessage(ResourceStrings.StringTable.GetString(19518), dirPath)
+                    WriteSetting(ResourceStrings.StringTable.GetString(19518), dirPath)
                     dir = fileDialog.FileNames
                 End If
             End If

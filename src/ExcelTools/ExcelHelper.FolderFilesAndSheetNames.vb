@@ -23,7 +23,7 @@ Partial Module ExcelHelper
             Dim i As Integer
 
             '读取上次选择的文件夹
-            selectPath = CStr(GetLocalizedText(ResourceStrings.StringTable.GetString(19518)))
+            selectPath = CStr(ReadSetting(ResourceStrings.StringTable.GetString(19518)))
             ' SelectedPath is set only when the saved value differs from GetDefaultPath.
             If CStr(GetDefaultPath()) <> selectPath Then
                 fbd.SelectedPath = selectPath
@@ -37,7 +37,7 @@ Partial Module ExcelHelper
             End If
             selectPath = fbd.SelectedPath
             '保存本次选择的文件夹
-            ShowMessage(ResourceStrings.StringTable.GetString(19518), selectPath)
+            WriteSetting(ResourceStrings.StringTable.GetString(19518), selectPath)
 
             ' IIf evaluates both options; True searches all subfolders and False only the chosen
             ' folder.

@@ -8,7 +8,7 @@ Partial Module ExcelHelper
     ''' 11682) when the server took the message, else the error's text.
     ''' </summary>
     Public Function SendMail(ByVal subject As String, ByVal body As String, ByVal mailTo As String, ByVal cc As String, ByVal bcc As String, ByVal attachment As String) As String
-        Dim setting = Function(id As Integer) GetLocalizedText(CStr(GetResourceString(id)))
+        Dim setting = Function(id As Integer) ReadSetting(CStr(GetResourceString(id)))
         If setting(385826) = "" OrElse setting(385896) = "" Then Return CStr(GetResourceString(11658))
         Try
             Using message As New Net.Mail.MailMessage(), client As New Net.Mail.SmtpClient(setting(385826))

@@ -8,11 +8,11 @@ Partial Module ExcelHelper
         Return Left(GetWindowClassName, CInt(length))
     End Function
 
-    Public Function GetLocalizedText(ByVal key As String) As String
+    Public Function ReadSetting(ByVal key As String) As String
         Return GetSetting(CStr(GetAppName()), CStr(GetResourceString(570790)), key, "")
     End Function
 
-    Public Sub ShowMessage(ByVal key As String, ByVal value As String)
+    Public Sub WriteSetting(ByVal key As String, ByVal value As String)
         SaveSetting(CStr(AppConfig.MyContext.Computer), CStr(GetResourceString(570790)), key, value)
     End Sub
 

@@ -68,7 +68,7 @@ Partial Module ExcelHelper
                 is64Bit = True
             End If
             fileName = CStr(ConvertText("") & IIf(is64Bit, ConvertText(""), "") & "")
-            sourcePath = Replace(GetLocalizedText(ConvertText("")), "", fileName)
+            sourcePath = Replace(ReadSetting(ConvertText("")), "", fileName)
             If File.Exists(sourcePath) Then
                 targetPath = Trim("") & ""
                 ' File.Copy without the overwrite flag throws if the target already exists, so any
@@ -99,7 +99,7 @@ Partial Module ExcelHelper
                         result = False
                     End If
                 Else
-                    ShowMessage("", CStr(info.Length))
+                    WriteSetting("", CStr(info.Length))
                     result = False
                 End If
                 ' One warning covers both a wrong size and a wrong name.
@@ -175,24 +175,24 @@ Partial Module ExcelHelper
             ' Keeps the ribbon toggle in step with the pane's actual visibility.
             ExtractHandle(ExtractWrappedValue(GetDefaultValue())).Checked = CustomPane.Visible
             If CType(GetDefaultValue(), RibbonHost.ExcelRibbonCollection).MainRibbon.DH.Checked Then
-                ShowMessage("", "")
+                WriteSetting("", "")
             Else
-                ShowMessage("", "")
+                WriteSetting("", "")
             End If
         End If
     End Sub
 
     Private Sub OnTaskPaneDockChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CustomPane.DockPositionChanged
-        ShowMessage("", CStr(CInt(CustomPane.DockPosition)))
+        WriteSetting("", CStr(CInt(CustomPane.DockPosition)))
         ' A top or bottom dock makes height the size that matters, and a left or right dock makes
         ' it width. Values of 10 or less are not recorded.
         If CustomPane.DockPosition = MsoCTPDockPosition.msoCTPDockPositionBottom Or CustomPane.DockPosition = MsoCTPDockPosition.msoCTPDockPositionTop Then
             If CurrentPane().Height > 10 Then
-                ShowMessage("", CStr(CurrentPane().Height))
+                WriteSetting("", CStr(CurrentPane().Height))
             End If
         Else
             If CurrentPane().Width > 10 Then
-                ShowMessage("", CStr(CustomPane.Width))
+                WriteSetting("", CStr(CustomPane.Width))
             End If
         End If
     End Sub

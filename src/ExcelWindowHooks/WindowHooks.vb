@@ -74,7 +74,7 @@ Partial Module WindowHooks
     End Sub
 
     Friend Function ResolveString(ByVal value As Object) As Object
-        Return ExcelHelper.GetLocalizedText(CStr(value))
+        Return ExcelHelper.ReadSetting(CStr(value))
     End Function
 
     Friend Function GetStringById(ByVal id As Integer) As Object
