@@ -76,10 +76,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Frame1
         '
-        Me.Frame1.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Frame1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Frame1.Controls.Add(Me.TabControl1)
         Me.Frame1.Controls.Add(Me.Frame2)
-        Me.Frame1.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Frame1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Frame1.Location = New System.Drawing.Point(0, 1)
         Me.Frame1.Margin = New System.Windows.Forms.Padding(2)
         Me.Frame1.Name = CStr(GetLocalizedString(44254))
@@ -130,9 +130,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button11
         '
-        Me.Button11.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button11.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button11.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button11.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button11.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button11.Location = New System.Drawing.Point(299, 116)
         Me.Button11.Margin = New System.Windows.Forms.Padding(2)
         Me.Button11.Name = ResourceLoader.StringResources.GetString(109406)
@@ -146,9 +146,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button3
         '
-        Me.Button3.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button3.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button3.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button3.Location = New System.Drawing.Point(160, 115)
         Me.Button3.Margin = New System.Windows.Forms.Padding(2)
         Me.Button3.Name = ResourceLoader.StringResources.GetString(2820)
@@ -162,9 +162,9 @@ Partial Public Class ExcelToolboxForm11
         '
         '替换批注内容
         '
-        Me.替换批注内容.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.替换批注内容.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.替换批注内容.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.替换批注内容.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.替换批注内容.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.替换批注内容.Location = New System.Drawing.Point(299, 15)
         Me.替换批注内容.Margin = New System.Windows.Forms.Padding(2)
         Me.替换批注内容.Name = CStr(GetLocalizedString(361862))
@@ -178,9 +178,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command45
         '
-        Me.Command45.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command45.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command45.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command45.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command45.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command45.Location = New System.Drawing.Point(11, 67)
         Me.Command45.Margin = New System.Windows.Forms.Padding(2)
         Me.Command45.Name = ResourceLoader.StringResources.GetString(539482)
@@ -194,9 +194,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command111
         '
-        Me.Command111.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command111.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command111.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command111.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command111.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command111.Location = New System.Drawing.Point(160, 68)
         Me.Command111.Margin = New System.Windows.Forms.Padding(2)
         Me.Command111.Name = ResourceLoader.StringResources.GetString(539522)
@@ -210,9 +210,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command102
         '
-        Me.Command102.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command102.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command102.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command102.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command102.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command102.Location = New System.Drawing.Point(160, 15)
         Me.Command102.Margin = New System.Windows.Forms.Padding(2)
         Me.Command102.Name = ResourceLoader.StringResources.GetString(539690)
@@ -226,9 +226,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command109
         '
-        Me.Command109.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command109.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command109.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command109.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command109.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command109.Location = New System.Drawing.Point(11, 15)
         Me.Command109.Margin = New System.Windows.Forms.Padding(2)
         Me.Command109.Name = ResourceLoader.StringResources.GetString(539794)
@@ -242,9 +242,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command110
         '
-        Me.Command110.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command110.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command110.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command110.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command110.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command110.Location = New System.Drawing.Point(11, 116)
         Me.Command110.Margin = New System.Windows.Forms.Padding(2)
         Me.Command110.Name = ResourceLoader.StringResources.GetString(539896)
@@ -258,9 +258,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command84
         '
-        Me.Command84.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command84.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command84.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command84.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command84.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command84.Location = New System.Drawing.Point(299, 67)
         Me.Command84.Margin = New System.Windows.Forms.Padding(2)
         Me.Command84.Name = CStr(GetLocalizedString(540010))
@@ -294,7 +294,7 @@ Partial Public Class ExcelToolboxForm11
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label3.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label3.Location = New System.Drawing.Point(18, 62)
         Me.Label3.Name = ResourceLoader.StringResources.GetString(2462)
         Me.Label3.Size = New System.Drawing.Size(269, 12)
@@ -305,7 +305,7 @@ Partial Public Class ExcelToolboxForm11
         '
         Me.Label9.AutoSize = True
         Me.Label9.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
         Me.Label9.Location = New System.Drawing.Point(14, 105)
         Me.Label9.Name = ResourceLoader.StringResources.GetString(6802)
         Me.Label9.Size = New System.Drawing.Size(413, 12)
@@ -316,7 +316,7 @@ Partial Public Class ExcelToolboxForm11
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label8.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+        Me.Label8.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
         Me.Label8.Location = New System.Drawing.Point(14, 83)
         Me.Label8.Name = ResourceLoader.StringResources.GetString(6898)
         Me.Label8.Size = New System.Drawing.Size(341, 12)
@@ -325,9 +325,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button5
         '
-        Me.Button5.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button5.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button5.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button5.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button5.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button5.Location = New System.Drawing.Point(299, 20)
         Me.Button5.Margin = New System.Windows.Forms.Padding(2)
         Me.Button5.Name = ResourceLoader.StringResources.GetString(7022)
@@ -355,7 +355,7 @@ Partial Public Class ExcelToolboxForm11
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label2.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label2.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label2.Location = New System.Drawing.Point(15, 133)
         Me.Label2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label2.Name = CStr(GetLocalizedString(2496))
@@ -365,9 +365,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command50
         '
-        Me.Command50.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command50.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command50.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command50.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command50.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command50.Location = New System.Drawing.Point(160, 20)
         Me.Command50.Margin = New System.Windows.Forms.Padding(2)
         Me.Command50.Name = CStr(GetLocalizedString(540680))
@@ -381,9 +381,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command49
         '
-        Me.Command49.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command49.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command49.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command49.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command49.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command49.Location = New System.Drawing.Point(17, 20)
         Me.Command49.Margin = New System.Windows.Forms.Padding(2)
         Me.Command49.Name = ResourceLoader.StringResources.GetString(540734)
@@ -412,9 +412,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button12
         '
-        Me.Button12.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button12.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button12.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button12.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button12.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button12.Location = New System.Drawing.Point(6, 92)
         Me.Button12.Margin = New System.Windows.Forms.Padding(2)
         Me.Button12.Name = ResourceLoader.StringResources.GetString(109122)
@@ -428,9 +428,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command103
         '
-        Me.Command103.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command103.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command103.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command103.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command103.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command103.Location = New System.Drawing.Point(154, 39)
         Me.Command103.Margin = New System.Windows.Forms.Padding(2)
         Me.Command103.Name = CStr(GetLocalizedString(540892))
@@ -444,9 +444,9 @@ Partial Public Class ExcelToolboxForm11
         '
         '读取超链接内容
         '
-        Me.读取超链接内容.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.读取超链接内容.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.读取超链接内容.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.读取超链接内容.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.读取超链接内容.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.读取超链接内容.Location = New System.Drawing.Point(6, 39)
         Me.读取超链接内容.Margin = New System.Windows.Forms.Padding(2)
         Me.读取超链接内容.Name = ResourceLoader.StringResources.GetString(361482)
@@ -460,9 +460,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command46
         '
-        Me.Command46.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command46.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command46.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command46.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command46.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command46.Location = New System.Drawing.Point(298, 39)
         Me.Command46.Margin = New System.Windows.Forms.Padding(2)
         Me.Command46.Name = CStr(GetLocalizedString(541174))
@@ -476,10 +476,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button1
         '
-        Me.Button1.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Button1.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Button1.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button1.Location = New System.Drawing.Point(246, 92)
         Me.Button1.Margin = New System.Windows.Forms.Padding(2)
         Me.Button1.Name = ResourceLoader.StringResources.GetString(2752)
@@ -506,9 +506,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command81
         '
-        Me.Command81.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command81.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command81.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command81.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command81.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command81.Location = New System.Drawing.Point(6, 31)
         Me.Command81.Margin = New System.Windows.Forms.Padding(2)
         Me.Command81.Name = ResourceLoader.StringResources.GetString(541414)
@@ -522,9 +522,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button2
         '
-        Me.Button2.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button2.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button2.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button2.Location = New System.Drawing.Point(6, 90)
         Me.Button2.Margin = New System.Windows.Forms.Padding(2)
         Me.Button2.Name = ResourceLoader.StringResources.GetString(2786)
@@ -538,9 +538,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command83
         '
-        Me.Command83.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command83.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command83.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command83.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command83.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command83.Location = New System.Drawing.Point(165, 31)
         Me.Command83.Margin = New System.Windows.Forms.Padding(2)
         Me.Command83.Name = CStr(GetLocalizedString(541664))
@@ -566,9 +566,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command42
         '
-        Me.Command42.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command42.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command42.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command42.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command42.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command42.Location = New System.Drawing.Point(14, 67)
         Me.Command42.Margin = New System.Windows.Forms.Padding(2)
         Me.Command42.Name = ResourceLoader.StringResources.GetString(541724)
@@ -582,9 +582,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command43
         '
-        Me.Command43.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command43.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command43.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command43.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command43.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command43.Location = New System.Drawing.Point(161, 67)
         Me.Command43.Margin = New System.Windows.Forms.Padding(2)
         Me.Command43.Name = CStr(GetLocalizedString(541774))
@@ -598,7 +598,7 @@ Partial Public Class ExcelToolboxForm11
         '
         '公式
         '
-        Me.公式.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.公式.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.公式.Controls.Add(Me.Button16)
         Me.公式.Controls.Add(Me.Button15)
         Me.公式.Controls.Add(Me.Command47)
@@ -610,10 +610,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button15
         '
-        Me.Button15.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button15.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button15.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Button15.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Button15.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button15.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button15.Location = New System.Drawing.Point(5, 85)
         Me.Button15.Margin = New System.Windows.Forms.Padding(2)
         Me.Button15.Name = ResourceLoader.StringResources.GetString(440246)
@@ -627,10 +627,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command47
         '
-        Me.Command47.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command47.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command47.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Command47.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Command47.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command47.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command47.Location = New System.Drawing.Point(5, 36)
         Me.Command47.Margin = New System.Windows.Forms.Padding(2)
         Me.Command47.Name = ResourceLoader.StringResources.GetString(541984)
@@ -664,9 +664,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button14
         '
-        Me.Button14.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button14.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button14.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button14.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button14.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button14.Location = New System.Drawing.Point(10, 126)
         Me.Button14.Margin = New System.Windows.Forms.Padding(2)
         Me.Button14.Name = ResourceLoader.StringResources.GetString(129636)
@@ -680,9 +680,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button13
         '
-        Me.Button13.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button13.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button13.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button13.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button13.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button13.Location = New System.Drawing.Point(307, 90)
         Me.Button13.Margin = New System.Windows.Forms.Padding(2)
         Me.Button13.Name = ResourceLoader.StringResources.GetString(129014)
@@ -696,9 +696,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button10
         '
-        Me.Button10.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button10.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button10.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button10.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button10.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button10.Location = New System.Drawing.Point(155, 90)
         Me.Button10.Margin = New System.Windows.Forms.Padding(2)
         Me.Button10.Name = ResourceLoader.StringResources.GetString(60556)
@@ -712,9 +712,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button7
         '
-        Me.Button7.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button7.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button7.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button7.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button7.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button7.Location = New System.Drawing.Point(10, 90)
         Me.Button7.Margin = New System.Windows.Forms.Padding(2)
         Me.Button7.Name = CStr(GetLocalizedString(60178))
@@ -728,9 +728,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button6
         '
-        Me.Button6.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button6.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button6.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button6.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button6.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button6.Location = New System.Drawing.Point(307, 10)
         Me.Button6.Margin = New System.Windows.Forms.Padding(2)
         Me.Button6.Name = CStr(GetLocalizedString(48410))
@@ -744,10 +744,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command101
         '
-        Me.Command101.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command101.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command101.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Command101.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Command101.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command101.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command101.Location = New System.Drawing.Point(10, 48)
         Me.Command101.Margin = New System.Windows.Forms.Padding(2)
         Me.Command101.Name = ResourceLoader.StringResources.GetString(542662)
@@ -761,10 +761,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command113
         '
-        Me.Command113.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command113.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command113.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Command113.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Command113.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command113.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command113.Location = New System.Drawing.Point(10, 10)
         Me.Command113.Margin = New System.Windows.Forms.Padding(2)
         Me.Command113.Name = ResourceLoader.StringResources.GetString(542752)
@@ -778,9 +778,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command100
         '
-        Me.Command100.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command100.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command100.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command100.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command100.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command100.Location = New System.Drawing.Point(172, 10)
         Me.Command100.Margin = New System.Windows.Forms.Padding(2)
         Me.Command100.Name = ResourceLoader.StringResources.GetString(542826)
@@ -794,9 +794,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button4
         '
-        Me.Button4.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button4.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button4.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Button4.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button4.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button4.Location = New System.Drawing.Point(307, 49)
         Me.Button4.Margin = New System.Windows.Forms.Padding(2)
         Me.Button4.Name = CStr(GetLocalizedString(6742))
@@ -810,9 +810,9 @@ Partial Public Class ExcelToolboxForm11
         '
         'Command48
         '
-        Me.Command48.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Command48.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Command48.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.Command48.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Command48.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command48.Location = New System.Drawing.Point(172, 49)
         Me.Command48.Margin = New System.Windows.Forms.Padding(2)
         Me.Command48.Name = CStr(GetLocalizedString(543040))
@@ -826,11 +826,11 @@ Partial Public Class ExcelToolboxForm11
         '
         'Frame2
         '
-        Me.Frame2.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Frame2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Frame2.Controls.Add(Me.WorkbookRadio)
         Me.Frame2.Controls.Add(Me.ActiveSheetRadio)
         Me.Frame2.Controls.Add(Me.SelectionRadio)
-        Me.Frame2.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Frame2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Frame2.Location = New System.Drawing.Point(9, 15)
         Me.Frame2.Margin = New System.Windows.Forms.Padding(2)
         Me.Frame2.Name = CStr(GetLocalizedString(17896))
@@ -843,9 +843,9 @@ Partial Public Class ExcelToolboxForm11
         'WorkbookRadio
         '
         Me.WorkbookRadio.AutoSize = True
-        Me.WorkbookRadio.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.WorkbookRadio.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.WorkbookRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.WorkbookRadio.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.WorkbookRadio.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.WorkbookRadio.Location = New System.Drawing.Point(219, 17)
         Me.WorkbookRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.WorkbookRadio.Name = CStr(GetLocalizedString(17926))
@@ -859,9 +859,9 @@ Partial Public Class ExcelToolboxForm11
         'ActiveSheetRadio
         '
         Me.ActiveSheetRadio.AutoSize = True
-        Me.ActiveSheetRadio.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.ActiveSheetRadio.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.ActiveSheetRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.ActiveSheetRadio.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.ActiveSheetRadio.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.ActiveSheetRadio.Location = New System.Drawing.Point(114, 17)
         Me.ActiveSheetRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.ActiveSheetRadio.Name = ResourceLoader.StringResources.GetString(17962)
@@ -875,10 +875,10 @@ Partial Public Class ExcelToolboxForm11
         'SelectionRadio
         '
         Me.SelectionRadio.AutoSize = True
-        Me.SelectionRadio.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.SelectionRadio.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.SelectionRadio.Checked = True
         Me.SelectionRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
-        Me.SelectionRadio.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.SelectionRadio.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.SelectionRadio.Location = New System.Drawing.Point(9, 17)
         Me.SelectionRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.SelectionRadio.Name = ResourceLoader.StringResources.GetString(17986)
@@ -902,7 +902,7 @@ Partial Public Class ExcelToolboxForm11
         '
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label1.Location = New System.Drawing.Point(16, 312)
         Me.Label1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label1.Name = CStr(GetLocalizedString(2524))
@@ -941,10 +941,10 @@ Partial Public Class ExcelToolboxForm11
         '
         'Button16
         '
-        Me.Button16.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Button16.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Button16.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
         Me.Button16.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Button16.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Button16.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button16.Location = New System.Drawing.Point(263, 36)
         Me.Button16.Margin = New System.Windows.Forms.Padding(2)
         Me.Button16.Name = CStr(GetLocalizedString(267918))

@@ -260,7 +260,7 @@ Partial Class ExcelToolboxForm14
         Me.ActionButton.TabIndex = 21
         Me.ActionButton.Text = CStr(GetResourceText(7040))
         Me.ActionButton.UseVisualStyleBackColor = True
-        Me.ActionTextBox.BackColor = WindowColorSlots.RunSlot(WindowColorSlots.Instance08)
+        Me.ActionTextBox.BackColor = WindowColorSlots.RunSlot(WindowColorSlots.Window)
         Me.ActionTextBox.Location = New System.Drawing.Point(379, 174)
         Me.ActionTextBox.Name = ResourceLoader.StringResources.MNqA3mNKj59(180588)
         Me.ActionTextBox.Size = New System.Drawing.Size(135, 21)
@@ -288,7 +288,7 @@ Partial Class ExcelToolboxForm14
         Me.PreviewButton.TabIndex = 17
         Me.PreviewButton.Text = CStr(GetResourceText(7040))
         Me.PreviewButton.UseVisualStyleBackColor = True
-        Me.ScaleTextBox.BackColor = WindowColorSlots.RunSlot(WindowColorSlots.Instance08)
+        Me.ScaleTextBox.BackColor = WindowColorSlots.RunSlot(WindowColorSlots.Window)
         Me.ScaleTextBox.Location = New System.Drawing.Point(110, 172)
         Me.ScaleTextBox.Name = ResourceLoader.StringResources.MNqA3mNKj59(180702)
         Me.ScaleTextBox.Size = New System.Drawing.Size(135, 21)
@@ -310,7 +310,7 @@ Partial Class ExcelToolboxForm14
         Me.Button1.TabIndex = 14
         Me.Button1.Text = CStr(GetResourceText(7040))
         Me.Button1.UseVisualStyleBackColor = True
-        Me.BordersTextBox.BackColor = WindowColorSlots.RunSlot(WindowColorSlots.Instance08)
+        Me.BordersTextBox.BackColor = WindowColorSlots.RunSlot(WindowColorSlots.Window)
         Me.BordersTextBox.Location = New System.Drawing.Point(110, 146)
         Me.BordersTextBox.Name = ResourceLoader.StringResources.MNqA3mNKj59(180748)
         Me.BordersTextBox.Size = New System.Drawing.Size(135, 21)

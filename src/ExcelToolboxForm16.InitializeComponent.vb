@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm16
         'OptionCheckBox
         '
         Me.OptionCheckBox.AutoSize = True
-        Me.OptionCheckBox.ForeColor = ColorSlots.Invoke(ColorSlots.Third)
+        Me.OptionCheckBox.ForeColor = ColorSlots.Invoke(ColorSlots.Blue)
         Me.OptionCheckBox.Location = New System.Drawing.Point(9, 18)
         Me.OptionCheckBox.Margin = New System.Windows.Forms.Padding(2)
         Me.OptionCheckBox.Name = ResourceLoader.StringResources.GetString(314416)
@@ -351,7 +351,7 @@ Partial Public Class ExcelToolboxForm16
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font(CStr(GetIndexedItem(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label4.ForeColor = ColorSlots.Invoke(ColorSlots.Fourth)
+        Me.Label4.ForeColor = ColorSlots.Invoke(ColorSlots.HotTrack)
         Me.Label4.Location = New System.Drawing.Point(33, 46)
         Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label4.Name = CStr(GetIndexedItem(2698))
@@ -372,7 +372,7 @@ Partial Public Class ExcelToolboxForm16
         '
         'KeyTextBox
         '
-        Me.KeyTextBox.BackColor = WindowColorSlots.Invoke(WindowColorSlots.Instance08)
+        Me.KeyTextBox.BackColor = WindowColorSlots.Invoke(WindowColorSlots.Window)
         Me.KeyTextBox.Location = New System.Drawing.Point(192, 65)
         Me.KeyTextBox.Margin = New System.Windows.Forms.Padding(2)
         Me.KeyTextBox.Name = CStr(GetIndexedItem(314948))
@@ -392,7 +392,7 @@ Partial Public Class ExcelToolboxForm16
         '
         'PathTextBox
         '
-        Me.PathTextBox.BackColor = WindowColorSlots.Invoke(WindowColorSlots.Instance08)
+        Me.PathTextBox.BackColor = WindowColorSlots.Invoke(WindowColorSlots.Window)
         Me.PathTextBox.Location = New System.Drawing.Point(191, 18)
         Me.PathTextBox.Margin = New System.Windows.Forms.Padding(2)
         Me.PathTextBox.Name = CStr(GetIndexedItem(314994))
@@ -426,7 +426,7 @@ Partial Public Class ExcelToolboxForm16
         '
         'CountTextBox
         '
-        Me.CountTextBox.BackColor = WindowColorSlots.Invoke(WindowColorSlots.Instance08)
+        Me.CountTextBox.BackColor = WindowColorSlots.Invoke(WindowColorSlots.Window)
         Me.CountTextBox.Location = New System.Drawing.Point(183, 18)
         Me.CountTextBox.Margin = New System.Windows.Forms.Padding(2)
         Me.CountTextBox.Name = ResourceLoader.StringResources.GetString(315062)

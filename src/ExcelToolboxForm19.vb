@@ -81,10 +81,10 @@ Partial Class ExcelToolboxForm19
 		'
 		'Button3
 		'
-		Me.Button3.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Button3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Button3.Cursor = CursorSlots.GetValue(CursorSlots.First)
 		Me.Button3.DialogResult = System.Windows.Forms.DialogResult.Cancel
-		Me.Button3.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Button3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Button3.Location = New System.Drawing.Point(220, 204)
 		Me.Button3.Margin = New System.Windows.Forms.Padding(2)
 		Me.Button3.Name = ResourceStrings.StringTable.GetString(2820)
@@ -97,10 +97,10 @@ Partial Class ExcelToolboxForm19
 		'
 		'Command3
 		'
-		Me.Command3.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Command3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Command3.Cursor = CursorSlots.GetValue(CursorSlots.First)
 		Me.Command3.DialogResult = System.Windows.Forms.DialogResult.Cancel
-		Me.Command3.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Command3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Command3.Location = New System.Drawing.Point(334, 204)
 		Me.Command3.Margin = New System.Windows.Forms.Padding(2)
 		Me.Command3.Name = ResourceStrings.StringTable.GetString(20000)
@@ -112,9 +112,9 @@ Partial Class ExcelToolboxForm19
 		'
 		'Command1
 		'
-		Me.Command1.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Command1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Command1.Cursor = CursorSlots.GetValue(CursorSlots.First)
-		Me.Command1.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Command1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Command1.Location = New System.Drawing.Point(121, 204)
 		Me.Command1.Margin = New System.Windows.Forms.Padding(2)
 		Me.Command1.Name = BoxInt(17876)
@@ -142,7 +142,7 @@ Partial Class ExcelToolboxForm19
 		'
 		'TabPage1
 		'
-		Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+		Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Window)
 		Me.TabPage1.Controls.Add(Me.Button2)
 		Me.TabPage1.Controls.Add(Me.ConditionCombo)
 		Me.TabPage1.Controls.Add(Me.CriteriaCombo)
@@ -163,7 +163,7 @@ Partial Class ExcelToolboxForm19
 		Me.ConditionCombo.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
 		Me.ConditionCombo.Cursor = CursorSlots.GetValue(CursorSlots.First)
 		Me.ConditionCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.ConditionCombo.ForeColor = ColorSlots.GetValue(ColorSlots.Tenth)
+		Me.ConditionCombo.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.ConditionCombo.Items.AddRange(New Object() {ResourceStrings.StringTable.GetString(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
 		Me.ConditionCombo.Location = New System.Drawing.Point(102, 100)
 		Me.ConditionCombo.Margin = New System.Windows.Forms.Padding(2)
@@ -177,7 +177,7 @@ Partial Class ExcelToolboxForm19
 		Me.CriteriaCombo.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
 		Me.CriteriaCombo.Cursor = CursorSlots.GetValue(CursorSlots.First)
 		Me.CriteriaCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.CriteriaCombo.ForeColor = ColorSlots.GetValue(ColorSlots.Tenth)
+		Me.CriteriaCombo.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.CriteriaCombo.Items.AddRange(New Object() {BoxInt(21734), BoxInt(16586), ResourceStrings.StringTable.GetString(5196), ResourceStrings.StringTable.GetString(283348), BoxInt(283356), BoxInt(422146), ResourceStrings.StringTable.GetString(42396)})
 		Me.CriteriaCombo.Location = New System.Drawing.Point(88, 37)
 		Me.CriteriaCombo.Margin = New System.Windows.Forms.Padding(2)
@@ -189,9 +189,9 @@ Partial Class ExcelToolboxForm19
 		'Label2
 		'
 		Me.Label2.AutoSize = True
-		Me.Label2.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Label2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Label2.Cursor = CursorSlots.GetValue(CursorSlots.Second)
-		Me.Label2.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Label2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label2.Location = New System.Drawing.Point(23, 103)
 		Me.Label2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.Label2.Name = ResourceStrings.StringTable.GetString(2496)
@@ -202,9 +202,9 @@ Partial Class ExcelToolboxForm19
 		'
 		'Command2
 		'
-		Me.Command2.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Command2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Command2.Cursor = CursorSlots.GetValue(CursorSlots.First)
-		Me.Command2.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Command2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Command2.Location = New System.Drawing.Point(282, 96)
 		Me.Command2.Margin = New System.Windows.Forms.Padding(2)
 		Me.Command2.Name = ResourceStrings.StringTable.GetString(17856)
@@ -217,9 +217,9 @@ Partial Class ExcelToolboxForm19
 		'Label1
 		'
 		Me.Label1.AutoSize = True
-		Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
-		Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label1.Location = New System.Drawing.Point(23, 41)
 		Me.Label1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.Label1.Name = BoxInt(2524)
@@ -233,7 +233,7 @@ Partial Class ExcelToolboxForm19
 		Me.Text1.AcceptsReturn = True
 		Me.Text1.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
 		Me.Text1.Cursor = CursorSlots.GetValue(CursorSlots.Third)
-		Me.Text1.ForeColor = ColorSlots.GetValue(ColorSlots.Tenth)
+		Me.Text1.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.Text1.ImeMode = System.Windows.Forms.ImeMode.NoControl
 		Me.Text1.Location = New System.Drawing.Point(170, 37)
 		Me.Text1.Margin = New System.Windows.Forms.Padding(2)
@@ -245,7 +245,7 @@ Partial Class ExcelToolboxForm19
 		'
 		'TabPage2
 		'
-		Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+		Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Window)
 		Me.TabPage2.Controls.Add(Me.Label9)
 		Me.TabPage2.Controls.Add(Me.Label8)
 		Me.TabPage2.Controls.Add(Me.OptionCheckBox)
@@ -267,7 +267,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label9.AutoSize = True
 		Me.Label9.Font = New System.Drawing.Font(CStr(BoxInt(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-		Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+		Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
 		Me.Label9.Location = New System.Drawing.Point(11, 137)
 		Me.Label9.Name = BoxInt(6802)
 		Me.Label9.Size = New System.Drawing.Size(293, 12)
@@ -278,7 +278,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label8.AutoSize = True
 		Me.Label8.Font = New System.Drawing.Font(ResourceStrings.StringTable.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-		Me.Label8.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+		Me.Label8.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
 		Me.Label8.Location = New System.Drawing.Point(9, 109)
 		Me.Label8.Name = ResourceStrings.StringTable.GetString(6898)
 		Me.Label8.Size = New System.Drawing.Size(329, 12)
@@ -325,9 +325,9 @@ Partial Class ExcelToolboxForm19
 		'Label4
 		'
 		Me.Label4.AutoSize = True
-		Me.Label4.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Label4.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Label4.Cursor = CursorSlots.GetValue(CursorSlots.Second)
-		Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label4.Location = New System.Drawing.Point(14, 16)
 		Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.Label4.Name = BoxInt(2698)
@@ -338,9 +338,9 @@ Partial Class ExcelToolboxForm19
 		'
 		'ShowButton
 		'
-		Me.ShowButton.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.ShowButton.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.ShowButton.Cursor = CursorSlots.GetValue(CursorSlots.First)
-		Me.ShowButton.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.ShowButton.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.ShowButton.Location = New System.Drawing.Point(207, 69)
 		Me.ShowButton.Margin = New System.Windows.Forms.Padding(2)
 		Me.ShowButton.Name = ResourceStrings.StringTable.GetString(422410)
@@ -355,7 +355,7 @@ Partial Class ExcelToolboxForm19
 		Me.YScom.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
 		Me.YScom.Cursor = CursorSlots.GetValue(CursorSlots.First)
 		Me.YScom.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.YScom.ForeColor = ColorSlots.GetValue(ColorSlots.Tenth)
+		Me.YScom.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.YScom.Items.AddRange(New Object() {ResourceStrings.StringTable.GetString(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
 		Me.YScom.Location = New System.Drawing.Point(83, 74)
 		Me.YScom.Margin = New System.Windows.Forms.Padding(2)
@@ -367,9 +367,9 @@ Partial Class ExcelToolboxForm19
 		'Label3
 		'
 		Me.Label3.AutoSize = True
-		Me.Label3.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Label3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Label3.Cursor = CursorSlots.GetValue(CursorSlots.Second)
-		Me.Label3.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Label3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label3.Location = New System.Drawing.Point(14, 79)
 		Me.Label3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.Label3.Name = BoxInt(2462)
@@ -380,7 +380,7 @@ Partial Class ExcelToolboxForm19
 		'
 		'TabPage3
 		'
-		Me.TabPage3.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+		Me.TabPage3.BackColor = ColorSlots.GetValue(ColorSlots.Window)
 		Me.TabPage3.Controls.Add(Me.ZZ_TestTool)
 		Me.TabPage3.Controls.Add(Me.TextBox1)
 		Me.TabPage3.Controls.Add(Me.ComboBox2)
@@ -418,7 +418,7 @@ Partial Class ExcelToolboxForm19
 		Me.ComboBox2.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
 		Me.ComboBox2.Cursor = CursorSlots.GetValue(CursorSlots.First)
 		Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-		Me.ComboBox2.ForeColor = ColorSlots.GetValue(ColorSlots.Tenth)
+		Me.ComboBox2.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.ComboBox2.Items.AddRange(New Object() {BoxInt(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
 		Me.ComboBox2.Location = New System.Drawing.Point(81, 123)
 		Me.ComboBox2.Margin = New System.Windows.Forms.Padding(2)
@@ -430,9 +430,9 @@ Partial Class ExcelToolboxForm19
 		'Label6
 		'
 		Me.Label6.AutoSize = True
-		Me.Label6.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+		Me.Label6.BackColor = ColorSlots.GetValue(ColorSlots.Control)
 		Me.Label6.Cursor = CursorSlots.GetValue(CursorSlots.Second)
-		Me.Label6.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+		Me.Label6.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label6.Location = New System.Drawing.Point(12, 127)
 		Me.Label6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.Label6.Name = BoxInt(2570)
@@ -455,7 +455,7 @@ Partial Class ExcelToolboxForm19
 		'
 		'TabPage4
 		'
-		Me.TabPage4.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+		Me.TabPage4.BackColor = ColorSlots.GetValue(ColorSlots.Window)
 		Me.TabPage4.Controls.Add(Me.LinkLabel1)
 		Me.TabPage4.Controls.Add(Me.CheckBox1)
 		Me.TabPage4.Controls.Add(Me.RadioButton5)
@@ -510,7 +510,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Combo1.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
 		Me.Combo1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
-		Me.Combo1.ForeColor = ColorSlots.GetValue(ColorSlots.Tenth)
+		Me.Combo1.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.Combo1.Location = New System.Drawing.Point(270, 26)
 		Me.Combo1.Margin = New System.Windows.Forms.Padding(2)
 		Me.Combo1.Name = ResourceStrings.StringTable.GetString(410516)
@@ -556,7 +556,7 @@ Partial Class ExcelToolboxForm19
 		'Label7
 		'
 		Me.Label7.AutoSize = True
-		Me.Label7.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+		Me.Label7.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
 		Me.Label7.Location = New System.Drawing.Point(21, 122)
 		Me.Label7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.Label7.Name = ResourceStrings.StringTable.GetString(7160)
@@ -566,7 +566,7 @@ Partial Class ExcelToolboxForm19
 		'
 		'TabPage5
 		'
-		Me.TabPage5.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+		Me.TabPage5.BackColor = ColorSlots.GetValue(ColorSlots.Window)
 		Me.TabPage5.Controls.Add(Me.Label15)
 		Me.TabPage5.Controls.Add(Me.DTJ_N2)
 		Me.TabPage5.Controls.Add(Me.Label14)

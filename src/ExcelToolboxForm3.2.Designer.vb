@@ -91,7 +91,7 @@ Partial Class ExcelToolboxForm3
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(568, 225)
         Me.TabControl1.TabIndex = 0
-        Me.PageGeneral.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.PageGeneral.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.PageGeneral.Controls.Add(Me.Button7)
         Me.PageGeneral.Controls.Add(Me.Button6)
         Me.PageGeneral.Controls.Add(Me.Button4)
@@ -214,7 +214,7 @@ Partial Class ExcelToolboxForm3
         Me.Label1.Size = New System.Drawing.Size(485, 12)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ResourceLoader.StringResources.GetString(60794)
-        Me.PageOptions.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.PageOptions.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.PageOptions.Controls.Add(Me.GroupBox3)
         Me.PageOptions.Controls.Add(Me.Label7)
         Me.PageOptions.Controls.Add(Me.Label5)
@@ -248,7 +248,7 @@ Partial Class ExcelToolboxForm3
         Me.Label9.TabIndex = 36
         Me.Label9.Text = ResourceLoader.StringResources.GetString(60992)
         Me.Label7.AutoSize = True
-        Me.Label7.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label7.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label7.Location = New System.Drawing.Point(14, 49)
         Me.Label7.Name = ResourceLoader.StringResources.GetString(7160)
         Me.Label7.Size = New System.Drawing.Size(467, 24)
@@ -298,7 +298,7 @@ Partial Class ExcelToolboxForm3
         Me.Label6.Size = New System.Drawing.Size(473, 12)
         Me.Label6.TabIndex = 31
         Me.Label6.Text = ResourceLoader.StringResources.GetString(61334)
-        Me.T4.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.T4.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.T4.Controls.Add(Me.Label16)
         Me.T4.Controls.Add(Me.GroupBox6)
         Me.T4.Controls.Add(Me.GroupBox5)
@@ -385,14 +385,14 @@ Partial Class ExcelToolboxForm3
         Me.SC_R1.TabStop = True
         Me.SC_R1.Text = ResourceLoader.StringResources.GetString(61614)
         Me.SC_R1.UseVisualStyleBackColor = True
-        Me.SC_text.BackColor = ColorSlots.GetValue(ColorSlots.Twelfth)
+        Me.SC_text.BackColor = ColorSlots.GetValue(ColorSlots.ButtonFace)
         Me.SC_text.Location = New System.Drawing.Point(10, 41)
         Me.SC_text.Multiline = True
         Me.SC_text.Name = ResourceLoader.StringResources.GetString(61636)
         Me.SC_text.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.SC_text.Size = New System.Drawing.Size(529, 44)
         Me.SC_text.TabIndex = 37
-        Me.PageTools.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.PageTools.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.PageTools.Controls.Add(Me.LinkLabel1)
         Me.PageTools.Controls.Add(Me.Label11)
         Me.PageTools.Controls.Add(Me.GroupBox7)
@@ -406,7 +406,7 @@ Partial Class ExcelToolboxForm3
         Me.PageTools.TabIndex = 2
         Me.PageTools.Text = ResourceLoader.StringResources.GetString(61662)
         Me.Label13.AutoSize = True
-        Me.Label13.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+        Me.Label13.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
         Me.Label13.Location = New System.Drawing.Point(313, 17)
         Me.Label13.Name = ResourceLoader.StringResources.GetString(30800)
         Me.Label13.Size = New System.Drawing.Size(209, 12)

@@ -745,7 +745,7 @@ Partial Class ExcelToolboxForm9
         ' text around it.
         Me.HelpLabel.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         ' The colour is read from ColorSlots at run time rather than fixed here.
-        Me.HelpLabel.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.HelpLabel.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.HelpLabel.Location = New System.Drawing.Point(79, 31)
         Me.HelpLabel.Name = ResourceLoader.StringResources.GetString(276658)
         Me.HelpLabel.Size = New System.Drawing.Size(57, 12)

@@ -5,17 +5,17 @@
 ''' read from its callers; nothing here decodes a hidden string.
 ''' </summary>
 Friend NotInheritable Class ColorSlots
-    Friend Shared ReadOnly First As Func(Of Color) = Function() Color.Red
-    Friend Shared ReadOnly Second As Func(Of Color) = Function() SystemColors.Window
-    Friend Shared ReadOnly Third As Func(Of Color) = Function() Color.Blue
-    Friend Shared ReadOnly Fourth As Func(Of Color) = Function() SystemColors.HotTrack
-    Friend Shared ReadOnly Fifth As Func(Of Color) = Function() SystemColors.Control
-    Friend Shared ReadOnly Sixth As Func(Of Color) = Function() SystemColors.ControlText
+    Friend Shared ReadOnly Red As Func(Of Color) = Function() Color.Red
+    Friend Shared ReadOnly Window As Func(Of Color) = Function() SystemColors.Window
+    Friend Shared ReadOnly Blue As Func(Of Color) = Function() Color.Blue
+    Friend Shared ReadOnly HotTrack As Func(Of Color) = Function() SystemColors.HotTrack
+    Friend Shared ReadOnly Control As Func(Of Color) = Function() SystemColors.Control
+    Friend Shared ReadOnly ControlText As Func(Of Color) = Function() SystemColors.ControlText
     Friend Shared ReadOnly Eighth As Func(Of Color) = Function() SystemColors.Window
     Friend Shared ReadOnly Ninth As Func(Of Color) = Function() SystemColors.Window
-    Friend Shared ReadOnly Tenth As Func(Of Color) = Function() SystemColors.WindowText
-    Friend Shared ReadOnly Twelfth As Func(Of Color) = Function() SystemColors.ButtonFace
-    Friend Shared ReadOnly Thirteenth As Func(Of Color) = Function() SystemColors.Info
+    Friend Shared ReadOnly WindowText As Func(Of Color) = Function() SystemColors.WindowText
+    Friend Shared ReadOnly ButtonFace As Func(Of Color) = Function() SystemColors.ButtonFace
+    Friend Shared ReadOnly Info As Func(Of Color) = Function() SystemColors.Info
     Friend Shared ReadOnly Eighteenth As Func(Of Color) = Function() SystemColors.ControlText
     Friend Shared ReadOnly Getter As Func(Of Color) = Function() SystemColors.Control
 
@@ -34,8 +34,8 @@ End Class
 
 ''' <summary>Colours and icons the forms read: a colour by its slot, as ColorSlots.</summary>
 Friend NotInheritable Class WindowColorSlots
-    Friend Shared ReadOnly Instance02 As Func(Of Color) = Function() SystemColors.Control
-    Friend Shared ReadOnly Instance08 As Func(Of Color) = Function() SystemColors.Window
+    Friend Shared ReadOnly Control As Func(Of Color) = Function() SystemColors.Control
+    Friend Shared ReadOnly Window As Func(Of Color) = Function() SystemColors.Window
 
     Friend Shared Function GetValue(ByVal slot As Func(Of Color)) As Color
         Return slot()

@@ -80,10 +80,10 @@ Partial Public Class ImageDownloadForm
         'InfoLabel
         '
         Me.InfoLabel.AutoSize = True
-        Me.InfoLabel.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.InfoLabel.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.InfoLabel.Cursor = CursorSlots.GetValue(CursorSlots.Second)
         Me.InfoLabel.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.InfoLabel.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.InfoLabel.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.InfoLabel.Location = New System.Drawing.Point(109, 21)
         Me.InfoLabel.Name = CStr(GetResourceString(19086))
         Me.InfoLabel.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -200,7 +200,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+        Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
         Me.Label4.Location = New System.Drawing.Point(195, 34)
         Me.Label4.Name = ResourceLoader.StringResources.GetString(2698)
         Me.Label4.Size = New System.Drawing.Size(317, 12)
@@ -226,7 +226,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label10.ForeColor = ColorSlots.GetValue(ColorSlots.Third)
+        Me.Label10.ForeColor = ColorSlots.GetValue(ColorSlots.Blue)
         Me.Label10.Location = New System.Drawing.Point(11, 78)
         Me.Label10.Name = CStr(GetResourceString(30396))
         Me.Label10.Size = New System.Drawing.Size(473, 12)
@@ -246,10 +246,10 @@ Partial Public Class ImageDownloadForm
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Fifth)
+        Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
         Me.Label1.Font = New System.Drawing.Font(CStr(GetResourceString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.Sixth)
+        Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Label1.Location = New System.Drawing.Point(130, 56)
         Me.Label1.Name = ResourceLoader.StringResources.GetString(2524)
         Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -260,7 +260,7 @@ Partial Public Class ImageDownloadForm
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label6.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label6.Location = New System.Drawing.Point(35, 72)
         Me.Label6.Name = CStr(GetResourceString(2570))
         Me.Label6.Size = New System.Drawing.Size(269, 12)
@@ -366,7 +366,7 @@ Partial Public Class ImageDownloadForm
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label9.Location = New System.Drawing.Point(35, 112)
         Me.Label9.Name = CStr(GetResourceString(6802))
         Me.Label9.Size = New System.Drawing.Size(293, 12)

@@ -138,7 +138,7 @@ Partial Class OptionsForm3
         Me.chkHL.Text = ResourceLoader.StringResources.GetString(66078)
         Me.chkHL.UseVisualStyleBackColor = True
         'TextBox1
-        Me.TextBox1.BackColor = WindowColorSlots.GetValue(WindowColorSlots.Instance02)
+        Me.TextBox1.BackColor = WindowColorSlots.GetValue(WindowColorSlots.Control)
         Me.TextBox1.Location = New System.Drawing.Point(13, 45)
         Me.TextBox1.Name = DirectCast(GetMessageText(17340), String)
         Me.TextBox1.Size = New System.Drawing.Size(297, 21)
@@ -527,7 +527,7 @@ Partial Class OptionsForm3
         Me.TabControl1.Size = New System.Drawing.Size(336, 107)
         Me.TabControl1.TabIndex = 14
         'TabPage1
-        Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.TabPage1.Controls.Add(Me.SecondaryTextBox)
         Me.TabPage1.Controls.Add(Me.Button13)
         Me.TabPage1.Controls.Add(Me.chkZHB)
@@ -542,7 +542,7 @@ Partial Class OptionsForm3
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = ResourceLoader.StringResources.GetString(129692)
         'TabPage2
-        Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.TabPage2.Controls.Add(Me.CountUpDown)
         Me.TabPage2.Controls.Add(Me.Label6)
         Me.TabPage2.Controls.Add(Me.Label4)

@@ -167,7 +167,7 @@ Partial Class ToolboxForm11
         Me.Button3.Text = LookupText(7040)
         Me.Button3.UseVisualStyleBackColor = True
         Me.Label5.AutoSize = True
-        Me.Label5.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label5.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label5.Location = New System.Drawing.Point(319, 101)
         Me.Label5.Name = ResourceLoader.StringResources.MNqA3mNKj59(3026)
         Me.Label5.Size = New System.Drawing.Size(89, 12)
@@ -189,7 +189,7 @@ Partial Class ToolboxForm11
         Me.Button4.Text = ResourceLoader.StringResources.MNqA3mNKj59(7040)
         Me.Button4.UseVisualStyleBackColor = True
         Me.Label4.AutoSize = True
-        Me.Label4.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label4.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label4.Location = New System.Drawing.Point(12, 101)
         Me.Label4.Name = LookupText(2698)
         Me.Label4.Size = New System.Drawing.Size(215, 12)
@@ -211,7 +211,7 @@ Partial Class ToolboxForm11
         Me.Button2.Text = ResourceLoader.StringResources.MNqA3mNKj59(2770)
         Me.Button2.UseVisualStyleBackColor = True
         Me.Label3.AutoSize = True
-        Me.Label3.ForeColor = ColorSlots.RunSlot(ColorSlots.Fourth)
+        Me.Label3.ForeColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.Label3.Location = New System.Drawing.Point(20, 168)
         Me.Label3.Name = ResourceLoader.StringResources.MNqA3mNKj59(2462)
         Me.Label3.Size = New System.Drawing.Size(479, 12)
@@ -226,7 +226,7 @@ Partial Class ToolboxForm11
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(561, 285)
         Me.TabControl1.TabIndex = 65
-        Me.TabPage1.BackColor = ColorSlots.RunSlot(ColorSlots.Second)
+        Me.TabPage1.BackColor = ColorSlots.RunSlot(ColorSlots.Window)
         Me.TabPage1.Controls.Add(Me.Label12)
         Me.TabPage1.Controls.Add(Me.Label11)
         Me.TabPage1.Controls.Add(Me.Button10)
@@ -245,7 +245,7 @@ Partial Class ToolboxForm11
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = ResourceLoader.StringResources.MNqA3mNKj59(108680)
         Me.Label12.AutoSize = True
-        Me.Label12.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label12.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label12.Location = New System.Drawing.Point(31, 157)
         Me.Label12.Name = ResourceLoader.StringResources.MNqA3mNKj59(30844)
         Me.Label12.Size = New System.Drawing.Size(347, 12)
@@ -253,7 +253,7 @@ Partial Class ToolboxForm11
         Me.Label12.Text = ResourceLoader.StringResources.MNqA3mNKj59(108700)
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font(CStr(LookupText(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label11.ForeColor = ColorSlots.RunSlot(ColorSlots.Fourth)
+        Me.Label11.ForeColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.Label11.Location = New System.Drawing.Point(48, 129)
         Me.Label11.Name = LookupText(29812)
         Me.Label11.Size = New System.Drawing.Size(396, 12)
@@ -275,14 +275,14 @@ Partial Class ToolboxForm11
         Me.CheckBox2.Text = ResourceLoader.StringResources.MNqA3mNKj59(108832)
         Me.CheckBox2.UseVisualStyleBackColor = True
         Me.Label9.AutoSize = True
-        Me.Label9.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label9.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label9.Location = New System.Drawing.Point(27, 106)
         Me.Label9.Name = ResourceLoader.StringResources.MNqA3mNKj59(6802)
         Me.Label9.Size = New System.Drawing.Size(203, 12)
         Me.Label9.TabIndex = 72
         Me.Label9.Text = LookupText(108854)
         Me.Label8.AutoSize = True
-        Me.Label8.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label8.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label8.Location = New System.Drawing.Point(27, 79)
         Me.Label8.Name = ResourceLoader.StringResources.MNqA3mNKj59(6898)
         Me.Label8.Size = New System.Drawing.Size(395, 12)
@@ -290,14 +290,14 @@ Partial Class ToolboxForm11
         Me.Label8.Text = LookupText(108892)
         Me.Label7.AutoSize = True
         Me.Label7.Font = New System.Drawing.Font(CStr(LookupText(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label7.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label7.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label7.Location = New System.Drawing.Point(27, 51)
         Me.Label7.Name = ResourceLoader.StringResources.MNqA3mNKj59(7160)
         Me.Label7.Size = New System.Drawing.Size(207, 12)
         Me.Label7.TabIndex = 70
         Me.Label7.Text = LookupText(108964)
         Me.Label6.AutoSize = True
-        Me.Label6.ForeColor = ColorSlots.RunSlot(ColorSlots.First)
+        Me.Label6.ForeColor = ColorSlots.RunSlot(ColorSlots.Red)
         Me.Label6.Location = New System.Drawing.Point(27, 22)
         Me.Label6.Name = ResourceLoader.StringResources.MNqA3mNKj59(2570)
         Me.Label6.Size = New System.Drawing.Size(41, 12)
@@ -321,7 +321,7 @@ Partial Class ToolboxForm11
         Me.Button8.TabIndex = 66
         Me.Button8.Text = ResourceLoader.StringResources.MNqA3mNKj59(2838)
         Me.Button8.UseVisualStyleBackColor = True
-        Me.TabPage2.BackColor = ColorSlots.RunSlot(ColorSlots.Second)
+        Me.TabPage2.BackColor = ColorSlots.RunSlot(ColorSlots.Window)
         Me.TabPage2.Controls.Add(Me.Button9)
         Me.TabPage2.Controls.Add(Me.CheckBox1)
         Me.TabPage2.Controls.Add(Me.Label10)
@@ -359,7 +359,7 @@ Partial Class ToolboxForm11
         Me.CheckBox1.Text = LookupText(108832)
         Me.CheckBox1.UseVisualStyleBackColor = True
         Me.Label10.AutoSize = True
-        Me.Label10.ForeColor = ColorSlots.RunSlot(ColorSlots.Fourth)
+        Me.Label10.ForeColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.Label10.Location = New System.Drawing.Point(57, 190)
         Me.Label10.Name = LookupText(30396)
         Me.Label10.Size = New System.Drawing.Size(281, 12)
@@ -371,7 +371,7 @@ Partial Class ToolboxForm11
         Me.Button5.TabIndex = 65
         Me.Button5.Text = LookupText(2804)
         Me.Button5.UseVisualStyleBackColor = True
-        Me.TabPage3.BackColor = ColorSlots.RunSlot(ColorSlots.Second)
+        Me.TabPage3.BackColor = ColorSlots.RunSlot(ColorSlots.Window)
         Me.TabPage3.Controls.Add(Me.Button12)
         Me.TabPage3.Controls.Add(Me.GroupBox3)
         Me.TabPage3.Controls.Add(Me.ProgressBar1)
@@ -385,9 +385,9 @@ Partial Class ToolboxForm11
         Me.TabPage3.Size = New System.Drawing.Size(553, 252)
         Me.TabPage3.TabIndex = 2
         Me.TabPage3.Text = ResourceLoader.StringResources.MNqA3mNKj59(109106)
-        Me.Button12.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Button12.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Button12.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
-        Me.Button12.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Button12.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Button12.Location = New System.Drawing.Point(165, 208)
         Me.Button12.Margin = New System.Windows.Forms.Padding(2)
         Me.Button12.Name = ResourceLoader.StringResources.MNqA3mNKj59(109122)
@@ -440,13 +440,13 @@ Partial Class ToolboxForm11
         Me.Label14.Size = New System.Drawing.Size(275, 12)
         Me.Label14.TabIndex = 48
         Me.Label14.Text = ResourceLoader.StringResources.MNqA3mNKj59(109270)
-        Me.Frame1.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Frame1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Frame1.Controls.Add(Me.Label17)
         Me.Frame1.Controls.Add(Me.FY_N2)
         Me.Frame1.Controls.Add(Me.FY_N1)
         Me.Frame1.Controls.Add(Me.Label15)
         Me.Frame1.Controls.Add(Me.Label16)
-        Me.Frame1.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Frame1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Frame1.Location = New System.Drawing.Point(31, 18)
         Me.Frame1.Margin = New System.Windows.Forms.Padding(2)
         Me.Frame1.Name = ResourceLoader.StringResources.MNqA3mNKj59(44254)
@@ -457,9 +457,9 @@ Partial Class ToolboxForm11
         Me.Frame1.TabStop = False
         Me.Frame1.Text = LookupText(52440)
         Me.Label17.AutoSize = True
-        Me.Label17.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label17.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label17.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Second)
-        Me.Label17.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label17.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label17.Location = New System.Drawing.Point(193, 24)
         Me.Label17.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label17.Name = ResourceLoader.StringResources.MNqA3mNKj59(30482)
@@ -484,9 +484,9 @@ Partial Class ToolboxForm11
         Me.FY_N1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.FY_N1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         Me.Label15.AutoSize = True
-        Me.Label15.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label15.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label15.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Second)
-        Me.Label15.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label15.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label15.Location = New System.Drawing.Point(95, 24)
         Me.Label15.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label15.Name = ResourceLoader.StringResources.MNqA3mNKj59(30702)
@@ -495,9 +495,9 @@ Partial Class ToolboxForm11
         Me.Label15.TabIndex = 8
         Me.Label15.Text = ResourceLoader.StringResources.MNqA3mNKj59(109348)
         Me.Label16.AutoSize = True
-        Me.Label16.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label16.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label16.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Second)
-        Me.Label16.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label16.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label16.Location = New System.Drawing.Point(4, 25)
         Me.Label16.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label16.Name = ResourceLoader.StringResources.MNqA3mNKj59(30594)
@@ -518,9 +518,9 @@ Partial Class ToolboxForm11
         Me.Button11.TabIndex = 44
         Me.Button11.Text = LookupText(7040)
         Me.Button11.UseVisualStyleBackColor = True
-        Me.HeaderFooterButton.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.HeaderFooterButton.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.HeaderFooterButton.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
-        Me.HeaderFooterButton.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.HeaderFooterButton.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.HeaderFooterButton.Location = New System.Drawing.Point(286, 31)
         Me.HeaderFooterButton.Margin = New System.Windows.Forms.Padding(2)
         Me.HeaderFooterButton.Name = LookupText(109426)
@@ -534,10 +534,10 @@ Partial Class ToolboxForm11
         Me.ProgressBar1.Size = New System.Drawing.Size(541, 12)
         Me.ProgressBar1.TabIndex = 41
         Me.ProgressBar1.Visible = False
-        Me.FY_Help.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.FY_Help.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.FY_Help.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
         Me.FY_Help.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.FY_Help.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.FY_Help.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.FY_Help.Location = New System.Drawing.Point(393, 208)
         Me.FY_Help.Margin = New System.Windows.Forms.Padding(2)
         Me.FY_Help.Name = LookupText(109444)
@@ -546,9 +546,9 @@ Partial Class ToolboxForm11
         Me.FY_Help.TabIndex = 39
         Me.FY_Help.Text = ResourceLoader.StringResources.MNqA3mNKj59(2804)
         Me.FY_Help.UseVisualStyleBackColor = False
-        Me.PrintButton.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.PrintButton.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.PrintButton.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
-        Me.PrintButton.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.PrintButton.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.PrintButton.Location = New System.Drawing.Point(21, 208)
         Me.PrintButton.Margin = New System.Windows.Forms.Padding(2)
         Me.PrintButton.Name = LookupText(109462)
@@ -557,10 +557,10 @@ Partial Class ToolboxForm11
         Me.PrintButton.TabIndex = 33
         Me.PrintButton.Text = ResourceLoader.StringResources.MNqA3mNKj59(109476)
         Me.PrintButton.UseVisualStyleBackColor = False
-        Me.FY_EXIT.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.FY_EXIT.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.FY_EXIT.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
         Me.FY_EXIT.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.FY_EXIT.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.FY_EXIT.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.FY_EXIT.Location = New System.Drawing.Point(469, 208)
         Me.FY_EXIT.Margin = New System.Windows.Forms.Padding(2)
         Me.FY_EXIT.Name = ResourceLoader.StringResources.MNqA3mNKj59(109500)

@@ -201,7 +201,7 @@ Partial Class ToolboxForm18
         '
         'cPrint
         '
-        Me.cPrint.BackColor = ColorSlots.Fifth()
+        Me.cPrint.BackColor = ColorSlots.Control()
         Me.cPrint.Cursor = CursorSlots.First()
         Me.cPrint.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cPrint.FormattingEnabled = True
@@ -283,7 +283,7 @@ Partial Class ToolboxForm18
         '
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font(CStr(LookupResource(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label6.ForeColor = ColorSlots.Fourth()
+        Me.Label6.ForeColor = ColorSlots.HotTrack()
         Me.Label6.Location = New System.Drawing.Point(8, 18)
         Me.Label6.Name = ResourceLoader.StringResources.GetString(2570)
         Me.Label6.Size = New System.Drawing.Size(240, 12)
@@ -316,7 +316,7 @@ Partial Class ToolboxForm18
         '
         'TabPage1
         '
-        Me.TabPage1.BackColor = ColorSlots.Second()
+        Me.TabPage1.BackColor = ColorSlots.Window()
         Me.TabPage1.Controls.Add(Me.bPDF)
         Me.TabPage1.Controls.Add(Me.GroupBox3)
         Me.TabPage1.Controls.Add(Me.cPrint)
@@ -410,7 +410,7 @@ Partial Class ToolboxForm18
         '
         'TabPage2
         '
-        Me.TabPage2.BackColor = ColorSlots.Second()
+        Me.TabPage2.BackColor = ColorSlots.Window()
         Me.TabPage2.Controls.Add(Me.Label7)
         Me.TabPage2.Controls.Add(Me.LinkLabel7)
         Me.TabPage2.Controls.Add(Me.LinkLabel6)

@@ -279,7 +279,7 @@ Partial Public Class ToolboxForm26
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ResourceLoader.StringResources.GetString(46354)
         Me.Label4.AutoSize = True
-        Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label4.Location = New System.Drawing.Point(13, 306)
         Me.Label4.Name = ResourceLoader.StringResources.GetString(2698)
         Me.Label4.Size = New System.Drawing.Size(269, 12)
@@ -328,7 +328,7 @@ Partial Public Class ToolboxForm26
         Me.TabControl1.SelectedIndex = 0
         Me.TabControl1.Size = New System.Drawing.Size(443, 435)
         Me.TabControl1.TabIndex = 25
-        Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.TabPage1.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.TabPage1.Controls.Add(Me.Label4)
         Me.TabPage1.Controls.Add(Me.GroupBox4)
@@ -344,7 +344,7 @@ Partial Public Class ToolboxForm26
         Me.TabPage1.Size = New System.Drawing.Size(435, 402)
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = CStr(BoxInt(28226))
-        Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Second)
+        Me.TabPage2.BackColor = ColorSlots.GetValue(ColorSlots.Window)
         Me.TabPage2.Controls.Add(Me.GroupBox8)
         Me.TabPage2.Controls.Add(Me.Label9)
         Me.TabPage2.Controls.Add(Me.GroupBox5)
@@ -361,7 +361,7 @@ Partial Public Class ToolboxForm26
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = CStr(BoxInt(46596))
         Me.Label9.AutoSize = True
-        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.Fourth)
+        Me.Label9.ForeColor = ColorSlots.GetValue(ColorSlots.HotTrack)
         Me.Label9.Location = New System.Drawing.Point(13, 316)
         Me.Label9.Name = CStr(BoxInt(6802))
         Me.Label9.Size = New System.Drawing.Size(269, 12)
@@ -532,7 +532,7 @@ Partial Public Class ToolboxForm26
         Me.Label10.Size = New System.Drawing.Size(89, 12)
         Me.Label10.TabIndex = 5
         Me.Label10.Text = ResourceLoader.StringResources.GetString(47052)
-        Me.TS_JS.BackColor = ColorSlots.GetValue(ColorSlots.Thirteenth)
+        Me.TS_JS.BackColor = ColorSlots.GetValue(ColorSlots.Info)
         Me.TS_JS.Location = New System.Drawing.Point(115, 20)
         Me.TS_JS.Name = CStr(BoxInt(47070))
         Me.TS_JS.Size = New System.Drawing.Size(172, 21)

@@ -73,10 +73,10 @@ Partial Public Class ToolboxForm34
         '
         'Command6
         '
-        Me.Command6.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command6.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command6.Cursor = CursorSlots.RunSlot(CursorSlots.First)
         Me.Command6.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Command6.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command6.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command6.Location = New System.Drawing.Point(427, 221)
         Me.Command6.Margin = New System.Windows.Forms.Padding(2)
         Me.Command6.Name = CStr(GetResourceText(378684))
@@ -90,7 +90,7 @@ Partial Public Class ToolboxForm34
         '
         Me.List2.BackColor = ColorSlots.RunSlot(ColorSlots.Ninth)
         Me.List2.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.List2.ForeColor = ColorSlots.RunSlot(ColorSlots.Tenth)
+        Me.List2.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.List2.ItemHeight = 12
         Me.List2.Location = New System.Drawing.Point(171, 55)
         Me.List2.Margin = New System.Windows.Forms.Padding(2)
@@ -103,7 +103,7 @@ Partial Public Class ToolboxForm34
         '
         Me.List1.BackColor = ColorSlots.RunSlot(ColorSlots.Ninth)
         Me.List1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.List1.ForeColor = ColorSlots.RunSlot(ColorSlots.Tenth)
+        Me.List1.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.List1.ItemHeight = 12
         Me.List1.Location = New System.Drawing.Point(8, 55)
         Me.List1.Margin = New System.Windows.Forms.Padding(2)
@@ -115,9 +115,9 @@ Partial Public Class ToolboxForm34
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label5.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label5.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label5.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label5.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label5.Location = New System.Drawing.Point(6, 260)
         Me.Label5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label5.Name = CStr(GetResourceText(3026))
@@ -129,9 +129,9 @@ Partial Public Class ToolboxForm34
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label4.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label4.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label4.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label4.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label4.Location = New System.Drawing.Point(189, 37)
         Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label4.Name = ResourceStrings.StringTable.MNqA3mNKj59(2698)
@@ -142,10 +142,10 @@ Partial Public Class ToolboxForm34
         '
         'Label3
         '
-        Me.Label3.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label3.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Label3.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Label3.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label3.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label3.Location = New System.Drawing.Point(175, 8)
         Me.Label3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label3.Name = CStr(GetResourceText(2462))
@@ -158,9 +158,9 @@ Partial Public Class ToolboxForm34
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label2.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label2.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label2.Location = New System.Drawing.Point(41, 37)
         Me.Label2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label2.Name = CStr(GetResourceText(2496))
@@ -171,10 +171,10 @@ Partial Public Class ToolboxForm34
         '
         'Label1
         '
-        Me.Label1.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Label1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Label1.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label1.Location = New System.Drawing.Point(8, 8)
         Me.Label1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label1.Name = ResourceStrings.StringTable.MNqA3mNKj59(2524)
@@ -186,10 +186,10 @@ Partial Public Class ToolboxForm34
         '
         'ExtraLabel
         '
-        Me.ExtraLabel.BackColor = ColorSlots.RunSlot(ColorSlots.Fourth)
+        Me.ExtraLabel.BackColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.ExtraLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ExtraLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.ExtraLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.Tenth)
+        Me.ExtraLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.ExtraLabel.Location = New System.Drawing.Point(95, 18)
         Me.ExtraLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.ExtraLabel.Name = CStr(GetResourceText(359686))
@@ -199,9 +199,9 @@ Partial Public Class ToolboxForm34
         '
         'Command7
         '
-        Me.Command7.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command7.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command7.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Command7.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command7.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command7.Location = New System.Drawing.Point(6, 16)
         Me.Command7.Margin = New System.Windows.Forms.Padding(2)
         Me.Command7.Name = CStr(GetResourceText(359646))
@@ -213,9 +213,9 @@ Partial Public Class ToolboxForm34
         '
         'Command1
         '
-        Me.Command1.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Command1.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command1.Location = New System.Drawing.Point(351, 61)
         Me.Command1.Margin = New System.Windows.Forms.Padding(2)
         Me.Command1.Name = ResourceStrings.StringTable.MNqA3mNKj59(17876)
@@ -227,9 +227,9 @@ Partial Public Class ToolboxForm34
         '
         'Command2
         '
-        Me.Command2.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command2.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Command2.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command2.Location = New System.Drawing.Point(351, 93)
         Me.Command2.Margin = New System.Windows.Forms.Padding(2)
         Me.Command2.Name = CStr(GetResourceText(17856))
@@ -241,9 +241,9 @@ Partial Public Class ToolboxForm34
         '
         'Command3
         '
-        Me.Command3.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command3.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command3.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Command3.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command3.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command3.Location = New System.Drawing.Point(351, 125)
         Me.Command3.Margin = New System.Windows.Forms.Padding(2)
         Me.Command3.Name = CStr(GetResourceText(20000))
@@ -255,9 +255,9 @@ Partial Public Class ToolboxForm34
         '
         'Command4
         '
-        Me.Command4.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command4.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command4.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Command4.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command4.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command4.Location = New System.Drawing.Point(351, 157)
         Me.Command4.Margin = New System.Windows.Forms.Padding(2)
         Me.Command4.Name = ResourceStrings.StringTable.MNqA3mNKj59(19964)
@@ -269,9 +269,9 @@ Partial Public Class ToolboxForm34
         '
         'Command5
         '
-        Me.Command5.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Command5.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Command5.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.Command5.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Command5.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command5.Location = New System.Drawing.Point(351, 189)
         Me.Command5.Margin = New System.Windows.Forms.Padding(2)
         Me.Command5.Name = ResourceStrings.StringTable.MNqA3mNKj59(378722)
@@ -283,10 +283,10 @@ Partial Public Class ToolboxForm34
         '
         'Frame2
         '
-        Me.Frame2.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Frame2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Frame2.Controls.Add(Me.ExtraLabel)
         Me.Frame2.Controls.Add(Me.Command7)
-        Me.Frame2.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Frame2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Frame2.Location = New System.Drawing.Point(348, 6)
         Me.Frame2.Margin = New System.Windows.Forms.Padding(2)
         Me.Frame2.Name = ResourceStrings.StringTable.MNqA3mNKj59(17896)
@@ -321,10 +321,10 @@ Partial Public Class ToolboxForm34
         '
         'Button1
         '
-        Me.Button1.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Button1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Button1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
         Me.Button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Button1.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Button1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Button1.Location = New System.Drawing.Point(350, 221)
         Me.Button1.Margin = New System.Windows.Forms.Padding(2)
         Me.Button1.Name = CStr(GetResourceText(2752))
@@ -336,10 +336,10 @@ Partial Public Class ToolboxForm34
         '
         'Label6
         '
-        Me.Label6.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label6.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label6.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
         Me.Label6.Font = New System.Drawing.Font(CStr(GetResourceText(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label6.ForeColor = ColorSlots.RunSlot(ColorSlots.Third)
+        Me.Label6.ForeColor = ColorSlots.RunSlot(ColorSlots.Blue)
         Me.Label6.Location = New System.Drawing.Point(14, 15)
         Me.Label6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label6.Name = ResourceStrings.StringTable.MNqA3mNKj59(2570)
@@ -374,7 +374,7 @@ Partial Public Class ToolboxForm34
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.ForeColor = ColorSlots.RunSlot(ColorSlots.Fourth)
+        Me.Label8.ForeColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.Label8.Location = New System.Drawing.Point(10, 45)
         Me.Label8.Name = ResourceStrings.StringTable.MNqA3mNKj59(6898)
         Me.Label8.Size = New System.Drawing.Size(413, 12)
@@ -413,7 +413,7 @@ Partial Public Class ToolboxForm34
         '
         'TabPage1
         '
-        Me.TabPage1.BackColor = ColorSlots.RunSlot(ColorSlots.Second)
+        Me.TabPage1.BackColor = ColorSlots.RunSlot(ColorSlots.Window)
         Me.TabPage1.Controls.Add(Me.Label1)
         Me.TabPage1.Controls.Add(Me.Label5)
         Me.TabPage1.Controls.Add(Me.Frame2)
@@ -439,7 +439,7 @@ Partial Public Class ToolboxForm34
         '
         'TabPage2
         '
-        Me.TabPage2.BackColor = ColorSlots.RunSlot(ColorSlots.Second)
+        Me.TabPage2.BackColor = ColorSlots.RunSlot(ColorSlots.Window)
         Me.TabPage2.Controls.Add(Me.SlButton)
         Me.TabPage2.Controls.Add(Me.GroupBox3)
         Me.TabPage2.Controls.Add(Me.HL_group1)
@@ -457,7 +457,7 @@ Partial Public Class ToolboxForm34
         '
         'SlButton
         '
-        Me.SlButton.BackColor = ColorSlots.RunSlot(ColorSlots.Twelfth)
+        Me.SlButton.BackColor = ColorSlots.RunSlot(ColorSlots.ButtonFace)
         Me.SlButton.Font = New System.Drawing.Font(CStr(GetResourceText(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.SlButton.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.SlButton.Location = New System.Drawing.Point(14, 325)
@@ -483,9 +483,9 @@ Partial Public Class ToolboxForm34
         'Label22
         '
         Me.Label22.AutoSize = True
-        Me.Label22.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label22.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label22.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label22.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label22.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label22.Location = New System.Drawing.Point(11, 95)
         Me.Label22.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label22.Name = CStr(GetResourceText(137358))
@@ -497,9 +497,9 @@ Partial Public Class ToolboxForm34
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label21.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label21.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label21.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label21.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label21.Location = New System.Drawing.Point(11, 69)
         Me.Label21.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label21.Name = CStr(GetResourceText(138508))
@@ -511,9 +511,9 @@ Partial Public Class ToolboxForm34
         'Label19
         '
         Me.Label19.AutoSize = True
-        Me.Label19.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label19.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label19.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label19.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label19.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label19.Location = New System.Drawing.Point(10, 43)
         Me.Label19.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label19.Name = ResourceStrings.StringTable.MNqA3mNKj59(55850)
@@ -525,9 +525,9 @@ Partial Public Class ToolboxForm34
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.Label20.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label20.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.Label20.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.Label20.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label20.Location = New System.Drawing.Point(11, 17)
         Me.Label20.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.Label20.Name = CStr(GetResourceText(57006))
@@ -624,10 +624,10 @@ Partial Public Class ToolboxForm34
         '
         'HighlightLabel2
         '
-        Me.HighlightLabel2.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.HighlightLabel2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.HighlightLabel2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.HighlightLabel2.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.HighlightLabel2.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.HighlightLabel2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.HighlightLabel2.Location = New System.Drawing.Point(274, 26)
         Me.HighlightLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.HighlightLabel2.Name = CStr(GetResourceText(490208))
@@ -647,10 +647,10 @@ Partial Public Class ToolboxForm34
         '
         'FirstLabel
         '
-        Me.FirstLabel.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.FirstLabel.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.FirstLabel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.FirstLabel.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.FirstLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.FirstLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.FirstLabel.Location = New System.Drawing.Point(56, 25)
         Me.FirstLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.FirstLabel.Name = ResourceStrings.StringTable.MNqA3mNKj59(490232)
@@ -661,11 +661,11 @@ Partial Public Class ToolboxForm34
         '
         'GroupBox2
         '
-        Me.GroupBox2.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.GroupBox2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.GroupBox2.Controls.Add(Me.Label18)
         Me.GroupBox2.Controls.Add(Me.HighlightTysLabel)
         Me.GroupBox2.Controls.Add(Me.HL_BJSbutton)
-        Me.GroupBox2.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.GroupBox2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.GroupBox2.Location = New System.Drawing.Point(6, 135)
         Me.GroupBox2.Margin = New System.Windows.Forms.Padding(2)
         Me.GroupBox2.Name = CStr(GetResourceText(2548))
@@ -686,10 +686,10 @@ Partial Public Class ToolboxForm34
         '
         'HighlightTysLabel
         '
-        Me.HighlightTysLabel.BackColor = ColorSlots.RunSlot(ColorSlots.Fourth)
+        Me.HighlightTysLabel.BackColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.HighlightTysLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.HighlightTysLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
-        Me.HighlightTysLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.Tenth)
+        Me.HighlightTysLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.HighlightTysLabel.Location = New System.Drawing.Point(274, 22)
         Me.HighlightTysLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.HighlightTysLabel.Name = ResourceStrings.StringTable.MNqA3mNKj59(490266)
@@ -699,9 +699,9 @@ Partial Public Class ToolboxForm34
         '
         'HL_BJSbutton
         '
-        Me.HL_BJSbutton.BackColor = ColorSlots.RunSlot(ColorSlots.Fifth)
+        Me.HL_BJSbutton.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.HL_BJSbutton.Cursor = CursorSlots.RunSlot(CursorSlots.First)
-        Me.HL_BJSbutton.ForeColor = ColorSlots.RunSlot(ColorSlots.Sixth)
+        Me.HL_BJSbutton.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.HL_BJSbutton.Location = New System.Drawing.Point(124, 18)
         Me.HL_BJSbutton.Margin = New System.Windows.Forms.Padding(2)
         Me.HL_BJSbutton.Name = CStr(GetResourceText(490282))
