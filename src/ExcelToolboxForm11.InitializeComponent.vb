@@ -99,7 +99,7 @@ Partial Public Class ExcelToolboxForm11
         Me.TabControl1.Controls.Add(Me.简繁)
         Me.TabControl1.Controls.Add(Me.公式)
         Me.TabControl1.Controls.Add(Me.其他)
-        Me.TabControl1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.TabControl1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.TabControl1.ItemSize = New System.Drawing.Size(60, 25)
         Me.TabControl1.Location = New System.Drawing.Point(9, 62)
         Me.TabControl1.Margin = New System.Windows.Forms.Padding(2)
@@ -131,7 +131,7 @@ Partial Public Class ExcelToolboxForm11
         'Button11
         '
         Me.Button11.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button11.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button11.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button11.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button11.Location = New System.Drawing.Point(299, 116)
         Me.Button11.Margin = New System.Windows.Forms.Padding(2)
@@ -147,7 +147,7 @@ Partial Public Class ExcelToolboxForm11
         'Button3
         '
         Me.Button3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button3.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button3.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button3.Location = New System.Drawing.Point(160, 115)
         Me.Button3.Margin = New System.Windows.Forms.Padding(2)
@@ -163,7 +163,7 @@ Partial Public Class ExcelToolboxForm11
         '替换批注内容
         '
         Me.替换批注内容.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.替换批注内容.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.替换批注内容.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.替换批注内容.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.替换批注内容.Location = New System.Drawing.Point(299, 15)
         Me.替换批注内容.Margin = New System.Windows.Forms.Padding(2)
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxForm11
         'Command45
         '
         Me.Command45.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command45.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command45.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command45.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command45.Location = New System.Drawing.Point(11, 67)
         Me.Command45.Margin = New System.Windows.Forms.Padding(2)
@@ -195,7 +195,7 @@ Partial Public Class ExcelToolboxForm11
         'Command111
         '
         Me.Command111.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command111.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command111.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command111.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command111.Location = New System.Drawing.Point(160, 68)
         Me.Command111.Margin = New System.Windows.Forms.Padding(2)
@@ -211,7 +211,7 @@ Partial Public Class ExcelToolboxForm11
         'Command102
         '
         Me.Command102.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command102.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command102.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command102.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command102.Location = New System.Drawing.Point(160, 15)
         Me.Command102.Margin = New System.Windows.Forms.Padding(2)
@@ -227,7 +227,7 @@ Partial Public Class ExcelToolboxForm11
         'Command109
         '
         Me.Command109.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command109.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command109.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command109.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command109.Location = New System.Drawing.Point(11, 15)
         Me.Command109.Margin = New System.Windows.Forms.Padding(2)
@@ -243,7 +243,7 @@ Partial Public Class ExcelToolboxForm11
         'Command110
         '
         Me.Command110.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command110.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command110.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command110.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command110.Location = New System.Drawing.Point(11, 116)
         Me.Command110.Margin = New System.Windows.Forms.Padding(2)
@@ -259,7 +259,7 @@ Partial Public Class ExcelToolboxForm11
         'Command84
         '
         Me.Command84.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command84.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command84.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command84.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command84.Location = New System.Drawing.Point(299, 67)
         Me.Command84.Margin = New System.Windows.Forms.Padding(2)
@@ -326,7 +326,7 @@ Partial Public Class ExcelToolboxForm11
         'Button5
         '
         Me.Button5.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button5.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button5.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button5.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button5.Location = New System.Drawing.Point(299, 20)
         Me.Button5.Margin = New System.Windows.Forms.Padding(2)
@@ -342,7 +342,7 @@ Partial Public Class ExcelToolboxForm11
         'LinkLabel1
         '
         Me.LinkLabel1.AutoSize = True
-        Me.LinkLabel1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.LinkLabel1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.LinkLabel1.Location = New System.Drawing.Point(345, 133)
         Me.LinkLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
         Me.LinkLabel1.Name = ResourceLoader.StringResources.GetString(2990)
@@ -366,7 +366,7 @@ Partial Public Class ExcelToolboxForm11
         'Command50
         '
         Me.Command50.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command50.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command50.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command50.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command50.Location = New System.Drawing.Point(160, 20)
         Me.Command50.Margin = New System.Windows.Forms.Padding(2)
@@ -382,7 +382,7 @@ Partial Public Class ExcelToolboxForm11
         'Command49
         '
         Me.Command49.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command49.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command49.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command49.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command49.Location = New System.Drawing.Point(17, 20)
         Me.Command49.Margin = New System.Windows.Forms.Padding(2)
@@ -413,7 +413,7 @@ Partial Public Class ExcelToolboxForm11
         'Button12
         '
         Me.Button12.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button12.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button12.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button12.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button12.Location = New System.Drawing.Point(6, 92)
         Me.Button12.Margin = New System.Windows.Forms.Padding(2)
@@ -429,7 +429,7 @@ Partial Public Class ExcelToolboxForm11
         'Command103
         '
         Me.Command103.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command103.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command103.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command103.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command103.Location = New System.Drawing.Point(154, 39)
         Me.Command103.Margin = New System.Windows.Forms.Padding(2)
@@ -445,7 +445,7 @@ Partial Public Class ExcelToolboxForm11
         '读取超链接内容
         '
         Me.读取超链接内容.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.读取超链接内容.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.读取超链接内容.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.读取超链接内容.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.读取超链接内容.Location = New System.Drawing.Point(6, 39)
         Me.读取超链接内容.Margin = New System.Windows.Forms.Padding(2)
@@ -461,7 +461,7 @@ Partial Public Class ExcelToolboxForm11
         'Command46
         '
         Me.Command46.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command46.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command46.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command46.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command46.Location = New System.Drawing.Point(298, 39)
         Me.Command46.Margin = New System.Windows.Forms.Padding(2)
@@ -477,7 +477,7 @@ Partial Public Class ExcelToolboxForm11
         'Button1
         '
         Me.Button1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button1.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button1.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button1.Location = New System.Drawing.Point(246, 92)
@@ -507,7 +507,7 @@ Partial Public Class ExcelToolboxForm11
         'Command81
         '
         Me.Command81.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command81.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command81.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command81.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command81.Location = New System.Drawing.Point(6, 31)
         Me.Command81.Margin = New System.Windows.Forms.Padding(2)
@@ -523,7 +523,7 @@ Partial Public Class ExcelToolboxForm11
         'Button2
         '
         Me.Button2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button2.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button2.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button2.Location = New System.Drawing.Point(6, 90)
         Me.Button2.Margin = New System.Windows.Forms.Padding(2)
@@ -539,7 +539,7 @@ Partial Public Class ExcelToolboxForm11
         'Command83
         '
         Me.Command83.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command83.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command83.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command83.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command83.Location = New System.Drawing.Point(165, 31)
         Me.Command83.Margin = New System.Windows.Forms.Padding(2)
@@ -567,7 +567,7 @@ Partial Public Class ExcelToolboxForm11
         'Command42
         '
         Me.Command42.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command42.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command42.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command42.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command42.Location = New System.Drawing.Point(14, 67)
         Me.Command42.Margin = New System.Windows.Forms.Padding(2)
@@ -583,7 +583,7 @@ Partial Public Class ExcelToolboxForm11
         'Command43
         '
         Me.Command43.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command43.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command43.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command43.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command43.Location = New System.Drawing.Point(161, 67)
         Me.Command43.Margin = New System.Windows.Forms.Padding(2)
@@ -611,7 +611,7 @@ Partial Public Class ExcelToolboxForm11
         'Button15
         '
         Me.Button15.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button15.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button15.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button15.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button15.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button15.Location = New System.Drawing.Point(5, 85)
@@ -628,7 +628,7 @@ Partial Public Class ExcelToolboxForm11
         'Command47
         '
         Me.Command47.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command47.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command47.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command47.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Command47.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command47.Location = New System.Drawing.Point(5, 36)
@@ -665,7 +665,7 @@ Partial Public Class ExcelToolboxForm11
         'Button14
         '
         Me.Button14.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button14.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button14.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button14.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button14.Location = New System.Drawing.Point(10, 126)
         Me.Button14.Margin = New System.Windows.Forms.Padding(2)
@@ -681,7 +681,7 @@ Partial Public Class ExcelToolboxForm11
         'Button13
         '
         Me.Button13.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button13.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button13.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button13.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button13.Location = New System.Drawing.Point(307, 90)
         Me.Button13.Margin = New System.Windows.Forms.Padding(2)
@@ -697,7 +697,7 @@ Partial Public Class ExcelToolboxForm11
         'Button10
         '
         Me.Button10.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button10.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button10.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button10.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button10.Location = New System.Drawing.Point(155, 90)
         Me.Button10.Margin = New System.Windows.Forms.Padding(2)
@@ -713,7 +713,7 @@ Partial Public Class ExcelToolboxForm11
         'Button7
         '
         Me.Button7.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button7.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button7.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button7.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button7.Location = New System.Drawing.Point(10, 90)
         Me.Button7.Margin = New System.Windows.Forms.Padding(2)
@@ -729,7 +729,7 @@ Partial Public Class ExcelToolboxForm11
         'Button6
         '
         Me.Button6.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button6.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button6.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button6.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button6.Location = New System.Drawing.Point(307, 10)
         Me.Button6.Margin = New System.Windows.Forms.Padding(2)
@@ -745,7 +745,7 @@ Partial Public Class ExcelToolboxForm11
         'Command101
         '
         Me.Command101.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command101.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command101.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command101.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Command101.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command101.Location = New System.Drawing.Point(10, 48)
@@ -762,7 +762,7 @@ Partial Public Class ExcelToolboxForm11
         'Command113
         '
         Me.Command113.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command113.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command113.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command113.Font = New System.Drawing.Font(CStr(GetLocalizedString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Command113.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command113.Location = New System.Drawing.Point(10, 10)
@@ -779,7 +779,7 @@ Partial Public Class ExcelToolboxForm11
         'Command100
         '
         Me.Command100.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command100.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command100.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command100.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command100.Location = New System.Drawing.Point(172, 10)
         Me.Command100.Margin = New System.Windows.Forms.Padding(2)
@@ -795,7 +795,7 @@ Partial Public Class ExcelToolboxForm11
         'Button4
         '
         Me.Button4.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button4.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button4.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button4.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button4.Location = New System.Drawing.Point(307, 49)
         Me.Button4.Margin = New System.Windows.Forms.Padding(2)
@@ -811,7 +811,7 @@ Partial Public Class ExcelToolboxForm11
         'Command48
         '
         Me.Command48.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Command48.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Command48.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Command48.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Command48.Location = New System.Drawing.Point(172, 49)
         Me.Command48.Margin = New System.Windows.Forms.Padding(2)
@@ -844,7 +844,7 @@ Partial Public Class ExcelToolboxForm11
         '
         Me.WorkbookRadio.AutoSize = True
         Me.WorkbookRadio.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.WorkbookRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.WorkbookRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.WorkbookRadio.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.WorkbookRadio.Location = New System.Drawing.Point(219, 17)
         Me.WorkbookRadio.Margin = New System.Windows.Forms.Padding(2)
@@ -860,7 +860,7 @@ Partial Public Class ExcelToolboxForm11
         '
         Me.ActiveSheetRadio.AutoSize = True
         Me.ActiveSheetRadio.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.ActiveSheetRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.ActiveSheetRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.ActiveSheetRadio.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.ActiveSheetRadio.Location = New System.Drawing.Point(114, 17)
         Me.ActiveSheetRadio.Margin = New System.Windows.Forms.Padding(2)
@@ -877,7 +877,7 @@ Partial Public Class ExcelToolboxForm11
         Me.SelectionRadio.AutoSize = True
         Me.SelectionRadio.BackColor = ColorSlots.GetValue(ColorSlots.Control)
         Me.SelectionRadio.Checked = True
-        Me.SelectionRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.SelectionRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.SelectionRadio.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.SelectionRadio.Location = New System.Drawing.Point(9, 17)
         Me.SelectionRadio.Margin = New System.Windows.Forms.Padding(2)
@@ -942,7 +942,7 @@ Partial Public Class ExcelToolboxForm11
         'Button16
         '
         Me.Button16.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Button16.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Button16.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Button16.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button16.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Button16.Location = New System.Drawing.Point(263, 36)
@@ -966,7 +966,7 @@ Partial Public Class ExcelToolboxForm11
         Me.Controls.Add(Me.chk_PLnotClosing)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Frame1)
-        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = ResourceLoader.StringResources.GetString(155072)

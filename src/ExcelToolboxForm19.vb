@@ -69,7 +69,7 @@ Partial Class ExcelToolboxForm19
 		'
 		'Button2
 		'
-		Me.Button2.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.Button2.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.Button2.Location = New System.Drawing.Point(334, 37)
 		Me.Button2.Margin = New System.Windows.Forms.Padding(2)
 		Me.Button2.Name = ResourceStrings.StringTable.GetString(2786)
@@ -82,7 +82,7 @@ Partial Class ExcelToolboxForm19
 		'Button3
 		'
 		Me.Button3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Button3.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.Button3.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.Button3.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Button3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Button3.Location = New System.Drawing.Point(220, 204)
@@ -98,7 +98,7 @@ Partial Class ExcelToolboxForm19
 		'Command3
 		'
 		Me.Command3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Command3.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.Command3.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.Command3.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Command3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Command3.Location = New System.Drawing.Point(334, 204)
@@ -113,7 +113,7 @@ Partial Class ExcelToolboxForm19
 		'Command1
 		'
 		Me.Command1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Command1.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.Command1.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.Command1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Command1.Location = New System.Drawing.Point(121, 204)
 		Me.Command1.Margin = New System.Windows.Forms.Padding(2)
@@ -161,7 +161,7 @@ Partial Class ExcelToolboxForm19
 		'ConditionCombo
 		'
 		Me.ConditionCombo.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
-		Me.ConditionCombo.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.ConditionCombo.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.ConditionCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.ConditionCombo.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.ConditionCombo.Items.AddRange(New Object() {ResourceStrings.StringTable.GetString(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
@@ -175,7 +175,7 @@ Partial Class ExcelToolboxForm19
 		'CriteriaCombo
 		'
 		Me.CriteriaCombo.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
-		Me.CriteriaCombo.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.CriteriaCombo.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.CriteriaCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.CriteriaCombo.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.CriteriaCombo.Items.AddRange(New Object() {BoxInt(21734), BoxInt(16586), ResourceStrings.StringTable.GetString(5196), ResourceStrings.StringTable.GetString(283348), BoxInt(283356), BoxInt(422146), ResourceStrings.StringTable.GetString(42396)})
@@ -190,7 +190,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label2.AutoSize = True
 		Me.Label2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Label2.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+		Me.Label2.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
 		Me.Label2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label2.Location = New System.Drawing.Point(23, 103)
 		Me.Label2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -203,7 +203,7 @@ Partial Class ExcelToolboxForm19
 		'Command2
 		'
 		Me.Command2.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Command2.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.Command2.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.Command2.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Command2.Location = New System.Drawing.Point(282, 96)
 		Me.Command2.Margin = New System.Windows.Forms.Padding(2)
@@ -218,7 +218,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label1.AutoSize = True
 		Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+		Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
 		Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label1.Location = New System.Drawing.Point(23, 41)
 		Me.Label1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -232,7 +232,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Text1.AcceptsReturn = True
 		Me.Text1.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
-		Me.Text1.Cursor = CursorSlots.GetValue(CursorSlots.Third)
+		Me.Text1.Cursor = CursorSlots.GetValue(CursorSlots.IBeam)
 		Me.Text1.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.Text1.ImeMode = System.Windows.Forms.ImeMode.NoControl
 		Me.Text1.Location = New System.Drawing.Point(170, 37)
@@ -300,7 +300,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.PlainCalcRadio.AutoSize = True
 		Me.PlainCalcRadio.Checked = True
-		Me.PlainCalcRadio.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.PlainCalcRadio.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.PlainCalcRadio.Location = New System.Drawing.Point(229, 14)
 		Me.PlainCalcRadio.Margin = New System.Windows.Forms.Padding(2)
 		Me.PlainCalcRadio.Name = ResourceStrings.StringTable.GetString(422334)
@@ -313,7 +313,7 @@ Partial Class ExcelToolboxForm19
 		'RangeCalcRadio
 		'
 		Me.RangeCalcRadio.AutoSize = True
-		Me.RangeCalcRadio.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.RangeCalcRadio.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.RangeCalcRadio.Location = New System.Drawing.Point(82, 14)
 		Me.RangeCalcRadio.Margin = New System.Windows.Forms.Padding(2)
 		Me.RangeCalcRadio.Name = ResourceStrings.StringTable.GetString(422358)
@@ -326,7 +326,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label4.AutoSize = True
 		Me.Label4.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Label4.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+		Me.Label4.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
 		Me.Label4.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label4.Location = New System.Drawing.Point(14, 16)
 		Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -339,7 +339,7 @@ Partial Class ExcelToolboxForm19
 		'ShowButton
 		'
 		Me.ShowButton.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.ShowButton.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.ShowButton.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.ShowButton.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.ShowButton.Location = New System.Drawing.Point(207, 69)
 		Me.ShowButton.Margin = New System.Windows.Forms.Padding(2)
@@ -353,7 +353,7 @@ Partial Class ExcelToolboxForm19
 		'YScom
 		'
 		Me.YScom.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
-		Me.YScom.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.YScom.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.YScom.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.YScom.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.YScom.Items.AddRange(New Object() {ResourceStrings.StringTable.GetString(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
@@ -368,7 +368,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label3.AutoSize = True
 		Me.Label3.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Label3.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+		Me.Label3.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
 		Me.Label3.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label3.Location = New System.Drawing.Point(14, 79)
 		Me.Label3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -416,7 +416,7 @@ Partial Class ExcelToolboxForm19
 		'ComboBox2
 		'
 		Me.ComboBox2.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
-		Me.ComboBox2.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.ComboBox2.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.ComboBox2.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.ComboBox2.Items.AddRange(New Object() {BoxInt(17972), ResourceStrings.StringTable.GetString(422112), ResourceStrings.StringTable.GetString(422124)})
@@ -431,7 +431,7 @@ Partial Class ExcelToolboxForm19
 		'
 		Me.Label6.AutoSize = True
 		Me.Label6.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-		Me.Label6.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+		Me.Label6.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
 		Me.Label6.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
 		Me.Label6.Location = New System.Drawing.Point(12, 127)
 		Me.Label6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -474,7 +474,7 @@ Partial Class ExcelToolboxForm19
 		'LinkLabel1
 		'
 		Me.LinkLabel1.AutoSize = True
-		Me.LinkLabel1.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.LinkLabel1.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.LinkLabel1.Location = New System.Drawing.Point(333, 31)
 		Me.LinkLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
 		Me.LinkLabel1.Name = ResourceStrings.StringTable.GetString(2990)
@@ -509,7 +509,7 @@ Partial Class ExcelToolboxForm19
 		'Combo1
 		'
 		Me.Combo1.BackColor = ColorSlots.GetValue(ColorSlots.Ninth)
-		Me.Combo1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+		Me.Combo1.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
 		Me.Combo1.ForeColor = ColorSlots.GetValue(ColorSlots.WindowText)
 		Me.Combo1.Location = New System.Drawing.Point(270, 26)
 		Me.Combo1.Margin = New System.Windows.Forms.Padding(2)
@@ -701,7 +701,7 @@ Partial Class ExcelToolboxForm19
 		Me.Controls.Add(Me.TabControl1)
 		Me.Controls.Add(Me.Command3)
 		Me.Controls.Add(Me.Command1)
-		Me.Cursor = CursorSlots.GetValue(CursorSlots.First)
+		Me.Cursor = CursorSlots.GetValue(CursorSlots.Default)
 		Me.MaximizeBox = False
 		Me.MinimizeBox = False
 		Me.Name = BoxInt(422966)

@@ -166,7 +166,7 @@ Partial Class ExcelToolboxForm3
         Me.Label4.TabIndex = 6
         Me.Label4.Text = ResourceLoader.StringResources.GetString(60622)
         Me.RadioButton4.AutoSize = True
-        Me.RadioButton4.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.RadioButton4.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.RadioButton4.Location = New System.Drawing.Point(239, 15)
         Me.RadioButton4.Name = ResourceLoader.StringResources.GetString(27678)
         Me.RadioButton4.Size = New System.Drawing.Size(191, 16)
@@ -175,7 +175,7 @@ Partial Class ExcelToolboxForm3
         Me.RadioButton4.UseVisualStyleBackColor = True
         Me.RadioButton3.AutoSize = True
         Me.RadioButton3.Checked = True
-        Me.RadioButton3.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.RadioButton3.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.RadioButton3.Location = New System.Drawing.Point(124, 15)
         Me.RadioButton3.Name = ResourceLoader.StringResources.GetString(27454)
         Me.RadioButton3.Size = New System.Drawing.Size(77, 16)
@@ -276,7 +276,7 @@ Partial Class ExcelToolboxForm3
         Me.Label8.Text = ResourceLoader.StringResources.GetString(61258)
         Me.RadioButton2.AutoSize = True
         Me.RadioButton2.Checked = True
-        Me.RadioButton2.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.RadioButton2.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.RadioButton2.Location = New System.Drawing.Point(333, 18)
         Me.RadioButton2.Name = ResourceLoader.StringResources.GetString(24246)
         Me.RadioButton2.Size = New System.Drawing.Size(143, 16)
@@ -285,7 +285,7 @@ Partial Class ExcelToolboxForm3
         Me.RadioButton2.Text = ResourceLoader.StringResources.GetString(61286)
         Me.RadioButton2.UseVisualStyleBackColor = True
         Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.RadioButton1.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.RadioButton1.Location = New System.Drawing.Point(161, 18)
         Me.RadioButton1.Name = ResourceLoader.StringResources.GetString(24294)
         Me.RadioButton1.Size = New System.Drawing.Size(143, 16)
@@ -452,7 +452,7 @@ Partial Class ExcelToolboxForm3
         Me.Label12.TabIndex = 6
         Me.Label12.Text = ResourceLoader.StringResources.GetString(60622)
         Me.RadioButton6.AutoSize = True
-        Me.RadioButton6.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.RadioButton6.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.RadioButton6.Location = New System.Drawing.Point(315, 15)
         Me.RadioButton6.Name = ResourceLoader.StringResources.GetString(46568)
         Me.RadioButton6.Size = New System.Drawing.Size(191, 16)
@@ -461,7 +461,7 @@ Partial Class ExcelToolboxForm3
         Me.RadioButton6.UseVisualStyleBackColor = True
         Me.RadioButton5.AutoSize = True
         Me.RadioButton5.Checked = True
-        Me.RadioButton5.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.RadioButton5.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.RadioButton5.Location = New System.Drawing.Point(127, 15)
         Me.RadioButton5.Name = ResourceLoader.StringResources.GetString(61852)
         Me.RadioButton5.Size = New System.Drawing.Size(77, 16)
@@ -573,7 +573,7 @@ Partial Class ExcelToolboxForm3
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        Me.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.MaximizeBox = False
         Me.Name = ResourceLoader.StringResources.GetString(62276)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -52,9 +52,9 @@ End Class
 
 ''' <summary>Cursors: the default arrow, the hand over link-like labels, the text beam.</summary>
 Friend NotInheritable Class CursorSlots
-    Friend Shared ReadOnly First As Func(Of Cursor) = Function() Cursors.Default
-    Friend Shared ReadOnly Second As Func(Of Cursor) = Function() Cursors.Hand
-    Friend Shared ReadOnly Third As Func(Of Cursor) = Function() Cursors.IBeam
+    Friend Shared ReadOnly [Default] As Func(Of Cursor) = Function() Cursors.Default
+    Friend Shared ReadOnly Hand As Func(Of Cursor) = Function() Cursors.Hand
+    Friend Shared ReadOnly IBeam As Func(Of Cursor) = Function() Cursors.IBeam
 
     Friend Shared Function GetValue(ByVal slot As Func(Of Cursor)) As Cursor
         Return slot()
@@ -66,8 +66,8 @@ Friend NotInheritable Class CursorSlots
 End Class
 
 Friend NotInheritable Class CursorObjectSlots
-    Friend Shared ReadOnly First As Func(Of Object) = Function() Cursors.Default
-    Friend Shared ReadOnly Second As Func(Of Object) = Function() Cursors.Hand
+    Friend Shared ReadOnly [Default] As Func(Of Object) = Function() Cursors.Default
+    Friend Shared ReadOnly Hand As Func(Of Object) = Function() Cursors.Hand
 
     Friend Shared Function GetValue(ByVal slot As Func(Of Object)) As Object
         Return slot()
@@ -305,7 +305,7 @@ Friend NotInheritable Class ControlTextSetter
 End Class
 
 Friend NotInheritable Class CursorWriter
-    Friend Shared ReadOnly Setter As Action(Of Object, Object) = Sub(target, value) target.Cursor = value
+    Friend Shared ReadOnly Cursor As Action(Of Object, Object) = Sub(target, value) target.Cursor = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)

@@ -81,7 +81,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.InfoLabel.AutoSize = True
         Me.InfoLabel.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.InfoLabel.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+        Me.InfoLabel.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
         Me.InfoLabel.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.InfoLabel.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.InfoLabel.Location = New System.Drawing.Point(109, 21)
@@ -247,7 +247,7 @@ Partial Public Class ImageDownloadForm
         '
         Me.Label1.AutoSize = True
         Me.Label1.BackColor = ColorSlots.GetValue(ColorSlots.Control)
-        Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Second)
+        Me.Label1.Cursor = CursorSlots.GetValue(CursorSlots.Hand)
         Me.Label1.Font = New System.Drawing.Font(CStr(GetResourceString(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Label1.ForeColor = ColorSlots.GetValue(ColorSlots.ControlText)
         Me.Label1.Location = New System.Drawing.Point(130, 56)
@@ -482,7 +482,7 @@ Partial Public Class ImageDownloadForm
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        Me.Cursor = CursorSlots.GetValue(CursorSlots.First)
+        Me.Cursor = CursorSlots.GetValue(CursorSlots.Default)
         Me.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

@@ -470,7 +470,7 @@ Partial Class OptionsForm3
         Me.chkZHB.AutoSize = True
         Me.chkZHB.Checked = True
         Me.chkZHB.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkZHB.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.chkZHB.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.chkZHB.Location = New System.Drawing.Point(28, 54)
         Me.chkZHB.Name = DirectCast(GetMessageText(129296), String)
         Me.chkZHB.Size = New System.Drawing.Size(84, 16)
@@ -644,7 +644,7 @@ Partial Class OptionsForm3
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.PicListBox)
-        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Font = New System.Drawing.Font(DirectCast(GetMessageText(2690), String), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

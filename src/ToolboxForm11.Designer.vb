@@ -386,7 +386,7 @@ Partial Class ToolboxForm11
         Me.TabPage3.TabIndex = 2
         Me.TabPage3.Text = ResourceLoader.StringResources.MNqA3mNKj59(109106)
         Me.Button12.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Button12.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
+        Me.Button12.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Default)
         Me.Button12.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Button12.Location = New System.Drawing.Point(165, 208)
         Me.Button12.Margin = New System.Windows.Forms.Padding(2)
@@ -458,7 +458,7 @@ Partial Class ToolboxForm11
         Me.Frame1.Text = LookupText(52440)
         Me.Label17.AutoSize = True
         Me.Label17.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label17.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Second)
+        Me.Label17.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Hand)
         Me.Label17.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label17.Location = New System.Drawing.Point(193, 24)
         Me.Label17.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -485,7 +485,7 @@ Partial Class ToolboxForm11
         Me.FY_N1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         Me.Label15.AutoSize = True
         Me.Label15.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label15.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Second)
+        Me.Label15.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Hand)
         Me.Label15.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label15.Location = New System.Drawing.Point(95, 24)
         Me.Label15.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -496,7 +496,7 @@ Partial Class ToolboxForm11
         Me.Label15.Text = ResourceLoader.StringResources.MNqA3mNKj59(109348)
         Me.Label16.AutoSize = True
         Me.Label16.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label16.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Second)
+        Me.Label16.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Hand)
         Me.Label16.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label16.Location = New System.Drawing.Point(4, 25)
         Me.Label16.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -519,7 +519,7 @@ Partial Class ToolboxForm11
         Me.Button11.Text = LookupText(7040)
         Me.Button11.UseVisualStyleBackColor = True
         Me.HeaderFooterButton.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.HeaderFooterButton.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
+        Me.HeaderFooterButton.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Default)
         Me.HeaderFooterButton.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.HeaderFooterButton.Location = New System.Drawing.Point(286, 31)
         Me.HeaderFooterButton.Margin = New System.Windows.Forms.Padding(2)
@@ -535,7 +535,7 @@ Partial Class ToolboxForm11
         Me.ProgressBar1.TabIndex = 41
         Me.ProgressBar1.Visible = False
         Me.FY_Help.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.FY_Help.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
+        Me.FY_Help.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Default)
         Me.FY_Help.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.FY_Help.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.FY_Help.Location = New System.Drawing.Point(393, 208)
@@ -547,7 +547,7 @@ Partial Class ToolboxForm11
         Me.FY_Help.Text = ResourceLoader.StringResources.MNqA3mNKj59(2804)
         Me.FY_Help.UseVisualStyleBackColor = False
         Me.PrintButton.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.PrintButton.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
+        Me.PrintButton.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Default)
         Me.PrintButton.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.PrintButton.Location = New System.Drawing.Point(21, 208)
         Me.PrintButton.Margin = New System.Windows.Forms.Padding(2)
@@ -558,7 +558,7 @@ Partial Class ToolboxForm11
         Me.PrintButton.Text = ResourceLoader.StringResources.MNqA3mNKj59(109476)
         Me.PrintButton.UseVisualStyleBackColor = False
         Me.FY_EXIT.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.FY_EXIT.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
+        Me.FY_EXIT.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Default)
         Me.FY_EXIT.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.FY_EXIT.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.FY_EXIT.Location = New System.Drawing.Point(469, 208)
@@ -579,7 +579,7 @@ Partial Class ToolboxForm11
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(565, 292)
         Me.Controls.Add(Me.TabControl1)
-        Me.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.First)
+        Me.Cursor = CursorObjectSlots.RunSlot(CursorObjectSlots.Default)
         Me.Name = LookupText(109532)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = LookupText(109544)

@@ -202,7 +202,7 @@ Partial Class ToolboxForm18
         'cPrint
         '
         Me.cPrint.BackColor = ColorSlots.Control()
-        Me.cPrint.Cursor = CursorSlots.First()
+        Me.cPrint.Cursor = CursorSlots.Default()
         Me.cPrint.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cPrint.FormattingEnabled = True
         Me.cPrint.Location = New System.Drawing.Point(114, 264)
@@ -561,7 +561,7 @@ Partial Class ToolboxForm18
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(498, 380)
         Me.Controls.Add(Me.TabControl1)
-        Me.Cursor = CursorSlots.First()
+        Me.Cursor = CursorSlots.Default()
         Me.Font = New System.Drawing.Font(CStr(LookupResource(2690)), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

@@ -301,7 +301,7 @@ Partial Public Class ToolboxForm26
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = ResourceLoader.StringResources.GetString(28332)
         Me.RadioButton7.AutoSize = True
-        Me.RadioButton7.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.RadioButton7.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.RadioButton7.Location = New System.Drawing.Point(235, 18)
         Me.RadioButton7.Margin = New System.Windows.Forms.Padding(2)
         Me.RadioButton7.Name = CStr(BoxInt(46540))
@@ -311,7 +311,7 @@ Partial Public Class ToolboxForm26
         Me.RadioButton7.UseVisualStyleBackColor = True
         Me.RadioButton6.AutoSize = True
         Me.RadioButton6.Checked = True
-        Me.RadioButton6.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.RadioButton6.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.RadioButton6.Location = New System.Drawing.Point(20, 18)
         Me.RadioButton6.Margin = New System.Windows.Forms.Padding(2)
         Me.RadioButton6.Name = CStr(BoxInt(46568))
@@ -378,7 +378,7 @@ Partial Public Class ToolboxForm26
         Me.GroupBox5.TabStop = False
         Me.GroupBox5.Text = CStr(BoxInt(28332))
         Me.SecondToolbarRadio.AutoSize = True
-        Me.SecondToolbarRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.SecondToolbarRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.SecondToolbarRadio.Location = New System.Drawing.Point(235, 18)
         Me.SecondToolbarRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.SecondToolbarRadio.Name = CStr(BoxInt(46624))
@@ -388,7 +388,7 @@ Partial Public Class ToolboxForm26
         Me.SecondToolbarRadio.UseVisualStyleBackColor = True
         Me.FirstToolbarRadio.AutoSize = True
         Me.FirstToolbarRadio.Checked = True
-        Me.FirstToolbarRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.FirstToolbarRadio.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.FirstToolbarRadio.Location = New System.Drawing.Point(20, 18)
         Me.FirstToolbarRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.FirstToolbarRadio.Name = ResourceLoader.StringResources.GetString(46640)
@@ -555,7 +555,7 @@ Partial Public Class ToolboxForm26
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(448, 437)
         Me.Controls.Add(Me.TabControl1)
-        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.First)
+        Me.Cursor = CursorObjectSlots.GetValue(CursorObjectSlots.Default)
         Me.Font = New System.Drawing.Font(ResourceLoader.StringResources.GetString(2690), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Margin = New System.Windows.Forms.Padding(2)
         Me.MaximizeBox = False

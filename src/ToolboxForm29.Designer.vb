@@ -198,7 +198,7 @@ Partial Class ToolboxForm29
         '
         Me.RangeOptionTwo.AutoSize = True
         Me.RangeOptionTwo.Checked = True
-        CursorWriter.Invoke(Me.RangeOptionTwo, CursorObjectSlots.Invoke(CursorObjectSlots.First), CursorWriter.Setter)
+        CursorWriter.Invoke(Me.RangeOptionTwo, CursorObjectSlots.Invoke(CursorObjectSlots.Default), CursorWriter.Cursor)
         Me.RangeOptionTwo.Location = New System.Drawing.Point(208, 21)
         Me.RangeOptionTwo.Margin = New System.Windows.Forms.Padding(2)
         Me.RangeOptionTwo.Name = "WZ2"
@@ -211,7 +211,7 @@ Partial Class ToolboxForm29
         'FirstRowRadio
         '
         Me.FirstRowRadio.AutoSize = True
-        CursorWriter.Invoke(Me.FirstRowRadio, CursorObjectSlots.Invoke(CursorObjectSlots.First), CursorWriter.Setter)
+        CursorWriter.Invoke(Me.FirstRowRadio, CursorObjectSlots.Invoke(CursorObjectSlots.Default), CursorWriter.Cursor)
         Me.FirstRowRadio.Location = New System.Drawing.Point(20, 21)
         Me.FirstRowRadio.Margin = New System.Windows.Forms.Padding(2)
         Me.FirstRowRadio.Name = "WZ1"
@@ -244,7 +244,7 @@ Partial Class ToolboxForm29
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
-        CursorWriter.Invoke(Me, CursorObjectSlots.Invoke(CursorObjectSlots.First), CursorWriter.Setter)
+        CursorWriter.Invoke(Me, CursorObjectSlots.Invoke(CursorObjectSlots.Default), CursorWriter.Cursor)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "TYSZ"

@@ -74,7 +74,7 @@ Partial Public Class ToolboxForm34
         'Command6
         '
         Me.Command6.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command6.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command6.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command6.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Command6.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command6.Location = New System.Drawing.Point(427, 221)
@@ -89,7 +89,7 @@ Partial Public Class ToolboxForm34
         'List2
         '
         Me.List2.BackColor = ColorSlots.RunSlot(ColorSlots.Ninth)
-        Me.List2.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.List2.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.List2.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.List2.ItemHeight = 12
         Me.List2.Location = New System.Drawing.Point(171, 55)
@@ -102,7 +102,7 @@ Partial Public Class ToolboxForm34
         'List1
         '
         Me.List1.BackColor = ColorSlots.RunSlot(ColorSlots.Ninth)
-        Me.List1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.List1.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.List1.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.List1.ItemHeight = 12
         Me.List1.Location = New System.Drawing.Point(8, 55)
@@ -116,7 +116,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label5.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label5.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label5.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label5.Location = New System.Drawing.Point(6, 260)
         Me.Label5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -130,7 +130,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label4.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label4.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label4.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label4.Location = New System.Drawing.Point(189, 37)
         Me.Label4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -144,7 +144,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label3.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label3.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Label3.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Label3.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label3.Location = New System.Drawing.Point(175, 8)
         Me.Label3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -159,7 +159,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label2.AutoSize = True
         Me.Label2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label2.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label2.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label2.Location = New System.Drawing.Point(41, 37)
         Me.Label2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -173,7 +173,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Label1.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Label1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label1.Location = New System.Drawing.Point(8, 8)
         Me.Label1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -188,7 +188,7 @@ Partial Public Class ToolboxForm34
         '
         Me.ExtraLabel.BackColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.ExtraLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ExtraLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.ExtraLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.ExtraLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.ExtraLabel.Location = New System.Drawing.Point(95, 18)
         Me.ExtraLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -200,7 +200,7 @@ Partial Public Class ToolboxForm34
         'Command7
         '
         Me.Command7.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command7.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command7.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command7.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command7.Location = New System.Drawing.Point(6, 16)
         Me.Command7.Margin = New System.Windows.Forms.Padding(2)
@@ -214,7 +214,7 @@ Partial Public Class ToolboxForm34
         'Command1
         '
         Me.Command1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command1.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command1.Location = New System.Drawing.Point(351, 61)
         Me.Command1.Margin = New System.Windows.Forms.Padding(2)
@@ -228,7 +228,7 @@ Partial Public Class ToolboxForm34
         'Command2
         '
         Me.Command2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command2.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command2.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command2.Location = New System.Drawing.Point(351, 93)
         Me.Command2.Margin = New System.Windows.Forms.Padding(2)
@@ -242,7 +242,7 @@ Partial Public Class ToolboxForm34
         'Command3
         '
         Me.Command3.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command3.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command3.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command3.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command3.Location = New System.Drawing.Point(351, 125)
         Me.Command3.Margin = New System.Windows.Forms.Padding(2)
@@ -256,7 +256,7 @@ Partial Public Class ToolboxForm34
         'Command4
         '
         Me.Command4.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command4.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command4.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command4.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command4.Location = New System.Drawing.Point(351, 157)
         Me.Command4.Margin = New System.Windows.Forms.Padding(2)
@@ -270,7 +270,7 @@ Partial Public Class ToolboxForm34
         'Command5
         '
         Me.Command5.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Command5.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Command5.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Command5.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Command5.Location = New System.Drawing.Point(351, 189)
         Me.Command5.Margin = New System.Windows.Forms.Padding(2)
@@ -322,7 +322,7 @@ Partial Public Class ToolboxForm34
         'Button1
         '
         Me.Button1.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Button1.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Button1.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.Button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Button1.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Button1.Location = New System.Drawing.Point(350, 221)
@@ -337,7 +337,7 @@ Partial Public Class ToolboxForm34
         'Label6
         '
         Me.Label6.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label6.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label6.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label6.Font = New System.Drawing.Font(CStr(GetResourceText(2690)), 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Label6.ForeColor = ColorSlots.RunSlot(ColorSlots.Blue)
         Me.Label6.Location = New System.Drawing.Point(14, 15)
@@ -484,7 +484,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label22.AutoSize = True
         Me.Label22.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label22.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label22.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label22.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label22.Location = New System.Drawing.Point(11, 95)
         Me.Label22.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -498,7 +498,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label21.AutoSize = True
         Me.Label21.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label21.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label21.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label21.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label21.Location = New System.Drawing.Point(11, 69)
         Me.Label21.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -512,7 +512,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label19.AutoSize = True
         Me.Label19.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label19.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label19.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label19.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label19.Location = New System.Drawing.Point(10, 43)
         Me.Label19.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -526,7 +526,7 @@ Partial Public Class ToolboxForm34
         '
         Me.Label20.AutoSize = True
         Me.Label20.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.Label20.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.Label20.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.Label20.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.Label20.Location = New System.Drawing.Point(11, 17)
         Me.Label20.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -626,7 +626,7 @@ Partial Public Class ToolboxForm34
         '
         Me.HighlightLabel2.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.HighlightLabel2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.HighlightLabel2.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.HighlightLabel2.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.HighlightLabel2.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.HighlightLabel2.Location = New System.Drawing.Point(274, 26)
         Me.HighlightLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -649,7 +649,7 @@ Partial Public Class ToolboxForm34
         '
         Me.FirstLabel.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
         Me.FirstLabel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.FirstLabel.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.FirstLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.FirstLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.FirstLabel.Location = New System.Drawing.Point(56, 25)
         Me.FirstLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -688,7 +688,7 @@ Partial Public Class ToolboxForm34
         '
         Me.HighlightTysLabel.BackColor = ColorSlots.RunSlot(ColorSlots.HotTrack)
         Me.HighlightTysLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.HighlightTysLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Second)
+        Me.HighlightTysLabel.Cursor = CursorSlots.RunSlot(CursorSlots.Hand)
         Me.HighlightTysLabel.ForeColor = ColorSlots.RunSlot(ColorSlots.WindowText)
         Me.HighlightTysLabel.Location = New System.Drawing.Point(274, 22)
         Me.HighlightTysLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
@@ -700,7 +700,7 @@ Partial Public Class ToolboxForm34
         'HL_BJSbutton
         '
         Me.HL_BJSbutton.BackColor = ColorSlots.RunSlot(ColorSlots.Control)
-        Me.HL_BJSbutton.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.HL_BJSbutton.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.HL_BJSbutton.ForeColor = ColorSlots.RunSlot(ColorSlots.ControlText)
         Me.HL_BJSbutton.Location = New System.Drawing.Point(124, 18)
         Me.HL_BJSbutton.Margin = New System.Windows.Forms.Padding(2)
@@ -754,7 +754,7 @@ Partial Public Class ToolboxForm34
         Me.CancelButton = Me.Command6
         Me.ClientSize = New System.Drawing.Size(516, 411)
         Me.Controls.Add(Me.TabControl1)
-        Me.Cursor = CursorSlots.RunSlot(CursorSlots.First)
+        Me.Cursor = CursorSlots.RunSlot(CursorSlots.Default)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = ResourceStrings.StringTable.MNqA3mNKj59(490378)
