@@ -53,16 +53,16 @@ Partial Public Class ExcelToolboxForm13
         If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.Slot01) Then Exit Sub
         ' This branch enables the first group of five controls and disables the second;
         ' OnModeSwitched does the reverse for its own set.
-        ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), True, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(FeatureCheckBox, False, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), False, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(DRTP_ZBDR, False, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(DRTP_chkCM, False, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(ApplyButton, False, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(GetTML(Me), False, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(HintLabel, False, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(GetBClearML(Me), False, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(GetDRTPCZML(Me), False, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), True, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(FeatureCheckBox, False, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), False, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(DRTP_ZBDR, False, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(DRTP_chkCM, False, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(ApplyButton, False, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(GetTML(Me), False, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(HintLabel, False, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(GetBClearML(Me), False, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(GetDRTPCZML(Me), False, ControlFlagSlots.Visible)
         ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(478888), "")
     End Sub
 
@@ -71,16 +71,16 @@ Partial Public Class ExcelToolboxForm13
         ' Same late-bound guard as UpdateControlStates; a False result leaves every control as it
         ' was.
         If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.Slot01) Then Exit Sub
-        ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), False, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(GetDRTPMHPP(Me), True, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), True, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(GetDRTPZBDR(Me), True, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(GetDRTPChkCM(Me), True, ControlFlagSlots.Omicron)
-        ControlFlagSlots.SetControlState(GetXZML(Me), True, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(ModeComboBox, True, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(GetLML(Me), True, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(bClearML, True, ControlFlagSlots.Sigma)
-        ControlFlagSlots.SetControlState(TertiaryCheckBox, True, ControlFlagSlots.Sigma)
+        ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), False, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(GetDRTPMHPP(Me), True, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), True, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(GetDRTPZBDR(Me), True, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(GetDRTPChkCM(Me), True, ControlFlagSlots.Enabled)
+        ControlFlagSlots.SetControlState(GetXZML(Me), True, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(ModeComboBox, True, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(GetLML(Me), True, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(bClearML, True, ControlFlagSlots.Visible)
+        ControlFlagSlots.SetControlState(TertiaryCheckBox, True, ControlFlagSlots.Visible)
         ' This value is saved after the controls are updated, so it is written only when the guard
         ' above passed.
         ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(478888), ExcelTools.ExcelHelper.GetResourceString(3142))
@@ -117,15 +117,15 @@ Partial Public Class ExcelToolboxForm13
         ' The height box is enabled only under option 3. The width box is enabled only when option
         ' 3 is on and DrtpSdzhbCheck is off. Otherwise both are disabled.
         If CheckedReader.Invoke(GetDRTPOption3(Me), CheckedReader.Slot01) Then
-            ControlFlagSlots.SetControlState(DrtpGdTextBox, True, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(DrtpGdTextBox, True, ControlFlagSlots.Enabled)
             If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Slot03) Then
-                ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Omicron)
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Enabled)
             Else
-                ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Omicron)
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Enabled)
             End If
         Else
-            ControlFlagSlots.SetControlState(GetDRTPGD(Me), False, ControlFlagSlots.Omicron)
-            ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(GetDRTPGD(Me), False, ControlFlagSlots.Enabled)
+            ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Enabled)
         End If
         ' The enable and disable steps above run even while _isBusy is True, so the boxes keep
         ' matching the options; only the message below is skipped.
@@ -169,12 +169,12 @@ Partial Public Class ExcelToolboxForm13
         ' matching UpdateInputFields.
         If CheckedReader.Invoke(DRTP_Option3, CheckedReader.Slot01) Then
             If CheckedReader.Invoke(GetDRTPSecondaryCheck(Me), CheckedReader.Slot03) Then
-                ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Omicron)
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Enabled)
             Else
-                ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Omicron)
+                ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Enabled)
             End If
         Else
-            ControlFlagSlots.SetControlState(GetDRTPKD(Me), False, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(GetDRTPKD(Me), False, ControlFlagSlots.Enabled)
         End If
         ' The width box state is set before this check, so it follows the options even while
         ' _isBusy is True.

@@ -15,22 +15,22 @@ Partial Class ExcelToolboxForm17
             ' The on branch reaches the separator check box through ReadZZFGF, and the off
             ' branch reaches it through FgfCheckBox. Keep both pointing at the same control,
             ' or the pair can drift apart.
-            ControlFlagWriter.Invoke(ReadZZFGF(Me), True, ControlFlagWriter.Omicron)
-            ControlFlagWriter.Invoke(FgfCombo, True, ControlFlagWriter.Omicron)
-            ControlFlagWriter.Invoke(ReadZZYCCF(Me), True, ControlFlagWriter.Omicron)
+            ControlFlagWriter.Invoke(ReadZZFGF(Me), True, ControlFlagWriter.Enabled)
+            ControlFlagWriter.Invoke(FgfCombo, True, ControlFlagWriter.Enabled)
+            ControlFlagWriter.Invoke(ReadZZYCCF(Me), True, ControlFlagWriter.Enabled)
         Else
-            ControlFlagWriter.Invoke(FgfCheckBox, False, ControlFlagWriter.Omicron)
-            ControlFlagWriter.Invoke(FgfCombo, False, ControlFlagWriter.Omicron)
-            ControlFlagWriter.Invoke(ReadZZYCCF(Me), False, ControlFlagWriter.Omicron)
+            ControlFlagWriter.Invoke(FgfCheckBox, False, ControlFlagWriter.Enabled)
+            ControlFlagWriter.Invoke(FgfCombo, False, ControlFlagWriter.Enabled)
+            ControlFlagWriter.Invoke(ReadZZYCCF(Me), False, ControlFlagWriter.Enabled)
         End If
         ' This test is separate from the ZZHQ test above. It runs on every click whatever ZZHQ
         ' holds: grWZ is off while HsRadioButton is checked and on otherwise.
         If CheckedStateReader.Invoke(HsRadioButton, CheckedStateReader.Slot01) Then
             ' The off branch reaches grWZ through ReadZZGrWZ, and the on branch through
             ' ZZ_grWZ. Both must resolve to the same control.
-            ControlFlagWriter.Invoke(ReadZZGrWZ(Me), False, ControlFlagWriter.Omicron)
+            ControlFlagWriter.Invoke(ReadZZGrWZ(Me), False, ControlFlagWriter.Enabled)
         Else
-            ControlFlagWriter.Invoke(ZZ_grWZ, True, ControlFlagWriter.Omicron)
+            ControlFlagWriter.Invoke(ZZ_grWZ, True, ControlFlagWriter.Enabled)
         End If
     End Sub
 

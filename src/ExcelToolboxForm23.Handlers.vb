@@ -15,7 +15,7 @@ Partial Public Class ExcelToolboxForm23
                 ' fifth radio is off; the user is told, then the fifth radio is forced on.
                 If CheckedStateReader.RunSlot(GetSecondRadio(Me), CheckedStateReader.Slot01) Then
                     MsgBox(ResourceLoader.StringResources.MNqA3mNKj59(328438), MsgBoxStyle.Information, ResourceLoader.StringResources.MNqA3mNKj59(3290))
-                    ControlFlagWriter.SetControlState(GetFifthRadio(Me), True, ControlFlagWriter.Eta)
+                    ControlFlagWriter.SetControlState(GetFifthRadio(Me), True, ControlFlagWriter.RadioButtonChecked)
                     ' Updating n keeps the toggles below in step with the forced mode during
                     ' this same click.
                     n = True
@@ -23,10 +23,10 @@ Partial Public Class ExcelToolboxForm23
 
             End If
 
-            ControlFlagWriter.SetControlState(GetLblKsLabel(Me), Not n, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(JsLabel, Not n, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(KsTextBox, Not n, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(JsTextBox, Not n, ControlFlagWriter.Omicron)
+            ControlFlagWriter.SetControlState(GetLblKsLabel(Me), Not n, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(JsLabel, Not n, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(KsTextBox, Not n, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(JsTextBox, Not n, ControlFlagWriter.Enabled)
 
         Catch ex As Exception
             ' Exceptions are passed to this call rather than escaping the event handler.
@@ -37,7 +37,7 @@ Partial Public Class ExcelToolboxForm23
     End Sub
 
     Private Sub EnableControlOnLoad(ByVal a As Object, ByVal b As EventArgs)
-        ControlFlagWriter.SetControlState(GetFifthRadio(Me), True, ControlFlagWriter.Eta)
+        ControlFlagWriter.SetControlState(GetFifthRadio(Me), True, ControlFlagWriter.RadioButtonChecked)
 
     End Sub
 
@@ -49,14 +49,14 @@ Partial Public Class ExcelToolboxForm23
             Return
         End If
 
-        ControlFlagWriter.SetControlState(RadioButton6, True, ControlFlagWriter.Eta)
+        ControlFlagWriter.SetControlState(RadioButton6, True, ControlFlagWriter.RadioButtonChecked)
 
     End Sub
 
     Private Sub SelectDefaultRadio(ByVal a As Object, ByVal b As EventArgs)
 
         If Not CheckedStateReader.RunSlot(RadioButton2, CheckedStateReader.Slot01) Then
-            ControlFlagWriter.SetControlState(RadioButton6, True, ControlFlagWriter.Eta)
+            ControlFlagWriter.SetControlState(RadioButton6, True, ControlFlagWriter.RadioButtonChecked)
         End If
 
     End Sub

@@ -38,10 +38,10 @@ Partial Public Class ExcelToolboxForm5
         ' Unchecking the keep option both clears the highlight box and sets the GetCgHllzControl
         ' control false, so neither stays on alone.
         If CheckedReader.Invoke(KeepHighlightCheckBox, CheckedReader.Slot03) Then
-            ControlFlagSlots.SetControlState(HighlightCheckBox, True, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(HighlightCheckBox, True, ControlFlagSlots.Enabled)
         Else
-            ControlFlagSlots.SetControlState(HighlightCheckBox, False, ControlFlagSlots.Omicron)
-            ControlFlagSlots.SetControlState(GetCgHllzControl(Me), False, ControlFlagSlots.Tau)
+            ControlFlagSlots.SetControlState(HighlightCheckBox, False, ControlFlagSlots.Enabled)
+            ControlFlagSlots.SetControlState(GetCgHllzControl(Me), False, ControlFlagSlots.Checked)
         End If
     End Sub
 

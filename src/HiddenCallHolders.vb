@@ -89,11 +89,11 @@ Friend NotInheritable Class ArgbColor
     End Function
 End Class
 
-''' <summary>Writes a flag of a control: Enabled (Omicron), Visible (Sigma), Checked (Tau, Eta).</summary>
+''' <summary>Writes a flag of a control: Enabled, Visible, Checked (RadioButtonChecked where the callers set a radio button).</summary>
 Friend NotInheritable Class ControlFlagSlots
-    Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = Sub(target, value) target.Enabled = value
-    Friend Shared ReadOnly Sigma As Action(Of Object, Boolean) = Sub(target, value) target.Visible = value
-    Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = Sub(target, value) target.Checked = value
+    Friend Shared ReadOnly Enabled As Action(Of Object, Boolean) = Sub(target, value) target.Enabled = value
+    Friend Shared ReadOnly Visible As Action(Of Object, Boolean) = Sub(target, value) target.Visible = value
+    Friend Shared ReadOnly Checked As Action(Of Object, Boolean) = Sub(target, value) target.Checked = value
 
     Friend Shared Sub SetControlState(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
         slot(target, value)
@@ -101,9 +101,9 @@ Friend NotInheritable Class ControlFlagSlots
 End Class
 
 Friend NotInheritable Class ControlFlagWriter
-    Friend Shared ReadOnly Omicron As Action(Of Object, Boolean) = ControlFlagSlots.Omicron
-    Friend Shared ReadOnly Tau As Action(Of Object, Boolean) = ControlFlagSlots.Tau
-    Friend Shared ReadOnly Eta As Action(Of Object, Boolean) = ControlFlagSlots.Tau
+    Friend Shared ReadOnly Enabled As Action(Of Object, Boolean) = ControlFlagSlots.Enabled
+    Friend Shared ReadOnly Checked As Action(Of Object, Boolean) = ControlFlagSlots.Checked
+    Friend Shared ReadOnly RadioButtonChecked As Action(Of Object, Boolean) = ControlFlagSlots.Checked
 
     Friend Shared Sub SetControlState(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
         slot(target, value)
@@ -116,7 +116,7 @@ End Class
 
 ''' <summary>Sets a ribbon control's Visible.</summary>
 Friend NotInheritable Class RibbonVisibleWriter
-    Friend Shared ReadOnly Slot11 As Action(Of Object, Boolean) = ControlFlagSlots.Sigma
+    Friend Shared ReadOnly Visible As Action(Of Object, Boolean) = ControlFlagSlots.Visible
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Boolean, ByVal slot As Action(Of Object, Boolean))
         slot(target, value)

@@ -10,32 +10,32 @@ Partial Public Class MainForm2
         If _initialized Then Return
         ' Link mode takes the opposite of the option check's state before the checks below read
         ' it.
-        ControlFlagWriter.SetControlState(YL_链接方式, Not CheckedStateReader.Read(GetOptionCheck(Me), CheckedStateReader.Slot16), ControlFlagWriter.Omicron)
+        ControlFlagWriter.SetControlState(YL_链接方式, Not CheckedStateReader.Read(GetOptionCheck(Me), CheckedStateReader.Slot16), ControlFlagWriter.Enabled)
         If Not CheckedStateReader.Read(YL_链接方式, CheckedStateReader.Slot16) Then
-            ControlFlagWriter.SetControlState(YL_链接方式, False, ControlFlagWriter.Tau)
+            ControlFlagWriter.SetControlState(YL_链接方式, False, ControlFlagWriter.Checked)
         End If
         If CheckedStateReader.Read(YL_新增工作表, CheckedStateReader.Slot03) And CheckedStateReader.Read(YL_链接方式, CheckedStateReader.Slot03) Then
-            ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Tau)
+            ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Checked)
         Else
-            ControlFlagWriter.SetControlState(YL_清除公式, True, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(GetDependentControl(Me), True, ControlFlagWriter.Tau)
+            ControlFlagWriter.SetControlState(YL_清除公式, True, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(GetDependentControl(Me), True, ControlFlagWriter.Checked)
         End If
     End Sub
 
     Private Sub OnCheckChanged(ByVal sender As Object, ByVal e As EventArgs)
         If _initialized Then Return
         If Not CheckedStateReader.Read(YL_链接方式, CheckedStateReader.Slot16) Then
-            ControlFlagWriter.SetControlState(GetOptionCheck(Me), False, ControlFlagWriter.Tau)
+            ControlFlagWriter.SetControlState(GetOptionCheck(Me), False, ControlFlagWriter.Checked)
         End If
         ' Only when both new sheet and link mode are checked are the clear-formulas option and its
         ' dependent control set False; any other combination sets them True.
         If CheckStateReader.Invoke(YL_新增工作表, CheckStateReader.Instance) = CheckState.Checked And CheckStateReader.Invoke(YL_链接方式, CheckStateReader.Instance) = CheckState.Checked Then
-            ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(GetDependentControl(Me), False, ControlFlagWriter.Tau)
+            ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(GetDependentControl(Me), False, ControlFlagWriter.Checked)
         Else
-            ControlFlagWriter.SetControlState(GetDependentControl(Me), True, ControlFlagWriter.Omicron)
-            ControlFlagWriter.SetControlState(YL_清除公式, True, ControlFlagWriter.Tau)
+            ControlFlagWriter.SetControlState(GetDependentControl(Me), True, ControlFlagWriter.Enabled)
+            ControlFlagWriter.SetControlState(YL_清除公式, True, ControlFlagWriter.Checked)
         End If
     End Sub
 

@@ -159,19 +159,19 @@ Partial Class ToolboxForm38
             ' True here and False below, each reached by a different accessor path. A group added
             ' to one branch must also be added to the other, or it stays in its last state when
             ' the box is toggled back.
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetCsGroup(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.HZgroup, SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpBg(GetMainRibbon(GetHostInfo())), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(CType(GetMainRibbon(GetHostInfo()), ExcelToolboxRibbon).GrpPL, SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetCsGroup(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.HZgroup, SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpBg(GetMainRibbon(GetHostInfo())), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(CType(GetMainRibbon(GetHostInfo()), ExcelToolboxRibbon).GrpPL, SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
         Else
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.CSgroup, SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpBG, SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpPl(GetMainRibbon(GetHostInfo())), SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Slot11)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.CSgroup, SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpBG, SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpPl(GetMainRibbon(GetHostInfo())), SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
         End If
     End Sub
 
@@ -229,9 +229,9 @@ Partial Class ToolboxForm38
         If CheckedReader.Invoke(ChkZTBL, CheckedReader.Slot03) Then
             ' The checked branch passes the SF_group field and the unchecked branch passes
             ' GetSfGroup(Me). Both yield the same group box.
-            ControlFlagSlots.SetControlState(SF_group, True, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(SF_group, True, ControlFlagSlots.Enabled)
         Else
-            ControlFlagSlots.SetControlState(GetSfGroup(Me), False, ControlFlagSlots.Omicron)
+            ControlFlagSlots.SetControlState(GetSfGroup(Me), False, ControlFlagSlots.Enabled)
         End If
         UpdateSettings()
     End Sub

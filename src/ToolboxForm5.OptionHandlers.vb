@@ -11,7 +11,7 @@ Partial Public Class ToolboxForm5
         If _isLocked = True Then
             Exit Sub
         End If
-        ControlFlagWriter.Invoke(OptionRadio, True, ControlFlagWriter.Omicron)
+        ControlFlagWriter.Invoke(OptionRadio, True, ControlFlagWriter.Enabled)
     End Sub
 
     Private Sub ValidateAndWarn(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -21,7 +21,7 @@ Partial Public Class ToolboxForm5
         End If
 
         ' GJ_ZML's flag follows GJ_R7's checked state each time this runs.
-        ControlFlagWriter.Invoke(GJ_ZML, CheckedStateReader.Invoke(GJ_R7, CheckedStateReader.Slot01), ControlFlagWriter.Omicron)
+        ControlFlagWriter.Invoke(GJ_ZML, CheckedStateReader.Invoke(GJ_R7, CheckedStateReader.Slot01), ControlFlagWriter.Enabled)
     End Sub
 
     Private Sub GJ_fuzh1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
