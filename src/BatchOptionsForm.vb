@@ -66,7 +66,7 @@ Partial Public Class BatchOptionsForm
             ControlBinder.Invoke(Me, ControlBinder.Slot14)
             ' Excel's InputBox with Type 8 returns a Range for a picked or typed reference, or
             ' False on Cancel; the fourth and fifth arguments set the box's left and top position.
-            result = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetResourceString(180234)), ResourceLoader.StringResources.GetString(3290), , IndexAndPositionReader.Invoke(Me, IndexAndPositionReader.Slot04), IndexAndPositionReader.Invoke(Me, IndexAndPositionReader.Slot05), , , 8)
+            result = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetResourceString(180234)), ResourceLoader.StringResources.GetString(3290), , IndexAndPositionReader.Invoke(Me, IndexAndPositionReader.Left), IndexAndPositionReader.Invoke(Me, IndexAndPositionReader.Top), , , 8)
             ' Only a result whose type name matches is processed; any other result skips to the
             ' closing binder call.
             If TypeName(result) = ResourceLoader.StringResources.GetString(3388) Then

@@ -10,7 +10,7 @@ Partial Public Class ExcelToolboxForm13
         Dim value As String
         ' A negative number is replaced by an empty string before it is shown, so no negative size
         ' passes on; a non-negative entry passes as typed.
-        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetLeftRightBlank(Me), ControlTextReader.Slot05), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetLeftRightBlank(Me), ControlTextReader.Text), StringTrimmer.Operation)
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ""
         ' The entry is read and checked first, but nothing is shown while _isBusy is True.
         If _isBusy = True Then Exit Sub
@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm13
         ' Like every handler here, this exits while _isBusy is True, so option changes made by
         ' code in that state are not saved or shown.
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(GetDRTPXSKZM(Me), CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(GetDRTPXSKZM(Me), CheckedReader.Checked) Then
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(477618), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(477618), "")
@@ -39,7 +39,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnOptionChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(FeatureCheckBox, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(FeatureCheckBox, CheckedReader.Checked) Then
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(477542), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(477542), "")
@@ -88,7 +88,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnValidateInput(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(GetDRTPOption1(Me), CheckedReader.Slot01) Then
+        If CheckedReader.Invoke(GetDRTPOption1(Me), CheckedReader.RadioButtonChecked) Then
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(45018), ResourceStrings.StringTable.GetString(7694))
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(45018), "")
@@ -97,7 +97,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnOptionTwoClicked(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(DRTP_Option2, CheckedReader.Slot01) Then
+        If CheckedReader.Invoke(DRTP_Option2, CheckedReader.RadioButtonChecked) Then
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(44962), "")
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(44962), ExcelTools.ExcelHelper.GetResourceString(3142))
@@ -106,7 +106,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnOptionDxChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(DRTP_OptionDX, CheckedReader.Slot01) Then
+        If CheckedReader.Invoke(DRTP_OptionDX, CheckedReader.RadioButtonChecked) Then
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475114), "")
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475114), ResourceStrings.StringTable.GetString(3142))
@@ -116,9 +116,9 @@ Partial Public Class ExcelToolboxForm13
     Private Sub UpdateInputFields(sender As Object, e As EventArgs)
         ' The height box is enabled only under option 3. The width box is enabled only when option
         ' 3 is on and DrtpSdzhbCheck is off. Otherwise both are disabled.
-        If CheckedReader.Invoke(GetDRTPOption3(Me), CheckedReader.Slot01) Then
+        If CheckedReader.Invoke(GetDRTPOption3(Me), CheckedReader.RadioButtonChecked) Then
             ControlFlagSlots.SetControlState(DrtpGdTextBox, True, ControlFlagSlots.Enabled)
-            If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Slot03) Then
+            If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Checked) Then
                 ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Enabled)
             Else
                 ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Enabled)
@@ -130,7 +130,7 @@ Partial Public Class ExcelToolboxForm13
         ' The enable and disable steps above run even while _isBusy is True, so the boxes keep
         ' matching the options; only the message below is skipped.
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(DRTP_Option3, CheckedReader.Slot01) Then
+        If CheckedReader.Invoke(DRTP_Option3, CheckedReader.RadioButtonChecked) Then
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475678), ExcelTools.ExcelHelper.GetResourceString(7694))
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475678), "")
@@ -139,7 +139,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnGdCheckedChanged(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(GetDRTPYS(Me), CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(GetDRTPYS(Me), CheckedReader.Checked) Then
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(125160), ResourceStrings.StringTable.GetString(7694))
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(125160), "")
@@ -148,7 +148,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnReadInputValues(sender As Object, e As EventArgs)
         Dim value As String
-        value = StringTrimmer.Invoke(ControlTextReader.Invoke(DrtpGdTextBox, ControlTextReader.Slot05), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(DrtpGdTextBox, ControlTextReader.Text), StringTrimmer.Operation)
         ' A negative height falls back to resource string 5222 rather than an empty string.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ExcelTools.ExcelHelper.GetResourceString(5222)
         If _isBusy = True Then Exit Sub
@@ -157,7 +157,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnSaveSettings(sender As Object, e As EventArgs)
         Dim value As String
-        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetDRTPKD(Me), ControlTextReader.Slot05), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetDRTPKD(Me), ControlTextReader.Text), StringTrimmer.Operation)
         ' A negative width falls back to resource string 5222 before it is saved.
         If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ResourceStrings.StringTable.GetString(5222)
         If _isBusy = True Then Exit Sub
@@ -167,8 +167,8 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnOptionThreeChanged(sender As Object, e As EventArgs)
         ' The width box stays disabled when DrtpSdzhbCheck is on, even with option 3 selected,
         ' matching UpdateInputFields.
-        If CheckedReader.Invoke(DRTP_Option3, CheckedReader.Slot01) Then
-            If CheckedReader.Invoke(GetDRTPSecondaryCheck(Me), CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(DRTP_Option3, CheckedReader.RadioButtonChecked) Then
+            If CheckedReader.Invoke(GetDRTPSecondaryCheck(Me), CheckedReader.Checked) Then
                 ControlFlagSlots.SetControlState(DrtpKdTextBox, False, ControlFlagSlots.Enabled)
             Else
                 ControlFlagSlots.SetControlState(DrtpKdTextBox, True, ControlFlagSlots.Enabled)
@@ -179,7 +179,7 @@ Partial Public Class ExcelToolboxForm13
         ' The width box state is set before this check, so it follows the options even while
         ' _isBusy is True.
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(DrtpSdzhbCheck, CheckedReader.Checked) Then
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475568), "")
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475568), ResourceStrings.StringTable.GetString(3142))
@@ -188,7 +188,7 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnValidateOption(sender As Object, e As EventArgs)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(GetDRTPDXBH(Me), CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(GetDRTPDXBH(Me), CheckedReader.Checked) Then
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(475388), "")
         Else
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475388), ResourceStrings.StringTable.GetString(3142))
@@ -198,9 +198,9 @@ Partial Public Class ExcelToolboxForm13
     Private Sub OnSsxsToggled(sender As Object, e As EventArgs)
         ' The checkbox state is cached before the busy check, so _ssxsChecked stays current even
         ' when nothing is saved.
-        _ssxsChecked = CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Slot03)
+        _ssxsChecked = CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Checked)
         If _isBusy = True Then Exit Sub
-        If CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(DrtpSsxsCheck, CheckedReader.Checked) Then
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(476370), "")
         Else
             ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(476370), ResourceStrings.StringTable.GetString(3142))

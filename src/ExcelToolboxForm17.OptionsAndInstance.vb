@@ -11,7 +11,7 @@ Partial Class ExcelToolboxForm17
         End If
         ' When ZZHQ is checked, the separator controls and the YCCF box are turned on.
         ' Otherwise the same three are turned off, so these three always follow ZZHQ together.
-        If CheckedStateReader.Invoke(ReadZZHQ(Me), CheckedStateReader.Slot01) Then
+        If CheckedStateReader.Invoke(ReadZZHQ(Me), CheckedStateReader.RadioButtonChecked) Then
             ' The on branch reaches the separator check box through ReadZZFGF, and the off
             ' branch reaches it through FgfCheckBox. Keep both pointing at the same control,
             ' or the pair can drift apart.
@@ -25,7 +25,7 @@ Partial Class ExcelToolboxForm17
         End If
         ' This test is separate from the ZZHQ test above. It runs on every click whatever ZZHQ
         ' holds: grWZ is off while HsRadioButton is checked and on otherwise.
-        If CheckedStateReader.Invoke(HsRadioButton, CheckedStateReader.Slot01) Then
+        If CheckedStateReader.Invoke(HsRadioButton, CheckedStateReader.RadioButtonChecked) Then
             ' The off branch reaches grWZ through ReadZZGrWZ, and the on branch through
             ' ZZ_grWZ. Both must resolve to the same control.
             ControlFlagWriter.Invoke(ReadZZGrWZ(Me), False, ControlFlagWriter.Enabled)
@@ -42,7 +42,7 @@ Partial Class ExcelToolboxForm17
     Private Sub OnRegisterButtonClick(ByVal sender As Object, ByVal e As EventArgs)
         ' The selection is compared as text, so a preset only matches when its text is exactly
         ' equal to one of the Case values below.
-        Dim selection As String = ControlTextReader.Invoke(ZZ_CYcom, ControlTextReader.Slot01)
+        Dim selection As String = ControlTextReader.Invoke(ZZ_CYcom, ControlTextReader.ComboBoxText)
         Select Case selection
             Case ResourceLoader.StringResources.GetString(335402)
                 ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(338716), ControlTextSetter.Instance17)

@@ -8,12 +8,12 @@ Partial Public Class ExcelToolboxForm23
         Try
             ' n starts as the fifth radio's state; when true, the four start/end controls
             ' below get False.
-            Dim n As Boolean = CheckedStateReader.RunSlot(GetFifthRadio(Me), CheckedStateReader.Slot01)
+            Dim n As Boolean = CheckedStateReader.RunSlot(GetFifthRadio(Me), CheckedStateReader.RadioButtonChecked)
             If Not _inProgress AndAlso Not n Then
 
                 ' A conflicting second-radio choice is only caught while no job runs and the
                 ' fifth radio is off; the user is told, then the fifth radio is forced on.
-                If CheckedStateReader.RunSlot(GetSecondRadio(Me), CheckedStateReader.Slot01) Then
+                If CheckedStateReader.RunSlot(GetSecondRadio(Me), CheckedStateReader.RadioButtonChecked) Then
                     MsgBox(ResourceLoader.StringResources.MNqA3mNKj59(328438), MsgBoxStyle.Information, ResourceLoader.StringResources.MNqA3mNKj59(3290))
                     ControlFlagWriter.SetControlState(GetFifthRadio(Me), True, ControlFlagWriter.RadioButtonChecked)
                     ' Updating n keeps the toggles below in step with the forced mode during
@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxForm23
 
         ' RadioButton6 is set whenever RadioButton2 is not; SelectDefaultRadio applies the
         ' same rule.
-        If CheckedStateReader.RunSlot(RadioButton2, CheckedStateReader.Slot01) Then
+        If CheckedStateReader.RunSlot(RadioButton2, CheckedStateReader.RadioButtonChecked) Then
             Return
         End If
 
@@ -55,7 +55,7 @@ Partial Public Class ExcelToolboxForm23
 
     Private Sub SelectDefaultRadio(ByVal a As Object, ByVal b As EventArgs)
 
-        If Not CheckedStateReader.RunSlot(RadioButton2, CheckedStateReader.Slot01) Then
+        If Not CheckedStateReader.RunSlot(RadioButton2, CheckedStateReader.RadioButtonChecked) Then
             ControlFlagWriter.SetControlState(RadioButton6, True, ControlFlagWriter.RadioButtonChecked)
         End If
 

@@ -30,14 +30,14 @@ Partial Public Class ExcelToolboxForm5
     Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' While the flag is set, Apply reports nothing.
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(172364), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.Slot03), TypedStringConversion.Handler))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(172364), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.SelectedIndex), TypedStringConversion.Handler))
         End If
     End Sub
 
     Private Sub ProcessSelection(ByVal sender As Object, ByVal e As EventArgs) Handles KeepHighlightCheckBox.CheckedChanged
         ' Unchecking the keep option both clears the highlight box and sets the GetCgHllzControl
         ' control false, so neither stays on alone.
-        If CheckedReader.Invoke(KeepHighlightCheckBox, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(KeepHighlightCheckBox, CheckedReader.Checked) Then
             ControlFlagSlots.SetControlState(HighlightCheckBox, True, ControlFlagSlots.Enabled)
         Else
             ControlFlagSlots.SetControlState(HighlightCheckBox, False, ControlFlagSlots.Enabled)

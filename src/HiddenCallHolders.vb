@@ -135,8 +135,8 @@ Friend NotInheritable Class ReadSlots
 End Class
 
 Friend NotInheritable Class CheckedReader
-    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Checked
-    Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly RadioButtonChecked As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly Checked As Func(Of Object, Object) = ReadSlots.Checked
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(target)
@@ -144,8 +144,8 @@ Friend NotInheritable Class CheckedReader
 End Class
 
 Friend NotInheritable Class CheckedStateReader
-    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Checked
-    Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly RadioButtonChecked As Func(Of Object, Object) = ReadSlots.Checked
+    Friend Shared ReadOnly Checked As Func(Of Object, Object) = ReadSlots.Checked
     Friend Shared ReadOnly Slot16 As Func(Of Object, Object) = ReadSlots.Checked
 
     Friend Shared Function Read(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Boolean
@@ -162,7 +162,7 @@ Friend NotInheritable Class CheckedStateReader
 End Class
 
 Friend NotInheritable Class CheckStateReader
-    Friend Shared ReadOnly Instance As Func(Of Object, Object) = ReadSlots.CheckState
+    Friend Shared ReadOnly CheckState As Func(Of Object, Object) = ReadSlots.CheckState
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(target)
@@ -171,7 +171,7 @@ End Class
 
 ''' <summary>A NumericUpDown's Value.</summary>
 Friend NotInheritable Class NumericValueReader
-    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Value
+    Friend Shared ReadOnly Value As Func(Of Object, Object) = ReadSlots.Value
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Decimal
         Return CDec(slot(target))
@@ -180,8 +180,8 @@ End Class
 
 ''' <summary>A control's Text.</summary>
 Friend NotInheritable Class ControlTextReader
-    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = ReadSlots.Text
-    Friend Shared ReadOnly Slot05 As Func(Of Object, Object) = ReadSlots.Text
+    Friend Shared ReadOnly ComboBoxText As Func(Of Object, Object) = ReadSlots.Text
+    Friend Shared ReadOnly Text As Func(Of Object, Object) = ReadSlots.Text
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As String
         Return CStr(slot(target))
@@ -190,9 +190,9 @@ End Class
 
 ''' <summary>A tab control's SelectedIndex; a form's Left and Top.</summary>
 Friend NotInheritable Class IndexAndPositionReader
-    Friend Shared ReadOnly Slot03 As Func(Of Object, Object) = ReadSlots.SelectedIndex
-    Friend Shared ReadOnly Slot04 As Func(Of Object, Object) = Function(target) target.Left
-    Friend Shared ReadOnly Slot05 As Func(Of Object, Object) = Function(target) target.Top
+    Friend Shared ReadOnly SelectedIndex As Func(Of Object, Object) = ReadSlots.SelectedIndex
+    Friend Shared ReadOnly Left As Func(Of Object, Object) = Function(target) target.Left
+    Friend Shared ReadOnly Top As Func(Of Object, Object) = Function(target) target.Top
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(target)
@@ -201,7 +201,7 @@ End Class
 
 ''' <summary>The object itself, as the ribbon group it is.</summary>
 Friend NotInheritable Class SameObjectReader
-    Friend Shared ReadOnly Secondary As Func(Of Object, Object) = ReadSlots.Same
+    Friend Shared ReadOnly Same As Func(Of Object, Object) = ReadSlots.Same
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(target)
@@ -210,7 +210,7 @@ End Class
 
 ''' <summary>A clicked control's Text.</summary>
 Friend NotInheritable Class ClickedTextReader
-    Friend Shared ReadOnly Instance01 As Func(Of Object, Object) = ReadSlots.Text
+    Friend Shared ReadOnly Text As Func(Of Object, Object) = ReadSlots.Text
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(target)
@@ -219,7 +219,7 @@ End Class
 
 ''' <summary>A control's Tag.</summary>
 Friend NotInheritable Class ObjectAccessor
-    Friend Shared ReadOnly Instance06 As Func(Of Object, Object) = ReadSlots.Tag
+    Friend Shared ReadOnly Tag As Func(Of Object, Object) = ReadSlots.Tag
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(target)

@@ -10,16 +10,16 @@ Partial Public Class MainForm2
         If _initialized Then Return
         ' Equal values count as out of order: only a start strictly below the end is left alone;
         ' otherwise the end is rewritten from the start and Decimal.One.
-        If DecimalComparer.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Slot01), NumericValueReader.Invoke(YL_LastH, NumericValueReader.Slot01), DecimalComparer.Target) < 0 Then Return
-        ValueWriter.Invoke(YL_LastH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Slot01), Decimal.One, DecimalArithmetic.Add), ValueWriter.Instance03)
+        If DecimalComparer.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), DecimalComparer.Target) < 0 Then Return
+        ValueWriter.Invoke(YL_LastH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), Decimal.One, DecimalArithmetic.Add), ValueWriter.Instance03)
     End Sub
 
     Private Sub OnRangeStartChanged(ByVal sender As Object, ByVal e As EventArgs) Handles YL_StartH.ValueChanged
         If _initialized Then Return
         ' Mirror of the end handler: once the end is not above the start, the start is rewritten
         ' from the end and Decimal.One.
-        If DecimalComparer.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Slot01), NumericValueReader.Invoke(YL_StartH, NumericValueReader.Slot01), DecimalComparer.Target) <= 0 Then
-            ValueWriter.Invoke(YL_StartH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Slot01), Decimal.One, DecimalArithmetic.Subtract), ValueWriter.Instance03)
+        If DecimalComparer.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), DecimalComparer.Target) <= 0 Then
+            ValueWriter.Invoke(YL_StartH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), Decimal.One, DecimalArithmetic.Subtract), ValueWriter.Instance03)
         End If
     End Sub
 

@@ -14,7 +14,7 @@ Partial Public Class MainForm2
         If Not CheckedStateReader.Read(YL_链接方式, CheckedStateReader.Slot16) Then
             ControlFlagWriter.SetControlState(YL_链接方式, False, ControlFlagWriter.Checked)
         End If
-        If CheckedStateReader.Read(YL_新增工作表, CheckedStateReader.Slot03) And CheckedStateReader.Read(YL_链接方式, CheckedStateReader.Slot03) Then
+        If CheckedStateReader.Read(YL_新增工作表, CheckedStateReader.Checked) And CheckedStateReader.Read(YL_链接方式, CheckedStateReader.Checked) Then
             ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Enabled)
             ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Checked)
         Else
@@ -30,7 +30,7 @@ Partial Public Class MainForm2
         End If
         ' Only when both new sheet and link mode are checked are the clear-formulas option and its
         ' dependent control set False; any other combination sets them True.
-        If CheckStateReader.Invoke(YL_新增工作表, CheckStateReader.Instance) = CheckState.Checked And CheckStateReader.Invoke(YL_链接方式, CheckStateReader.Instance) = CheckState.Checked Then
+        If CheckStateReader.Invoke(YL_新增工作表, CheckStateReader.CheckState) = CheckState.Checked And CheckStateReader.Invoke(YL_链接方式, CheckStateReader.CheckState) = CheckState.Checked Then
             ControlFlagWriter.SetControlState(YL_清除公式, False, ControlFlagWriter.Enabled)
             ControlFlagWriter.SetControlState(GetDependentControl(Me), False, ControlFlagWriter.Checked)
         Else

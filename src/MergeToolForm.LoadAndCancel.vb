@@ -10,7 +10,7 @@ Partial Public Class MergeToolForm
         If Not _isLoaded Then
             ' The message text is looked up in the string table by numeric key, and the second
             ' argument is derived from this form's tab control.
-            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(537158), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.Slot03), TypedStringConversion.ValueSlot))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(537158), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.SelectedIndex), TypedStringConversion.ValueSlot))
         End If
     End Sub
 

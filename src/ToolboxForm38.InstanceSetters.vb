@@ -4,7 +4,7 @@ Partial Public Class ToolboxForm38
     Private Sub OnRegisterClick(sender As Object, e As EventArgs)
         ' Whatever ControlTextReader reads from ComboBox2 is stored under key 503866. Nothing here
         ' checks that a value is selected.
-        WriteConfigValue(ResourceStrings.StringTable.GetString(503866), ControlTextReader.Invoke(GetComboBox2(Me), ControlTextReader.Slot01))
+        WriteConfigValue(ResourceStrings.StringTable.GetString(503866), ControlTextReader.Invoke(GetComboBox2(Me), ControlTextReader.ComboBoxText))
     End Sub
 
     Private Sub OnEmptyClick(sender As Object, e As EventArgs)
@@ -13,7 +13,7 @@ Partial Public Class ToolboxForm38
     Private Sub OnShortcutClick(sender As Object, e As EventArgs)
         ' _rb1 (Instance) has to be assigned before any shortcut button is clicked. If it is Nothing,
         ' reading Mbq throws NullReferenceException.
-        YCribbon(ClickedTextReader.Invoke(sender, ClickedTextReader.Instance01), _rb1.MainToggleButton)
+        YCribbon(ClickedTextReader.Invoke(sender, ClickedTextReader.Text), _rb1.MainToggleButton)
     End Sub
 
     Private Sub OnMouseDownTab(sender As Object, e As MouseEventArgs)

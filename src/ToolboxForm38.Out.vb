@@ -146,7 +146,7 @@ Partial Class ToolboxForm38
     Private Sub OnLsycCheckedChanged(sender As Object, e As EventArgs)
         ' The check state is read once for the message and again for the ribbon update rather than
         ' cached, so both steps follow the box as it is at that moment.
-        If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Checked) Then
             ' The same key goes out with resource string 7694 when checked and an empty string
             ' when unchecked, matching the pattern that OnCheckBox8CheckedChanged uses for
             ' WriteConfigValue.
@@ -154,29 +154,29 @@ Partial Class ToolboxForm38
         Else
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(458376), "")
         End If
-        If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(GetLsycCheckBox(Me), CheckedReader.Checked) Then
             ' Both branches switch the same six ribbon groups (CS, HZ, BG, PL, CLGJ, QT), only
             ' True here and False below, each reached by a different accessor path. A group added
             ' to one branch must also be added to the other, or it stays in its last state when
             ' the box is toggled back.
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetCsGroup(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.HZgroup, SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpBg(GetMainRibbon(GetHostInfo())), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(CType(GetMainRibbon(GetHostInfo()), ExcelToolboxRibbon).GrpPL, SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Secondary), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetCsGroup(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Same), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.HZgroup, SameObjectReader.Same), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpBg(GetMainRibbon(GetHostInfo())), SameObjectReader.Same), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(CType(GetMainRibbon(GetHostInfo()), ExcelToolboxRibbon).GrpPL, SameObjectReader.Same), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpClgj(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Same), True, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(GetMainRibbon(Globals.Ribbons)), SameObjectReader.Same), True, RibbonVisibleWriter.Visible)
         Else
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.CSgroup, SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpBG, SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpPl(GetMainRibbon(GetHostInfo())), SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
-            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Secondary), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.CSgroup, SameObjectReader.Same), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetHzGroup(Globals.Ribbons.MainRibbon), SameObjectReader.Same), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpBG, SameObjectReader.Same), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpPl(GetMainRibbon(GetHostInfo())), SameObjectReader.Same), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(Globals.Ribbons.MainRibbon.grpCLGJ, SameObjectReader.Same), False, RibbonVisibleWriter.Visible)
+            RibbonVisibleWriter.Invoke(SameObjectReader.Invoke(GetGrpQt(CType(GetHostInfo(), RibbonHost.ExcelRibbonCollection).MainRibbon), SameObjectReader.Same), False, RibbonVisibleWriter.Visible)
         End If
     End Sub
 
     Private Sub OnCheckBox8CheckedChanged(sender As Object, e As EventArgs)
-        If CheckedReader.Invoke(CheckBox8, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(CheckBox8, CheckedReader.Checked) Then
             ' Turning the box on writes resource string 7694 and calls ApplyFlag(True). Turning it
             ' off writes an empty string and calls ExcelHelper.SetState(False), so the two
             ' directions go through different calls.
@@ -201,7 +201,7 @@ Partial Class ToolboxForm38
     End Sub
 
     Private Sub OnResetClick(sender As Object, e As EventArgs)
-        If CheckedReader.Invoke(CheckBox19, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(CheckBox19, CheckedReader.Checked) Then
             ' The message uses resource string 7694 when CheckBox19 is checked and 3142 otherwise,
             ' under the same key 503838.
             ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(503838), CStr(GetResourceString(7694)))
@@ -215,7 +215,7 @@ Partial Class ToolboxForm38
             ' Reset always comes before the run, so RunShortcutTask starts from the freshly reset
             ' task list. CheckBox19 is read again here and must still be checked for the run to
             ' happen.
-            If CheckedReader.Invoke(GetCheckBox19(Me), CheckedReader.Slot03) Then
+            If CheckedReader.Invoke(GetCheckBox19(Me), CheckedReader.Checked) Then
                 RunShortcutTask()
             End If
         End If
@@ -226,7 +226,7 @@ Partial Class ToolboxForm38
         ' UpdateSettings is not called. OnSaveSettings uses the same flag, so setting boxes from
         ' code under that flag writes nothing back.
         If _isLoaded Then Exit Sub
-        If CheckedReader.Invoke(ChkZTBL, CheckedReader.Slot03) Then
+        If CheckedReader.Invoke(ChkZTBL, CheckedReader.Checked) Then
             ' The checked branch passes the SF_group field and the unchecked branch passes
             ' GetSfGroup(Me). Both yield the same group box.
             ControlFlagSlots.SetControlState(SF_group, True, ControlFlagSlots.Enabled)

@@ -21,7 +21,7 @@ Partial Public Class ToolboxForm5
         End If
 
         ' GJ_ZML's flag follows GJ_R7's checked state each time this runs.
-        ControlFlagWriter.Invoke(GJ_ZML, CheckedStateReader.Invoke(GJ_R7, CheckedStateReader.Slot01), ControlFlagWriter.Enabled)
+        ControlFlagWriter.Invoke(GJ_ZML, CheckedStateReader.Invoke(GJ_R7, CheckedStateReader.RadioButtonChecked), ControlFlagWriter.Enabled)
     End Sub
 
     Private Sub GJ_fuzh1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
