@@ -10,8 +10,8 @@ Partial Public Class ExcelToolboxForm13
         Dim value As String
         ' A negative number is replaced by an empty string before it is shown, so no negative size
         ' passes on; a non-negative entry passes as typed.
-        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetLeftRightBlank(Me), ControlTextReader.Text), StringTrimmer.Operation)
-        If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ""
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetLeftRightBlank(Me), ControlTextReader.Text), StringTrimmer.Trimmed)
+        If NumberConverter.Invoke(value, NumberConverter.ToNumber) < 0 Then value = ""
         ' The entry is read and checked first, but nothing is shown while _isBusy is True.
         If _isBusy = True Then Exit Sub
         ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(478974), value)
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Exits unless the member named by resource 321604, read late-bound from sender, returns
         ' True, so the control changes below only run for that sender.
-        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.Slot01) Then Exit Sub
+        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.ToBoolean) Then Exit Sub
         ' This branch enables the first group of five controls and disables the second;
         ' OnModeSwitched does the reverse for its own set.
         ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), True, ControlFlagSlots.Enabled)
@@ -70,7 +70,7 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Same late-bound guard as UpdateControlStates; a False result leaves every control as it
         ' was.
-        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.Slot01) Then Exit Sub
+        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.ToBoolean) Then Exit Sub
         ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), False, ControlFlagSlots.Enabled)
         ControlFlagSlots.SetControlState(GetDRTPMHPP(Me), True, ControlFlagSlots.Enabled)
         ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), True, ControlFlagSlots.Enabled)
@@ -148,18 +148,18 @@ Partial Public Class ExcelToolboxForm13
 
     Private Sub OnReadInputValues(sender As Object, e As EventArgs)
         Dim value As String
-        value = StringTrimmer.Invoke(ControlTextReader.Invoke(DrtpGdTextBox, ControlTextReader.Text), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(DrtpGdTextBox, ControlTextReader.Text), StringTrimmer.Trimmed)
         ' A negative height falls back to resource string 5222 rather than an empty string.
-        If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ExcelTools.ExcelHelper.GetResourceString(5222)
+        If NumberConverter.Invoke(value, NumberConverter.ToNumber) < 0 Then value = ExcelTools.ExcelHelper.GetResourceString(5222)
         If _isBusy = True Then Exit Sub
         ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475660), value)
     End Sub
 
     Private Sub OnSaveSettings(sender As Object, e As EventArgs)
         Dim value As String
-        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetDRTPKD(Me), ControlTextReader.Text), StringTrimmer.Operation)
+        value = StringTrimmer.Invoke(ControlTextReader.Invoke(GetDRTPKD(Me), ControlTextReader.Text), StringTrimmer.Trimmed)
         ' A negative width falls back to resource string 5222 before it is saved.
-        If NumberConverter.Invoke(value, NumberConverter.Operation) < 0 Then value = ResourceStrings.StringTable.GetString(5222)
+        If NumberConverter.Invoke(value, NumberConverter.ToNumber) < 0 Then value = ResourceStrings.StringTable.GetString(5222)
         If _isBusy = True Then Exit Sub
         ExcelTools.ExcelHelper.WriteSetting(ExcelTools.ExcelHelper.GetResourceString(475642), value)
     End Sub

@@ -82,7 +82,7 @@ Partial Class ExcelToolboxForm17
         Dim dialog As New FillOptionsForm()
         ' The member lookup runs against the sender as an Object. It fails at run time if the
         ' sender does not expose that member.
-        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.Instance01), TagWriter.ValueOp)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.ValueOp)
         ControlBinder.Invoke(dialog, ControlBinder.Slot13)
     End Sub
 
@@ -95,7 +95,7 @@ Partial Class ExcelToolboxForm17
         ' This lookup passes the member name as a number turned into text, where the help link
         ' passes a string resource. Both must name the same member for the two dialogs to get
         ' the same owner.
-        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.Instance01), TagWriter.ValueOp)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.ValueOp)
         ControlBinder.Invoke(dialog, ControlBinder.Slot13)
     End Sub
 

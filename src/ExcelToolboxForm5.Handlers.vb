@@ -13,7 +13,7 @@ Partial Public Class ExcelToolboxForm5
         OwnerWriter.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me), OwnerWriter.Instance)
         ' Fix truncates the stored number before CInt, so a stored 2.7 opens tab index 2 rather
         ' than rounding to 3.
-        SelectedIndexWriter.Invoke(TabControl1, CInt(Fix(FixConversion.Invoke(NumberConverter.Invoke(CStr(ResolveRange(GetSupportValue(172364))), NumberConverter.Handler), FixConversion.Slot01))), SelectedIndexWriter.Epsilon)
+        SelectedIndexWriter.Invoke(TabControl1, CInt(Fix(FixConversion.Invoke(NumberConverter.Invoke(CStr(ResolveRange(GetSupportValue(172364))), NumberConverter.Handler), FixConversion.Truncate))), SelectedIndexWriter.Epsilon)
         ' Clearing the flag after load lets later Apply clicks report the selected tab.
         _isInitialized = False
     End Sub
@@ -30,7 +30,7 @@ Partial Public Class ExcelToolboxForm5
     Private Sub OnApplyClick(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' While the flag is set, Apply reports nothing.
         If Not _isInitialized Then
-            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(172364), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.SelectedIndex), TypedStringConversion.Handler))
+            ExcelTools.ExcelHelper.WriteSetting(ResourceStrings.StringTable.GetString(172364), TypedStringConversion.Invoke(IndexAndPositionReader.Invoke(TabControl1, IndexAndPositionReader.SelectedIndex), TypedStringConversion.ToText))
         End If
     End Sub
 

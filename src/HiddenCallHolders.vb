@@ -84,7 +84,7 @@ End Class
 
 ''' <summary>Color.FromArgb(alpha, red, green, blue).</summary>
 Friend NotInheritable Class ArgbColor
-    Friend Shared Function Primary(ByVal alpha As Integer, ByVal red As Integer, ByVal green As Integer, ByVal blue As Integer) As Color
+    Friend Shared Function FromArgb(ByVal alpha As Integer, ByVal red As Integer, ByVal green As Integer, ByVal blue As Integer) As Color
         Return Color.FromArgb(alpha, red, green, blue)
     End Function
 End Class
@@ -228,7 +228,7 @@ End Class
 
 ''' <summary>Conversions: CStr, Trim, Val, Fix, CBool.</summary>
 Friend NotInheritable Class StringConversion
-    Friend Shared ReadOnly Instance01 As Func(Of Object, Object) = Function(value) CStr(value)
+    Friend Shared ReadOnly ToText As Func(Of Object, Object) = Function(value) CStr(value)
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(value)
@@ -236,8 +236,8 @@ Friend NotInheritable Class StringConversion
 End Class
 
 Friend NotInheritable Class TypedStringConversion
-    Friend Shared ReadOnly Handler As Func(Of Object, Object) = StringConversion.Instance01
-    Friend Shared ReadOnly ValueSlot As Func(Of Object, Object) = StringConversion.Instance01
+    Friend Shared ReadOnly ToText As Func(Of Object, Object) = StringConversion.ToText
+    Friend Shared ReadOnly ValueSlot As Func(Of Object, Object) = StringConversion.ToText
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As String
         Return CStr(slot(value))
@@ -245,7 +245,7 @@ Friend NotInheritable Class TypedStringConversion
 End Class
 
 Friend NotInheritable Class StringTrimmer
-    Friend Shared ReadOnly Operation As Func(Of Object, Object) = Function(value) Trim(CStr(value))
+    Friend Shared ReadOnly Trimmed As Func(Of Object, Object) = Function(value) Trim(CStr(value))
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As String
         Return CStr(slot(value))
@@ -253,8 +253,8 @@ Friend NotInheritable Class StringTrimmer
 End Class
 
 Friend NotInheritable Class NumberConverter
-    Friend Shared ReadOnly Operation As Func(Of Object, Object) = Function(value) Val(value)
-    Friend Shared ReadOnly Handler As Func(Of Object, Object) = Operation
+    Friend Shared ReadOnly ToNumber As Func(Of Object, Object) = Function(value) Val(value)
+    Friend Shared ReadOnly Handler As Func(Of Object, Object) = ToNumber
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Double
         Return CDbl(slot(value))
@@ -262,7 +262,7 @@ Friend NotInheritable Class NumberConverter
 End Class
 
 Friend NotInheritable Class FixConversion
-    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = Function(value) Fix(value)
+    Friend Shared ReadOnly Truncate As Func(Of Object, Object) = Function(value) Fix(value)
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Object
         Return slot(value)
@@ -270,7 +270,7 @@ Friend NotInheritable Class FixConversion
 End Class
 
 Friend NotInheritable Class BooleanConversion
-    Friend Shared ReadOnly Slot01 As Func(Of Object, Object) = Function(value) CBool(value)
+    Friend Shared ReadOnly ToBoolean As Func(Of Object, Object) = Function(value) CBool(value)
 
     Friend Shared Function Invoke(ByVal value As Object, ByVal slot As Func(Of Object, Object)) As Boolean
         Return CBool(slot(value))
@@ -279,7 +279,7 @@ End Class
 
 ''' <summary>Decimal.Compare; Decimal.Add and Decimal.Subtract (DecimalArithmetic).</summary>
 Friend NotInheritable Class DecimalComparer
-    Friend Shared ReadOnly Target As Func(Of Decimal, Decimal, Integer) = AddressOf Decimal.Compare
+    Friend Shared ReadOnly Compare As Func(Of Decimal, Decimal, Integer) = AddressOf Decimal.Compare
 
     Friend Shared Function Invoke(ByVal first As Decimal, ByVal second As Decimal, ByVal slot As Func(Of Decimal, Decimal, Integer)) As Integer
         Return slot(first, second)

@@ -362,7 +362,7 @@ Partial Class ToolboxForm18
         '
         'PreviewPicture
         '
-        Me.PreviewPicture.BackColor = ArgbColor.Primary(0, 217, 217, 217)
+        Me.PreviewPicture.BackColor = ArgbColor.FromArgb(0, 217, 217, 217)
         Me.PreviewPicture.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.PreviewPicture.Location = New System.Drawing.Point(184, 14)
         Me.PreviewPicture.Name = CStr(LookupResource(102200))
