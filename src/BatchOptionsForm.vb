@@ -33,7 +33,7 @@ Partial Public Class BatchOptionsForm
 
     Private Sub RefreshSelection(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ownerForm As System.Windows.Forms.Form = Me
-        WindowOwnerHelper.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(ownerForm), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(ownerForm), WindowOwnerHelper.Owner)
         _isCanceled = False
     End Sub
 
@@ -84,7 +84,7 @@ Partial Public Class BatchOptionsForm
                 End If
                 _selectedRange = CType(result, Excel.Range)
                 ' Relative A1 form without dollar signs, e.g. "B2:D5".
-                ControlTextSetter.Invoke(TextBox1, _selectedRange.Address(False, False, XlReferenceStyle.xlA1), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(TextBox1, _selectedRange.Address(False, False, XlReferenceStyle.xlA1), ControlTextSetter.Text)
             End If
             ControlBinder.Invoke(Me, ControlBinder.Slot15)
         Catch ex As Exception

@@ -21,7 +21,7 @@ Partial Public Class ExcelToolboxForm11
 
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
-            TagWriter.Invoke(helpForm, CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get), TagWriter.ValueOp)
+            TagWriter.Invoke(helpForm, CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get), TagWriter.Tag)
             ControlBinder.Invoke(helpForm, ControlBinder.Slot13)
             Exit Sub
         End If

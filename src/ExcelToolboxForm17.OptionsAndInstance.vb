@@ -45,31 +45,31 @@ Partial Class ExcelToolboxForm17
         Dim selection As String = ControlTextReader.Invoke(ZZ_CYcom, ControlTextReader.ComboBoxText)
         Select Case selection
             Case ResourceLoader.StringResources.GetString(335402)
-                ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(338716), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(338716), ControlTextSetter.Text)
             Case ResourceLoader.StringResources.GetString(335368)
-                ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(82712), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(82712), ControlTextSetter.Text)
             Case ResourceLoader.StringResources.GetString(335342)
-                ControlTextSetter.Invoke(ZZ_regstr, ResourceLoader.StringResources.GetString(338702), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ZZ_regstr, ResourceLoader.StringResources.GetString(338702), ControlTextSetter.Text)
             Case ResourceLoader.StringResources.GetString(335298)
-                ControlTextSetter.Invoke(ZZ_regstr, CStr(BoxInt(84484)), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ZZ_regstr, CStr(BoxInt(84484)), ControlTextSetter.Text)
             Case ResourceLoader.StringResources.GetString(335440)
-                ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(338748), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ReadZZRegstr(Me), ResourceLoader.StringResources.GetString(338748), ControlTextSetter.Text)
             ' This Case value is built from a number turned into text, not read from the
             ' string resources. The combo entry must produce that same text to match.
             Case CStr(BoxInt(335288))
-                ControlTextSetter.Invoke(ZZ_regstr, CStr(BoxInt(338684)), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ZZ_regstr, CStr(BoxInt(338684)), ControlTextSetter.Text)
             ' An empty selection clears the pattern box rather than leaving the old pattern in
             ' place.
             Case ""
-                ControlTextSetter.Invoke(ReadZZRegstr(Me), "", ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ReadZZRegstr(Me), "", ControlTextSetter.Text)
             Case ResourceLoader.StringResources.GetString(81152)
-                ControlTextSetter.Invoke(ZZ_regstr, ResourceLoader.StringResources.GetString(81170), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ZZ_regstr, ResourceLoader.StringResources.GetString(81170), ControlTextSetter.Text)
             ' Both the Case value and the pattern written here come from numbers turned into
             ' text. Changing either number changes what is matched or written.
             Case CStr(BoxInt(338662))
-                ControlTextSetter.Invoke(ReadZZRegstr(Me), CStr(BoxInt(82694)), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ReadZZRegstr(Me), CStr(BoxInt(82694)), ControlTextSetter.Text)
             Case ResourceLoader.StringResources.GetString(335472)
-                ControlTextSetter.Invoke(ReadZZRegstr(Me), CStr(BoxInt(338836)), ControlTextSetter.Instance17)
+                ControlTextSetter.Invoke(ReadZZRegstr(Me), CStr(BoxInt(338836)), ControlTextSetter.Text)
         End Select
     End Sub
 
@@ -82,7 +82,7 @@ Partial Class ExcelToolboxForm17
         Dim dialog As New FillOptionsForm()
         ' The member lookup runs against the sender as an Object. It fails at run time if the
         ' sender does not expose that member.
-        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.ValueOp)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.Tag)
         ControlBinder.Invoke(dialog, ControlBinder.Slot13)
     End Sub
 
@@ -95,7 +95,7 @@ Partial Class ExcelToolboxForm17
         ' This lookup passes the member name as a number turned into text, where the help link
         ' passes a string resource. Both must name the same member for the two dialogs to get
         ' the same owner.
-        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.ValueOp)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.Tag)
         ControlBinder.Invoke(dialog, ControlBinder.Slot13)
     End Sub
 

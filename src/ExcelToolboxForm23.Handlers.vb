@@ -63,7 +63,7 @@ Partial Public Class ExcelToolboxForm23
 
     Private Sub PrepareFormOnLoad(ByVal a As Object, ByVal b As EventArgs)
         Dim g As Form = Me
-        WindowOwnerHelper.RunSlot(Me, ExcelTools.ExcelHelper.GetOwnerForm(g), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.RunSlot(Me, ExcelTools.ExcelHelper.GetOwnerForm(g), WindowOwnerHelper.Owner)
         ' Cleared on load so the conflict check in ProcessButtonClick can run.
         _inProgress = False
 

@@ -10,10 +10,10 @@ Partial Public Class ExcelToolboxForm5
     Inherits System.Windows.Forms.Form
 
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        OwnerWriter.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me), OwnerWriter.Instance)
+        OwnerWriter.Invoke(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me), OwnerWriter.Owner)
         ' Fix truncates the stored number before CInt, so a stored 2.7 opens tab index 2 rather
         ' than rounding to 3.
-        SelectedIndexWriter.Invoke(TabControl1, CInt(Fix(FixConversion.Invoke(NumberConverter.Invoke(CStr(ResolveRange(GetSupportValue(172364))), NumberConverter.Handler), FixConversion.Truncate))), SelectedIndexWriter.Epsilon)
+        SelectedIndexWriter.Invoke(TabControl1, CInt(Fix(FixConversion.Invoke(NumberConverter.Invoke(CStr(ResolveRange(GetSupportValue(172364))), NumberConverter.Handler), FixConversion.Truncate))), SelectedIndexWriter.SelectedIndex)
         ' Clearing the flag after load lets later Apply clicks report the selected tab.
         _isInitialized = False
     End Sub

@@ -297,7 +297,7 @@ End Class
 
 ''' <summary>Writes a property of an object: Text, Tag, Value, SelectedIndex, BackColor, Owner.</summary>
 Friend NotInheritable Class ControlTextSetter
-    Friend Shared ReadOnly Instance17 As Action(Of Object, Object) = Sub(target, value) target.Text = value
+    Friend Shared ReadOnly Text As Action(Of Object, Object) = Sub(target, value) target.Text = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)
@@ -313,7 +313,7 @@ Friend NotInheritable Class CursorWriter
 End Class
 
 Friend NotInheritable Class TagWriter
-    Friend Shared ReadOnly ValueOp As Action(Of Object, Object) = Sub(target, value) target.Tag = value
+    Friend Shared ReadOnly Tag As Action(Of Object, Object) = Sub(target, value) target.Tag = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)
@@ -321,7 +321,7 @@ Friend NotInheritable Class TagWriter
 End Class
 
 Friend NotInheritable Class ValueWriter
-    Friend Shared ReadOnly Instance03 As Action(Of Object, Object) = Sub(target, value) target.Value = value
+    Friend Shared ReadOnly Value As Action(Of Object, Object) = Sub(target, value) target.Value = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)
@@ -329,7 +329,7 @@ Friend NotInheritable Class ValueWriter
 End Class
 
 Friend NotInheritable Class SelectedIndexWriter
-    Friend Shared ReadOnly Epsilon As Action(Of Object, Object) = Sub(target, value) target.SelectedIndex = value
+    Friend Shared ReadOnly SelectedIndex As Action(Of Object, Object) = Sub(target, value) target.SelectedIndex = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)
@@ -337,7 +337,7 @@ Friend NotInheritable Class SelectedIndexWriter
 End Class
 
 Friend NotInheritable Class ButtonStyleWriter
-    Friend Shared ReadOnly Delta As Action(Of Object, Object) = Sub(target, value) target.BackColor = value
+    Friend Shared ReadOnly BackColor As Action(Of Object, Object) = Sub(target, value) target.BackColor = value
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal value As Object, ByVal slot As Action(Of Object, Object))
         slot(target, value)
@@ -346,8 +346,8 @@ End Class
 
 ''' <summary>Sets a form's Owner to the window it is shown over (a Form; anything else leaves none).</summary>
 Friend NotInheritable Class WindowOwnerHelper
-    Friend Shared ReadOnly Instance As Action(Of Object, Object) = Sub(target, owner) CType(target, Form).Owner = TryCast(owner, Form)
-    Friend Shared ReadOnly SetOwner As Action(Of Object, Object) = Instance
+    Friend Shared ReadOnly Owner As Action(Of Object, Object) = Sub(target, owner) CType(target, Form).Owner = TryCast(owner, Form)
+    Friend Shared ReadOnly SetOwner As Action(Of Object, Object) = Owner
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
         slot(target, owner)
@@ -359,7 +359,7 @@ Friend NotInheritable Class WindowOwnerHelper
 End Class
 
 Friend NotInheritable Class OwnerWriter
-    Friend Shared ReadOnly Instance As Action(Of Object, Object) = WindowOwnerHelper.Instance
+    Friend Shared ReadOnly Owner As Action(Of Object, Object) = WindowOwnerHelper.Owner
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal owner As Object, ByVal slot As Action(Of Object, Object))
         slot(target, owner)

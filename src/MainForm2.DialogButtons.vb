@@ -11,7 +11,7 @@ Partial Public Class MainForm2
         ' Equal values count as out of order: only a start strictly below the end is left alone;
         ' otherwise the end is rewritten from the start and Decimal.One.
         If DecimalComparer.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), DecimalComparer.Compare) < 0 Then Return
-        ValueWriter.Invoke(YL_LastH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), Decimal.One, DecimalArithmetic.Add), ValueWriter.Instance03)
+        ValueWriter.Invoke(YL_LastH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), Decimal.One, DecimalArithmetic.Add), ValueWriter.Value)
     End Sub
 
     Private Sub OnRangeStartChanged(ByVal sender As Object, ByVal e As EventArgs) Handles YL_StartH.ValueChanged
@@ -19,7 +19,7 @@ Partial Public Class MainForm2
         ' Mirror of the end handler: once the end is not above the start, the start is rewritten
         ' from the end and Decimal.One.
         If DecimalComparer.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), NumericValueReader.Invoke(YL_StartH, NumericValueReader.Value), DecimalComparer.Compare) <= 0 Then
-            ValueWriter.Invoke(YL_StartH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), Decimal.One, DecimalArithmetic.Subtract), ValueWriter.Instance03)
+            ValueWriter.Invoke(YL_StartH, DecimalArithmetic.Invoke(NumericValueReader.Invoke(YL_LastH, NumericValueReader.Value), Decimal.One, DecimalArithmetic.Subtract), ValueWriter.Value)
         End If
     End Sub
 

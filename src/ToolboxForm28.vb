@@ -44,7 +44,7 @@ Partial Public Class ToolboxForm28
         Dim hostForm As System.Windows.Forms.Form = Me
         ' Both locals refer to this same form. The accessor looks up the host spreadsheet window
         ' from it, and the helper then attaches the dialog to that window.
-        WindowOwnerHelper.Invoke(currentForm, ExcelTools.ExcelHelper.GetOwnerForm(hostForm), WindowOwnerHelper.Instance)
+        WindowOwnerHelper.Invoke(currentForm, ExcelTools.ExcelHelper.GetOwnerForm(hostForm), WindowOwnerHelper.Owner)
         ' The flag is cleared only after the owner window is attached, so it reads False when
         ' loading ends.
         _isInitialized = False

@@ -165,7 +165,7 @@ Partial Class ToolboxForm29
         '
         'Button4
         '
-        ButtonStyleWriter.Invoke(Me.Button4, ColorSlots.Invoke(ColorSlots.Getter), ButtonStyleWriter.Delta)
+        ButtonStyleWriter.Invoke(Me.Button4, ColorSlots.Invoke(ColorSlots.Getter), ButtonStyleWriter.BackColor)
         Me.Button4.Location = New System.Drawing.Point(7, 210)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(86, 32)

@@ -14,7 +14,7 @@ Partial Public Class ToolboxForm5
 
     Private Sub OnFormLoad(sender As System.Object, e As System.EventArgs)
         Try
-            OwnerWriter.Instance(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me))
+            OwnerWriter.Owner(Me, ExcelTools.ExcelHelper.GetOwnerForm(Me))
             ' Throws if the combo box has no items, which skips the tab restore.
             GJ_ComboBox1.SelectedIndex = 0
             ''获取上一次保存的配置文件

@@ -42,7 +42,7 @@ Partial Module ToolboxModule
 
     ''' <summary>Shows a form over the window it belongs to.</summary>
     Friend Sub subForm(ByVal form As Object, ByVal owner As Object)
-        WindowOwnerHelper.Invoke(form, owner, WindowOwnerHelper.Instance)
+        WindowOwnerHelper.Invoke(form, owner, WindowOwnerHelper.Owner)
     End Sub
 
     ''' <summary>Lets the user work in the form again (True) or not (False).</summary>
