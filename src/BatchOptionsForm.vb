@@ -38,7 +38,7 @@ Partial Public Class BatchOptionsForm
     End Sub
 
     Private Sub ApplyBinderCommand(ByVal sender As Object, ByVal e As System.EventArgs)
-        ControlBinder.Invoke(Me, ControlBinder.Slot09)
+        ControlBinder.Invoke(Me, ControlBinder.Close)
     End Sub
 
     Private Function TryOpenWorkbook(ByRef wb As Workbook, ByVal file As String, ByVal pw As String) As Boolean
@@ -63,7 +63,7 @@ Partial Public Class BatchOptionsForm
     Private Sub RunSelectedAction(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Dim result As Object = Nothing
-            ControlBinder.Invoke(Me, ControlBinder.Slot14)
+            ControlBinder.Invoke(Me, ControlBinder.Hide)
             ' Excel's InputBox with Type 8 returns a Range for a picked or typed reference, or
             ' False on Cancel; the fourth and fifth arguments set the box's left and top position.
             result = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetResourceString(180234)), ResourceLoader.StringResources.GetString(3290), , IndexAndPositionReader.Invoke(Me, IndexAndPositionReader.Left), IndexAndPositionReader.Invoke(Me, IndexAndPositionReader.Top), , , 8)
@@ -79,14 +79,14 @@ Partial Public Class BatchOptionsForm
                 ' the range is not stored.
                 If CallByName(CallByName(result, ResourceLoader.StringResources.GetString(110238), CallType.Get), CStr(GetResourceString(35692)), CallType.Get) = 3 Then
                     MsgBox(GetResourceString(180278), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
-                    ControlBinder.Invoke(Me, ControlBinder.Slot15)
+                    ControlBinder.Invoke(Me, ControlBinder.Activate)
                     Exit Sub
                 End If
                 _selectedRange = CType(result, Excel.Range)
                 ' Relative A1 form without dollar signs, e.g. "B2:D5".
                 ControlTextSetter.Invoke(TextBox1, _selectedRange.Address(False, False, XlReferenceStyle.xlA1), ControlTextSetter.Text)
             End If
-            ControlBinder.Invoke(Me, ControlBinder.Slot15)
+            ControlBinder.Invoke(Me, ControlBinder.Activate)
         Catch ex As Exception
             ' Slot15 is not run on this path; only MsgErr is.
             ExcelTools.ExcelHelper.MsgErr()

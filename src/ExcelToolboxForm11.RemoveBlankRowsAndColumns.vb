@@ -22,7 +22,7 @@ Partial Public Class ExcelToolboxForm11
         If WorkbookHelpers.AddInHelpers.GetKeyState(17) < 0 Then
             Dim helpForm As New MessageDialog
             TagWriter.Invoke(helpForm, CallByName(sender, ResourceLoader.StringResources.GetString(36224), CallType.Get), TagWriter.Tag)
-            ControlBinder.Invoke(helpForm, ControlBinder.Slot13)
+            ControlBinder.Invoke(helpForm, ControlBinder.Show)
             Exit Sub
         End If
 
@@ -197,9 +197,9 @@ Partial Public Class ExcelToolboxForm11
             ExcelTools.ExcelHelper.UndoRecord.RecordOperation(ResourceLoader.StringResources.GetString(543890))
             MsgBox(scopeText & ResourceLoader.StringResources.GetString(543910), MsgBoxStyle.Information, GetLocalizedString(3290))
             If chk_PLnotClosing.Checked Then
-                ControlBinder.Invoke(Me, ControlBinder.Slot15)
+                ControlBinder.Invoke(Me, ControlBinder.Activate)
             Else
-                ControlBinder.Invoke(Me, ControlBinder.Slot09)
+                ControlBinder.Invoke(Me, ControlBinder.Close)
             End If
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()

@@ -18,7 +18,7 @@ Partial Public Class ExcelToolboxForm13
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        MsgBoxRunner.Invoke(ExcelTools.ExcelHelper.GetResourceString(474984), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290), MsgBoxRunner.Primary)
+        MsgBoxRunner.Invoke(ExcelTools.ExcelHelper.GetResourceString(474984), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290), MsgBoxRunner.MsgBox)
         Exit Sub
     End Sub
 
@@ -50,7 +50,7 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Exits unless the member named by resource 321604, read late-bound from sender, returns
         ' True, so the control changes below only run for that sender.
-        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.ToBoolean) Then Exit Sub
+        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ExcelTools.ExcelHelper.GetResourceString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.LateGet), BooleanConversion.ToBoolean) Then Exit Sub
         ' This branch enables the first group of five controls and disables the second;
         ' OnModeSwitched does the reverse for its own set.
         ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), True, ControlFlagSlots.Enabled)
@@ -70,7 +70,7 @@ Partial Public Class ExcelToolboxForm13
         If _isBusy = True Then Exit Sub
         ' Same late-bound guard as UpdateControlStates; a False result leaves every control as it
         ' was.
-        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), BooleanConversion.ToBoolean) Then Exit Sub
+        If Not BooleanConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceStrings.StringTable.GetString(321604), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.LateGet), BooleanConversion.ToBoolean) Then Exit Sub
         ControlFlagSlots.SetControlState(GetDRTPXSKZM(Me), False, ControlFlagSlots.Enabled)
         ControlFlagSlots.SetControlState(GetDRTPMHPP(Me), True, ControlFlagSlots.Enabled)
         ControlFlagSlots.SetControlState(GetDRTPDBDR(Me), True, ControlFlagSlots.Enabled)

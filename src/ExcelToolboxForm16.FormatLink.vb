@@ -159,7 +159,7 @@ Partial Public Class ExcelToolboxForm16
             ' Redrawing resumes only after all content and layout are in place, so the sheet
             ' appears once in its final form.
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
-            FormMethodRunner.Slot09(Me)
+            FormMethodRunner.Close(Me)
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try

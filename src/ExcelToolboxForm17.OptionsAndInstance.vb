@@ -82,8 +82,8 @@ Partial Class ExcelToolboxForm17
         Dim dialog As New FillOptionsForm()
         ' The member lookup runs against the sender as an Object. It fails at run time if the
         ' sender does not expose that member.
-        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.Tag)
-        ControlBinder.Invoke(dialog, ControlBinder.Slot13)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, ResourceLoader.StringResources.GetString(36224), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.LateGet), StringConversion.ToText), TagWriter.Tag)
+        ControlBinder.Invoke(dialog, ControlBinder.Show)
     End Sub
 
     ''' <summary>
@@ -95,8 +95,8 @@ Partial Class ExcelToolboxForm17
         ' This lookup passes the member name as a number turned into text, where the help link
         ' passes a string resource. Both must name the same member for the two dialogs to get
         ' the same owner.
-        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.Slot01), StringConversion.ToText), TagWriter.Tag)
-        ControlBinder.Invoke(dialog, ControlBinder.Slot13)
+        TagWriter.Invoke(dialog, StringConversion.Invoke(LateGetRunner.Invoke(sender, Nothing, CStr(BoxInt(36224)), New Object() {}, Nothing, Nothing, Nothing, LateGetRunner.LateGet), StringConversion.ToText), TagWriter.Tag)
+        ControlBinder.Invoke(dialog, ControlBinder.Show)
     End Sub
 
     ''' <summary>

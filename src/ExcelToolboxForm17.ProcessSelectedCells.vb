@@ -113,7 +113,7 @@ Partial Public Class ExcelToolboxForm17
     End Sub
 
     Private Sub ExcelToolboxForm17_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Close)
     End Sub
 
     Private Sub AttachToApplication(sender As System.Object, e As System.EventArgs)

@@ -2,7 +2,7 @@
 Partial Public Class ExcelToolboxForm17
 
     Private Sub OpenRegexTest(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        FormMethodRunner.Invoke(New RegExTest, FormMethodRunner.Slot13)
+        FormMethodRunner.Invoke(New RegExTest, FormMethodRunner.Show)
     End Sub
 
     ' Wiring once RegExTest exists: AddHandler ZZ_TestTool.LinkClicked

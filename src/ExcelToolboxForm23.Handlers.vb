@@ -71,7 +71,7 @@ Partial Public Class ExcelToolboxForm23
 
     Private Sub OpenHelpForm(ByVal a As Object, ByVal b As EventArgs)
 
-        ControlBinder.RunSlot(Me, ControlBinder.Slot09)
+        ControlBinder.RunSlot(Me, ControlBinder.Close)
 
     End Sub
 

@@ -19,7 +19,7 @@ Partial Public Class ExcelToolboxForm5
     End Sub
 
     Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles CG_HELP.Click
-        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Close)
     End Sub
 
     Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles CG_EXIT.Click
@@ -46,7 +46,7 @@ Partial Public Class ExcelToolboxForm5
     End Sub
 
     Private Sub OnHelpRequested(ByVal sender As Object, ByVal e As EventArgs) Handles Z_HELP.Click
-        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Close)
     End Sub
 
     Private Sub OnCloseButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles Z_EXIT.Click

@@ -366,13 +366,13 @@ Friend NotInheritable Class OwnerWriter
     End Sub
 End Class
 
-''' <summary>Runs a form's method: Show (Slot13), Close (Slot09), Hide (Slot14), Activate (Slot15, SkipCommand).</summary>
+''' <summary>Runs a form's method: Show, Close, Hide, Activate (also as SkipCommand).</summary>
 Friend NotInheritable Class ControlBinder
-    Friend Shared ReadOnly Slot09 As Action(Of Object) = Sub(target) target.Close()
-    Friend Shared ReadOnly Slot13 As Action(Of Object) = Sub(target) target.Show()
-    Friend Shared ReadOnly Slot14 As Action(Of Object) = Sub(target) target.Hide()
-    Friend Shared ReadOnly Slot15 As Action(Of Object) = Sub(target) target.Activate()
-    Friend Shared ReadOnly SkipCommand As Action(Of Object) = Slot15
+    Friend Shared ReadOnly Close As Action(Of Object) = Sub(target) target.Close()
+    Friend Shared ReadOnly Show As Action(Of Object) = Sub(target) target.Show()
+    Friend Shared ReadOnly Hide As Action(Of Object) = Sub(target) target.Hide()
+    Friend Shared ReadOnly Activate As Action(Of Object) = Sub(target) target.Activate()
+    Friend Shared ReadOnly SkipCommand As Action(Of Object) = Activate
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal slot As Action(Of Object))
         slot(target)
@@ -384,8 +384,8 @@ Friend NotInheritable Class ControlBinder
 End Class
 
 Friend NotInheritable Class FormMethodRunner
-    Friend Shared ReadOnly Slot09 As Action(Of Object) = ControlBinder.Slot09
-    Friend Shared ReadOnly Slot13 As Action(Of Object) = ControlBinder.Slot13
+    Friend Shared ReadOnly Close As Action(Of Object) = ControlBinder.Close
+    Friend Shared ReadOnly Show As Action(Of Object) = ControlBinder.Show
 
     Friend Shared Sub Invoke(ByVal target As Object, ByVal slot As Action(Of Object))
         slot(target)
@@ -395,7 +395,7 @@ End Class
 ''' <summary>NewLateBinding.LateGet with its own arguments.</summary>
 Friend NotInheritable Class LateGetRunner
     Friend Delegate Function LateGetter(ByVal target As Object, ByVal type As Type, ByVal name As String, ByVal args As Object(), ByVal names As String(), ByVal typeArgs As Type(), ByVal copyBack As Boolean()) As Object
-    Friend Shared ReadOnly Slot01 As LateGetter = AddressOf Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet
+    Friend Shared ReadOnly LateGet As LateGetter = AddressOf Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet
 
     Friend Shared Function Invoke(ByVal target As Object, ByVal type As Type, ByVal name As String, ByVal args As Object(), ByVal names As String(), ByVal typeArgs As Type(), ByVal copyBack As Boolean(), ByVal slot As LateGetter) As Object
         Return slot(target, type, name, args, names, typeArgs, copyBack)
@@ -404,7 +404,7 @@ End Class
 
 ''' <summary>MsgBox(prompt, style, title).</summary>
 Friend NotInheritable Class MsgBoxRunner
-    Friend Shared ReadOnly Primary As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult) = AddressOf Interaction.MsgBox
+    Friend Shared ReadOnly MsgBox As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult) = AddressOf Interaction.MsgBox
 
     Friend Shared Function Invoke(ByVal prompt As Object, ByVal style As MsgBoxStyle, ByVal title As Object, ByVal slot As Func(Of Object, MsgBoxStyle, Object, MsgBoxResult)) As MsgBoxResult
         Return slot(prompt, style, title)

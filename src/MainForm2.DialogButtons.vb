@@ -3,7 +3,7 @@ Partial Public Class MainForm2
 
     Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles DL_exit.Click
         ' Cancel and exit make the same call, so they behave alike.
-        ControlBinder.Invoke(Me, ControlBinder.Slot09)
+        ControlBinder.Invoke(Me, ControlBinder.Close)
     End Sub
 
     Private Sub OnRangeEndChanged(ByVal sender As Object, ByVal e As EventArgs) Handles YL_LastH.ValueChanged
@@ -32,7 +32,7 @@ Partial Public Class MainForm2
     End Sub
 
     Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles YL_Exit.Click
-        ControlBinder.Invoke(Me, ControlBinder.Slot09)
+        ControlBinder.Invoke(Me, ControlBinder.Close)
     End Sub
 
 End Class

@@ -15,7 +15,7 @@ Partial Public Class MergeToolForm
     End Sub
 
     Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles Command2.Click, Button2.Click
-        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Close)
     End Sub
 
 End Class

@@ -12,7 +12,7 @@ Partial Public Class ToolboxForm15
     Private Sub OnAboutLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Dim obj As New WorksheetToolForm()
         TagWriter.Invoke(obj, ObjectAccessor.Invoke(LinkLabel2, ObjectAccessor.Tag), TagWriter.Tag)
-        ControlBinder.Invoke(obj, ControlBinder.Slot13)
+        ControlBinder.Invoke(obj, ControlBinder.Show)
     End Sub
 
     ''' <summary>

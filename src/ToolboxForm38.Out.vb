@@ -192,8 +192,8 @@ Partial Class ToolboxForm38
         Dim splitForm As New SplitItemsForm()
         ' This form is handled before the new SplitItemsForm, and the new form is only acted on
         ' after that first call returns.
-        FormMethodRunner.Invoke(Me, FormMethodRunner.Slot09)
-        FormMethodRunner.Invoke(splitForm, FormMethodRunner.Slot13)
+        FormMethodRunner.Invoke(Me, FormMethodRunner.Close)
+        FormMethodRunner.Invoke(splitForm, FormMethodRunner.Show)
     End Sub
 
     Private Sub OnApplyClick(sender As Object, e As EventArgs)

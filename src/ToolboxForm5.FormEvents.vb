@@ -76,7 +76,7 @@ Partial Public Class ToolboxForm5
     End Sub
 
     Private Sub OnCenterFormClick(sender As System.Object, e As System.EventArgs)
-        FormMethodRunner.Slot09(Me)
+        FormMethodRunner.Close(Me)
     End Sub
 
     ''' <summary>
@@ -115,7 +115,7 @@ Partial Public Class ToolboxForm5
     End Sub
 
     Private Sub OnRecenterFormClick(sender As System.Object, e As System.EventArgs)
-        FormMethodRunner.Slot09(Me)
+        FormMethodRunner.Close(Me)
     End Sub
 
     Private Sub OnHelpLinkClicked(sender As System.Object, e As System.EventArgs)
