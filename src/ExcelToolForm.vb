@@ -209,6 +209,8 @@ Public Class ExcelToolForm
             End If
 
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ZTKG(False)
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub

@@ -23,6 +23,21 @@ Public Class DataToolTests
     End Sub
 
     <Fact>
+    Public Sub ControlsConversionThatFailsGivesBackTheDisplayAndTheForm()
+        ' An empty combo box answers Null for its value, which no cell text can be made of.
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        CType(sheet.OLEObjects().Add(ClassType:="Forms.ComboBox.1", Left:=10, Top:=20), Excel.OLEObject).Object.Value = DBNull.Value
+        Using form As New ExcelToolForm()
+            form.Show()
+            form.HtmlTextBox.Checked = True
+            DismissingMessages(Sub() Run(form, "Button1_Click", form.Button1, EventArgs.Empty))
+            Assert.True(_fixture.App.ScreenUpdating)
+            Assert.True(form.Button1.Enabled AndAlso form.GroupBox1.Enabled)
+            Assert.False(form.ProgressBar1.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NumbersToTextOnTheUsedRangeMarksNumbersAndLeavesText()
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
         sheet.Range("A1").Value = 12
