@@ -266,7 +266,7 @@ Module SelectionHighlighter
         ' A non-empty border setting means add or update the rule; an empty one means remove it.
         If s_borderColor <> "" Then
             For i = 1 To oApplication.Workbooks.Count
-                For Each sht In oApplication.Workbooks(i).Sheets
+                For Each sht In oApplication.Workbooks(i).Worksheets
                     If Not sht.ProtectContents Then
                         FCs = sht.Cells.FormatConditions
                         bl_hasexp = False
@@ -307,7 +307,7 @@ Module SelectionHighlighter
         End If
         If s_borderColor = "" Then
             For i = 1 To oApplication.Workbooks.Count
-                For Each sht In oApplication.Workbooks(i).Sheets
+                For Each sht In oApplication.Workbooks(i).Worksheets
                     If Not sht.ProtectContents Then
                         FCs = sht.Cells.FormatConditions
                         bl_hasexp = False
