@@ -42,7 +42,7 @@ Partial Class ConditionFilterForm
             ' Type 8 makes Excel return a Range reference, and Cancel returns False instead. The
             ' form is hidden first so the user can click other sheets while the prompt is open.
             selection = ExcelTools.ExcelHelper.ExcelApp.InputBox(CStr(GetLocalizedText(42148)), GetLocalizedText(3290), , , , , , 8)
-            If CStr(selection) = CStr(GetLocalizedText(3388)) Then
+            If TypeName(selection) = CStr(GetLocalizedText(3388)) Then
                 columnsRange = CType(selection, Excel.Range)
                 columnsRange = columnsRange.EntireColumn
                 ' A selection on the active sheet is refused; only columns on another sheet are
