@@ -68,6 +68,9 @@ Partial Public Class About
             截止日期 = 月初.AddDays(-1)
             截止日期 = CDate(InputBox(ResourceStrings.StringTable.GetString(549112), ResourceStrings.StringTable.GetString(3290), 截止日期.Year & CStr(GetResourceString(4082)) & 截止日期.Month & CStr(GetResourceString(4082)) & 截止日期.Day))
 
+            ' Earlier marks are cleared before the repeats below are coloured.
+            CallByName(CallByName(sht.Rows(ResourceStrings.StringTable.GetString(549166) & 最后行), ResourceStrings.StringTable.GetString(44130), CallType.Get), ResourceStrings.StringTable.GetString(44150), CallType.Let, Excel.Constants.xlNone)
+
             ' Range.Value gives a 1-based array, so array row i is sheet row i+1 and the loop
             ' covers rows 2 to 最后行.
             Dim 编号Array(,) As Object = CType(sht.Range(CStr(GetResourceString(549154)) & 最后行).Value, Object(,))
@@ -98,7 +101,6 @@ Partial Public Class About
 
             ' This must run before 显示行 is unhidden below, or the marked rows would stay
             ' hidden.
-            CallByName(CallByName(sht.Rows(ResourceStrings.StringTable.GetString(549166) & 最后行), ResourceStrings.StringTable.GetString(44130), CallType.Get), ResourceStrings.StringTable.GetString(44150), CallType.Let, Excel.Constants.xlNone)
             CallByName(sht.Rows(ResourceStrings.StringTable.GetString(549166) & 最后行), ResourceStrings.StringTable.GetString(10732), CallType.Let, True)
 
             Dim 序号 As Long = 0
