@@ -241,6 +241,7 @@ Partial Public Class ExcelToolboxForm10
 
             od.CutCopyMode = False
             od.ScreenUpdating = True
+            ExcelHelper.ExcelApp.DisplayAlerts = True
             ' The lists are cleared, so the next run needs a fresh selection.
             ExcelHelper.Entries = Nothing
             ExcelHelper.Keywords = Nothing
@@ -256,6 +257,7 @@ Partial Public Class ExcelToolboxForm10
             If jindu IsNot Nothing Then
                 jindu.Close()
             End If
+            ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelHelper.MsgErr()
         End Try
     End Sub

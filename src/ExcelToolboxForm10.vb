@@ -251,6 +251,7 @@ Partial Public Class ExcelToolboxForm10
             End If
             xlApp.CutCopyMode = False
             xlApp.ScreenUpdating = True
+            ExcelHelper.ExcelApp.DisplayAlerts = True
             ' Both lists are cleared, so the next run needs them filled again.
             ExcelHelper.Entries = Nothing
             ExcelHelper.Keywords = Nothing
@@ -268,6 +269,7 @@ Partial Public Class ExcelToolboxForm10
             If frm进度 IsNot Nothing Then
                 frm进度.Close()
             End If
+            ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelHelper.MsgErr()
         End Try
 

@@ -227,6 +227,35 @@ Public Class SheetToolTests
     End Sub
 
     <Fact>
+    Public Sub RowExtractionTurnsExcelsAlertsBackOnWhenItEnds()
+        ' 提取指定行 turns Excel's alerts off while it copies; here it stops at a hidden member name
+        ' on the first sheet, and the alerts must be on again afterwards.
+        Dim sheet = NewSheet()
+        sheet.Range("A1").Value = "title"
+        ExcelTools.ExcelHelper.Keywords = {"", sheet.Name}
+        Using form As New ExcelToolboxForm10()
+            form.Option1.Checked = True
+            form.txtRow.Text = "1:1"
+            DismissingMessages(AddressOf form.提取指定行)
+        End Using
+        Assert.True(_fixture.App.DisplayAlerts)
+    End Sub
+
+    <Fact>
+    Public Sub KeywordRowExtractionTurnsExcelsAlertsBackOnWhenItEnds()
+        ' 按关键字提取行 turns the alerts off in the same way and must turn them on again.
+        Dim sheet = NewSheet()
+        sheet.Range("A1").Value = "north"
+        ExcelTools.ExcelHelper.Keywords = {"", sheet.Name}
+        Using form As New ExcelToolboxForm10()
+            form.Option1.Checked = True
+            form.SourceTextBox.Text = "north"
+            DismissingMessages(AddressOf form.按关键字提取行)
+        End Using
+        Assert.True(_fixture.App.DisplayAlerts)
+    End Sub
+
+    <Fact>
     Public Sub FormulaHelperButtonOpensTheFormulaHelperWhichItsCancelButtonCloses()
         Dim ribbon = _fixture.Loaded.Ribbons.Single(Function(r) r.GetType().Name = "ExcelToolboxRibbon")
         Dim button = ribbon.Tabs.SelectMany(Function(t) t.Groups).SelectMany(Function(g) g.Items).OfType(Of Microsoft.Office.Tools.Ribbon.RibbonClickable)().Single(Function(c) c.Name = "公式助手")
