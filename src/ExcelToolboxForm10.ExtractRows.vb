@@ -257,6 +257,7 @@ Partial Public Class ExcelToolboxForm10
             If jindu IsNot Nothing Then
                 jindu.Close()
             End If
+            ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelHelper.MsgErr()
         End Try

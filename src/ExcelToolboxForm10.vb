@@ -269,6 +269,7 @@ Partial Public Class ExcelToolboxForm10
             If frm进度 IsNot Nothing Then
                 frm进度.Close()
             End If
+            ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelHelper.MsgErr()
         End Try

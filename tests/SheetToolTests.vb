@@ -227,9 +227,9 @@ Public Class SheetToolTests
     End Sub
 
     <Fact>
-    Public Sub RowExtractionTurnsExcelsAlertsBackOnWhenItEnds()
-        ' 提取指定行 turns Excel's alerts off while it copies; here it stops at a hidden member name
-        ' on the first sheet, and the alerts must be on again afterwards.
+    Public Sub RowExtractionTurnsExcelsAlertsAndScreenBackOnWhenItEnds()
+        ' 提取指定行 turns Excel's alerts and screen updating off while it copies; here it stops at a
+        ' hidden member name on the first sheet, and both must be on again afterwards.
         Dim sheet = NewSheet()
         sheet.Range("A1").Value = "title"
         ExcelTools.ExcelHelper.Keywords = {"", sheet.Name}
@@ -239,11 +239,12 @@ Public Class SheetToolTests
             DismissingMessages(AddressOf form.提取指定行)
         End Using
         Assert.True(_fixture.App.DisplayAlerts)
+        Assert.True(_fixture.App.ScreenUpdating)
     End Sub
 
     <Fact>
-    Public Sub KeywordRowExtractionTurnsExcelsAlertsBackOnWhenItEnds()
-        ' 按关键字提取行 turns the alerts off in the same way and must turn them on again.
+    Public Sub KeywordRowExtractionTurnsExcelsAlertsAndScreenBackOnWhenItEnds()
+        ' 按关键字提取行 turns both off in the same way and must turn them on again.
         Dim sheet = NewSheet()
         sheet.Range("A1").Value = "north"
         ExcelTools.ExcelHelper.Keywords = {"", sheet.Name}
@@ -253,6 +254,7 @@ Public Class SheetToolTests
             DismissingMessages(AddressOf form.按关键字提取行)
         End Using
         Assert.True(_fixture.App.DisplayAlerts)
+        Assert.True(_fixture.App.ScreenUpdating)
     End Sub
 
     <Fact>
