@@ -172,8 +172,9 @@ Partial Public Class ExcelToolboxForm10
                         If addLinks Then
                             ' Each added row also gets an empty link entry. This keeps the list
                             ' length equal to the rows from _selectedIndex to _rowIndex, which the
-                            ' link loop reads by row.
-                            linkList.Add("")
+                            ' link loop reads by row. The inserted row sits above the block, so its
+                            ' entry goes before the block's entries.
+                            linkList.Insert(linkList.Count - rowCount, "")
                         End If
                     End If
                     _rowIndex = _rowIndex + 1

@@ -190,8 +190,10 @@ Partial Public Class ExcelToolboxForm10
                                 CallByName(_sourceSheet.Rows(_selectedIndex), ResourceLoader.StringResources.GetString(49118), CallType.Method)
                                 CallByName(_sourceSheet.Cells(_selectedIndex, 1), ResourceLoader.StringResources.GetString(38136), CallType.Let, _targetSheet.Name & ResourceLoader.StringResources.GetString(12522))
                                 _rowIndex = _rowIndex + 1
+                                ' The inserted label row sits above the block, so its empty link
+                                ' entry goes before the block's entries.
                                 If 添加链接列 Then
-                                    mList.Add("")
+                                    mList.Insert(mList.Count - lKeepRowSpan, "")
                                 End If
                             End If
                             _rowIndex = _rowIndex + 1
