@@ -486,10 +486,10 @@ Partial Public Class ExcelToolForm2
                     End If
                 Next
 
-                ' Only workbooks this run opened are closed. Close(True) saves them, in find
-                ' mode as well.
+                ' Only workbooks this run opened are closed. They are saved only in replace
+                ' mode; find mode leaves the files as they were.
                 If Not openWorkbookNames.Contains(ExcelHelper.GetLastPathSegment(CStr(ExcelHelper.State))) Then
-                    sourceWorkbook.Close(True)
+                    sourceWorkbook.Close(Not isFindMode)
                 End If
             Next
 

@@ -612,10 +612,10 @@ Partial Public Class ExcelToolForm2
                     End If
                 Next
 
-                ' Only workbooks opened by this loop are closed. Close(True) saves them, even
-                ' when nothing was replaced.
+                ' Only workbooks opened by this loop are closed. They are saved only in replace
+                ' mode; a search leaves the files as they were.
                 If Not openNames.Contains(ExcelHelper.GetLastPathSegment(filePath)) Then
-                    book.Close(True)
+                    book.Close(Not searchOnly)
                 End If
             Next
 
