@@ -42,6 +42,7 @@ Public Class ExcelToolForm4
             Me.Show()
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
+            Me.Show()
         End Try
     End Sub
 End Class
