@@ -154,9 +154,11 @@ Partial Public Class ExcelToolboxForm
                     wbSource = ExcelTools.ExcelHelper.ExcelApp.Workbooks(GetName(sltFileName))
                 Else
                     ' jishu2 counts the uses processed so far, so the file is opened only the
-                    ' first time it appears.
+                    ' first time it appears; later uses take it from the open workbooks, as
+                    ' another file may have been used in between.
                     If jishu2.Keys.Contains(sltFileName) Then
                         jishu2(sltFileName) += 1
+                        wbSource = ExcelTools.ExcelHelper.ExcelApp.Workbooks(GetName(sltFileName))
                     Else
                         jishu2(sltFileName) = 1
                         wbSource = ExcelTools.ExcelHelper.ExcelApp.Workbooks.Open(sltFileName, False)
