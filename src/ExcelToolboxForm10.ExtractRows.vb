@@ -172,8 +172,9 @@ Partial Public Class ExcelToolboxForm10
                         If addLinks Then
                             ' Each added row also gets an empty link entry. This keeps the list
                             ' length equal to the rows from _selectedIndex to _rowIndex, which the
-                            ' link loop reads by row.
-                            linkList.Add("")
+                            ' link loop reads by row. The inserted row sits above the block, so its
+                            ' entry goes before the block's entries.
+                            linkList.Insert(linkList.Count - rowCount, "")
                         End If
                     End If
                     _rowIndex = _rowIndex + 1
@@ -241,6 +242,7 @@ Partial Public Class ExcelToolboxForm10
 
             od.CutCopyMode = False
             od.ScreenUpdating = True
+            ExcelHelper.ExcelApp.DisplayAlerts = True
             ' The lists are cleared, so the next run needs a fresh selection.
             ExcelHelper.Entries = Nothing
             ExcelHelper.Keywords = Nothing
@@ -256,6 +258,8 @@ Partial Public Class ExcelToolboxForm10
             If jindu IsNot Nothing Then
                 jindu.Close()
             End If
+            ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelHelper.MsgErr()
         End Try
     End Sub
