@@ -200,7 +200,13 @@ Partial Public Class ExcelToolboxForm11
                     If sht.ProtectContents Then
                         MsgBox(vbCrLf & "工作表：" & sht.Name & "已被保护，请先解除保护后在使用此功能修改！", MsgBoxStyle.Information, "友情提示")
                         ' This stops at the first protected sheet. Sheets earlier in the loop
-                        ' keep their replaced text.
+                        ' keep their replaced text, recorded for undo.
+                        ExcelTools.ExcelHelper.UndoRecord.RecordOperation("批量修改批注")
+                        If chk_PLnotClosing.Checked Then
+                            Me.Show()
+                        Else
+                            Me.Close()
+                        End If
                         Exit Sub
                     End If
                     rng = HasComment(sht.UsedRange)
