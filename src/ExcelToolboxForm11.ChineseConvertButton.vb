@@ -24,7 +24,7 @@ Partial Public Class ExcelToolboxForm11
                 ' Backup precedes the first write, so each cell the loop may change is saved.
                 ExcelTools.ExcelHelper.UndoRecord.BackupRange(rng, 0)
                 For Each cell In rng
-                    If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
+                    If TypeName(cell.Value) = CStr(GetLocalizedString(11418)) Then
                         cell.Value = ToSimplifiedChinese(cell.Value)
                     End If
                 Next
@@ -33,7 +33,7 @@ Partial Public Class ExcelToolboxForm11
             If ActiveSheetRadio.Checked Then
                 ExcelTools.ExcelHelper.UndoRecord.BackupRange(sht.UsedRange, 0)
                 For Each cell In sht.UsedRange
-                    If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
+                    If TypeName(cell.Value) = CStr(GetLocalizedString(11418)) Then
                         cell.Value = ToSimplifiedChinese(cell.Value)
                     End If
                 Next
@@ -42,7 +42,7 @@ Partial Public Class ExcelToolboxForm11
                 ExcelTools.ExcelHelper.UndoRecord.BackupWorkbook(app.ActiveWorkbook, 1)
                 For Each sht In app.ActiveWorkbook.Worksheets
                     For Each cell In sht.UsedRange
-                        If CStr(cell.Value) = CStr(GetLocalizedString(11418)) Then
+                        If TypeName(cell.Value) = CStr(GetLocalizedString(11418)) Then
                             cell.Value = ToSimplifiedChinese(cell.Value)
                         End If
                     Next
