@@ -45,7 +45,7 @@ Partial Public Class ExcelToolboxForm17
             ' TrimRange can return Nothing, hence the second check.
             xrng = ExcelTools.ExcelHelper.TrimRange(xrng, 7)
             If xrng Is Nothing Then Exit Sub
-            fcolor = PictureBox1.BackColor.ToArgb()
+            fcolor = ColorTranslator.ToOle(PictureBox1.BackColor)
             xrf = ""
             dec = ""
             t = ""
