@@ -98,6 +98,7 @@ Partial Public Class ExcelToolboxForm3
             Me.Show()
         Catch ex As Exception
             ExcelHelper.MsgErr()
+            Me.Show()
         End Try
     End Sub
 
