@@ -13,7 +13,7 @@ Partial Public Class ToolboxForm
         ExcelHelper.WriteSetting("ToolboxForm_TabIndex", CStr(TabControl1.SelectedIndex))
     End Sub
 
-    Private Sub ToolboxForm_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolboxForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.Owner = ExcelHelper.GetOwnerForm(Me)
         ' Val yields 0 for empty or non-numeric text, so the first tab is the fallback.
         PausedWaiting = True

@@ -63,6 +63,18 @@ Public Class DataToolTests
     End Sub
 
     <Fact>
+    Public Sub RowFetchToolOpensOnTheTabItSavedLast()
+        Using first As New ToolboxForm()
+            first.Show()
+            first.TabControl1.SelectedIndex = 1
+        End Using
+        Using tool As New ToolboxForm()
+            tool.Show()
+            Assert.Equal(1, tool.TabControl1.SelectedIndex)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MultiWorkbookFindStopsAtTheRegistrationFormWhileUnregistered()
         ' The licence gate stays in force: with no registration the find closes the window, shows
         ' the registration form (closed here as it opens) and writes no report sheet.
