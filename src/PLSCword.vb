@@ -244,7 +244,8 @@ Partial Public Class PLSCword
                         ' An unmerged name cell forms a group from adjacent rows with the same
                         ' trimmed text. Each scan stops at the first merged or different cell
                         ' above and below. Example: rows 5 to 7 hold one name and rowNum is 6,
-                        ' giving firstRow 5, lastRow 7, rowCount 3 and rowIndex 2.
+                        ' giving firstRow 5, lastRow 7, rowCount 3 and rowIndex 2. A group that runs on
+                        ' past the end row ends at the end row.
                         For i = rowNum To startRow - 1 Step -1
                             otherCell = sheet.Range(column & i)
                             If otherCell.MergeCells = True Then
@@ -256,6 +257,7 @@ Partial Public Class PLSCword
                                 Exit For
                             End If
                         Next
+                        lastRow = endRow
                         For i = rowNum To endRow + 1
                             otherCell = sheet.Range(column & i)
                             If otherCell.MergeCells = True Then
