@@ -245,7 +245,8 @@ Partial Public Class PLSCword
                         ' trimmed text. Each scan stops at the first merged or different cell
                         ' above and below. Example: rows 5 to 7 hold one name and rowNum is 6,
                         ' giving firstRow 5, lastRow 7, rowCount 3 and rowIndex 2. A group that runs on
-                        ' past the end row ends at the end row.
+                        ' past the start or end row begins at the start row or ends at the end row.
+                        firstRow = startRow
                         For i = rowNum To startRow - 1 Step -1
                             otherCell = sheet.Range(column & i)
                             If otherCell.MergeCells = True Then
