@@ -296,7 +296,8 @@ Partial Public Class ToolboxForm18
                     文件夹对话框.Description = ResourceLoader.StringResources.GetString(104542)
                     文件夹对话框.ShowNewFolderButton = True
                     ' The form is hidden while the dialog is open and shown again whether or not a
-                    ' folder was chosen. Cancelling ends the run.
+                    ' folder was chosen. Cancelling ends the run as a close request does: no page is
+                    ' made, and the copy, the bar, the button and screen updating are put back below.
                     Me.Hide()
                     If 文件夹对话框.ShowDialog() = DialogResult.OK Then
                         保存路径 = 文件夹对话框.SelectedPath
@@ -309,7 +310,7 @@ Partial Public Class ToolboxForm18
                         End If
                     Else
                         Me.Show()
-                        Return
+                        _closeRequested = True
                     End If
                 End If
 
