@@ -28,22 +28,22 @@ Partial Public Class About
 
             ' Four layout checks follow, each with its own message; none of them changes the
             ' sheet.
-            If CStr(sht.Range(GetResourceString(31786)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(31786)).Value = GetResourceString(548620) Then
+            If TypeName(sht.Range(GetResourceString(31786)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(31786)).Value = GetResourceString(548620) Then
                 MsgBox(ResourceStrings.StringTable.GetString(548642), MsgBoxStyle.Information, GetResourceString(3290))
                 Exit Sub
             End If
 
-            If CStr(sht.Range(ResourceStrings.StringTable.GetString(28484)).Value) = CStr(GetResourceString(11418)) AndAlso sht.Range(ResourceStrings.StringTable.GetString(28484)).Value = GetResourceString(548748) Then
+            If TypeName(sht.Range(ResourceStrings.StringTable.GetString(28484)).Value) = CStr(GetResourceString(11418)) AndAlso sht.Range(ResourceStrings.StringTable.GetString(28484)).Value = GetResourceString(548748) Then
                 MsgBox(ResourceStrings.StringTable.GetString(548760), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                 Exit Sub
             End If
 
-            If CStr(sht.Range(GetResourceString(116122)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(116122)).Value = ResourceStrings.StringTable.GetString(548856) Then
+            If TypeName(sht.Range(GetResourceString(116122)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(116122)).Value = ResourceStrings.StringTable.GetString(548856) Then
                 MsgBox(ResourceStrings.StringTable.GetString(548866), MsgBoxStyle.Information, GetResourceString(3290))
                 Exit Sub
             End If
 
-            If CStr(sht.Range(ResourceStrings.StringTable.GetString(113636)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(113636)).Value = GetResourceString(548960) Then
+            If TypeName(sht.Range(ResourceStrings.StringTable.GetString(113636)).Value) = ResourceStrings.StringTable.GetString(11418) AndAlso sht.Range(ResourceStrings.StringTable.GetString(113636)).Value = GetResourceString(548960) Then
                 MsgBox(GetResourceString(548972), MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
                 Exit Sub
             End If
