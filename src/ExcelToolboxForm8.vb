@@ -19,6 +19,7 @@ Public Class ExcelToolboxForm8
     ' form加载
     Private Sub ExcelToolboxForm8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            IsLoading = True
             Me.Owner = ExcelHelper.GetOwnerForm(Me)
 
             Dim sColor As Integer
@@ -69,6 +70,7 @@ Public Class ExcelToolboxForm8
 
             IsLoading = False
         Catch ex As Exception
+            IsLoading = False
             ExcelHelper.MsgErr()
         End Try
     End Sub

@@ -276,6 +276,18 @@ Public Class ExcelToolboxForm11Tests
         form.Close()
     End Sub
     <Fact>
+    Public Sub FindAndMarkFormOpensOnTheStoredScopeAndStoresANewOne()
+        Dim key = ResourceLoader.StringResources.GetString(115696)
+        ExcelTools.ExcelHelper.WriteSetting(key, "2")
+        Using form As New EXCEL必备工具箱.ExcelToolboxForm8
+            form.Show()
+            Assert.Equal(2, form.FW.SelectedIndex)
+            form.FW.SelectedIndex = 1
+        End Using
+        Assert.Equal("1", ExcelTools.ExcelHelper.ReadSetting(key))
+    End Sub
+
+    <Fact>
     Public Sub LocateFormSelectsTheRowsHoldingEveryTerm()
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
         sheet.Range("A1").Value = "apple" : sheet.Range("B1").Value = "red"
