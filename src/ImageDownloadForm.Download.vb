@@ -147,7 +147,7 @@ Partial Public Class ImageDownloadForm
             ' whose picture is already there can be skipped later.
             For Each shape In sheet.Shapes
                 cell = shape.TopLeftCell
-                If cell.Column = columnCount + 1 AndAlso cell.Row >= firstRow AndAlso cell.Row < firstRow + rowCount Then
+                If cell.Column = rng.Column + columnCount AndAlso cell.Row >= firstRow AndAlso cell.Row < firstRow + rowCount Then
                     shapeNames(cell.Row) = shape.Name
                 End If
             Next
