@@ -83,7 +83,7 @@ Partial Public Class MainForm2
                 sourceRange = sourceSheet.Range(sourceSheet.Cells(firstRow, col), sourceSheet.Cells(lastRow, lastCol))
                 ' Block n goes below the header band and the earlier blocks. For example, with
                 ' 2 header rows and 10 rows per block, block 1 fills rows 13 to 22.
-                targetRange = targetSheet.Range(targetSheet.Cells(headerRows + blockIndex * rowCount + 1, 1), targetSheet.Cells(headerRows + (blockIndex + 1) * rowCount, colsPerBlock))
+                targetRange = targetSheet.Range(targetSheet.Cells(headerRows + blockIndex * rowCount + 1, 1), targetSheet.Cells(headerRows + (blockIndex + 1) * rowCount, lastCol - col + 1))
                 sourceRange.Copy(targetRange)
                 ' Overwrites with values after Copy, so the target keeps the copied formats
                 ' but holds values instead of formulas.
