@@ -275,6 +275,7 @@ Public Class ExcelToolboxForm11Tests
         Assert.Equal("$B$2,$C$4", CType(_fixture.App.Selection, Excel.Range).Address)
         form.Close()
     End Sub
+
     <Fact>
     Public Sub FindAndMarkFormOpensOnTheStoredScopeAndStoresANewOne()
         Dim key = ResourceLoader.StringResources.GetString(115696)
