@@ -167,8 +167,11 @@ Partial Public Class CsvImportForm
                 MsgBox(StringTable.GetString(23382) & SaveCSVnames.Count, MsgBoxStyle.Information, StringTable.GetString(3290))
             End If
         Catch ex As Exception
-            ' Any failure, such as an unreadable file or an Excel error, ends here with no message
-            ' to the user.
+            ' Any failure, such as an unreadable file or an Excel error, ends here: Excel's display,
+            ' the options and the layout are given back before the error is shown.
+            ExcelHelper.ExcelApp.ScreenUpdating = True
+            SetTxtControlsEnabled(False)
+            Me.ResumeLayout()
             ExcelHelper.MsgErr()
         End Try
     End Sub
