@@ -74,8 +74,9 @@ Partial Public Class CsvImportForm
                         Exit Sub
                     End If
                     fileText = File.ReadAllText(SaveCSVnames(fileIndex), streamencoding)
-                    ' Files are joined with nothing in between, so a file without a trailing
-                    ' newline runs into the first line of the next one.
+                    ' A file without a trailing newline gets one before the next file, so its
+                    ' last line does not run into the next file's first line.
+                    If TEXTtoFILE <> "" AndAlso Not TEXTtoFILE.EndsWith(vbLf) AndAlso Not TEXTtoFILE.EndsWith(vbCr) Then TEXTtoFILE = TEXTtoFILE & vbCrLf
                     TEXTtoFILE = TEXTtoFILE & fileText
                 Next
                 SetTxtControlsEnabled(False)
