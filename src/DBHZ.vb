@@ -128,6 +128,9 @@ Public Class DBHZ
             ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
             MsgBox(ResourceLoader.StringResources.GetString(510536), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
+            SetControlEnabled(False)
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
