@@ -181,6 +181,7 @@ Partial Public Class ExcelToolboxForm17
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelTools.ExcelHelper.UndoRecord.RecordOperation("")
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelTools.ExcelHelper.MsgErr()
         End Try
 
