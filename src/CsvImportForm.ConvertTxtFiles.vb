@@ -74,8 +74,9 @@ Partial Public Class CsvImportForm
                         Exit Sub
                     End If
                     fileText = File.ReadAllText(SaveCSVnames(fileIndex), streamencoding)
-                    ' Files are joined with nothing in between, so a file without a trailing
-                    ' newline runs into the first line of the next one.
+                    ' A file without a trailing newline gets one before the next file, so its
+                    ' last line does not run into the next file's first line.
+                    If TEXTtoFILE <> "" AndAlso Not TEXTtoFILE.EndsWith(vbLf) AndAlso Not TEXTtoFILE.EndsWith(vbCr) Then TEXTtoFILE = TEXTtoFILE & vbCrLf
                     TEXTtoFILE = TEXTtoFILE & fileText
                 Next
                 SetTxtControlsEnabled(False)
@@ -167,8 +168,11 @@ Partial Public Class CsvImportForm
                 MsgBox(StringTable.GetString(23382) & SaveCSVnames.Count, MsgBoxStyle.Information, StringTable.GetString(3290))
             End If
         Catch ex As Exception
-            ' Any failure, such as an unreadable file or an Excel error, ends here with no message
-            ' to the user.
+            ' Any failure, such as an unreadable file or an Excel error, ends here: Excel's display,
+            ' the options and the layout are given back before the error is shown.
+            ExcelHelper.ExcelApp.ScreenUpdating = True
+            SetTxtControlsEnabled(False)
+            Me.ResumeLayout()
             ExcelHelper.MsgErr()
         End Try
     End Sub
