@@ -53,6 +53,9 @@ Partial Public Class CsvImportForm
                         fileText = Strings.Right(fileText, Len(fileText) - headerEnd - 1)
                     End If
                 End If
+                ' A file without a trailing newline gets one before the next file, so its last line
+                ' does not run into the next file's first line.
+                If allText <> "" AndAlso Not allText.EndsWith(vbLf) AndAlso Not allText.EndsWith(vbCr) Then allText = allText & vbCrLf
                 allText = allText & fileText
             Next
 
@@ -80,7 +83,10 @@ Partial Public Class CsvImportForm
                 MsgBox(ResourceStrings.StringTable.GetString(23118) & fileName.Count, MsgBoxStyle.Information, ResourceStrings.StringTable.GetString(3290))
             End If
         Catch ex As Exception
-            ' Any failure ends the merge with no message.
+            ' Any failure ends the merge: the options and the layout are given back before the
+            ' error is shown.
+            SetCsvControlsEnabled(False)
+            Me.ResumeLayout()
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
