@@ -146,7 +146,7 @@ Partial Public Class ExcelToolboxForm5
                 sheet.Range(rng.Cells(1), rng.Cells(titleRows, fixedCols + groupCols)).Copy(target)
                 target = destSheet.Cells(destRow + titleRows, destCol)
                 If titleRows > 1 Then
-                    destSheet.Range(destSheet.Cells(destRow, destCol + fixedCols), destSheet.Cells(destRow + titleRows - 1 - 1, destCol + fixedCols + groupCols)).Value = Nothing
+                    destSheet.Range(destSheet.Cells(destRow, destCol + fixedCols), destSheet.Cells(destRow + titleRows - 1 - 1, destCol + fixedCols + groupCols - 1)).Value = Nothing
                 End If
             End If
             target = target.Resize((rowCount - titleRows) * groupCount, fixedCols + groupCols)
