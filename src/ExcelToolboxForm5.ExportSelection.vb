@@ -160,7 +160,8 @@ Partial Public Class ExcelToolboxForm5
             ShowMessage(ResourceStrings.StringTable.GetString(175550))
             z = Nothing
         Catch ex As Exception
-            If Not (Err.Number = 0 Or Err.Number = 5) Then
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            If Err.Number <> 0 Then
                 ExcelTools.ExcelHelper.MsgErr()
             End If
         End Try
