@@ -54,7 +54,7 @@ Partial Public Class ToolboxForm7
             End Using
         Catch ex As Exception
             ' Any network or parsing failure is caught here, and the caller gets the empty
-            ' string set at the start.
+            ' string set at the start, which it does not write over the cell.
             ExcelTools.ExcelHelper.MsgErr()
         End Try
         Return translated

@@ -100,6 +100,8 @@ Partial Public Class ToolboxForm7
                 If useGoogle Then
                     oneLine = QueryTranslationFallback(t, temp, oneLine)
                 End If
+                ' In place, a failed or empty translation leaves the cell's text as it was.
+                If oneLine = "" AndAlso Not writeRight Then Continue For
                 If oneLine <> "" Then oneLine = RTrim(oneLine)
                 If writeRight Then
                     ' Reassigning cell only moves the write target; the enumeration of rng
