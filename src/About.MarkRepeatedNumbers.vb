@@ -111,11 +111,11 @@ Partial Public Class About
             Dim 再下一行 As Integer = 0
 
             ' A key without "+" makes Split(...)(1) throw. Val drops padding: "X+007" gives 7,
-            ' so the lookups use 8 and 9, not "008" and "009".
+            ' so the next numbers are padded back to the same width, "008" and "009".
             For Each 编号 As String In 编号行.Keys
                 序号 = CLng(Val(编号.Split("+"c)(1)))
-                下一编号 = 编号.Split("+"c)(0) & CStr(GetResourceString(37896)) & (序号 + 1)
-                再下一编号 = 编号.Split("+"c)(0) & ResourceStrings.StringTable.GetString(37896) & (序号 + 2)
+                下一编号 = 编号.Split("+"c)(0) & CStr(GetResourceString(37896)) & Format(序号 + 1, New String("0"c, Len(编号.Split("+"c)(1))))
+                再下一编号 = 编号.Split("+"c)(0) & ResourceStrings.StringTable.GetString(37896) & Format(序号 + 2, New String("0"c, Len(编号.Split("+"c)(1))))
                 本行 = 编号行(编号)
 
                 If 编号行.Keys.Contains(下一编号) Then
