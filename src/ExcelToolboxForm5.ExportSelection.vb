@@ -146,7 +146,7 @@ Partial Public Class ExcelToolboxForm5
                 sheet.Range(rng.Cells(1), rng.Cells(titleRows, fixedCols + groupCols)).Copy(target)
                 target = destSheet.Cells(destRow + titleRows, destCol)
                 If titleRows > 1 Then
-                    destSheet.Range(destSheet.Cells(destRow, destCol + fixedCols), destSheet.Cells(destRow + titleRows - 1 - 1, destCol + fixedCols + groupCols)).Value = Nothing
+                    destSheet.Range(destSheet.Cells(destRow, destCol + fixedCols), destSheet.Cells(destRow + titleRows - 1 - 1, destCol + fixedCols + groupCols - 1)).Value = Nothing
                 End If
             End If
             target = target.Resize((rowCount - titleRows) * groupCount, fixedCols + groupCols)
@@ -160,7 +160,8 @@ Partial Public Class ExcelToolboxForm5
             ShowMessage(ResourceStrings.StringTable.GetString(175550))
             z = Nothing
         Catch ex As Exception
-            If Not (Err.Number = 0 Or Err.Number = 5) Then
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            If Err.Number <> 0 Then
                 ExcelTools.ExcelHelper.MsgErr()
             End If
         End Try
