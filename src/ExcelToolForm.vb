@@ -24,11 +24,11 @@ Public Class ExcelToolForm
     End Sub
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
-        Me.Close()
+        ExcelTools.ExcelHelper.ShowHelp(Me)
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
-        ExcelTools.ExcelHelper.ShowHelp(Me)
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -38,6 +38,18 @@ Public Class DataToolTests
     End Sub
 
     <Fact>
+    Public Sub ControlsFormClosesByItsCloseButtonAndStaysOpenForTheOther()
+        Using form As New ExcelToolForm()
+            form.Show()
+            Assert.Equal("关闭(&C)", form.Button2.Text)
+            DismissingMessages(Sub() form.Button3.PerformClick())
+            Assert.False(form.IsDisposed)
+            DismissingMessages(Sub() form.Button2.PerformClick())
+            Assert.True(form.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NumbersToTextOnTheUsedRangeMarksNumbersAndLeavesText()
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
         sheet.Range("A1").Value = 12
