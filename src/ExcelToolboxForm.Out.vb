@@ -238,8 +238,8 @@ Partial Public Class ExcelToolboxForm
                         arrTarget(rowIndex - 1, 2) = sltWkbk2
                         colCount = UBound(arrSource, 2)
                         For colIndex = 1 To colCount
-                            If d2.Keys.Contains(colIndex) Then
-                                arrTarget(rowIndex - 1, d2(colIndex)) = ExcelTools.ExcelHelper.ConvertCellValue(arrSource(rowIndex, colIndex), True)
+                            If d2.Keys.Contains(didi.Column + colIndex - 1) Then
+                                arrTarget(rowIndex - 1, d2(didi.Column + colIndex - 1)) = ExcelTools.ExcelHelper.ConvertCellValue(arrSource(rowIndex, colIndex), True)
                             End If
                         Next
                     Next
