@@ -95,7 +95,7 @@ Partial Module ExcelHelper
                 reportMode = ResourceStrings.StringTable.GetString(506672)
             End If
 
-            ' Turned back on at the end and on the open-failure path.
+            ' Turned back on at the end, on the open-failure path and on any error.
             xlapp.ScreenUpdating = False
             xlapp.DisplayAlerts = False
             logFile = My.Computer.FileSystem.SpecialDirectories.Temp & GetResourceString(571796)
@@ -342,8 +342,8 @@ Partial Module ExcelHelper
             xlapp = Nothing
 
         Catch ex As Exception
-
-            ' This path does not restore ScreenUpdating or DisplayAlerts.
+            ExcelApp.ScreenUpdating = True
+            ExcelApp.DisplayAlerts = True
             MsgErr()
         End Try
     End Sub
