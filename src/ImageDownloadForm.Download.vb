@@ -168,6 +168,7 @@ Partial Public Class ImageDownloadForm
                 isValid = False
                 isFullPath = False
                 extension = ""
+                useNameColumn = CBool(IIf(columnCount > 1, True, False))
                 url = Trim(CStr(CallByName(rng.Cells(rowIndex, 1), CStr(GetResourceString(38136)), CallType.Get)))
                 If Mid(LCase(url), 1, 7) = GetResourceString(126550) Or Mid(LCase(url), 1, 8) = GetResourceString(126568) Then
                     isValid = True
