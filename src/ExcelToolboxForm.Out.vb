@@ -303,6 +303,9 @@ Partial Public Class ExcelToolboxForm
             MsgBox("", MsgBoxStyle.Information, "")
             WKS合并.Activate()
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+            SetKzRunningState(False)
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
