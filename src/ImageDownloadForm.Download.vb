@@ -413,9 +413,11 @@ Partial Public Class ImageDownloadForm
             downloads.Clear()
             downloads = Nothing
         Catch ex As Exception
-            ' Any exception in the whole handler ends here with RestoreExcelState and no message
-            ' to the user.
+            ' Any exception in the whole handler ends here: Excel's state and the form's controls
+            ' are given back and the error is shown.
             ExcelHelper.RestoreExcelState()
+            SetControlsEnabled(False)
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
