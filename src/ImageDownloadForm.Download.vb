@@ -168,6 +168,7 @@ Partial Public Class ImageDownloadForm
                 isValid = False
                 isFullPath = False
                 extension = ""
+                useNameColumn = CBool(IIf(columnCount > 1, True, False))
                 url = Trim(CStr(CallByName(rng.Cells(rowIndex, 1), CStr(GetResourceString(38136)), CallType.Get)))
                 If Mid(LCase(url), 1, 7) = GetResourceString(126550) Or Mid(LCase(url), 1, 8) = GetResourceString(126568) Then
                     isValid = True
@@ -412,9 +413,11 @@ Partial Public Class ImageDownloadForm
             downloads.Clear()
             downloads = Nothing
         Catch ex As Exception
-            ' Any exception in the whole handler ends here with RestoreExcelState and no message
-            ' to the user.
+            ' Any exception in the whole handler ends here: Excel's state and the form's controls
+            ' are given back and the error is shown.
             ExcelHelper.RestoreExcelState()
+            SetControlsEnabled(False)
+            ExcelHelper.MsgErr()
         End Try
     End Sub
 
