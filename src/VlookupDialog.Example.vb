@@ -16,7 +16,7 @@ Partial Public Class VlookupDialog
             ' Object and is bound to Worksheet at run time.
             Dim sheet As EXCEL.Worksheet = MYAPP.Workbooks.Add.ActiveSheet
             ' Suspends redrawing for the hundred-odd single-cell writes and formatting calls
-            ' below. It is switched back on at the end of the Try block.
+            ' below. It is switched back on at the end of the Try block, or in the Catch on a failure.
             MYAPP.ScreenUpdating = False
 
             sheet.Range(ResourceStrings.StringTable.GetString(28484)).Value = ResourceStrings.StringTable.GetString(31768)
@@ -164,6 +164,7 @@ Partial Public Class VlookupDialog
         Catch ex As Exception
             ' Any failure from the interop calls lands here. The new workbook stays open with
             ' whatever was written before the failure.
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub

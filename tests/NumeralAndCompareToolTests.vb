@@ -98,6 +98,17 @@ Public Class NumeralAndCompareToolTests
         Assert.Equal("k7", CStr(sheet.Range("D2").Value))
         Assert.True(_fixture.App.ScreenUpdating)
     End Sub
+
+    ' The example's cell addresses are hidden strings, so here its first write fails after redraw
+    ' was switched off; the error must give Excel its redraw back.
+    <Fact>
+    Public Sub LookupExampleGivesExcelBackItsRedrawWhenAWriteFails()
+        Using form As New VlookupDialog()
+            Dim messages = DismissingMessages(Sub() Run(form, "ShowExample_Click", form.Button4, EventArgs.Empty))
+            Assert.NotEmpty(messages)
+        End Using
+        Assert.True(_fixture.App.ScreenUpdating)
+    End Sub
     <Fact>
     Public Sub BatchSlimmingCutsEachFileToItsFilledRowsAndColumnsAndSavesIt()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part14-slim-" & Guid.NewGuid().ToString("N"))
