@@ -163,6 +163,7 @@ Partial Public Class ToolboxForm5
             If GetHasFNname(Me).Checked Then
                 prefix = IO.Path.GetFileNameWithoutExtension(workbook.FullName) & CStr(GetIndexedItem(5242))
             End If
+            _currentText = prefix
             For Each sheet In workbook.Worksheets
                 sheet.Activate()
                 ' With no shapes, lastIndex is -1 and the loop body never runs.
