@@ -144,6 +144,9 @@ Partial Public Class ToolboxForm5
             End If
             app = Nothing
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+            SetControlsEnabled(False)
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
