@@ -17,7 +17,7 @@ Partial Public Class ToolboxForm26
                     Case "选项2"
                         结果 = Math.Round(AA / 10 ^ _decimalPlaces, 0) * 10 ^ _decimalPlaces
                     Case "指定"
-                        位数 = CInt(Int(Math.Log10(AA))) - _decimalPlaces
+                        位数 = CInt(Int(Math.Log10(Math.Abs(AA)))) - _decimalPlaces
                         If 位数 < 0 Then 位数 = 0
                         结果 = Math.Round(AA / 10 ^ 位数, 0) * 10 ^ 位数
                 End Select
@@ -49,15 +49,15 @@ Partial Public Class ToolboxForm26
                     Case "指定"
                         Select Case _choiceText
                             Case "五入"
-                                位数 = _decimalPlaces - CInt(Int(Math.Log10(AA)))
+                                位数 = _decimalPlaces - CInt(Int(Math.Log10(Math.Abs(AA))))
                                 If 位数 > 0 Then 位数 = 0
                                 结果 = xcell.WorksheetFunction.Round(AA, 位数)
                             Case "选项3"
-                                位数 = _decimalPlaces - CInt(Int(Math.Log10(AA)))
+                                位数 = _decimalPlaces - CInt(Int(Math.Log10(Math.Abs(AA))))
                                 If 位数 > 0 Then 位数 = 0
                                 结果 = xcell.WorksheetFunction.RoundUp(AA, 位数)
                             Case "选项4"
-                                位数 = CInt(Int(Math.Log10(AA))) - _decimalPlaces
+                                位数 = CInt(Int(Math.Log10(Math.Abs(AA)))) - _decimalPlaces
                                 If 位数 < 0 Then 位数 = 0
                                 结果 = Int(AA / 10 ^ 位数) * 10 ^ 位数
                         End Select
