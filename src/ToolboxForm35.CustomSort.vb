@@ -61,7 +61,7 @@ Partial Public Class ToolboxForm35
             itemText = ""
             rowCount = workRange.Rows.Count
             For rowIndex = 1 To rowCount
-                cellValue = CallByName(workRange.Cells(rowIndex, SZ_ComboBox1.SelectedIndex + 1), CStr(GetResourceString(10206)), CallType.Get)
+                cellValue = CallByName(workRange.Cells(rowIndex, valueColumn - workRange.Column + 1), CStr(GetResourceString(10206)), CallType.Get)
                 ' Error values and values of the excluded type get no key, so their rows keep
                 ' a blank helper cell.
                 If Not ExcelToolbox.ToolboxModule.IsErrorValue(cellValue) And TypeName(cellValue) <> ResourceLoader.StringResources.GetString(21124) Then
