@@ -41,8 +41,9 @@ Partial Public Class ToolboxForm35
                 Exit Sub
             End If
             ' Read before the selection may be widened to whole rows, so the chosen column
-            ' stays the one picked within the original selection.
-            valueColumn = CInt(CallByName(_currentRange.Columns(SZ_ComboBox1.SelectedIndex + 1), CStr(GetResourceString(101254)), CallType.Get))
+            ' stays the one picked within the original selection, trimmed to the used area as
+            ' the combo box lists it.
+            valueColumn = CInt(CallByName(ExcelTools.ExcelHelper.ExcelApp.Intersect(_currentRange, CType(_currentRange.Parent, Worksheet).UsedRange).Columns(SZ_ComboBox1.SelectedIndex + 1), CStr(GetResourceString(101254)), CallType.Get))
             If SZ_CheckBox2.Checked Then
                 _currentRange = _currentRange.EntireRow
             End If
