@@ -44,9 +44,9 @@ Partial Public Class ToolboxForm35
                     lastCol = b.Columns.Count
                     For i = 1 To lastCol
                         n = CallByName(b.Columns(i), GetResourceString(45394), CallType.Get, False, False)
-                        ' This keeps the first half of the text. CInt rounds halves to even, so
-                        ' length 5 keeps 2 characters and length 7 keeps 4.
-                        n = Mid(n, 1, CInt(Len(n) / 2))
+                        ' The address is the column letters followed by the row number, so
+                        ' dropping the row's digits leaves the column label.
+                        n = Mid(n, 1, Len(n) - Len(CStr(b.Row)))
                         SZ_ComboBox1.Items.Add(n & GetResourceString(30720))
                     Next
                     ' This stores the untrimmed selection, not its first row.
