@@ -144,6 +144,9 @@ Partial Public Class ToolboxForm5
             End If
             app = Nothing
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+            SetControlsEnabled(False)
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
@@ -163,6 +166,7 @@ Partial Public Class ToolboxForm5
             If GetHasFNname(Me).Checked Then
                 prefix = IO.Path.GetFileNameWithoutExtension(workbook.FullName) & CStr(GetIndexedItem(5242))
             End If
+            _currentText = prefix
             For Each sheet In workbook.Worksheets
                 sheet.Activate()
                 ' With no shapes, lastIndex is -1 and the loop body never runs.
