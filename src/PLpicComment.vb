@@ -115,7 +115,7 @@ Public Class PLpicComment
                     XT3Files = New List(Of String)
                     Dialog1_Open = ExcelHelper.ExcelApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
                     With Dialog1_Open
-                        .Filters.Add("图片格式支持为", "*.GIF;*.JPG;*.JPEG;*.BMP;*.EMF;*.WMF,*.TIF,*.PNG", 1)
+                        .Filters.Add("图片格式支持为", "*.GIF;*.JPG;*.JPEG;*.BMP;*.EMF;*.WMF;*.TIF;*.PNG", 1)
                         .Title = ("选择要插入批注的图片")
                         .AllowMultiSelect = True
                         .ButtonName = ("插入图片")
