@@ -34,6 +34,7 @@ Partial Public Class ToolboxForm15
             RNG = RNG.Areas(1)
             If RNG.Rows.Count = 1 AndAlso RNG.Columns.Count = 1 Then
                 MsgBox("当前数据信息过少，无法使用该功能！", MsgBoxStyle.Information, "[提示标题]")
+                app.DisplayAlerts = True
                 Exit Sub
             End If
             ' Fill mode with Option2 keeps the full selection, because blanks outside UsedRange
@@ -43,6 +44,7 @@ Partial Public Class ToolboxForm15
             End If
             If RNG Is Nothing Then
                 MsgBox("异常错误", MsgBoxStyle.Information, "[提示标题]")
+                app.DisplayAlerts = True
                 Exit Sub
             End If
             If Option2.Checked AndAlso OptionMergeFill.Checked Then
@@ -50,6 +52,7 @@ Partial Public Class ToolboxForm15
                 ' columns.
                 If RNG.Columns.Count > 10000 OrElse RNG.Rows.Count > 50000 Then
                     MsgBox("超出最大列限制（10000）", MsgBoxStyle.Information, "[提示标题]")
+                    app.DisplayAlerts = True
                     Exit Sub
                 End If
             End If
@@ -59,6 +62,7 @@ Partial Public Class ToolboxForm15
             For Each cell As Microsoft.Office.Interop.Excel.Range In RNG
                 If cell.MergeCells = True Then
                     MsgBox("[已有合并单元格提示]", MsgBoxStyle.Critical, "[提示标题]")
+                    app.DisplayAlerts = True
                     Exit Sub
                 End If
             Next
@@ -79,6 +83,7 @@ Partial Public Class ToolboxForm15
                     ' This exits the whole method, so horizontal merging and the completion
                     ' message are skipped too.
                     If N_ROW < 2 Then
+                        app.DisplayAlerts = True
                         Exit Sub
                     End If
                     If CG_Opt_LX.Checked Then
@@ -157,6 +162,7 @@ Partial Public Class ToolboxForm15
                 '横向检查合并
                 If CG_Opt_HX.Checked Then
                     If N_COL < 2 Then
+                        app.DisplayAlerts = True
                         Exit Sub
                     End If
                     If CG_Opt_LX.Checked Then
@@ -232,6 +238,7 @@ Partial Public Class ToolboxForm15
             MsgBox("[完成提示]", MsgBoxStyle.Information, "[提示标题]")
 
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
             MsgBox(ex.Message, MsgBoxStyle.Information, "[提示标题]")
         End Try
 

@@ -127,6 +127,10 @@ Public Class MergeAndTaxToolTests
             merge.TabControl1.SelectedIndex = 0
             merge.Option1.Checked = True
             Assert.Equal({"[完成提示]"}, DismissingMessages(AddressOf merge.Command1.PerformClick))
+            ' A single cell is turned away, and Excel's alerts must be on again after it.
+            sheet.Range("C1").Select()
+            Assert.Equal({"当前数据信息过少，无法使用该功能！"}, DismissingMessages(AddressOf merge.Command1.PerformClick))
+            Assert.True(_fixture.App.DisplayAlerts)
         End Using
         Assert.Equal("$A$2:$A$5", sheet.Range("A3").MergeArea.Address)
         Assert.Equal("a" & vbLf & "b" & vbLf & "c" & vbLf & "d", CStr(sheet.Range("A2").Value))
