@@ -210,8 +210,9 @@ Partial Public Class ToolboxForm28
                 End If
 
                 ' Eight digits are split as 4-2-2. For example, "20230615" is rebuilt as year
-                ' 2023, month 06, day 15.
-                If Len(n_str) = 8 AndAlso IsNumeric(n_str) AndAlso n_str.IndexOf(ResourceLoader.StringResources.MNqA3mNKj59(29170)) <= 0 Then
+                ' 2023, month 06, day 15. Digits that make no date, such as an ID number, are
+                ' passed over.
+                If Len(n_str) = 8 AndAlso IsNumeric(n_str) AndAlso n_str.IndexOf(ResourceLoader.StringResources.MNqA3mNKj59(29170)) <= 0 AndAlso IsDate(Mid(n_str, 1, 4) & CStr(BoxValue(4082)) & Mid(n_str, 5, 2) & ResourceLoader.StringResources.MNqA3mNKj59(4082) & Mid(n_str, 7, 2)) Then
                     ApplyCellFormat(rng1, s_fun, m_num, m_bln1, CDate(Mid(n_str, 1, 4) & CStr(BoxValue(4082)) & Mid(n_str, 5, 2) & ResourceLoader.StringResources.MNqA3mNKj59(4082) & Mid(n_str, 7, 2)), m_bln2, m_bln4)
                     Continue For
                 End If
