@@ -355,6 +355,7 @@ Partial Public Class ToolboxForm10
                                 okCount = okCount + 1
                             End If
                         Else
+                            SetProtectValue(False)
                             MsgBox(cellText, MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
                             Dim setupForm As New MailSetup()
                             setupForm.Text = GetResourceString(7232)
