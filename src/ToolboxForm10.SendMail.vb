@@ -416,6 +416,7 @@ Partial Public Class ToolboxForm10
             ' Any error during the run ends here without showing the summary or offering the log.
             StatusLabel.Text = ""
             ExcelTools.ExcelHelper.MsgErr()
+            SetProtectValue(False)
         End Try
 
     End Sub

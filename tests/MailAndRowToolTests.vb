@@ -215,6 +215,29 @@ Public Class MailAndRowToolTests
     End Sub
 
     <Fact>
+    Public Sub PayslipMailFormGivesItsControlsBackWhenTheRunStops()
+        ' Two header rows naming the name and address columns, one row to mail; every question is
+        ' answered Yes. The run stops in its row loop (a hidden member name here), and the form
+        ' must be usable again afterwards.
+        Dim sheet = NewSheet()
+        sheet.Range("A2:B3").Value = New Object(,) {{ResourceLoader.StringResources.GetString(7826), ResourceLoader.StringResources.GetString(10248)}, {"x", "a" & ResourceLoader.StringResources.GetString(10676)}}
+        Using form As New ToolboxForm10(), yes As New Timer With {.Interval = 50}
+            form.Show()
+            form.InputTextBox2.Text = "D1"
+            form.FirstNumericUpDown2.Value = 1
+            form.SecondNumericUpDown2.Value = 2
+            AddHandler yes.Tick, Sub()
+                                     For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name.Contains("MessageBox")).ToList()
+                                         box.DialogResult = DialogResult.Yes
+                                     Next
+                                 End Sub
+            yes.Start()
+            form.Button1.PerformClick()
+            Assert.True(form.Button1.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InsertRowsFormSampleBuildsTheTitledTableWithItsFormulas()
         Using form As New ToolboxForm2()
             form.Show()
