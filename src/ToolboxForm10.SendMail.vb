@@ -257,8 +257,8 @@ Partial Public Class ToolboxForm10
                 Exit Sub
             End If
 
-            ' A non-empty value is written back after the run. Leaving early through closing, a
-            ' setup failure or an exception skips that write-back.
+            ' A non-empty value is written back after the run, and also when the run is left
+            ' early through closing, a setup failure or an exception.
             savedValue = CStr(ExcelTools.ExcelHelper.ReadSetting(GetResourceString(10788)))
             If savedValue <> "" Then
                 ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), "")
@@ -287,6 +287,7 @@ Partial Public Class ToolboxForm10
                         ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                         ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                         ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                        If savedValue <> "" Then ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), savedValue)
                         Exit Sub
                     End If
 
@@ -357,6 +358,7 @@ Partial Public Class ToolboxForm10
                         Else
                             SetProtectValue(False)
                             MsgBox(cellText, MsgBoxStyle.Critical, ResourceLoader.StringResources.GetString(3290))
+                            If savedValue <> "" Then ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), savedValue)
                             Dim setupForm As New MailSetup()
                             setupForm.Text = GetResourceString(7232)
                             setupForm.ShowDialog()
@@ -417,6 +419,7 @@ Partial Public Class ToolboxForm10
             StatusLabel.Text = ""
             ExcelTools.ExcelHelper.MsgErr()
             SetProtectValue(False)
+            If savedValue <> "" Then ExcelTools.ExcelHelper.WriteSetting(ResourceLoader.StringResources.GetString(10788), savedValue)
         End Try
 
     End Sub

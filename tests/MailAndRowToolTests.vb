@@ -215,10 +215,12 @@ Public Class MailAndRowToolTests
     End Sub
 
     <Fact>
-    Public Sub PayslipMailFormGivesItsControlsBackWhenTheRunStops()
+    Public Sub PayslipMailFormGivesItsControlsAndTheMailFormatBackWhenTheRunStops()
         ' Two header rows naming the name and address columns, one row to mail; every question is
-        ' answered Yes. The run stops in its row loop (a hidden member name here), and the form
-        ' must be usable again afterwards.
+        ' answered Yes. The run stops in its row loop (a hidden member name here): the form must be
+        ' usable again, and the kept mail format (cleared while the run sends) put back.
+        Dim format = ResourceLoader.StringResources.GetString(10788)
+        ExcelTools.ExcelHelper.WriteSetting(format, "1")
         Dim sheet = NewSheet()
         sheet.Range("A2:B3").Value = New Object(,) {{ResourceLoader.StringResources.GetString(7826), ResourceLoader.StringResources.GetString(10248)}, {"x", "a" & ResourceLoader.StringResources.GetString(10676)}}
         Using form As New ToolboxForm10(), yes As New Timer With {.Interval = 50}
@@ -235,6 +237,8 @@ Public Class MailAndRowToolTests
             form.Button1.PerformClick()
             Assert.True(form.Button1.Enabled)
         End Using
+        Assert.Equal("1", ExcelTools.ExcelHelper.ReadSetting(format))
+        ExcelTools.ExcelHelper.WriteSetting(format, "")
     End Sub
 
     <Fact>
