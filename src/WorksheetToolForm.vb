@@ -115,6 +115,8 @@ Public Class WorksheetToolForm
         Dim kzs As Double
         Dim myArea As Excel.Range
         Dim mySht As Excel.Worksheet
+        ' Areas of a multi-area selection can share rows; each row is changed only once.
+        Dim doneRows As New HashSet(Of Integer)
         Try
             If myRange Is Nothing Then Exit Sub
             mySht = CType(myRange.Parent, Excel.Worksheet)
@@ -143,7 +145,7 @@ Public Class WorksheetToolForm
                         RowStretchHeight = ee + JCi
                         If RowStretchHeight < 0 Then RowStretchHeight = 0
                         If RowStretchHeight > 409 Then RowStretchHeight = 409
-                        myArea.Rows(j).RowHeight = RowStretchHeight
+                        If doneRows.Add(myArea.Rows(j).Row) Then myArea.Rows(j).RowHeight = RowStretchHeight
                     Next
                 Next
             Else
@@ -166,7 +168,7 @@ Public Class WorksheetToolForm
                         RowStretchHeight = ee * kzs
                         If RowStretchHeight < 0 Then RowStretchHeight = 0
                         If RowStretchHeight > 409 Then RowStretchHeight = 409
-                        myArea.Rows(j).RowHeight = RowStretchHeight
+                        If doneRows.Add(myArea.Rows(j).Row) Then myArea.Rows(j).RowHeight = RowStretchHeight
                     Next
                 Next
             End If

@@ -100,9 +100,14 @@ Public Class MergeAndTaxToolTests
             form.TextBox1.Text = "2"
             Dim args As Object() = {sheet.Range("A1:A2")}
             GetType(EXCEL必备工具箱.WorksheetToolForm).GetMethod("SetRowHeight", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
+            Assert.Equal(30.0, CDbl(sheet.Range("A1").RowHeight))
+            Assert.Equal(30.0, CDbl(sheet.Range("A2").RowHeight))
+            ' Two areas on the same rows: each row is doubled once.
+            args = {sheet.Range("A1:A2,C1:C2")}
+            GetType(EXCEL必备工具箱.WorksheetToolForm).GetMethod("SetRowHeight", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
         End Using
-        Assert.Equal(30.0, CDbl(sheet.Range("A1").RowHeight))
-        Assert.Equal(30.0, CDbl(sheet.Range("A2").RowHeight))
+        Assert.Equal(60.0, CDbl(sheet.Range("A1").RowHeight))
+        Assert.Equal(60.0, CDbl(sheet.Range("A2").RowHeight))
     End Sub
 
     <Fact>
