@@ -15,8 +15,8 @@ Public Class ExcelToolboxForm4
 
     ''' <summary>
     ''' Stays True until Load finishes, so the tab restore and the designer's checked state of cHLYC
-    ''' are neither saved back nor trigger a rebuild. If Load throws before the end, it stays True
-    ''' for the life of the form.
+    ''' are neither saved back nor trigger a rebuild. If Load throws before the end, the error is
+    ''' shown and it is cleared all the same.
     ''' </summary>
     Dim IsLoading As Object = True
     Dim EventVar As Boolean = False
@@ -95,6 +95,7 @@ Public Class ExcelToolboxForm4
         Catch Exs As Exception
             '
             ExcelHelper.MsgErr()
+            IsLoading = False
 
         End Try
 
