@@ -267,4 +267,23 @@ Public Class SheetToolTests
         form.CommitButton.PerformClick()
         Assert.True(form.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub HighlightRuleIsAddedToEachSheetInAnExcelColourAndRemovedWhenTheBorderSettingIsCleared()
+        Dim sheet = NewSheet()
+        ' The first of the rule's own formulas, a border setting and no fill colour (the fixed one).
+        ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35612), StringTable.GetString(35634))
+        ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35676), "1")
+        Try
+            ExcelSelectionHighlighter.SelectionHighlighter.ApplyHighlightRules()
+            Dim rule = CType(sheet.Cells.FormatConditions(1), Excel.FormatCondition)
+            Assert.Equal(StringTable.GetString(35436), rule.Formula1)
+            Assert.Equal(CDbl(Drawing.ColorTranslator.ToOle(Drawing.Color.FromArgb(15853276))), CDbl(rule.Interior.Color))
+        Finally
+            ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35676), "")
+            ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35612), "")
+            ExcelSelectionHighlighter.SelectionHighlighter.ApplyHighlightRules()
+        End Try
+        Assert.Equal(0, sheet.Cells.FormatConditions.Count)
+    End Sub
 End Class

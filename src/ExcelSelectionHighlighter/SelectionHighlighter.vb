@@ -294,7 +294,7 @@ Module SelectionHighlighter
                         If Not bl_hasexp Then
                             fc = FCs.Add(XlFormatConditionType.xlExpression, , pn_param)
                             Call fc.SetFirstPriority()
-                            fc.Interior.Color = System.Drawing.Color.FromArgb(pn_percent)
+                            fc.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(pn_percent))
                             fc.Borders.Color = &HFFFF9999
                             fc.Borders.LineStyle = XlLineStyle.xlContinuous
                         End If
