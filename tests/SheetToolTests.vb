@@ -269,13 +269,16 @@ Public Class SheetToolTests
     End Sub
 
     <Fact>
-    Public Sub HighlightRuleIsAddedToEachSheetInAnExcelColourAndRemovedWhenTheBorderSettingIsCleared()
+    Public Sub HighlightRuleIsAddedToEachSheetInAnExcelColourUpdatedAndRemovedWhenTheBorderSettingIsCleared()
         Dim sheet = NewSheet()
         ' The first of the rule's own formulas, a border setting and no fill colour (the fixed one).
         ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35612), StringTable.GetString(35634))
         ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35676), "1")
         Try
             ExcelSelectionHighlighter.SelectionHighlighter.ApplyHighlightRules()
+            ' A second run updates the rule it finds instead of adding another.
+            ExcelSelectionHighlighter.SelectionHighlighter.ApplyHighlightRules()
+            Assert.Equal(1, sheet.Cells.FormatConditions.Count)
             Dim rule = CType(sheet.Cells.FormatConditions(1), Excel.FormatCondition)
             Assert.Equal(StringTable.GetString(35436), rule.Formula1)
             Assert.Equal(CDbl(Drawing.ColorTranslator.ToOle(Drawing.Color.FromArgb(15853276))), CDbl(rule.Interior.Color))

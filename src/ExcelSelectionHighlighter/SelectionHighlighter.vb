@@ -281,7 +281,7 @@ Module SelectionHighlighter
                                     ' Moving the rule to first priority makes it evaluated before
                                     ' the sheet's other rules.
                                     Call fc.SetFirstPriority()
-                                    fc.Interior.Color = System.Drawing.Color.FromArgb(pn_percent)
+                                    fc.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(pn_percent))
                                     fc.Borders.Color = &HFFFF9999
                                     fc.Borders.LineStyle = XlLineStyle.xlContinuous
                                     bl_hasexp = True
