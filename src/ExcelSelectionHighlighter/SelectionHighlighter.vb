@@ -282,7 +282,7 @@ Module SelectionHighlighter
                                     ' the sheet's other rules.
                                     Call fc.SetFirstPriority()
                                     fc.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(pn_percent))
-                                    fc.Borders.Color = &HFFFF9999
+                                    fc.Borders.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(&HFFFF9999))
                                     fc.Borders.LineStyle = XlLineStyle.xlContinuous
                                     bl_hasexp = True
                                     Exit For
@@ -295,7 +295,7 @@ Module SelectionHighlighter
                             fc = FCs.Add(XlFormatConditionType.xlExpression, , pn_param)
                             Call fc.SetFirstPriority()
                             fc.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(pn_percent))
-                            fc.Borders.Color = &HFFFF9999
+                            fc.Borders.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(&HFFFF9999))
                             fc.Borders.LineStyle = XlLineStyle.xlContinuous
                         End If
                         FCs = Nothing
