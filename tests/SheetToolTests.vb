@@ -281,7 +281,7 @@ Public Class SheetToolTests
             Assert.Equal(1, sheet.Cells.FormatConditions.Count)
             Dim rule = CType(sheet.Cells.FormatConditions(1), Excel.FormatCondition)
             Assert.Equal(StringTable.GetString(35436), rule.Formula1)
-            Assert.Equal(CDbl(Drawing.ColorTranslator.ToOle(Drawing.Color.FromArgb(15853276))), CDbl(rule.Interior.Color))
+            Assert.Equal(15853276.0, CDbl(rule.Interior.Color))
             Assert.Equal(CDbl(RGB(255, 153, 153)), CDbl(rule.Borders.Color))
         Finally
             ExcelTools.ExcelHelper.WriteSetting(StringTable.GetString(35676), "")

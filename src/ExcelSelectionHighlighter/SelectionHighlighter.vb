@@ -281,7 +281,7 @@ Module SelectionHighlighter
                                     ' Moving the rule to first priority makes it evaluated before
                                     ' the sheet's other rules.
                                     Call fc.SetFirstPriority()
-                                    fc.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(pn_percent))
+                                    fc.Interior.Color = pn_percent
                                     fc.Borders.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(&HFFFF9999))
                                     fc.Borders.LineStyle = XlLineStyle.xlContinuous
                                     bl_hasexp = True
@@ -294,7 +294,7 @@ Module SelectionHighlighter
                         If Not bl_hasexp Then
                             fc = FCs.Add(XlFormatConditionType.xlExpression, , pn_param)
                             Call fc.SetFirstPriority()
-                            fc.Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(pn_percent))
+                            fc.Interior.Color = pn_percent
                             fc.Borders.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.FromArgb(&HFFFF9999))
                             fc.Borders.LineStyle = XlLineStyle.xlContinuous
                         End If
