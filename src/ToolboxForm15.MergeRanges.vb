@@ -98,7 +98,7 @@ Partial Public Class ToolboxForm15
                                     ' Types are compared before values, because late-bound =
                                     ' treats a blank cell as equal to 0 or to an empty string. The
                                     ' check keeps blank cells out of runs of zeros.
-                                    If Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
+                                    If i = N_ROW + 1 OrElse Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
                                         app.Range(RNG.Cells(StartIdx, f), RNG.Cells(i - 1, f)).Merge()
                                         app.Range(RNG.Cells(StartIdx, f), RNG.Cells(i - 1, f)).WrapText = True
                                         r2 = r1
@@ -114,7 +114,7 @@ Partial Public Class ToolboxForm15
                             StartIdx = 1
                             For i = 2 To N_ROW + 1
                                 r1 = RNG.Cells(i, 1).Value
-                                If Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
+                                If i = N_ROW + 1 OrElse Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
                                     app.Range(RNG.Cells(StartIdx, 1), RNG.Cells(i - 1, N_COL)).Merge()
                                     app.Range(RNG.Cells(StartIdx, 1), RNG.Cells(i - 1, N_COL)).WrapText = True
                                     r2 = r1
@@ -131,7 +131,7 @@ Partial Public Class ToolboxForm15
                                     r1 = RNG.Cells(i, f).Value
                                     ' A non-blank cell starts a new group, so blank cells join the
                                     ' nearest filled cell above them.
-                                    If (i < N_ROW + 1 AndAlso CStr(r1) <> "") OrElse (i = N_ROW + 1 AndAlso CStr(r1) = "") Then
+                                    If (i < N_ROW + 1 AndAlso CStr(r1) <> "") OrElse i = N_ROW + 1 Then
                                         app.Range(RNG.Cells(StartIdx, f), RNG.Cells(i - 1, f)).Merge()
                                         app.Range(RNG.Cells(StartIdx, f), RNG.Cells(i - 1, f)).WrapText = True
                                         StartIdx = i
@@ -142,7 +142,7 @@ Partial Public Class ToolboxForm15
                             StartIdx = 1
                             For i = 2 To N_ROW + 1
                                 r1 = RNG.Cells(i, 1).Value
-                                If (i < N_ROW + 1 AndAlso CStr(r1) <> "") OrElse (i = N_ROW + 1 AndAlso CStr(r1) = "") Then
+                                If (i < N_ROW + 1 AndAlso CStr(r1) <> "") OrElse i = N_ROW + 1 Then
                                     app.Range(RNG.Cells(StartIdx, 1), RNG.Cells(i - 1, N_COL)).Merge()
                                     app.Range(RNG.Cells(StartIdx, 1), RNG.Cells(i - 1, N_COL)).WrapText = True
                                     StartIdx = i
@@ -172,7 +172,7 @@ Partial Public Class ToolboxForm15
                                 StartIdx = 1
                                 For i = 2 To N_COL + 1
                                     r1 = RNG.Cells(f, i).Value
-                                    If Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
+                                    If i = N_COL + 1 OrElse Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
                                         app.Range(RNG.Cells(f, StartIdx), RNG.Cells(f, i - 1)).Merge()
                                         app.Range(RNG.Cells(f, StartIdx), RNG.Cells(f, i - 1)).WrapText = True
                                         r2 = r1
@@ -187,7 +187,7 @@ Partial Public Class ToolboxForm15
                             StartIdx = 1
                             For i = 2 To N_COL + 1
                                 r1 = RNG.Cells(1, i).Value
-                                If Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
+                                If i = N_COL + 1 OrElse Not (TypeName(r1) = TypeName(r2) AndAlso r1 = r2) Then
                                     app.Range(RNG.Cells(1, StartIdx), RNG.Cells(N_ROW, i - 1)).Merge()
                                     app.Range(RNG.Cells(1, StartIdx), RNG.Cells(N_ROW, i - 1)).WrapText = True
                                     r2 = r1
@@ -204,7 +204,7 @@ Partial Public Class ToolboxForm15
                                     r1 = RNG.Cells(f, i).Value
                                     ' A non-blank cell starts a new group, so blank cells join the
                                     ' nearest filled cell to their left.
-                                    If (i < N_COL + 1 AndAlso CStr(r1) <> "") OrElse (i = N_COL + 1 AndAlso CStr(r1) = "") Then
+                                    If (i < N_COL + 1 AndAlso CStr(r1) <> "") OrElse i = N_COL + 1 Then
                                         app.Range(RNG.Cells(f, StartIdx), RNG.Cells(f, i - 1)).Merge()
                                         app.Range(RNG.Cells(f, StartIdx), RNG.Cells(f, i - 1)).WrapText = True
                                         StartIdx = i
@@ -215,7 +215,7 @@ Partial Public Class ToolboxForm15
                             StartIdx = 1
                             For i = 2 To N_COL + 1
                                 r1 = RNG.Cells(1, i).Value
-                                If (i < N_COL + 1 AndAlso CStr(r1) <> "") OrElse (i = N_COL + 1 AndAlso CStr(r1) = "") Then
+                                If (i < N_COL + 1 AndAlso CStr(r1) <> "") OrElse i = N_COL + 1 Then
                                     app.Range(RNG.Cells(1, StartIdx), RNG.Cells(N_ROW, i - 1)).Merge()
                                     app.Range(RNG.Cells(1, StartIdx), RNG.Cells(N_ROW, i - 1)).WrapText = True
                                     StartIdx = i

@@ -136,6 +136,29 @@ Public Class MergeAndTaxToolTests
         Assert.Equal("a" & vbLf & "b" & vbLf & "c" & vbLf & "d", CStr(sheet.Range("A2").Value))
     End Sub
     <Fact>
+    Public Sub MergeToolMergesTheLastRunOfTheBlockWhateverLiesPastIt()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1:A4").Value = New Object(,) {{"x"}, {"y"}, {"y"}, {"y"}}
+        sheet.Range("B1:B4").Value = New Object(,) {{"p"}, {"q"}, {Nothing}, {"r"}}
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Show()
+            merge.TabControl1.SelectedIndex = 0
+            merge.Option2.Checked = True
+            merge.CG_Opt_ZX.Checked = True
+            merge.CG_Opt_LX.Checked = True
+            merge.CG_chk_FBHBNR.Checked = True
+            ' Equal values: A4 past the block holds the last run's value.
+            sheet.Range("A1:A3").Select()
+            DismissingMessages(AddressOf merge.Command1.PerformClick)
+            ' Blanks join the filled cell above: B4 past the block is filled.
+            merge.OptionMergeFill.Checked = True
+            sheet.Range("B1:B3").Select()
+            DismissingMessages(AddressOf merge.Command1.PerformClick)
+        End Using
+        Assert.Equal("$A$2:$A$3", sheet.Range("A3").MergeArea.Address)
+        Assert.Equal("$B$2:$B$3", sheet.Range("B3").MergeArea.Address)
+    End Sub
+    <Fact>
     Public Sub MergeToolOpensOnTheTabItSavedLast()
         Using first As New EXCEL必备工具箱.ToolboxForm15()
             first.Show()
