@@ -152,9 +152,9 @@ Partial Public Class ToolboxForm15
                     End If
                     If CG_Opt_Each.Checked Then
                         ' The groups step by N_each rows. With N_ROW = 9 and N_each = 3, the
-                        ' groups are rows 1-3, 4-6 and 7-9.
+                        ' groups are rows 1-3, 4-6 and 7-9; a last, shorter group ends at the block.
                         For i = 1 To N_ROW Step N_each
-                            超级合并(app.Range(RNG.Cells(i, 1), RNG.Cells(i - 1 + N_each, N_COL)))
+                            超级合并(app.Range(RNG.Cells(i, 1), RNG.Cells(Math.Min(i - 1 + N_each, N_ROW), N_COL)))
                         Next i
                     End If
                 End If
@@ -226,7 +226,7 @@ Partial Public Class ToolboxForm15
                     If CG_Opt_Each.Checked Then
                         ' Column groups step by N_each in the same way as the row groups.
                         For i = 1 To N_COL Step N_each
-                            超级合并(app.Range(RNG.Cells(1, i), RNG.Cells(N_ROW, i - 1 + N_each)))
+                            超级合并(app.Range(RNG.Cells(1, i), RNG.Cells(N_ROW, Math.Min(i - 1 + N_each, N_COL))))
                         Next i
                     End If
                 End If

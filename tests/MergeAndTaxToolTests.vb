@@ -159,6 +159,22 @@ Public Class MergeAndTaxToolTests
         Assert.Equal("$B$2:$B$3", sheet.Range("B3").MergeArea.Address)
     End Sub
     <Fact>
+    Public Sub MergeToolEndsTheLastGroupOfRowsAtTheBlock()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1:A5").Value = New Object(,) {{"a"}, {"b"}, {"c"}, {"d"}, {"e"}}
+        sheet.Range("A1:A4").Select()
+        Using merge As New EXCEL必备工具箱.ToolboxForm15()
+            merge.Show()
+            merge.TabControl1.SelectedIndex = 0
+            merge.Option2.Checked = True
+            merge.CG_Opt_ZX.Checked = True
+            merge.CG_N_each.Value = 3
+            DismissingMessages(AddressOf merge.Command1.PerformClick)
+        End Using
+        Assert.Equal("$A$1:$A$3", sheet.Range("A1").MergeArea.Address)
+        Assert.Equal({"$A$4", "e"}, {sheet.Range("A4").MergeArea.Address, CStr(sheet.Range("A5").Value)})
+    End Sub
+    <Fact>
     Public Sub MergeToolOpensOnTheTabItSavedLast()
         Using first As New EXCEL必备工具箱.ToolboxForm15()
             first.Show()
