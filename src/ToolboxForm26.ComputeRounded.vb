@@ -68,8 +68,8 @@ Partial Public Class ToolboxForm26
         Catch ex As Exception
             ExcelTools.ExcelHelper.MsgErr()
         End Try
-        ' Failures return 0, same as a real zero result.
-        Return 0
+        ' A failure gives the number back unrounded, so the cell keeps its value.
+        Return AA
     End Function
 
     Private Sub OnOpenClicked(sender As Object, e As EventArgs) Handles TS_HELP.Click
