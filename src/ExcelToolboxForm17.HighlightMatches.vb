@@ -78,8 +78,8 @@ Partial Public Class ExcelToolboxForm17
                     coll_kw.Clear()
                     If replaceV = "" Then Continue For
 
-                    ' With no match, result stays empty and coll_kw stays empty, so extract and
-                    ' replace modes still write below and clear the output cell.
+                    ' With no match, a cell changed in place is left as it is; in the next column
+                    ' extract mode clears the output cell and replace mode writes the text unchanged.
                     If regex.IsMatch(replaceV) Then
                         Select Case NewCols
                             Case 1
@@ -130,6 +130,9 @@ Partial Public Class ExcelToolboxForm17
                                 End If
                             End If
                         End If
+                    Else
+                        If Me.ZZ_FG.Checked Then Continue For
+                        If NewCols = 2 Then result = replaceV
                     End If
 
                     If NewCols = 1 OrElse NewCols = 2 Then
