@@ -62,8 +62,8 @@ Partial Public Class ExcelToolboxForm17
             Dim x, y As Integer
             For Each myR As Excel.Range In rg
                 If rgLN IsNot Nothing Then
-                    ' rgLN collects the cells already written one column to the right, so output
-                    ' that lands inside the selection is not run through the regex again.
+                    ' rgLN collects the cells already written to the right of a source cell, so
+                    ' output that lands inside the selection is not run through the regex again.
                     If ExcelTools.ExcelHelper.ExcelApp.Intersect(myR, rgLN) IsNot Nothing Then Continue For
                 End If
                 If Me.ZZ_cHLGS.Checked Then
@@ -138,7 +138,7 @@ Partial Public Class ExcelToolboxForm17
                     If NewCols = 1 OrElse NewCols = 2 Then
                         If Me.ZZ_FG.Checked Then
                             ' In spread mode match x goes to Offset(0, x), starting with the cell
-                            ' itself and overwriting the cells to its right.
+                            ' itself and overwriting the cells to its right, which go into rgLN.
                             If NewCols = 1 AndAlso blAddnew Then
                                 myR.Value = Nothing
                                 If coll_kw.Count > 0 Then
@@ -148,6 +148,7 @@ Partial Public Class ExcelToolboxForm17
                                             kw = "" & kw
                                         End If
                                         myR.Offset(0, x).Value = kw
+                                        If x > 0 Then rgLN = If(rgLN Is Nothing, myR.Offset(0, x), ExcelTools.ExcelHelper.ExcelApp.Union(rgLN, myR.Offset(0, x)))
                                     Next
                                 End If
                             Else
