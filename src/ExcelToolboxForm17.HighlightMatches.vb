@@ -155,8 +155,8 @@ Partial Public Class ExcelToolboxForm17
                                 myR.Value = result
                             End If
                         Else
-                            ' Output goes one column to the right; only this first output cell is
-                            ' added to rgLN, not any further columns filled by the spread.
+                            ' Output goes one column to the right; this output cell and any further
+                            ' columns filled by the spread are added to rgLN.
                             rgYZ = myR.Offset(0, 1)
                             If rgLN Is Nothing Then
                                 rgLN = rgYZ
@@ -172,6 +172,7 @@ Partial Public Class ExcelToolboxForm17
                                             kw = "" & kw
                                         End If
                                         rgYZ.Offset(0, y).Value = kw
+                                        If y > 0 Then rgLN = ExcelTools.ExcelHelper.ExcelApp.Union(rgLN, rgYZ.Offset(0, y))
                                     Next
                                 End If
                             Else
