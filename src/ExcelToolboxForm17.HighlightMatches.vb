@@ -62,8 +62,8 @@ Partial Public Class ExcelToolboxForm17
             Dim x, y As Integer
             For Each myR As Excel.Range In rg
                 If rgLN IsNot Nothing Then
-                    ' rgLN collects the cells already written one column to the right, so output
-                    ' that lands inside the selection is not run through the regex again.
+                    ' rgLN collects the cells already written to the right of a source cell, so
+                    ' output that lands inside the selection is not run through the regex again.
                     If ExcelTools.ExcelHelper.ExcelApp.Intersect(myR, rgLN) IsNot Nothing Then Continue For
                 End If
                 If Me.ZZ_cHLGS.Checked Then
@@ -78,8 +78,8 @@ Partial Public Class ExcelToolboxForm17
                     coll_kw.Clear()
                     If replaceV = "" Then Continue For
 
-                    ' With no match, result stays empty and coll_kw stays empty, so extract and
-                    ' replace modes still write below and clear the output cell.
+                    ' With no match, a cell changed in place is left as it is; in the next column
+                    ' extract mode clears the output cell and replace mode writes the text unchanged.
                     If regex.IsMatch(replaceV) Then
                         Select Case NewCols
                             Case 1
@@ -130,12 +130,15 @@ Partial Public Class ExcelToolboxForm17
                                 End If
                             End If
                         End If
+                    Else
+                        If Me.ZZ_FG.Checked Then Continue For
+                        If NewCols = 2 Then result = replaceV
                     End If
 
                     If NewCols = 1 OrElse NewCols = 2 Then
                         If Me.ZZ_FG.Checked Then
                             ' In spread mode match x goes to Offset(0, x), starting with the cell
-                            ' itself and overwriting the cells to its right.
+                            ' itself and overwriting the cells to its right, which go into rgLN.
                             If NewCols = 1 AndAlso blAddnew Then
                                 myR.Value = Nothing
                                 If coll_kw.Count > 0 Then
@@ -145,14 +148,15 @@ Partial Public Class ExcelToolboxForm17
                                             kw = "" & kw
                                         End If
                                         myR.Offset(0, x).Value = kw
+                                        If x > 0 Then rgLN = If(rgLN Is Nothing, myR.Offset(0, x), ExcelTools.ExcelHelper.ExcelApp.Union(rgLN, myR.Offset(0, x)))
                                     Next
                                 End If
                             Else
                                 myR.Value = result
                             End If
                         Else
-                            ' Output goes one column to the right; only this first output cell is
-                            ' added to rgLN, not any further columns filled by the spread.
+                            ' Output goes one column to the right; this output cell and any further
+                            ' columns filled by the spread are added to rgLN.
                             rgYZ = myR.Offset(0, 1)
                             If rgLN Is Nothing Then
                                 rgLN = rgYZ
@@ -168,6 +172,7 @@ Partial Public Class ExcelToolboxForm17
                                             kw = "" & kw
                                         End If
                                         rgYZ.Offset(0, y).Value = kw
+                                        If y > 0 Then rgLN = ExcelTools.ExcelHelper.ExcelApp.Union(rgLN, rgYZ.Offset(0, y))
                                     Next
                                 End If
                             Else
