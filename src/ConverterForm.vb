@@ -88,7 +88,7 @@ Public Class ConverterForm
                 End If
 
                 If visibleOnly Then
-                    target = target.SpecialCells(Excel.XlCellType.xlCellTypeVisible)
+                    target = ExcelBridge.UndoRecord.GetVisibleCells(target)
                     If target Is Nothing Then
                         MsgBox(GetResourceString(40304), MsgBoxStyle.Information, "提示")
                         Exit Sub
@@ -120,7 +120,7 @@ Public Class ConverterForm
 
                 target = sheet.UsedRange
                 If visibleOnly Then
-                    target = target.SpecialCells(Excel.XlCellType.xlCellTypeVisible)
+                    target = ExcelBridge.UndoRecord.GetVisibleCells(target)
                     If target Is Nothing Then
                         MsgBox(GetResourceString(40418), MsgBoxStyle.Information, "提示")
                         Exit Sub
@@ -149,7 +149,7 @@ Public Class ConverterForm
 
                     target = sheet.UsedRange
                     If visibleOnly Then
-                        target = target.SpecialCells(Excel.XlCellType.xlCellTypeVisible)
+                        target = ExcelBridge.UndoRecord.GetVisibleCells(target)
                         If target Is Nothing Then Continue For
                     End If
 

@@ -67,6 +67,26 @@ Public Class DataToolTests
     End Sub
 
     <Fact>
+    Public Sub VisibleOnlyConversionOfASheetWithNoVisibleCellsSaysSoAndTheWorkbookRunPassesItOver()
+        ' The used range of the first sheet is all hidden, so it has no visible cells.
+        Dim data = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        data.Range("A1").Value = 12
+        Dim hidden = CType(_fixture.App.Worksheets.Add(data), Excel.Worksheet)
+        hidden.Range("A1:B2").Value = 5
+        hidden.Range("A1:A2").EntireRow.Hidden = True
+        hidden.Activate()
+        Using form As New ConverterForm()
+            form.CheckBox1.Checked = True
+            form.FW2.Checked = True
+            Assert.Equal({CStr(ExcelTools.ExcelHelper.GetResourceString(40418))}, DismissingMessages(Sub() Run(form, "ConvertSelection", False)))
+            form.FW3.Checked = True
+            DismissingMessages(Sub() Run(form, "ConvertSelection", False))
+            form.CheckBox1.Checked = False
+        End Using
+        Assert.Equal(CStr(ExcelTools.ExcelHelper.GetResourceString(19512)) & "12", CStr(data.Range("A1").Value))
+    End Sub
+
+    <Fact>
     Public Sub ConditionFilterListsTheSheetsColumnsAndKeepsItsConditionsPerSheet()
         Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
         sheet.Range("A1").Value = "name"
