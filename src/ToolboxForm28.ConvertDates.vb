@@ -99,10 +99,11 @@ Partial Public Class ToolboxForm28
                     If TypeName(y_值) = CStr(BoxValue(11418)) Then
                         ' Removing the separator and comparing lengths counts its occurrences.
                         ' With a one-character separator, a drop of exactly 2 means three
-                        ' parts; they are read as numbers only when all of them are digits.
+                        ' parts; they are read as numbers only when all of them are digits and
+                        ' none is empty, as in "2023-06-".
                         Dim m_num4 As Integer = Len(y_值)
                         Dim o_rep As Object = CallByName(y_值, ResourceLoader.StringResources.MNqA3mNKj59(150716), CallType.Method, s_str, "")
-                        If m_num4 - Len(o_rep) = 2 AndAlso IsNumeric(o_rep) Then m_bln7 = True
+                        If m_num4 - Len(o_rep) = 2 AndAlso IsNumeric(o_rep) AndAlso Array.IndexOf(Split(CStr(y_值), s_str), "") < 0 Then m_bln7 = True
                     End If
                     ' Under this separator setting, a six- or eight-character number is read
                     ' as digits with no separator.
