@@ -242,6 +242,13 @@ Public Class ImageInsertForm
 
             App = Nothing
         Catch ex As Exception
+            ' An error ends the run: the workbook it opened is closed unsaved, and Excel's settings
+            ' and the inputs are given back before the error is shown.
+            If SSBook IsNot Nothing AndAlso Not Li.Contains(SSBook.Name) Then SSBook.Close(False)
+            ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelHelper.ExcelApp.AskToUpdateLinks = True
+            ExcelHelper.ExcelApp.DisplayAlerts = True
+            Win7Ctr()
             ExcelHelper.MsgErr()
         End Try
     End Sub

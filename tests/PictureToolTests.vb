@@ -68,6 +68,32 @@ Public Class PictureToolTests
         book.Close(False)
     End Sub
 
+    ' A target cell typed in the box that is no address fails the run: the error is shown, Excel and
+    ' the window are given back, and the workbook the run opened is closed.
+    <Fact>
+    Public Sub InsertWindowGivesEverythingBackWhenTheTargetCellIsNoAddress()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "drtp-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim picture = IO.Path.Combine(folder, "logo.png")
+        Using bitmap As New Drawing.Bitmap(96, 48)
+            bitmap.Save(picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim book = _fixture.App.Workbooks.Add()
+        Dim path = IO.Path.Combine(folder, "target.xlsx")
+        book.SaveAs(path)
+        book.Close(False)
+        Using insert As New ImageInsertForm()
+            insert.Show()
+            insert.SheetNameTextBox.Text = "no address"
+            AnsweringFileDialogs(Sub() insert.Button5.PerformClick(), picture)
+            Dim messages = DismissingMessages(Sub() AnsweringFileDialogs(Sub() insert.Button1.PerformClick(), path))
+            Assert.Contains("no address", messages.Single())
+            Assert.True(_fixture.App.ScreenUpdating)
+            Assert.True(insert.Button1.Enabled AndAlso insert.GroupBox1.Enabled)
+            Assert.DoesNotContain("target.xlsx", ExcelTools.ExcelHelper.GetWorkbookNames())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ANegativeMarginIsKeptAsEmpty()
         Dim options = ClickDrtp()
