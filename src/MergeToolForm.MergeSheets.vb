@@ -78,6 +78,9 @@ Partial Public Class MergeToolForm
                         sourceSheet = sourceBook.Sheets(ExcelHelper.Keywords(k))
                     Else
                         sourceBook.Close(False)
+                        ' Cleared at once, so that a file that then fails to open is not closed
+                        ' a second time when the error ends the run.
+                        sourceBook = Nothing
                         sourceBook = app.Workbooks.Open(ExcelHelper.Entries(k))
                         sourceSheet = sourceBook.Sheets(ExcelHelper.Keywords(k))
                     End If
@@ -125,6 +128,8 @@ Partial Public Class MergeToolForm
             If progress IsNot Nothing Then
                 progress.Close()
             End If
+            ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelHelper.ExcelApp.DisplayAlerts = True
         End Try
     End Sub
 
