@@ -254,9 +254,10 @@ Partial Public Class ImageDownloadForm
                     If fileName = "" Then useNameColumn = False
                     If Not useNameColumn Then
                         ' Without a name, the file name is the URL text after its last
-                        ' separator. If there is none, InStrRev returns 0 and the whole URL is
-                        ' used.
-                        fileName = Strings.Right(url, Len(url) - InStrRev(url, CStr(GetResourceString(4082))))
+                        ' separator, leaving out a query string and trailing separators. If
+                        ' there is none, InStrRev returns 0 and the whole text is used.
+                        fileName = url.Split("?"c)(0).TrimEnd(CChar(GetResourceString(4082)))
+                        fileName = Strings.Right(fileName, Len(fileName) - InStrRev(fileName, CStr(GetResourceString(4082))))
                     End If
                     If extension <> "" Then
                         ' The extension is added only when the name does not already contain
