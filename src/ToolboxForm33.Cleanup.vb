@@ -340,6 +340,8 @@ Partial Public Class ToolboxForm33
                 XLAPP = Nothing
 
             Catch ex As System.Exception
+                SetOptionsEnabled(False)
+                Me.ZC_ProgressBar2.Visible = False
                 ' Error 1004 is Excel's application-defined error. For that error, the message
                 ' includes stepInfo, which holds the most recent step text, so the user sees where
                 ' it stopped.
@@ -352,6 +354,8 @@ Partial Public Class ToolboxForm33
                         MsgBox(ResourceLoader.StringResources.GetString(94006) & stepInfo & ResourceLoader.StringResources.GetString(94056) & Err.Number & ResourceLoader.StringResources.GetString(23472) & Err.Description & ResourceLoader.StringResources.GetString(10830), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
                     End If
                 Else
+                    ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+                    ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.MsgErr()
                 End If
             End Try
