@@ -50,7 +50,7 @@ Partial Public Class ToolboxForm9
             ' Value starts at 0 and rises by one per file, so it reaches Maximum exactly on
             ' the last file.
             ProgressBar1.Maximum = UBound(ExcelTools.ExcelHelper.State)
-            ' Screen updating is turned back on after the loop and also in the cancel branch.
+            ' Screen updating is turned back on after the loop, in the cancel branch and on an error.
             ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = False
 
             CallByName(ws.Cells(1, 1), ResourceLoader.StringResources.GetString(10206), CallType.Let, ResourceLoader.StringResources.GetString(37546))
@@ -182,7 +182,10 @@ Partial Public Class ToolboxForm9
             Me.Hide()
             MsgBox(String.Format(ResourceLoader.StringResources.GetString(37934), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290)))
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ToggleProgressView(False)
             RefreshState()
+            ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
 End Class

@@ -75,6 +75,24 @@ Public Class MergeAndTaxToolTests
         End Try
     End Sub
 
+    ' The picture list stops at its first header cell (written through a hidden member name); the
+    ' failure is told and Excel and the form are given back.
+    <Fact>
+    Public Sub PictureListGivesExcelAndTheFormBackWhenItFails()
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), "tpxx-" & Guid.NewGuid().ToString("N") & ".png")
+        Using bitmap As New Drawing.Bitmap(8, 8)
+            bitmap.Save(picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        _fixture.App.Workbooks.Add()
+        Using form As New EXCEL必备工具箱.ToolboxForm9()
+            form.Show()
+            Dim messages = DismissingMessages(Sub() AnsweringFileDialogs(Sub() form.Button4.PerformClick(), picture))
+            Assert.Single(messages)
+            Assert.True(form.GroupBox1.Enabled)
+        End Using
+        Assert.True(_fixture.App.ScreenUpdating)
+    End Sub
+
     <Fact>
     Public Sub PictureDateIsReadFromTheExifBytesAndABadOneGivesNothing()
         Dim item = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Drawing.Imaging.PropertyItem)), Drawing.Imaging.PropertyItem)
