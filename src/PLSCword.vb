@@ -211,12 +211,14 @@ Partial Public Class PLSCword
                 Me.Refresh()
                 Application.DoEvents()
                 ' dRunStatus is set when the form closes, and DoEvents lets that event run between
-                ' rows. On cancel, only Excel's screen, alert and link flags are restored before
-                ' leaving.
+                ' rows. On cancel, Excel's screen, alert and link flags are restored and the hidden
+                ' Word is quit, closing its documents unsaved, before leaving.
                 If dRunStatus Then
                     ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
                     ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
                     ExcelTools.ExcelHelper.ExcelApp.AskToUpdateLinks = True
+                    wordApp.ScreenUpdating = True
+                    wordApp.Quit(False)
                     Exit Sub
                 End If
                 rowIndex = 1
