@@ -100,6 +100,8 @@ Partial Public Class ToolboxForm32
             Me.Close()
             MsgBox(ResourceLoader.StringResources.GetString(425540), MsgBoxStyle.Information, ResourceLoader.StringResources.GetString(3290))
         Catch ex As Exception
+            ExcelTools.ExcelHelper.ExcelApp.ScreenUpdating = True
+            ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub

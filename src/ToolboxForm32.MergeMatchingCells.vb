@@ -163,7 +163,17 @@ RemergeAreas:
             SetBusyState(False)
             targetSheet = Nothing
         Catch ex As Exception
-            ExcelTools.ExcelHelper.MsgErr()
+            ' A failure part way gives the form back and merges the recorded areas again, as a
+            ' stop does, then hands the error to the caller, which reports it in place of success.
+            SetBusyState(False)
+            If mergedAreas IsNot Nothing Then
+                ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = False
+                For Each address In mergedAreas
+                    targetSheet.Range(address).Merge()
+                Next
+                ExcelTools.ExcelHelper.ExcelApp.DisplayAlerts = True
+            End If
+            Throw
         End Try
     End Sub
 

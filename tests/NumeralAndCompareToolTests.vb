@@ -109,6 +109,18 @@ Public Class NumeralAndCompareToolTests
         End Using
         Assert.True(_fixture.App.ScreenUpdating)
     End Sub
+    ' The header reorder stops at the header row's first cell (read through a hidden member name);
+    ' its failure goes on to the run, which reports it in place of the completion message.
+    <Fact>
+    Public Sub HeaderReorderHandsItsFailureToTheRun()
+        Dim sheet = CType(_fixture.App.Workbooks.Add().ActiveSheet, Excel.Worksheet)
+        sheet.Range("A1:B2").Value = New Object(,) {{"k", "v"}, {"a", 1}}
+        Using form As New ToolboxForm32()
+            Dim messages = DismissingMessages(Sub() Assert.Throws(Of TargetInvocationException)(Sub() Run(form, "MergeMatchingCells", sheet, 1, New List(Of String) From {"v", "k"}, "")))
+            Assert.Empty(messages)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub BatchSlimmingCutsEachFileToItsFilledRowsAndColumnsAndSavesIt()
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part14-slim-" & Guid.NewGuid().ToString("N"))
