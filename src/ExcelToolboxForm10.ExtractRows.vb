@@ -7,7 +7,7 @@ Partial Public Class ExcelToolboxForm10
     ''' <summary>
     ''' Copies the same row range from each listed sheet into one new sheet. Keywords(i) names the
     ''' sheet and Entries(i) names its workbook; both are read from index 1. Any exception closes
-    ''' the extra workbook without saving and calls RunStartup.
+    ''' the extra workbook without saving, turns screen updating and alerts back on and is shown.
     ''' </summary>
     Public Sub 提取指定行()
         Dim isCurrentBook As Boolean
