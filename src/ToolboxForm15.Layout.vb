@@ -124,7 +124,6 @@ Partial Public Class ToolboxForm15
         Me.CG_N_each.Name = "CG_N_each"
         Me.CG_N_each.Size = New System.Drawing.Size(80, 21)
         Me.CG_N_each.TabIndex = 93
-        Me.CG_N_each.Minimum = 1
         Me.Frame1.Controls.Add(Me.CG_N_each)
         Me.Frame1.Location = New System.Drawing.Point(144, 34)
         Me.Frame1.Name = "Frame1"

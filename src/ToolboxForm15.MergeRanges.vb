@@ -76,7 +76,8 @@ Partial Public Class ToolboxForm15
             If Option2.Checked Then
                 N_COL = RNG.Columns.Count
                 N_ROW = RNG.Rows.Count
-                N_each = CInt(CG_N_each.Value)
+                ' The group size box starts at 0; a step of 0 would never end, so it counts as 1.
+                N_each = Math.Max(1, CInt(CG_N_each.Value))
 
                 '纵向检查合并
                 If CG_Opt_ZX.Checked Then
