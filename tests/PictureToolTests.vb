@@ -40,17 +40,24 @@ Public Class PictureToolTests
         options.Close()
     End Sub
 
-    ' The insert window's job: "..." picks the target cell (Excel's InputBox), 选择工作表图片 and 开始 ask
-    ' for the picture and the workbooks in file dialogs, and 开始 puts the picture at that cell of each
-    ' workbook's first sheet.
-    <Fact>
-    Public Sub InsertWindowPutsThePictureAtThePickedCellOfTheChosenWorkbook()
+    ''' <summary>A new temporary folder holding a blank picture, logo.png; answers the picture's path.</summary>
+    Private Shared Function NewFolderWithPicture() As String
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "drtp-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim picture = IO.Path.Combine(folder, "logo.png")
         Using bitmap As New Drawing.Bitmap(96, 48)
             bitmap.Save(picture, Drawing.Imaging.ImageFormat.Png)
         End Using
+        Return picture
+    End Function
+
+    ' The insert window's job: "..." picks the target cell (Excel's InputBox), 选择工作表图片 and 开始 ask
+    ' for the picture and the workbooks in file dialogs, and 开始 puts the picture at that cell of each
+    ' workbook's first sheet.
+    <Fact>
+    Public Sub InsertWindowPutsThePictureAtThePickedCellOfTheChosenWorkbook()
+        Dim picture = NewFolderWithPicture()
+        Dim folder = IO.Path.GetDirectoryName(picture)
         Dim book = _fixture.App.Workbooks.Add()
         book.SaveAs(IO.Path.Combine(folder, "target.xlsx"))
         Dim sheet = CType(book.Worksheets(1), Excel.Worksheet)
@@ -72,12 +79,8 @@ Public Class PictureToolTests
     ' the window are given back, and the workbook the run opened is closed.
     <Fact>
     Public Sub InsertWindowGivesEverythingBackWhenTheTargetCellIsNoAddress()
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "drtp-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(folder)
-        Dim picture = IO.Path.Combine(folder, "logo.png")
-        Using bitmap As New Drawing.Bitmap(96, 48)
-            bitmap.Save(picture, Drawing.Imaging.ImageFormat.Png)
-        End Using
+        Dim picture = NewFolderWithPicture()
+        Dim folder = IO.Path.GetDirectoryName(picture)
         Dim book = _fixture.App.Workbooks.Add()
         Dim path = IO.Path.Combine(folder, "target.xlsx")
         book.SaveAs(path)
