@@ -193,6 +193,11 @@ Public Class MergeAndTaxToolTests
             merge.CG_Opt_ZX.Checked = True
             merge.CG_N_each.Value = 3
             DismissingMessages(AddressOf merge.Command1.PerformClick)
+            ' A group size of 0, where the box starts, counts as 1, so the run comes to its end.
+            sheet.Range("B1:B2").Value = "b"
+            sheet.Range("B1:B2").Select()
+            merge.CG_N_each.Value = 0
+            Assert.Equal({"[完成提示]"}, DismissingMessages(AddressOf merge.Command1.PerformClick))
         End Using
         Assert.Equal("$A$1:$A$3", sheet.Range("A1").MergeArea.Address)
         Assert.Equal({"$A$4", "e"}, {sheet.Range("A4").MergeArea.Address, CStr(sheet.Range("A5").Value)})
