@@ -226,32 +226,20 @@ Public Class SheetToolTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub RowExtractionTurnsExcelsAlertsAndScreenBackOnWhenItEnds()
-        ' 提取指定行 turns Excel's alerts and screen updating off while it copies; here it stops at a
-        ' hidden member name on the first sheet, and both must be on again afterwards.
-        Dim sheet = NewSheet()
-        sheet.Range("A1").Value = "title"
-        ExcelTools.ExcelHelper.Keywords = {"", sheet.Name}
-        Using form As New ExcelToolboxForm10()
-            form.Option1.Checked = True
-            form.txtRow.Text = "1:1"
-            DismissingMessages(AddressOf form.提取指定行)
-        End Using
-        Assert.True(_fixture.App.DisplayAlerts)
-        Assert.True(_fixture.App.ScreenUpdating)
-    End Sub
-
-    <Fact>
-    Public Sub KeywordRowExtractionTurnsExcelsAlertsAndScreenBackOnWhenItEnds()
-        ' 按关键字提取行 turns both off in the same way and must turn them on again.
+    <Theory>
+    <InlineData("提取指定行")>
+    <InlineData("按关键字提取行")>
+    Public Sub RowExtractionTurnsExcelsAlertsAndScreenBackOnWhenItEnds(extraction As String)
+        ' Both row extractions turn Excel's alerts and screen updating off while they copy; here they
+        ' stop at a hidden member name on the first sheet, and both must be on again afterwards.
         Dim sheet = NewSheet()
         sheet.Range("A1").Value = "north"
         ExcelTools.ExcelHelper.Keywords = {"", sheet.Name}
         Using form As New ExcelToolboxForm10()
             form.Option1.Checked = True
+            form.txtRow.Text = "1:1"
             form.SourceTextBox.Text = "north"
-            DismissingMessages(AddressOf form.按关键字提取行)
+            DismissingMessages(Sub() CallByName(form, extraction, CallType.Method))
         End Using
         Assert.True(_fixture.App.DisplayAlerts)
         Assert.True(_fixture.App.ScreenUpdating)
