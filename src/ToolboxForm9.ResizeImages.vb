@@ -83,7 +83,8 @@ Partial Public Class ToolboxForm9
             MsgBox(String.Format(ResourceLoader.StringResources.GetString(37500), MsgBoxStyle.Information, LookupString(3290)))
 
         Catch ex As Exception
-            ' Any error ends the run and restores the Excel settings.
+            ' Any error ends the run, gives the form back and shows the error.
+            ToggleProgressView(False)
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub

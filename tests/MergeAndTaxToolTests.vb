@@ -75,18 +75,19 @@ Public Class MergeAndTaxToolTests
         End Try
     End Sub
 
-    ' The picture list stops at its first header cell (written through a hidden member name); the
-    ' failure is told and Excel and the form are given back.
-    <Fact>
-    Public Sub PictureListGivesExcelAndTheFormBackWhenItFails()
+    ' A picture job that fails (the picture list at its first header cell, written through a hidden
+    ' member name; the resize at a file that is no picture) tells the failure and gives Excel and the
+    ' form back.
+    <Theory>
+    <InlineData("Button4")>
+    <InlineData("Button1")>
+    Public Sub PictureJobsGiveExcelAndTheFormBackWhenTheyFail(button As String)
         Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), "tpxx-" & Guid.NewGuid().ToString("N") & ".png")
-        Using bitmap As New Drawing.Bitmap(8, 8)
-            bitmap.Save(picture, Drawing.Imaging.ImageFormat.Png)
-        End Using
+        IO.File.WriteAllText(picture, "no picture")
         _fixture.App.Workbooks.Add()
         Using form As New EXCEL必备工具箱.ToolboxForm9()
             form.Show()
-            Dim messages = DismissingMessages(Sub() AnsweringFileDialogs(Sub() form.Button4.PerformClick(), picture))
+            Dim messages = DismissingMessages(Sub() AnsweringFileDialogs(Sub() CType(form.Controls.Find(button, True)(0), Windows.Forms.Button).PerformClick(), picture))
             Assert.Single(messages)
             Assert.True(form.GroupBox1.Enabled)
         End Using
