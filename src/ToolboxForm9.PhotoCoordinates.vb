@@ -139,7 +139,9 @@ Partial Public Class ToolboxForm9
             Me.Refresh()
             MsgBox(String.Format(CStr(LookupString(38174)), MsgBoxStyle.Information, LookupString(3290)))
         Catch ex As Exception
-            ' Any failure restores Excel's state. Photos already rewritten stay changed.
+            ' Any failure gives the form back and shows the error. Photos already rewritten stay
+            ' changed.
+            Call ToggleProgressView(False)
             ExcelTools.ExcelHelper.MsgErr()
         End Try
     End Sub
